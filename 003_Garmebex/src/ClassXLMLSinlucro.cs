@@ -1,0 +1,60 @@
+using System.Xml.XPath;
+using automlib;
+
+namespace Garmebex {
+	public partial class ClassXLMLSinlucro : automlib.Clasedata {
+		/// <summary>
+		/// Zero until set, and the setter does no range check.
+		/// </summary>
+		private int tipoplanilla=0;
+		private int erorcount=0;
+		public int TipoPlanilla { get { return tipoplanilla; } set { tipoplanilla = value; } }
+		private string servr="";
+		public string Servidor { get { return servr; } set { servr = value; } }
+		
+		private string mmm="";
+		public string CantidadaReintNeto { get { return mmm; } set { mmm = value; } }
+		
+		automlib.Classfechas1 fc=new Classfechas1();
+		automlib.Cautom c=new automlib.Cautom();
+
+		/// <summary>
+		/// Defaults to true, so a new instance counts as a trial until a caller sets Prueva to
+		/// false.
+		/// </summary>
+		private bool lla1r=true;
+		public bool Prueva { get { return lla1r; } set { lla1r = value; } }
+		/// <summary>
+		/// Kept as text defaulting to "Yes" rather than a bool, and the setter accepts any string.
+		/// </summary>
+		private string mmm1="Yes";
+		public string Verciongratis { get { return mmm1; } set { mmm1 = value; } }
+		private string marbcolp="";
+		public string TSoftwareIdm { get { return marbcolp; } set { marbcolp = value; } }
+
+		private string demk19="";
+		public string ipsdresss { get { return demk19; } set { demk19 = value; } }
+		private string macolp = "";
+		public string TFormVersion { get { return macolp; } set { macolp = value; } }
+		private string tmacolp = "";
+		public string TipopreparadorEsp1ind2 { get { return tmacolp; } set { tmacolp = value; } }
+		
+		private string tmacolpXXf = "";
+		public string cbasica { get { return tmacolpXXf; } set { tmacolpXXf = value; } }
+		
+		private string tmacolpppkq5m = "";
+		public string EFFechaHoradeRadicacion { get { return tmacolpppkq5m; } set { tmacolpppkq5m = value; } }
+
+		private string macolpx = "";
+		public string TSoftwareVersion { get { return macolpx; } set { macolpx = value; } }
+		
+		/// <summary>
+		/// Untyped and public, so any object can be added, and every caller appends to this one
+		/// per-instance list.
+		/// </summary>
+		public System.Collections.ArrayList cadenaerror=new System.Collections.ArrayList();
+		public string listaqerrores1="";
+		private string ErrorMessage1="";
+	}
+
+}

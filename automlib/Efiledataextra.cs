@@ -1,8 +1,12 @@
 using System;
 
 
-namespace Garmebex
+namespace automlib
 {
+    /// <summary>
+    /// The client's saved e-file state: one record under Clientid + Efile3 in the individual
+    /// store. EfileConfirmado is the status code (2 = confirmed e-filed).
+    /// </summary>
     public class Efiledataextra
     {
         public Efiledataextra(string Servi, string Clien)
@@ -180,8 +184,8 @@ namespace Garmebex
             get { return valbool89; }
             set { valbool89 = value; }
         }
-        private bool valbool80 = false;
-        public bool EfileConfirmado
+        private int valbool80 = 0;
+        public int EfileConfirmado
         {
             get { return valbool80; }
             set { valbool80 = value; }
@@ -250,6 +254,34 @@ namespace Garmebex
             get { return ojeticc; }
             set { ojeticc = value; }
         }
+        public int IRSEfileConfirmado { get; set; }
+        public int ComoReintegra { get; set; }
+        public bool ConfirmaElUsUario { get; set; }
+        public string EFFechaHoradeRadicacion { get; set; } = "";
+        public string efilefechadelserverdeaciendasinmod { get; set; } = "";
+        public string EileFechaadicional { get; set; } = "";
+        public string Numerodesucuenta { get; set; } = "";
+        public string Numeroderuta { get; set; } = "";
+        public string cuentaANOMBREDE { get; set; } = "";
+        public string cuentaANOMBREDEY { get; set; } = "";
+        public string TipocuentaCheke1aorro2 { get; set; } = "";
+        public string AprobacionACH1sy2no0noescojido { get; set; } = "";
+        public string DeudaContributiva { get; set; } = "";
+        public string CantidadaReintBruto { get; set; } = "";
+        public string C65antidadaReintBruto { get; set; } = "";
+        public string CantidadaReintNeto { get; set; } = "";
+        public string Intereses { get; set; } = "";
+        public string Recargoypenalis { get; set; } = "";
+        public string ContribucionEstimada { get; set; } = "";
+        public string EstuarioPutoBalance { get; set; } = "";
+        public string UPRaportacion { get; set; } = "";
+        public string IRSestatusRechasadoOAceptadoIRS { get; set; } = "";
+        public string IRSNumerodeResivoIRS { get; set; } = "";
+        public string IRStimestampIRS { get; set; } = "";
+        public string Requiereevidencias { get; set; } = "";
+        public string Estadoprso { get; set; } = "";
+        public string nombreprograma { get; set; } = "";
+        public string TSoftwareIdm { get; set; } = "";
         public void carga()
         {
             try
@@ -263,14 +295,7 @@ namespace Garmebex
                     EileHorarad = nn[3];
                     EileTipoforma = nn[4];
                     EileUltimomensaje = nn[5];
-                    if (nn[6] == "1")
-                    {
-                        EfileConfirmado = true;
-                    }
-                    if (nn[6] == "0")
-                    {
-                        EfileConfirmado = false;
-                    }
+                    EfileConfirmado = c.tranformacadeainte(nn[6]);
                     Comopaga = c.tranformacadeainte(nn[7]);
                     CantidadaReint = nn[8];
                     fechapagoarealisar = nn[9];
@@ -290,6 +315,35 @@ namespace Garmebex
                     Exitosoef = nn[30];
                     USUARIO = nn[31];
                     PALABRA_CLAVE = nn[32];
+                    IRSEfileConfirmado = c.tranformacadeainte(nn[12]);
+                    ComoReintegra = c.tranformacadeainte(nn[13]);
+                    ConfirmaElUsUario = nn[14] == "1";
+                    EFFechaHoradeRadicacion = nn[15];
+                    efilefechadelserverdeaciendasinmod = nn[16];
+                    EileFechaadicional = nn[17];
+                    Numerodesucuenta = nn[18];
+                    Numeroderuta = nn[19];
+                    cuentaANOMBREDE = nn[33];
+                    cuentaANOMBREDEY = nn[34];
+                    TipocuentaCheke1aorro2 = nn[35];
+                    AprobacionACH1sy2no0noescojido = nn[36];
+                    DeudaContributiva = nn[37];
+                    CantidadaReintBruto = nn[38];
+                    C65antidadaReintBruto = nn[39];
+                    CantidadaReintNeto = nn[40];
+                    Intereses = nn[41];
+                    Recargoypenalis = nn[42];
+                    ContribucionEstimada = nn[43];
+                    EstuarioPutoBalance = nn[44];
+                    UPRaportacion = nn[45];
+                    IRSestatusRechasadoOAceptadoIRS = nn[46];
+                    IRSNumerodeResivoIRS = nn[47];
+                    IRStimestampIRS = nn[48];
+                    Requiereevidencias = nn[49];
+                    Estadoprso = nn[50];
+                    nombreprograma = nn[51];
+                    TSoftwareIdm = nn[52];
+                    Resivonumero = nn[53];
                 }
             }
             catch (Exception ex)
@@ -301,20 +355,13 @@ namespace Garmebex
         {
             try
             {
-                string[] tt = new string[51];
+                string[] tt = new string[54];
                 tt[1] = Eileconfirmacionnum;
                 tt[2] = Eileconfecha;
                 tt[3] = EileHorarad;
                 tt[4] = EileTipoforma;
                 tt[5] = EileUltimomensaje;
-                if (EfileConfirmado)
-                {
-                    tt[6] = "1";
-                }
-                else
-                {
-                    tt[6] = "0";
-                }
+                tt[6] = EfileConfirmado.ToString();
                 tt[7] = Comopaga.ToString();
                 tt[8] = CantidadaReint;
                 tt[9] = fechapagoarealisar;
@@ -333,6 +380,35 @@ namespace Garmebex
                 tt[30] = Exitosoef;
                 tt[31] = USUARIO;
                 tt[32] = PALABRA_CLAVE;
+                tt[12] = IRSEfileConfirmado.ToString();
+                tt[13] = ComoReintegra.ToString();
+                tt[14] = ConfirmaElUsUario ? "1" : "0";
+                tt[15] = EFFechaHoradeRadicacion;
+                tt[16] = efilefechadelserverdeaciendasinmod;
+                tt[17] = EileFechaadicional;
+                tt[18] = Numerodesucuenta;
+                tt[19] = Numeroderuta;
+                tt[33] = cuentaANOMBREDE;
+                tt[34] = cuentaANOMBREDEY;
+                tt[35] = TipocuentaCheke1aorro2;
+                tt[36] = AprobacionACH1sy2no0noescojido;
+                tt[37] = DeudaContributiva;
+                tt[38] = CantidadaReintBruto;
+                tt[39] = C65antidadaReintBruto;
+                tt[40] = CantidadaReintNeto;
+                tt[41] = Intereses;
+                tt[42] = Recargoypenalis;
+                tt[43] = ContribucionEstimada;
+                tt[44] = EstuarioPutoBalance;
+                tt[45] = UPRaportacion;
+                tt[46] = IRSestatusRechasadoOAceptadoIRS;
+                tt[47] = IRSNumerodeResivoIRS;
+                tt[48] = IRStimestampIRS;
+                tt[49] = Requiereevidencias;
+                tt[50] = Estadoprso;
+                tt[51] = nombreprograma;
+                tt[52] = TSoftwareIdm;
+                tt[53] = Resivonumero;
                 c.GuardadatabinI(tt, Clientid + dt.Efile3, Servidor);
             }
             catch (Exception ex)

@@ -207,6 +207,12 @@ namespace Garmebex
             set { razondenoifilem = value; }
         }
 
+        /// <summary>
+        /// The taxpayer's personal status at year end, read back by the e-file screen after
+        /// Cualifica. A corporation has none, so Cualifica leaves it as the caller set it.
+        /// </summary>
+        public string estadopersonalfinalano { get; set; } = "";
+
         public string TSoftwareVersion
         {
             get { return servr234; }
@@ -3386,7 +3392,7 @@ namespace Garmebex
 
 
                     // The part 8 line 1 amount read earlier is compared with schedule A textBox12.
-                    if (Liea145Anejoqqq == c.tranformacadealong(ngnfgbnadf.textBox12.Text))
+                    if (Liea145Anejoqqq != c.tranformacadealong(ngnfgbnadf.textBox12.Text))
                     {
                         CoUnterrorest++; condicion[CoUnterrorest] = "- - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - -- - -\n";
                         BoVuelveBo = false;
@@ -4813,7 +4819,7 @@ namespace Garmebex
                     // The payment date in efs is set to the value returned now, before efs is
                     // handed to the XML writer.
                     efs.fechapagoarealisar = fc.fechahuyYYYY_MM_DD();
-                    c.killdat("g" + Heading[28] + "test.xml", 0, Servidor);
+                    c.killdat("g" + Heading[10] + "test.xml", 0, Servidor);
 
                     ClassXLMLcorp run = new ClassXLMLcorp();
                     run.TFormVersion = TFormVersion;

@@ -3066,7 +3066,7 @@ namespace Garmebex
 
                     
                     // Removes any earlier test file on the server before a new one is written.
-                    c.killdat("g" + Heading[28] + "test.xml",0, Servidor);
+                    c.killdat("g" + Heading[10] + "test.xml",0, Servidor);
 
                     Garmebex.ClassXLMLConduct XML1 = new Garmebex.ClassXLMLConduct();
                     XML1.TFormVersion = TFormVersion;

@@ -2864,15 +2864,14 @@ namespace Garmebex
                     // The payment date in efs is set to today's date from fc before efs is passed
                     // to the exporter.
                     efs.fechapagoarealisar = fc.fechahuyYYYY_MM_DD();
-                    // Deletes the earlier test file named from Heading[28] before a new export is
-                    // written.
-                    c.killdat("g" + Heading[28] + "test.xml", 0, Servidor);
+                    // Deletes the earlier test file before a new export is written.
+                    c.killdat("g" + Heading[10] + "test.xml", 0, Servidor);
 
 
                     // ClassXLMLConduct receives the version strings, the preparer type and the
                     // server. Prueva true marks the run as a test, and Guarda_condu writes "g" +
                     // Heading[10] + "test.xml" from Heading, Ano and efs.
-                    Tribtipo2.ClassXLMLConduct gghhddhh = new Tribtipo2.ClassXLMLConduct();
+                    Garmebex.ClassXLMLConduct gghhddhh = new Garmebex.ClassXLMLConduct();
                     gghhddhh.TFormVersion = TFormVersion;
                     gghhddhh.TSoftwareVersion = TSoftwareVersion;
                     gghhddhh.ipsdresss = sdf;

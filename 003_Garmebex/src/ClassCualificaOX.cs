@@ -1963,7 +1963,7 @@ namespace Garmebex
 				// mode. Its own error list can still turn result to false after this point.
 				if (result)
 				{
-					this.c.killdat("g" + this.Heading[28] + "test.xml", 0, this.Servidor);
+					this.c.killdat("g" + this.Heading[10] + "test.xml", 0, this.Servidor);
 					ClassXLMLSinlucro classXLMLSinlucro = new ClassXLMLSinlucro();
 					classXLMLSinlucro.TFormVersion = this.TFormVersion;
 					classXLMLSinlucro.TSoftwareVersion = this.TSoftwareVersion;

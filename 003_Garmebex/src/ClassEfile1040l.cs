@@ -50,9 +50,9 @@ namespace Garmebex
 				writer.WriteAttributeString("xmlns", "xsi", null, "http://www.w3.org/2001/XMLSchema-instance");
 
 				// With a null namespace, the writer resolves the SOAP prefix from the declaration
-				// already written on Envelope.
+				// already written on Envelope; the efile prefix has none, so it is bound here.
 				writer.WriteStartElement("SOAP", "Header", null);
-				writer.WriteStartElement("efile", "TransmissionHeader", null);
+				writer.WriteStartElement("efile", "TransmissionHeader", "http://www.irs.gov/efile");
 
 				writer.WriteEndElement();
 				writer.WriteEndElement();

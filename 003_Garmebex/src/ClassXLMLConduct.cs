@@ -1,6 +1,7 @@
+using System;
 using System.Windows.Forms;
+using System.Xml;
 using automlib;
-using libtributo2.ImpQ;
 
 
 
@@ -122,5 +123,54 @@ namespace Garmebex {
         /// can write to it directly. It starts empty, not null.
         /// </summary>
         public string listaqerrores1 = "";
+
+        /// <summary>
+        /// Writes the conduit entity return to achivoaguardar: the root with the software
+        /// settings, the entity header from heding, Ano and the payment date in efs, and
+        /// ScheduleR1 from the client's Schedule R1 records (clienteid + "c1" + AnejoR, where the
+        /// checker counts them). It then checks the file with Valida_Conducto, which leaves the
+        /// errors in listaqerrores1; a failure while writing leaves its message there too.
+        /// </summary>
+        public bool Guarda_condu(string achivoaguardar, string clienteid, string[] heding, string Ano, Efiledataextra efs)
+        {
+            try
+            {
+                XmlWriterSettings xws = new XmlWriterSettings();
+                xws.Indent = true;
+                xws.Encoding = System.Text.Encoding.UTF8;
+                using (XmlWriter writer = XmlWriter.Create(achivoaguardar, xws))
+                {
+                    writer.WriteStartElement("n1", "PR480.2_2023", "http://suri.hacienda.pr.gov.CITECPRM2023.schema");
+                    writer.WriteAttributeString("SoftwareId", TSoftwareIdm);
+                    writer.WriteAttributeString("SoftwareVersion", TSoftwareVersion);
+                    writer.WriteAttributeString("DocumentId", TFormVersion);
+                    writer.WriteAttributeString("FreeTaxForm", Verciongratis);
+                    writer.WriteAttributeString("xmlns", "xsi", null, "http://www.w3.org/2001/XMLSchema-instance");
+                    writer.WriteStartElement("ReturnHeader");
+                    writer.WriteElementString("TaxYear", Ano);
+                    writer.WriteElementString("EmployerIdNo", heding[10].Replace("-", ""));
+                    writer.WriteElementString("Name", heding[37]);
+                    writer.WriteElementString("PostalAddress", heding[4]);
+                    writer.WriteElementString("PreparerType", TipopreparadorEsp1ind2);
+                    writer.WriteElementString("IPAddress", ipsdresss);
+                    writer.WriteElementString("PaymentDate", efs.fechapagoarealisar);
+                    writer.WriteEndElement();
+                    anejoR1futoro(writer, c.BinRecordLector(clienteid + "c1" + AnejoR, Servidor), null);
+                    writer.WriteEndElement();
+                }
+                Valida_Conducto(achivoaguardar);
+                if (Prueva)
+                {
+                    new automlib.lasador_de_programas(achivoaguardar).Launch();
+                }
+                return listaqerrores1 == "";
+            }
+            catch (Exception y)
+            {
+                c.trampa(1, y.Message);
+                listaqerrores1 = y.Message;
+                return false;
+            }
+        }
     }
 }

@@ -1,3 +1,5 @@
+using System;
+using System.Xml;
 using System.Xml.XPath;
 using automlib;
 
@@ -55,6 +57,55 @@ namespace Garmebex {
 		public System.Collections.ArrayList cadenaerror=new System.Collections.ArrayList();
 		public string listaqerrores1="";
 		private string ErrorMessage1="";
+
+		/// <summary>
+		/// Writes the exempt organisation return to achivoaguardar: the root with the software
+		/// settings and the entity header from heding, Ano and the payment date in efs. It then
+		/// checks the file with Valida_Sinfin, which leaves the errors in listaqerrores1 and
+		/// cadenaerror; a failure while writing is added to cadenaerror the same way.
+		/// </summary>
+		public bool Guarda_Sinfinlucro(string achivoaguardar, string clienteid, string[] heding, string Ano, Efiledataextra efs)
+		{
+			try
+			{
+				XmlWriterSettings xws = new XmlWriterSettings();
+				xws.Indent = true;
+				xws.Encoding = System.Text.Encoding.UTF8;
+				using (XmlWriter writer = XmlWriter.Create(achivoaguardar, xws))
+				{
+					writer.WriteStartElement("n1", "PR4807_2023", "http://suri.hacienda.pr.gov.CITNPPRM2023.schema");
+					writer.WriteAttributeString("SoftwareId", TSoftwareIdm);
+					writer.WriteAttributeString("SoftwareVersion", TSoftwareVersion);
+					writer.WriteAttributeString("DocumentId", TFormVersion);
+					writer.WriteAttributeString("FreeTaxForm", Verciongratis);
+					writer.WriteAttributeString("xmlns", "xsi", null, "http://www.w3.org/2001/XMLSchema-instance");
+					writer.WriteStartElement("ReturnHeader");
+					writer.WriteElementString("TaxYear", Ano);
+					writer.WriteElementString("EmployerIdNo", heding[10].Replace("-", ""));
+					writer.WriteElementString("Name", heding[37]);
+					writer.WriteElementString("PostalAddress", heding[4]);
+					writer.WriteElementString("PreparerType", TipopreparadorEsp1ind2);
+					writer.WriteElementString("IPAddress", ipsdresss);
+					writer.WriteElementString("PaymentDate", efs.fechapagoarealisar);
+					writer.WriteEndElement();
+					writer.WriteEndElement();
+				}
+				Valida_Sinfin(achivoaguardar);
+				if (Prueva)
+				{
+					new automlib.lasador_de_programas(achivoaguardar).Launch();
+				}
+				return listaqerrores1 == "";
+			}
+			catch (Exception y)
+			{
+				c.trampa(1, y.Message);
+				cadenaerror.Add(DSP);
+				cadenaerror.Add(y.Message);
+				cadenaerror.Add("---------------");
+				return false;
+			}
+		}
 	}
 
 }

@@ -1,4 +1,6 @@
+using System;
 using System.Windows.Forms;
+using System.Xml;
 
 
 namespace Garmebex
@@ -151,6 +153,55 @@ namespace Garmebex
         public string EFFechaHoradeRadicacion { get { return tmacolpppkq5m; } set { tmacolpppkq5m = value; } }
         public string ipsdresss { get { return demk19; } set { demk19 = value; } }
         public string TSoftwareVersion { get { return macolpx; } set { macolpx = value; } }
+
+        /// <summary>
+        /// Writes the corporation return to achivoaguardar: the root with the software settings,
+        /// the entity header from heding, Ano and the payment date in efs, and ScheduleR1 from the
+        /// client's Schedule R1 records (clienteid + "1" + AnejoR, as the conduit keeps them under
+        /// "c1"). It then checks the file with Valida_FormaLargaxlm, which leaves the errors in
+        /// listaqerrores; a failure while writing leaves its message there too.
+        /// </summary>
+        public bool Guarda_FormaCorp(string achivoaguardar, string clienteid, string[] heding, string Ano, automlib.Efiledataextra efs)
+        {
+            try
+            {
+                XmlWriterSettings xws = new XmlWriterSettings();
+                xws.Indent = true;
+                xws.Encoding = System.Text.Encoding.UTF8;
+                using (XmlWriter writer = XmlWriter.Create(achivoaguardar, xws))
+                {
+                    writer.WriteStartElement("n1", "PR4802_2022", "http://suri.hacienda.pr.gov.CITPRM2023.schema");
+                    writer.WriteAttributeString("SoftwareId", TSoftwareIdm);
+                    writer.WriteAttributeString("SoftwareVersion", TSoftwareVersion);
+                    writer.WriteAttributeString("DocumentId", TFormVersion);
+                    writer.WriteAttributeString("FreeTaxForm", Verciongratis);
+                    writer.WriteAttributeString("xmlns", "xsi", null, "http://www.w3.org/2001/XMLSchema-instance");
+                    writer.WriteStartElement("ReturnHeader");
+                    writer.WriteElementString("TaxYear", Ano);
+                    writer.WriteElementString("EmployerIdNo", heding[10].Replace("-", ""));
+                    writer.WriteElementString("Name", heding[37]);
+                    writer.WriteElementString("PostalAddress", heding[4]);
+                    writer.WriteElementString("PreparerType", TipopreparadorEsp1ind2);
+                    writer.WriteElementString("IPAddress", ipsdresss);
+                    writer.WriteElementString("PaymentDate", efs.fechapagoarealisar);
+                    writer.WriteEndElement();
+                    anejoR1(writer, c.BinRecordLector(clienteid + "1" + AnejoR, Servidor), null);
+                    writer.WriteEndElement();
+                }
+                Valida_FormaLargaxlm(achivoaguardar);
+                if (Prueva)
+                {
+                    new automlib.lasador_de_programas(achivoaguardar).Launch();
+                }
+                return listaqerrores == "";
+            }
+            catch (Exception y)
+            {
+                c.trampa(1, y.Message);
+                listaqerrores = y.Message;
+                return false;
+            }
+        }
 
 
 

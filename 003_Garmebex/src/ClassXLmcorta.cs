@@ -16,7 +16,6 @@ namespace Garmebex
     using System.IO;
     using System.Text;
     using System.Xml;
-    using TributaTipo1;
 
     /// <summary>
     /// Inherits from Clasedata, whose members supply the suffixes appended to the client id to name
@@ -193,7 +192,7 @@ namespace Garmebex
                     writer.WriteAttributeString("DocumentId", this.TFormVersion);
                     // Declares the xsi prefix on the root, using the xmlns-prefix form of
                     // WriteAttributeString.
-                    writer.WriteAttributeString("xmlns", "xsi", null, "http://www.w3.org/2001/XMLSchema");
+                    writer.WriteAttributeString("xmlns", "xsi", null, "http://www.w3.org/2001/XMLSchema-instance");
                     writer.WriteStartElement("IndividualInfo");
                     // Either header flag marks a death: slot 0x26 for the taxpayer and slot 0x45
                     // for the spouse.
@@ -778,7 +777,7 @@ namespace Garmebex
                     writer.WriteAttributeString("SoftwareVersion", this.TSoftwareVersion);
                     writer.WriteAttributeString("SoftwareId", this.TSoftwareIdm);
                     writer.WriteAttributeString("DocumentId", this.TFormVersion);
-                    writer.WriteAttributeString("xmlns", "xsi", null, "http://www.w3.org/2001/XMLSchema");
+                    writer.WriteAttributeString("xmlns", "xsi", null, "http://www.w3.org/2001/XMLSchema-instance");
                     // married becomes true when the questionnaire picks filing status 1 or 3, or
                     // either FillInOptionStatus2 answer. It is never cleared, and it decides only
                     // the W2 CivilStatus. found is scratch for several later presence checks.

@@ -1,0 +1,196 @@
+using System;
+using System.IO;
+using System.Linq;
+using System.Xml.Linq;
+using Garmebex;
+using Xunit;
+
+// The validators keep their messages in static fields, so the tests run one at a time.
+[assembly: CollectionBehavior(DisableTestParallelization = true)]
+
+namespace Garmebex.Tests
+{
+    /// <summary>
+    /// The XML writers, the schema check and the pre-filing checks, as the e-file screens call
+    /// them (Efile1.vb): records saved through automlib.Cautom into a temp data folder, the files
+    /// written and parsed back. The validators load their schemas from the current directory, as
+    /// the program does from its folder. A check that passes writes its trial XML ("g" + employer
+    /// id + "test.xml") there, valid; one that fails names the reason.
+    /// </summary>
+    public class GarmebexTests
+    {
+        readonly automlib.Cautom c = new automlib.Cautom();
+        readonly automlib.Clasedata dt = new automlib.Clasedata();
+        readonly string data;
+
+        public GarmebexTests()
+        {
+            Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory;
+            data = Path.Combine(Path.GetTempPath(), "garmebex-" + Guid.NewGuid().ToString("N")) + Path.DirectorySeparatorChar;
+            Directory.CreateDirectory(data);
+        }
+
+        static string[] Blank(int n) { return Enumerable.Repeat("", n).ToArray(); }
+
+        [Fact]
+        public void ShortFormAndCreditsAreWrittenFromSavedRecords()
+        {
+            string[] form = Blank(400);
+            form[0x47] = "1";                       // US citizen
+            c.GuardadatabinI(form, "C1" + dt.FCortaEF, data);
+            string[] credits = Blank(200);
+            credits[1] = "1";                       // questionnaire item A
+            c.GuardadatabinI(credits, "C1" + dt.AnejoCR65, data);
+            string[] heding = Blank(251);
+            heding[0x1c] = "123-45-6789";
+            heding[0x18] = "ANA";
+
+            var xx = new ClassXLmcorta { Servidor = data };
+            string corta = data + "corta.xml", credito = data + "credito.xml";
+            Assert.True(xx.Guarda_FormacortaxlmNUEVA(corta, "C1", heding, "2023"));
+            Assert.True(xx.Guarda_creditopendejo(credito, "C1", heding, "2023"));
+
+            XNamespace xsi = "http://www.w3.org/2001/XMLSchema-instance";
+            XElement root = XDocument.Load(corta).Root;
+            Assert.Equal("{http://Hac.ETie.Tax.schemas2012.ShortForm}PR481_2012", root.Name.ToString());
+            Assert.Equal(xsi.NamespaceName, root.GetNamespaceOfPrefix("xsi").NamespaceName);
+            Assert.Equal("123456789", root.Element("IndividualInfo").Element("SocialSecurityNo").Value);
+            Assert.Equal("Y", root.Element("Questionnaire").Element("USCitizen").Value);
+            Assert.Equal("N", root.Element("Questionnaire").Element("PRResident").Value);
+
+            root = XDocument.Load(credito).Root;
+            Assert.Equal("{http://Hac.ETie.Tax.schemas2012.ShortFormCredits}PR4811_2012", root.Name.ToString());
+            Assert.Equal(xsi.NamespaceName, root.GetNamespaceOfPrefix("xsi").NamespaceName);
+            Assert.Equal("ANA", root.Element("IndividualInfo").Element("FirstName").Value);
+            Assert.Equal("Y", root.Element("Questionnaire").Element("ItemA").Value);
+        }
+
+        [Fact]
+        public void The1040EnvelopeIsWritten()
+        {
+            string file = data + "1040.xml";
+            Assert.True(new ClassEfile1040l().Guarda_1040(file, Blank(10), Blank(10), 1, Blank(10)));
+            XNamespace soap = "http://schemas.xmlsoap.org/soap/envelope/";
+            XElement header = XDocument.Parse("<r>" + File.ReadAllText(file) + "</r>").Root
+                .Element(soap + "Envelope").Element(soap + "Header");
+            Assert.NotNull(header.Element(XName.Get("TransmissionHeader", "http://www.irs.gov/efile")));
+        }
+
+        [Fact]
+        public void SchemaCheckAcceptsTheWrittenReturnAndRejectsABadOne()
+        {
+            Guarda("1" + dt.AnejoR, 400, "0=" + dt.DSP, "1=SOCIEDAD UNO", "2=660123456", "33=1200");
+            string[] heding = Blank(251);
+            heding[10] = "66-0999999"; heding[37] = "CORPORACION UNO";
+            var efs = new automlib.Efiledataextra { fechapagoarealisar = "2024-04-15" };
+
+            var corp = new ClassXLMLcorp { Servidor = data };
+            string good = data + "corp.xml";
+            Assert.True(corp.Guarda_FormaCorp(good, "C1", heding, "2023", efs));
+            Assert.Equal("", corp.listaqerrores);
+            XElement root = XDocument.Load(good).Root;
+            Assert.Equal("660999999", root.Element("ReturnHeader").Element("EmployerIdNo").Value);
+            Assert.Equal("SOCIEDAD UNO", root.Element("ScheduleR1").Element("Detail").Element("R1_Name").Value);
+            Assert.Equal("1200", root.Element("ScheduleR1").Element("Part2Totals").Element("R1_Item9").Value);
+
+            // The same return without its header.
+            root.Element("ReturnHeader").Remove();
+            string bad = data + "bad.xml";
+            root.Document.Save(bad);
+            corp.Valida_FormaLargaxlm(bad);
+            Assert.StartsWith("ERROR", corp.listaqerrores);
+            Assert.Contains("ReturnHeader", corp.listaqerrores);
+        }
+
+        /// <summary>A complete header: tax year 2023, a San Juan address, incorporated in Puerto Rico.</summary>
+        static string[] Heading(string id, string nombre, string tipo)
+        {
+            string[] h = Blank(251);
+            h[12] = "01"; h[13] = "01"; h[14] = "2023"; h[21] = "31"; h[16] = "12"; h[15] = "2023";
+            h[17] = "2010"; h[18] = "05"; h[19] = "10";
+            h[10] = id; h[37] = nombre; h[163] = tipo; h[4] = "PO BOX 1"; h[6] = "00901"; h[76] = "SAN JUAN"; h[74] = "PR";
+            h[7] = "CALLE 1"; h[75] = "SAN JUAN"; h[3] = "00901"; h[27] = "a@b.com"; h[40] = "1"; h[20] = "US-PR"; h[45] = "1";
+            return h;
+        }
+
+        /// <summary>Saves a record of the corporate store: size blank slots, then each "slot=value".</summary>
+        void Guarda(string key, int size, params string[] slots)
+        {
+            string[] r = Blank(size);
+            foreach (string s in slots)
+            {
+                int i = s.IndexOf('=');
+                r[int.Parse(s.Substring(0, i))] = s.Substring(i + 1);
+            }
+            c.Guardadatabin(r, "C1" + key, data);
+        }
+
+        static XElement Prueba(string id)
+        {
+            return XDocument.Load("g" + id + "test.xml").Root;
+        }
+
+        [Fact]
+        public void CorporationCheck()
+        {
+            // Part XII answered, the calendar year chosen (checkBoxN is slot 500 + N).
+            Guarda(dt.FormaCorp1, 700, "310=7875551234", "311=ANA RIVERA", "313=x@y.com", "548=1", "579=1", "585=1",
+                "512=1", "513=1", "590=1", "557=1", "560=1", "561=1", "564=1", "565=1", "566=1", "567=1", "568=1",
+                "569=1", "570=1", "571=1", "644=1", "575=1", "576=1", "577=1", "659=1");
+            var cualific = new ClassCualifica(data, "C1", Heading("660000001", "CORPORACION UNO", "PRCORP"))
+            { Ano = "2023", efs = new automlib.Efiledataextra(data, "C1") };
+            string[] porque;
+            Assert.True(cualific.Cualifica(out porque), string.Join("|", porque));
+            Assert.Equal("", cualific.estadopersonalfinalano);
+            XElement xml = Prueba("660000001");
+            Assert.Equal("{http://suri.hacienda.pr.gov.CITPRM2023.schema}PR4802_2022", xml.Name.ToString());
+            Assert.Equal("CORPORACION UNO", xml.Element("ReturnHeader").Element("Name").Value);
+
+            // A 480.6C voucher with a bad zip code.
+            Guarda(dt.forma4806C, 10, "0=" + dt.DSP, "1=PAGADOR", "2=660111111", "3=0", "4=0", "5=660000001", "6=123", "7=C1", "8=CONF1");
+            cualific = new ClassCualifica(data, "C1", Heading("660000001", "CORPORACION UNO", "PRCORP")) { Ano = "2023" };
+            Assert.False(cualific.Cualifica(out porque));
+            Assert.Contains("ZIP CODE INVALIDO EN 4806C", porque);
+        }
+
+        [Fact]
+        public void ConduitCheck()
+        {
+            Guarda(dt.FormaCond, 800, "409=1", "394=7875551234", "395=ANA RIVERA", "397=x@y.com", "663=1");
+            Guarda(dt.forma4806EC, 400, "0=" + dt.DSP, "3=123456789", "20=812345678", "133=1", "145=1", "294=1");
+            Guarda("c1" + dt.AnejoR, 400, "0=" + dt.DSP, "1=SOCIEDAD DOS", "2=660123456", "33=1200");
+            var check = new ClassCualificaConduct(data, "C1", Heading("660000002", "SOCIEDAD UNO", "GNPART")) { Ano = "2023" };
+            string[] porque;
+            Assert.True(check.Cualifica(out porque), string.Join("|", porque));
+            XElement xml = Prueba("660000002");
+            Assert.Equal("{http://suri.hacienda.pr.gov.CITECPRM2023.schema}PR480.2_2023", xml.Name.ToString());
+            Assert.Equal("SOCIEDAD DOS", xml.Element("ScheduleR1").Element("Detail").Element("R1_Name").Value);
+            Assert.Equal("1200", xml.Element("ScheduleR1").Element("Part2Totals").Element("R1_Item9").Value);
+
+            // The voucher's entity closes its year in June.
+            Guarda(dt.forma4806EC, 400, "0=" + dt.DSP, "3=123456789", "20=812345678", "29=6", "133=1", "145=1", "294=1");
+            check = new ClassCualificaConduct(data, "C1", Heading("660000002", "SOCIEDAD UNO", "GNPART")) { Ano = "2023" };
+            Assert.False(check.Cualifica(out porque));
+            Assert.Contains(porque, s => s != null && s.StartsWith("PARTICIPACION DISTRIBUIBLE EN ENTIDAD CON CIERRE"));
+            Assert.True(check.CKNOEFILE);
+        }
+
+        [Fact]
+        public void ExemptOrganisationCheck()
+        {
+            Guarda(dt.infoExentaorga, 400, "291=2015-01-01", "292=ABC1", "286=FUNDACION", "329=1", "164=X");
+            var check = new ClassCualificaOX(data, "C1", Heading("660000003", "FUNDACION UNO", "NPCORP")) { Ano = "2023" };
+            string[] porque;
+            Assert.True(check.Cualifica(out porque), string.Join("|", porque));
+            XElement xml = Prueba("660000003");
+            Assert.Equal("{http://suri.hacienda.pr.gov.CITNPPRM2023.schema}PR4807_2023", xml.Name.ToString());
+            Assert.Equal("660000003", xml.Element("ReturnHeader").Element("EmployerIdNo").Value);
+
+            // Assets and liabilities that don't balance.
+            Guarda(dt.infoExentaorga, 400, "291=2015-01-01", "292=ABC1", "286=FUNDACION", "329=1", "164=X", "148=100", "161=90");
+            check = new ClassCualificaOX(data, "C1", Heading("660000003", "FUNDACION UNO", "NPCORP")) { Ano = "2023" };
+            Assert.False(check.Cualifica(out porque));
+            Assert.Contains("ESTADO DE SITUACION DESCUADRADO ACTIVOS Y PASIVOS", porque);
+        }
+    }
+}

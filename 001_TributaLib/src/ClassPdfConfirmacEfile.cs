@@ -3,8 +3,8 @@ using System.Drawing;
 using System.IO;
 using System.Reflection;
 using System.Windows.Forms;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 
 
 namespace TributaLib{
@@ -95,7 +95,7 @@ public bool Eflieconfirmado(string[] heding, int tIp)
         PdfReader reader1 = new PdfReader(stream);
         // The page size comes from the template's first page, so the text coordinates line up with
         // the template's fields even in modes 2 and 3, which never draw it.
-        TributaLib.text.Rectangle psize = reader1.GetPageSize(1);
+        iTextSharp.text.Rectangle psize = reader1.GetPageSize(1);
 
         float width = psize.Width;
         float height = psize.Height;

@@ -1,7 +1,7 @@
 using System;
 using System.Drawing;
 using System.Windows.Forms;
-using TributaLib.text.pdf;
+using iTextSharp.text.pdf;
 
 namespace GarveMex
 {
@@ -60,7 +60,7 @@ namespace GarveMex
                 System.IO.Stream fic = a.GetManifestResourceStream(ip);
                 PdfReader reader = new PdfReader(fic);
                 int npag = reader.NumberOfPages;
-                TributaLib.text.Rectangle tam = reader.GetPageSize(1);
+                iTextSharp.text.Rectangle tam = reader.GetPageSize(1);
                 float rot = tam.Width;
                 float ror = tam.Height;
                 float x = rot, y = ror;
@@ -73,7 +73,7 @@ namespace GarveMex
                 // yy is the row pitch in points, and most vertical moves below are multiples of
                 // it. For example, yy * 2 = 24.2 skips one printed line.
                 float yy = 12.1f;
-                TributaLib.text.Document doc = new TributaLib.text.Document(tam, 50, 50, 50, 50);
+                Document doc = new Document(tam, 50, 50, 50, 50);
                 pdf_generado = Direcion_Generar_pdf + "1040pr1.pdf";
                 // FileMode.Create truncates an existing file of the same name, so each run
                 // replaces the previous page instead of appending to it.
@@ -599,14 +599,14 @@ namespace GarveMex
                 System.IO.Stream fic = a.GetManifestResourceStream(ip);
                 PdfReader reader = new PdfReader(fic);
                 int npag = reader.NumberOfPages;
-                TributaLib.text.Rectangle tam = reader.GetPageSize(1);
+                iTextSharp.text.Rectangle tam = reader.GetPageSize(1);
                 float rot = tam.Width;
                 float ror = tam.Height;
                 float x = rot, y = ror;
                 automlib.Cautom c = new automlib.Cautom();
                 automlib.Clasedata cnx = new automlib.Clasedata();
                 float x1 = x, y1 = y, yy = 12.1f, ay = y, ax = x;
-                TributaLib.text.Document doc = new TributaLib.text.Document(tam, 50, 50, 50, 50);
+                Document doc = new Document(tam, 50, 50, 50, 50);
                
                 // The two checks are complementary, so exactly one file name is chosen.
                 if (conyugeSy)
@@ -1144,14 +1144,14 @@ namespace GarveMex
                 System.IO.Stream fic = a.GetManifestResourceStream(ip);
                 PdfReader reader = new PdfReader(fic);
                 int npag = reader.NumberOfPages;
-                TributaLib.text.Rectangle tam = reader.GetPageSize(1);
+                iTextSharp.text.Rectangle tam = reader.GetPageSize(1);
                 float rot = tam.Width;
                 float ror = tam.Height;
                 float x = rot, y = ror;
                 automlib.Cautom c = new automlib.Cautom();
                 automlib.Clasedata cnx = new automlib.Clasedata();
                 float x1 = x, y1 = y, yy = 12.1f;
-                TributaLib.text.Document doc = new TributaLib.text.Document(tam, 50, 50, 50, 50);
+                Document doc = new Document(tam, 50, 50, 50, 50);
 
                 if (conyugeSy)
                 {
@@ -1765,14 +1765,14 @@ namespace GarveMex
                 System.IO.Stream fic = a.GetManifestResourceStream(ip);
                 PdfReader reader = new PdfReader(fic);
                 int npag = reader.NumberOfPages;
-                TributaLib.text.Rectangle tam = reader.GetPageSize(1);
+                iTextSharp.text.Rectangle tam = reader.GetPageSize(1);
                 float rot = tam.Width;
                 float ror = tam.Height;
                 float x = rot, y = ror;
                 automlib.Cautom c = new automlib.Cautom();
                 automlib.Clasedata cnx = new automlib.Clasedata();
                 float x1 = x, y1 = y, yy = 12.1f;
-                TributaLib.text.Document doc = new TributaLib.text.Document(tam, 50, 50, 50, 50);
+                Document doc = new Document(tam, 50, 50, 50, 50);
 
                 if (conyugeSy)
                 {
@@ -2079,14 +2079,14 @@ namespace GarveMex
                 System.IO.Stream fic = a.GetManifestResourceStream(ip);
                 PdfReader reader = new PdfReader(fic);
                 int npag = reader.NumberOfPages;
-                TributaLib.text.Rectangle tam = reader.GetPageSize(1);
+                iTextSharp.text.Rectangle tam = reader.GetPageSize(1);
                 float rot = tam.Width;
                 float ror = tam.Height;
                 float x = rot, y = ror;
                 automlib.Cautom c = new automlib.Cautom();
                 automlib.Clasedata cnx = new automlib.Clasedata();
                 float x1 = x, y1 = y, yy = 12.1f;
-                TributaLib.text.Document doc = new TributaLib.text.Document(tam, 50, 50, 50, 50);
+                Document doc = new Document(tam, 50, 50, 50, 50);
 
                 if (conyugeSy)
                 {
@@ -2175,12 +2175,12 @@ namespace GarveMex
                 y1 -= yy * 19;
                 float ax = x -600, ay = y1;
                 content.Rectangle(ax, ay, 555, 220);
-                content.SetColorFill(TributaLib.text.Color.WHITE);
+                content.SetColorFill(iTextSharp.text.Color.WHITE);
                 content.Fill();
                 content.Stroke();
                 // The fill colour goes back to black so the watermark text that follows prints in
                 // black, not white.
-                content.SetColorFill(TributaLib.text.Color.BLACK);
+                content.SetColorFill(iTextSharp.text.Color.BLACK);
 
                 // Same watermark rules as the first page, positioned from x and y, which are the
                 // page width and height.

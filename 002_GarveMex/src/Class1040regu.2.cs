@@ -10,8 +10,8 @@
  */
 using System;
 using System.IO;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using System.Reflection;
 
 namespace GarveMex
@@ -21,29 +21,9 @@ namespace GarveMex
     /// Holds only the caller-set switches and the output location that ESTimadaFed reads and
     /// writes, so each call starts from whatever these properties currently hold.
     /// </summary>
-    class Class1040regu// EStimada federal anexo
+    partial class Class1040regu// EStimada federal anexo
     {
 
-        /// <summary>
-        /// When false, ESTimadaFed draws large VOID text on both pages. The method sets it to true
-        /// whenever Vercionestudiantyl is true and never sets it back to false, so a later call on
-        /// the same instance also skips VOID.
-        /// </summary>
-        public bool datasalidasyactivado { get; set; }
-        /// <summary>
-        /// Full path of the output file, assigned at the start of each call before anything is
-        /// drawn, so it is set even when the call later fails.
-        /// </summary>
-        public string pdf_generado { get; set; }
-        /// <summary>
-        /// Joined to the file name by plain string concatenation, so it needs its own trailing
-        /// directory separator.
-        /// </summary>
-        public string Direcion_Generar_pdf { get; set; }
-        /// <summary>
-        /// When true, two LICENCIA ESTUDIANTIL lines are drawn on each page and VOID is suppressed.
-        /// </summary>
-        public bool Vercionestudiantyl { get; set; }
         /// <summary>
         /// Returns true once the document is closed, or false if any step throws, after passing the
         /// message to trampa. It writes formatted text back into datas[35], datas[34], datas[33]
@@ -300,13 +280,13 @@ namespace GarveMex
                 // Every field stamped above lies at y 185 or lower, so the box covers none of
                 // them.
                 cb.Rectangle(ifarereal, areny, 590, 470);
-                cb.SetColorFill(TributaLib.text.Color.WHITE);
+                cb.SetColorFill(iTextSharp.text.Color.WHITE);
                 cb.Fill();
                 cb.Stroke();
 
 
                 // Fill is set back to black so the watermark and VOID text are not drawn white.
-                cb.SetColorFill(TributaLib.text.Color.BLACK);
+                cb.SetColorFill(iTextSharp.text.Color.BLACK);
                 if (Vercionestudiantyl)
                 {
 

@@ -1,8 +1,8 @@
 using System;
 using System.Windows.Forms;
 using automlib;
-using TributaLib.text.pdf;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 using Garmebex;
 
 namespace GarveMex
@@ -12,30 +12,12 @@ namespace GarveMex
     /// file into Direcion_Generar_pdf, stores its full path in pdf_generado, and returns false
     /// instead of throwing. The instance keeps state between calls through datasalidasyactivado.
     /// </summary>
-    class Class1040regu
+    partial class Class1040regu
     {
-        bool valbool;
-        string valboo;
-        string c3p0;
-        bool valff;
-        Clasedata dt = new Clasedata();
-        string servr = "";
         
         public Class1040regu()
         {
         }
-        /// <summary>
-        /// When true, VOID is not stamped. The student-licence branches set it to true.
-        /// </summary>
-        public bool datasalidasyactivado { get { return valbool; } set { valbool = value; } }
-        public string pdf_generado { get { return valboo; } set { valboo = value; } }
-        public string Direcion_Generar_pdf { get { return c3p0; } set { c3p0 = value; } }
-        public string Servidor { get { return servr; } set { servr = value; } }
-        /// <summary>
-        /// When true, the schedule, voucher and 1116 methods add the vertical student-licence text
-        /// and set datasalidasyactivado.
-        /// </summary>
-        public bool Vercionestudiantyl { get { return valff; } set { valff = value; } }
         
         /// <summary>
         /// Writes "1040.pdf" from template pages 1 and 2, each drawn only when pagi[1] or pagi[2]
@@ -1652,12 +1634,12 @@ namespace GarveMex
                 // written above sits below y 278 (the lowest line is at 49), so it stays visible.
                 float bx = 15, by = 278, an = 570, aln = 500;
                 cb.Rectangle(bx, by, an, aln);
-                cb.SetColorFill(TributaLib.text.Color.WHITE);
+                cb.SetColorFill(iTextSharp.text.Color.WHITE);
                 cb.Fill();
                 cb.Stroke();
                 // The fill colour goes back to black. Without this, the watermark text that
                 // follows and everything on the next page would be filled white.
-                cb.SetColorFill(TributaLib.text.Color.BLACK);
+                cb.SetColorFill(iTextSharp.text.Color.BLACK);
                 if (Vercionestudiantyl)
                 {
                     datasalidasyactivado = true;

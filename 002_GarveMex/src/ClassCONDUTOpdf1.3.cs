@@ -1,7 +1,7 @@
 using System;
 using automlib;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 
 
 namespace GarveMex
@@ -18,7 +18,7 @@ namespace GarveMex
         /// </summary>
         private Document anejoE(string[] heding, Document document,
                PdfContentByte cb, Efiledataextra ef,
-               PdfWriter writer, PdfReader reader, PdfReader reade2r, int tIp, string Tipodeplanilla, string numeroderecordenjklm, string numerosecuencia, TributaLib.text.Rectangle psize, ref int numerosecuenciaE)
+               PdfWriter writer, PdfReader reader, PdfReader reade2r, int tIp, string Tipodeplanilla, string numeroderecordenjklm, string numerosecuencia, iTextSharp.text.Rectangle psize, ref int numerosecuenciaE)
         {
             Cautom aut = new Cautom();
 
@@ -26,10 +26,10 @@ namespace GarveMex
             {
 
                 long valorP;
-                TributaLib.text.pdf.BaseFont Courier = TributaLib.text.pdf.BaseFont.CreateFont(TributaLib.text.pdf.BaseFont.COURIER, TributaLib.text.pdf.BaseFont.CP1252, TributaLib.text.pdf.BaseFont.NOT_EMBEDDED);
-                TributaLib.text.pdf.BaseFont Coubf = TributaLib.text.pdf.BaseFont.CreateFont(TributaLib.text.pdf.BaseFont.COURIER_BOLD, TributaLib.text.pdf.BaseFont.CP1252, TributaLib.text.pdf.BaseFont.NOT_EMBEDDED);
-                TributaLib.text.pdf.BaseFont Plane = TributaLib.text.pdf.BaseFont.CreateFont(TributaLib.text.pdf.BaseFont.HELVETICA_BOLD, TributaLib.text.pdf.BaseFont.CP1252, TributaLib.text.pdf.BaseFont.NOT_EMBEDDED);
-                TributaLib.text.pdf.BaseFont PlaneCourier = TributaLib.text.pdf.BaseFont.CreateFont(TributaLib.text.pdf.BaseFont.COURIER, TributaLib.text.pdf.BaseFont.CP1250, TributaLib.text.pdf.BaseFont.NOT_EMBEDDED);
+                iTextSharp.text.pdf.BaseFont Courier = iTextSharp.text.pdf.BaseFont.CreateFont(iTextSharp.text.pdf.BaseFont.COURIER, iTextSharp.text.pdf.BaseFont.CP1252, iTextSharp.text.pdf.BaseFont.NOT_EMBEDDED);
+                iTextSharp.text.pdf.BaseFont Coubf = iTextSharp.text.pdf.BaseFont.CreateFont(iTextSharp.text.pdf.BaseFont.COURIER_BOLD, iTextSharp.text.pdf.BaseFont.CP1252, iTextSharp.text.pdf.BaseFont.NOT_EMBEDDED);
+                iTextSharp.text.pdf.BaseFont Plane = iTextSharp.text.pdf.BaseFont.CreateFont(iTextSharp.text.pdf.BaseFont.HELVETICA_BOLD, iTextSharp.text.pdf.BaseFont.CP1252, iTextSharp.text.pdf.BaseFont.NOT_EMBEDDED);
+                iTextSharp.text.pdf.BaseFont PlaneCourier = iTextSharp.text.pdf.BaseFont.CreateFont(iTextSharp.text.pdf.BaseFont.COURIER, iTextSharp.text.pdf.BaseFont.CP1250, iTextSharp.text.pdf.BaseFont.NOT_EMBEDDED);
 
                 long[] totalporcad = new long[10];
                 long[] total1041 = new long[10];
@@ -448,13 +448,13 @@ namespace GarveMex
                         y = 689;
 
                         cb.Ellipse(0 + xc, y, 57 + xc, 60 + y);
-                        cb.SetColorFill(TributaLib.text.Color.WHITE);
+                        cb.SetColorFill(iTextSharp.text.Color.WHITE);
                         cb.Fill();
                         cb.Stroke();
 
                         // The fill colour is returned to black so that the text drawn afterwards
                         // is not white.
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                     }
 
                     else
@@ -463,11 +463,11 @@ namespace GarveMex
                         y = 684;
 
                         cb.Ellipse(0 + xc, y, 50 + xc, 50 + y);
-                        cb.SetColorFill(TributaLib.text.Color.WHITE);
+                        cb.SetColorFill(iTextSharp.text.Color.WHITE);
                         cb.Fill();
                         cb.Stroke();
 
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                     }
 
 
@@ -953,16 +953,16 @@ namespace GarveMex
         /// </summary>
         private Document anejoE1(string[] heding, Document document,
                PdfContentByte cb, Efiledataextra ef,
-               PdfWriter writer, PdfReader reader, PdfReader reade2r, int tIp, string contribullente, string numeroderecordenjklm, string numerosecuencia, TributaLib.text.Rectangle psize, int numerosecuenciaE)
+               PdfWriter writer, PdfReader reader, PdfReader reade2r, int tIp, string contribullente, string numeroderecordenjklm, string numerosecuencia, iTextSharp.text.Rectangle psize, int numerosecuenciaE)
         {
             Cautom aut = new Cautom();
 
             try
             {
-                TributaLib.text.pdf.BaseFont Courier = TributaLib.text.pdf.BaseFont.CreateFont(TributaLib.text.pdf.BaseFont.COURIER, TributaLib.text.pdf.BaseFont.CP1252, TributaLib.text.pdf.BaseFont.NOT_EMBEDDED);
-                TributaLib.text.pdf.BaseFont Coubf = TributaLib.text.pdf.BaseFont.CreateFont(TributaLib.text.pdf.BaseFont.COURIER_BOLD, TributaLib.text.pdf.BaseFont.CP1252, TributaLib.text.pdf.BaseFont.NOT_EMBEDDED);
-                TributaLib.text.pdf.BaseFont Plane = TributaLib.text.pdf.BaseFont.CreateFont(TributaLib.text.pdf.BaseFont.HELVETICA_BOLD, TributaLib.text.pdf.BaseFont.CP1252, TributaLib.text.pdf.BaseFont.NOT_EMBEDDED);
-                TributaLib.text.pdf.BaseFont PlaneCourier = TributaLib.text.pdf.BaseFont.CreateFont(TributaLib.text.pdf.BaseFont.COURIER, TributaLib.text.pdf.BaseFont.CP1250, TributaLib.text.pdf.BaseFont.NOT_EMBEDDED);
+                iTextSharp.text.pdf.BaseFont Courier = iTextSharp.text.pdf.BaseFont.CreateFont(iTextSharp.text.pdf.BaseFont.COURIER, iTextSharp.text.pdf.BaseFont.CP1252, iTextSharp.text.pdf.BaseFont.NOT_EMBEDDED);
+                iTextSharp.text.pdf.BaseFont Coubf = iTextSharp.text.pdf.BaseFont.CreateFont(iTextSharp.text.pdf.BaseFont.COURIER_BOLD, iTextSharp.text.pdf.BaseFont.CP1252, iTextSharp.text.pdf.BaseFont.NOT_EMBEDDED);
+                iTextSharp.text.pdf.BaseFont Plane = iTextSharp.text.pdf.BaseFont.CreateFont(iTextSharp.text.pdf.BaseFont.HELVETICA_BOLD, iTextSharp.text.pdf.BaseFont.CP1252, iTextSharp.text.pdf.BaseFont.NOT_EMBEDDED);
+                iTextSharp.text.pdf.BaseFont PlaneCourier = iTextSharp.text.pdf.BaseFont.CreateFont(iTextSharp.text.pdf.BaseFont.COURIER, iTextSharp.text.pdf.BaseFont.CP1250, iTextSharp.text.pdf.BaseFont.NOT_EMBEDDED);
 
                 float y1a = 762;
 
@@ -1196,11 +1196,11 @@ namespace GarveMex
                         y = 689;
 
                         cb.Ellipse(0 + x, y, 57 + x, 60 + y);
-                        cb.SetColorFill(TributaLib.text.Color.WHITE);
+                        cb.SetColorFill(iTextSharp.text.Color.WHITE);
                         cb.Fill();
                         cb.Stroke();
 
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                     }
 
                     x2 = 42;

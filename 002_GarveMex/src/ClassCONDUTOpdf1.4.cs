@@ -1,7 +1,7 @@
 using automlib;
 using System;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 
 namespace GarveMex
 {
@@ -103,10 +103,10 @@ namespace GarveMex
                         // A white ellipse is painted over this area of the scanned form before any
                         // text is drawn on top.
                         cb.Ellipse(0 + mar, mov, 60 + mar, 60 + mov);
-                        cb.SetColorFill(TributaLib.text.Color.WHITE);
+                        cb.SetColorFill(iTextSharp.text.Color.WHITE);
                         cb.Fill();
                         cb.Stroke();
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.BeginText();
                         cb.SetFontAndSize(bff, 6f);
                         y2 = 500;
@@ -264,10 +264,10 @@ namespace GarveMex
                         // prints the confirmation number in the bottom margin.
                         if (ef.EfileConfirmado == 3)
                         {
-                            cb.SetColorFill(TributaLib.text.Color.GRAY);
+                            cb.SetColorFill(iTextSharp.text.Color.GRAY);
                             cb.SetFontAndSize(helv, 12f);
                             cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 360f, 652f, 90f);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.SetFontAndSize(bff, 7f);
                             cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40f, 20f, 0f);
                         }
@@ -400,10 +400,10 @@ namespace GarveMex
                         // the one on page 12.
                         float mar = 72f, mov = 499;
                         cb.Ellipse(0 + mar, mov, 57 + mar, 60 + mov);
-                        cb.SetColorFill(TributaLib.text.Color.WHITE);
+                        cb.SetColorFill(iTextSharp.text.Color.WHITE);
                         cb.Fill();
                         cb.Stroke();
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.BeginText();
                         cb.SetFontAndSize(bff, 6f);
                         y2 = 492;
@@ -538,10 +538,10 @@ namespace GarveMex
                         cb.SetFontAndSize(bff, 6f);
                         if (ef.EfileConfirmado == 3)
                         {
-                            cb.SetColorFill(TributaLib.text.Color.GRAY);
+                            cb.SetColorFill(iTextSharp.text.Color.GRAY);
                             cb.SetFontAndSize(helv, 12f);
                             cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 360f, 652f, 90f);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.SetFontAndSize(bff, 7f);
                             cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40f, 20f, 0f);
                         }

@@ -1,5 +1,4 @@
 using System.Windows;
-using tributalib;
 using System.Web;
 using System.Net.Mail;
 using automlib;

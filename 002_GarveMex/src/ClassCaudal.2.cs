@@ -1,9 +1,8 @@
 using System;
 using System.Windows.Forms;
 using System.IO;
-using TributaLib;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using automlib;
 using System.Reflection;
 
@@ -143,7 +142,7 @@ namespace GarveMex
                 PdfReader reader = new PdfReader(cde);
 
                 int numberOfPages = reader.NumberOfPages;
-                TributaLib.text.Rectangle pageSize = reader.GetPageSize(pagina_selecionada);
+                iTextSharp.text.Rectangle pageSize = reader.GetPageSize(pagina_selecionada);
 
                 #region
                 float width = pageSize.Width;
@@ -1082,7 +1081,7 @@ namespace GarveMex
                 PdfReader reader = new PdfReader(cde);
 
                 int numberOfPages = reader.NumberOfPages;
-                TributaLib.text.Rectangle pageSize = reader.GetPageSize(pagina_selecionada);
+                iTextSharp.text.Rectangle pageSize = reader.GetPageSize(pagina_selecionada);
 
                 #region
                 float width = pageSize.Width;

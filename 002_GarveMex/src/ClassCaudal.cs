@@ -16,8 +16,8 @@ using System;
 using System.Reflection;
 using System.IO;
 using System.IO.Compression;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using System.Windows.Forms;
 
 namespace GarveMex

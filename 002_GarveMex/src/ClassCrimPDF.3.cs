@@ -1,12 +1,11 @@
 using System;
 
 using System.Windows.Forms;
-using TributaLib.text.pdf;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 using System.Drawing;
 using System.IO;
 using System.Reflection;
-using TributaLib;
 using GarveMex;
 using automlib;
 
@@ -17,15 +16,9 @@ namespace GarveMex
     /// Set Direcion_Generar_pdf, DataTopr, TipoPlanilla and the two flags before calling
     /// FomaCrimMunisipios. DataTopr is indexed directly without a null check.
     /// </summary>
-    public class ClassCrimpdf
+    public partial class ClassCrimpdf
     {
 
-        public bool datasalidasyactivado { get; set; }
-        public bool Vercionestudiantyl { get; set; }
-        public string pdf_generado { get; set; }
-        public string Direcion_Generar_pdf { get; set; }
-        public int TipoPlanilla { get; set; }
-        public string[] DataTopr { get; set; }
 
 
         /// <summary>
@@ -58,7 +51,7 @@ namespace GarveMex
 
                 int n = reader.NumberOfPages;
             
-                TributaLib.text.Rectangle pageSize = reader.GetPageSize(1);
+                iTextSharp.text.Rectangle pageSize = reader.GetPageSize(1);
                 float width = pageSize.Width;
                 float height = pageSize.Height;
 
@@ -95,8 +88,8 @@ namespace GarveMex
 
                 // Arial is embedded with Cp1252 so accented Latin letters in names and header
                 // values can be shown.
-                BaseFont TxFont = TributaLib.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", true);
-                BaseFont LetraBarCode = TributaLib.text.pdf.BaseFont.CreateFont("Courier", "Cp1250", false);
+                BaseFont TxFont = iTextSharp.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", true);
+                BaseFont LetraBarCode = iTextSharp.text.pdf.BaseFont.CreateFont("Courier", "Cp1250", false);
 
 
 

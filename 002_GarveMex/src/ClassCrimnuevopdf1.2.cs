@@ -1,8 +1,8 @@
 using automlib;
 using System.Web;
-using TributaLib.text;
-using TributaLib.text.html;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.html;
+using iTextSharp.text.pdf;
 
 namespace GarveMex
 {

@@ -7,7 +7,6 @@ using System.Windows.Forms;
 using System.Drawing.Imaging;
 using System.Drawing.Printing;
 using automlib;
-using tributalib;
 using System.Data.SqlClient;
 
 namespace GarveMex

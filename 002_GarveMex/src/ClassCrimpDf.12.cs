@@ -3,7 +3,7 @@ using System.Windows.Forms;
 using System.Data.OleDb;
 using System.IO;
 using System.Reflection;
-using TributaLib.text.pdf;
+using iTextSharp.text.pdf;
 
 
 namespace GarveMex{
@@ -11,7 +11,7 @@ namespace GarveMex{
 /// Writes taxpayer data onto embedded PDF templates and saves each result under
 /// Direcion_Generar_pdf.
 /// </summary>
-public  class ClassCrimpdf
+public  partial class ClassCrimpdf
 {
 	 
 	
@@ -85,9 +85,9 @@ public  class ClassCrimpdf
                 pdf_generado=Direcion_Generar_pdf+"AnejoCrim2942"+POsrecord.ToString()+".pdf";
 				
 				
-				var doc			=	new TributaLib.text.Document(size,50,50,50,50);
+				var doc			=	new Document(size,50,50,50,50);
 
-				var writer		=	TributaLib.text.pdf.PdfWriter.GetInstance(doc,new FileStream(pdf_generado,FileMode.Create));
+				var writer		=	iTextSharp.text.pdf.PdfWriter.GetInstance(doc,new FileStream(pdf_generado,FileMode.Create));
 				
 				
 				doc.Open();
@@ -793,9 +793,9 @@ public  class ClassCrimpdf
 
                 pdf_generado=Direcion_Generar_pdf+"PlanillCrim.pdf";
 
-				var doc			=	new TributaLib.text.Document(size,50,50,50,50);
+				var doc			=	new Document(size,50,50,50,50);
 
-				var writer		=	TributaLib.text.pdf.PdfWriter.GetInstance(doc,new FileStream(pdf_generado,FileMode.Create));
+				var writer		=	iTextSharp.text.pdf.PdfWriter.GetInstance(doc,new FileStream(pdf_generado,FileMode.Create));
 
 				doc.Open();
 
@@ -1139,20 +1139,6 @@ public  class ClassCrimpdf
 		
 		
 
-        /// <summary>
-        /// Unless this is true when a fill method runs, or a student licence sets it, the page is
-        /// stamped VOID.
-        /// </summary>
-        public bool datasalidasyactivado{ get; set; }
-        public bool Vercionestudiantyl{ get; set; }
-		public string pdf_generado{get;set;}
-		public string Direcion_Generar_pdf{get;set;}
-		public int TipoPlanilla{get;set;}
-		public string[] DataTopr {get;set;}
-		/// <summary>
-		/// Its DSP value is the marker that the annex scan compares against.
-		/// </summary>
-		private automlib.Clasedata dt;
 
 	    
 		

@@ -7,9 +7,9 @@ namespace GarveMex
     using System.Reflection;
 
 
-    using TributaLib.text;
-    using TributaLib.text.pdf;
-    using TributaLib.text.html;
+    using iTextSharp.text;
+    using iTextSharp.text.pdf;
+    using iTextSharp.text.html;
 
 
     public partial class ClassCrimpdf
@@ -61,7 +61,7 @@ namespace GarveMex
                 int n = reader.NumberOfPages;
 
                 //
-                TributaLib.text.Rectangle psize = reader.GetPageSize(2);//numer el la posision de la planilkla 
+                iTextSharp.text.Rectangle psize = reader.GetPageSize(2);//numer el la posision de la planilkla 
                 float width = psize.Width;
                 float height = psize.Height;
                 //inicio de covordenadas .................
@@ -90,7 +90,7 @@ namespace GarveMex
 
                 //inicio de covordenadas .................
                 //paso 1
-                TributaLib.text.Document document = new TributaLib.text.Document(psize, 50, 50, 50, 50);//espasio en los bordes
+                Document document = new Document(psize, 50, 50, 50, 50);//espasio en los bordes
                 // FileMode.Create overwrites any earlier output at the same path.
                 PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));
                 document.Open();

@@ -1,6 +1,6 @@
 using automlib;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using System;
 using System.IO;
 using System.Windows.Forms;

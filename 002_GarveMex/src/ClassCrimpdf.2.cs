@@ -1,11 +1,8 @@
 using System;
-using TributaLib ;
 using System.IO;
-using TributaLib.text.pdf;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 using System.Windows.Forms;
-using TributaLib.iTextSharp.text;
-using garmebex;
 using System.Data.SqlClient;
 using automlib;
 using System.Reflection;
@@ -66,7 +63,7 @@ namespace GarveMex
                 // The output page takes the size of template page 2. Every position below is
                 // derived from this width and height, so a template with another page size moves
                 // all fields.
-                TributaLib.text.Rectangle tetRect = reader.GetPageSize(2);
+                iTextSharp.text.Rectangle tetRect = reader.GetPageSize(2);
                 float width = tetRect.Width;
                 float height = tetRect.Height;
                 float px = width;

@@ -7,10 +7,10 @@ using System.IO;
 using System.Reflection;
 using System.Windows.Forms;
 using automlib;
-using TributaLib.text;
-using TributaLib.text.pdf;
-using TributaLib.text.html;
-using TributaLib.text.xml;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text.html;
+using iTextSharp.text.xml;
 
 
 
@@ -58,7 +58,7 @@ namespace GarveMex
 				Stream sseccrim = assm.GetManifestResourceStream(wqrplantilla);
 				
 				PdfReader reader = new PdfReader(sseccrim);
-				TributaLib.text.Rectangle pagsakmas1= reader.GetPageSize(1);
+				iTextSharp.text.Rectangle pagsakmas1= reader.GetPageSize(1);
 				float ws = pagsakmas1.Width;
 				float hs = pagsakmas1.Height;
 				

@@ -2,8 +2,8 @@ using System;
 using System.IO;
 using System.Reflection;
 
-using TributaLib.text.pdf;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 using automlib;
 
 namespace GarveMex
@@ -57,7 +57,7 @@ namespace GarveMex
                 int numberOfPages = reader.NumberOfPages;
                 // Only page 1 of the template is copied, and its size becomes the output page
                 // size.
-                TributaLib.text.Rectangle size = reader.GetPageSize(1);
+                iTextSharp.text.Rectangle size = reader.GetPageSize(1);
                 // h is taken from the page width and w from its height. Every text call below
                 // passes an h-based value third, a w-based value fourth and 90 last. Keep these
                 // crossed names when moving any coordinate.
@@ -79,17 +79,17 @@ namespace GarveMex
                 /// pdf genrado 
                 pdf_generado = Direcion_Generar_pdf + "AnejoCrimM3.pdf";
 
-                TributaLib.text.Document document =
-                    new TributaLib.text.Document(size, 50f, 50f, 50f, 50f);
+                Document document =
+                    new Document(size, 50f, 50f, 50f, 50f);
 
                 // FileMode.Create replaces an existing file of the same name. Direcion_Generar_pdf
                 // is joined to the file name with no separator added, so it must already end with
                 // one.
-                TributaLib.text.pdf.PdfWriter writer =
-                    TributaLib.text.pdf.PdfWriter.GetInstance(document,
+                iTextSharp.text.pdf.PdfWriter writer =
+                    iTextSharp.text.pdf.PdfWriter.GetInstance(document,
                        new FileStream(pdf_generado, FileMode.Create));
                 document.Open();
-                TributaLib.text.pdf.PdfContentByte cb = writer.DirectContent;
+                iTextSharp.text.pdf.PdfContentByte cb = writer.DirectContent;
 
                 document.NewPage();
                 // The template page is drawn first so the text written later on cb lands on top of
@@ -100,9 +100,9 @@ namespace GarveMex
 
 
 
-                TributaLib.text.pdf.BaseFont arial1 = TributaLib.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", true);
+                iTextSharp.text.pdf.BaseFont arial1 = iTextSharp.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", true);
                 // Courier is only used for the student banner. Everything else uses arial1.
-                TributaLib.text.pdf.BaseFont courier = TributaLib.text.pdf.BaseFont.CreateFont(
+                iTextSharp.text.pdf.BaseFont courier = iTextSharp.text.pdf.BaseFont.CreateFont(
                                                           "Courier",
                                                           "Cp1250", false);
 

@@ -1,6 +1,6 @@
 using System;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using automlib;
 using System.IO;
 using System.Windows.Forms;

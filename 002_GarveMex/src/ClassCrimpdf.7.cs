@@ -1,7 +1,7 @@
 using System;
 using System.IO;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using System.Reflection;
 using automlib;
 using Garmebex;
@@ -12,25 +12,8 @@ namespace GarveMex
     /// Draws one filled breakdown schedule over an embedded template and writes it to a new PDF at
     /// pdf_generado.
     /// </summary>
-    public class ClassCrimpdf
+    public partial class ClassCrimpdf
     {
-        /// <summary>
-        /// When this is false at the time of the call, the output gets a VOID stamp. The student
-        /// path forces it to true.
-        /// </summary>
-        public Boolean datasalidasyactivado { get; set; }
-        public Boolean Vercionestudiantyl { get; set; }
-        public string pdf_generado { get; set; }
-        public string Direcion_Generar_pdf { get; set; }
-        /// <summary>
-        /// Selects which header fields form the name line and the nine-box number. Only 1 and 2
-        /// fill the name lines.
-        /// </summary>
-        public int TipoPlanilla { get; set; }
-        /// <summary>
-        /// Optional. When set, entry 48 is printed in the header along with its mapped value.
-        /// </summary>
-        public string[] DataTopr { get; set; }
         /// <summary>
         /// datas holds the amounts at indices 1 to 134 and heding the taxpayer header fields.
         /// Returns true when the file was written, and false after logging any exception.

@@ -2,8 +2,8 @@ using System;
 using System.Drawing;
 using System.IO;
 using System.Reflection;
-using TributaLib.text.pdf;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 using automlib;
 
 namespace GarveMex
@@ -11,39 +11,8 @@ namespace GarveMex
     /// <summary>
     /// CLASE PARA IMCRSIMIR EN DISTINTOS FORMATOS291
     /// </summary>
-    public class ClassCrimpdf
+    public partial class ClassCrimpdf
     {
-        /// <summary>
-        /// INDICA SI LA SALIDA ESTA ACTIVADA; SI NO LO ESTA, EL PDF SE MARCA COMO VOID
-        /// </summary>
-        public bool datasalidasyactivado { get; set; }
-        
-        /// <summary>
-        /// PERMITE DETERMINAR QUE ES UNA VERSION ESTUDIANTIL, PARA COLOCAR UNA LEYENDA
-        /// </summary>
-        public bool Vercionestudiantyl { get; set; }
-
-        /// <summary>
-        /// CONTAINE EL PDF GENERADO
-        /// </summary>
-        public string pdf_generado { get; set; }
-        
-        /// <summary>
-        /// IDENTIFICA A QUE RUTA PARA GENERAR EL ARCHIVO
-        /// </summary>
-        public string Direcion_Generar_pdf { get; set; }
-
-        //** CONFIGURACION PREDETERMINADA Y FORMATOS SELECCIONADOS **   
-        
-        /// <summary>
-        /// DETERMINA QUE TIPO DE PLANILLA SE VA AUTILIZAR ESTO DE DISTICO N PORQUE FUE CONSTRUIDO N PARA LA DEL ZULIA
-        /// </summary>
-        public int TipoPlanilla { get; set; }
-
-        /// <summary>
-        /// CONTIENES TODO ALGUNOS CAPTURADOS EN LOS ARCHIVOS SELECCIONADO PARA NO TENER QUE LEER TODO
-        /// </summary>
-        public string[] DataTopr { get; set; }
 
         #region [*** METODOS PARA CONSTURIR PDF, declaracion(291p),cuadranetes desglozan las declaraciones. ***]
 
@@ -103,7 +72,7 @@ namespace GarveMex
                 int totalpaginas = cent.NumberOfPages;
                 // Only page 2 of the template is used, both for the page size and as the
                 // background, so the embedded PDF must have at least two pages.
-                TributaLib.text.Rectangle rectPagina = cent.GetPageSize(2);
+                iTextSharp.text.Rectangle rectPagina = cent.GetPageSize(2);
                 // AltoPg takes the page width and AnchoPg the height. Every x below is measured
                 // from AltoPg and every y from AnchoPg, and xc and yc keep the same two values for
                 // the watermark and footer.

@@ -1,7 +1,7 @@
 using System;
 using System.Windows.Forms;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using System.Reflection;
 using System.IO;
 using automlib;
@@ -37,9 +37,9 @@ namespace GarveMex
                 string resourceName = "GarveMex.crim.AS-29.3e(I)_Inventarios.pdf";
                 Stream pdf34Resource = assem.GetManifestResourceStream(resourceName);
 
-                TributaLib.text.pdf.PdfReader reader = new TributaLib.text.pdf.PdfReader(pdf34Resource);
+                iTextSharp.text.pdf.PdfReader reader = new iTextSharp.text.pdf.PdfReader(pdf34Resource);
                 int NumberOfPages = reader.NumberOfPages;
-                TributaLib.text.Rectangle pageSize = reader.GetPageSize(1);
+                iTextSharp.text.Rectangle pageSize = reader.GetPageSize(1);
 
                 float width = pageSize.Width;
                 float height = pageSize.Height;
@@ -76,9 +76,9 @@ namespace GarveMex
                 PdfImportedPage page = writer.GetImportedPage(reader, 1);
                 cb.AddTemplate(page, 0, 0);
 
-                BaseFont bf11 = TributaLib.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", BaseFont.CP1252, true);
+                BaseFont bf11 = iTextSharp.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", BaseFont.CP1252, true);
                 // Courier is used only for the student watermark.
-                BaseFont bfB11 = TributaLib.text.pdf.BaseFont.CreateFont("Courier", BaseFont.CP1250, false);
+                BaseFont bfB11 = iTextSharp.text.pdf.BaseFont.CreateFont("Courier", BaseFont.CP1250, false);
                 cb.SetFontAndSize(bf11, 11);
                 cb.BeginText();
 

@@ -1,11 +1,11 @@
 using System;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using System.Reflection;
 using System.IO;
 namespace GarveMex
 {
-public class ClassCrimpdf
+public partial class ClassCrimpdf
 {
 	bool valbool,valff;
 	string valboo;
@@ -40,7 +40,7 @@ public class ClassCrimpdf
 			filename="GarveMex.crim.PlanillaBilingue.pdf";
 		}
 		Stream ee = asp.GetManifestResourceStream(filename);
-		TributaLib.text.pdf.PdfReader lector = new TributaLib.text.pdf.PdfReader(ee);
+		iTextSharp.text.pdf.PdfReader lector = new iTextSharp.text.pdf.PdfReader(ee);
 		int nf=lector .NumberOfPages ;
 		Rectangle rect = lector.GetPageSize (1);
 		// alto holds the page width and ancho the height. Every x below is measured from alto and
@@ -62,7 +62,7 @@ public class ClassCrimpdf
 		// The folder is concatenated as is, so Direcion_Generar_pdf must end with a path
 		// separator.
 		pdf_generado = Direcion_Generar_pdf + "PlanillCrim.pdf";
-		TributaLib.text.Document pagina = new TributaLib.text.Document(rect, 50, 50, 50, 50);
+		Document pagina = new Document(rect, 50, 50, 50, 50);
 		PdfWriter mide = PdfWriter.GetInstance (pagina , new FileStream (pdf_generado, FileMode.Create));
 		pagina.Open();
 		PdfContentByte over =mide.DirectContent ; 

@@ -1,9 +1,9 @@
 using System;
 using System.Collections.Generic;
-using TributaLib.text.pdf;
+using iTextSharp.text.pdf;
 using System.Reflection;
 using System.Windows.Forms;
-using TributaLib.text;
+using iTextSharp.text;
 using Garmebex;
 using automlib;
 using System.IO;
@@ -164,7 +164,7 @@ namespace GarveMex
                 // The output page takes the exact size of template page 3. Positions below are
                 // measured in from the right edge (anchoE - n) or down from the top (altoE - n),
                 // so they land on the same spots of the background.
-                TributaLib.text.Rectangle tibble = reader.GetPageSize(3);
+                iTextSharp.text.Rectangle tibble = reader.GetPageSize(3);
                 float anchoE = tibble.Width;
                 float altoE = tibble.Height;
                 float anchoH = anchoE;
@@ -187,7 +187,7 @@ namespace GarveMex
                 // between fields are multiples of it so the columns stay on the template's grid.
                 float incremento = (18.75f);
                 pdf_generado = Direcion_Generar_pdf + "PlanillaCrim3.pdf";
-                TributaLib.text.Document document = new TributaLib.text.Document(tibble, 50, 50, 50, 50);
+                Document document = new Document(tibble, 50, 50, 50, 50);
                 // FileMode.Create replaces any earlier file of this name. A file held open
                 // elsewhere makes this throw, and the method returns false.
                 PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));// Crear doc
@@ -200,8 +200,8 @@ namespace GarveMex
                 cb.AddTemplate(page, 0, 0);
                 // bf (Arial, Cp1252, embedded) carries all form text. bf2 (Courier, Cp1250) is
                 // used only for the student watermark.
-                BaseFont bf = TributaLib.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", BaseFont.EMBEDDED);
-                BaseFont bf2 = TributaLib.text.pdf.BaseFont.CreateFont(BaseFont.COURIER, "Cp1250", false);
+                BaseFont bf = iTextSharp.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", BaseFont.EMBEDDED);
+                BaseFont bf2 = iTextSharp.text.pdf.BaseFont.CreateFont(BaseFont.COURIER, "Cp1250", false);
                 cb.SetFontAndSize(bf, 14); //editar
                 cb.BeginText();
                 // In this method the header line is drawn before heding is cleaned below, so it
@@ -1498,7 +1498,7 @@ namespace GarveMex
                 System.IO.Stream inputStream = assembly.GetManifestResourceStream(forma);
                 PdfReader reader = new PdfReader(inputStream);
                 Int32 dd = reader.NumberOfPages;
-                TributaLib.text.Rectangle tibble = reader.GetPageSize(4);
+                iTextSharp.text.Rectangle tibble = reader.GetPageSize(4);
                 float anchoE = tibble.Width;
                 float altoE = tibble.Height;
                 float anchoH = anchoE;
@@ -1517,15 +1517,15 @@ namespace GarveMex
                 f2 = altoH - 77;
                 float incremento = 18.75f;
                 pdf_generado = Direcion_Generar_pdf + "PlnaCrim4.pdf";
-                TributaLib.text.Document document = new TributaLib.text.Document(tibble, 50, 50, 50, 50);
+                Document document = new Document(tibble, 50, 50, 50, 50);
                 PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));// Crear doc
                 document.Open();
                 PdfContentByte cb = writer.DirectContent;
                 document.NewPage();
                 PdfImportedPage page = writer.GetImportedPage(reader, 4);
                 cb.AddTemplate(page, 0, 0);
-                BaseFont bf = TributaLib.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", BaseFont.EMBEDDED);
-                BaseFont bf2 = TributaLib.text.pdf.BaseFont.CreateFont(BaseFont.COURIER, "Cp1250", false);
+                BaseFont bf = iTextSharp.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", BaseFont.EMBEDDED);
+                BaseFont bf2 = iTextSharp.text.pdf.BaseFont.CreateFont(BaseFont.COURIER, "Cp1250", false);
                cb.SetFontAndSize(bf, 14); //editar
                 cb.BeginText();
                 // The default is heding[10]. A TipoPlanilla other than 1 or 2 keeps it and prints
@@ -1715,7 +1715,7 @@ namespace GarveMex
                 System.IO.Stream inputStream = assembly.GetManifestResourceStream(forma);
                 PdfReader reader = new PdfReader(inputStream);
                 Int32 dd = reader.NumberOfPages;
-                TributaLib.text.Rectangle tibble = reader.GetPageSize(5);
+                iTextSharp.text.Rectangle tibble = reader.GetPageSize(5);
                 float anchoE = tibble.Width;
                 float altoE = tibble.Height;
                 float anchoH = anchoE;
@@ -1734,15 +1734,15 @@ namespace GarveMex
                 f2 = altoH - 88;
                 float incremento = 18.75f;
                 pdf_generado = Direcion_Generar_pdf + "PlanCrim5.pdf";
-                TributaLib.text.Document document = new TributaLib.text.Document(tibble, 50, 50, 50, 50);
+                Document document = new Document(tibble, 50, 50, 50, 50);
                 PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));// Crear doc
                 document.Open();
                 PdfContentByte cb = writer.DirectContent;
                 document.NewPage();
                 PdfImportedPage page = writer.GetImportedPage(reader, 5);
                 cb.AddTemplate(page, 0, 0);
-                BaseFont bf = TributaLib.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", BaseFont.EMBEDDED);
-                BaseFont bf2 = TributaLib.text.pdf.BaseFont.CreateFont(BaseFont.COURIER, "Cp1250", false);
+                BaseFont bf = iTextSharp.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", BaseFont.EMBEDDED);
+                BaseFont bf2 = iTextSharp.text.pdf.BaseFont.CreateFont(BaseFont.COURIER, "Cp1250", false);
                cb.SetFontAndSize(bf, 14); //editar
                 cb.BeginText();
                 Int32 ff2 = 10;
@@ -2601,7 +2601,7 @@ namespace GarveMex
                 System.IO.Stream inputStream = assembly.GetManifestResourceStream(forma);
                 PdfReader reader = new PdfReader(inputStream);
                 Int32 dd = reader.NumberOfPages;
-                TributaLib.text.Rectangle tibble = reader.GetPageSize(1);
+                iTextSharp.text.Rectangle tibble = reader.GetPageSize(1);
                 float anchoE = tibble.Width;
                 float altoE = tibble.Height;
                 float anchoH = anchoE;
@@ -2618,15 +2618,15 @@ namespace GarveMex
                 f2 = altoH - 245;
                 float incremento = 18.75f;
                 pdf_generado = Direcion_Generar_pdf + "ProrogaCrim.pdf";
-                TributaLib.text.Document document = new TributaLib.text.Document(tibble, 50, 50, 50, 50);
+                Document document = new Document(tibble, 50, 50, 50, 50);
                 PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));// Crear doc
                 document.Open();
                 PdfContentByte cb = writer.DirectContent;
                 document.NewPage();
                 PdfImportedPage page = writer.GetImportedPage(reader, 1);
                 cb.AddTemplate(page, 0, 0);
-                BaseFont bf = TributaLib.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", BaseFont.EMBEDDED);
-                BaseFont bf2 = TributaLib.text.pdf.BaseFont.CreateFont(BaseFont.COURIER, "Cp1250", false);
+                BaseFont bf = iTextSharp.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", BaseFont.EMBEDDED);
+                BaseFont bf2 = iTextSharp.text.pdf.BaseFont.CreateFont(BaseFont.COURIER, "Cp1250", false);
                 cb.SetFontAndSize(bf, 14); //editar
                 cb.BeginText();
                 // The default here is heding[28], while the Planilla pages default to heding[10].
@@ -3085,7 +3085,7 @@ namespace GarveMex
                 System.IO.Stream inputStream = assembly.GetManifestResourceStream(forma);
                 PdfReader reader = new PdfReader(inputStream);
                 Int32 dd = reader.NumberOfPages;
-                TributaLib.text.Rectangle tibble = reader.GetPageSize(2);
+                iTextSharp.text.Rectangle tibble = reader.GetPageSize(2);
                 float anchoE = tibble.Width;
                 float altoE = tibble.Height;
                 float anchoH = anchoE;
@@ -3102,15 +3102,15 @@ namespace GarveMex
                 // the datas[18] to datas[20] row below.
                 float incremento = 18.62f;
                 pdf_generado = Direcion_Generar_pdf + "ProrogaCrim2.pdf";
-                TributaLib.text.Document document = new TributaLib.text.Document(tibble, 50, 50, 50, 50);
+                Document document = new Document(tibble, 50, 50, 50, 50);
                 PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));// Crear doc
                 document.Open();
                 PdfContentByte cb = writer.DirectContent;
                 document.NewPage();
                 PdfImportedPage page = writer.GetImportedPage(reader, 2);
                 cb.AddTemplate(page, 0, 0);
-                BaseFont bf = TributaLib.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", BaseFont.EMBEDDED);
-                BaseFont bf2 = TributaLib.text.pdf.BaseFont.CreateFont(BaseFont.COURIER, "Cp1250", false);
+                BaseFont bf = iTextSharp.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", BaseFont.EMBEDDED);
+                BaseFont bf2 = iTextSharp.text.pdf.BaseFont.CreateFont(BaseFont.COURIER, "Cp1250", false);
                 // The header line on this page is 9 points; the other pages use 14.
                 cb.SetFontAndSize(bf, 9); //editar
                 cb.BeginText();
@@ -4342,7 +4342,7 @@ namespace GarveMex
                 System.IO.Stream inputStream = assembly.GetManifestResourceStream(forma);
                 PdfReader reader = new PdfReader(inputStream);
                 Int32 dd = reader.NumberOfPages;
-                TributaLib.text.Rectangle tibble = reader.GetPageSize(3);
+                iTextSharp.text.Rectangle tibble = reader.GetPageSize(3);
                 float anchoE = tibble.Width;
                 float altoE = tibble.Height;
                 float anchoH = anchoE;
@@ -4361,15 +4361,15 @@ namespace GarveMex
                 f2 = altoH - 84;
                 float incremento = 18.75f;
                 pdf_generado = Direcion_Generar_pdf + "PGa3.pdf";
-                TributaLib.text.Document document = new TributaLib.text.Document(tibble, 50, 50, 50, 50);
+                Document document = new Document(tibble, 50, 50, 50, 50);
                 PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));// Crear doc
                 document.Open();
                 PdfContentByte cb = writer.DirectContent;
                 document.NewPage();
                 PdfImportedPage page = writer.GetImportedPage(reader, 3);
                 cb.AddTemplate(page, 0, 0);
-                BaseFont bf = TributaLib.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", BaseFont.EMBEDDED);
-                BaseFont bf2 = TributaLib.text.pdf.BaseFont.CreateFont(BaseFont.COURIER, "Cp1250", false);
+                BaseFont bf = iTextSharp.text.pdf.BaseFont.CreateFont("TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf", "Cp1252", BaseFont.EMBEDDED);
+                BaseFont bf2 = iTextSharp.text.pdf.BaseFont.CreateFont(BaseFont.COURIER, "Cp1250", false);
                 cb.SetFontAndSize(bf, 14); //editar
                 cb.BeginText();
                 Int32 ddd = 28;

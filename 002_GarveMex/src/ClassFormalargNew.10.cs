@@ -8,8 +8,8 @@
  * only when duplicatipor1 is true.
  */
 using System;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using GarveMex;
 using automlib;
 
@@ -203,13 +203,13 @@ namespace GarveMex
                     // Landscape page of 792 by 612 points, which is 11 by 8.5 inches at 72 points
                     // per inch. The size is set before NewPage so the page about to start takes
                     // it. All y positions below count up from the bottom edge.
-                    TributaLib.text.Rectangle pageSize = new TributaLib.text.Rectangle(0, 0, 792, 612);
+                    iTextSharp.text.Rectangle pageSize = new iTextSharp.text.Rectangle(0, 0, 792, 612);
                     document.SetPageSize(pageSize);
                     document.NewPage();
                    
                     // Every page of this annex, in both runs, uses the same template page: number
                     // 54 of reader. The template must therefore have at least 54 pages.
-                    TributaLib.text.Image instance = TributaLib.text.Image.GetInstance(writer.GetImportedPage(reader, 54));
+                    iTextSharp.text.Image instance = iTextSharp.text.Image.GetInstance(writer.GetImportedPage(reader, 54));
                     // Both branches set rotation 0, so the template is placed upright for every
                     // tIp value.
                     if (tIp == 1)
@@ -377,7 +377,7 @@ namespace GarveMex
                             // The black fill colour set next also applies to text shown
                             // afterwards, since text is painted with the fill colour.
                             cb.Ellipse(0f + terminadoxbybrarevel0_1, terminadoxbybrarevel0_2, 12f + terminadoxbybrarevel0_1, 8f + terminadoxbybrarevel0_2);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -389,7 +389,7 @@ namespace GarveMex
                         if (masomenosdatoanalizado == 2)
                         {
                             cb.Ellipse(0f + terminadoxbybrarevel0_1, terminadoxbybrarevel0_2, 12f + terminadoxbybrarevel0_1, 8f + terminadoxbybrarevel0_2);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -397,7 +397,7 @@ namespace GarveMex
                         if (masomenosdatoanalizado == 3)
                         {
                             cb.Ellipse(0f + terminadoxbybrarevel0_1, terminadoxbybrarevel0_2, 12f + terminadoxbybrarevel0_1, 8f + terminadoxbybrarevel0_2);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -1480,7 +1480,7 @@ namespace GarveMex
                    
                         // Same template, page 54 of reader, placed at full size from the
                         // lower-left corner with a 1-point box border, as in the first run.
-                        TributaLib.text.Image instance2 = TributaLib.text.Image.GetInstance(writer.GetImportedPage(reader, 54));
+                        iTextSharp.text.Image instance2 = iTextSharp.text.Image.GetInstance(writer.GetImportedPage(reader, 54));
 
 
 

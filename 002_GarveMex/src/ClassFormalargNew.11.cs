@@ -9,9 +9,9 @@
  * notice or repeated draft watermarks.
  */
 using System;
-using TributaLib.text;
+using iTextSharp.text;
 using System.Windows.Forms;
-using TributaLib.text.pdf;
+using iTextSharp.text.pdf;
 using system = automlib;
 
 namespace GarveMex
@@ -355,20 +355,20 @@ namespace GarveMex
                         x0 = (float)57;
                         y0 = (float)689;
                         cb.Ellipse(0 + x0, y0, 57 + x0, 60 + y0);
-                        cb.SetColorFill(TributaLib.text.Color.WHITE);
+                        cb.SetColorFill(iTextSharp.text.Color.WHITE);
                         cb.Fill();
                         cb.Stroke();
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                     }
                     else
                     {
                         x0 = (float)64;
                         y0 = (float)684;
                         cb.Ellipse(0 + x0, y0, 50 + x0, 50 + y0);
-                        cb.SetColorFill(TributaLib.text.Color.WHITE);
+                        cb.SetColorFill(iTextSharp.text.Color.WHITE);
                         cb.Fill();
                         cb.Stroke();
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                     }
 
                     // *---------------------------------------------------------*

@@ -9,8 +9,8 @@
  */
 using System;
 using System.Reflection;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 
 namespace GarveMex
 {
@@ -861,10 +861,10 @@ namespace GarveMex
                         {
                             // The e-filed stamp is drawn in gray, and the fill is set back to
                             // black so later text is not gray.
-                            cb.SetColorFill(TributaLib.text.Color.GRAY);
+                            cb.SetColorFill(iTextSharp.text.Color.GRAY);
                             cb.SetFontAndSize(f, (float)12);
                             cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 360, 652, 90);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
 
 
                             cb.SetFontAndSize(g, (float)7);

@@ -9,8 +9,8 @@
  */
 using System;
 using automlib;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using System.Reflection;
 namespace GarveMex
 {
@@ -110,7 +110,7 @@ namespace GarveMex
                         // Page 14 of the embedded form is imported as an image, rotated 270
                         // degrees, and placed at the page origin with a one-point box border. It
                         // is added before the text is written.
-                        TributaLib.text.Image paginaf3 = TributaLib.text.Image.GetInstance(writer.GetImportedPage(reader3, 14));       //pagina 
+                        iTextSharp.text.Image paginaf3 = iTextSharp.text.Image.GetInstance(writer.GetImportedPage(reader3, 14));       //pagina 
                         if (tIp == 1) { paginaf3.RotationDegrees = 270; } else { paginaf3.RotationDegrees = 270; }
                         paginaf3.ScalePercent(100f);
                         paginaf3.SetAbsolutePosition(0, 0);
@@ -617,7 +617,7 @@ namespace GarveMex
                     document.NewPage();
 
 
-                    TributaLib.text.Image paginaf3 = TributaLib.text.Image.GetInstance(writer.GetImportedPage(reader, 20));       //pagina 
+                    iTextSharp.text.Image paginaf3 = iTextSharp.text.Image.GetInstance(writer.GetImportedPage(reader, 20));       //pagina 
                     // For tIp 1 the imported page is placed without rotation; otherwise it is
                     // rotated 270 degrees.
                     if (tIp == 1) { paginaf3.RotationDegrees = 0; } else { paginaf3.RotationDegrees = 270; }

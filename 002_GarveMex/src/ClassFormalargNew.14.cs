@@ -9,9 +9,8 @@
  * was already drawn.
  */
 using System;
-using TributaLib;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 
 namespace GarveMex
 {
@@ -26,7 +25,7 @@ namespace GarveMex
         /// code tipodejklm picks one of five boxes, and cntidaddeanejos is written beside the
         /// chosen box.
         /// </summary>
-        public TributaLib.text.Document anejo26(string[] heding, TributaLib.text.Document document, PdfContentByte cb, automlib.Efiledataextra ef, TributaLib.text.pdf.PdfWriter writer, TributaLib.text.pdf.PdfReader reader, int tIp, string tipodejklm, string aquienletoc, string[] datas2j1, string aquien, string cntidaddeanejos)
+        public Document anejo26(string[] heding, Document document, PdfContentByte cb, automlib.Efiledataextra ef, iTextSharp.text.pdf.PdfWriter writer, iTextSharp.text.pdf.PdfReader reader, int tIp, string tipodejklm, string aquienletoc, string[] datas2j1, string aquien, string cntidaddeanejos)
         {
 
         
@@ -257,7 +256,7 @@ namespace GarveMex
             return document;
         }
 
-        public TributaLib.text.Document anejo27(string[] heding, TributaLib.text.Document document, PdfContentByte cb, automlib.Efiledataextra ef, TributaLib.text.pdf.PdfWriter writer, TributaLib.text.pdf.PdfReader reader, int tIp, string tipodejklm, string aquienletoc, string[] datas2j1, string aquien, string cntidaddeanejos)
+        public Document anejo27(string[] heding, Document document, PdfContentByte cb, automlib.Efiledataextra ef, iTextSharp.text.pdf.PdfWriter writer, iTextSharp.text.pdf.PdfReader reader, int tIp, string tipodejklm, string aquienletoc, string[] datas2j1, string aquien, string cntidaddeanejos)
         {
 
             try
@@ -280,7 +279,7 @@ namespace GarveMex
         /// +3; for other values the owner match is enough. The rows listed are filtered by owner
         /// alone.
         /// </summary>
-        private TributaLib.text.Document anejo33(string[] heding, TributaLib.text.Document document, PdfContentByte cb, automlib.Efiledataextra ef, TributaLib.text.pdf.PdfWriter writer, TributaLib.text.pdf.PdfReader reader, int tIp, string tipodep, string[] datas2g, string aquien)
+        private Document anejo33(string[] heding, Document document, PdfContentByte cb, automlib.Efiledataextra ef, iTextSharp.text.pdf.PdfWriter writer, iTextSharp.text.pdf.PdfReader reader, int tIp, string tipodep, string[] datas2g, string aquien)
         {
             // hasdata turns true on the first matching record and alone decides whether a page is
             // added; counting is the number of matching records.
@@ -336,7 +335,7 @@ namespace GarveMex
                         BaseFont.CreateFont("Courier-Bold", "Cp1252", false);
 
                         Int32 nu = 26;
-                        TributaLib.text.Rectangle psize = reader.GetPageSize(nu);
+                        iTextSharp.text.Rectangle psize = reader.GetPageSize(nu);
                         // The page size comes from template page 26 and is set before NewPage,
                         // because SetPageSize only applies to pages started after it.
                         document.SetPageSize(psize);
@@ -530,7 +529,7 @@ namespace GarveMex
         /// "4" can produce a page. Each listed row must match both owner and type, so counting and
         /// cc count the same kind of record.
         /// </summary>
-        private TributaLib.text.Document anejo33R1(string[] heding, TributaLib.text.Document document, PdfContentByte cb, automlib.Efiledataextra ef, TributaLib.text.pdf.PdfWriter writer, TributaLib.text.pdf.PdfReader reader, int tIp, string tipodep, string[] datas2g, string contribOconyoeOambos)
+        private Document anejo33R1(string[] heding, Document document, PdfContentByte cb, automlib.Efiledataextra ef, iTextSharp.text.pdf.PdfWriter writer, iTextSharp.text.pdf.PdfReader reader, int tIp, string tipodep, string[] datas2g, string contribOconyoeOambos)
         {
             bool hasdata = false;
             try
@@ -579,7 +578,7 @@ namespace GarveMex
                         BaseFont.CreateFont("Courier-Bold", "Cp1252", false);
 
                         Int32 nu = 26;
-                        TributaLib.text.Rectangle psize = reader.GetPageSize(nu);
+                        iTextSharp.text.Rectangle psize = reader.GetPageSize(nu);
                         document.SetPageSize(psize);
                         document.NewPage();
                         PdfImportedPage page1q = writer.GetImportedPage(reader, nu);

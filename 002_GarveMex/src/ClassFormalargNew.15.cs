@@ -8,11 +8,10 @@
  * same document even when drawing fails.
  */
 using System;
-using TributaLib.text.pdf;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 using System.Web;
 using automlib;
-using tributalib;
 
 namespace GarveMex
 {

@@ -11,8 +11,8 @@
  */
 using automlib;
 using System;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using System.Windows.Forms;
 
 
@@ -24,34 +24,8 @@ namespace GarveMex
     /// student branch of anejoH, stays true for every later page drawn through the same object
     /// unless the caller clears it.
     /// </summary>
-    public class ClassFormalargNew
+    public partial class ClassFormalargNew
     {
-        /// <summary>
-        /// When false, every drawn page receives the first group of five BORRADOR lines. anejoH
-        /// sets it true whenever Vercionestudiantyl is true, and does so just before this property
-        /// is checked, so student pages never get that group.
-        /// </summary>
-        public bool datasalidasyactivado { get; set; }
-        Clasedata dt;
-        Cautom c;
-        /// <summary>
-        /// When true, each drawn page gets two LICENCIA ESTUDIANTIL lines, written with last
-        /// argument 90, and datasalidasyactivado is switched on for the rest of the instance's
-        /// life.
-        /// </summary>
-        public bool Vercionestudiantyl { get; set; }
-        /// <summary>
-        /// When true, every index whose entry matches dt.DSP yields a page regardless of tipodep
-        /// and the record's flags. The whole field-filling section is then skipped, leaving only
-        /// the template and the stamps on the page.
-        /// </summary>
-        public bool basio { get; set; }
-        /// <summary>
-        /// When true, a second group of five BORRADOR lines is added to each drawn page. It is
-        /// independent of datasalidasyactivado, so both groups can appear on the same page.
-        /// </summary>
-        public bool Borrador { get; set; }
-
         /// <summary>
         /// Returns the document it was given after adding zero or more pages. heding is read by
         /// fixed index up to 200 once the fields are filled, so it needs at least 201 entries then.
@@ -331,7 +305,7 @@ namespace GarveMex
                                         // SetColorFill comes after the path is built and before
                                         // Fill, so the mark is filled in black.
                                         cb.Ellipse(0 + WIDTH_T, Y, 12 + WIDTH_T, 8 + Y);
-                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                         cb.Fill();
                                         cb.Stroke();
                                     }
@@ -348,7 +322,7 @@ namespace GarveMex
                                     if (ac == "2")
                                     {
                                         cb.Ellipse(0 + WIDTH_T, Y, 12 + WIDTH_T, 8 + Y);
-                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                         cb.Fill();
                                         cb.Stroke();
                                     }
@@ -416,7 +390,7 @@ namespace GarveMex
                                     if (esun == 2)
                                     {
                                         cb.Ellipse(0 + WIDTH_T, Y, 12 + WIDTH_T, 8 + Y);
-                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                         cb.Fill();
                                         cb.Stroke();
                                     }
@@ -431,7 +405,7 @@ namespace GarveMex
 
                                         WIDTH_T = WIDTH_T + 91;
                                         cb.Ellipse(0 + WIDTH_T, Y, 12 + WIDTH_T, 8 + Y);
-                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                         cb.Fill();
                                         cb.Stroke();
                                     }
@@ -463,7 +437,7 @@ namespace GarveMex
                                     if (ac == "1")
                                     {
                                         cb.Ellipse(0 + WIDTH_T, Y, 12 + WIDTH_T, 8 + Y);
-                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                         cb.Fill();
                                         cb.Stroke();
                                     }
@@ -487,7 +461,7 @@ namespace GarveMex
                                     if (ac == "1")
                                     {
                                         cb.Ellipse(0 + WIDTH_T, Y, 12 + WIDTH_T, 8 + Y);
-                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                         cb.Fill();
                                         cb.Stroke();
                                     }
@@ -513,7 +487,7 @@ namespace GarveMex
                                     if (ac == "1")
                                     {
                                         cb.Ellipse(0 + WIDTH_T, Y, 12 + WIDTH_T, 8 + Y);
-                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                         cb.Fill();
                                         cb.Stroke();
                                     }
@@ -539,7 +513,7 @@ namespace GarveMex
                                     if (ac == "1")
                                     {
                                         cb.Ellipse(0 + WIDTH_T, Y, 12 + WIDTH_T, 8 + Y);
-                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                         cb.Fill();
                                         cb.Stroke();
                                     }
@@ -557,7 +531,7 @@ namespace GarveMex
                                     if (ac == "1")
                                     {
                                         cb.Ellipse(0 + WIDTH_T, Y, 12 + WIDTH_T, 8 + Y);
-                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                         cb.Fill();
                                         cb.Stroke();
                                     }
@@ -588,7 +562,7 @@ namespace GarveMex
                                     if (ac == "1")
                                     {
                                         cb.Ellipse(0 + WIDTH_T, Y, 12 + WIDTH_T, 8 + Y);
-                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                         cb.Fill();
                                         cb.Stroke();
                                     }
@@ -613,7 +587,7 @@ namespace GarveMex
                                     if (ac == "1")
                                     {
                                         cb.Ellipse(0 + WIDTH_T, Y, 12 + WIDTH_T, 8 + Y);
-                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                         cb.Fill();
                                         cb.Stroke();
                                     }
@@ -636,7 +610,7 @@ namespace GarveMex
                                     if (ac == "1")
                                     {
                                         cb.Ellipse(0 + WIDTH_T, Y, 12 + WIDTH_T, 8 + Y);
-                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                         cb.Fill();
                                         cb.Stroke();
                                     }

@@ -20,9 +20,8 @@ using System.Reflection;
 
 using Microsoft.Win32;
 
-using TributaLib;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 
 using automlib; 
  

@@ -15,9 +15,8 @@ using System.Windows.Forms;
 using System.IO;
 using System.Diagnostics;
 
-using TributaLib.text.pdf;
-using TributaLib.text.pdf.parser;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 using automlib;
 namespace GarveMex
 {
@@ -64,7 +63,7 @@ namespace GarveMex
                 int total = reader.NumberOfPages;
                 // The page size is always taken from page 1, even when page 3 is imported. width
                 // and height also position the watermarks at the end.
-                TributaLib.text.Rectangle psize = reader.GetPageSize(1);
+                iTextSharp.text.Rectangle psize = reader.GetPageSize(1);
                 float width = psize.Width;
                 float height = psize.Height;
                 float ancho = width;
@@ -283,7 +282,7 @@ namespace GarveMex
                     if (Mybase[30] == "1")
                     {
                         cb.Ellipse(0 + post1 + 37, sumaderestarpos2 - 22, 12 + post1 + 37, 7 + sumaderestarpos2 - 22);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -309,7 +308,7 @@ namespace GarveMex
                     if (heding[51] == "1")     // CAMION O CARGA
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 8 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -322,7 +321,7 @@ namespace GarveMex
                     if (heding[50] == "1")     // CAMION O CARGA
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 8 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -338,7 +337,7 @@ namespace GarveMex
                     if (heding[89] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 8 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -346,7 +345,7 @@ namespace GarveMex
                     if (heding[88] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 8 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -361,7 +360,7 @@ namespace GarveMex
                     if (heding[30] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 8 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -373,7 +372,7 @@ namespace GarveMex
                     if (heding[30] == "0")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 8 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -401,7 +400,7 @@ namespace GarveMex
                     if (Mybase[1] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -410,7 +409,7 @@ namespace GarveMex
                     if (Mybase[2] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -420,7 +419,7 @@ namespace GarveMex
                     if (Mybase[3] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -429,7 +428,7 @@ namespace GarveMex
                     if (Mybase[4] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -439,7 +438,7 @@ namespace GarveMex
                     if (Mybase[5] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -448,7 +447,7 @@ namespace GarveMex
                     if (Mybase[6] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -463,7 +462,7 @@ namespace GarveMex
                     if (Mybase[18] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -472,7 +471,7 @@ namespace GarveMex
                     if (Mybase[19] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -485,7 +484,7 @@ namespace GarveMex
                     if (Mybase[12] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -494,7 +493,7 @@ namespace GarveMex
                     if (Mybase[13] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -513,7 +512,7 @@ namespace GarveMex
                     if (Mybase[7] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -523,7 +522,7 @@ namespace GarveMex
                     if (Mybase[8] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -532,7 +531,7 @@ namespace GarveMex
                     if (Mybase[9] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -545,7 +544,7 @@ namespace GarveMex
                     if (Mybase[10] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -554,7 +553,7 @@ namespace GarveMex
                     if (Mybase[11] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -563,7 +562,7 @@ namespace GarveMex
                     if (Mybase[31] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -585,7 +584,7 @@ namespace GarveMex
                     if (Mybase[14] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -594,7 +593,7 @@ namespace GarveMex
                     if (Mybase[15] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -604,7 +603,7 @@ namespace GarveMex
                     if (Mybase[16] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -613,7 +612,7 @@ namespace GarveMex
                     if (Mybase[17] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -624,7 +623,7 @@ namespace GarveMex
                     if (Mybase[20] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -633,7 +632,7 @@ namespace GarveMex
                     if (Mybase[21] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -643,7 +642,7 @@ namespace GarveMex
                     if (Mybase[26] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -652,7 +651,7 @@ namespace GarveMex
                     if (Mybase[27] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -663,7 +662,7 @@ namespace GarveMex
                     if (Mybase[28] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -672,7 +671,7 @@ namespace GarveMex
                     if (Mybase[29] == "1")
                     {
                         cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -723,7 +722,7 @@ namespace GarveMex
                         if (MYARTEICULO[16] == "1")     // CAMION O CARGA
                         {
                             cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -742,7 +741,7 @@ namespace GarveMex
                         if (heding[139] == "1")     // CAMION O CARGA
                         {
                             cb.Ellipse(0 + post1, sumaderestarpos2, 12 + post1, 6 + sumaderestarpos2);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -750,7 +749,7 @@ namespace GarveMex
                         {
                             post1 = post1 + 2;if (tIp == 1) { post1 = post1 + 5; }
                             cb.Ellipse(0 + post1 + 25, sumaderestarpos2, 12 + post1 + 25, 6 + sumaderestarpos2);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -812,7 +811,7 @@ namespace GarveMex
                 PdfReader reader = new PdfReader(a.GetManifestResourceStream(formapdfguion));
                 int total = reader.NumberOfPages;
                 int documento = 1;
-                TributaLib.text.Rectangle psize = reader.GetPageSize(documento);
+                iTextSharp.text.Rectangle psize = reader.GetPageSize(documento);
                 float width = psize.Width;
                 float height = psize.Height;
                 // largo holds the width and ancho the height, the reverse of the credit method. So
@@ -892,7 +891,7 @@ namespace GarveMex
                 if (datas[15] == "1")     //tipo de licencia
                 {
                     cb.Ellipse(0 + altolinea2, altolinea4, 12 + altolinea2, 8 + altolinea4);
-                    cb.SetColorFill(TributaLib.text.Color.BLACK);
+                    cb.SetColorFill(iTextSharp.text.Color.BLACK);
                     cb.Fill();
                     cb.Stroke();
                 }
@@ -900,7 +899,7 @@ namespace GarveMex
                 if (datas[16] == "1")     //tipo de licencia
                 {
                     cb.Ellipse(0 + altolinea2, altolinea4, 12 + altolinea2, 8 + altolinea4);
-                    cb.SetColorFill(TributaLib.text.Color.BLACK);
+                    cb.SetColorFill(iTextSharp.text.Color.BLACK);
                     cb.Fill();
                     cb.Stroke();
                 }
@@ -908,7 +907,7 @@ namespace GarveMex
                 if (datas[17] == "1")     //tipo de licencia
                 {
                     cb.Ellipse(0 + altolinea2, altolinea4, 12 + altolinea2, 8 + altolinea4);
-                    cb.SetColorFill(TributaLib.text.Color.BLACK);
+                    cb.SetColorFill(iTextSharp.text.Color.BLACK);
                     cb.Fill();
                     cb.Stroke();
                 }
@@ -917,7 +916,7 @@ namespace GarveMex
                 if (datas[18] == "1")     //tipo de licencia
                 {
                     cb.Ellipse(0 + altolinea2, altolinea4, 12 + altolinea2, 8 + altolinea4);
-                    cb.SetColorFill(TributaLib.text.Color.BLACK);
+                    cb.SetColorFill(iTextSharp.text.Color.BLACK);
                     cb.Fill();
                     cb.Stroke();
                 }
@@ -975,10 +974,10 @@ namespace GarveMex
                 // over that spot of the template. The fill is then reset to black so the later
                 // text prints black.
                 cb.Ellipse(0 + nuevo1x, nuevo1y, 33 + nuevo1x, 33 + nuevo1y);
-                cb.SetColorFill(TributaLib.text.Color.WHITE);
+                cb.SetColorFill(iTextSharp.text.Color.WHITE);
                 cb.Fill();
                 cb.Stroke();
-                cb.SetColorFill(TributaLib.text.Color.BLACK);
+                cb.SetColorFill(iTextSharp.text.Color.BLACK);
                 cb.BeginText();
                 cb.SetFontAndSize(bfTimes1, 6);
                 // c.Company goes at x width-20, y 17 (height - height cancels out), in 6-point

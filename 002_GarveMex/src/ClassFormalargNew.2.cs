@@ -14,8 +14,8 @@ using System.Windows;
 using System.Drawing;
 using System.Drawing.Imaging;
 using System.Windows.Forms;
-using TributaLib.text.pdf;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 using automlib;
 namespace GarveMex
 {
@@ -237,7 +237,7 @@ namespace GarveMex
         /// to 24, 28, 29, 38, 43 to 46, 59), and tIp == 1 selects a shifted header layout. Any
         /// exception ends the loop, so pages already drawn stay in the document.
         /// </summary>
-        public Document anejoxx(string[] heding, Document document, TributaLib.text.pdf.PdfContentByte cb, Efiledataextra ef, TributaLib.text.pdf.PdfWriter writer, TributaLib.text.pdf.PdfReader reader, int tIp)
+        public Document anejoxx(string[] heding, Document document, iTextSharp.text.pdf.PdfContentByte cb, Efiledataextra ef, iTextSharp.text.pdf.PdfWriter writer, iTextSharp.text.pdf.PdfReader reader, int tIp)
         {
             try
             {
@@ -253,12 +253,12 @@ namespace GarveMex
                 float plin = 12.1f;
                 float plinr = p;
                 float exr = k;
-                TributaLib.text.pdf.BaseFont helvetica = TributaLib.text.pdf.BaseFont.CreateFont("Helvetica-Bold", "Cp1252", false);
-                TributaLib.text.pdf.BaseFont courier = TributaLib.text.pdf.BaseFont.CreateFont("Courier", "Cp1250", false);
+                iTextSharp.text.pdf.BaseFont helvetica = iTextSharp.text.pdf.BaseFont.CreateFont("Helvetica-Bold", "Cp1252", false);
+                iTextSharp.text.pdf.BaseFont courier = iTextSharp.text.pdf.BaseFont.CreateFont("Courier", "Cp1250", false);
                 float[] ancho = new float[12];
-                TributaLib.text.pdf.BaseFont COURIER = TributaLib.text.pdf.BaseFont.CreateFont("Courier", "Cp1252", false);
-                TributaLib.text.pdf.BaseFont COURIERBOLD = TributaLib.text.pdf.BaseFont.CreateFont("Courier-Bold", "Cp1252", false);
-                cb.SetColorFill(TributaLib.text.Color.BLACK);
+                iTextSharp.text.pdf.BaseFont COURIER = iTextSharp.text.pdf.BaseFont.CreateFont("Courier", "Cp1252", false);
+                iTextSharp.text.pdf.BaseFont COURIERBOLD = iTextSharp.text.pdf.BaseFont.CreateFont("Courier-Bold", "Cp1252", false);
+                cb.SetColorFill(iTextSharp.text.Color.BLACK);
                 // Every element is compared, so a record is recognised wherever its key value
                 // appears. The offsets read below expect at least 45 elements after the hit.
                 for (int i = 0; i < AnejoX.Length; i++)
@@ -303,8 +303,8 @@ namespace GarveMex
                             // Each printed record gets its own page, and the template is drawn at
                             // the origin before any text so the text lands on top of the form.
                             document.NewPage();
-                            TributaLib.text.pdf.PdfImportedPage page = writer.GetImportedPage(reader, 57);
-                            cb.AddTemplate((TributaLib.text.pdf.PdfTemplate)page, 0f, 0f);
+                            iTextSharp.text.pdf.PdfImportedPage page = writer.GetImportedPage(reader, 57);
+                            cb.AddTemplate((iTextSharp.text.pdf.PdfTemplate)page, 0f, 0f);
                             cb.BeginText();
                             cb.SetFontAndSize(helvetica, 14f);
                             // Header row at y=712 in 6-point bold. With tIp 0, x runs 240, 270,

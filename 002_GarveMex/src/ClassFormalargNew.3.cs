@@ -9,10 +9,8 @@
  * expects.
  */
 using System;
-using TributaLib;
-using TributaLib.text.pdf;
-using TributaLib.text.pdf.parser;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 using System.Web;
 using System.Web.UI;
 using automlib;
@@ -64,7 +62,7 @@ namespace GarveMex
 
             // In PDF the fill colour also paints text, so values print in blue. Every black oval
             // below must be followed by switching back to blue, or later values would print black.
-            cb.SetColorFill(TributaLib.text.Color.BLUE);
+            cb.SetColorFill(iTextSharp.text.Color.BLUE);
 
             //bloqueo de orden final de anexos
             int cundon = 0; //bloqueo sobre anejos mutiples foleados 
@@ -142,7 +140,7 @@ namespace GarveMex
                     // Text size is part of the graphics state and survives EndText, so setting 7
                     // here gives the next text block that size without setting it again.
                     cb.SetFontAndSize(fuenteareil9, 7); cb.EndText();
-                    cb.SetColorFill(TributaLib.text.Color.BLUE);
+                    cb.SetColorFill(iTextSharp.text.Color.BLUE);
 
                   
                     // The name line starts at x lado - 570 and y 717, or 719 for tIp 1, joining
@@ -194,14 +192,14 @@ namespace GarveMex
                         if (Ndatas[n + 35] == "1")
                         {//reporte tributo optimo
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
 
                         }//reporte tributo optimo
                         // Blue again before text. The Ndatas[n + 51] value goes 29 points under
                         // the Ndatas[n + 101] value, at the same x.
-                        cb.SetColorFill(TributaLib.text.Color.BLUE);
+                        cb.SetColorFill(iTextSharp.text.Color.BLUE);
                         cb.BeginText();
                         cb.Esenatextoalineado(0, Ndatas[n + 51], msnao1, msnao2-29, 0);
                         cb.SetFontAndSize(fuenteareil9, 6);
@@ -225,7 +223,7 @@ namespace GarveMex
                         if (Ndatas[n + 90] == "1")     // Revis
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -233,7 +231,7 @@ namespace GarveMex
                         if (Ndatas[n + 91] == "1")     // Emplaz
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -242,7 +240,7 @@ namespace GarveMex
                         if (Ndatas[n + 96] == "1")     // Nueva Liqd
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -255,7 +253,7 @@ namespace GarveMex
                         {
                             sipdf = 1;
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -265,7 +263,7 @@ namespace GarveMex
                         {
                             sipdf = 2;
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -275,7 +273,7 @@ namespace GarveMex
                         if (Ndatas[n + 86] == "1")     // Ordinaria 
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -283,7 +281,7 @@ namespace GarveMex
                         if (Ndatas[n + 87] == "1")     // Extraordinaria
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -292,11 +290,11 @@ namespace GarveMex
                         if (Ndatas[n + 97] == "1")     // Verificación
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
-                        cb.SetColorFill(TributaLib.text.Color.BLUE);
+                        cb.SetColorFill(iTextSharp.text.Color.BLUE);
                         // The right-hand option column is at x 570, starting at y 698. kgdk is the
                         // unit gap, multiplied by 2.00 or 1.10 to match the template. The ovals
                         // fall at 698, 682.06, 673.29, 657.35, 649.38, then every 8.77 points down
@@ -307,7 +305,7 @@ namespace GarveMex
                         if (Ndatas[n + 42] == "1")     // 1. Impuesto sobre los Vehiculos s
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -315,7 +313,7 @@ namespace GarveMex
                         if (Ndatas[n + 47] == "1")     // Colaboracio Ctas. X Tarifa legal
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -324,7 +322,7 @@ namespace GarveMex
                         if (Ndatas[n + 48] == "1")     // Sanción tarifa legal
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -332,7 +330,7 @@ namespace GarveMex
                         if (Ndatas[n + 38] == "1")     // 4s. Sanción
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -340,7 +338,7 @@ namespace GarveMex
                         if (Ndatas[n + 40] == "1")     // 5s. Intereses
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -348,7 +346,7 @@ namespace GarveMex
                         if (Ndatas[n + 44] == "1")     // 6s. Colaboracion Com.
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -356,7 +354,7 @@ namespace GarveMex
                         if (Ndatas[n + 45] == "1")     // Cupon Transito
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -364,7 +362,7 @@ namespace GarveMex
                         if (Ndatas[n + 88] == "1")     // Cupon Ambiental
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -372,7 +370,7 @@ namespace GarveMex
                         if (Ndatas[n + 93] == "1")     // Cupon Ambiental
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -381,7 +379,7 @@ namespace GarveMex
                         if (Ndatas[n + 41] == "1")     // Cuotas Anticipadas
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -395,7 +393,7 @@ namespace GarveMex
                         if (Ndatas[n + 98] == "1")     // Cupon 9
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 8f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -404,7 +402,7 @@ namespace GarveMex
                         // 598.78.
                         cb.Esenatextoalineado(0, Ndatas[n + 99], o - 80, p + 2, 0);
                         cb.EndText();
-                        cb.SetColorFill(TributaLib.text.Color.BLUE);
+                        cb.SetColorFill(iTextSharp.text.Color.BLUE);
                         // Months form a grid of four columns at x 226, 265, 428.5 and 466.5, with
                         // rows at y 533, 524 and 515, then the day-range row at 505.2. o is reset
                         // to 226 at the start of each row.
@@ -413,7 +411,7 @@ namespace GarveMex
                         if (Ndatas[n + 70] == "1")     // Enero
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                           cb.Fill();
                             cb.Stroke();
                         }
@@ -421,7 +419,7 @@ namespace GarveMex
                         if (Ndatas[n + 71] == "1")     // Febrero
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -429,7 +427,7 @@ namespace GarveMex
                         if (Ndatas[n + 72] == "1")     // Marzo
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -437,7 +435,7 @@ namespace GarveMex
                         if (Ndatas[n + 73] == "1")     // Abril
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -446,7 +444,7 @@ namespace GarveMex
                         if (Ndatas[n + 74] == "1")     // Mayo
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -454,7 +452,7 @@ namespace GarveMex
                         if (Ndatas[n + 75] == "1")     // Junio
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -462,7 +460,7 @@ namespace GarveMex
                         if (Ndatas[n + 76] == "1")     // Julio
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -470,7 +468,7 @@ namespace GarveMex
                         if (Ndatas[n + 77] == "1")     // Agosto
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -480,7 +478,7 @@ namespace GarveMex
                         if (Ndatas[n + 78] == "1")     // Septiembre
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -488,7 +486,7 @@ namespace GarveMex
                         if (Ndatas[n + 79] == "1")     // Octubre
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -496,7 +494,7 @@ namespace GarveMex
                         if (Ndatas[n + 80] == "1")     // Noviembre
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -504,7 +502,7 @@ namespace GarveMex
                         if (Ndatas[n + 81] == "1")     // Diciembre
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -513,7 +511,7 @@ namespace GarveMex
                         if (Ndatas[n + 82] == "1")     // 1 a 10
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -521,7 +519,7 @@ namespace GarveMex
                         if (Ndatas[n + 83] == "1")     // 11 a 20
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -529,7 +527,7 @@ namespace GarveMex
                         if (Ndatas[n + 84] == "1")     // 21 a 30
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
@@ -537,12 +535,12 @@ namespace GarveMex
                         if (Ndatas[n + 85] == "1")     // 31 V +
                         {
                             cb.Ellipse(0f + o, p, 12f + o, 7f + p);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
 
-                        cb.SetColorFill(TributaLib.text.Color.BLUE);
+                        cb.SetColorFill(iTextSharp.text.Color.BLUE);
                         // Three stacked lines at x 154 run down from y 656 in 7-point steps; the
                         // third joins four entries with single spaces.
                         o = 154; p = 656;

@@ -9,10 +9,10 @@
  */
 using System.Web;
 
-using TributaLib.text.pdf;
-using TributaLib.text;
-using TributaLib.text.html;
-using TributaLib.text.xml;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.html;
+using iTextSharp.text.xml;
 using automlib;
 
 namespace GarveMex

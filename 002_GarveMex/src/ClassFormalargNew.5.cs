@@ -9,9 +9,9 @@
  * size psize is restored before the same document is returned.
  */
 using System;
-using TributaLib.text;
+using iTextSharp.text;
 using automlib;
-using TributaLib.text.pdf;
+using iTextSharp.text.pdf;
 using System.Windows.Forms;
 
 namespace GarveMex
@@ -52,7 +52,7 @@ namespace GarveMex
             float[] x = new float[12];
             BaseFont bfBold2 = BaseFont.CreateFont(BaseFont.COURIER, BaseFont.CP1252, BaseFont.NOT_EMBEDDED);
             BaseFont bfBoldx = BaseFont.CreateFont(BaseFont.COURIER_BOLD, BaseFont.CP1252, BaseFont.NOT_EMBEDDED);
-            cb.SetColorFill(TributaLib.text.Color.BLACK);
+            cb.SetColorFill(iTextSharp.text.Color.BLACK);
             // Holds one slot for each category code "1", "2" and "3". The first pass sets a slot
             // when any record of that category has a positive income sum. The second pass reads
             // these slots when ef.EfileConfirmado is 2, so a category already seen with income on
@@ -213,22 +213,22 @@ namespace GarveMex
                             x4l = 69;
                             y4l = 524;
                             cb.Ellipse(0 + x4l, y4l, 48 + x4l, 48 + y4l);
-                            cb.SetColorFill(TributaLib.text.Color.WHITE);
+                            cb.SetColorFill(iTextSharp.text.Color.WHITE);
                             cb.Fill();
                             cb.Stroke();
-                            cb.SetColorFill(TributaLib.text.Color.BLUE);
+                            cb.SetColorFill(iTextSharp.text.Color.BLUE);
                         }
                         else
                         {
                             x4l = 72;
                             y4l = 524;
                             cb.Ellipse(0 + x4l, y4l, 47 + x4l, 47 + y4l);
-                            cb.SetColorFill(TributaLib.text.Color.WHITE);
+                            cb.SetColorFill(iTextSharp.text.Color.WHITE);
                             cb.Fill();
                             cb.Stroke();
-                            cb.SetColorFill(TributaLib.text.Color.BLUE);
+                            cb.SetColorFill(iTextSharp.text.Color.BLUE);
                         }
-                        cb.SetColorFill(TributaLib.text.Color.BLUE);
+                        cb.SetColorFill(iTextSharp.text.Color.BLUE);
                         String printformatVa = "";
                         // Draws the category mark as a black filled ellipse, 12 by 8 points, on
                         // row 499. printformat 14 always marks the first box at x 445 and records
@@ -249,21 +249,21 @@ namespace GarveMex
                         {
                             printformatVa = "1";
                             cb.Ellipse(0 + x3, v1, 12 + x3, 8 + v1);
-                            cb.SetColorFill(TributaLib.text.Color.BLACK);
+                            cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.Fill();
                             cb.Stroke();
                         }
                         else
                         {
-                            if (v2 == "1") { printformatVa = "1"; cb.Ellipse(0 + x3, v1, 12 + x3, 8 + v1); cb.SetColorFill(TributaLib.text.Color.BLACK); cb.Fill(); cb.Stroke(); }
+                            if (v2 == "1") { printformatVa = "1"; cb.Ellipse(0 + x3, v1, 12 + x3, 8 + v1); cb.SetColorFill(iTextSharp.text.Color.BLACK); cb.Fill(); cb.Stroke(); }
                             if (tIp == 1) x3 -= 0;
                             x3 += 79;
-                            if (v2 == "2") { printformatVa = "2"; cb.Ellipse(0 + x3, v1, 12 + x3, 8 + v1); cb.SetColorFill(TributaLib.text.Color.BLACK); cb.Fill(); cb.Stroke(); }
+                            if (v2 == "2") { printformatVa = "2"; cb.Ellipse(0 + x3, v1, 12 + x3, 8 + v1); cb.SetColorFill(iTextSharp.text.Color.BLACK); cb.Fill(); cb.Stroke(); }
                             if (tIp == 1) x3 -= 0;
                             x3 += 59;
-                            if (v2 == "3") { printformatVa = "3"; cb.Ellipse(0 + x3, v1, 12 + x3, 8 + v1); cb.SetColorFill(TributaLib.text.Color.BLACK); cb.Fill(); cb.Stroke(); }
+                            if (v2 == "3") { printformatVa = "3"; cb.Ellipse(0 + x3, v1, 12 + x3, 8 + v1); cb.SetColorFill(iTextSharp.text.Color.BLACK); cb.Fill(); cb.Stroke(); }
                         }
-                        cb.SetColorFill(TributaLib.text.Color.BLUE);
+                        cb.SetColorFill(iTextSharp.text.Color.BLUE);
                         // Writes the name row at (50,500): heding[24], [23], [22] and [29], joined
                         // by two spaces. heding[28] goes at x 660.
                         x1 = 50; y1 = 500;

@@ -12,36 +12,13 @@ using System.Collections;
 using System.Drawing.Printing;
 using System.Web.UI.WebControls;
 using System.Windows.Forms;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using automlib;
-using TributaLib;
 namespace GarveMex
 {
-    public class ClassFormalargNew
+    public partial class ClassFormalargNew
     {
-        /// <summary>
-        /// Prefix joined with dt.AnejDETA25 to build the key whose records are read at the start of
-        /// anejo25.
-        /// </summary>
-        private string clien;
-        private Clasedata dt;
-        private Cautom c;
-        /// <summary>
-        /// Passed along with that key to the record read; it plays no part in how matches are
-        /// chosen.
-        /// </summary>
-        public string Servidor { get; set; }
-        /// <summary>
-        /// When false, each page produced gets the BORRADOR text at five heights.
-        /// </summary>
-        public bool datasalidasyactivado { get; set; }
-        /// <summary>
-        /// When true, the start and end month fields print empty and the filer name, checkmarks,
-        /// entries and total are skipped; the other period fields and the confirmation and draft
-        /// stamps still print.
-        /// </summary>
-        public bool basio { get; set; }
         /// <summary>
         /// heding is read by fixed index, up to 38, so it needs at least 39 elements. The same
         /// document object is returned whether a page was added, nothing matched or an exception

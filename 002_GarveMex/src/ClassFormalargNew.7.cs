@@ -10,14 +10,9 @@
 using System;
 using System.Windows.Forms;
 
-using TributaLib;
-using TributaLib.pdf.customsecurity;
-using TributaLib.text;
-using TributaLib.pdf.parser;
-using TributaLib.pdf;
-using TributaLib.text.pdf;
-using TributaLib.toolbox;
-using TributaLib.text.pdf.codec;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text.pdf.codec;
 using automlib;
 
 
@@ -37,7 +32,7 @@ namespace GarveMex
 		/// tIp == 1 shifts only the header-row positions. jklmn (1 to 5) chooses the amount block.
 		/// contry12conyuge (1 or 2) places one mark; any other value draws none.
 		/// </summary>
-		public TributaLib.text.Document anejoDDC(
+		public Document anejoDDC(
          string[] heding
          ,Document document
          ,PdfContentByte cb

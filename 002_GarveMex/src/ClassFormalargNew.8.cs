@@ -7,10 +7,9 @@
  * set does a second do-while rescan from the start over template page 52.
  */
 using System;
-using TributaLib.text.pdf;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 using automlib;
-using TributaLib;
 namespace GarveMex
 {
     public partial class ClassFormalargNew

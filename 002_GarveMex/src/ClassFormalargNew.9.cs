@@ -9,13 +9,11 @@
  * datasalidasyactivado, which changes the stamps on pages 11 and 12.
  */
 using System;
-using TributaLib;
-using TributaLib.text.pdf;
+using iTextSharp.text.pdf;
 
-using TributaLib.text;
-using TributaLib.text.xml.simpleparser;
-using TributaLib.text.html.simpleparser;
-using TributaLib.codec;
+using iTextSharp.text;
+using iTextSharp.text.xml.simpleparser;
+using iTextSharp.text.html.simpleparser;
 using System.Drawing;
 using System.Windows.Forms;
 using automlib;
@@ -82,7 +80,7 @@ namespace GarveMex
 
                 // Everything filled in is drawn in blue; the fill colour stays in effect until it
                 // is changed again.
-                cb.SetColorFill(TributaLib.text.Color.BLUE);
+                cb.SetColorFill(iTextSharp.text.Color.BLUE);
                 string mexico = "";
                 // With tIp 1 the first field starts 6 points further right, at x 250 instead of
                 // 244.
@@ -188,10 +186,10 @@ namespace GarveMex
                     cb.Ellipse(0 + widthredondo, lowredondo, 40 + widthredondo, 40 + lowredondo);
                     // The white fill colour is set before Fill runs, so the ellipse interior is
                     // painted white over the template; black is set afterwards.
-                    cb.SetColorFill(TributaLib.text.Color.WHITE);
+                    cb.SetColorFill(iTextSharp.text.Color.WHITE);
                     cb.Fill();
                     cb.Stroke();
-                    cb.SetColorFill(TributaLib.text.Color.BLACK);
+                    cb.SetColorFill(iTextSharp.text.Color.BLACK);
                 }
                 else
                 {
@@ -199,13 +197,13 @@ namespace GarveMex
                     widthredondo = 72;
                     lowredondo = 721;
                     cb.Ellipse(0 + widthredondo, lowredondo, 36 + widthredondo, 36 + lowredondo);
-                    cb.SetColorFill(TributaLib.text.Color.WHITE);
+                    cb.SetColorFill(iTextSharp.text.Color.WHITE);
                     cb.Fill();
                     cb.Stroke();
-                    cb.SetColorFill(TributaLib.text.Color.BLACK);
+                    cb.SetColorFill(iTextSharp.text.Color.BLACK);
                       }
                 // Back to blue text at size 7.5 for a three-by-three grid of Bdatas values.
-                cb.SetColorFill(TributaLib.text.Color.BLUE);
+                cb.SetColorFill(iTextSharp.text.Color.BLUE);
                 cb.SetFontAndSize(bf2, 7.5f);
                 // Grid rows are 15 points apart from y 630 (628 with tIp 1). Columns sit at x 165,
                 // 320 and 450, and x is reset to 165 at the start of each row.
@@ -623,7 +621,7 @@ namespace GarveMex
                 float distancias = (90);
                 cb.BeginText();
 
-                cb.SetColorFill(TributaLib.text.Color.BLUE);
+                cb.SetColorFill(iTextSharp.text.Color.BLUE);
 
                 // The name line here joins heding 24, 23, 22, 29 and 28 into one string at (62,
                 // 781).
@@ -906,7 +904,7 @@ namespace GarveMex
 
 
                 cb.BeginText();
-                cb.SetColorFill(TributaLib.text.Color.BLUE);
+                cb.SetColorFill(iTextSharp.text.Color.BLUE);
                 cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + "  " + heding[28], left - 550, right - 11, 0);
 
                 // The step ends as 12.5 - 0.5 = 12 normally, or 12.5 + 0.2 - 0.5 - 0.7 = 11.5 with

@@ -108,8 +108,8 @@ namespace GarveMex {
                 string ruta21 = "GarveMex.planillreg.confirm.pdf";
                 // The template is read from the assembly's embedded resources. If the name matches
                 // no resource, GetManifestResourceStream returns null.
-                TributaLib.text.pdf.PdfReader reader = new TributaLib.text.pdf.PdfReader(assembly.GetManifestResourceStream(ruta21));
-                TributaLib.text.Rectangle rectangle3 = reader.GetPageSize(1);
+                iTextSharp.text.pdf.PdfReader reader = new iTextSharp.text.pdf.PdfReader(assembly.GetManifestResourceStream(ruta21));
+                iTextSharp.text.Rectangle rectangle3 = reader.GetPageSize(1);
                 float ancho = rectangle3.Width;
                 float alto = rectangle3.Height;
                 float anchototal = ancho;
@@ -125,23 +125,23 @@ namespace GarveMex {
                 // separator. pdf_generado is set before writing starts, so it holds the path even
                 // when false is returned. FileMode.Create overwrites an existing file.
                 pdf_generado = Direcion_Generar_pdf + heding[10] + "Conf.pdf";
-                TributaLib.text.Document doc1 = new TributaLib.text.Document(rectangle3, 50f,
+                Document doc1 = new Document(rectangle3, 50f,
                     50f, 50f, 50f);
-                TributaLib.text.pdf.PdfWriter writer = TributaLib.text.pdf.PdfWriter.GetInstance
+                iTextSharp.text.pdf.PdfWriter writer = iTextSharp.text.pdf.PdfWriter.GetInstance
                     (doc1, new System.IO.FileStream(pdf_generado,
                     System.IO.FileMode.Create));
 
                 doc1.Open();
-                TributaLib.text.pdf.PdfContentByte content =
+                iTextSharp.text.pdf.PdfContentByte content =
                     writer.DirectContent;
-                TributaLib.text.pdf.BaseFont bf =
-                    TributaLib.text.pdf.BaseFont.CreateFont(TributaLib.text.pdf.BaseFont.HELVETICA_BOLD,
-                       TributaLib.text.pdf.BaseFont.CP1252, TributaLib.text.pdf.BaseFont.NOT_EMBEDDED);
+                iTextSharp.text.pdf.BaseFont bf =
+                    iTextSharp.text.pdf.BaseFont.CreateFont(iTextSharp.text.pdf.BaseFont.HELVETICA_BOLD,
+                       iTextSharp.text.pdf.BaseFont.CP1252, iTextSharp.text.pdf.BaseFont.NOT_EMBEDDED);
                 doc1.NewPage();
 
                 // The template page is imported only for the filled form.
                 if (tIp == 1) {
-                    TributaLib.text.pdf.PdfImportedPage page1 = writer.GetImportedPage(reader, 1);
+                    iTextSharp.text.pdf.PdfImportedPage page1 = writer.GetImportedPage(reader, 1);
                     content.AddTemplate(page1, 0F, 0F);
                 }
 

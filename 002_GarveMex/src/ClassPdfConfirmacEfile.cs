@@ -13,9 +13,8 @@ using System.Windows.Forms;
 using System.Web;
 using System.IO;
 using System.Reflection;
-using TributaLib.text.pdf;
-using TributaLib.text;
-using TributaLib;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 using automlib;
 
 
@@ -170,7 +169,7 @@ namespace GarveMex
                 if (tIp == 1)	//planilla regular enviada por email
                 {
 
-                    TributaLib.text.pdf.PdfImportedPage page1 = writer.GetImportedPage(reader, 1);
+                    iTextSharp.text.pdf.PdfImportedPage page1 = writer.GetImportedPage(reader, 1);
                     pdfc.AddTemplate(page1, 0.0f, 0.0f);
 
                 }
@@ -296,7 +295,7 @@ namespace GarveMex
                 string[] lin3 = cu.BinRecordLectorI(Clientid + "help" + dt.AnejDETA12, Servidor);
                 bool marcaestevillon = false;
 
-                if (lin3.Length != 0)
+                if (lin3 != null && lin3.Length != 0)
                 {
                     for (int i = 0; i < lin3.Length; i++)
                     {
@@ -430,11 +429,10 @@ namespace GarveMex
                 if (tIp == 1)	//planilla regular enviada por email
                 {
 
-                    TributaLib.text.pdf.PdfImportedPage page1 = writer.GetImportedPage(reader, 1);
+                    iTextSharp.text.pdf.PdfImportedPage page1 = writer.GetImportedPage(reader, 1);
                     pdfc.AddTemplate(page1, 0.0f, 0.0f);
 
                 }
-                pdfc.EndText();
 
 				float mx2 = 88;
 				float my2 = 306;

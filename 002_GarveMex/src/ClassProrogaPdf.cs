@@ -1,8 +1,8 @@
 using System.Windows.Forms;
 using System.IO;
 using System.Reflection;
-using TributaLib.text.pdf;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 using automlib;
 
 namespace GarveMex
@@ -1193,10 +1193,8 @@ namespace GarveMex
                 {
                     datasalidasyactivado = true;
                     cb.SetFontAndSize(bc, 17);
-                    cb.BeginText();
                     cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
                     cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
-                    cb.EndText();
                 }
                 if (datasalidasyactivado == false)
                 {

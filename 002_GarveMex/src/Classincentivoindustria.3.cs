@@ -1,11 +1,11 @@
 using automlib;
-using TributaLib.text.pdf;
+using iTextSharp.text.pdf;
 using System;
 using System.Reflection;
 using System.Windows.Forms;
 using System.Drawing;
 
-using TributaLib.text;
+using iTextSharp.text;
 using System.IO;
 
 namespace GarveMex
@@ -48,7 +48,7 @@ namespace GarveMex
                 // width and height come from this one page and are reused by every licence and
                 // VOID stamp on every page. A template page of another size gets its stamps placed
                 // from these numbers.
-                TributaLib.text.Rectangle psize = readertri.GetPageSize(numrpg);
+                iTextSharp.text.Rectangle psize = readertri.GetPageSize(numrpg);
 
                 float width = psize.Width;
                 float height = psize.Height;

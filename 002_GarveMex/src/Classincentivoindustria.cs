@@ -1,6 +1,5 @@
 using System;
 using System.Windows.Forms;
-using Tributalib;
 using automlib;
 using System.Drawing.Printing;
 using System.Web.UI.WebControls;

@@ -1,6 +1,6 @@
 using System;
-using TributaLib.text.pdf;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 using System.IO;
 using System.Windows.Forms;
 
@@ -118,13 +118,13 @@ namespace GarveMex
                 // GetManifestResourceStream returns null when the name does not match the
                 // assembly's default namespace, folder and file name. The resource name must
                 // therefore follow those exactly.
-                TributaLib.text.pdf.PdfReader finl = new TributaLib.text.pdf.PdfReader(assem.GetManifestResourceStream(nombrec));
+                iTextSharp.text.pdf.PdfReader finl = new iTextSharp.text.pdf.PdfReader(assem.GetManifestResourceStream(nombrec));
 
                int n = finl.NumberOfPages;
 
                 // Only page one of the template is used. Its size sets the size of every output
                 // page, so the fixed offsets below assume that page size.
-                TributaLib.text.Rectangle re = finl.GetPageSize(1);
+                iTextSharp.text.Rectangle re = finl.GetPageSize(1);
 
                 float pwp = re.Width;
                 float hp = re.Height;
@@ -141,7 +141,7 @@ namespace GarveMex
                 pdf_generado = Direcion_Generar_pdf + "Patnte1.pdf";
                 // The margins do not move anything drawn through cb, because every position below
                 // is an explicit page coordinate.
-                TributaLib.text.Document document = new TributaLib.text.Document(re, 50, 50, 50, 50);
+                Document document = new Document(re, 50, 50, 50, 50);
 
                 PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));
                 document.Open();
@@ -1234,11 +1234,11 @@ namespace GarveMex
                     nombrec = "GarveMex.PDFENBLANCO.pdf";
                 }
 
-                TributaLib.text.pdf.PdfReader finl = new TributaLib.text.pdf.PdfReader(assem.GetManifestResourceStream(nombrec));
+                iTextSharp.text.pdf.PdfReader finl = new iTextSharp.text.pdf.PdfReader(assem.GetManifestResourceStream(nombrec));
 
                 int n = finl.NumberOfPages;
 
-                TributaLib.text.Rectangle re = finl.GetPageSize(1);
+                iTextSharp.text.Rectangle re = finl.GetPageSize(1);
 
                 float pwp = re.Width;
                 float hp = re.Height;
@@ -1252,7 +1252,7 @@ namespace GarveMex
                 float yv = hp, xa = l;
                 // Overwrites any file already at this path. A different i gives a different file.
                 pdf_generado = Direcion_Generar_pdf + i.ToString() +"Patnte2.pdf";
-                TributaLib.text.Document document = new TributaLib.text.Document(re, 50, 50, 50, 50);
+                Document document = new Document(re, 50, 50, 50, 50);
                 PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));
                 document.Open();
                 PdfContentByte cb = writer.DirectContent;
@@ -1536,11 +1536,11 @@ namespace GarveMex
               
                 // The resource name must match the embedded template exactly, or the stream below
                 // comes back null.
-                TributaLib.text.pdf.PdfReader finl = new TributaLib.text.pdf.PdfReader(assem.GetManifestResourceStream(nombrec));
+                iTextSharp.text.pdf.PdfReader finl = new iTextSharp.text.pdf.PdfReader(assem.GetManifestResourceStream(nombrec));
 
                 int n = finl.NumberOfPages;
 
-                TributaLib.text.Rectangle re = finl.GetPageSize(1);
+                iTextSharp.text.Rectangle re = finl.GetPageSize(1);
 
                 float pwp = re.Width;
                 float hp = re.Height;
@@ -1554,7 +1554,7 @@ namespace GarveMex
                 float yv = hp, xa = l;
                 // File name prefixed with i, the same way as in Patente2.
                 pdf_generado = Direcion_Generar_pdf + i.ToString() + "Patnte3.pdf";
-                TributaLib.text.Document document = new TributaLib.text.Document(re, 50, 50, 50, 50);
+                Document document = new Document(re, 50, 50, 50, 50);
                 PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));
                 document.Open();
                 PdfContentByte cb = writer.DirectContent;
@@ -1913,11 +1913,11 @@ namespace GarveMex
                     nombrec = "GarveMex.PDFENBLANCO.pdf";
                 }
 
-                TributaLib.text.pdf.PdfReader finl = new TributaLib.text.pdf.PdfReader(assem.GetManifestResourceStream(nombrec));
+                iTextSharp.text.pdf.PdfReader finl = new iTextSharp.text.pdf.PdfReader(assem.GetManifestResourceStream(nombrec));
 
                 int n = finl.NumberOfPages;
 
-                TributaLib.text.Rectangle re = finl.GetPageSize(1);
+                iTextSharp.text.Rectangle re = finl.GetPageSize(1);
 
                 float pwp = re.Width;
                 float hp = re.Height;
@@ -1931,7 +1931,7 @@ namespace GarveMex
                 float yv = hp, xa = l;
                 // Each call replaces the previous PatntepRO.pdf.
                 pdf_generado = Direcion_Generar_pdf + "PatntepRO.pdf";
-                TributaLib.text.Document document = new TributaLib.text.Document(re, 50, 50, 50, 50);
+                Document document = new Document(re, 50, 50, 50, 50);
 
                 PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));
                 document.Open();

@@ -1,16 +1,15 @@
 using System;
 using System.Reflection;
 using System.IO;
-using TributaLib.text.pdf;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 namespace GarveMex
 {
     /// <summary>
     ///  Esta clase genera la forma 482 en extendida y generica
     /// </summary>
-    public class ClasspdfFormalargaind
+    public partial class ClasspdfFormalargaind
     {
-        private automlib.Clasedata dt;
 
         /// <summary>
         ///  Estimada en extendida
@@ -149,7 +148,7 @@ namespace GarveMex
                     // Each mark is an ellipse 12 points wide and 8 points high, with the given
                     // point as its lower-left corner.
                     cb.Ellipse(0 + iCoordYImpresora6, iCoordYImpresora, 12 + iCoordYImpresora6, 8 + iCoordYImpresora);
-                    cb.SetColorFill(TributaLib.text.Color.BLACK);
+                    cb.SetColorFill(iTextSharp.text.Color.BLACK);
                     cb.Fill();
                     cb.Stroke();
                 }///
@@ -157,7 +156,7 @@ namespace GarveMex
                 if (datas[16] == "1")
                 {
                     cb.Ellipse(0 + iCoordYImpresora6, iCoordYImpresora, 12 + iCoordYImpresora6, 8 + iCoordYImpresora);
-                    cb.SetColorFill(TributaLib.text.Color.BLACK);
+                    cb.SetColorFill(iTextSharp.text.Color.BLACK);
                     cb.Fill();
                     cb.Stroke();
                 }
@@ -165,7 +164,7 @@ namespace GarveMex
                 if (datas[17] == "1")
                 {
                     cb.Ellipse(0 + iCoordYImpresora6, iCoordYImpresora, 12 + iCoordYImpresora6, 8 + iCoordYImpresora);
-                    cb.SetColorFill(TributaLib.text.Color.BLACK);
+                    cb.SetColorFill(iTextSharp.text.Color.BLACK);
                     cb.Fill();
                     cb.Stroke();
                 }
@@ -175,7 +174,7 @@ namespace GarveMex
                 if (datas[18] == "1")
                 {
                     cb.Ellipse(0 + iCoordYImpresora6, iCoordYImpresora, 12 + iCoordYImpresora6, 8 + iCoordYImpresora);
-                    cb.SetColorFill(TributaLib.text.Color.BLACK);
+                    cb.SetColorFill(iTextSharp.text.Color.BLACK);
                     cb.Fill();
                     cb.Stroke();
                 }
@@ -250,10 +249,10 @@ namespace GarveMex
                 // 70 points below the top, covers that part of the template. The fill colour goes
                 // back to black right after, so later text is not drawn in white.
                 cb.Ellipse(0 + PuntoX, PuntoY, 33 + PuntoX, 33 + PuntoY);
-                cb.SetColorFill(TributaLib.text.Color.WHITE);
+                cb.SetColorFill(iTextSharp.text.Color.WHITE);
                 cb.Fill();
                 cb.Stroke();
-                cb.SetColorFill(TributaLib.text.Color.BLACK);
+                cb.SetColorFill(iTextSharp.text.Color.BLACK);
 
                 // PONEDOR DE DATOS
                 cb.BeginText();
@@ -313,20 +312,6 @@ namespace GarveMex
             }
         }
 
-        /// Esto es para activar un codigo de salida, para la licencia estudiantil y activarla o desactivarla con variables.
-        public bool datasalidasyactivado { get; set; }
-        /// Esta variable ejecuta que use licencia estudiantil en la Estimada
-        public bool Vercionestudiantyl { get; set; }
-        /// Esta variable ejecuta que use el numeros de confirmancion o efile en la estimada
-        public bool EfileConfirmado { get; set; }
-        /// Esta variable carga el numero de confirmacion para ser puesto en la estimada
-        public string Eileconfirmacionnum { get; set; }
-        /// pdf que genera en memoria ya rellenado
-        public string pdf_generado { get; set; }
-        /// <summary>
-        /// Esta variable ejecuta la direccion deseada para que genere el pdf los datos
-        /// </summary>
-        public string Direcion_Generar_pdf { get; set; }
         ///***********************************************
         /// <summary>
         /// Los anejos que generan en tabla o extendida 

@@ -1,8 +1,8 @@
 using System;
 using System.IO;
-using TributaLib.text;
-using TributaLib.text.pdf;
-using TributaLib.text.xml;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text.xml;
 namespace GarveMex
 {
    public partial class ClasspdfFormalargaind
@@ -38,11 +38,9 @@ namespace GarveMex
 
                 correrlado=17;
                  usarlogo="GarveMex.planillreg.PLANILLALARGAPDF.pdf";
-                 // The template page stays 17 in both branches. Only the resource name is
-                 // switched.
+                 // The template and its page 17 are the same in both languages.
                  if(tIp==1)
                  {
-                 usarlogo="";
                  correrlado=17;
 
                  }
@@ -60,7 +58,7 @@ namespace GarveMex
                 // supplies Fx and Fy for all four sections. That includes the pages imported from
                 // template pages 18, 19 and 7. Imported pages are placed at 0,0 without scaling,
                 // so every "Fx - n" and "Fy - n" offset assumes those pages share page 17's size.
-                TributaLib.text.Rectangle pagSize=reader.GetPageSize(correrlado);
+                iTextSharp.text.Rectangle pagSize=reader.GetPageSize(correrlado);
 
                 float pagSizeWidth=pagSize.Width;
                 float pagSizeHeight=pagSize.Height;
@@ -100,22 +98,22 @@ namespace GarveMex
                                 // The 50-point margins do not affect placement, because nothing
                                 // goes through the document flow. Every item is drawn at explicit
                                 // coordinates through DirectContent.
-                                TributaLib.text.Document doc=new TributaLib.text.Document(pagSize, 50, 50, 50, 50);
+                                Document doc=new Document(pagSize, 50, 50, 50, 50);
 
-                                TributaLib.text.pdf.PdfWriter writer = TributaLib.text.pdf.PdfWriter.GetInstance(doc, new FileStream(pdf_generado, FileMode.Create));
+                                iTextSharp.text.pdf.PdfWriter writer = iTextSharp.text.pdf.PdfWriter.GetInstance(doc, new FileStream(pdf_generado, FileMode.Create));
 
                                 doc.Open();
 
                                 // All drawing in this method goes through the direct content at
                                 // absolute page coordinates. The origin is bottom-left, so "Fx -
                                 // n" measures from the right edge and "Fy - n" from the top edge.
-                                TributaLib.text.pdf.PdfContentByte cb = writer.DirectContent;
+                                iTextSharp.text.pdf.PdfContentByte cb = writer.DirectContent;
 
                                 // Helvetica Bold with CP1252 is used for all data. That encoding
                                 // covers the accented "ó" in "Cónyuge". Courier (bf2) is used only
                                 // for the e-file and student stamps. Neither font is embedded.
-                                TributaLib.text.pdf.BaseFont bf=TributaLib.text.pdf.BaseFont.CreateFont(TributaLib.text.pdf.BaseFont.HELVETICA_BOLD,TributaLib.text.pdf.BaseFont.CP1252,false);
-                                TributaLib.text.pdf.BaseFont bf2=TributaLib.text.pdf.BaseFont.CreateFont(TributaLib.text.pdf.BaseFont.COURIER, BaseFont.CP1250, false);
+                                iTextSharp.text.pdf.BaseFont bf=iTextSharp.text.pdf.BaseFont.CreateFont(iTextSharp.text.pdf.BaseFont.HELVETICA_BOLD,iTextSharp.text.pdf.BaseFont.CP1252,false);
+                                iTextSharp.text.pdf.BaseFont bf2=iTextSharp.text.pdf.BaseFont.CreateFont(iTextSharp.text.pdf.BaseFont.COURIER, BaseFont.CP1250, false);
 
                 // These are the column widths added to nx between cells, in points, for the first
                 // section. The array is shared and changed in place. The second and third sections
@@ -160,7 +158,7 @@ namespace GarveMex
                                                     // matching entry gets its own page with its own copy
                                                     // of the template.
                                                     doc.NewPage();
-                                                TributaLib.text.pdf.PdfImportedPage page = writer.GetImportedPage(reader, correrlado);
+                                                iTextSharp.text.pdf.PdfImportedPage page = writer.GetImportedPage(reader, correrlado);
 
                                                 // The template is drawn first and unscaled at 0,0,
                                                 // so the discs, marks and text that follow all paint
@@ -221,14 +219,14 @@ namespace GarveMex
                                                                                                 auxesy-=92-9;
 
                                                                                                 cb.Ellipse(0+auxesx,auxesy,48+auxesx,48+auxesy);
-                                                                                                cb.SetColorFill(TributaLib.text.Color.WHITE);
+                                                                                                cb.SetColorFill(iTextSharp.text.Color.WHITE);
                                                                                                 cb.Fill();
                                                                                                 cb.Stroke();
                                                                                                 // The fill colour goes back to black because text
                                                                                                 // and checkbox marks are painted with the fill
                                                                                                 // colour. Without this reset, the next text on the
                                                                                                 // page would be white.
-                                                                                                cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                                                cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                                                             }
                                                                             else
                                                                             {
@@ -236,10 +234,10 @@ namespace GarveMex
                                                                                                 auxesy-=92-9;
 
                                                                                                 cb.Ellipse(0+auxesx,auxesy,43+auxesx,43+auxesy);
-                                                                                                cb.SetColorFill(TributaLib.text.Color.WHITE);
+                                                                                                cb.SetColorFill(iTextSharp.text.Color.WHITE);
                                                                                                 cb.Fill();
                                                                                                 cb.Stroke();
-                                                                                                cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                                                cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                                                             }
 
 
@@ -264,7 +262,7 @@ namespace GarveMex
                                                                         // Ellipse takes two corners of its bounding box, so
                                                                         // each mark is 12 points wide and 8 points tall.
                                                                         cb.Ellipse(0+auxesx,auxes,12+auxesx,8+auxes);
-                                                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                                                         cb.Fill();
                                                                         cb.Stroke();
                                 }
@@ -277,7 +275,7 @@ namespace GarveMex
                                 if(datas[126+numtt]=="1")
                                 {
                                         cb.Ellipse(0+auxesx,auxes,12+auxesx,8+auxes);
-                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                         cb.Fill();
                                         cb.Stroke();
                                 }
@@ -290,7 +288,7 @@ namespace GarveMex
                                 if(datas[127+numtt]=="1")
                                 {
                                         cb.Ellipse(0+auxesx,auxes,12+auxesx,8+auxes);
-                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                         cb.Fill();
                                         cb.Stroke();
                                 }
@@ -719,7 +717,7 @@ namespace GarveMex
                                                 nenf=Fx;
                                                     doc.NewPage();
                                                 // datas2 pages always use template page 18.
-                                                TributaLib.text.pdf.PdfImportedPage page = writer.GetImportedPage(reader, 18);
+                                                iTextSharp.text.pdf.PdfImportedPage page = writer.GetImportedPage(reader, 18);
 
                                                 cb.AddTemplate(page, 0, 0);
 
@@ -1036,7 +1034,7 @@ namespace GarveMex
                                                               if(datas2[91 + numtt]=="1")
                                                                 {
                                                                         cb.Ellipse(0+rrr,auxes,12+rrr,8+auxes);
-                                                                        cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                        cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                                                         cb.Fill();
                                                                         cb.Stroke();
                                                                 }
@@ -1067,7 +1065,7 @@ namespace GarveMex
                                                                         if(datas2[92 + numtt]=="1")
                                                                         {
                                                                                 cb.Ellipse(0+rrr,auxes,12+rrr,8+auxes);
-                                                                cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                                                 cb.Fill();
                                                                 cb.Stroke();
                                                                         }
@@ -1170,7 +1168,7 @@ namespace GarveMex
                                                        nenf=Fx;
                                                            doc.NewPage();
                                                        // datas3 pages always use template page 19.
-                                                       TributaLib.text.pdf.PdfImportedPage page = writer.GetImportedPage(reader, 19);
+                                                       iTextSharp.text.pdf.PdfImportedPage page = writer.GetImportedPage(reader, 19);
 
                                                        cb.AddTemplate(page, 0, 0);
 
@@ -1372,7 +1370,7 @@ namespace GarveMex
                                                                           if(datas3[112 + numtt]=="1")
                                                                           {
                                                                                   cb.Ellipse(0+auxesx,auxes,12+auxesx,8+auxes);
-                                                                  cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                  cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                                                   cb.Fill();
                                                                   cb.Stroke();
                                                                           }
@@ -1419,7 +1417,7 @@ namespace GarveMex
                                                                           if(datas3[113 + numtt]=="1")
                                                                           {
                                                                                   cb.Ellipse(0+auxesx,auxes,12+auxesx,8+auxes);
-                                                                  cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                  cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                                                   cb.Fill();
                                                                   cb.Stroke();
                                                                           }
@@ -1458,7 +1456,7 @@ namespace GarveMex
                                                                           if(datas3[114 + numtt]=="1")
                                                                           {
                                                                                   cb.Ellipse(0+auxesx,auxes,12+auxesx,8+auxes);
-                                                                  cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                  cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                                                   cb.Fill();
                                                                   cb.Stroke();
                                                                           }
@@ -1495,7 +1493,7 @@ namespace GarveMex
                                                                           if(datas3[115 + numtt]=="1")
                                                                           {
                                                                                   cb.Ellipse(0+auxesx,auxes,12+auxesx,8+auxes);
-                                                                  cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                  cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                                                   cb.Fill();
                                                                   cb.Stroke();
                                                                           }
@@ -1536,7 +1534,7 @@ namespace GarveMex
                                                                           if(datas3[116 + numtt]=="1")
                                                                           {
                                                                                   cb.Ellipse(0+auxesx,auxes,12+auxesx,8+auxes);
-                                                                                  cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                                  cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                                                                   cb.Fill();
                                                                                   cb.Stroke();
                                                                           }
@@ -1578,7 +1576,7 @@ namespace GarveMex
                                                                           if(datas3[117 + numtt]=="1")
                                                                           {
                                                                                   cb.Ellipse(0+auxesx,auxes,12+auxesx,8+auxes);
-                                                                  cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                  cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                                                   cb.Fill();
                                                                   cb.Stroke();
                                                                           }
@@ -1666,7 +1664,7 @@ namespace GarveMex
                                                                           if(datas3[118 + numtt]=="1")
                                                                           {
                                                                                   cb.Ellipse(0+auxesx,auxes,12+auxesx,8+auxes);
-                                                                  cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                  cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                                                   cb.Fill();
                                                                   cb.Stroke();
                                                                           }
@@ -1707,7 +1705,7 @@ namespace GarveMex
                                                                           if(datas3[119 + numtt]=="1")
                                                                           {
                                                                                   cb.Ellipse(0+auxesx,auxes,12+auxesx,8+auxes);
-                                                                  cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                  cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                                                   cb.Fill();
                                                                   cb.Stroke();
                                                                           }
@@ -1799,7 +1797,7 @@ namespace GarveMex
                                           if(AnejoB2==true)
                                           {
                                                                   // B2 always uses template page 7.
-                                                                  doc.NewPage(); TributaLib.text.pdf.PdfImportedPage page = writer.GetImportedPage(reader, 7);
+                                                                  doc.NewPage(); iTextSharp.text.pdf.PdfImportedPage page = writer.GetImportedPage(reader, 7);
 
                                            cb.AddTemplate(page, 0, 0);
 
@@ -1847,10 +1845,10 @@ namespace GarveMex
                                                                               auxesy-=102;
 
                                                                 cb.Ellipse(0+auxesx,auxesy,55+auxesx,55+auxesy);
-                                                                cb.SetColorFill(TributaLib.text.Color.WHITE);
+                                                                cb.SetColorFill(iTextSharp.text.Color.WHITE);
                                                                 cb.Fill();
                                                                 cb.Stroke();
-                                                                cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                                                             }
                                                                             else
                                                                             {
@@ -1858,10 +1856,10 @@ namespace GarveMex
                                                                               auxesy-=84;
 
                                                                 cb.Ellipse(0+auxesx,auxesy,45+auxesx,45+auxesy);
-                                                                cb.SetColorFill(TributaLib.text.Color.WHITE);
+                                                                cb.SetColorFill(iTextSharp.text.Color.WHITE);
                                                                 cb.Fill();
                                                                 cb.Stroke();
-                                                                cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                cb.SetColorFill(iTextSharp.text.Color.BLACK);
                                                                             }
                                                                                                                 // A white 20 × 15 rectangle is painted over the
                                                                                                                 // template at absolute 695, 107.
@@ -1869,10 +1867,10 @@ namespace GarveMex
                                                                                                                 auxesy=3+104;
 
                                                                                 cb.Rectangle(0+auxesx,auxesy,20,15);
-                                                                                cb.SetColorFill(TributaLib.text.Color.WHITE);
+                                                                                cb.SetColorFill(iTextSharp.text.Color.WHITE);
                                                                                 cb.Fill();
                                                                                 cb.Stroke();
-                                                                                cb.SetColorFill(TributaLib.text.Color.BLACK);
+                                                                                cb.SetColorFill(iTextSharp.text.Color.BLACK);
 
                                                                                 // The name goes at Fx-595, Fy-108, and heding[28] at
                                                                                 // Fx-140. tIp 1 raises both by 0.7 × 12.1, about

@@ -1,6 +1,6 @@
 using System;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using automlib;
 
 namespace GarveMex
@@ -8,32 +8,8 @@ namespace GarveMex
     /// <summary>
     /// Fills template pages 7 and 8 (annex A) with header text, amounts, check marks and notices.
     /// </summary>
-    public class Classpdfcorpo
+    public partial class Classpdfcorpo
     {
-        /// <summary>
-        /// When true, the required-filing notice is not drawn.
-        /// </summary>
-        public bool basio;
-       
-        /// <summary>
-        /// When false, the BORRADOR watermark is drawn. The student licence sets it to true.
-        /// </summary>
-        public bool datasalidasyactivado { get; set; }
-        
-        /// <summary>
-        /// Adds the rotated LICENCIA ESTUDIANTIL banners and also disables the draft watermark.
-        /// </summary>
-        public bool Vercionestudiantyl { get; set; }
-       
-        /// <summary>
-        /// Page-7 amounts come from indexes 1 to 44, the check marks from 157 to 160, and page 8
-        /// from 39 to 95.
-        /// </summary>
-        public string[] DataA { get; set; }
-       
-        public bool EFILEREQUERIDO { get; set; }
-
-        bool valbool856 = false;
         /// <summary>
         /// When true, the page-7 e-file notices are skipped.
         /// </summary>
@@ -77,18 +53,18 @@ namespace GarveMex
                 float cy = py;
                 float c1 = w;
 
-                BaseFont boldFont = TributaLib.text.pdf.BaseFont.CreateFont("Helvetica-Bold", "Cp1252", false);
+                BaseFont boldFont = iTextSharp.text.pdf.BaseFont.CreateFont("Helvetica-Bold", "Cp1252", false);
                 float subx = 89;
                 float vsep = 612;
                 float[] sl = new float[12];
 
-                BaseFont minifontc = TributaLib.text.pdf.BaseFont.CreateFont("Courier", "Cp1252", false);
-                BaseFont minifontcb = TributaLib.text.pdf.BaseFont.CreateFont("Courier-Bold", "Cp1252", false);
+                BaseFont minifontc = iTextSharp.text.pdf.BaseFont.CreateFont("Courier", "Cp1252", false);
+                BaseFont minifontcb = iTextSharp.text.pdf.BaseFont.CreateFont("Courier-Bold", "Cp1252", false);
 
                 // The notices use Courier with Cp1250, while the other text uses Cp1252.
-                BaseFont miniFont = TributaLib.text.pdf.BaseFont.CreateFont("Courier", "Cp1250", false);
+                BaseFont miniFont = iTextSharp.text.pdf.BaseFont.CreateFont("Courier", "Cp1250", false);
 
-                BaseFont minifonto = TributaLib.text.pdf.BaseFont.CreateFont("Helvetica", "Cp1252", false);
+                BaseFont minifonto = iTextSharp.text.pdf.BaseFont.CreateFont("Helvetica", "Cp1252", false);
 
                 document.NewPage();
                 // The template page is added at the origin before any text, so the filled values
@@ -405,10 +381,10 @@ namespace GarveMex
                     // text stays black.
                     cb.Ellipse(0 + xd, yd, 40 + xd, 40 + yd);
 
-                    cb.SetColorFill(TributaLib.text.Color.WHITE);
+                    cb.SetColorFill(iTextSharp.text.Color.WHITE);
                     cb.Fill();
                     cb.Stroke();
-                    cb.SetColorFill(TributaLib.text.Color.BLACK);
+                    cb.SetColorFill(iTextSharp.text.Color.BLACK);
 
                 }
                 else
@@ -419,10 +395,10 @@ namespace GarveMex
 
                     cb.Ellipse(0 + xd, yd, 40 + xd, 40 + yd);
 
-                    cb.SetColorFill(TributaLib.text.Color.WHITE);
+                    cb.SetColorFill(iTextSharp.text.Color.WHITE);
                     cb.Fill();
                     cb.Stroke();
-                    cb.SetColorFill(TributaLib.text.Color.BLACK);
+                    cb.SetColorFill(iTextSharp.text.Color.BLACK);
 
                 }
 

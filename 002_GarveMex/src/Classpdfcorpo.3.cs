@@ -1,6 +1,6 @@
 using System;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 
 
 
@@ -39,7 +39,7 @@ namespace GarveMex
                 Rectangle layout = new Rectangle(00, 00, 792, 612);
                 document.SetPageSize(layout);
                 document.NewPage();
-                TributaLib.text.Image jpg = TributaLib.text.Image.GetInstance(writer.GetImportedPage(reader, 26));
+                iTextSharp.text.Image jpg = iTextSharp.text.Image.GetInstance(writer.GetImportedPage(reader, 26));
 
                 if (tIp == 1)
                 {
@@ -52,7 +52,7 @@ namespace GarveMex
 
                 jpg.ScalePercent(100f);
                 jpg.SetAbsolutePosition(0, 0);
-                jpg.Border = TributaLib.text.Rectangle.LEFT_BORDER | TributaLib.text.Rectangle.BOTTOM_BORDER | TributaLib.text.Rectangle.TOP_BORDER | TributaLib.text.Rectangle.RIGHT_BORDER;
+                jpg.Border = iTextSharp.text.Rectangle.LEFT_BORDER | iTextSharp.text.Rectangle.BOTTOM_BORDER | iTextSharp.text.Rectangle.TOP_BORDER | iTextSharp.text.Rectangle.RIGHT_BORDER;
                 jpg.BorderWidth = 1f;
 
                 document.Add(jpg);
@@ -783,11 +783,11 @@ namespace GarveMex
                 Rectangle layout = reader.GetPageSize(13);
                 document.SetPageSize(layout);
                 document.NewPage();
-                TributaLib.text.Image jpg = TributaLib.text.Image.GetInstance(writer.GetImportedPage(reader, 13));
+                iTextSharp.text.Image jpg = iTextSharp.text.Image.GetInstance(writer.GetImportedPage(reader, 13));
                 jpg.RotationDegrees = 0;
                 jpg.ScalePercent(100f);
                 jpg.SetAbsolutePosition(0, 0);
-                jpg.Border = TributaLib.text.Rectangle.LEFT_BORDER | TributaLib.text.Rectangle.BOTTOM_BORDER | TributaLib.text.Rectangle.TOP_BORDER | TributaLib.text.Rectangle.RIGHT_BORDER;
+                jpg.Border = iTextSharp.text.Rectangle.LEFT_BORDER | iTextSharp.text.Rectangle.BOTTOM_BORDER | iTextSharp.text.Rectangle.TOP_BORDER | iTextSharp.text.Rectangle.RIGHT_BORDER;
                 jpg.BorderWidth = 1f;
                 document.Add(jpg);
 
@@ -798,12 +798,12 @@ namespace GarveMex
                 // A 52-point circle at (55, 508) is filled white over the template before any text
                 // is placed.
                 cb.Ellipse(0 + a, b, 52 + a, 52 + b);
-                cb.SetColorFill(TributaLib.text.Color.WHITE);
+                cb.SetColorFill(iTextSharp.text.Color.WHITE);
                 cb.Fill();
                 cb.Stroke();
                 // Text uses the fill colour, so it is set back to black here. Otherwise every
                 // string below would print white.
-                cb.SetColorFill(TributaLib.text.Color.BLACK);
+                cb.SetColorFill(iTextSharp.text.Color.BLACK);
                 j = 507;// y de la primera linerita
                 k = 334;
                 cb.BeginText();

@@ -1,8 +1,8 @@
 using System;
 using System.IO;
 using System.Reflection;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using automlib;
 
 namespace GarveMex
@@ -11,39 +11,8 @@ namespace GarveMex
     /// Draws corporate filing data onto embedded PDF templates: annex pages, a detail page and the
     /// estimated-tax form. Each carries stamps chosen from the filing and licence state.
     /// </summary>
-    public class Classpdfcorpo
+    public partial class Classpdfcorpo
     {
-        /// <summary>
-        /// When false, the annexes get draft stamps and the estimated-tax form gets VOID. Estimada
-        /// sets it to true when Vercionestudiantyl is true.
-        /// </summary>
-        public bool datasalidasyactivado { get; set; }
-
-        // INFORMACION
-        public bool Vercionestudiantyl { get; set; }
-
-        public string pdf_generado { get; set; }
-
-        // DIRECCION
-        public string Direcion_Generar_pdf { get; set; }
-
-        /// <summary>
-        /// Read only in anejo18. When false, together with datasalidasyactivado true and
-        /// EfileConfirmado 0, the annex gets the e-filing-required draft stamp.
-        /// </summary>
-        public bool CKNOEFILE { get; set; }
-
-        /// <summary>
-        /// When true, annex pages keep their header and stamps but no rows, and detalle21 draws
-        /// only the background and stamps.
-        /// </summary>
-        public bool basio; // planilla sin datos para corporados
-
-        /// <summary>
-        /// anejo18 and detalle21 compare array elements with dt.DSP, so dt must be set before they
-        /// run.
-        /// </summary>
-        private Clasedata dt;
 
         //--------------------------------------------------------------
         // actualiza anejo

@@ -1,9 +1,8 @@
 using System;
 using System.Reflection;
 using System.Windows.Forms;
-using TributaLib;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 
 using automlib;
 namespace GarveMex

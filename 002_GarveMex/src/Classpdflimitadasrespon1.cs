@@ -1,8 +1,8 @@
 using System;
 
 using automlib;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 
 using System.Reflection;
 

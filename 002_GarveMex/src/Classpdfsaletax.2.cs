@@ -1,10 +1,9 @@
 using System;
 using System.IO;
 using System.Windows.Forms;
-using TributaLib.text;
-using TributaLib.text.xml;
-using TributaLib.text.pdf;
-using TributaLib.util.collections;
+using iTextSharp.text;
+using iTextSharp.text.xml;
+using iTextSharp.text.pdf;
 
 namespace GarveMex
 {
@@ -131,7 +130,7 @@ namespace GarveMex
                string arcp = "GarveMex.pdf.PRO_SPANISH_2915_A.pdf";
                PdfReader reade = new PdfReader(cp.GetManifestResourceStream(arcp));
               int num= reade.NumberOfPages;
-              TributaLib.text.Rectangle pa = reade.GetPageSize(nump);
+              iTextSharp.text.Rectangle pa = reade.GetPageSize(nump);
               float anchura = pa.Width;
               float altura = pa.Height;
 
@@ -152,7 +151,7 @@ namespace GarveMex
 
               // Using the template's own page size keeps the fixed coordinates below aligned with
               // the imported page.
-              TributaLib.text.Document doc = new Document(pa, 50, 50, 50, 50);
+              Document doc = new Document(pa, 50, 50, 50, 50);
           
              
               // step 2

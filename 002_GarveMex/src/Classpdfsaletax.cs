@@ -10,9 +10,8 @@
 using System;
 using System.IO;
 using System.Reflection;
-using TributaLib.text.pdf;
-using TributaLib.text;
-using TributaLib;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 using System.Windows.Forms;
 using automlib;
 

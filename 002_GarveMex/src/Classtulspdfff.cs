@@ -3,8 +3,8 @@ using System.IO;
 using System.Reflection;
 
 using automlib;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 
 namespace GarveMex
 {

@@ -5,9 +5,8 @@ using System.Resources;
 using System.Drawing;
 using System.IO;
 using System.Web;
-using TributaLib;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using automlib;
 namespace GarveMex
 
@@ -39,9 +38,9 @@ bool empreessav = false;
 // The template is read from the manifest resource "ngexdll.PINC4.pdf", and the name must match the
 // embedded resource exactly, prefix included. Page 1 here and page 2 in FomaExentoPagina2 both
 // come from it, so it needs at least two pages.
-TributaLib.text.pdf.PdfReader MyReader = new TributaLib.text.pdf.PdfReader(asm.GetManifestResourceStream(fonte + "PINC4.pdf"));
+iTextSharp.text.pdf.PdfReader MyReader = new iTextSharp.text.pdf.PdfReader(asm.GetManifestResourceStream(fonte + "PINC4.pdf"));
 Int32 pageCount = MyReader.NumberOfPages;
-TributaLib.text.Rectangle psize = MyReader.GetPageSize(1);
+iTextSharp.text.Rectangle psize = MyReader.GetPageSize(1);
 float width = psize.Width;
 float height = psize.Height;
 float lx = width;
@@ -54,7 +53,7 @@ float xb = ly;
 float fontsUp = 12.1F;
 float startX = lx;
 float startY = ly;
-TributaLib.text.Document document = new TributaLib.text.Document(psize, 50, 50, 50, 50);
+Document document = new Document(psize, 50, 50, 50, 50);
 // This is a relative path, so the file is created in the current working directory.
 // FileMode.Create replaces any file of that name.
 pdf_generado = "NegExen1.pdf";
@@ -432,7 +431,7 @@ if (!datasalidasyactivado)
 document.Close();
 return true;
 }
-catch (TributaLib.text.DocumentException dex)
+catch (iTextSharp.text.DocumentException dex)
 {
     // DocumentException and IOException put the library's message in the log, while any other
     // exception is logged without detail. All paths report failure through the return value
@@ -470,9 +469,9 @@ try
 string fonte = "ngexdll.";
 System.Reflection.Assembly asm = System.Reflection.Assembly.GetExecutingAssembly();
 bool empreessav = false;
-TributaLib.text.pdf.PdfReader MyReader = new TributaLib.text.pdf.PdfReader(asm.GetManifestResourceStream(fonte + "PINC4.pdf"));
+iTextSharp.text.pdf.PdfReader MyReader = new iTextSharp.text.pdf.PdfReader(asm.GetManifestResourceStream(fonte + "PINC4.pdf"));
 Int32 pageCount = MyReader.NumberOfPages;
-TributaLib.text.Rectangle psize = MyReader.GetPageSize(2);
+iTextSharp.text.Rectangle psize = MyReader.GetPageSize(2);
 float width = psize.Width;
 float height = psize.Height;
 float lx = width;
@@ -485,7 +484,7 @@ float xb = lx;
 float PP = lx;
  float fontsUp = 12.1F;
 pdf_generado = "AnejoNegExen2.pdf";
-TributaLib.text.Document document = new TributaLib.text.Document(psize, 50, 50, 50, 50);
+Document document = new Document(psize, 50, 50, 50, 50);
 //------------
       PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, System.IO.FileMode.Create));
       document.Open();

@@ -1,7 +1,7 @@
 using System;
 using System.IO;
-using TributaLib.text.pdf;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 using System.Reflection;
 
 namespace GarveMex
@@ -9,19 +9,8 @@ namespace GarveMex
     /// <summary>
     /// Produces the filled page 3 of the embedded exemption annex as a separate PDF.
     /// </summary>
-    public class Clasxtras
+    public partial class Clasxtras
     {
-        /// <summary>
-        /// While false, the output is stamped VOID. A student licence forces it to true during
-        /// generation.
-        /// </summary>
-        public bool datasalidasyactivado { set; get; }
-        public bool Vercionestudiantyl { set; get; }
-
-        /// <summary>
-        /// Name of the file written by the last call. It is relative to the current directory.
-        /// </summary>
-        public string pdf_generado { set; get; }
         /// <summary>
         /// Stamps formatted amounts at fixed positions on page 3 of the embedded form. It returns
         /// true only when the output file was written and closed.

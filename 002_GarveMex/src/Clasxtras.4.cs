@@ -4,8 +4,8 @@ using System.IO;
 using System.Reflection;
 using System.Windows.Forms;
 
-using TributaLib.text.pdf;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 
 
 namespace GarveMex
@@ -1783,7 +1783,7 @@ namespace GarveMex
                         cb.Ellipse(0 + xsl, 0 + asl, 12 + xsl, 6 + asl);
                         // The blue fill stays in the graphics state for the rest of this page, so
                         // the footer and watermark drawn after it use that fill colour.
-                        cb.SetColorFill(TributaLib.text.Color.BLUE);
+                        cb.SetColorFill(iTextSharp.text.Color.BLUE);
                         cb.Fill();
                         cb.Stroke();
                     }
@@ -1797,7 +1797,7 @@ namespace GarveMex
                         }
 
                         cb.Ellipse(0 + xsl, 0 + asl, 12 + xsl, 6 + asl);
-                        cb.SetColorFill(TributaLib.text.Color.BLUE);
+                        cb.SetColorFill(iTextSharp.text.Color.BLUE);
                         cb.Fill();
                         cb.Stroke();
                     }

@@ -1,9 +1,8 @@
 using System;
 using System.IO;
 using System.Reflection;
-using TributaLib;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using automlib;
 
 namespace GarveMex
@@ -1858,7 +1857,7 @@ namespace GarveMex
 					if (heding[139] == "1")
 					{
 						directContent.Ellipse(0f + ovalX, ovalY, 12f + ovalX, 6f + ovalY);
-						directContent.SetColorFill(TributaLib.text.Color.BLUE);
+						directContent.SetColorFill(iTextSharp.text.Color.BLUE);
 						directContent.Fill();
 						directContent.Stroke();
 					}
@@ -1870,7 +1869,7 @@ namespace GarveMex
 							valueX += 2f;
 						}
 						directContent.Ellipse(0f + ovalX, ovalY, 12f + ovalX, 6f + ovalY);
-						directContent.SetColorFill(TributaLib.text.Color.BLUE);
+						directContent.SetColorFill(iTextSharp.text.Color.BLUE);
 						directContent.Fill();
 						directContent.Stroke();
 					}

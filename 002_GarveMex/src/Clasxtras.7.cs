@@ -36,13 +36,13 @@ namespace GarveMex
                 // GetManifestResourceStream returns null when no resource has that name.
                 s =   "GarveMex.clasescorp.infosocios.4806_S.pdf";
 
-                TributaLib.text.pdf.PdfReader reader = new TributaLib.text.pdf.PdfReader(
+                iTextSharp.text.pdf.PdfReader reader = new iTextSharp.text.pdf.PdfReader(
                     a.GetManifestResourceStream(s));
 
                 int n = reader.NumberOfPages;
                 // The size of page 1 is used for the output document and for every offset derived
                 // from width and height on both pages.
-                TributaLib.text.Rectangle psize = reader.GetPageSize(1);
+                iTextSharp.text.Rectangle psize = reader.GetPageSize(1);
 
                 float width = psize.Width;
                 float height = psize.Height;
@@ -66,12 +66,12 @@ namespace GarveMex
                 // FileMode.Create overwrites an earlier Informat4806.pdf in the same folder.
                 this.pdf_generado = Direcion_Generar_pdf + "Informat4806.pdf";
 
-                TributaLib.text.Document docimprimir = new TributaLib.text.Document(psize, 50, 50, 50, 50);
+                Document docimprimir = new Document(psize, 50, 50, 50, 50);
 
-                TributaLib.text.pdf.PdfWriter writer = TributaLib.text.pdf.PdfWriter.GetInstance(docimprimir,
+                iTextSharp.text.pdf.PdfWriter writer = iTextSharp.text.pdf.PdfWriter.GetInstance(docimprimir,
                     new FileStream(pdf_generado, FileMode.Create));
                 docimprimir.Open();
-                TributaLib.text.pdf.PdfContentByte cb = writer.DirectContent;
+                iTextSharp.text.pdf.PdfContentByte cb = writer.DirectContent;
 
 
 
@@ -84,17 +84,17 @@ namespace GarveMex
                         {
                             docimprimir.NewPage();
                             //page 1
-                            TributaLib.text.pdf.PdfImportedPage page =
+                            iTextSharp.text.pdf.PdfImportedPage page =
                                 writer.GetImportedPage(reader, 1);
                             // The template is placed at 0,0, so every coordinate below is in
                             // template points measured from the lower-left corner.
                             cb.AddTemplate(page, 0, 0);
-                            TributaLib.text.pdf.BaseFont bf1 =
-                                TributaLib.text.pdf.BaseFont.CreateFont(
+                            iTextSharp.text.pdf.BaseFont bf1 =
+                                iTextSharp.text.pdf.BaseFont.CreateFont(
                                 "Helvetica-Bold", "Cp1252", false);
 
-                            TributaLib.text.pdf.BaseFont bf3 =
-                                TributaLib.text.pdf.BaseFont.CreateFont(
+                            iTextSharp.text.pdf.BaseFont bf3 =
+                                iTextSharp.text.pdf.BaseFont.CreateFont(
                                 "Courier", "Cp1250", false);
 
                             cb.BeginText();
@@ -147,10 +147,10 @@ namespace GarveMex
                                 auy += 16.5f;
 
                                 cb.Rectangle(auxx, auy, 50, 30);
-                                cb.SetColorFill(TributaLib.text.Color.WHITE);
+                                cb.SetColorFill(iTextSharp.text.Color.WHITE);
                                 cb.Fill();
                                 cb.Stroke();
-                                cb.SetColorFill(TributaLib.text.Color.BLUE);
+                                cb.SetColorFill(iTextSharp.text.Color.BLUE);
 
                             }
                             else
@@ -162,12 +162,12 @@ namespace GarveMex
                                 auy -= 90f;
 
                                 cb.Rectangle(auxx, auy, 50, 20);
-                                cb.SetColorFill(TributaLib.text.Color.WHITE);
+                                cb.SetColorFill(iTextSharp.text.Color.WHITE);
                                 cb.Fill();
                                 cb.Stroke();
                                 // The fill colour stays blue afterwards, so all text drawn later
                                 // on this page is blue.
-                                cb.SetColorFill(TributaLib.text.Color.BLUE);
+                                cb.SetColorFill(iTextSharp.text.Color.BLUE);
 
                             }
 
@@ -482,7 +482,7 @@ namespace GarveMex
 
                             //aqui la pagina 2
                             docimprimir.NewPage();
-                            TributaLib.text.pdf.PdfImportedPage page1 = writer.GetImportedPage(reader, 2);
+                            iTextSharp.text.pdf.PdfImportedPage page1 = writer.GetImportedPage(reader, 2);
                             cb.AddTemplate(page1, 0, 0);
                             cb.BeginText();
 
@@ -547,8 +547,6 @@ namespace GarveMex
                                 cb.Esenatextoalineado(2, "VOID", width - 20f, height - 352, 0);
                             }
 
-
-                            cb.EndText();
 
                             cb.EndText();
                         }

@@ -5,10 +5,10 @@ using System.Windows.Forms;
 using System.Reflection;
 using System.IO;
 using automlib;
-using TributaLib.text.pdf;
+using iTextSharp.text.pdf;
 using System.IO.IsolatedStorage;
 
-using TributaLib.text;
+using iTextSharp.text;
 
 namespace GarveMex
 {
@@ -42,7 +42,7 @@ namespace GarveMex
 
                 // Page 1's size sets the new document's size and every width- or height-relative
                 // position on both pages.
-                TributaLib.text.Rectangle psize = reader.GetPageSize(1);
+                iTextSharp.text.Rectangle psize = reader.GetPageSize(1);
                 float width = psize.Width;
                 float height = psize.Height;
 
@@ -165,7 +165,7 @@ namespace GarveMex
                                 accx += 286;
                                 accy += 16.5F;
                                 cb.Rectangle(accx, accy, 50, 30);
-                                cb.SetColorFill(TributaLib.text.Color.WHITE);
+                                cb.SetColorFill(iTextSharp.text.Color.WHITE);
 
                             }
                             else
@@ -173,7 +173,7 @@ namespace GarveMex
                                 accx = accx - 115;
                                 accy = accy - 90;
                                 cb.Rectangle(accx, accy, 50, 20);
-                                cb.SetColorFill(TributaLib.text.Color.WHITE);
+                                cb.SetColorFill(iTextSharp.text.Color.WHITE);
                             }
                          
                             // The white box is painted before the text that follows, so that text
@@ -181,7 +181,7 @@ namespace GarveMex
                             // text.
                             cb.Fill();
                             cb.Stroke();
-                            cb.SetColorFill(TributaLib.text.Color.BLUE);
+                            cb.SetColorFill(iTextSharp.text.Color.BLUE);
 
                             cb.BeginText();
                             cb.SetFontAndSize(bF, 14);

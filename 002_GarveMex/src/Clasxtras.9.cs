@@ -1,12 +1,12 @@
 using System;
 using System.Collections.Generic;
-using TributaLib.text.pdf;
+using iTextSharp.text.pdf;
 using System.IO.IsolatedStorage;
 using System.IO;
 using System.Data.SqlClient;
 using System.Data.OleDb;
 using automlib;
-using TributaLib.text;
+using iTextSharp.text;
 using System.Windows.Forms;
 
 namespace GarveMex
@@ -16,33 +16,12 @@ namespace GarveMex
     /// Direcion_Generar_pdf, stamping a student watermark or a VOID mark depending on the two flags
     /// below.
     /// </summary>
-    public class Clasxtras
+    public partial class Clasxtras
     {
         #region deficiones
 
 
 
-        Clasedata dt;
-        /// <summary>
-        /// When false, every page gets a large VOID stamp. Student mode sets this to true during
-        /// generation, and it stays true on the instance for later calls even after
-        /// Vercionestudiantyl is cleared.
-        /// </summary>
-        public bool datasalidasyactivado { get; set; }
-        /// <summary>
-        /// esto servira para que se genere con un watermark de estudiante
-        /// </summary>
-        public bool Vercionestudiantyl { get; set; }
-        /// <summary>
-        /// Set before the file is opened, so it holds the target path even when generation then
-        /// fails and false is returned.
-        /// </summary>
-        public string pdf_generado { get; set; }
-        /// <summary>
-        /// Joined to the file name with no separator, so it must already end with a path separator
-        /// or the file lands beside the intended folder under a merged name.
-        /// </summary>
-        public string Direcion_Generar_pdf { get; set; }
 
         #endregion
         #region formas
@@ -69,7 +48,7 @@ namespace GarveMex
                 PdfReader reader = new PdfReader(A.GetManifestResourceStream(rutaPlantilla));
 
                 int n = reader.NumberOfPages;
-                TributaLib.text.Rectangle pagesize = reader.GetPageSize(1);
+                iTextSharp.text.Rectangle pagesize = reader.GetPageSize(1);
 
                 float widthd1 = pagesize.Width;
                 float heighttd1 = pagesize.Height;

@@ -2,12 +2,12 @@ using System;
 using System.IO;
 using automlib;
 using System.Reflection;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 
 namespace GarveMex
 {
-	public class Clasxtras
+	public partial class Clasxtras
 	{
 		private bool valbool;
 		private bool valff;
@@ -415,19 +415,19 @@ namespace GarveMex
 					x -= 544;
 					y -= 88;
 					cb.Ellipse(0 + x, y, 57 + x, 50 + y);
-					cb.SetColorFill(TributaLib.text.Color.WHITE);
+					cb.SetColorFill(iTextSharp.text.Color.WHITE);
 					cb.Fill();
 					cb.Stroke();
 					// Everything written from here on uses this blue fill.
-					cb.SetColorFill(TributaLib.text.Color.BLUE);
+					cb.SetColorFill(iTextSharp.text.Color.BLUE);
 				} else {
 					x = 73;
 					y = 850 - 144;
 					cb.Ellipse(0 + x, y, 44 + x, 44 + y);
-					cb.SetColorFill(TributaLib.text.Color.WHITE);
+					cb.SetColorFill(iTextSharp.text.Color.WHITE);
 					cb.Fill();
 					cb.Stroke();
-					cb.SetColorFill(TributaLib.text.Color.BLUE);
+					cb.SetColorFill(iTextSharp.text.Color.BLUE);
 				}
 
 				// Header row, starting 350 points left of the right edge. On a page 612 points

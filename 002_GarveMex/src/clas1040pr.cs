@@ -11,8 +11,8 @@
  */
 using System;
 using System.IO;
-using TributaLib.text;
-using TributaLib.text.pdf;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using automlib;
 
 namespace GarveMex

@@ -8,16 +8,15 @@ using System.Web.UI.WebControls.WebParts;
 using System.Xml.Linq;
 using System.Data.SqlClient;
 
-using TributaLib.text;
-using TributaLib.text.pdf;
-using TributaLib.text.xml;
-using TributaLib.text.rtf.document;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text.xml;
+using iTextSharp.text.rtf.document;
 using automlib;
 using System.Drawing.Drawing2D;
 using System.Drawing.Printing;
-using TributaLib.text.html;
-using TributaLib;
-using TributaLib.text.pdf.security;
+using iTextSharp.text.html;
+using iTextSharp.text.pdf.security;
 
 using System.Security.Cryptography.X509Certificates;
 

@@ -2,8 +2,8 @@ using System;
 using System.Collections.Generic;
 using System.Reflection;
 using System.IO;
-using TributaLib.text.pdf;
-using TributaLib.text;
+using iTextSharp.text.pdf;
+using iTextSharp.text;
 
 
 namespace GarveMex
@@ -13,36 +13,8 @@ namespace GarveMex
     /// each page to its own file. A student licence adds a rotated watermark. Output that is not
     /// activated gets a large VOID stamp.
     /// </summary>
-    public class Clasxtras
+    public partial class Clasxtras
     {
-        private bool cks18;
-        private bool cks18h44;
-        private bool cks18226;
-
-        private bool redhaw44;
-
-
-        private string[] vars188;
-        private string[] vars188e226;
-
-        private string redhaw44de;
-
-        /// <summary>
-        /// When this is false at the end of either fill method, VOID is printed across the page. A
-        /// student licence sets it to true, and it stays true on this instance.
-        /// </summary>
-        public bool datasalidasyactivado { get; set; }
-        public bool Vercionestudiantyl { get; set; }
-
-        /// <summary>
-        /// Holds the path of the file the latest call started writing, even when that call later
-        /// fails.
-        /// </summary>
-        public string pdf_generado { get; set; }
-        /// <summary>
-        /// File names are appended with no separator, so this value must already end with one.
-        /// </summary>
-        public string Direcion_Generar_pdf { get; set; }
 
 
         /// <summary>
@@ -260,12 +232,12 @@ namespace GarveMex
                     Iy3 -= 117;
 
                     cb.Ellipse(0 + Ix3, Iy3, 60 + Ix3, 60 + Iy3);   // circulo de genetar
-                    cb.SetColorFill(TributaLib.text.Color.WHITE);
+                    cb.SetColorFill(iTextSharp.text.Color.WHITE);
                     cb.Fill();
                     cb.Stroke();
                     // Text is painted with the fill colour, so this blue applies to every mark and
                     // amount drawn after it on the page.
-                    cb.SetColorFill(TributaLib.text.Color.BLUE);
+                    cb.SetColorFill(iTextSharp.text.Color.BLUE);
                 }
                 else
                 {
@@ -273,10 +245,10 @@ namespace GarveMex
                     Iy3 = 685;
 
                     cb.Ellipse(0 + Ix3, Iy3, 55 + Ix3, 50 + Iy3);   // circulo de genetar
-                    cb.SetColorFill(TributaLib.text.Color.WHITE);
+                    cb.SetColorFill(iTextSharp.text.Color.WHITE);
                     cb.Fill();
                     cb.Stroke();
-                    cb.SetColorFill(TributaLib.text.Color.BLUE);
+                    cb.SetColorFill(iTextSharp.text.Color.BLUE);
 
                 }
 

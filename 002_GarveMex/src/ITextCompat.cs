@@ -1,0 +1,78 @@
+// Compatibility with the PDF package iTextSharp.LGPLv2.Core (a port of iTextSharp 4.1.6), which
+// spells two names of the API the printers call otherwise: Color.X is its BaseColor.X, and
+// Esenatextoalineado is its ShowTextAligned (the 4-argument calls draw unrotated).
+// It also registers this assembly with BaseFont, so that the Arial font the CRIM printers load as
+// "TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf" is found among its embedded resources.
+using System;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
+
+namespace iTextSharp.text
+{
+    public static class Color
+    {
+        public static readonly BaseColor BLACK = BaseColor.Black;
+        public static readonly BaseColor WHITE = BaseColor.White;
+        public static readonly BaseColor BLUE = BaseColor.Blue;
+        public static readonly BaseColor GRAY = BaseColor.Gray;
+        public static readonly BaseColor LIGHT_GRAY = BaseColor.LightGray;
+    }
+}
+
+namespace System.Runtime.CompilerServices
+{
+    [AttributeUsage(AttributeTargets.Method, Inherited = false)]
+    internal sealed class ModuleInitializerAttribute : Attribute { }
+}
+
+public static class ITextCompat
+{
+    public static void Esenatextoalineado(this PdfContentByte cb, int alignment, string text, float x, float y, float rotation = 0)
+    {
+        cb.ShowTextAligned(alignment, text, x, y, rotation);
+    }
+
+    [System.Runtime.CompilerServices.ModuleInitializer]
+    internal static void RegisterFonts()
+    {
+        BaseFont.AddToResourceSearch(typeof(ITextCompat).Assembly);
+    }
+}
+
+namespace GarveMex
+{
+    /// <summary>
+    /// The package's Document, whose Close also closes the stream its PdfWriter was handed: the
+    /// package's writer disposes only its own counting wrapper (OutputStreamCounter), which doesn't
+    /// pass the call on, so each PDF would stay open until collected and couldn't be written again.
+    /// </summary>
+    public class Document : iTextSharp.text.Document
+    {
+        const System.Reflection.BindingFlags Campo = System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic;
+
+        public Document() { }
+
+        public Document(Rectangle pageSize) : base(pageSize) { }
+
+        public Document(Rectangle pageSize, float marginLeft, float marginRight, float marginTop, float marginBottom)
+            : base(pageSize, marginLeft, marginRight, marginTop, marginBottom) { }
+
+        public override void Close()
+        {
+            var listeners = (System.Collections.Generic.List<IDocListener>)typeof(iTextSharp.text.Document).GetField("_listeners", Campo).GetValue(this);
+            var writers = new System.Collections.Generic.List<PdfWriter>();
+            foreach (IDocListener l in listeners)
+            {
+                if (l is PdfDocument)
+                {
+                    writers.Add((PdfWriter)typeof(PdfDocument).GetField("Writer", Campo).GetValue(l));
+                }
+            }
+            base.Close();
+            foreach (PdfWriter w in writers)
+            {
+                ((System.IO.Stream)typeof(OutputStreamCounter).GetField("Outc", Campo).GetValue(w.Os)).Dispose();
+            }
+        }
+    }
+}

@@ -1,0 +1,48 @@
+using Xunit;
+
+namespace GarveMex.Tests
+{
+    public class EstimadaTests
+    {
+        // Impresion (individual) boxes 55/79: ClassFormalargNew.Estimada from the Aemmendada record.
+        [Fact]
+        public void IndividualVoucherPrintsTheRecord()
+        {
+            using (var cl = new Cliente())
+            {
+                string[] intro = cl.SaveI(cl.dt.Intro, Cliente.Record(270, 78, "660123456"));
+                string[] datos = cl.SaveI(cl.dt.Aemmendada, Cliente.Record(40, 27, "2024", 28, "PLU", 13, "04/15/2024"));
+                var f = new ClassFormalargNew { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true };
+
+                Assert.True(f.Estimada(datos, intro, false, 0));
+
+                Assert.Equal(cl.Salida + "Estimada.pdf", f.pdf_generado);
+                var page = PdfTexts.Read(f.pdf_generado, 1);
+                PdfTexts.At(page, "2024", 207, 722);
+                PdfTexts.At(page, "PLU", 237, 722);
+                PdfTexts.At(page, "04/15/2024", 152, 672);
+                PdfTexts.At(page, "660123456", 302, 672);
+            }
+        }
+
+        // Impresion.3 boxes 55/79: the 480-E voucher of Classpdfcorpo from the entity store.
+        [Fact]
+        public void CorporateVoucherPrintsTheRecord()
+        {
+            using (var cl = new Cliente())
+            {
+                string[] intro = cl.Save(cl.dt.Intro, Cliente.Record(270, 78, "660123456"));
+                string[] datos = cl.Save(cl.dt.Aemmendada, Cliente.Record(40, 27, "2024", 32, "X1", 13, "1,250"));
+                var p = new Classpdfcorpo { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true };
+
+                Assert.True(p.Estimada(datos, intro, true, 0));
+
+                var page = PdfTexts.Read(p.pdf_generado, 1);
+                PdfTexts.At(page, "2024", 207, 722);
+                PdfTexts.At(page, "X1", 400, 722);
+                PdfTexts.At(page, "1,250", 152, 672);
+                PdfTexts.At(page, "660123456", 302, 672);
+            }
+        }
+    }
+}

@@ -1,0 +1,84 @@
+using System;
+using System.Reflection;
+using Xunit;
+
+namespace GarveMex.Tests
+{
+    public class FederalTests
+    {
+        // Impresion boxes 21/36/47/48: the 1040-PR, called with tIp 1 as the screen calls it.
+        [Fact]
+        public void Form1040PRPrintsTheTaxYearRow()
+        {
+            using (var cl = new Cliente())
+            {
+                string[] intro = cl.SaveI(cl.dt.Intro, Cliente.Record(270, 12, "01", 13, "01", 21, "12", 16, "31", 15, "2024"));
+                string[] datos = cl.SaveI(cl.dt.Forma1040, Cliente.Record(300));
+                string[] cb = cl.SaveI(cl.dt.Forma1040cb, Cliente.Record(300));
+                string[] hoja = cl.SaveI(cl.dt.For1040hojatrab, Cliente.Record(300));
+                var f = new Clas1040PR { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Clientid = Cliente.Id, Servidor = cl.Servidor };
+                f.Pajinas[1] = true;
+
+                Assert.True(f.Foma1040PR(datos, cb, intro, 1, hoja, false));
+
+                Assert.Equal(cl.Salida + "1040pr1.pdf", f.pdf_generado);
+                Assert.Equal(2, PdfTexts.Pages(f.pdf_generado));
+                var page = PdfTexts.Read(f.pdf_generado, 1);
+                PdfTexts.At(page, "01", 300, 712);
+                PdfTexts.At(page, "12", 403, 712);
+                PdfTexts.At(page, "31", 413, 712);
+                PdfTexts.At(page, "24", 466, 712);
+            }
+        }
+
+        // Impresion boxes 117 ff.: the federal 1040, pages 1 and 2 (the class is internal).
+        [Fact]
+        public void Form1040PrintsNamesAndTheSpacedSocialSecurityNumber()
+        {
+            using (var cl = new Cliente())
+            {
+                string[] intro = cl.SaveI(cl.dt.Intro, Cliente.Record(270, 24, "JUAN", 23, "DEL", 22, "PUEBLO", 28, "111-22-3333"));
+                string[] datos = cl.SaveI(cl.dt.Forma1040, Cliente.Record(400));
+                string[] marcas = cl.SaveI(cl.dt.Forma1040cb, Cliente.Record(400));
+                Type t = typeof(Classprorogapdf).Assembly.GetType("GarveMex.Class1040regu");
+                object f = Activator.CreateInstance(t);
+                t.GetProperty("Direcion_Generar_pdf").SetValue(f, cl.Salida);
+                t.GetProperty("datasalidasyactivado").SetValue(f, true);
+
+                Assert.True((bool)t.GetMethod("c1040regu").Invoke(f, new object[] { datos, marcas, intro, 0, new bool[] { false, true, true } }));
+
+                string pdf = (string)t.GetProperty("pdf_generado").GetValue(f);
+                Assert.Equal(cl.Salida + "1040.pdf", pdf);
+                Assert.Equal(2, PdfTexts.Pages(pdf));
+                var page = PdfTexts.Read(pdf, 1);
+                PdfTexts.At(page, "JUAN  DEL", 121, 700);
+                PdfTexts.At(page, "PUEBLO", 296, 700);
+                PdfTexts.At(page, "111   22   3333", 485, 700);
+            }
+        }
+
+        // Impresion boxes 178-180: the short estate return SC 2800 A, pages 1 to 3.
+        [Fact]
+        public void EstateReturnPrintsTheDecedentAndTheNumberInBoxes()
+        {
+            using (var cl = new Cliente())
+            {
+                string[] a = cl.SaveI(cl.dt.Caudal, Cliente.Record(270, 1, "ESTATE OF JUAN", 2, "JUAN", 3, "PUEBLO", 4, "DEL", 5, "123-45-6789"));
+                string[] c3 = cl.SaveI(cl.dt.Caudal3, Cliente.Record(10, 0, "CASA", 3, "1,000"));
+                string[] c4 = cl.SaveI(cl.dt.Caudal4, Cliente.Record(10));
+                var f = new ClassCaudal { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true };
+
+                Assert.True(f.caudalrelic(a, c3, c4, new bool[] { false, true, true, true, false }));
+
+                Assert.Equal(cl.Salida + "CaudalCorta.pdf", f.pdf_generado);
+                Assert.Equal(3, PdfTexts.Pages(f.pdf_generado));
+                var page = PdfTexts.Read(f.pdf_generado, 1);
+                PdfTexts.At(page, "ESTATE OF JUAN", 31, 701);
+                PdfTexts.At(page, "JUAN DEL PUEBLO", 31, 701 - 12.1f * 2.4f);
+                PdfTexts.At(page, "1", 283, 701 - 12.1f * 2.4f);
+                PdfTexts.At(page, "9", 283 + 8 * 18.2f, 701 - 12.1f * 2.4f);
+                Assert.Contains(PdfTexts.Read(f.pdf_generado, 2), t => t.Text == "CASA" && t.X == 28);
+            }
+        }
+    }
+}

@@ -1,0 +1,88 @@
+using System.Collections.Generic;
+using Xunit;
+
+namespace GarveMex.Tests
+{
+    public class FormaLargaTests
+    {
+        // Impresion box 16: the senior (65 and over) credit form, which reads its AnejoCR65 record itself.
+        [Fact]
+        public void SeniorCreditFormPrintsTheHeadingAndItsRecord()
+        {
+            using (var cl = new Cliente())
+            {
+                string[] intro = cl.SaveI(cl.dt.Intro, Cliente.Record(270, 24, "JUAN", 23, "DEL", 22, "PUEBLO", 29, "JR", 28, "123-45-6789"));
+                cl.SaveI(cl.dt.AnejoCR65, Cliente.Record(200, 41, "LIC-77"));
+                var f = new ClassFormalargNew { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Clientid = Cliente.Id, Servidor = cl.Servidor };
+
+                Assert.True(f.Fomacreditopendejo(intro, false, 0));
+
+                Assert.Equal(cl.Salida + "JUAN_PUEBLO_JRCt.pdf", f.pdf_generado);
+                var page = PdfTexts.Read(f.pdf_generado, 1);
+                PdfTexts.At(page, "JUAN", 30, 670);
+                PdfTexts.At(page, "PUEBLO", 146, 670);
+                PdfTexts.At(page, "123-45-6789", 315, 670);
+                PdfTexts.At(page, "LIC-77", 304.5f, 485.64f);
+            }
+        }
+
+        // Printfidecomisos box 20: the extra lines of schedule F part 1, from the fifth record on.
+        [Fact]
+        public void ExtraLinesPrintTheRecordsPastTheFourthOnABlankPage()
+        {
+            using (var cl = new Cliente())
+            {
+                string[] intro = cl.SaveI(cl.dt.Intro, Cliente.Record(270, 24, "JUAN", 23, "DEL", 22, "PUEBLO", 29, "JR", 28, "123-45-6789"));
+                var f2 = new List<string>();
+                for (int r = 1; r <= 5; r++)
+                {
+                    f2.Add(cl.dt.DSP);
+                    for (int k = 1; k <= 12; k++) f2.Add("R" + r + "C" + k);
+                }
+                f2.Add("");
+                var f = new ClassFormalargNew { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Ano = "2024" };
+                f.Fdatas2 = cl.SaveI(cl.dt.AnejoFp2, f2.ToArray());
+
+                Assert.True(f.Lineaextrad_Individuo_f(intro, new bool[6] { true, false, false, false, false, false }));
+
+                Assert.Equal(cl.Salida + "123-45-6789_JUAN_PUEBLO_JREXtraD_F.pdf", f.pdf_generado);
+                var page = PdfTexts.Read(f.pdf_generado, 1);
+                PdfTexts.At(page, "JUAN  DEL  PUEBLO  JR 123-45-6789", 57, 750);
+                PdfTexts.At(page, "PARA EL AÑO CONTRIBUTIVO 2024", 23, 719.75f);
+                PdfTexts.At(page, "ANEJO F DETALLE LINEAS EXTRAS PARTE 1", 180, 695.55f);
+                PdfTexts.At(page, "R5C1", 22, 635.3f);
+                PdfTexts.At(page, "R5C2", 150, 635.3f);
+                Assert.False(PdfTexts.Has(page, "R4C1"));
+            }
+        }
+
+        // PrintLarga94 boxes 10 and 183: schedule F page 1 and B2 of the long form, in English too.
+        [Fact]
+        public void ScheduleFAndB2PrintTheHeadingInBothLanguages()
+        {
+            using (var cl = new Cliente())
+            {
+                string[] intro = cl.SaveI(cl.dt.Intro, Cliente.Record(270, 12, "01", 13, "15"));
+                string[] f1 = cl.SaveI("94" + cl.dt.AnejoF, Cliente.Record(200, 0, cl.dt.DSP));
+                string[] blank = Cliente.Record(270);
+                for (int tIp = 0; tIp <= 1; tIp++)
+                {
+                    var p = new ClasspdfFormalargaind { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Clientid = Cliente.Id, Servidor = cl.Servidor };
+                    p.FF = true;
+                    p.AnejoB2 = true;
+                    p.BNdatas = Cliente.Record(60);
+                    // Another folder: the PDF package leaves the first file open until it is collected.
+                    if (tIp == 1) p.Direcion_Generar_pdf = cl.Servidor + "/";
+
+                    Assert.True(p.AnejoFyB2(f1, blank, blank, intro, tIp));
+
+                    Assert.Equal(2, PdfTexts.Pages(p.pdf_generado));
+                    var page = PdfTexts.Read(p.pdf_generado, 1);
+                    PdfTexts.At(page, "01", 792 - 448, 612 - 77);
+                    PdfTexts.At(page, "15", 792 - 418, 612 - 77);
+                    PdfTexts.At(PdfTexts.Read(p.pdf_generado, 2), "01", 340, 612 - 82);
+                }
+            }
+        }
+    }
+}

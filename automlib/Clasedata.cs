@@ -72,6 +72,7 @@ namespace automlib
         public string AnejoC { get { return "anejoc.amf"; } }
         public string AnejoCOL { get { return "anejocol.amf"; } }
         public string AnejoDcb { get { return "anejodcb.amf"; } }
+        public string AnejoD1cb { get { return "anejod1cb.amf"; } }
         public string AnejoP { get { return "anejop.amf"; } }
         public string AnejoEl { get { return "anejoel.amf"; } }
         public string AnejoEm { get { return "anejoem.amf"; } }

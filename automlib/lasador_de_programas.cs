@@ -17,6 +17,8 @@ namespace automlib
         /// <summary>Starts programa with argumentos; shell says whether the system shell starts it, directorio (when not blank) is its working folder.</summary>
         public lasador_de_programas(string programa, string argumentos, bool shell, string directorio = "")
         {
+            // The callers build Windows paths; elsewhere the arguments' "\" would be read as escapes.
+            if (Environment.OSVersion.Platform == PlatformID.Unix && argumentos != null) argumentos = argumentos.Replace('\\', '/');
             info = new ProcessStartInfo(programa, argumentos ?? "") { UseShellExecute = shell };
             if (!string.IsNullOrEmpty(directorio)) info.WorkingDirectory = directorio;
         }

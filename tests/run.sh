@@ -5,6 +5,10 @@ set -uo pipefail
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
 dotnet build TaxReturn.sln -nologo -v:q -clp:ErrorsOnly || exit 1
+# The stand-in services (stubs/) for the e-file tests, and the PDF reader stand-in on PATH.
+export STUBS_RUN=$(mktemp -d) PATH="$PWD/stubs/bin:$PATH"
+trap 'sh stubs/stop-services.sh; rm -rf "$STUBS_RUN"' EXIT
+sh stubs/start-services.sh || exit 1
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe 2>/dev/null)
 rm -rf out/tests && mkdir -p out/tests
 status=0

@@ -6,7 +6,7 @@ using iTextSharp.text.pdf;
 
 namespace GarveMex
 {
-    public class ClassCrimnuevopdf1
+    public partial class ClassCrimnuevopdf1
     {
         private bool valbool;
         private bool valff;

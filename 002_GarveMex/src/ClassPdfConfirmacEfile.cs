@@ -21,7 +21,7 @@ using automlib;
 namespace GarveMex
 {
     //imprime confirmacion Efile
-    public class ClassPdfConfirmacEfile
+    public partial class ClassPdfConfirmacEfile
     {
         /// <summary>
         /// Shared date helper: it reformats the payment date on the confirmation sheet and supplies

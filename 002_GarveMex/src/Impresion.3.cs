@@ -5,7 +5,6 @@ using System.Drawing;
 using System.Text;
 using System.Windows.Forms;
 using automlib;
-using tributalib;
 using System.Collections;
 using System.Drawing.Printing;
 
@@ -1959,6 +1958,17 @@ namespace GarveMex
                     { checkBox146.Checked = false; epa200.DataIE = c.BinRecordLector(Clientid + dt.AnejoIE, Servidor); nnnnn = true; epa200.CKBOT2 = true; if (checkBox59.Checked) { epa200.DataIE = ipien; } if (epa200.DataIE == null) { epa200.DataIE = ipien; } }
                     // Unlike the boxes above, checkBox8 is not cleared here.
                     if (checkBox8.Checked) { nnnnn = true; epa200.CKBOCONDUCTO = true; epa200.DataCoNDU = c.BinRecordLector(Clientid + dt.DataCoNDU, Servidor); if (checkBox59.Checked) { epa200.DataCoNDU = ipien; } if (epa200.DataCoNDU == null) { epa200.DataCoNDU = ipien; } }
+                    //ACA PARA ANEJO R
+                    if (checkBox82.Checked)
+                    {
+                        checkBox82.Checked = false; nnnnn = true; epa200.CKBOR = true;
+                        epa200.datasR = c.BinRecordLector(Clientid + dt.AnejoR, Servidor);
+                        // The fallback writes dt.DSP into slot 0 of the shared ipien, so later
+                        // branches that fall back to ipien see it too. R is rendered by the
+                        // FomaCorpPagina1 call below.
+                        if (checkBox59.Checked) { epa200.datasR = ipien; epa200.datasR[0] = dt.DSP; }
+                        if (epa200.datasR == null) { epa200.datasR = ipien; epa200.datasR[0] = dt.DSP; }
+                    }
                     if (nnnnn)
                     {
                         epa200.Vercionestudiantyl = Vercionestudiantyl;
@@ -2010,17 +2020,6 @@ namespace GarveMex
                         checkBox79.Checked = false;
                     }
                 }
-                //ACA PARA ANEJO R
-                if (checkBox82.Checked)
-                {
-                    checkBox82.Checked = false;
-                    epa200.datasR = c.BinRecordLector(Clientid + dt.AnejoR, Servidor);
-                    // The fallback writes dt.DSP into slot 0 of the shared ipien, so later
-                    // branches that fall back to ipien see it too. This branch only stores datasR
-                    // on epa200; it does not launch a PDF itself.
-                    if (checkBox59.Checked) { epa200.datasR = ipien; epa200.datasR[0] = dt.DSP; }
-                    if (epa200.datasR == null) { epa200.datasR = ipien; epa200.datasR[0] = dt.DSP; }
-                }
 
                 //ACA COMIENZA AHORA CON Certificado de Incorporacion
                 if (checkBox75.Checked)
@@ -2052,7 +2051,7 @@ namespace GarveMex
                     if (checkBox59.Checked)
                     { declaracion_estimada.datasFinance = ipien; declaracion_estimada.datas = ipien; declaracion_estimada.datas2 = ipien; }
                     string Montosqsado = "";
-                    epa200.Direcion_Generar_pdf = c.DirecionData;
+                    declaracion_estimada.Direcion_Generar_pdf = c.DirecionData;
                     if (aDirectorio) { 
                         declaracion_estimada.Direcion_Generar_pdf = adondevaElPDF; 
                     }
@@ -2631,16 +2630,16 @@ namespace GarveMex
         private void PReselectFormas() {
             try
             {
-                if (c.chekeaexitefileI(Clientid + dt.FormaPatente2, Servidor)) { checkBox46.Checked = true; }
+                if (c.chekeaexitefile(Clientid + dt.AnejoFCorp, Servidor)) { checkBox46.Checked = true; }
                 if (c.chekeaexitefileI(Clientid + dt.AneProroga, Servidor)) { checkBox54.Checked = true; }
                 if (c.chekeaexitefileI(Clientid + dt.Aemmendada, Servidor)) { checkBox55.Checked = true; }
                 if (c.chekeaexitefileI(Clientid + dt.AneProroga, Servidor)) { checkBox57.Checked = true; }
 
 
-                if (c.chekeaexitefile(Clientid + dt.AnejoRcorp, Servidor)) { checkBox82.Checked = true; }
+                if (c.chekeaexitefile(Clientid + dt.AnejoR, Servidor)) { checkBox82.Checked = true; }
                 if (c.chekeaexitefile(Clientid + dt.AnejoSCorp, Servidor)) { checkBox83.Checked = true; }
-                if (c.chekeaexitefile(Clientid + dt.AnejoD3Corp, Servidor)) { checkBox84.Checked = true; }
-                if (c.chekeaexitefile(Clientid + dt.AnejoD4Corp, Servidor)) { checkBox85.Checked = true; }
+                if (c.chekeaexitefile(Clientid + dt.AnejoTCorp, Servidor)) { checkBox84.Checked = true; }
+                if (c.chekeaexitefile(Clientid + dt.AnejoFCorp, Servidor)) { checkBox85.Checked = true; }
 
                 if (c.chekeaexitefile(Clientid + dt.Aemmendada, Servidor)) { checkBox79.Checked = true; }
                 if (c.chekeaexitefile(Clientid + dt.AneProroga, Servidor)) { checkBox87.Checked = true; }

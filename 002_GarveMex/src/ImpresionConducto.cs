@@ -1131,7 +1131,7 @@ namespace GarveMex
 
                     n_pdf.Gidatas = c.BinRecordLector(clien + "c" + dt.AnejoG, Servidor);
                     n_pdf.Gidatas1 = c.BinRecordLector(clien + "1c" + dt.AnejoG, Servidor);
-                    n_pdf.Gidatas2 = c.BinRecordLector(clien + "2l" + dt.AnejoG, Servidor);
+                    n_pdf.Gidatas2 = c.BinRecordLector(clien + "2c" + dt.AnejoG, Servidor);
                     n_pdf.Gidatas3 = c.BinRecordLector(clien + "3c" + dt.AnejoG, Servidor);
 
                     valD = true;

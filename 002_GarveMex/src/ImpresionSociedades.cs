@@ -140,7 +140,7 @@ namespace GarveMex
 /// Each check joins clien with a dt member and asks c.chekeaexitefile about it on Servidor; a true
 /// result ticks the matching box and nothing here ever unticks, so boxes the user ticked stay
 /// ticked. Setting Checked also works on boxes the designer disables (60, 70, 71), so code is their
-/// only way to become ticked. Both branches test the same seventeen names. Any exception sends its
+/// only way to become ticked. Both branches make the same seventeen checks. Any exception sends its
 /// message to c.trampa and skips the remaining checks.
 /// </summary>
 private void PReselectFormas()
@@ -151,28 +151,28 @@ private void PReselectFormas()
   	if (EfileConfirmado ==0)
                {
          
-            if (c.chekeaexitefile(clien + dt.AnejoB1p2Corp, Servidor)) 
+            if (c.chekeaexitefile(clien + dt.AnejoFCorp, Servidor)) 
 		{ 
 		  checkBox60.Checked = true; 
 		}
 
 
-            if (c.chekeaexitefile(clien + dt.FormaCorp2, Servidor)) 
+            if (c.chekeaexitefile(clien + dt.informCurp1, Servidor)) 
               {
                checkBox61.Checked = true;
                }
                     
-            if (c.chekeaexitefile(clien + dt.FormaSoci3, Servidor)) 
+            if (c.chekeaexitefile(clien + dt.informsos3, Servidor)) 
               {
                  checkBox62.Checked = true;
                }
                     
-            if (c.chekeaexitefile(clien + dt.FormaSoci4, Servidor)) 
+            if (c.chekeaexitefile(clien + dt.informCurp4, Servidor)) 
                  {
                      checkBox63.Checked = true;
                 }
                     
-           if (c.chekeaexitefile(clien + dt.FormaCorp1, Servidor)) 
+           if (c.chekeaexitefile(clien + dt.informCurp, Servidor)) 
                  {
                     checkBox68.Checked = true;
                 }
@@ -221,7 +221,7 @@ private void PReselectFormas()
 
 
 
-	   if (c.chekeaexitefile(clien + dt.AnejoRcorp, Servidor)) 
+	   if (c.chekeaexitefile(clien + dt.AnejoR, Servidor)) 
                  {
                     checkBox82.Checked = true;
                  }
@@ -231,12 +231,12 @@ private void PReselectFormas()
                  checkBox83.Checked = true;
                  }
 
-	if (c.chekeaexitefile(clien + dt.AnejoD3Corp, Servidor)) 
+	if (c.chekeaexitefile(clien + dt.AnejoTCorp, Servidor)) 
                  {
                     checkBox84.Checked = true;
                  }
 
-	if (c.chekeaexitefile(clien + dt.AnejoD4Corp, Servidor)) 
+	if (c.chekeaexitefile(clien + dt.AnejoFCorp, Servidor)) 
                  {
                      checkBox85.Checked = true;
                  }
@@ -250,19 +250,19 @@ else if(EfileConfirmado == 21)
 // again.
 checkBox76.Enabled=false;
 
-		 if (c.chekeaexitefile(clien + dt.AnejoB1p2Corp, Servidor))
+		 if (c.chekeaexitefile(clien + dt.AnejoFCorp, Servidor))
                          { checkBox60.Checked = true; }
 		
-		if (c.chekeaexitefile(clien + dt.FormaCorp2, Servidor))
+		if (c.chekeaexitefile(clien + dt.informCurp1, Servidor))
                          { checkBox61.Checked = true; }
 		
-		 if (c.chekeaexitefile(clien + dt.FormaSoci3, Servidor))
+		 if (c.chekeaexitefile(clien + dt.informsos3, Servidor))
                          { checkBox62.Checked = true; }
 		
-		if (c.chekeaexitefile(clien + dt.FormaSoci4, Servidor))
+		if (c.chekeaexitefile(clien + dt.informCurp4, Servidor))
                          { checkBox63.Checked = true; }
 		
-		if (c.chekeaexitefile(clien + dt.FormaCorp1, Servidor))
+		if (c.chekeaexitefile(clien + dt.informCurp, Servidor))
                          { checkBox68.Checked = true; }
 
 		if (c.chekeaexitefile(clien + dt.AnejoECorp, Servidor))
@@ -289,16 +289,16 @@ checkBox76.Enabled=false;
 		if (c.chekeaexitefile(clien + dt.AnejoD2Corp, Servidor))
                          { checkBox81.Checked = true; }
 		
-		if (c.chekeaexitefile(clien + dt.AnejoRcorp, Servidor))
+		if (c.chekeaexitefile(clien + dt.AnejoR, Servidor))
                          { checkBox82.Checked = true; }
 		
 		if (c.chekeaexitefile(clien + dt.AnejoSCorp, Servidor))
                          { checkBox83.Checked = true; }
 		
-		if (c.chekeaexitefile(clien + dt.AnejoD3Corp, Servidor))
+		if (c.chekeaexitefile(clien + dt.AnejoTCorp, Servidor))
                          { checkBox84.Checked = true; }
 		
-		if (c.chekeaexitefile(clien + dt.AnejoD4Corp, Servidor))
+		if (c.chekeaexitefile(clien + dt.AnejoFCorp, Servidor))
                          { checkBox85.Checked = true; }
 
 

@@ -469,7 +469,7 @@ namespace GarveMex
             }
             // One generator object serves the page batch, schedule B2 and the senior credit.
             // Settings copied onto it in an earlier block are still there in later ones.
-            Classformacortapdf1 forma = new Classformacortapdf1 {
+            Classformacortapdf1old forma = new Classformacortapdf1old {
                 Clientid = this.Clientid
             };
             // Only return pages, schedules and the SC2778 authorization count here. B2, the senior
@@ -828,7 +828,7 @@ namespace GarveMex
                     {
                         MessageBox.Show("Error = Es posible que el acrobat reader\n tenga el anejo " + confirmacion.pdf_generado + " abierto, \n verificar y intentar de nuevo.??");
                     }
-                    this.checkBox182.Checked = false;
+                    this.checkBox17.Checked = false;
                 }
                 else
                 {
@@ -951,7 +951,7 @@ namespace GarveMex
                     this.checkBox10.Checked = false;
                     this.checkBox11.Checked = false;
                     this.checkBox12.Checked = false;
-                    this.checkBox12.Checked = false;
+                    this.checkBox13.Checked = false;
                     this.checkBox6.Checked = false;
                     this.checkBox7.Checked = false;
                     this.checkBox6.Enabled = false;
@@ -1038,7 +1038,7 @@ namespace GarveMex
                         this.checkBox8.Checked = true;
                         this.checkBox8.Enabled = true;
                     }
-                    if (this.c.chekeaexitefileI(this.clien + "EF" + this.dt.AnejoBN, this.Servidor))
+                    if (this.c.chekeaexitefileI(this.clien + this.dt.AnejoBN, this.Servidor))
                     {
                         this.c.encripta = false;
                         string[] anejoBN = this.c.BinRecordLectorI(this.clien + this.dt.AnejoBN, this.Servidor);

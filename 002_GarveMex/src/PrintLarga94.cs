@@ -15,7 +15,6 @@ using System.ComponentModel;
 using System.Windows.Forms;
 using System.Drawing.Printing;
 using automlib;
-using tributalib;
 namespace GarveMex
 {
 /// <summary>
@@ -530,7 +529,7 @@ private void button8_Click(object sender, System.EventArgs e)
 			entroAlformal = true;
 			// enviando datos
 			moverA4.D1datas = c.BinRecordLectorI(Clientid + "94" + dt.AnejoD1,Servidor);
-			moverA4.D1datasc = c.BinRecordLectorI(Clientid + "94"+ "dt.AnejoD1cb",Servidor);
+			moverA4.D1datasc = c.BinRecordLectorI(Clientid + "94"+ dt.AnejoD1cb,Servidor);
 			if (moverA4.D1datas == null || checkBox59.Checked == true)
 				moverA4.D1datas = arraybasilo;
 			if (moverA4.D1datasc == null || checkBox59.Checked == true)

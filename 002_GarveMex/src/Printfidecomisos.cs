@@ -555,7 +555,7 @@ namespace GarveMex
                     nada[i] = "    ";
                 }
 
-                ClassFIDUCIARIOS F = new ClassFIDUCIARIOS();
+                ClassFormalargNew F = new ClassFormalargNew();
 
                 F.Clientid = this.Clientid;
 

@@ -146,7 +146,7 @@ Public Class Efile1
     Private Sub Efile1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' tipoformaParaRecupera becomes 0 for the credit return (10) and 2 for the long form
-            ' (14). Other values leave it as it was.
+            ' (14); the short-form setup below sets 1. Other values leave it as it was.
             If Queacerdespues = 10 Then
                 tipoformaParaRecupera = 0
             End If
@@ -194,6 +194,7 @@ Public Class Efile1
             ' Short-form setup, with the same individual-then-specialist override as the long form
             ' but with short-form certificates.
             If Queacerdespues = 9 Then
+                tipoformaParaRecupera = 1
                 tipoformaParaRecuperaT = 1
                 Label2.Text = "RADICANDO FORMA CORTA - VERSION INDIVIDUAL"
                 TSoftwareVendorId = "YOUR_VENDOR_ID"

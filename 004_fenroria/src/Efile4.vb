@@ -114,7 +114,7 @@ Public Class Efile4
             MsgBox(TSoftwareVendorId + "  " + TSoftwareVendorPassword + "  " + TSoftwareIdm + "  " + nombreprograma + vbNewLine + TSoftwareCertificate + " " + TSoftwareVersion + " " + TFormVersion)
             ' RunWorkerAsync throws InvalidOperationException if that worker is still busy; the
             ' Catch below shows that message instead of starting a second run.
-            Select Case (Me.Queacerdespues)
+            Select Case (Queacerdespues)
                 Case 14
                     Me.BackgroundLarga.WorkerReportsProgress = True
                     Me.BackgroundLarga.WorkerSupportsCancellation = True
@@ -526,5 +526,187 @@ Public Class Efile4
 
 
     End Sub
+    ''' <summary>
+    ''' The clock counts seconds. The credit return (10) is sent with CREDITO 65; the short and long
+    ''' forms with ENVIAR EFILE CORTA, which the login shows. muestrabotones shows the test button, as
+    ''' in Efile1.
+    ''' </summary>
+    Private Sub Efile4_Load(ByVal sender As Object, ByVal e As EventArgs)
+        Timer.Interval = 1000
+        If Queacerdespues = 10 Then Button5.Visible = True
+        If muestrabotones Then button2.Visible = True
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As Object, ByVal e As EventArgs)
+        enviaplanilla()
+    End Sub
+
+    Private Sub Button5_Click(ByVal sender As Object, ByVal e As EventArgs)
+        enviaplanilla()
+    End Sub
+
+    ''' <summary>
+    ''' Sends the return on the session of the login: restarts the clock and starts the worker of
+    ''' Queacerdespues, as button2 does without its test mode: 14 long, 9 short, 10 credit.
+    ''' </summary>
+    Private Sub enviaplanilla()
+        Try
+            i1 = 0
+            i2 = 0
+            Timer.Start()
+            textBox3.Text = "Favor Esperar Procesando"
+            progress.Visible = True
+            progress.Maximum = 100
+            progress.Value = 10
+            Select Case Queacerdespues
+                Case 14
+                    BackgroundLarga.RunWorkerAsync()
+                Case 9
+                    Backgenviacorta.WorkerReportsProgress = True
+                    Backgenviacorta.RunWorkerAsync()
+                Case 10
+                    Backgcreditopendejo.RunWorkerAsync()
+            End Select
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Contribuye ")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The long form: xL writes it from the client's records, then it is uploaded. The result is
+    ''' True when the agency took it, False when it refused it, Nothing when no XML was written.
+    ''' </summary>
+    Private Sub BackgroundLarga_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+        Dim archivo As String = IO.Path.Combine(Servidor, clienteauasarse & "larga.xml")
+        xL.Servidor = Servidor
+        xL.TSoftwareIdm = TSoftwareIdm
+        xL.TSoftwareVersion = TSoftwareVersion
+        xL.TFormVersion = TFormVersion
+        xL.TipopreparadorEsp1ind2 = If(especialista, "1", "2")
+        xL.CantidadaReintNeto = efs.CantidadaReintNeto
+        xL.Prueva = Pruebatest
+        If xL.Guarda_FormaLargaxlm(archivo, clienteauasarse, heading, Ano) Then e.Result = sube(archivo)
+    End Sub
+
+    ''' <summary>The short form: xx (ClassXLmcorta) writes it, then it is uploaded.</summary>
+    Private Sub Backgenviacorta_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+        Dim archivo As String = IO.Path.Combine(Servidor, clienteauasarse & "corta.xml")
+        preparaxx()
+        Backgenviacorta.ReportProgress(30)
+        If xx.Guarda_FormacortaxlmNUEVA(archivo, clienteauasarse, heading, Ano) Then e.Result = sube(archivo)
+    End Sub
+
+    ''' <summary>The credit return (Backgcreditopendejo): xx writes it, then it is uploaded.</summary>
+    Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
+        Dim archivo As String = IO.Path.Combine(Servidor, clienteauasarse & "credito.xml")
+        preparaxx()
+        Backgcreditopendejo.ReportProgress(30)
+        If xx.Guarda_creditopendejo(archivo, clienteauasarse, heading, Ano) Then e.Result = sube(archivo)
+    End Sub
+
+    ''' <summary>
+    ''' The short-form and credit writer reads the software, the specialist and the refund, payment
+    ''' and account data of the filing from its properties.
+    ''' </summary>
+    Private Sub preparaxx()
+        xx.Servidor = Servidor
+        xx.TSoftwareIdm = TSoftwareIdm
+        xx.TSoftwareVersion = TSoftwareVersion
+        xx.TFormVersion = TFormVersion
+        xx.VercioEspecialist = If(especialista, "1", "")
+        xx.ComoReintegra = efs.ComoReintegra.ToString
+        xx.C65antidadaReintBruto = efs.C65antidadaReintBruto
+        xx.BalancependdePago = efs.BalancependdePago
+        xx.pagoaefectuarElectr = efs.pagoaefectuarElectr
+        xx.fechapagoarealisar = efs.fechapagoarealisar
+        xx.Numerodesucuenta = efs.Numerodesucuenta
+        xx.Numeroderuta = efs.Numeroderuta
+        xx.cuentaANOMBREDE = efs.cuentaANOMBREDE
+        xx.cuentaANOMBREDEY = efs.cuentaANOMBREDEY
+        xx.TipocuentaCheke1aorro2 = efs.TipocuentaCheke1aorro2
+        xx.Prueva = Pruebatest
+    End Sub
+
+    ''' <summary>
+    ''' Uploads the XML on the service versionprueva names, with the session the login left on that
+    ''' proxy, and passes the code to codigoerr. On code 0 efs keeps the confirmation number and the
+    ''' filing time, the way Formrecuperarconfirm2a keeps a confirmation it finds, and is saved.
+    ''' </summary>
+    Private Function sube(ByVal archivo As String) As Boolean
+        Dim respuesta As Object
+        If versionprueva Then
+            MyResponseT = WSProcessTransactionT.Upload(IO.File.ReadAllText(archivo))
+            respuesta = MyResponseT
+        Else
+            MyResponse = WSProcessTransaction.Upload(IO.File.ReadAllText(archivo))
+            respuesta = MyResponse
+        End If
+        codigoerr(Val(respuesta.ResponseCode))
+        If Val(respuesta.ResponseCode) <> 0 Then Return False
+        efs.Eileconfirmacionnum = respuesta.ReceiptNumber
+        efs.efilefechadelserverdeaciendasinmod = respuesta.ResponseMessage
+        ' The filing time comes month first; efs keeps it day first.
+        Dim partes() As String = efs.efilefechadelserverdeaciendasinmod.Split("/")
+        If partes.Length > 2 Then
+            efs.EFFechaHoradeRadicacion = partes(1) & "/" & partes(0) & "/" & partes(2)
+            efs.EileFechaadicional = partes(1) & "/" & partes(0) & "/" & Strings.Left(partes(2), 4)
+        End If
+        Select Case Queacerdespues
+            Case 9
+                efs.EfileConfirmado = 1
+            Case 10
+                efs.EfileConfirmado = 3
+            Case 14
+                efs.EfileConfirmado = 2
+        End Select
+        efs.nombreprograma = nombreprograma
+        efs.TSoftwareIdm = TSoftwareIdm
+        efs.guarda()
+        Return True
+    End Function
+
+    Private Sub BackgroundLarga_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+        If terminaenvio(e) Then mandaaimprimir()
+    End Sub
+
+    Private Sub Backgenviacorta_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+        If terminaenvio(e) Then mandaaimprimir()
+    End Sub
+
+    Private Sub Backgcreditopendejo_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+        If terminaenvio(e) Then mandaaimprimirCredito()
+    End Sub
+
+    ''' <summary>
+    ''' Stops the clock and shows the result of a send: the confirmation number beside
+    ''' # CONFIRMACION and IMPRIMIR to print it again, or the agency's messages. True when the
+    ''' return was confirmed.
+    ''' </summary>
+    Private Function terminaenvio(ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) As Boolean
+        Timer.Stop()
+        i1 = 0
+        i2 = 0
+        progress.Visible = False
+        If e.Error IsNot Nothing Then
+            textBox3.Text = "FALLO ENVIO"
+            TextBox4.Text = e.Error.Message
+            Return False
+        End If
+        If e.Result Is Nothing Then
+            textBox3.Text = "FALLO AL GENERAR EL XML"
+            Return False
+        End If
+        If e.Result Then
+            textBox3.Text = "PLANILLA RADICADA " & efs.EFFechaHoradeRadicacion
+            label5.Visible = True
+            textBox6.Visible = True
+            textBox6.Text = efs.Eileconfirmacionnum
+            Button9.Visible = True
+            Return True
+        End If
+        textBox3.Text = "FALLO ENVIO " & mensage1
+        TextBox4.Text = mensage2 + mensage3
+        Return False
+    End Function
 End Class
 End Namespace

@@ -7,7 +7,8 @@ Namespace fenroria
 ''' </summary>
 Public Class Formadreesstandar
 
-    Private Const BaseURL = "https://secure.shippingapis.com/ShippingAPI.dll"
+    ' The postal service's address API, from its setting (App.config).
+    Private ReadOnly BaseURL As String = Global.My.MySettings.Default.ShippingAPI
     Private wsClient As New WebClient
     Public USPS_UserID As String = "YOUR_USPS_USER_ID"
 
@@ -45,7 +46,7 @@ Public Class Formadreesstandar
             Zip5 = heading(6)
             Zip4 = heading(83)
             Dim url As String
-            url = "https://secure.shippingapis.com/ShippingAPI.dll?API=Verify&XML=<AddressValidateRequest USERID=""" & USPS_UserID & """>"
+            url = BaseURL & "?API=Verify&XML=<AddressValidateRequest USERID=""" & USPS_UserID & """>"
             url = url & "<Address ID=""0"">"
             url = url & "<Address1>" & Address1 & "</Address1>"
             url = url & "<Address2>" & Address2 & "</Address2>"

@@ -90,10 +90,10 @@ Public Class Formrecuperarconfirm2a
             Dim wsrespond As Boolean = False
             Dim separadora() As String
             Dim separadorat() As String
-            ' versionpruevaHacienda selects the test service objects (the T suffix) or the
+            ' versionprueva selects the test service objects (the T suffix) or the
             ' production ones. The two blocks are exclusive, and only the production call passes
             ' tipoformaParaRecupera.
-            If versionpruevaHacienda Then
+            If versionprueva Then
 
 
                 With SecurityT
@@ -233,7 +233,7 @@ Public Class Formrecuperarconfirm2a
 
             End If
 
-            If Not versionpruevaHacienda Then
+            If Not versionprueva Then
 
                 With Security
                     .SoftwareVendorId = TSoftwareVendorId
@@ -474,6 +474,50 @@ Public Class Formrecuperarconfirm2a
         End Try
 
 
+    End Sub
+
+    ''' <summary>
+    ''' The minutes.seconds clock of the search in Label12, as in Efile4, stopped at three minutes;
+    ''' each tick also shows what the search has found so far.
+    ''' </summary>
+    Private Sub Timer_Tick(ByVal sender As Object, ByVal e As EventArgs)
+        i1 = i1 + 1
+        If i1 < 10 Then
+            tSecond = "0" + i1.ToString
+        Else
+            tSecond = i1.ToString
+        End If
+        If tSecond = "60" Then
+            i1 = 0
+            tSecond = "00"
+            i2 = i2 + 1
+            If i2 < 10 Then
+                tMinute = "0" & i2
+            Else
+                tMinute = i2.ToString
+            End If
+        End If
+        Label12.Text = "Tiempo =" + tMinute + "." + tSecond
+        If i2 > 2 Then
+            Timer.Stop()
+            i1 = 0
+            i2 = 0
+        End If
+        TextBox1.Text = texto1
+        TextBox2.Text = texto2
+    End Sub
+
+    ''' <summary>
+    ''' After the search: stops the clock and shows the confirmation number and filing date, or the
+    ''' message, that BackgroundWorker1_DoWork left in texto1 and texto2.
+    ''' </summary>
+    Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs)
+        Timer.Stop()
+        i1 = 0
+        i2 = 0
+        progress.Visible = False
+        TextBox1.Text = texto1
+        TextBox2.Text = texto2
     End Sub
 
 End Class

@@ -41,7 +41,7 @@ Module ModuleEF
     ''' call. Any data stored on them therefore persists across requests until overwritten.
     ''' WithEvents lets Handles clauses elsewhere bind to their events.
     ''' </summary>
-    Friend WithEvents WSProcessTransactionT As New fenroria.WebReferenceTest.EtieServices
+    Friend WithEvents WSProcessTransactionT As New fenroria.WebReferenceTest.CorpEtieServices
     ''' <summary>
     ''' Same single shared instance as the other T-suffixed objects; there is never a fresh one per
     ''' request.
@@ -280,6 +280,11 @@ Module ModuleEF
     ''' Starts False and is independent of versionprueva and Verciongratis.
     ''' </summary>
     Public Pruebatest As Boolean = False
+    ''' <summary>
+    ''' Starts False. When set, Formrecuperarconfirm2a opens the recovered confirmation PDF instead of
+    ''' printing it.
+    ''' </summary>
+    Public botongenerarxlm As Boolean = False
     ''' <summary>
     ''' Starts as "0", but codigoerr1 sets it to "" on entry and only to "1" for result code 0.
     ''' After any call, "1" is therefore the only success marker, and "0" is seen only before the

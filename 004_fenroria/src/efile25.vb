@@ -48,8 +48,8 @@ Public Class efile25
 
         ' Refills the fields from the values efs holds, which efile25_FormClosing writes back and
         ' stores with efs.guarda().
-        textBox1.Text = efs.USUARIO
-        textBox2.Text = efs.PALABRA_CLAVE
+        textBox1.Text = efs.Nombreusuario
+        textBox2.Text = efs.Contrasena
         textBox3.Text = efs.Contrasena2
         TextBox7.Text = efs.Pinfamoso
         TextBox8.Text = efs.Deternmianoprev
@@ -455,7 +455,7 @@ Public Class efile25
                     respoT = WSProcessTransactionT.CitizenPINRegistration(userpininfoT)
 
                     ' Only a ResponseCode of 0 fills mensage1 to mensage3 and stores the
-                    ' credentials, with the receipt number in ConfirmaElUsUario. Any other code
+                    ' credentials, with ConfirmaElUsUario set when a receipt came back. Any other code
                     ' goes to codigoerr, and this method does not assign the mensage values in
                     ' that case.
                     If respoT.ResponseCode = 0 Then
@@ -467,7 +467,7 @@ Public Class efile25
 
                         efs.USUARIO = textBox1.Text
                         efs.PALABRA_CLAVE = textBox2.Text
-                        efs.ConfirmaElUsUario = respoT.ReceiptNumber
+                        efs.ConfirmaElUsUario = respoT.ReceiptNumber <> ""
                         efs.guarda()
                         ' e.Cancel is not set anywhere in this handler, so e.Result is assigned on
                         ' every successful PIN reply; worker_RunWorkerCompleted does not read it.
@@ -537,7 +537,7 @@ Public Class efile25
 
                         efs.USUARIO = textBox1.Text
                         efs.PALABRA_CLAVE = textBox2.Text
-                        efs.ConfirmaElUsUario = respoT.ReceiptNumber
+                        efs.ConfirmaElUsUario = respoT.ReceiptNumber <> ""
                         efs.guarda()
                     Else
                         codigoerr(respoT.ResponseCode)
@@ -608,7 +608,7 @@ Public Class efile25
 
                         efs.USUARIO = textBox1.Text
                         efs.PALABRA_CLAVE = textBox2.Text
-                        efs.ConfirmaElUsUario = respo.ReceiptNumber
+                        efs.ConfirmaElUsUario = respo.ReceiptNumber <> ""
                         efs.guarda()
                         If e.Cancel = False Then
 
@@ -674,7 +674,7 @@ Public Class efile25
 
                         efs.USUARIO = textBox1.Text
                         efs.PALABRA_CLAVE = textBox2.Text
-                        efs.ConfirmaElUsUario = respo.ReceiptNumber
+                        efs.ConfirmaElUsUario = respo.ReceiptNumber <> ""
                         efs.guarda()
                     Else
                         codigoerr(respo.ResponseCode)

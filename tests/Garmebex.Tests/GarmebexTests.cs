@@ -66,6 +66,29 @@ namespace Garmebex.Tests
         }
 
         [Fact]
+        public void LongFormIsWrittenFromSavedRecords()
+        {
+            c.GuardadatabinI(Blank(400), "C1" + dt.FLargaN, data);
+            string[] heding = Blank(251);
+            heding[0x1c] = "123-45-6789";
+            heding[0x16] = "DEL PUEBLO";
+            heding[6] = "00901";
+
+            var xL = new ClassXLMLARGA { Servidor = data, TSoftwareIdm = "77", CantidadaReintNeto = "1,250.40" };
+            string larga = data + "larga.xml";
+            Assert.True(xL.Guarda_FormaLargaxlm(larga, "C1", heding, "2023"));
+
+            XElement root = XDocument.Load(larga).Root;
+            Assert.Equal("{http://Hac.ETie.Tax.schemas2011.LongForm}PR482_2011", root.Name.ToString());
+            Assert.Equal("77", root.Attribute("SoftwareId").Value);
+            XElement info = root.Element("IndividualInfo");
+            Assert.Equal("123456789", info.Element("SocialSecurityNo").Value);
+            Assert.Equal("DEL PUEBLO", info.Element("LastName").Value);
+            Assert.Equal("00901", info.Element("ZipCode").Value);
+            Assert.Equal("1250", root.Element("TaxRefund").Element("Item1").Value);
+        }
+
+        [Fact]
         public void The1040EnvelopeIsWritten()
         {
             string file = data + "1040.xml";

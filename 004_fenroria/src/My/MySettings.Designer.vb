@@ -47,5 +47,14 @@ Namespace My
                 Return CType(Me("fenroria_selvalin_tribwxlb27c"),String)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://secure.shippingapis.com/ShippingAPI.dll")>  _
+        Public ReadOnly Property ShippingAPI() As String
+            Get
+                Return CType(Me("ShippingAPI"),String)
+            End Get
+        End Property
     End Class
 End Namespace

@@ -26,7 +26,7 @@ Namespace fenroria.WebReferenceTest
         
         Public Sub New()
             MyBase.New
-            Me.Url = "http://203.0.113.10/corpetieservices/corpetieservices.asmx"
+            Me.Url = Global.My.MySettings.Default.efile_WebReferenceTest_EtieServices
             If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then
                 Me.UseDefaultCredentials = true
                 Me.useDefaultCredentialsSetExplicitly = false

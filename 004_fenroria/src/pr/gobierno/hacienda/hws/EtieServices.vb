@@ -53,8 +53,8 @@ Public Class EtieServices
     '''<remarks/>
     Public Sub New()
         MyBase.New
-        ' Every instance starts at this endpoint until a caller assigns Url.
-        Me.Url = "https://pws.hacienda.pr.gov/etieservices/etieservices.asmx"
+        ' Every instance starts at the endpoint of its setting (App.config) until a caller assigns Url.
+        Me.Url = Global.My.MySettings.Default.efile_pr_gobierno_hacienda_hws_EtieServices
         ' Default credentials are switched on only for an endpoint that passes the local test: a
         ' localhost host on a port of 1024 or above.
         If (Me.IsLocalFileSystemWebService(Me.Url) = true) Then

@@ -1,0 +1,80 @@
+// The entry point of the fiduciary return that Printfidecomisos calls (there under the name
+// ClassFIDUCIARIOS, whose members this class holds): every page and schedule whose flag the screen
+// set, in one PDF over the fiduciary template. Schedules B and X go through this class's page
+// printers (anejoB_21, anejoxx); the other pages carry the heading and the entries of their records.
+using System;
+using automlib;
+
+namespace GarveMex
+{
+    public partial class ClassFormalargNew
+    {
+        string[] enombres = new string[7];
+        string efechahora = "";
+        string econfirmacion = "";
+        /// <summary>The depreciation (E) records to print: slots 0 to 4 a record name, "1" none; slot 5 "2" adds a blank page.</summary>
+        public string[] Enombres { get { return enombres; } set { enombres = value; } }
+        public string EFFechaHoradeRadicacion { get { return efechahora; } set { efechahora = value; } }
+        public string Eileconfirmacionnum { get { return econfirmacion; } set { econfirmacion = value; } }
+
+        /// <summary>
+        /// Writes PlanillaFiduciarios.pdf: pages 1 and 2 of the return (anejos[1], anejos[2], the
+        /// general record datas), then A2, B (anejoB_21), C, D, E (the records named in Enombres,
+        /// and Edatas1), F, F2, F3, K, L, M, N, O, R, IE, H, W, V, J and X (anejoxx), each when its
+        /// CKBAnejo flag is set. False when the file can't be written.
+        /// </summary>
+        public bool Fiduciarios(string[] heding, bool[] anejos)
+        {
+            try
+            {
+                pdf_generado = Direcion_Generar_pdf + "PlanillaFiduciarios.pdf";
+                if (Vercionestudiantyl) datasalidasyactivado = true;
+                PaginasPdf p = new PaginasPdf("GarveMex.planillreg.PlanillaFiduciarios.pdf", pdf_generado) { activado = datasalidasyactivado, estudiantil = Vercionestudiantyl, borrador = true, Ano = Ano };
+                Efiledataextra ef = new Efiledataextra(Servidor, Clientid);
+                if (anejos.Length > 1 && anejos[1]) p.Pagina(1, heding, basio, datas);
+                if (anejos.Length > 2 && anejos[2]) p.Pagina(2, heding, basio, datas);
+                if (CKBAnejoA2) p.Pagina(3, heding, basio, Anejoa2);
+                if (CKBAnejoB)
+                {
+                    p.document.SetPageSize(p.reader.GetPageSize(10));
+                    anejoB_21(heding, p.document, p.cb, ef, p.writer, p.reader, 0);
+                }
+                if (CKBAnejoC) p.Pagina(4, heding, basio, Cdatas);
+                if (CKBAnejoD) p.Pagina(5, heding, basio, Ddatas, Ddatasi, Ddatasii, DdatasiiD);
+                if (CKBAnejoE)
+                {
+                    for (int i = 0; i < 5 && i < Enombres.Length; i++)
+                        if (Enombres[i] != "1")
+                            p.Pagina(6, heding, basio, c.BinRecordLectorI(Clientid + Enombres[i], Servidor));
+                    if (Enombres.Length > 5 && Enombres[5] == "2") p.Pagina(6, heding, true, arraytemporero);
+                    if (Edatas1 != null) p.Pagina(7, heding, basio, Edatas1);
+                }
+                if (CKBAnejoF) p.Pagina(13, heding, basio, FFdatas);
+                if (CKBAnejoF2) p.Pagina(14, heding, basio, FFdatalistvieu1, Ffdatalistview2);
+                if (CKBAnejoF3) p.Pagina(15, heding, basio, Ffdatalistview3, Fdatas6);
+                bool[] kr = { CKBAnejoK, CKBAnejoL, CKBAnejoM, CKBAnejoN, CKBAnejoO };
+                string[][] krdatas = { Kdatas, Ldatas, Mdatas, Ndatas, Odatas };
+                for (int i = 0; i < kr.Length; i++)
+                    if (kr[i]) p.Pagina(16 + i, heding, basio, krdatas[i]);
+                if (CKBAnejoR) p.Pagina(21, heding, basio, Rdatas, R1datas);
+                if (CKBAnejoIE) p.Pagina(22, heding, basio, IEdatas);
+                if (CKBAnejoH) p.Pagina(23, heding, basio, Hdatas, HdatasinF);
+                if (CKBAnejoW) p.Pagina(24, heding, basio, Wdatas, Wdatas2);
+                if (CKBAnejoV) p.Pagina(25, heding, basio, Vdatas);
+                if (CKBAnejoJ) p.Pagina(26, heding, basio, Jdatas);
+                if (CKBAnejoX)
+                {
+                    p.document.SetPageSize(p.reader.GetPageSize(57));
+                    anejoxx(heding, p.document, p.cb, ef, p.writer, p.reader, 0);
+                }
+                p.Cerrar();
+                return true;
+            }
+            catch (Exception ex)
+            {
+                c.trampa(1, ex.Message);
+                return false;
+            }
+        }
+    }
+}

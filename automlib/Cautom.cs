@@ -323,11 +323,7 @@ namespace automlib
         public string iso3Astat(string state, bool usState)
         {
             string s = (state ?? "").Trim().ToUpperInvariant();
-            if (usState)
-            {
-                if (s.StartsWith("US-")) s = s.Substring(3);
-                return Subdivisiones.EstadosUS.Contains(s) ? "US-" + s : "";
-            }
+            if (usState && !s.StartsWith("US-")) s = "US-" + s;
             return Subdivisiones.Existe(s) ? s : "";
         }
 

@@ -109,9 +109,6 @@ namespace automlib
         public string Forma6042 { get { return "forma6042.amf"; } }
         public string forma4806se { get { return "forma4806se.amf"; } }
         public string AnejoPCI { get { return "anejopci.amf"; } }
-        public string AnejoB1p2Corp { get { return "anejob1p2corp.amf"; } }
-        public string FormaCorp2 { get { return "formacorp2.amf"; } }
-        public string FormaSoci4 { get { return "formasoci4.amf"; } }
         public string FCortaEF { get { return "fcortaef.amf"; } }
         public string AnejDEP { get { return "anejdep.amf"; } }
         public string AnejoBcb { get { return "anejobcb.amf"; } }

@@ -11,7 +11,6 @@ namespace automlib
         public bool datasalidasyactivado { get; set; }
         /// <summary>True reads the list from the individual store, else from the other.</summary>
         public bool Planillaindividuo { get; set; }
-        public string Servidor { get; set; } = "";
 
         /// <summary>
         /// Draws the list record clienteauasarse + archivo: a heading with the taxpayer's name
@@ -22,7 +21,8 @@ namespace automlib
         {
             var c = new Cautom();
             string key = clienteauasarse + archivo;
-            string[] datos = Planillaindividuo ? c.BinRecordLectorI(key, Servidor) : c.BinRecordLector(key, Servidor);
+            // The callers give no server: the list is read from the default data folder.
+            string[] datos = Planillaindividuo ? c.BinRecordLectorI(key, "") : c.BinRecordLector(key, "");
             using (var f = new Font("Arial", 9))
             using (var fb = new Font("Arial", 11, FontStyle.Bold))
             {

@@ -15,14 +15,9 @@ namespace automlib
         }
     }
 
-    /// <summary>The state and subdivision codes iso3Astat recognises.</summary>
+    /// <summary>The subdivision codes iso3Astat recognises.</summary>
     static class Subdivisiones
     {
-        /// <summary>US states, the District of Columbia and the territories, as postal codes.</summary>
-        public static readonly HashSet<string> EstadosUS = new HashSet<string>(
-            ("AL AK AZ AR CA CO CT DE DC FL GA HI ID IL IN IA KS KY LA ME MD MA MI MN MS MO MT NE NV NH NJ NM NY NC ND OH OK OR PA RI SC SD TN TX UT VT VA WA WV WI WY "
-            + "AS GU MP PR UM VI").Split(' '));
-
         static HashSet<string> iso;
 
         /// <summary>Whether code is an ISO 3166-2 subdivision code (Data/iso3166-2.txt).</summary>

@@ -8,7 +8,7 @@ namespace automlib
     {
         public FormFavorEsperer()
         {
-            Text = "Tributa";
+            Text = "Favor esperar";
             ClientSize = new Size(300, 80);
             StartPosition = FormStartPosition.CenterScreen;
             ControlBox = false;

@@ -25,7 +25,7 @@ ETIE_DATA=${ETIE_DATA:-$RUN/etie-data} nohup mono "$RUN/site/bin/EtieHost.exe" "
 echo $! > "$RUN/services.pid"
 # "Serving" is logged once the port is ours; then the first request warms ASP.NET up.
 tries=0
-until grep -q Serving "$RUN/services.log" && curl -sf -o /dev/null "$URL?wsdl"; do
+until grep -qs Serving "$RUN/services.log" && curl -sf -o /dev/null "$URL?wsdl"; do
   tries=$((tries + 1))
   if [ $tries -gt 120 ] || ! kill -0 "$(cat "$RUN/services.pid")" 2>/dev/null; then
     echo "stand-in services did not start; see $RUN/services.log" >&2

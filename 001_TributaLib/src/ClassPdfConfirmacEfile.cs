@@ -109,7 +109,7 @@ public bool Eflieconfirmado(string[] heding, int tIp)
         // one. For example, "C:\out\" gives "C:\out\ConfirmEfile.pdf". FileMode.Create overwrites
         // any earlier confirmation at that path.
         pdf_generado = Direcion_Generar_pdf + @"ConfirmEfile.pdf";
-        Document doc = new Document(psize, 50, 50, 50, 50);
+        Document doc = new GarveMex.Document(psize, 50, 50, 50, 50);
         PdfWriter writer = PdfWriter.GetInstance(doc, new FileStream(pdf_generado, FileMode.Create));
         doc.Open();
         PdfContentByte cb = writer.DirectContent;

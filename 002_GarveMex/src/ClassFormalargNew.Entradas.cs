@@ -1,9 +1,11 @@
 // The entry point of the fiduciary return that Printfidecomisos calls (there under the name
 // ClassFIDUCIARIOS, whose members this class holds): every page and schedule whose flag the screen
-// set, in one PDF over the fiduciary template. Schedules B and X go through this class's page
-// printers (anejoB_21, anejoxx); the other pages carry the heading and the entries of their records.
+// set, in one PDF over the fiduciary template. Schedules B, N (with the E, E1 and detail pages of
+// each business), O and X go through this class's page printers (anejoB_21, anejoNN, anejoO,
+// anejoxx); the other pages carry the heading and the entries of their records.
 using System;
 using automlib;
+using iTextSharp.text;
 
 namespace GarveMex
 {
@@ -20,8 +22,9 @@ namespace GarveMex
         /// <summary>
         /// Writes PlanillaFiduciarios.pdf: pages 1 and 2 of the return (anejos[1], anejos[2], the
         /// general record datas), then A2, B (anejoB_21), C, D, E (the records named in Enombres,
-        /// and Edatas1), F, F2, F3, K, L, M, N, O, R, IE, H, W, V, J and X (anejoxx), each when its
-        /// CKBAnejo flag is set. False when the file can't be written.
+        /// and Edatas1), F, F2, F3, K, L, M, N (anejoNN), O (anejoO, Odatas one record), R, IE, H,
+        /// W, V, J and X (anejoxx), each when its CKBAnejo flag is set. False when the file can't
+        /// be written.
         /// </summary>
         public bool Fiduciarios(string[] heding, bool[] anejos)
         {
@@ -52,10 +55,17 @@ namespace GarveMex
                 if (CKBAnejoF) p.Pagina(13, heding, basio, FFdatas);
                 if (CKBAnejoF2) p.Pagina(14, heding, basio, FFdatalistvieu1, Ffdatalistview2);
                 if (CKBAnejoF3) p.Pagina(15, heding, basio, Ffdatalistview3, Fdatas6);
-                bool[] kr = { CKBAnejoK, CKBAnejoL, CKBAnejoM, CKBAnejoN, CKBAnejoO };
-                string[][] krdatas = { Kdatas, Ldatas, Mdatas, Ndatas, Odatas };
+                bool[] kr = { CKBAnejoK, CKBAnejoL, CKBAnejoM };
+                string[][] krdatas = { Kdatas, Ldatas, Mdatas };
                 for (int i = 0; i < kr.Length; i++)
                     if (kr[i]) p.Pagina(16 + i, heding, basio, krdatas[i]);
+                Rectangle vertical = p.reader.GetPageSize(49);
+                if (CKBAnejoN) anejoNN(heding, p.document, p.cb, ef, p.writer, p.reader, 0, p.reader, vertical.Width, vertical);
+                if (CKBAnejoO)
+                {
+                    p.document.SetPageSize(vertical);
+                    anejoO(heding, p.document, p.cb, ef, p.writer, p.reader, 0, vertical.Width, vertical, Odatas, 0);
+                }
                 if (CKBAnejoR) p.Pagina(21, heding, basio, Rdatas, R1datas);
                 if (CKBAnejoIE) p.Pagina(22, heding, basio, IEdatas);
                 if (CKBAnejoH) p.Pagina(23, heding, basio, Hdatas, HdatasinF);

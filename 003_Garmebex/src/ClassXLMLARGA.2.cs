@@ -12,23 +12,13 @@ namespace Garmebex
     {
         /// <summary>
         /// Writes the long form to achivoaguardar from heding (slots up to 0x8f are read; 0x1c and
-        /// 0x2e must not be null) and the settings, reading the client's long-form record. When
-        /// Prueva is on, the file is opened afterwards. Returns true, or reports the error through
-        /// trampa and returns false.
+        /// 0x2e must not be null) and the settings. When Prueva is on, the file is opened
+        /// afterwards. Returns true, or reports the error through trampa and returns false.
         /// </summary>
         public bool Guarda_FormaLargaxlm(string achivoaguardar, string clienteid, string[] heding, string Ano)
         {
             try
             {
-                string[] Dataefiles = new string[200];
-                for (int llleg = 0; llleg < Dataefiles.Length; llleg++)
-                {
-                    Dataefiles[llleg] = "";
-                }
-                string[] dataClient = c.BinRecordLectorI(clienteid + FLargaN, Servidor);
-                if (dataClient == null)
-                { dataClient = Dataefiles; }
-
                 XmlWriterSettings xws = new XmlWriterSettings();
                 xws.Indent = true;
                 xws.OmitXmlDeclaration = false;

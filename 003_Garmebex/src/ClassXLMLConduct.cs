@@ -128,8 +128,10 @@ namespace Garmebex {
         /// Writes the conduit entity return to achivoaguardar: the root with the software
         /// settings, the entity header from heding, Ano and the payment date in efs, and
         /// ScheduleR1 from the client's Schedule R1 records (clienteid + "c1" + AnejoR, where the
-        /// checker counts them). It then checks the file with Valida_Conducto, which leaves the
-        /// errors in listaqerrores1; a failure while writing leaves its message there too.
+        /// checker counts them) and, when the client has one, Statement22 from its detail 22
+        /// (clienteid + "Con" + AnejDETA21, the record the checker and the print screen read). It
+        /// then checks the file with Valida_Conducto, which leaves the errors in listaqerrores1; a
+        /// failure while writing leaves its message there too.
         /// </summary>
         public bool Guarda_condu(string achivoaguardar, string clienteid, string[] heding, string Ano, Efiledataextra efs)
         {
@@ -156,6 +158,8 @@ namespace Garmebex {
                     writer.WriteElementString("PaymentDate", efs.fechapagoarealisar);
                     writer.WriteEndElement();
                     anejoR1futoro(writer, c.BinRecordLector(clienteid + "c1" + AnejoR, Servidor), null);
+                    string[] detalle22 = c.BinRecordLector(clienteid + "Con" + AnejDETA21, Servidor);
+                    if (detalle22 != null) anejostatement22(writer, detalle22, "");
                     writer.WriteEndElement();
                 }
                 Valida_Conducto(achivoaguardar);

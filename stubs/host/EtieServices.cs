@@ -271,9 +271,8 @@ namespace EtieStandIn
                 case -200: return "Invalid tax form format.";
                 case -222: return "An amended return needs an original return filed electronically.";
                 case -303: return "Invalid bank routing number.";
-                case -903: return "The user name must have at least 7 characters.";
+                case -903: return "The user name already exists or has fewer than 7 characters.";
                 case -906: return "Invalid SoftwareId.";
-                case -1001: return "Invalid Username";
                 case -1003: return "The information required to create the user was sent incorrectly.";
                 case -2100: return "XLM submitted not equal to original filed";
                 case -2101: return "Social Security not found";
@@ -350,7 +349,7 @@ namespace EtieStandIn
             {
                 string file = Path.Combine(Folder(store), "users.tsv");
                 var users = Rows(file);
-                if (users.Any(u => string.Equals(u[0], userName, StringComparison.OrdinalIgnoreCase))) return Answer(-1001);
+                if (users.Any(u => string.Equals(u[0], userName, StringComparison.OrdinalIgnoreCase))) return Answer(-903);
                 if (pin != null && users.Any(u => u[5] == pin)) return Answer(-112906);
                 string receipt = "R" + DateTime.Now.Year + Next(store, "receipt").ToString("D8");
                 Add(file, userName, Hash(password), ssn, Plain(name), receipt, pin, spouseSsn, DateTime.Now.ToString(DateFormat, CultureInfo.InvariantCulture));

@@ -218,11 +218,11 @@ Public Class EfileTests
         inicia(9, deuda:="1200")
         pulsa(descargo(), "Button1")
         Dim pago As fechadepagocotejo = pantalla(Of fechadepagocotejo)()
-        Dim manana As DateTime = DateTime.Today.AddDays(1)
+        Dim ayer As DateTime = DateTime.Today.AddDays(-1)
         control(Of TextBox)(pago, "TextBox2").Text = "1200"
-        control(Of TextBox)(pago, "textBox1").Text = manana.Month.ToString()
-        control(Of TextBox)(pago, "TextBox3").Text = manana.Day.ToString()
-        control(Of TextBox)(pago, "TextBox4").Text = manana.Year.ToString()
+        control(Of TextBox)(pago, "textBox1").Text = ayer.Month.ToString()
+        control(Of TextBox)(pago, "TextBox3").Text = ayer.Day.ToString()
+        control(Of TextBox)(pago, "TextBox4").Text = ayer.Year.ToString()
         control(Of TextBox)(pago, "TextBox7").Text = "12345678"
         control(Of TextBox)(pago, "TextBox6").Text = "12345678"
         control(Of TextBox)(pago, "textBox93").Text = "JUAN DEL PUEBLO"

@@ -66,9 +66,8 @@ namespace Garmebex.Tests
         }
 
         [Fact]
-        public void LongFormIsWrittenFromSavedRecords()
+        public void LongFormIsWrittenFromTheHeader()
         {
-            c.GuardadatabinI(Blank(400), "C1" + dt.FLargaN, data);
             string[] heding = Blank(251);
             heding[0x1c] = "123-45-6789";
             heding[0x16] = "DEL PUEBLO";
@@ -123,6 +122,18 @@ namespace Garmebex.Tests
             corp.Valida_FormaLargaxlm(bad);
             Assert.StartsWith("ERROR", corp.listaqerrores);
             Assert.Contains("ReturnHeader", corp.listaqerrores);
+
+            // The conduit and exempt organisation schemas reject a return without its header too;
+            // the exempt organisation's error is also marked in cadenaerror, which its check reads.
+            File.WriteAllText(data + "bad2.xml", "<n1:PR480.2_2023 xmlns:n1=\"http://suri.hacienda.pr.gov.CITECPRM2023.schema\"/>");
+            var conducto = new ClassXLMLConduct();
+            conducto.Valida_Conducto(data + "bad2.xml");
+            Assert.Contains("ReturnHeader", conducto.listaqerrores1);
+            File.WriteAllText(data + "bad3.xml", "<n1:PR4807_2023 xmlns:n1=\"http://suri.hacienda.pr.gov.CITNPPRM2023.schema\"/>");
+            var exenta = new ClassXLMLSinlucro();
+            exenta.Valida_Sinfin(data + "bad3.xml");
+            Assert.Contains("ReturnHeader", exenta.listaqerrores1);
+            Assert.Equal(dt.DSP, exenta.cadenaerror[0]);
         }
 
         /// <summary>A complete header: tax year 2023, a San Juan address, incorporated in Puerto Rico.</summary>
@@ -182,6 +193,7 @@ namespace Garmebex.Tests
             Guarda(dt.FormaCond, 800, "409=1", "394=7875551234", "395=ANA RIVERA", "397=x@y.com", "663=1");
             Guarda(dt.forma4806EC, 400, "0=" + dt.DSP, "3=123456789", "20=812345678", "133=1", "145=1", "294=1");
             Guarda("c1" + dt.AnejoR, 400, "0=" + dt.DSP, "1=SOCIEDAD DOS", "2=660123456", "33=1200");
+            Guarda("Con" + dt.AnejDETA21, 10, "0=" + dt.DSP, "1=AJUSTE", "2=500", "3=300", "5=1");
             var check = new ClassCualificaConduct(data, "C1", Heading("660000002", "SOCIEDAD UNO", "GNPART")) { Ano = "2023" };
             string[] porque;
             Assert.True(check.Cualifica(out porque), string.Join("|", porque));
@@ -189,6 +201,7 @@ namespace Garmebex.Tests
             Assert.Equal("{http://suri.hacienda.pr.gov.CITECPRM2023.schema}PR480.2_2023", xml.Name.ToString());
             Assert.Equal("SOCIEDAD DOS", xml.Element("ScheduleR1").Element("Detail").Element("R1_Name").Value);
             Assert.Equal("1200", xml.Element("ScheduleR1").Element("Part2Totals").Element("R1_Item9").Value);
+            Assert.Equal("500", xml.Element("Statement22").Element("RegTotals").Element("Stm22_Reg_Total1").Value);
 
             // The voucher's entity closes its year in June.
             Guarda(dt.forma4806EC, 400, "0=" + dt.DSP, "3=123456789", "20=812345678", "29=6", "133=1", "145=1", "294=1");

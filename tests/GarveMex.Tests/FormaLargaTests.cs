@@ -71,8 +71,6 @@ namespace GarveMex.Tests
                     p.FF = true;
                     p.AnejoB2 = true;
                     p.BNdatas = Cliente.Record(60);
-                    // Another folder: the PDF package leaves the first file open until it is collected.
-                    if (tIp == 1) p.Direcion_Generar_pdf = cl.Servidor + "/";
 
                     Assert.True(p.AnejoFyB2(f1, blank, blank, intro, tIp));
 

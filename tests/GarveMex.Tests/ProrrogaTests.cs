@@ -47,8 +47,7 @@ namespace GarveMex.Tests
                 PdfTexts.RightAt(page, "VOID", 612 - 20, 792 - 352, Bold);
                 Assert.DoesNotContain(page, t => t.Text.Contains("LICENCIA ESTUDIANTIL"));
 
-                // Another folder: the PDF package leaves the first file open until it is collected.
-                var s = new Classprorogapdf { Direcion_Generar_pdf = cl.Servidor + "/", datasalidasyactivado = false, Vercionestudiantyl = true };
+                var s = new Classprorogapdf { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = false, Vercionestudiantyl = true };
                 Assert.True(s.proroga_pdf(anejo, intro, 1, true, false));
                 page = PdfTexts.Read(s.pdf_generado, 1);
                 Assert.Equal(2, page.FindAll(t => t.Text.StartsWith("LICENCIA ESTUDIANTIL")).Count);

@@ -6,9 +6,10 @@ namespace GarveMex.Tests
 {
     public class FiduciariosTests
     {
-        // Printfidecomisos: PREVIEW of the fiduciary return's pages 1 and 2 and schedule K
-        // (ClassFormalargNew.Fiduciarios), then PRINT of C and R (and K, still ticked) into the
-        // folder chosen with SAVE / DIRECTORIO.
+        // Printfidecomisos: PREVIEW of the fiduciary return's pages 1 and 2, schedule K and, through
+        // their page printers, N (anejoNN, two pages) and O (anejoO) (ClassFormalargNew.Fiduciarios),
+        // then PRINT of C and R (and K, N and O, still ticked) into the folder chosen with SAVE /
+        // DIRECTORIO.
         [Fact]
         public void PreviewThenPrintIntoTheChosenFolder()
         {
@@ -18,24 +19,28 @@ namespace GarveMex.Tests
                 cl.SaveI(cl.dt.incent, Cliente.Record(100, 4, "8,800"));
                 cl.SaveI(cl.dt.AnejoK, Cliente.Record(50, 0, cl.dt.DSP, 2, "K-RENTA"));
                 cl.SaveI(cl.dt.AnejoC, Cliente.Record(50, 6, "C-66"));
+                cl.SaveI(cl.dt.AnejoN, Cliente.Record(500, 0, cl.dt.DSP, 101, "NEGOCIO UNO"));
+                cl.SaveI(cl.dt.AnejoO, Cliente.Record(100, 2, "O-DOS"));
                 using (var f = Pantalla.Abre<Printfidecomisos>(cl))
                 {
-                    Pantalla.Marca(f, 221, 222, 1);
+                    Pantalla.Marca(f, 221, 222, 1, 4, 5);
                     string pdf = new Cautom().DirecionDataI + "PlanillaFiduciarios.pdf";
                     Pantalla.Imprime(f, false);
                     Pantalla.Lector(pdf);
                     var paginas = Pantalla.Paginas(pdf);
-                    Assert.Equal(3, paginas.Count);
+                    Assert.Equal(6, paginas.Count);
                     PdfTexts.At(paginas[0], "SUCESION PEREZ", 40, 720);
                     PdfTexts.At(paginas[1], "8,800", 74, 682);
                     PdfTexts.At(paginas[2], "K-RENTA", 74, 682);
+                    PdfTexts.At(paginas[3], "NEGOCIO UNO", 22, 685);
+                    PdfTexts.At(paginas[5], "O-DOS", 552.41f, 664);
 
                     string carpeta = Path.Combine(cl.Servidor, "elegida");
                     Directory.CreateDirectory(carpeta);
                     Pantalla.Marca(f, 113, 226, 6);
                     Pantalla.Imprime(f, true, carpeta);
                     paginas = Pantalla.Paginas(Path.Combine(carpeta, "PlanillaFiduciarios.pdf"));
-                    Assert.Equal(3, paginas.Count);
+                    Assert.Equal(6, paginas.Count);
                     PdfTexts.At(paginas[0], "C-66", 74, 682);
                     PdfTexts.At(paginas[1], "K-RENTA", 74, 682);
                     Assert.False(File.Exists(pdf));

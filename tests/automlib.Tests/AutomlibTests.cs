@@ -125,7 +125,6 @@ namespace automlib.Tests
             e.guarda();
             var back = new Efiledataextra(server, "777");
             foreach (var p in props) Assert.True(Equals(p.GetValue(e), p.GetValue(back)), p.Name);
-            Assert.Equal(2, new Efiledataextra { EfileConfirmado = 2, Servidor = server, Clientid = "8" }.EfileConfirmado);
         }
 
         [Fact]

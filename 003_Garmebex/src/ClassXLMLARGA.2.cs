@@ -28,12 +28,7 @@ namespace Garmebex
                 string str = "";
                 using (XmlWriter writer = XmlWriter.Create(achivoaguardar, xws))
                 {
-                    writer.WriteStartElement("n1", "PR482_2011", "http://Hac.ETie.Tax.schemas2011.LongForm");
-                    writer.WriteAttributeString("SoftwareId", TSoftwareIdm);
-                    writer.WriteAttributeString("SoftwareVersion", TSoftwareVersion);
-                    writer.WriteAttributeString("DocumentId", TFormVersion);
-                    writer.WriteAttributeString("FreeTaxForm", Verciongratis);
-                    writer.WriteAttributeString("xmlns", "xsi", null, "http://www.w3.org/2001/XMLSchema-instance");
+                    EscritorEfile.Raiz(writer, "PR482_2011", "http://Hac.ETie.Tax.schemas2011.LongForm", TSoftwareIdm, TSoftwareVersion, TFormVersion, Verciongratis);
 
                     writer.WriteStartElement("IndividualInfo");
                     writer.WriteElementString("DeseasedDuringTheYear", "N");

@@ -142,21 +142,8 @@ namespace Garmebex {
                 xws.Encoding = System.Text.Encoding.UTF8;
                 using (XmlWriter writer = XmlWriter.Create(achivoaguardar, xws))
                 {
-                    writer.WriteStartElement("n1", "PR480.2_2023", "http://suri.hacienda.pr.gov.CITECPRM2023.schema");
-                    writer.WriteAttributeString("SoftwareId", TSoftwareIdm);
-                    writer.WriteAttributeString("SoftwareVersion", TSoftwareVersion);
-                    writer.WriteAttributeString("DocumentId", TFormVersion);
-                    writer.WriteAttributeString("FreeTaxForm", Verciongratis);
-                    writer.WriteAttributeString("xmlns", "xsi", null, "http://www.w3.org/2001/XMLSchema-instance");
-                    writer.WriteStartElement("ReturnHeader");
-                    writer.WriteElementString("TaxYear", Ano);
-                    writer.WriteElementString("EmployerIdNo", heding[10].Replace("-", ""));
-                    writer.WriteElementString("Name", heding[37]);
-                    writer.WriteElementString("PostalAddress", heding[4]);
-                    writer.WriteElementString("PreparerType", TipopreparadorEsp1ind2);
-                    writer.WriteElementString("IPAddress", ipsdresss);
-                    writer.WriteElementString("PaymentDate", efs.fechapagoarealisar);
-                    writer.WriteEndElement();
+                    EscritorEfile.Raiz(writer, "PR480.2_2023", "http://suri.hacienda.pr.gov.CITECPRM2023.schema", TSoftwareIdm, TSoftwareVersion, TFormVersion, Verciongratis);
+                    EscritorEfile.EncabezadoEntidad(writer, Ano, heding, TipopreparadorEsp1ind2, ipsdresss, efs);
                     anejoR1futoro(writer, c.BinRecordLector(clienteid + "c1" + AnejoR, Servidor), null);
                     string[] detalle22 = c.BinRecordLector(clienteid + "Con" + AnejDETA21, Servidor);
                     if (detalle22 != null) anejostatement22(writer, detalle22, "");

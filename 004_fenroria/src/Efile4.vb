@@ -235,11 +235,11 @@ Public Class Efile4
     ''' <summary>
     ''' Builds the confirmation PDF and hands it to Acrobat Reader. Long returns (Queacerdespues 14)
     ''' use form type 2. After a failed login, code 3 is used with the TextBox4 text and
-    ''' mensage2/mensage3; otherwise code 1.
+    ''' mensage2/mensage3, which TributaLib's receipt prints as the log; otherwise code 1.
     ''' </summary>
     Private Sub mandaaimprimir()
         Try
-            Dim pdfgeneradorefile As New GarveMex.ClassPdfConfirmacEfile
+            Dim pdfgeneradorefile As Object = New GarveMex.ClassPdfConfirmacEfile
             Dim fullPath As String
             Dim entricaciopdf As Integer = 1
             pdfgeneradorefile.Direcion_Generar_pdf = cc.DirecionDataI
@@ -250,6 +250,7 @@ Public Class Efile4
                 pdfgeneradorefile.Tipodeforma = 2
             End If
             If werror Then
+                pdfgeneradorefile = New TributaLib.ClassPdfConfirmacEfile
                 pdfgeneradorefile.Mensage = TextBox4.Text
                 pdfgeneradorefile.Mensage2 = mensage2
                 pdfgeneradorefile.Mensage3 = mensage3

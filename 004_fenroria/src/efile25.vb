@@ -153,7 +153,7 @@ Public Class efile25
 
 
         Try
-            Dim mand As New ClassPdfConfirmacEfile
+            Dim mand As New TributaLib.ClassPdfConfirmacEfile
             mand.Direcion_Generar_pdf = cc.DirecionDataI
             mand.Vercionestudiantyl = True
 

@@ -268,6 +268,9 @@ Public Class EfileTests
         Assert.StartsWith("R", control(Of TextBox)(registro, "TextBox6").Text)
         Assert.True(efs.ConfirmaElUsUario)
         Assert.Equal("sinpin" & ssn, efs.USUARIO)
+        ' The registration receipt (TributaLib's) shows the agency's receipt number.
+        pulsa(registro, "Button4")
+        muestra("ConfirmEfile.pdf", control(Of TextBox)(registro, "TextBox6").Text)
 
         ' Each registration on the screen anew: a send hides the other button.
         registro.Close()
@@ -324,12 +327,12 @@ Public Class EfileTests
         Assert.Equal(3, efs.EfileConfirmado)
         muestra(heading(28) & "ConfirmCredito.pdf", numero)
 
-        ' A wrong password: the login fails with the agency's code.
-        envio.Close()
-        principal.Efile4Menu.PerformClick()
-        envio = pantalla(Of Efile4)()
+        ' A wrong password: the login fails with the agency's code, and IMPRIMIR then prints its
+        ' log with the agency's message through TributaLib's receipt.
         entra(envio, "credito" & ssn, "otra")
         Assert.Equal("FALLO LOGIN Error # -101", envio.textBox3.Text)
+        pulsa(envio, "Button9")
+        muestra("ConfirmEfile.pdf", "El nombre de usuario")
     End Sub
 
     <Fact>

@@ -1,6 +1,7 @@
 using System;
 using System.Windows.Forms;
 using System.IO;
+using TributaLib;
 using iTextSharp.text;
 using iTextSharp.text.pdf;
 using automlib;

@@ -1,6 +1,7 @@
 using System;
 
 using System.Windows.Forms;
+using TributaLib;
 using iTextSharp.text.pdf;
 using iTextSharp.text;
 using System.Drawing;

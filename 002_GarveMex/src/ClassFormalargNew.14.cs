@@ -9,6 +9,7 @@
  * was already drawn.
  */
 using System;
+using TributaLib;
 using iTextSharp.text;
 using iTextSharp.text.pdf;
 

@@ -20,6 +20,7 @@ using System.Reflection;
 
 using Microsoft.Win32;
 
+using TributaLib;
 using iTextSharp.text;
 using iTextSharp.text.pdf;
 

@@ -9,6 +9,7 @@
  * expects.
  */
 using System;
+using TributaLib;
 using iTextSharp.text.pdf;
 using iTextSharp.text;
 using System.Web;

@@ -12,6 +12,7 @@ using System.Collections;
 using System.Drawing.Printing;
 using System.Web.UI.WebControls;
 using System.Windows.Forms;
+using TributaLib;
 using iTextSharp.text;
 using iTextSharp.text.pdf;
 using automlib;

@@ -10,6 +10,7 @@
 using System;
 using System.Windows.Forms;
 
+using TributaLib;
 using iTextSharp.text;
 using iTextSharp.text.pdf;
 using iTextSharp.text.pdf.codec;

@@ -7,6 +7,7 @@
  * set does a second do-while rescan from the start over template page 52.
  */
 using System;
+using TributaLib;
 using iTextSharp.text.pdf;
 using iTextSharp.text;
 using automlib;

@@ -9,6 +9,7 @@
  * datasalidasyactivado, which changes the stamps on pages 11 and 12.
  */
 using System;
+using TributaLib;
 using iTextSharp.text.pdf;
 
 using iTextSharp.text;

@@ -13,6 +13,7 @@ using System.Windows.Forms;
 using System.Web;
 using System.IO;
 using System.Reflection;
+using TributaLib;
 using iTextSharp.text.pdf;
 using iTextSharp.text;
 using automlib;

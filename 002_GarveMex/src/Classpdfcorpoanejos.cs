@@ -1,6 +1,7 @@
 using System;
 using System.Reflection;
 using System.Windows.Forms;
+using TributaLib;
 using iTextSharp.text;
 using iTextSharp.text.pdf;
 

@@ -10,6 +10,7 @@
 using System;
 using System.IO;
 using System.Reflection;
+using TributaLib;
 using iTextSharp.text.pdf;
 using iTextSharp.text;
 using System.Windows.Forms;

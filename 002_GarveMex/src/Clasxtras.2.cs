@@ -5,6 +5,7 @@ using System.Resources;
 using System.Drawing;
 using System.IO;
 using System.Web;
+using TributaLib;
 using iTextSharp.text;
 using iTextSharp.text.pdf;
 using automlib;

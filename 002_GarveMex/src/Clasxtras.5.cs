@@ -1,6 +1,7 @@
 using System;
 using System.IO;
 using System.Reflection;
+using TributaLib;
 using iTextSharp.text;
 using iTextSharp.text.pdf;
 using automlib;

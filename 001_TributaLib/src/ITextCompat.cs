@@ -3,6 +3,7 @@
 // Esenatextoalineado is its ShowTextAligned (the 4-argument calls draw unrotated).
 // It also registers this assembly with BaseFont, so that the Arial font the CRIM printers load as
 // "TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf" is found among its embedded resources.
+// GarveMex's printers build on it, and find the Document below in their own namespace.
 using System;
 using iTextSharp.text;
 using iTextSharp.text.pdf;

@@ -125,6 +125,9 @@ namespace Garmebex
 
 
 
+                        // Each record starts from no form type, so the last record's item 10 left
+                        // in ty does not carry over.
+                        ty = "";
                         if (ss == true)
                         {
                             ty = "EC"; 

@@ -128,10 +128,14 @@ namespace Garmebex {
         /// Writes the conduit entity return to achivoaguardar: the root with the software
         /// settings, the entity header from heding, Ano and the payment date in efs, and
         /// ScheduleR1 from the client's Schedule R1 records (clienteid + "c1" + AnejoR, where the
-        /// checker counts them) and, when the client has one, Statement22 from its detail 22
-        /// (clienteid + "Con" + AnejDETA21, the record the checker and the print screen read). It
-        /// then checks the file with Valida_Conducto, which leaves the errors in listaqerrores1; a
-        /// failure while writing leaves its message there too.
+        /// checker counts them), Statement12 and Statement13 from the lines of schedules E and E1
+        /// (clienteid + "1".."5" + AnejoE, which the checker adds, and "1".."3" + AnejoE1, which
+        /// the conduit printer details as 12 and 13), the entries of taxpayer "1" at +12 (the
+        /// entity is its one taxpayer) as sequence 1, each only when the client has an entry or
+        /// record, and, when the client has one, Statement22 from its detail 22 (clienteid + "Con"
+        /// + AnejDETA21, the record the checker and the print screen read). It then checks the
+        /// file with Valida_Conducto, which leaves the errors in listaqerrores1; a failure while
+        /// writing leaves its message there too.
         /// </summary>
         public bool Guarda_condu(string achivoaguardar, string clienteid, string[] heding, string Ano, Efiledataextra efs)
         {
@@ -145,6 +149,11 @@ namespace Garmebex {
                     EscritorEfile.Raiz(writer, "PR480.2_2023", "http://suri.hacienda.pr.gov.CITECPRM2023.schema", TSoftwareIdm, TSoftwareVersion, TFormVersion, Verciongratis);
                     EscritorEfile.EncabezadoEntidad(writer, Ano, heding, TipopreparadorEsp1ind2, ipsdresss, efs);
                     anejoR1futoro(writer, c.BinRecordLector(clienteid + "c1" + AnejoR, Servidor), null);
+                    string[][] e = new string[6][], e1 = new string[4][];
+                    for (int n = 1; n <= 5; n++) e[n] = c.BinRecordLector(clienteid + n + AnejoE, Servidor);
+                    for (int n = 1; n <= 3; n++) e1[n] = c.BinRecordLector(clienteid + n + AnejoE1, Servidor);
+                    anejostatement12(writer, e[1], e[2], e[3], e[4], e[5], new string[] { "1" }, 1);
+                    if (e1[1] != null || e1[2] != null || e1[3] != null) anejostatement13(writer, e1[1], e1[2], e1[3], new string[] { "1" });
                     string[] detalle22 = c.BinRecordLector(clienteid + "Con" + AnejDETA21, Servidor);
                     if (detalle22 != null) anejostatement22(writer, detalle22, "");
                     writer.WriteEndElement();

@@ -192,8 +192,11 @@ namespace Garmebex.Tests
         {
             Guarda(dt.FormaCond, 800, "409=1", "394=7875551234", "395=ANA RIVERA", "397=x@y.com", "663=1");
             Guarda(dt.forma4806EC, 400, "0=" + dt.DSP, "3=123456789", "20=812345678", "133=1", "145=1", "294=1");
-            Guarda("c1" + dt.AnejoR, 400, "0=" + dt.DSP, "1=SOCIEDAD DOS", "2=660123456", "33=1200");
+            Guarda("c1" + dt.AnejoR, 400, "0=" + dt.DSP, "1=SOCIEDAD DOS", "2=660123456", "33=1200", "34=700", "76=1",
+                "100=" + dt.DSP, "101=SOCIEDAD TRES", "102=660123457");
             Guarda("Con" + dt.AnejDETA21, 10, "0=" + dt.DSP, "1=AJUSTE", "2=500", "3=300", "5=1");
+            Guarda("1" + dt.AnejoE, 20, "0=" + dt.DSP, "1=EQUIPO", "2=5", "4=10000", "6=4000", "8=2000", "12=1");
+            Guarda("2" + dt.AnejoE1, 20, "0=" + dt.DSP, "1=EDIFICIO", "2=10", "4=50000", "6=3000", "8=1500", "12=1");
             var check = new ClassCualificaConduct(data, "C1", Heading("660000002", "SOCIEDAD UNO", "GNPART")) { Ano = "2023" };
             string[] porque;
             Assert.True(check.Cualifica(out porque), string.Join("|", porque));
@@ -202,6 +205,10 @@ namespace Garmebex.Tests
             Assert.Equal("SOCIEDAD DOS", xml.Element("ScheduleR1").Element("Detail").Element("R1_Name").Value);
             Assert.Equal("1200", xml.Element("ScheduleR1").Element("Part2Totals").Element("R1_Item9").Value);
             Assert.Equal("500", xml.Element("Statement22").Element("RegTotals").Element("Stm22_Reg_Total1").Value);
+            // Each R1 entity carries its own form type: the second isn't given the first's item 10.
+            Assert.Equal(new[] { "K1", "" }, xml.Element("ScheduleR1").Elements("Detail").Select(d => d.Element("R1_FormType").Value));
+            Assert.Equal("4000", xml.Element("Statement12").Element("Totals").Element("Column4").Element("Stm12_Col4_Total1").Value);
+            Assert.Equal("1500", xml.Element("Statement13").Element("Totals").Element("Column6").Element("Stm13_Col6_Total2").Value);
 
             // The voucher's entity closes its year in June.
             Guarda(dt.forma4806EC, 400, "0=" + dt.DSP, "3=123456789", "20=812345678", "29=6", "133=1", "145=1", "294=1");

@@ -16,9 +16,9 @@ namespace GarveMex
         /// records of DataTopr), 10 the BC-47 payment voucher, 11 the AS-29.2 pages, 12 and 25 the
         /// AS-29.3 inventory pages, 13 to 16 and 17 to 20 the AS-29.1 municipal breakdown pages;
         /// the forms without a page printer (21 AS-64, 22 BC-85, 23 AS-29.5, 24 AS-29.6, 26 AS-31,
-        /// 27 the residual worksheet) are their template page with the heading. Every page prints
-        /// DataTopr (the CRIM record), or a blank record when BAsiootrue. False when a page or the
-        /// file can't be written.
+        /// 27 the residual worksheet) are their template page with the heading and the record's
+        /// entries as numbered lines. Every page prints DataTopr (the CRIM record), or a blank
+        /// record when BAsiootrue. False when a page or the file can't be written.
         /// </summary>
         public bool FomaCrimUltima(string[] heding, int tIp, string clientid)
         {
@@ -26,8 +26,8 @@ namespace GarveMex
             {
                 string[] datos = Lleno(BAsiootrue ? null : DataTopr, BAsiootrue ? "    " : "");
                 var pdfs = new List<byte[]>();
-                ClassCrimpdf p1 = new ClassCrimpdf { datasalidasyactivado = datasalidasyactivado, Vercionestudiantyl = Vercionestudiantyl, Direcion_Generar_pdf = Direcion_Generar_pdf, TipoPlanilla = TipoPlanilla, Servidor = Servidor, DataTopr = datos };
-                ClassCrimpdf2 p2 = new ClassCrimpdf2 { datasalidasyactivado = datasalidasyactivado, Vercionestudiantyl = Vercionestudiantyl, Direcion_Generar_pdf = Direcion_Generar_pdf, TipoPlanilla = TipoPlanilla, Servidor = Servidor, DataTopr = datos };
+                ClassCrimpdf p1 = new ClassCrimpdf { datasalidasyactivado = datasalidasyactivado, Vercionestudiantyl = Vercionestudiantyl, Direcion_Generar_pdf = Direcion_Generar_pdf, TipoPlanilla = TipoPlanilla, Servidor = Servidor, DataTopr = Copia(datos) };
+                ClassCrimpdf2 p2 = new ClassCrimpdf2 { datasalidasyactivado = datasalidasyactivado, Vercionestudiantyl = Vercionestudiantyl, Direcion_Generar_pdf = Direcion_Generar_pdf, TipoPlanilla = TipoPlanilla, Servidor = Servidor, DataTopr = Copia(datos) };
                 Func<bool, string, bool> pagina = (hecho, archivo) =>
                 {
                     if (hecho) pdfs.Add(File.ReadAllBytes(archivo));
@@ -75,7 +75,7 @@ namespace GarveMex
                         case 21: case 22: case 23: case 24: case 26: case 27:
                             string otro = Direcion_Generar_pdf + "CrimModelo" + s + ".pdf";
                             PaginasPdf p = new PaginasPdf("GarveMex.crim.OtrosModelos.pdf", otro) { activado = datasalidasyactivado || Vercionestudiantyl, estudiantil = Vercionestudiantyl, entidad = TipoPlanilla == 2, Ano = Ano };
-                            p.Pagina(Array.IndexOf(new int[] { 21, 22, 23, 24, 26, 27 }, s) + 1, heding, true);
+                            p.Pagina(Array.IndexOf(new int[] { 21, 22, 23, 24, 26, 27 }, s) + 1, heding, BAsiootrue, datos);
                             p.Cerrar();
                             pdfs.Add(File.ReadAllBytes(otro));
                             break;

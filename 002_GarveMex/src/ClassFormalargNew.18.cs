@@ -683,7 +683,6 @@ namespace GarveMex
                     // y is fixed at 150 and then lowered to 131.52, but the branch below sets its
                     // own absolute y values. The 7.5 font set here is the one the setup text uses.
                     sumaderestarpos2 = 150;
-                    cb.BeginText();
                     if (tIp == 1) { post1 = post1 - 0f; }
                     Yyposicion = Yyposicion - 0.5f;
                     sumaderestarpos2 = sumaderestarpos2 - (sebajatodo * 0.8f);
@@ -695,6 +694,7 @@ namespace GarveMex
                     // record never equals "1", so the section prints in that case.
                     if (Mybase[32] != "1")
                     {
+                        cb.BeginText();
 
                         string[] Manifes2 = new string[140];
                         for (int i = 0; i < Manifes2.Length; i++)

@@ -533,7 +533,6 @@ namespace GarveMex
                         // [28] at 692 and 754. Fdatas[29 + i] follows 30 points lower, at 95.
                         y1 -= h * 1.5f;
                         x1 = x[0]; y3 = y1; if (Fdatas[83 + i] == "1") cb.Esenatextoalineado(0, "X", x1, y3, 0);
-                        cb.BeginText();
                         cb.SetFontAndSize(bfBold, 6);
                         cb.Esenatextoalineado(0, Fdatas[24 + i], x[1], y1, 0);
                         cb.SetFontAndSize(bfBold, 8.5f);

@@ -307,7 +307,6 @@ namespace GarveMex
                 }
                 cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[13], 8), alturasiguiente, valtura1, 0);
                 valtura1 = valtura1 - (interlinea * 1);
-                cb.BeginText();
                 if (tIp == 1)
                 {
                     // With tIp 1 Bdatas[14] is raised 14 points above its computed row.

@@ -1,8 +1,8 @@
 // The entry point of the fiduciary return that Printfidecomisos calls (there under the name
 // ClassFIDUCIARIOS, whose members this class holds): every page and schedule whose flag the screen
 // set, in one PDF over the fiduciary template. Schedules B, N (with the E, E1 and detail pages of
-// each business), O and X go through this class's page printers (anejoB_21, anejoNN, anejoO,
-// anejoxx); the other pages carry the heading and the entries of their records.
+// each business), O, R1 and X go through this class's page printers (anejoB_21, anejoNN, anejoO,
+// anejoR1_22, anejoxx); the other pages carry the heading and the entries of their records.
 using System;
 using automlib;
 using iTextSharp.text;
@@ -22,9 +22,9 @@ namespace GarveMex
         /// <summary>
         /// Writes PlanillaFiduciarios.pdf: pages 1 and 2 of the return (anejos[1], anejos[2], the
         /// general record datas), then A2, B (anejoB_21), C, D, E (the records named in Enombres,
-        /// and Edatas1), F, F2, F3, K, L, M, N (anejoNN), O (anejoO, Odatas one record), R, IE, H,
-        /// W, V, J and X (anejoxx), each when its CKBAnejo flag is set. False when the file can't
-        /// be written.
+        /// and Edatas1), F, F2, F3, K, L, M, N (anejoNN), O (anejoO, Odatas one record), R (Rdatas,
+        /// then every partner of R1datas by anejoR1_22), IE, H, W, V, J and X (anejoxx), each when
+        /// its CKBAnejo flag is set. False when the file can't be written.
         /// </summary>
         public bool Fiduciarios(string[] heding, bool[] anejos)
         {
@@ -66,7 +66,11 @@ namespace GarveMex
                     p.document.SetPageSize(vertical);
                     anejoO(heding, p.document, p.cb, ef, p.writer, p.reader, 0, vertical.Width, vertical, Odatas, 0);
                 }
-                if (CKBAnejoR) p.Pagina(21, heding, basio, Rdatas, R1datas);
+                if (CKBAnejoR)
+                {
+                    p.Pagina(21, heding, basio, Rdatas);
+                    anejoR1_22(heding, p.document, p.cb, ef, p.writer, p.reader, 0, R1datas, 0, 3);
+                }
                 if (CKBAnejoIE) p.Pagina(22, heding, basio, IEdatas);
                 if (CKBAnejoH) p.Pagina(23, heding, basio, Hdatas, HdatasinF);
                 if (CKBAnejoW) p.Pagina(24, heding, basio, Wdatas, Wdatas2);

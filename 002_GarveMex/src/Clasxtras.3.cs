@@ -226,7 +226,6 @@ namespace GarveMex
                 cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0);
                 alemY -= espalinea;
                 //#9.1 beginning
-                cb.BeginText();
                 cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0);
                 cb.EndText();
                 cb.BeginText();

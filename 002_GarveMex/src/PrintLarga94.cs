@@ -758,6 +758,7 @@ private void button8_Click(object sender, System.EventArgs e)
 		     // aDirectorio is true; the same override repeats before each render below.
 		     moverA4.Direcion_Generar_pdf = c.DirecionDataI;
 		     moverA4.Servidor = Servidor;
+		     moverA4.Ano = Ano;
 		     moverA4.EfileConfirmado = EfileConfirmado;
 		     moverA4.EFFechaHoradeRadicacion = EFFechaHoradeRadicacion;
 		     moverA4.Eileconfirmacionnum = Eileconfirmacionnum;
@@ -1062,6 +1063,7 @@ private void button8_Click(object sender, System.EventArgs e)
 				}
 				string Parametros = "";
 				pagina2.Servidor = Servidor;
+				pagina2.Ano = Ano;
 				// The blank-forms flag goes to FomaCorta1 directly, in addition to the blank
 				// arrays.
 				if (pagina2.FomaCorta1(infodatos, checkBox59.Checked, lenguaje))

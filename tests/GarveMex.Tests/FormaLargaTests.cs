@@ -5,14 +5,15 @@ namespace GarveMex.Tests
 {
     public class FormaLargaTests
     {
-        // Impresion box 16: the senior (65 and over) credit form, which reads its AnejoCR65 record itself.
+        // Impresion box 16: the senior (65 and over) credit form, which reads its AnejoCR65 record
+        // itself; a record whose slot 32 is "1" skips the preparer's section.
         [Fact]
         public void SeniorCreditFormPrintsTheHeadingAndItsRecord()
         {
             using (var cl = new Cliente())
             {
                 string[] intro = cl.SaveI(cl.dt.Intro, Cliente.Record(270, 24, "JUAN", 23, "DEL", 22, "PUEBLO", 29, "JR", 28, "123-45-6789"));
-                cl.SaveI(cl.dt.AnejoCR65, Cliente.Record(200, 41, "LIC-77"));
+                cl.SaveI(cl.dt.AnejoCR65, Cliente.Record(200, 41, "LIC-77", 32, "1"));
                 var f = new ClassFormalargNew { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Clientid = Cliente.Id, Servidor = cl.Servidor };
 
                 Assert.True(f.Fomacreditopendejo(intro, false, 0));

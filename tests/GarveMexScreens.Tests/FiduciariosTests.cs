@@ -7,42 +7,50 @@ namespace GarveMex.Tests
     public class FiduciariosTests
     {
         // Printfidecomisos: PREVIEW of the fiduciary return's pages 1 and 2, schedule K and, through
-        // their page printers, N (anejoNN, two pages) and O (anejoO) (ClassFormalargNew.Fiduciarios),
-        // then PRINT of C and R (and K, N and O, still ticked) into the folder chosen with SAVE /
-        // DIRECTORIO.
+        // their page printers, B (anejoB_21, three pages), N (anejoNN, two pages) and O (anejoO)
+        // (ClassFormalargNew.Fiduciarios), then PRINT of C and R, with R1 by anejoR1_22 (and K, N
+        // and O, still ticked) into the folder chosen with SAVE / DIRECTORIO.
         [Fact]
         public void PreviewThenPrintIntoTheChosenFolder()
         {
             using (var cl = new Cliente())
             {
                 cl.SaveI(cl.dt.Intro, Cliente.Record(270, 24, "SUCESION", 22, "PEREZ", 28, "333-44-5555"));
-                cl.SaveI(cl.dt.incent, Cliente.Record(100, 4, "8,800"));
+                cl.SaveI(cl.dt.incent, Cliente.Record(200, 4, "8,800"));
                 cl.SaveI(cl.dt.AnejoK, Cliente.Record(50, 0, cl.dt.DSP, 2, "K-RENTA"));
                 cl.SaveI(cl.dt.AnejoC, Cliente.Record(50, 6, "C-66"));
                 cl.SaveI(cl.dt.AnejoN, Cliente.Record(500, 0, cl.dt.DSP, 101, "NEGOCIO UNO"));
                 cl.SaveI(cl.dt.AnejoO, Cliente.Record(100, 2, "O-DOS"));
+                cl.SaveI(cl.dt.AnejoB, Cliente.Record(200, 12, "1,500"));
+                cl.SaveI(cl.dt.AnejoBcb, Cliente.Record(100));
+                cl.SaveI(cl.dt.AnejoR, Cliente.Record(100, 2, "R-DOS"));
+                cl.SaveI("1" + cl.dt.AnejoR, Cliente.Record(500, 0, cl.dt.DSP, 201, "SOCIO UNO", 280, "1"));
                 using (var f = Pantalla.Abre<Printfidecomisos>(cl))
                 {
-                    Pantalla.Marca(f, 221, 222, 1, 4, 5);
+                    Pantalla.Marca(f, 221, 222, 225, 1, 4, 5);
                     string pdf = new Cautom().DirecionDataI + "PlanillaFiduciarios.pdf";
                     Pantalla.Imprime(f, false);
                     Pantalla.Lector(pdf);
                     var paginas = Pantalla.Paginas(pdf);
-                    Assert.Equal(6, paginas.Count);
+                    Assert.Equal(9, paginas.Count);
                     PdfTexts.At(paginas[0], "SUCESION PEREZ", 40, 720);
                     PdfTexts.At(paginas[1], "8,800", 74, 682);
-                    PdfTexts.At(paginas[2], "K-RENTA", 74, 682);
-                    PdfTexts.At(paginas[3], "NEGOCIO UNO", 22, 685);
-                    PdfTexts.At(paginas[5], "O-DOS", 552.41f, 664);
+                    PdfTexts.RightAt(paginas[2], "1,500", 579, 481.8f, Pantalla.Negrita);
+                    PdfTexts.At(paginas[5], "K-RENTA", 74, 682);
+                    PdfTexts.At(paginas[6], "NEGOCIO UNO", 22, 685);
+                    PdfTexts.At(paginas[8], "O-DOS", 552.41f, 664);
 
                     string carpeta = Path.Combine(cl.Servidor, "elegida");
                     Directory.CreateDirectory(carpeta);
+                    Pantalla.Caja(f, 225).Checked = false;
                     Pantalla.Marca(f, 113, 226, 6);
                     Pantalla.Imprime(f, true, carpeta);
                     paginas = Pantalla.Paginas(Path.Combine(carpeta, "PlanillaFiduciarios.pdf"));
-                    Assert.Equal(6, paginas.Count);
+                    Assert.Equal(7, paginas.Count);
                     PdfTexts.At(paginas[0], "C-66", 74, 682);
                     PdfTexts.At(paginas[1], "K-RENTA", 74, 682);
+                    PdfTexts.At(paginas[5], "R-DOS", 74, 682);
+                    PdfTexts.At(paginas[6], "SOCIO UNO", 488, 483);
                     Assert.False(File.Exists(pdf));
                 }
             }

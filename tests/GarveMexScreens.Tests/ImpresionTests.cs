@@ -38,7 +38,8 @@ namespace GarveMex.Tests
         }
 
         // Impresion for an individual (TipoPlanilla 1): PRINT of the CRIM return pages 1 and 4
-        // (FomaCrimUltima) and of the Department of State annual report (Class_DE), each in the
+        // (FomaCrimUltima) with the AS-64, which has no page printer (the CRIM record's entries as
+        // numbered lines), and of the Department of State annual report (Class_DE), each in the
         // default data folder.
         [Fact]
         public void PrintTheCrimReturnAndTheAnnualReport()
@@ -50,18 +51,20 @@ namespace GarveMex.Tests
                 cl.Save(cl.dt.DepartamentoEstado, Cliente.Record(50, 2, "REG-123"));
                 using (var f = Pantalla.Abre<Impresion>(cl, s => s.TipoPlanilla = 1))
                 {
-                    Pantalla.Marca(f, 92, 95, 144, 114);
+                    Pantalla.Marca(f, 92, 95, 1, 144, 114);
                     Pantalla.Imprime(f, true);
                     string crim = new Cautom().DirecionData + "PlanillaCrimUltima.pdf";
                     string informe = new Cautom().DirecionData + "InformeAnual.pdf";
                     Pantalla.Lector("/p " + crim);
                     Pantalla.Lector("/p " + informe);
                     var paginas = Pantalla.Paginas(crim);
-                    Assert.Equal(2, paginas.Count);
+                    Assert.Equal(3, paginas.Count);
                     PdfTexts.At(paginas[0], "99,999", 42, 562);
                     PdfTexts.At(paginas[1], "99999", 348.25f, 660.55f);
+                    PdfTexts.At(paginas[2], "99,999", 74, 672);
                     File.Delete(new Cautom().DirecionData + "PlanillCrim.pdf");
                     File.Delete(new Cautom().DirecionData + "PlnaCrim4.pdf");
+                    File.Delete(new Cautom().DirecionData + "CrimModelo21.pdf");
                     paginas = Pantalla.Paginas(informe);
                     Assert.Equal(2, paginas.Count);
                     PdfTexts.At(paginas[0], "ANA RIVERA", 40, 720);

@@ -14,7 +14,7 @@ namespace GarveMex
         /// <summary>
         /// Writes heding[28] + "ConfirmCredito.pdf": the taxpayer's names, social security number
         /// and address from heding, then the saved filing of Efiledataextra (Servidor, Clientid):
-        /// confirmation number, filing date and time, the credit to refund (gross and net), the
+        /// confirmation number, filing date and time, the credit (C65antidadaReintBruto), the
         /// refund method, and the route and account of the deposit. tIp 1 puts the template page
         /// behind the text. False after any exception, which goes to trampa.
         /// </summary>
@@ -53,13 +53,10 @@ namespace GarveMex
                 my -= paso;
                 pdfc.Esenatextoalineado(0, ef.EFFechaHoradeRadicacion, mx, my, 0);
                 my -= paso;
-                // The credit is refunded: gross and net amounts, blank when zero.
-                foreach (string monto in new string[] { ef.CantidadaReintBruto, ef.CantidadaReintNeto })
-                {
-                    long tlon = cu.tranformacadealong(monto);
-                    pdfc.Esenatextoalineado(0, tlon == 0 ? "" : tlon.ToString(), mx, my, 0);
-                    my -= paso;
-                }
+                // The credit to refund, as the XML sends it, blank when zero.
+                long tlon = cu.tranformacadealong(ef.C65antidadaReintBruto);
+                pdfc.Esenatextoalineado(0, tlon == 0 ? "" : tlon.ToString(), mx, my, 0);
+                my -= paso;
                 // ComoReintegra 2 marks the upper box, 1 the box 9 points lower, as on the return receipt.
                 if (ef.ComoReintegra == 2) pdfc.Esenatextoalineado(0, "X", mx, my, 0);
                 if (ef.ComoReintegra == 1) pdfc.Esenatextoalineado(0, "X", mx, my - 9, 0);

@@ -209,7 +209,8 @@ namespace Garmebex
 
         /// <summary>
         /// The taxpayer's personal status at year end, read back by the e-file screen after
-        /// Cualifica. A corporation has none, so Cualifica leaves it as the caller set it.
+        /// Cualifica, which sets it from the client's short-form questionnaire ("1" to "3", "1"
+        /// with the spouse on the return). Without that record it stays as the caller set it.
         /// </summary>
         public string estadopersonalfinalano { get; set; } = "";
 
@@ -245,6 +246,14 @@ namespace Garmebex
                 int qqi = 0;
                 cll.Servidor = Servidor;
                 bool Condicion_de_incumbencia = false;
+
+                // The filing status as the short-form writer takes it from its questionnaire
+                // (ClassXLmcorta, FillingStatus): the last "1" of slots 0x4d to 0x4f gives "1" to
+                // "3"; "1" has the spouse on the return.
+                string[] cuestionario = c.BinRecordLectorI(Clientid + dt.FCortaEF, Servidor);
+                if (cuestionario != null && cuestionario.Length > 0x4f)
+                    for (int i = 0; i < 3; i++)
+                        if (cuestionario[0x4d + i] == "1") estadopersonalfinalano = (i + 1).ToString();
                 
                 // The counter is incremented before each write, so slot 0 stays "" and
                 // CoUnterrorest always points at the last slot written. More than 499 lines would

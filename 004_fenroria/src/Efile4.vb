@@ -198,9 +198,14 @@ Public Class Efile4
         textBox3.ForeColor = Color.Black
         TextBox4.ForeColor = Color.Black
         ' A value above zero is taken as proof of a confirmed filing; otherwise the click does
-        ' nothing beyond resetting the text colours.
+        ' nothing beyond resetting the text colours. The credit return prints the credit's
+        ' receipt; after a failed login, the log.
         If efs.EfileConfirmado > 0 Then
-            mandaaimprimir()
+            If Queacerdespues = 10 And Not werror Then
+                mandaaimprimirCredito()
+            Else
+                mandaaimprimir()
+            End If
         End If
     End Sub
 

@@ -23,8 +23,6 @@ Partial Class Formprincipal
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.MenuEfile = New System.Windows.Forms.ToolStripMenuItem
         Me.FormadreesstandarMenu = New System.Windows.Forms.ToolStripMenuItem
-        Me.efile25Menu = New System.Windows.Forms.ToolStripMenuItem
-        Me.Efile4Menu = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuImpresion = New System.Windows.Forms.ToolStripMenuItem
         Me.ImpresionMenu = New System.Windows.Forms.ToolStripMenuItem
         Me.ImpresionConductoMenu = New System.Windows.Forms.ToolStripMenuItem
@@ -46,7 +44,7 @@ Partial Class Formprincipal
         '
         'MenuEfile
         '
-        Me.MenuEfile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FormadreesstandarMenu, Me.efile25Menu, Me.Efile4Menu})
+        Me.MenuEfile.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FormadreesstandarMenu})
         Me.MenuEfile.Name = "MenuEfile"
         Me.MenuEfile.Text = "RADICACION ELECTRONICA"
         '
@@ -54,16 +52,6 @@ Partial Class Formprincipal
         '
         Me.FormadreesstandarMenu.Name = "FormadreesstandarMenu"
         Me.FormadreesstandarMenu.Text = "DIRECCION Y RADICACION"
-        '
-        'efile25Menu
-        '
-        Me.efile25Menu.Name = "efile25Menu"
-        Me.efile25Menu.Text = "REGISTRO DE USUARIO"
-        '
-        'Efile4Menu
-        '
-        Me.Efile4Menu.Name = "Efile4Menu"
-        Me.Efile4Menu.Text = "ENVIAR EFILE"
         '
         'MenuImpresion
         '
@@ -125,8 +113,6 @@ Partial Class Formprincipal
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents MenuEfile As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FormadreesstandarMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents efile25Menu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents Efile4Menu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuImpresion As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ImpresionMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ImpresionConductoMenu As System.Windows.Forms.ToolStripMenuItem

@@ -52,18 +52,10 @@ Public Class Formprincipal
 
     ''' <summary>
     ''' The e-file: the address check, which leads on to the disclaimer, the payment data, the
-    ''' signature and then the registration or the sending; and those last two on their own.
+    ''' signature and then the registration or the sending.
     ''' </summary>
     Private Sub FormadreesstandarMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FormadreesstandarMenu.Click
         abre(New Formadreesstandar)
-    End Sub
-
-    Private Sub efile25Menu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles efile25Menu.Click
-        abre(New efile25)
-    End Sub
-
-    Private Sub Efile4Menu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Efile4Menu.Click
-        abre(New Efile4)
     End Sub
 
     ''' <summary>

@@ -60,6 +60,8 @@ Public Class AppTests
                 Dim pantalla As Form = f.MdiChildren.Except(antes).Single()
                 Assert.Equal(entrada.Name, pantalla.GetType().Name & "Menu")
                 Assert.Same(f, pantalla.MdiParent)
+                ' The registration and the sending are reached only through the flow.
+                Assert.False(TypeOf pantalla Is efile25 OrElse TypeOf pantalla Is Efile4, entrada.Name)
             Next
         End Using
     End Sub

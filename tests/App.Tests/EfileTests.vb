@@ -37,10 +37,11 @@ Public Class EfileTests
     ''' <summary>
     ''' Saves client 1234 of a new data folder: the intro record (its name, SSN and address, and the
     ''' answers the qualification asks for when contesta), the W2 and short-form records and the e-file record with
-    ''' the tax due; then opens the main window on it for the return tipo of the year 2025. The postal
-    ''' address is standard unless written as a person would (apartado).
+    ''' the tax due and the credit; then opens the main window on it for the return tipo of the year
+    ''' 2025. The postal address is standard unless written as a person would (apartado). estado 1 to 3
+    ''' is the short-form filing status, with a spouse on the intro record.
     ''' </summary>
-    Private Sub inicia(ByVal tipo As Integer, Optional ByVal contesta As Boolean = True, Optional ByVal deuda As String = "", Optional ByVal apartado As Boolean = False)
+    Private Sub inicia(ByVal tipo As Integer, Optional ByVal contesta As Boolean = True, Optional ByVal deuda As String = "", Optional ByVal apartado As Boolean = False, Optional ByVal estado As Integer = 0, Optional ByVal credito As String = "")
         If principal IsNot Nothing Then principal.Dispose()
         Dim carpeta As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Dim c As New automlib.Cautom
@@ -52,6 +53,7 @@ Public Class EfileTests
         h(4) = "PO BOX 100" : h(76) = "SAN JUAN" : h(74) = "PR" : h(6) = "00902"
         If apartado Then h(4) = "apartado 100" : h(76) = "san juan" : h(74) = "puerto rico"
         h(7) = "CALLE 1" : h(75) = "SAN JUAN" : h(3) = "00901" : h(27) = "a@b.com"
+        If estado > 0 Then h(43) = "MARIA" : h(46) = "581-11-2222"
         If contesta Then
             h(10) = "660000001" : h(37) = "JUAN DEL PUEBLO" : h(163) = "PRCORP" : h(40) = "1" : h(20) = "US-PR" : h(45) = "1"
             h(12) = "01" : h(13) = "01" : h(14) = "2025" : h(21) = "31" : h(16) = "12" : h(15) = "2025"
@@ -66,9 +68,12 @@ Public Class EfileTests
         End If
         c.GuardadatabinI(h, "1234" & dt.Intro, carpeta)
         c.GuardadatabinI(New String(152) {}, "1234" & dt.W2data, carpeta)
-        c.GuardadatabinI(Enumerable.Repeat("", 400).ToArray(), "1234" & dt.FCortaEF, carpeta)
+        Dim corta() As String = Enumerable.Repeat("", 400).ToArray()
+        If estado > 0 Then corta(&H4C + estado) = "1"
+        c.GuardadatabinI(corta, "1234" & dt.FCortaEF, carpeta)
         Dim ef As New automlib.Efiledataextra(carpeta, "1234")
         ef.DeudaContributiva = deuda
+        ef.C65antidadaReintBruto = credito
         ef.guarda()
         Formprincipal.cargacliente(carpeta, "1234", tipo, "2025")
         principal = New Formprincipal
@@ -152,14 +157,22 @@ Public Class EfileTests
     End Function
 
     ''' <summary>
-    ''' The whole flow of a return without tax due from the address on: qualification, payment data,
-    ''' signature, registration of usuario, then login and send with the button boton.
+    ''' From the accepted disclaimer of a return without tax due through the qualification, the
+    ''' payment data and the signature to the choice of registering or sending.
     ''' </summary>
-    Private Function radica(ByVal usuario As String, ByVal boton As String) As Efile4
-        pulsa(descargo(), "Button1")
+    Private Function escoge(ByVal descargo1 As Efile1) As Formescojerregistroocontinuar
+        pulsa(descargo1, "Button1")
         pulsa(pantalla(Of fechadepagocotejo)(), "Button4")
         pulsa(pantalla(Of firmaelectronica)(), "Button1")
-        pulsa(pantalla(Of Formescojerregistroocontinuar)(), "Button1")
+        Return pantalla(Of Formescojerregistroocontinuar)()
+    End Function
+
+    ''' <summary>
+    ''' The whole flow from the address (or from the accepted disclaimer descargo1) on: to the choice,
+    ''' registration of usuario, then login and send with the button boton.
+    ''' </summary>
+    Private Function radica(ByVal usuario As String, ByVal boton As String, Optional ByVal descargo1 As Efile1 = Nothing) As Efile4
+        pulsa(escoge(If(descargo1, descargo())), "Button1")
         pulsa(registra(pantalla(Of efile25)(), usuario), "Button2")
         pulsa(pantalla(Of Formescojerregistroocontinuar)(), "Button2")
         Return envia(pantalla(Of Efile4)(), usuario, boton)
@@ -213,6 +226,23 @@ Public Class EfileTests
         Assert.Contains(pantalla(Of Formerrorotcuali)().ListBox1.Items.Cast(Of String)(), Function(r) r.StartsWith("Falta Contestar"))
     End Sub
 
+    ''' <summary>The spouse is on the payment data (and the status kept in efs) only with filing status 1.</summary>
+    <Fact>
+    Public Sub PaymentDataShowsTheSpouseOfAJointReturn()
+        inicia(9, deuda:="1200", estado:=1)
+        pulsa(descargo(), "Button1")
+        Dim pago As fechadepagocotejo = pantalla(Of fechadepagocotejo)()
+        Assert.True(control(Of TextBox)(pago, "TextBox8").Visible)
+        Assert.StartsWith("MARIA", control(Of TextBox)(pago, "TextBox8").Text)
+        Assert.Equal("581-11-2222", control(Of TextBox)(pago, "TextBox15").Text)
+        Assert.Equal("1", efs.Estadoprso)
+
+        inicia(9, deuda:="1200", estado:=3)
+        pulsa(descargo(), "Button1")
+        Assert.False(control(Of TextBox)(pantalla(Of fechadepagocotejo)(), "TextBox15").Visible)
+        Assert.Equal("3", efs.Estadoprso)
+    End Sub
+
     <Fact>
     Public Sub PaymentDataRefusesABadRoutingNumberAndADateOutOfRange()
         inicia(9, deuda:="1200")
@@ -261,8 +291,7 @@ Public Class EfileTests
     <Fact>
     Public Sub UserIsRegisteredWithAndWithoutPin()
         inicia(9)
-        pulsa(descargo(), "button2")
-        principal.efile25Menu.PerformClick()
+        pulsa(escoge(descargo()), "Button1")
         Dim registro As efile25 = registra(pantalla(Of efile25)(), "sinpin" & ssn)
         Assert.Equal("0", control(Of TextBox)(registro, "TextBox4").Text)
         Assert.StartsWith("R", control(Of TextBox)(registro, "TextBox6").Text)
@@ -272,16 +301,17 @@ Public Class EfileTests
         pulsa(registro, "Button4")
         muestra("ConfirmEfile.pdf", control(Of TextBox)(registro, "TextBox6").Text)
 
-        ' Each registration on the screen anew: a send hides the other button.
-        registro.Close()
-        principal.efile25Menu.PerformClick()
+        ' Each registration on the screen anew, from the choice that OK goes back to: a send hides
+        ' the other button.
+        pulsa(registro, "Button2")
+        pulsa(pantalla(Of Formescojerregistroocontinuar)(), "Button1")
         registro = registra(pantalla(Of efile25)(), "conpin" & ssn, "P" & ssn)
         Assert.Equal("0", control(Of TextBox)(registro, "TextBox4").Text)
         Assert.Equal("conpin" & ssn, efs.USUARIO)
 
         ' The agency's refusal is shown with its code.
-        registro.Close()
-        principal.efile25Menu.PerformClick()
+        pulsa(registro, "Button2")
+        pulsa(pantalla(Of Formescojerregistroocontinuar)(), "Button1")
         registro = registra(pantalla(Of efile25)(), "corto", "Q" & ssn)
         Assert.Equal("Error # -903", control(Of TextBox)(registro, "TextBox4").Text)
     End Sub
@@ -320,12 +350,17 @@ Public Class EfileTests
 
     <Fact>
     Public Sub CreditReturnIsSentAndItsReceiptPrinted()
-        inicia(10)
+        inicia(10, credito:="450")
         Dim envio As Efile4 = radica("credito" & ssn, "Button5")
         Dim numero As String = control(Of TextBox)(envio, "textBox6").Text
         Assert.Matches("^\d{12}$", numero)
         Assert.Equal(3, efs.EfileConfirmado)
         muestra(heading(28) & "ConfirmCredito.pdf", numero)
+        muestra(heading(28) & "ConfirmCredito.pdf", "450")
+        imprime(heading(28) & "ConfirmCredito.pdf", 1)
+        ' IMPRIMIR prints the credit receipt again.
+        pulsa(envio, "Button9")
+        imprime(heading(28) & "ConfirmCredito.pdf", 2)
 
         ' A wrong password: the login fails with the agency's code, and IMPRIMIR then prints its
         ' log with the agency's message through TributaLib's receipt.
@@ -341,10 +376,8 @@ Public Class EfileTests
         ' The long form's screens begin behind the activation check: the disclaimer opened directly.
         Dim descargo1 As New Efile1 With {.MdiParent = principal}
         descargo1.Show()
-        principal.efile25Menu.PerformClick()
-        registra(pantalla(Of efile25)(), "larga" & ssn)
-        principal.Efile4Menu.PerformClick()
-        Dim envio As Efile4 = envia(pantalla(Of Efile4)(), "larga" & ssn, "Button7")
+        pulsa(descargo1, "Button3")
+        Dim envio As Efile4 = radica("larga" & ssn, "Button7", descargo1)
         Assert.Equal(2, efs.EfileConfirmado)
         muestra(heading(28) & "ConfirmEfile.pdf", control(Of TextBox)(envio, "textBox6").Text)
     End Sub

@@ -50,7 +50,7 @@ namespace GarveMex.Tests
         {
             using (var cl = Individuo())
             {
-                var ef = new Efiledataextra(cl.Servidor, Cliente.Id) { EfileConfirmado = 3, Eileconfirmacionnum = "CR-2024-77", CantidadaReintBruto = "450" };
+                var ef = new Efiledataextra(cl.Servidor, Cliente.Id) { EfileConfirmado = 3, Eileconfirmacionnum = "CR-2024-77", C65antidadaReintBruto = "450" };
                 ef.guarda();
                 using (var f = Pantalla.Abre<PrintCortaEF>(cl, s => s.EfileConfirmado = 3))
                 {

@@ -14,6 +14,7 @@ Public Class Efile1
     Public verciongratis As Boolean
     Public teclado As System.Windows.Forms.Keys
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Dim form1 As Formesperar = Nothing
         Try
             ' These credential fields on efs are blanked on every run, so values left by an
             ' earlier attempt never reach this qualification.
@@ -22,7 +23,7 @@ Public Class Efile1
             efs.Contrasena2 = ""
             ' The wait form is shown first, and DoEvents lets it paint before the Cualifica call
             ' blocks the UI thread.
-            Dim form1 As New Formesperar
+            form1 = New Formesperar
             form1.Show()
             Application.DoEvents()
             Dim reintegracontrol As Boolean = False
@@ -137,6 +138,7 @@ Public Class Efile1
         Catch ex As Exception
             ' Any exception in the run is reported and the dialog closes, so a retry means
             ' reopening it.
+            If form1 IsNot Nothing Then form1.Close()
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Planillas.example ")
             Me.Close()
         End Try

@@ -110,8 +110,8 @@ Public Class Efile4
             progress.Visible = True
             progress.Maximum = 100
             progress.Value = 10
-            ' This message box blocks, so no worker starts until it is dismissed.
-            MsgBox(TSoftwareVendorId + "  " + TSoftwareVendorPassword + "  " + TSoftwareIdm + "  " + nombreprograma + vbNewLine + TSoftwareCertificate + " " + TSoftwareVersion + " " + TFormVersion)
+            ' When shown, this message box blocks, so no worker starts until it is dismissed.
+            If muestrabotones Then MsgBox(TSoftwareVendorId + "  " + TSoftwareVendorPassword + "  " + TSoftwareIdm + "  " + nombreprograma + vbNewLine + TSoftwareCertificate + " " + TSoftwareVersion + " " + TFormVersion)
             ' RunWorkerAsync throws InvalidOperationException if that worker is still busy; the
             ' Catch below shows that message instead of starting a second run.
             Select Case (Queacerdespues)
@@ -168,6 +168,7 @@ Public Class Efile4
             i2 = 0
             Timer.Start()
             flaglogeado = False
+            logeartruefalseno = False
             werror = False
             textBox3.Text = "Favor Esperar Procesando"
             ' Lets textBox3 repaint before RunWorkerAsync returns; it also processes any other
@@ -283,7 +284,7 @@ Public Class Efile4
                 Dim programaprendertr As New automlib.lasador_de_programas(DocumentName, fullPath, True, "")
                 respuetamandapdf = programaprendertr.Launch()
             Else
-                MsgBox("Error = Es posible que el acrobat reader" + vbCrLf + " tenga el anejo " & pdfgeneradorefile.pdf_generado & " abierto, \n verificar y intentar de nuevo.??")
+                MsgBox("Error = Es posible que el acrobat reader" + vbCrLf + " tenga el anejo " & pdfgeneradorefile.pdf_generado & " abierto, " + vbCrLf + " verificar y intentar de nuevo.??")
             End If
 
         Catch ex As Exception
@@ -335,7 +336,7 @@ Public Class Efile4
                 Dim programaprendertr As New automlib.lasador_de_programas(DocumentName, fullPath, True, "")
                 respuetamandapdf = programaprendertr.Launch()
             Else
-                MsgBox("Error = Es posible que el acrobat reader" + vbCrLf + " tenga el anejo " & pdfgeneradorefile.pdf_generado & " abierto, \n verificar y intentar de nuevo.??")
+                MsgBox("Error = Es posible que el acrobat reader" + vbCrLf + " tenga el anejo " & pdfgeneradorefile.pdf_generado & " abierto, " + vbCrLf + " verificar y intentar de nuevo.??")
             End If
 
         Catch ex As Exception

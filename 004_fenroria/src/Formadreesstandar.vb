@@ -48,12 +48,12 @@ Public Class Formadreesstandar
             Dim url As String
             url = BaseURL & "?API=Verify&XML=<AddressValidateRequest USERID=""" & USPS_UserID & """>"
             url = url & "<Address ID=""0"">"
-            url = url & "<Address1>" & Address1 & "</Address1>"
-            url = url & "<Address2>" & Address2 & "</Address2>"
-            url = url & "<City>" & City & "</City>"
-            url = url & "<State>" & State & "</State>"
-            url = url & "<Zip5>" & Zip5 & "</Zip5>"
-            url = url & "<Zip4>" & Zip4 & "</Zip4>"
+            url = url & "<Address1>" & Codifica(Address1) & "</Address1>"
+            url = url & "<Address2>" & Codifica(Address2) & "</Address2>"
+            url = url & "<City>" & Codifica(City) & "</City>"
+            url = url & "<State>" & Codifica(State) & "</State>"
+            url = url & "<Zip5>" & Codifica(Zip5) & "</Zip5>"
+            url = url & "<Zip4>" & Codifica(Zip4) & "</Zip4>"
             url = url & "</Address></AddressValidateRequest>"
             AddressValidateRequest = GetDataFromSite(url)
         Catch ex As Exception
@@ -78,6 +78,10 @@ Public Class Formadreesstandar
             adresss1 = "Captura data"
         End Try
     End Sub
+
+    Private Function Codifica(ByVal valor As String) As String
+        Return System.Uri.EscapeDataString(System.Security.SecurityElement.Escape(If(valor, "")))
+    End Function
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         continua()
@@ -108,7 +112,10 @@ Public Class Formadreesstandar
                     If reader.Name = "Zip4" Then zipp2 = reader.ReadString
                     ' An error response reuses the street fields, so the service's error text
                     ' appears in the suggested address boxes.
-                    If reader.Name = "Error" Then adresss1 = reader.ReadString
+                    If reader.Name = "Error" Then
+                        errte = "Error"
+                        adresss1 = reader.ReadString
+                    End If
                     If reader.Name = "Description" Then adresss2 = reader.ReadString
                 ElseIf NodeType = Xml.XmlNodeType.Comment Then
                     If reader.Name = "Error" Then adresss1 = reader.ReadString
@@ -146,7 +153,7 @@ Public Class Formadreesstandar
     ''' always opens.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        If (adresss1 = "ERROR DE CONECTIVIDAD") Then
+        If (adresss1 = "ERROR DE CONECTIVIDAD") OrElse errte <> "" Then
             TextBox4.Text = adresss1
         Else
             heading(4) = adresss1

@@ -124,7 +124,11 @@ Public Class Formrecuperarconfirm2a
                     MyResponseT = WSProcessTransactionT.GetTaxFormConfirmationNumber(pasoano, pasossperso, pasosrefond, pasosdeuda, pasosnombre, TSoftwareIdm)
                     wsrespond = True
                 End If
-                If Val(MyResponseT.ResponseCode) = 0 Then
+                If Not wsrespond Then
+                    texto1 = "La coneccion esta fallando favor intente mas tarde "
+                    Exit Try
+                End If
+                If MyResponseT.ResponseCode IsNot Nothing AndAlso Val(MyResponseT.ResponseCode) = 0 Then
                     texto1 = MyResponseT.ReceiptNumber
                     efs.Eileconfirmacionnum = MyResponseT.ReceiptNumber
 
@@ -226,7 +230,7 @@ Public Class Formrecuperarconfirm2a
                 Else
                     If werror = True Then
                         Call codigoerr1(MyResponseT.ResponseCode)
-                        MsgBox(mensage1 & " " & mensage2 & " " & mensage2)
+                        MsgBox(mensage1 & " " & mensage2 & " " & mensage3)
 
                     End If
                 End If
@@ -261,7 +265,11 @@ Public Class Formrecuperarconfirm2a
                     MyResponse = WSProcessTransaction.GetTaxFormConfirmationNumber(pasoano, pasossperso, pasosrefond, pasosdeuda, pasosnombre, TSoftwareIdm, tipoformaParaRecupera)
                     wsrespond = True
                 End If
-                If Val(MyResponse.ResponseCode) = 0 Then
+                If Not wsrespond Then
+                    texto1 = "La coneccion esta fallando favor intente mas tarde "
+                    Exit Try
+                End If
+                If MyResponse.ResponseCode IsNot Nothing AndAlso Val(MyResponse.ResponseCode) = 0 Then
                     texto1 = MyResponse.ReceiptNumber
                     efs.Eileconfirmacionnum = MyResponse.ReceiptNumber
                     efs.EFFechaHoradeRadicacion = (MyResponse.ResponseMessage.ToString)
@@ -337,7 +345,7 @@ Public Class Formrecuperarconfirm2a
                 Else
                     If werror = True Then
                         Call codigoerr1(MyResponse.ResponseCode)
-                        MsgBox(mensage1 & " " & mensage2 & " " & mensage2)
+                        MsgBox(mensage1 & " " & mensage2 & " " & mensage3)
 
                     End If
                 End If
@@ -413,7 +421,7 @@ Public Class Formrecuperarconfirm2a
                         Dim lanzador69 As New automlib.lasador_de_programas("AcroRd32.exe", tutoria, True, "")
                         pasoscvivdualrefondableae = lanzador69.Launch()
                     Else
-                        MsgBox("Error = Es posible que el acrobat reader\n tenga el anejo " & cvivdualrefondableae.pdf_generado & " abierto, \n verificar y intentar de nuevo.??")
+                        MsgBox("Error = Es posible que el acrobat reader" & Chr(13) + Chr(10) & " tenga el anejo " & cvivdualrefondableae.pdf_generado & " abierto, " & Chr(13) + Chr(10) & " verificar y intentar de nuevo.??")
                     End If
 
                 End If
@@ -452,7 +460,7 @@ Public Class Formrecuperarconfirm2a
                     Else
 
                         MsgBox("Error = Es posible que el acrobat reader" & _
-                          Chr(13) + Chr(10) & " tenga el anejo " & cvivdualrefondableae.pdf_generado & " abierto, \n verificar y intentar de nuevo.??")
+                          Chr(13) + Chr(10) & " tenga el anejo " & cvivdualrefondableae.pdf_generado & " abierto, " & Chr(13) + Chr(10) & " verificar y intentar de nuevo.??")
                     End If
                 End If
                 If werror = True Then

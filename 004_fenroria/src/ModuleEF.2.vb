@@ -89,9 +89,8 @@ Module ModuleEF
             ' becomes -100 and "-101.5" becomes -102. A value outside the Integer range, such as
             ' "3000000000", throws OverflowException, which is handled by the Catch below.
             Dim l As Integer = Val(number)
-            ' Codes with no Case leave mensage1 to mensage3 exactly as the previous call set them.
-            ' Only mensage4 is reset on entry. Callers that show all three fields after an unknown
-            ' code therefore repeat the last message.
+            ' Codes with no Case of their own fall to Case Else, which shows only the code number
+            ' and clears mensage2 and mensage3. Only mensage4 is reset on entry.
             Select Case l
                 Case 0
                     mensage1 = "Resultado:  ok"
@@ -463,6 +462,10 @@ Module ModuleEF
                     mensage1 = "Error # " + number
                     mensage2 = "Estamos confrontando problemas técnicos. Por favor, intente nuevamente. Si este mensaje de error continúa, favor de notificarlo a través de techsupport@hacienda.gobierno.pr. Incluya el número del código de error, el día y la hora en que lo recibió."
                     mensage3 = ""
+                Case Else
+                    mensage1 = "Error # " + number
+                    mensage2 = ""
+                    mensage3 = ""
             End Select
         Catch ex As Exception
             ' Shows the exception text and the failing method in a dialog, then passes the message
@@ -486,7 +489,7 @@ Module ModuleEF
             ' round to even, and values outside the Integer range throw into the Catch.
             Dim l As Integer = Val(number)
 
-            ' Several branches here (-101, -112601, -112902) set only mensage1 and mensage2.
+            ' Several branches here (-112601, -112902) set only mensage1 and mensage2.
             ' mensage3 keeps whatever the previous call left in it.
             Select Case l
 
@@ -497,6 +500,7 @@ Module ModuleEF
                 Case -101
                     mensage1 = "Error # " + number
                     mensage2 = "The user name or password is not valid."
+                    mensage3 = ""
                 Case -102
                     mensage1 = "Error # " + number
                     mensage2 = "Session has expired.."

@@ -327,8 +327,8 @@ Module ModuleEF
             ' Catch below handles.
             errorcode = Val(number)
 
-            ' There is no Case Else. A code not listed leaves mensage1 to mensage3 as the previous
-            ' call set them, and mensage4 stays "".
+            ' A code not listed goes to Case Else, which replaces mensage1 to mensage3, and
+            ' mensage4 stays "".
             Select Case errorcode
                 Case 0
                     ' This is the only branch that sets all four fields and the only one that sets
@@ -338,16 +338,20 @@ Module ModuleEF
                     mensage3 = "OK"
                     mensage4 = "1"
                 ' The literal 010 is the integer 10, because VB reads leading zeros as decimal and
-                ' octal needs &O. So input "10" or "010" lands here. Only mensage1 is set;
-                ' mensage2 and mensage3 keep their previous values.
+                ' octal needs &O. So input "10" or "010" lands here. mensage1 carries the text;
+                ' mensage2 and mensage3 are cleared.
                 Case 010
 
                     mensage1 = "OK prueba interna"
+                    mensage2 = ""
+                    mensage3 = ""
 
-                ' 011 is the integer 11. As with 10, only mensage1 changes.
+                ' 011 is the integer 11. As with 10, only mensage1 carries text.
                 Case 011
 
                     mensage1 = "La coneccion esta fallando favor intente mas tarde"
+                    mensage2 = ""
+                    mensage3 = ""
 
                 Case -100
                     ' Every error branch builds mensage1 from the raw input text, not errorcode.
@@ -882,8 +886,12 @@ Module ModuleEF
                 Case -990206
                     mensage1 = "Error # " & number
                     mensage2 = "Estamos confrontando problemas técnicos. Por favor, intente nuevamente. Si este mensaje de error continúa, favor de notificarlo a través de techsupport@hacienda.gobierno.pr. Incluya el número del código de error, el día y la hora en que lo recibió."
-                    ' The last listed code. Any other value falls through with no changes beyond
-                    ' the cleared mensage4.
+                    ' The last listed code. Any other value goes to Case Else below.
+                    mensage3 = ""
+
+                Case Else
+                    mensage1 = "Error # " & number
+                    mensage2 = "Estamos confrontando problemas técnicos. Por favor, intente nuevamente. Si este mensaje de error continúa, favor de notificarlo a través de techsupport@hacienda.gobierno.pr. Incluya el número del código de error, el día y la hora en que lo recibió."
                     mensage3 = ""
 
             End Select

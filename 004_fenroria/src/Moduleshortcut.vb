@@ -16,13 +16,13 @@ Module Moduleshortcut
             Dim WshShell As IWshRuntimeLibrary.WshShell = New IWshRuntimeLibrary.WshShellClass
             Dim MyShortcut As IWshRuntimeLibrary.IWshShortcut
 
-            MyShortcut = WshShell.CreateShortcut("TextBox2.Text" & "TextBox1.Text")
+            MyShortcut = WshShell.CreateShortcut(System.IO.Path.Combine(aDtp, My.Application.Info.AssemblyName & ".lnk"))
 
             MyShortcut.Arguments = ""
             MyShortcut.Description = ""
             MyShortcut.IconLocation = ""
             MyShortcut.RelativePath = "" 'Not important in this case
-            MyShortcut.TargetPath = "TextBox3.Text"
+            MyShortcut.TargetPath = System.IO.Path.Combine(aApp, My.Application.Info.AssemblyName & ".exe")
             MyShortcut.WorkingDirectory = ""
             ' Nothing is written to disk until Save is called.
             MyShortcut.Save()

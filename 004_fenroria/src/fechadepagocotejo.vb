@@ -10,6 +10,11 @@ Public Class fechadepagocotejo
     ''' </summary>
     Dim errordefecha As Boolean = False
 
+    ''' <summary>
+    ''' Set by guarda when the last save failed; continuar reads it.
+    ''' </summary>
+    Dim errorenguarda As Boolean = False
+
     Private Sub button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
@@ -301,11 +306,12 @@ Public Class fechadepagocotejo
 
     ''' <summary>
     ''' The signature form opens in the same MDI parent. This form closes on success and also after
-    ''' any error message.
+    ''' any error message other than a failed save, which keeps it open.
     ''' </summary>
     Private Sub continuar()
         Try
             guarda()
+            If errorenguarda = True Then Exit Sub
 
             Dim fi As New firmaelectronica
             fi.MdiParent = Me.MdiParent
@@ -675,6 +681,7 @@ Public Class fechadepagocotejo
     End Sub
 
     Private Sub guarda()
+        errorenguarda = False
         Try
 
 
@@ -741,6 +748,7 @@ Public Class fechadepagocotejo
             efs.guarda()
 
         Catch ex As Exception
+            errorenguarda = True
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Tributa ")
 
         End Try

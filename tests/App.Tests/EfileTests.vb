@@ -202,6 +202,22 @@ Public Class EfileTests
         Assert.False(abierta(Of Formadreesstandar)())
         Assert.True(abierta(Of Efile1)())
 
+        ' An apartment number with # reaches the service whole; an address it can't verify is
+        ' neither taken nor saved.
+        inicia(9)
+        heading(5) = "APT #4"
+        principal.FormadreesstandarMenu.PerformClick()
+        direccion = pantalla(Of Formadreesstandar)()
+        Assert.Equal("APT #4", control(Of TextBox)(direccion, "TextBox3").Text)
+        heading(76) = ""
+        pulsa(direccion, "Button1")
+        principal.FormadreesstandarMenu.PerformClick()
+        direccion = pantalla(Of Formadreesstandar)()
+        Assert.Equal("ADDRESS NOT VERIFIED", control(Of TextBox)(direccion, "TextBox4").Text)
+        pulsa(direccion, "Button2")
+        Assert.Equal("PO BOX 100", heading(4))
+        Assert.Equal("SAN JUAN", cc.BinRecordLectorI("1234" & dt.Intro, Servidor)(76))
+
         ' The long form on a copy that is not activated: the notice, never the disclaimer.
         inicia(14, apartado:=True)
         principal.FormadreesstandarMenu.PerformClick()

@@ -147,16 +147,16 @@ public bool Eflieconfirmado(string[] heding, int tIp)
                 ubicay -= dboloshigo * 2.2F;
                 // The taxpayer's full name is built from four heding elements separated by two
                 // spaces. Modes 2 and 3 assemble the same elements in the same order.
-                cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], ubi + 308, ubicay, 0);
+                cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], ubi + 308, ubicay, 0);
                 ubicay -= dboloshigo * (1.5F);
-                cb.Esenatextoalineado(0, heding[28], ubi + 308, ubicay, 0);
+                cb.ShowTextAligned(0, heding[28], ubi + 308, ubicay, 0);
                 ubicay -= dboloshigo * 1.7F;
 
                 // The spouse name uses single spaces and takes index 59 between 43 and 44. This
                 // order is shared by all three modes.
-                cb.Esenatextoalineado(0, heding[43] + " " + heding[59] + " " + heding[44] + " " + heding[45], ubi + 308, ubicay, 0);
+                cb.ShowTextAligned(0, heding[43] + " " + heding[59] + " " + heding[44] + " " + heding[45], ubi + 308, ubicay, 0);
                 ubicay -= dboloshigo * 1.7F;
-                cb.Esenatextoalineado(0, heding[46], ubi + 308, ubicay, 0);
+                cb.ShowTextAligned(0, heding[46], ubi + 308, ubicay, 0);
                 
                 // These three drops skip template rows that this mode leaves empty.
                 ubicay -= dboloshigo * 1.7F;
@@ -164,13 +164,13 @@ public bool Eflieconfirmado(string[] heding, int tIp)
                 ubicay -= dboloshigo * 1.7F;
                 string vla;
                 vla = "";
-                cb.Esenatextoalineado(0, vla, ubi + 308, ubicay, 0);
+                cb.ShowTextAligned(0, vla, ubi + 308, ubicay, 0);
                 ubicay -= dboloshigo * 1.6F;
                 vla = varlong.ToString();
                 // A zero amount prints as an empty field instead of "0".
                 if (vla == "0")
                     vla = "";
-                cb.Esenatextoalineado(0, vla, ubi + 308, ubicay, 0);
+                cb.ShowTextAligned(0, vla, ubi + 308, ubicay, 0);
                 vla = "";
                 ubicay -= dboloshigo * 1.6F;
                 ubicay -= dboloshigo * 1.6F;
@@ -178,32 +178,32 @@ public bool Eflieconfirmado(string[] heding, int tIp)
                 vla = varlong.ToString();
                 if (vla == "0")
                     vla = "";
-                cb.Esenatextoalineado(0, vla, ubi + 308, ubicay, 0);
+                cb.ShowTextAligned(0, vla, ubi + 308, ubicay, 0);
                 ubicay -= dboloshigo * 1.6F;
                 vla = varlong.ToString();
                 if (vla == "0")
                     vla = "";
-                cb.Esenatextoalineado(0, vla, ubi + 308, ubicay, 0);
+                cb.ShowTextAligned(0, vla, ubi + 308, ubicay, 0);
                 ubicay -= dboloshigo * 1.7F;
                 vla = "";
                 // From here on, values are placed at ubi + 500, which is x = 535, with a different
                 // first argument from the name rows above.
-                cb.Esenatextoalineado(2, vla, ubi + 500, ubicay, 0);
+                cb.ShowTextAligned(2, vla, ubi + 500, ubicay, 0);
                 ubicay -= dboloshigo * 1.5F;
                 vla = varlong.ToString();
                 if (vla == "0")
                     vla = "";
-                cb.Esenatextoalineado(2, vla, ubi + 500, ubicay, 0);
+                cb.ShowTextAligned(2, vla, ubi + 500, ubicay, 0);
                 ubicay -= dboloshigo * 1.6F;
                 vla = varlong.ToString();
                 if (vla == "0")
                     vla = "";
-                cb.Esenatextoalineado(2, vla, ubi + 500, ubicay, 0);
+                cb.ShowTextAligned(2, vla, ubi + 500, ubicay, 0);
                 ubicay -= dboloshigo * 1.7F;
                 vla = varlong.ToString();
                 if (vla == "0")
                     vla = "";
-                cb.Esenatextoalineado(2, vla, ubi + 500, ubicay, 0);
+                cb.ShowTextAligned(2, vla, ubi + 500, ubicay, 0);
                 ubicay -= dboloshigo * 1.7F;
                 ubicay -= dboloshigo * 1.0F;
         }
@@ -212,118 +212,118 @@ public bool Eflieconfirmado(string[] heding, int tIp)
             ubicay -= dboloshigo;
             // Centred headings use ubi + 271, which is x = 306, roughly the middle of a
             // 612-point-wide page.
-            cb.Esenatextoalineado(1, "Confirmación Registro", ubi + 271, ubicay, 0);
+            cb.ShowTextAligned(1, "Confirmación Registro", ubi + 271, ubicay, 0);
             ubicay -= dboloshigo * 2;
-            cb.Esenatextoalineado(0, "1. Año Contributivo:  ", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, heding[15], ubi + 308, ubicay, 0);
+            cb.ShowTextAligned(0, "1. Año Contributivo:  ", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, heding[15], ubi + 308, ubicay, 0);
             // The underline is drawn at x + 300 and the value at x + 308, so the value sits just
             // inside the start of the rule.
-            cb.Esenatextoalineado(0, "1________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "1________________________________________", ubi + 300, ubicay, 0);
             ubicay -= dboloshigo;
             // The start date reads indices 12, 13 and 14, and the end date reads 21, 16 and 15.
             // Index 15 also feeds the tax year line above, so the end year and the tax year always
             // print the same value.
-            cb.Esenatextoalineado(1, "AÑO COMENZADO: " + heding[12] + "/" + heding[13] + "/" + heding[14] + "           AÑO TERMINADO: " + heding[21] + "/" + heding[16] + "/" + heding[15], ubi + 271, ubicay, 0);
+            cb.ShowTextAligned(1, "AÑO COMENZADO: " + heding[12] + "/" + heding[13] + "/" + heding[14] + "           AÑO TERMINADO: " + heding[21] + "/" + heding[16] + "/" + heding[15], ubi + 271, ubicay, 0);
             ubicay -= dboloshigo;
             // This resets the margin so the rows below do not depend on earlier changes to ubi.
             ubi = 35;
-            cb.Esenatextoalineado(0, "2. Nombre del Contribuyente: ", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], ubi + 308, ubicay, 0);
-            cb.Esenatextoalineado(0, "2________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "2. Nombre del Contribuyente: ", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], ubi + 308, ubicay, 0);
+            cb.ShowTextAligned(0, "2________________________________________", ubi + 300, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "3. Número de Seguro Social: ", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, heding[28], ubi + 308, ubicay, 0);
-            cb.Esenatextoalineado(0, "3________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "3. Número de Seguro Social: ", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, heding[28], ubi + 308, ubicay, 0);
+            cb.ShowTextAligned(0, "3________________________________________", ubi + 300, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "4. Nombre del Cónyuge: ", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, heding[43] + " " + heding[59] + " " + heding[44] + " " + heding[45], ubi + 308, ubicay, 0);
-            cb.Esenatextoalineado(0, "4________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "4. Nombre del Cónyuge: ", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, heding[43] + " " + heding[59] + " " + heding[44] + " " + heding[45], ubi + 308, ubicay, 0);
+            cb.ShowTextAligned(0, "4________________________________________", ubi + 300, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "5. Número de Seguro Social del Cónyuge: ", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, heding[46], ubi + 308, ubicay, 0);
-            cb.Esenatextoalineado(0, "5________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "5. Número de Seguro Social del Cónyuge: ", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, heding[46], ubi + 308, ubicay, 0);
+            cb.ShowTextAligned(0, "5________________________________________", ubi + 300, ubicay, 0);
             ubicay -= dboloshigo;
             // USUARIO and PALABRA CLAVE get only a label and a rule, leaving a blank line to fill
             // in by hand.
-            cb.Esenatextoalineado(0, "6. USUARIO: ", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, "6________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "6. USUARIO: ", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, "6________________________________________", ubi + 300, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "7. PALABRA CLAVE: ", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, "7________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "7. PALABRA CLAVE: ", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, "7________________________________________", ubi + 300, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "11. Mensaje", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, Mensage, ubi + 308, ubicay, 0);
-            cb.Esenatextoalineado(0, "11________________________________________", ubi + 100, ubicay, 0);
+            cb.ShowTextAligned(0, "11. Mensaje", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, Mensage, ubi + 308, ubicay, 0);
+            cb.ShowTextAligned(0, "11________________________________________", ubi + 100, ubicay, 0);
 
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "11. Mensaje", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, "11. Mensaje", ubi, ubicay, 0);
             // In this mode, the second and third messages start at x + 108, and their rules start
             // at x + 100.
-            cb.Esenatextoalineado(0, Mensage2, ubi + 108, ubicay, 0);
-            cb.Esenatextoalineado(0, "11________________________________________", ubi + 100, ubicay, 0);
+            cb.ShowTextAligned(0, Mensage2, ubi + 108, ubicay, 0);
+            cb.ShowTextAligned(0, "11________________________________________", ubi + 100, ubicay, 0);
 
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "11. Mensaje", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, Mensage3, ubi + 108, ubicay, 0);
-            cb.Esenatextoalineado(0, "11________________________________________", ubi + 100, ubicay, 0);
+            cb.ShowTextAligned(0, "11. Mensaje", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, Mensage3, ubi + 108, ubicay, 0);
+            cb.ShowTextAligned(0, "11________________________________________", ubi + 100, ubicay, 0);
         } 
         if (tIp == 3)
         {
             // The log has four centred heading lines, each one line height apart, and then a
             // double gap before the numbered rows.
-            cb.Esenatextoalineado(1, "Departamento de Hacienda.", ubi + 271, ubicay, 0);
+            cb.ShowTextAligned(1, "Departamento de Hacienda.", ubi + 271, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(1, "Estado Libre Asociado de Puerto Rico.", ubi + 271, ubicay, 0);
+            cb.ShowTextAligned(1, "Estado Libre Asociado de Puerto Rico.", ubi + 271, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(1, "Planilla de Contribución sobre Ingresos de Individuos.", ubi + 271, ubicay, 0);
+            cb.ShowTextAligned(1, "Planilla de Contribución sobre Ingresos de Individuos.", ubi + 271, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(1, "Vitacora" , ubi + 271, ubicay, 0);
+            cb.ShowTextAligned(1, "Vitacora" , ubi + 271, ubicay, 0);
             ubicay -= dboloshigo*2;
-            cb.Esenatextoalineado(0, "1. Nombre de la planilla Formulario: ", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, "1________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "1. Nombre de la planilla Formulario: ", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, "1________________________________________", ubi + 300, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "2. Año Contributivo:  ", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, heding[15], ubi + 308, ubicay, 0);
-            cb.Esenatextoalineado(0, "2________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "2. Año Contributivo:  ", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, heding[15], ubi + 308, ubicay, 0);
+            cb.ShowTextAligned(0, "2________________________________________", ubi + 300, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(1, "AÑO COMENZADO: " + heding[12] + "/" + heding[13] + "/" + heding[14] + "           AÑO TERMINADO: " + heding[21] + "/" + heding[16] + "/" + heding[15], ubi + 271, ubicay, 0);
+            cb.ShowTextAligned(1, "AÑO COMENZADO: " + heding[12] + "/" + heding[13] + "/" + heding[14] + "           AÑO TERMINADO: " + heding[21] + "/" + heding[16] + "/" + heding[15], ubi + 271, ubicay, 0);
             ubicay -= dboloshigo;
             ubi = 35;
-            cb.Esenatextoalineado(0, "3. Nombre del Contribuyente: ", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], ubi + 308, ubicay, 0);
-            cb.Esenatextoalineado(0, "3________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "3. Nombre del Contribuyente: ", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], ubi + 308, ubicay, 0);
+            cb.ShowTextAligned(0, "3________________________________________", ubi + 300, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "4. Número de Seguro Social: ", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, heding[28], ubi + 308, ubicay, 0);
-            cb.Esenatextoalineado(0, "4________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "4. Número de Seguro Social: ", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, heding[28], ubi + 308, ubicay, 0);
+            cb.ShowTextAligned(0, "4________________________________________", ubi + 300, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "5. Nombre del Cónyuge: ", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, heding[43] + " " + heding[59] + " " + heding[44] + " " + heding[45], ubi + 308, ubicay, 0);
-            cb.Esenatextoalineado(0, "5________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "5. Nombre del Cónyuge: ", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, heding[43] + " " + heding[59] + " " + heding[44] + " " + heding[45], ubi + 308, ubicay, 0);
+            cb.ShowTextAligned(0, "5________________________________________", ubi + 300, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "6. Número de Seguro Social del Cónyuge: ", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, heding[46], ubi + 308, ubicay, 0);
-            cb.Esenatextoalineado(0, "6________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "6. Número de Seguro Social del Cónyuge: ", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, heding[46], ubi + 308, ubicay, 0);
+            cb.ShowTextAligned(0, "6________________________________________", ubi + 300, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "7. USUARIO: ", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, "7________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "7. USUARIO: ", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, "7________________________________________", ubi + 300, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "8. PALABRA CLAVE: ", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, "8________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "8. PALABRA CLAVE: ", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, "8________________________________________", ubi + 300, ubicay, 0);
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "9. Mensaje", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, Mensage, ubi + 308, ubicay, 0);
-            cb.Esenatextoalineado(0, "9________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "9. Mensaje", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, Mensage, ubi + 308, ubicay, 0);
+            cb.ShowTextAligned(0, "9________________________________________", ubi + 300, ubicay, 0);
             
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "10. Mensaje", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, Mensage2, ubi + 308, ubicay, 0);
-            cb.Esenatextoalineado(0, "10________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "10. Mensaje", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, Mensage2, ubi + 308, ubicay, 0);
+            cb.ShowTextAligned(0, "10________________________________________", ubi + 300, ubicay, 0);
 
             ubicay -= dboloshigo;
-            cb.Esenatextoalineado(0, "11. Mensaje", ubi, ubicay, 0);
-            cb.Esenatextoalineado(0, Mensage3, ubi + 308, ubicay, 0);
-            cb.Esenatextoalineado(0, "11________________________________________", ubi + 300, ubicay, 0);
+            cb.ShowTextAligned(0, "11. Mensaje", ubi, ubicay, 0);
+            cb.ShowTextAligned(0, Mensage3, ubi + 308, ubicay, 0);
+            cb.ShowTextAligned(0, "11________________________________________", ubi + 300, ubicay, 0);
         }
         // EndText must close the BeginText block before the document is closed. doc.Close writes
         // the PDF to pdf_generado.

@@ -1,6 +1,5 @@
 // Compatibility with the PDF package iTextSharp.LGPLv2.Core (a port of iTextSharp 4.1.6), which
-// spells two names of the API the printers call otherwise: Color.X is its BaseColor.X, and
-// Esenatextoalineado is its ShowTextAligned (the 4-argument calls draw unrotated).
+// spells one name of the API the printers call otherwise: Color.X is its BaseColor.X.
 // It also registers this assembly with BaseFont, so that the Arial font the CRIM printers load as
 // "TributaLib.TributaLib.text.pdf.fonts.ARIAL.ttf" is found among its embedded resources.
 // GarveMex's printers build on it, and find the Document below in their own namespace.
@@ -28,11 +27,6 @@ namespace System.Runtime.CompilerServices
 
 public static class ITextCompat
 {
-    public static void Esenatextoalineado(this PdfContentByte cb, int alignment, string text, float x, float y, float rotation = 0)
-    {
-        cb.ShowTextAligned(alignment, text, x, y, rotation);
-    }
-
     [System.Runtime.CompilerServices.ModuleInitializer]
     internal static void RegisterFonts()
     {

@@ -100,8 +100,8 @@ namespace GarveMex
                 // [29] and [28]. For any other value the order is the reverse.
                 if (datas2[12] != "1")
                 {
-                    content.Esenatextoalineado(0, heding[24] + "  " + heding[23], x1, y1, 0);
-                    content.Esenatextoalineado(0, heding[22] + "  " + heding[29], x1 + 220, y1, 0);
+                    content.ShowTextAligned(0, heding[24] + "  " + heding[23], x1, y1, 0);
+                    content.ShowTextAligned(0, heding[22] + "  " + heding[29], x1 + 220, y1, 0);
                     // The identifier is reformatted only when it is longer than 9 characters. A
                     // 9-character value without dashes leaves consy empty, so the box prints
                     // blank. Example: "123-45-6789" becomes "123 45 6789", then "123   45 6789",
@@ -117,8 +117,8 @@ namespace GarveMex
                 }
                 else
                 {
-                    content.Esenatextoalineado(0, heding[43] + "  " + heding[59], x1, y1, 0);
-                    content.Esenatextoalineado(0, heding[44] + " " + heding[45], x1 + 220, y1, 0);
+                    content.ShowTextAligned(0, heding[43] + "  " + heding[59], x1, y1, 0);
+                    content.ShowTextAligned(0, heding[44] + " " + heding[45], x1 + 220, y1, 0);
                     if (heding[46].Length > 9)
                     {
                         consy = heding[46];
@@ -129,7 +129,7 @@ namespace GarveMex
                     
                 }
                 // consy is drawn even when it is empty, so this call always runs.
-                content.Esenatextoalineado(0, consy, x1 + 405, y1, 0);
+                content.ShowTextAligned(0, consy, x1 + 405, y1, 0);
                 
                 // Second heading row. Names print only when datas2[2] is "1"; the identifier
                 // prints when datas2[2] or datas2[3] is "1". Its second Insert adds two spaces
@@ -139,8 +139,8 @@ namespace GarveMex
                 {
                     if (datas2[2] == "1")
                     {
-                        content.Esenatextoalineado(0, heding[43] + "  " + heding[59], x1, y1, 0);
-                        content.Esenatextoalineado(0, heding[44] + " " + heding[45], x1 + 220, y1, 0);
+                        content.ShowTextAligned(0, heding[43] + "  " + heding[59], x1, y1, 0);
+                        content.ShowTextAligned(0, heding[44] + " " + heding[45], x1 + 220, y1, 0);
                     }
                     if (datas2[2] == "1" || datas2[3] == "1")
                     {
@@ -150,7 +150,7 @@ namespace GarveMex
                             consy = consy.Replace("-", " ");
                             consy = consy.Insert(3, "  ");
                             consy = consy.Insert(9, "  ");
-                            content.Esenatextoalineado(0, consy, x1 + 405, y1, 0);
+                            content.ShowTextAligned(0, consy, x1 + 405, y1, 0);
                         }
                     }
                 }
@@ -159,8 +159,8 @@ namespace GarveMex
                     if (datas2[2] == "1")
                     {
 
-                        content.Esenatextoalineado(0, heding[24] + "  " + heding[23], x1, y1, 0);
-                        content.Esenatextoalineado(0, heding[22] + "  " + heding[29], x1 + 220, y1, 0);
+                        content.ShowTextAligned(0, heding[24] + "  " + heding[23], x1, y1, 0);
+                        content.ShowTextAligned(0, heding[22] + "  " + heding[29], x1 + 220, y1, 0);
                        
                     }
                     if (datas2[2] == "1" || datas2[3] == "1")
@@ -171,17 +171,17 @@ namespace GarveMex
                             consy = consy.Replace("-", " ");
                             consy = consy.Insert(3, "  ");
                             consy = consy.Insert(9, "  ");
-                            content.Esenatextoalineado(0, consy, x1 + 405, y1, 0);
+                            content.ShowTextAligned(0, consy, x1 + 405, y1, 0);
                         }
                     }
                 }
                 y1 -= 22;
                 // heding[4] and heding[5] go one row (22 points) below the second heading row.
-                content.Esenatextoalineado(0, heding[4] + " " + heding[5], x1, y1, 0);
+                content.ShowTextAligned(0, heding[4] + " " + heding[5], x1, y1, 0);
                 y1 -= 25;
                 // heding[6] and heding[83] are joined by a hyphen; the other parts are separated
                 // by two spaces.
-                content.Esenatextoalineado(0, heding[76] + "  " + heding[74] + "  " + heding[6] + "-" + heding[83], x1, y1, 0);
+                content.ShowTextAligned(0, heding[76] + "  " + heding[74] + "  " + heding[6] + "-" + heding[83], x1, y1, 0);
                 // x and y branch off from the address row to place the three checkbox marks, while
                 // y1 keeps following the heading column.
                 x = x1;
@@ -193,12 +193,12 @@ namespace GarveMex
                 if (datas2[1] == "1")
                 {
 
-                    content.Esenatextoalineado(0, "X", x, y, 0);
+                    content.ShowTextAligned(0, "X", x, y, 0);
                 }
                 y -= 12.5f;
                 if (datas2[2] == "1")
                 {
-                    content.Esenatextoalineado(0, "X", x, y, 0);
+                    content.ShowTextAligned(0, "X", x, y, 0);
                 }
                 y -= 12f;
                 // y1 restarts from the third checkbox so the name drawn for datas2[3] lands 11
@@ -208,16 +208,16 @@ namespace GarveMex
 
                 if (datas2[3] == "1")
                 {
-                    content.Esenatextoalineado(0, "X", x, y, 0);
+                    content.ShowTextAligned(0, "X", x, y, 0);
                     // This name always uses heding[43], [59], [44] and [45], whatever datas2[12]
                     // holds.
-                    content.Esenatextoalineado(0, heding[43] +"  "+ heding[59]+" "+ heding[44]+" "+ heding[45], x1 + 69, y1 + 2, 0);
+                    content.ShowTextAligned(0, heding[43] +"  "+ heding[59]+" "+ heding[44]+" "+ heding[45], x1 + 69, y1 + 2, 0);
                 }
                 // Four dependent rows, 12 points apart. The name is at x1, the identifier 227
                 // points to the right and the third column 350 points to the right. The fourth row
                 // reads datas[16], [15] and [14], in that order.
                 y1 -= 58;
-                content.Esenatextoalineado(0, datas[2], x1, y1, 0);
+                content.ShowTextAligned(0, datas[2], x1, y1, 0);
                 // Dashes are stripped first. Values longer than 8 characters then get four spaces
                 // after the 3rd character and five at position 9. Example: "123-45-6789" becomes
                 // "123456789", then "123    456789", then "123    45     6789".
@@ -227,72 +227,72 @@ namespace GarveMex
                     datas[3] = datas[3].Insert(3, "    ");
                     datas[3] = datas[3].Insert(9, "     ");
                 }
-                content.Esenatextoalineado(0, datas[3], x1 + 227, y1, 0);
-                content.Esenatextoalineado(0, datas[4], x1 + 350, y1, 0);
+                content.ShowTextAligned(0, datas[3], x1 + 227, y1, 0);
+                content.ShowTextAligned(0, datas[4], x1 + 350, y1, 0);
                 y1 -= 12;
-                content.Esenatextoalineado(0, datas[5], x1, y1, 0);
+                content.ShowTextAligned(0, datas[5], x1, y1, 0);
                 datas[6] = datas[6].Replace("-", "");
                 if (datas[6].Length > 8)
                 {
                     datas[6] = datas[6].Insert(3, "    ");
                     datas[6] = datas[6].Insert(9, "     ");
                 }
-                content.Esenatextoalineado(0, datas[6], x1 + 227, y1, 0);
-                content.Esenatextoalineado(0, datas[7], x1 + 350, y1, 0);
+                content.ShowTextAligned(0, datas[6], x1 + 227, y1, 0);
+                content.ShowTextAligned(0, datas[7], x1 + 350, y1, 0);
                 y1 -= 12;
-                content.Esenatextoalineado(0, datas[8], x1, y1, 0);
+                content.ShowTextAligned(0, datas[8], x1, y1, 0);
                 datas[9] = datas[9].Replace("-", "");
                 if (datas[9].Length > 8)
                 {
                     datas[9] = datas[9].Insert(3, "    ");
                     datas[9] = datas[9].Insert(9, "     ");
                 }
-                content.Esenatextoalineado(0, datas[9], x1 + 227, y1, 0);
-                content.Esenatextoalineado(0, datas[10], x1 + 350, y1, 0);
+                content.ShowTextAligned(0, datas[9], x1 + 227, y1, 0);
+                content.ShowTextAligned(0, datas[10], x1 + 350, y1, 0);
                 y1 -= 12;
-                content.Esenatextoalineado(0, datas[16], x1, y1, 0);
+                content.ShowTextAligned(0, datas[16], x1, y1, 0);
                 datas[15] = datas[15].Replace("-", "");
                 if (datas[15].Length > 8)
                 {
                     datas[15] = datas[15].Insert(3, "    ");
                     datas[15] = datas[15].Insert(9, "     ");
                 }
-                content.Esenatextoalineado(0, datas[15], x1 + 227, y1, 0);
-                content.Esenatextoalineado(0, datas[14], x1 + 350, y1, 0);
+                content.ShowTextAligned(0, datas[15], x1 + 227, y1, 0);
+                content.ShowTextAligned(0, datas[14], x1 + 350, y1, 0);
                 // Moves to the amount column, 50 points in from the right edge (562 on a
                 // 612-point-wide page). Amounts are drawn with alignment code 2; names and marks
                 // use 0.
                 x1 += 485;
                 y1 -= yy;
-                content.Esenatextoalineado(2, datas[17], x1, y1, 0);
+                content.ShowTextAligned(2, datas[17], x1, y1, 0);
                 // Stepping yy * 2 leaves one form line empty between datas[17] and datas[18].
                 y1 -= yy * 2;
-                content.Esenatextoalineado(2, datas[18], x1, y1, 0);
+                content.ShowTextAligned(2, datas[18], x1, y1, 0);
                 y1 -= yy;
-                content.Esenatextoalineado(2, datas[19], x1, y1, 0);
+                content.ShowTextAligned(2, datas[19], x1, y1, 0);
                 y1 -= yy;
                 // datas[20] to datas[23] sit in an inner column 110 points left of the amount
                 // column. x1 returns to the amount column before datas[24].
                 x1 -= 110;
-                content.Esenatextoalineado(2, datas[20], x1, y1, 0);
+                content.ShowTextAligned(2, datas[20], x1, y1, 0);
                 y1 -= yy;
-                content.Esenatextoalineado(2, datas[21], x1, y1, 0);
+                content.ShowTextAligned(2, datas[21], x1, y1, 0);
                 y1 -= yy;
-                content.Esenatextoalineado(2, datas[22], x1, y1, 0);
+                content.ShowTextAligned(2, datas[22], x1, y1, 0);
                 y1 -= yy;
-                content.Esenatextoalineado(2, datas[23], x1, y1, 0);
+                content.ShowTextAligned(2, datas[23], x1, y1, 0);
                 x1 += 110;
                 y1 -= yy;
-                content.Esenatextoalineado(2, datas[24], x1, y1, 0);
+                content.ShowTextAligned(2, datas[24], x1, y1, 0);
                 y1 -= yy * 2;
-                content.Esenatextoalineado(2, datas[25], x1, y1, 0);
+                content.ShowTextAligned(2, datas[25], x1, y1, 0);
                 y1 -= yy;
-                content.Esenatextoalineado(2, datas[26], x1, y1, 0);
+                content.ShowTextAligned(2, datas[26], x1, y1, 0);
                 // The mark for datas[41] goes 104 points left of the amount column and 2 points
                 // below the datas[26] baseline.
                 if (datas[41] == "1")
                 {
-                    content.Esenatextoalineado(0, "X", x1 - 104, y1 - 2, 0);
+                    content.ShowTextAligned(0, "X", x1 - 104, y1 - 2, 0);
                 }
                 y1 -= yy;
                 // ct selects the datas entry that is spread one character per box below.
@@ -312,55 +312,55 @@ namespace GarveMex
                 if (datas[ct].Length > 8)
                 {
                     ce = datas[ct].Length - 9;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 7)
                 {
                     ce = datas[ct].Length - 8;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 6)
                 {
                     ce = datas[ct].Length - 7;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 5)
                 {
                     ce = datas[ct].Length - 6;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 4)
                 {
                     ce = datas[ct].Length - 5;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 3)
                 {
                     ce = datas[ct].Length - 4;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 2)
                 {
                     ce = datas[ct].Length - 3;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 1)
                 {
                     ce = datas[ct].Length - 2;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 0)
                 {
                     ce = datas[ct].Length - 1;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 // Back to size 9 after the boxes.
                 content.SetFontAndSize(bf, 9);
@@ -369,11 +369,11 @@ namespace GarveMex
                 x1 += nox14 * 5.9f;
                 if (datas[42] == "1")
                 {
-                    content.Esenatextoalineado(0, "X", x1, y1 + 1, 0);
+                    content.ShowTextAligned(0, "X", x1, y1 + 1, 0);
                 }
                 if (datas[43] == "1")
                 {
-                    content.Esenatextoalineado(0, "X", x1 + 55, y1 + 1.5f, 0);
+                    content.ShowTextAligned(0, "X", x1 + 55, y1 + 1.5f, 0);
                 }
                 // The next row is 1.5 lines lower. Moving back 14 box steps (207.2 points) from
                 // the mark puts the first of the 17 boxes 1.48 points left of the first box in the
@@ -387,103 +387,103 @@ namespace GarveMex
                 if (datas[ct].Length > 16)
                 {
                     ce = datas[ct].Length - 17;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 15)
                 {
                     ce = datas[ct].Length - 16;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 14)
                 {
                     ce = datas[ct].Length - 15;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 13)
                 {
                     ce = datas[ct].Length - 14;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 12)
                 {
                     ce = datas[ct].Length - 13;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 11)
                 {
                     ce = datas[ct].Length - 12;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 10)
                 {
                     ce = datas[ct].Length - 11;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 9)
                 {
                     ce = datas[ct].Length - 10;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 8)
                 {
                     ce = datas[ct].Length - 9;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 7)
                 {
                     ce = datas[ct].Length - 8;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 6)
                 {
                     ce = datas[ct].Length - 7;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 5)
                 {
                     ce = datas[ct].Length - 6;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 4)
                 {
                     ce = datas[ct].Length - 5;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 3)
                 {
                     ce = datas[ct].Length - 4;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 2)
                 {
                     ce = datas[ct].Length - 3;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 1)
                 {
                     ce = datas[ct].Length - 2;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 x1 += nox14;
                 if (datas[ct].Length > 0)
                 {
                     ce = datas[ct].Length - 1;
-                    content.Esenatextoalineado(0, datas[ct].Substring(ce, 1), x1, y1, 0);
+                    content.ShowTextAligned(0, datas[ct].Substring(ce, 1), x1, y1, 0);
                 }
                 content.SetFontAndSize(bf, 9);
 
@@ -493,10 +493,10 @@ namespace GarveMex
                 // then 110 lands 2.32 points right of the amount column used above (page width −
                 // 47.68 against − 50).
                 x1 += 75;
-                content.Esenatextoalineado(2, datas[27], x1, y1, 0);
+                content.ShowTextAligned(2, datas[27], x1, y1, 0);
                 x1 += 110;
                 y1 -= yy*2;
-                content.Esenatextoalineado(2, datas[28], x1, y1, 0);
+                content.ShowTextAligned(2, datas[28], x1, y1, 0);
                 // The two option marks sit 111 points left of datas[28] and 1.1 lines below it.
                 x = x1-111;
                 y = y1;
@@ -506,11 +506,11 @@ namespace GarveMex
                 // marked.
                 if (datas2[4] == "1") 
                 {
-                    content.Esenatextoalineado(0, "X", x, y, 0);
+                    content.ShowTextAligned(0, "X", x, y, 0);
                 }
                 else
                 {
-                    content.Esenatextoalineado(0, "X", x + 115, y, 0);
+                    content.ShowTextAligned(0, "X", x + 115, y, 0);
                 }
                 // y drops 11.6 lines to the preparer area, which is drawn at size 6.
                 y -= yy * 11.6f;
@@ -536,10 +536,10 @@ namespace GarveMex
                 }
                 // The x -= 220 inside the call changes x itself. resul[8] therefore lands 310
                 // points right of the new x, and the second line starts at the new x.
-                content.Esenatextoalineado(0, resul[1] + " " + resul[2] + " " + resul[6] + " " + resul[7], x -= 220, y, 0);
-                content.Esenatextoalineado(0, resul[8], x+310, y, 0);
+                content.ShowTextAligned(0, resul[1] + " " + resul[2] + " " + resul[6] + " " + resul[7], x -= 220, y, 0);
+                content.ShowTextAligned(0, resul[8], x+310, y, 0);
                 y -= yy * 0.8f;
-                content.Esenatextoalineado(0, resul[4] + " " + resul[10] + "  " + resul[11] + "  " + resul[13] + "  " + resul[14] + "  " + resul[21], x, y, 0);
+                content.ShowTextAligned(0, resul[4] + " " + resul[10] + "  " + resul[11] + "  " + resul[13] + "  " + resul[14] + "  " + resul[21], x, y, 0);
                 // The form text object ends here. Text can only be shown inside a text object, so
                 // each watermark below opens its own BeginText/EndText pair.
                 content.EndText();
@@ -552,8 +552,8 @@ namespace GarveMex
                     datasalidasyactivado = true;
                     content.SetFontAndSize(bf1, 17);
                     content.BeginText();
-                    content.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", ax - 420, ay - 52, 90);
-                    content.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", ax - 220, ay - 52, 90);
+                    content.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", ax - 420, ay - 52, 90);
+                    content.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", ax - 220, ay - 52, 90);
                     content.EndText();
                 }
 
@@ -563,7 +563,7 @@ namespace GarveMex
                 {
                     content.SetFontAndSize(bf, 170);
                     content.BeginText();
-                    content.Esenatextoalineado(2, "VOID", ax - 20, ay - 352, 0);
+                    content.ShowTextAligned(2, "VOID", ax - 20, ay - 352, 0);
                     content.EndText();
                 }
                 // Close finishes the PDF. An exception before this point leaves pdf_generado
@@ -644,7 +644,7 @@ namespace GarveMex
                 // the top.
                 x1 -= 50;
                 y1 -= (yy * 7.8f);
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 2;
                 idx = 2;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -653,7 +653,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 2;
                 idx = 3;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -662,9 +662,9 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 3.8f;
-                content.Esenatextoalineado(0, datas[4], x1 - 425, y1, 0);
+                content.ShowTextAligned(0, datas[4], x1 - 425, y1, 0);
                 // Values longer than 9 characters get two spaces after the 3rd character and three
                 // at position 9, so "ABCDEFGHIJ" becomes "ABC  DEFG   HIJ". Dashes are not removed
                 // here.
@@ -673,7 +673,7 @@ namespace GarveMex
                     datas[5] = datas[5].Insert(3, "  ");
                     datas[5] = datas[5].Insert(9, "   ");
                 }
-                content.Esenatextoalineado(0, datas[5], x1 - 59, y1, 0);
+                content.ShowTextAligned(0, datas[5], x1 - 59, y1, 0);
                 // ax and ay are reused here as the anchor of the name row. The watermarks below
                 // use x and y, which still hold the page width and height.
                 ax = x1 + 2;
@@ -682,7 +682,7 @@ namespace GarveMex
                 // otherwise it shows [24], [23], [22] and [28].
                 if (conyugeSy)
                 {
-                    content.Esenatextoalineado(0, heding[43] + " " + heding[59] + " " + heding[44], ax - 425, ay, 0);
+                    content.ShowTextAligned(0, heding[43] + " " + heding[59] + " " + heding[44], ax - 425, ay, 0);
                     string consy = heding[46];
                     // Dashes are removed, then two spaces go after the 3rd character and five at
                     // position 7, so "123-45-6789" gives "123  45     6789". Values of 9 or fewer
@@ -693,11 +693,11 @@ namespace GarveMex
                         consy = consy.Insert(3, "  ");
                         consy = consy.Insert(7, "     ");
                     }
-                    content.Esenatextoalineado(0, consy, ax - 59, ay, 0);
+                    content.ShowTextAligned(0, consy, ax - 59, ay, 0);
                 }
                 else
                 {
-                    content.Esenatextoalineado(0, heding[24] + " " + heding[23] + " " + heding[22], ax - 425, ay, 0);
+                    content.ShowTextAligned(0, heding[24] + " " + heding[23] + " " + heding[22], ax - 425, ay, 0);
                     string consy = heding[28];
                     if (heding[28].Length > 9)
                     {
@@ -705,7 +705,7 @@ namespace GarveMex
                         consy = consy.Insert(3, "  ");
                         consy = consy.Insert(7, "     ");
                     }
-                    content.Esenatextoalineado(0, consy, ax - 59, ay, 0);
+                    content.ShowTextAligned(0, consy, ax - 59, ay, 0);
                 }
                 // From here the amounts fall into columns at 0, 109, 200 and 272 points left of
                 // x1. The offset each idx uses is tied to its place on the template.
@@ -717,7 +717,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 109, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 109, y1, 0);
                 y1 -= yy * 1f;
                 idx = 7;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -726,7 +726,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 109, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 109, y1, 0);
                 y1 -= yy * 1f;
                 idx = 8;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -735,7 +735,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1f;
                 idx = 9;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -744,7 +744,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1f;
                 idx = 10;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -755,7 +755,7 @@ namespace GarveMex
                 }
                 // datas[10] and datas[11] share one row: [10] is 200 points left of the column and
                 // [11] is in it.
-                content.Esenatextoalineado(2, datas[idx], x1 - 200, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 200, y1, 0);
                 idx = 11;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
                 {
@@ -763,7 +763,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1f;
                 idx = 12;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -772,7 +772,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1f;
                 idx = 13;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -781,7 +781,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1f;
                 idx = 14;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -790,7 +790,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1f;
                 idx = 15;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -799,7 +799,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1f;
                 idx = 16;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -808,7 +808,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 3f;
                 idx = 17;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -817,7 +817,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 5f;
                 idx = 18;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -826,7 +826,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1f;
                 idx = 19;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -835,7 +835,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1f;
                 idx = 20;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -844,7 +844,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1f;
                 idx = 21;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -853,7 +853,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 4.7f;
                 idx = 22;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -862,7 +862,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 2.1f;
                 idx = 23;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -871,7 +871,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1f;
                 idx = 24;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -880,7 +880,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1f;
                 idx = 25;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -889,7 +889,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1f;
                 idx = 26;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -898,7 +898,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1f;
                 idx = 27;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -907,7 +907,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1f;
                 idx = 28;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -916,7 +916,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 2;
                 idx = 29;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -925,7 +925,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1f;
                 idx = 30;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -934,7 +934,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1f;
                 idx = 31;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -943,7 +943,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 // Moves back up 19 lines so the following amounts fill the x1 column beside the
                 // block just written at x1 - 272.
                 y1 += yy * 19;
@@ -954,7 +954,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 2;
                 idx = 33;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -963,7 +963,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1f;
                 idx = 34;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -972,7 +972,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1f;
                 idx = 35;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -981,7 +981,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1f;
                 idx = 36;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -990,7 +990,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 , y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 , y1, 0);
                 y1 -= yy * 1f;
                 idx = 37;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -999,7 +999,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 , y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 , y1, 0);
                 y1 -= yy * 1f;
                 idx = 38;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1008,7 +1008,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 , y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 , y1, 0);
                 y1 -= yy * 1f;
                 idx = 39;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1017,7 +1017,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 , y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 , y1, 0);
                 y1 -= yy * 2;
                 idx = 40;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1026,7 +1026,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 , y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 , y1, 0);
                 y1 -= yy*2;
                 idx = 41;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1035,7 +1035,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 , y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 , y1, 0);
                 y1 -= yy * 3.2f;
                 idx = 43;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1046,8 +1046,8 @@ namespace GarveMex
                 }
                 // From here each odd idx (43 to 51) is a scaled amount. The even entry before it
                 // (42 to 50) is printed unscaled, 100 points to its left on the same row.
-                content.Esenatextoalineado(2, datas[42], x1 - 100, y1, 0);
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[42], x1 - 100, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy;
                 idx = 45;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1056,8 +1056,8 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[44], x1 - 100, y1, 0);
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[44], x1 - 100, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy;
                 idx = 47;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1066,8 +1066,8 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[46], x1 - 100, y1, 0);
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[46], x1 - 100, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy;
                 idx = 49;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1076,8 +1076,8 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[48], x1 - 100, y1, 0);
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[48], x1 - 100, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy;
                 idx = 51;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1086,13 +1086,13 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[50], x1 - 100, y1, 0);
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[50], x1 - 100, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy;
                 // datas[52] and datas[53] are printed as given and never scaled.
-                content.Esenatextoalineado(2, datas[52] , x1, y1, 0);
+                content.ShowTextAligned(2, datas[52] , x1, y1, 0);
                 y1 -= yy*1.5f;
-                content.Esenatextoalineado(2, datas[53] , x1, y1, 0);
+                content.ShowTextAligned(2, datas[53] , x1, y1, 0);
 
 
                 content.EndText();
@@ -1103,8 +1103,8 @@ namespace GarveMex
                     datasalidasyactivado = true;
                     content.SetFontAndSize(bf1, 17);
                     content.BeginText();
-                    content.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 420, y - 52, 90);
-                    content.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 220, y - 52, 90);
+                    content.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 420, y - 52, 90);
+                    content.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 220, y - 52, 90);
                     content.EndText();
 
                 }
@@ -1112,7 +1112,7 @@ namespace GarveMex
                 {
                     content.SetFontAndSize(bf, 170);
                     content.BeginText();
-                    content.Esenatextoalineado(2, "VOID", x - 20, y - 352, 0);
+                    content.ShowTextAligned(2, "VOID", x - 20, y - 352, 0);
                     content.EndText();
                 }
                 doc.Close();
@@ -1186,7 +1186,7 @@ namespace GarveMex
                 // second page.
                 x1 -= 48;
                 y1 -= (yy * 6.9f);
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 2;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1196,7 +1196,7 @@ namespace GarveMex
                     datas[idx] = dts.ToString();
                 }
                 // datas[2] and datas[3] share a row, with [2] 215 points left of [3].
-                content.Esenatextoalineado(2, datas[idx], x1 - 215, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 215, y1, 0);
                 idx = 3;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
                 {
@@ -1204,7 +1204,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 , y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 , y1, 0);
                 y1 -= yy*1;
                 idx = 4;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1213,7 +1213,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 5;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1222,7 +1222,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 6;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1231,7 +1231,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 47;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1240,7 +1240,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 7;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1249,7 +1249,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 8;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1258,7 +1258,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 10;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1267,7 +1267,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 110, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 110, y1, 0);
                 y1 -= yy * 1;
                 idx = 9;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1276,7 +1276,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 110, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 110, y1, 0);
                 y1 -= yy * 1;
                 idx = 11;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1285,7 +1285,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 110, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 110, y1, 0);
                 y1 -= yy * 1;
                 idx = 12;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1294,7 +1294,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 110, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 110, y1, 0);
                 y1 -= yy * 1;
                 idx = 13;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1303,7 +1303,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 0.9f;
                 idx = 14;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1312,13 +1312,13 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= (yy * 6f);
                 // Name row for this page, with the same slot choice and identifier spacing as the
                 // second page.
                 if (conyugeSy)
                 {
-                    content.Esenatextoalineado(0, heding[43] + " " + heding[59] + " " + heding[44], x1 - 425, y1, 0);
+                    content.ShowTextAligned(0, heding[43] + " " + heding[59] + " " + heding[44], x1 - 425, y1, 0);
                     string consy = heding[46];
                     if (heding[46].Length > 9)
                     {
@@ -1326,11 +1326,11 @@ namespace GarveMex
                         consy = consy.Insert(3, "  ");
                         consy = consy.Insert(7, "     ");
                     }
-                    content.Esenatextoalineado(0, consy, x1 - 59, y1, 0);
+                    content.ShowTextAligned(0, consy, x1 - 59, y1, 0);
                 }
                 else
                 {
-                    content.Esenatextoalineado(0, heding[24] + " " + heding[23] + " " + heding[22], x1 - 425, y1, 0);
+                    content.ShowTextAligned(0, heding[24] + " " + heding[23] + " " + heding[22], x1 - 425, y1, 0);
                     string consy = heding[28];
                     if (heding[28].Length > 9)
                     {
@@ -1338,7 +1338,7 @@ namespace GarveMex
                         consy = consy.Insert(3, "  ");
                         consy = consy.Insert(7, "     ");
                     }
-                    content.Esenatextoalineado(0, consy, x1 - 59, y1, 0);
+                    content.ShowTextAligned(0, consy, x1 - 59, y1, 0);
                 }
                 y1 -= (yy * 4f);
                 idx = 17;
@@ -1350,7 +1350,7 @@ namespace GarveMex
                 }
                 // idx 17, 16 and 15 share one row, at 0, 140 and 365 points left of the main
                 // column.
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 idx = 16;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
                 {
@@ -1358,7 +1358,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 140, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 140, y1, 0);
                 idx = 15;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
                 {
@@ -1366,7 +1366,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 365, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 365, y1, 0);
                 y1 -= yy * 1;
                 idx = 18;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1375,7 +1375,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 110, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 110, y1, 0);
                 y1 -= yy * 1;
                 idx = 19;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1384,7 +1384,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 110, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 110, y1, 0);
                 y1 -= yy * 1;
                 idx = 20;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1393,7 +1393,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 110, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 110, y1, 0);
                 y1 -= yy * 1;
                 idx = 21;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1402,7 +1402,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 110, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 110, y1, 0);
                 y1 -= yy * 1;
                 idx = 22;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1411,7 +1411,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 110, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 110, y1, 0);
                 y1 -= yy * 1;
                 idx = 23;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1420,7 +1420,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 110, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 110, y1, 0);
                 y1 -= yy * 1;
                 idx = 24;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1429,7 +1429,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 110, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 110, y1, 0);
                 y1 -= yy * 1;
                 idx = 25;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1438,7 +1438,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 26;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1447,7 +1447,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 27;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1456,7 +1456,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 28;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1465,7 +1465,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 2;
                 idx = 29;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1474,7 +1474,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 2;
                 idx = 31;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1483,7 +1483,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1;
                 idx = 32;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1492,7 +1492,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1;
                 idx = 30;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1501,7 +1501,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1;
                 idx = 33;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1510,7 +1510,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 4;
                 idx = 34;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1519,7 +1519,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 2;
                 idx = 35;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1528,7 +1528,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1;
                 idx = 36;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1537,7 +1537,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1;
                 idx = 37;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1546,7 +1546,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1;
                 idx = 38;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1555,7 +1555,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 1;
                 idx = 39;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1564,7 +1564,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 y1 -= yy * 2;
                 idx = 40;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1573,7 +1573,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 - 272, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 272, y1, 0);
                 // Moves back up 16 lines to fill the main column beside the entries just written
                 // 272 points to the left.
                 y1 += yy * 16;
@@ -1584,7 +1584,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 42;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1593,7 +1593,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 43;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1602,7 +1602,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 44;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1611,7 +1611,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 45;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1620,7 +1620,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 3;
                 idx = 46;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1629,7 +1629,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 49;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1638,7 +1638,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 2;
                 idx = 50;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1647,7 +1647,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 51;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1656,7 +1656,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1 , y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 , y1, 0);
                 y1 -= yy * 3;
                 idx = 57;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1668,8 +1668,8 @@ namespace GarveMex
                 // datas[53], [54] and [48] are labels printed unscaled with alignment 0, 220
                 // points left of the column. The scaled amounts 57, 56 and 52 sit 100 points left
                 // of the column on the same rows.
-                content.Esenatextoalineado(0, datas[53], x1 - 220, y1, 0);
-                content.Esenatextoalineado(2, datas[idx], x1 - 100, y1, 0);
+                content.ShowTextAligned(0, datas[53], x1 - 220, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 100, y1, 0);
                 y1 -= yy * 1;
                 idx = 56;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1678,8 +1678,8 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(0, datas[54], x1 - 220, y1 , 0);
-                content.Esenatextoalineado(2, datas[idx], x1 - 100, y1, 0);
+                content.ShowTextAligned(0, datas[54], x1 - 220, y1 , 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 100, y1, 0);
                 y1 -= yy * 1;
                 idx = 52;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1688,8 +1688,8 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(0, datas[48], x1 - 220, y1 , 0);
-                content.Esenatextoalineado(2, datas[idx], x1 - 100, y1, 0);
+                content.ShowTextAligned(0, datas[48], x1 - 220, y1 , 0);
+                content.ShowTextAligned(2, datas[idx], x1 - 100, y1, 0);
                 y1 -= yy * 1;
                 idx = 55;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1698,7 +1698,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 59;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1707,7 +1707,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 60;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1716,7 +1716,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
 
                 content.EndText();
                 if (Vercionestudiantyl == true)
@@ -1724,8 +1724,8 @@ namespace GarveMex
                     datasalidasyactivado = true;
                     content.SetFontAndSize(bf1, 17);
                     content.BeginText();
-                    content.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 420, y - 52, 90);
-                    content.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 220, y - 52, 90);
+                    content.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 420, y - 52, 90);
+                    content.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 220, y - 52, 90);
                     content.EndText();
 
                 }
@@ -1734,7 +1734,7 @@ namespace GarveMex
                 {
                     content.SetFontAndSize(bf, 170);
                     content.BeginText();
-                    content.Esenatextoalineado(2, "VOID", x - 20, y - 352, 0);
+                    content.ShowTextAligned(2, "VOID", x - 20, y - 352, 0);
                     content.EndText();
                 }
                 doc.Close();
@@ -1792,7 +1792,7 @@ namespace GarveMex
                 BaseFont bf1 = BaseFont.CreateFont(BaseFont.COURIER, BaseFont.CP1250, false);
                 content.SetFontAndSize(bf, 9);
                 content.BeginText();
-                content.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], (x1 - 575), (y1 - 10), 0);
+                content.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], (x1 - 575), (y1 - 10), 0);
                 string consy = heding[28];
                 // Length is checked before the dashes are removed, so an undashed 9-character
                 // value prints unchanged. Example: "123-45-6789" gives "123   45   6789".
@@ -1802,12 +1802,12 @@ namespace GarveMex
                     consy = consy.Insert(3, "   ");
                     consy = consy.Insert(8, "   ");
                 }
-                content.Esenatextoalineado(0, consy, (x1 - 300), (y1 - 10), 0);
+                content.ShowTextAligned(0, consy, (x1 - 300), (y1 - 10), 0);
                 content.SetFontAndSize(bf, 9);
                 y1 -= yy * 7.5f;
                 if (conyugeSy)
                 {
-                    content.Esenatextoalineado(0, heding[43] + " " + heding[59] + " " + heding[44], x1 - 525, y1, 0);
+                    content.ShowTextAligned(0, heding[43] + " " + heding[59] + " " + heding[44], x1 - 525, y1, 0);
                     consy = heding[46];
                     // This row uses wider spacing: "123-45-6789" gives "123      45      6789".
                     // The other slot choice below spaces its identifier the same way.
@@ -1817,11 +1817,11 @@ namespace GarveMex
                         consy = consy.Insert(3, "      ");
                         consy = consy.Insert(11, "      ");
                     }
-                    content.Esenatextoalineado(0, consy, x1 - 117, y1, 0);
+                    content.ShowTextAligned(0, consy, x1 - 117, y1, 0);
                 }
                 else
                 {
-                    content.Esenatextoalineado(0, heding[24] + " " + heding[23] + " " + heding[22], x1 - 525, y1, 0);
+                    content.ShowTextAligned(0, heding[24] + " " + heding[23] + " " + heding[22], x1 - 525, y1, 0);
                     consy = heding[28];
                     if (consy.Length > 9)
                     {
@@ -1829,7 +1829,7 @@ namespace GarveMex
                         consy = consy.Insert(3, "      ");
                         consy = consy.Insert(11, "      ");
                     }
-                    content.Esenatextoalineado(0, consy, x1 - 117, y1, 0);
+                    content.ShowTextAligned(0, consy, x1 - 117, y1, 0);
                 }
                 y1 -= yy * 2.2f;
                 x1 -= 31;
@@ -1839,7 +1839,7 @@ namespace GarveMex
                 // then use 48 points (31 + 17).
                 if (datas[25] == "1") //checbox 
                 {
-                    content.Esenatextoalineado(0, "X", x1, y1, 0);
+                    content.ShowTextAligned(0, "X", x1, y1, 0);
                 }
                 x1 -= 17;
 
@@ -1854,7 +1854,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 3;
 
                 idx = 45;
@@ -1864,7 +1864,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 4;
                 idx = 2;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1873,7 +1873,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 3;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1882,7 +1882,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 4;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1891,7 +1891,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 5;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1900,7 +1900,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 3;
                 idx = 6;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1909,7 +1909,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 3;
                 // datas[7] sits 110 points left of the main column, and x1 returns before
                 // datas[8].
@@ -1921,7 +1921,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 x1 += 110;
                 idx = 8;
@@ -1931,7 +1931,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 9;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1940,7 +1940,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 5;
                 // datas[11], [12] and [24] use the inner column, 110 points left; x1 returns
                 // before datas[13].
@@ -1952,7 +1952,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 2;
                 idx = 12;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1961,7 +1961,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 2;
 
                 idx = 24;
@@ -1971,7 +1971,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 x1 += 110;
                 idx = 13;
@@ -1981,7 +1981,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 14;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1990,7 +1990,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 15;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -1999,7 +1999,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 1;
                 idx = 16;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -2008,7 +2008,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 2;
                 idx = 17;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -2017,7 +2017,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 8.9f;
                 idx = 19;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -2026,7 +2026,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 2;
                 idx = 20;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -2035,7 +2035,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 y1 -= yy * 3;
                 idx = 21;
                 if (datas[idx] != "" && datas[idx] != "0" && porciento != 0)
@@ -2044,7 +2044,7 @@ namespace GarveMex
                     dts = c.tranformacadeadouble(datas[idx]) * dts;
                     datas[idx] = dts.ToString();
                 }
-                content.Esenatextoalineado(2, datas[idx], x1, y1, 0);
+                content.ShowTextAligned(2, datas[idx], x1, y1, 0);
                 content.EndText();
                 if (datasalidasyactivado == false)
                 {
@@ -2112,60 +2112,60 @@ namespace GarveMex
                 // read.
                 if (conyugeSy)
                 {
-                    content.Esenatextoalineado(0, heding[20] + " " + heding[19] + " " + heding[18], x1 - 325 , y1, 0);
-                    content.Esenatextoalineado(0, heding[9], x1 -117, y1, 0);
+                    content.ShowTextAligned(0, heding[20] + " " + heding[19] + " " + heding[18], x1 - 325 , y1, 0);
+                    content.ShowTextAligned(0, heding[9], x1 -117, y1, 0);
                 }
                 else
                 {
-                    content.Esenatextoalineado(0, heding[28] + " " + heding[27] + " " + heding[26], x1 - 325, y1, 0);
-                    content.Esenatextoalineado(0, heding[13], x1 - 117, y1, 0);
+                    content.ShowTextAligned(0, heding[28] + " " + heding[27] + " " + heding[26], x1 - 325, y1, 0);
+                    content.ShowTextAligned(0, heding[13], x1 - 117, y1, 0);
                 }                
                 y1 -= yy * 8f;
                 // datas[1] starts 410 points from the right edge with alignment 0. The amounts
                 // then alternate between two columns, 50 and 120 points from the edge, as x1 moves
                 // by +360 and then by ±70.
                 x1 -= 410;
-                content.Esenatextoalineado(0, datas[1], x1, y1, 0);
+                content.ShowTextAligned(0, datas[1], x1, y1, 0);
 
                 x1 += 360;
-                content.Esenatextoalineado(2, datas[2], x1, y1, 0);
+                content.ShowTextAligned(2, datas[2], x1, y1, 0);
 
                 y1 -= yy*1.3f;
                 x1 -= 70;
-                content.Esenatextoalineado(2, datas[3], x1, y1, 0);
+                content.ShowTextAligned(2, datas[3], x1, y1, 0);
 
                 y1 -= yy*1.3f;
-                content.Esenatextoalineado(2, datas[4], x1, y1, 0);
+                content.ShowTextAligned(2, datas[4], x1, y1, 0);
 
                 y1 -= yy*9.5f;
-                content.Esenatextoalineado(2, datas[5], x1, y1, 0);
+                content.ShowTextAligned(2, datas[5], x1, y1, 0);
 
                 y1 -= yy*1.3f;
                 x1 += 70;
-                content.Esenatextoalineado(2, datas[6], x1, y1, 0);
+                content.ShowTextAligned(2, datas[6], x1, y1, 0);
 
                 y1 -= yy*3.6f;
-                content.Esenatextoalineado(2, datas[7], x1, y1, 0);
+                content.ShowTextAligned(2, datas[7], x1, y1, 0);
 
                 y1 -= yy * 1.3f;
                 x1 -= 70;
-                content.Esenatextoalineado(2, datas[8], x1, y1, 0);
+                content.ShowTextAligned(2, datas[8], x1, y1, 0);
 
                 y1 -= yy*6.6f;
-                content.Esenatextoalineado(2, datas[9], x1, y1, 0);
+                content.ShowTextAligned(2, datas[9], x1, y1, 0);
 
                 y1 -= yy*1.3f;
-                content.Esenatextoalineado(2, datas[10], x1, y1, 0);
+                content.ShowTextAligned(2, datas[10], x1, y1, 0);
 
                 y1 -= yy * 1.3f;
-                content.Esenatextoalineado(2, datas[11], x1, y1, 0);
+                content.ShowTextAligned(2, datas[11], x1, y1, 0);
 
                 y1 -= yy * 3.8f;
                 x1 += 70;
-                content.Esenatextoalineado(2, datas[12], x1, y1, 0);
+                content.ShowTextAligned(2, datas[12], x1, y1, 0);
 
                 y1 -= yy * 3;
-                content.Esenatextoalineado(2, datas[13], x1, y1, 0);
+                content.ShowTextAligned(2, datas[13], x1, y1, 0);
 
                 content.EndText();
 
@@ -2189,15 +2189,15 @@ namespace GarveMex
                     datasalidasyactivado = true;
                     content.SetFontAndSize(bf1, 17);
                     content.BeginText();
-                    content.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 420, y - 52, 90);
-                    content.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 220, y - 52, 90);
+                    content.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 420, y - 52, 90);
+                    content.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 220, y - 52, 90);
                     content.EndText();
                 }
                 if (datasalidasyactivado == false)
                 {
                     content.SetFontAndSize(bf, 170);
                     content.BeginText();
-                    content.Esenatextoalineado(2, "VOID", x - 20, y- 352, 0);
+                    content.ShowTextAligned(2, "VOID", x - 20, y- 352, 0);
                     content.EndText();
                 }
                 doc.Close();

@@ -133,10 +133,10 @@ namespace GarveMex
 
                 if (tIp == 1)
                 {
-                    cb.Esenatextoalineado(2, datas[35].Replace(".", "  "), ifareall + 450, aresg, 0);
+                    cb.ShowTextAligned(2, datas[35].Replace(".", "  "), ifareall + 450, aresg, 0);
                 }
                 else
-                { cb.Esenatextoalineado(2, datas[35].Replace(".", "  "), ifareall + 435, aresg, 0); }
+                { cb.ShowTextAligned(2, datas[35].Replace(".", "  "), ifareall + 435, aresg, 0); }
 
 
                 if (tIp == 1)
@@ -155,34 +155,34 @@ namespace GarveMex
                 // goes on the second row.
                 if (!conyugeprimario)
                 {
-                    cb.Esenatextoalineado(0, heding[24] + "  " + heding[23], ifareall - 20, aresg, 0);
+                    cb.ShowTextAligned(0, heding[24] + "  " + heding[23], ifareall - 20, aresg, 0);
 
                     if (tIp == 1)
                     {
-                        cb.Esenatextoalineado(0, heding[22], ifareall + 200, aresg, 0);
+                        cb.ShowTextAligned(0, heding[22], ifareall + 200, aresg, 0);
                     }
                     else
-                    { cb.Esenatextoalineado(0, heding[22], ifareall + 180, aresg, 0); }
+                    { cb.ShowTextAligned(0, heding[22], ifareall + 180, aresg, 0); }
 
 
 
-                    cb.Esenatextoalineado(0, heding[28], ifareall + 350, aresg, 0);
+                    cb.ShowTextAligned(0, heding[28], ifareall + 350, aresg, 0);
 
                 }
                 else
                 {
-                    cb.Esenatextoalineado(0, heding[43] + "  " + heding[59], ifareall - 20, aresg, 0);
+                    cb.ShowTextAligned(0, heding[43] + "  " + heding[59], ifareall - 20, aresg, 0);
 
                     if (tIp == 1)
                     {
-                        cb.Esenatextoalineado(0, heding[44], ifareall + 200, aresg, 0);
+                        cb.ShowTextAligned(0, heding[44], ifareall + 200, aresg, 0);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, heding[44], ifareall + 180, aresg, 0);
+                        cb.ShowTextAligned(0, heding[44], ifareall + 180, aresg, 0);
                     }
 
-                    cb.Esenatextoalineado(0, heding[46], ifareall + 350, aresg, 0);
+                    cb.ShowTextAligned(0, heding[46], ifareall + 350, aresg, 0);
                 }
                 // The second row is drawn at y 126 (134 - 8) and starts at x 118, 20 right of the
                 // first row.
@@ -198,19 +198,19 @@ namespace GarveMex
                     // exactly "1". With conyugeprimario true, the second row is always drawn.
                     if (datas[19] != "1")
                     {
-                        cb.Esenatextoalineado(0, heding[43] + " " + heding[59], ifareall, aresg - 8, 0);
+                        cb.ShowTextAligned(0, heding[43] + " " + heding[59], ifareall, aresg - 8, 0);
 
 
                         if (tIp == 1)
                         {
-                            cb.Esenatextoalineado(0, heding[44], ifareall + 200, aresg - 8, 0);
+                            cb.ShowTextAligned(0, heding[44], ifareall + 200, aresg - 8, 0);
                         }
                         else
                         {
-                            cb.Esenatextoalineado(0, heding[44], ifareall + 180, aresg - 8, 0);
+                            cb.ShowTextAligned(0, heding[44], ifareall + 180, aresg - 8, 0);
                         }
 
-                        cb.Esenatextoalineado(0, heding[46], ifareall + 350, aresg - 8, 0);
+                        cb.ShowTextAligned(0, heding[46], ifareall + 350, aresg - 8, 0);
                     }
 
 
@@ -218,19 +218,19 @@ namespace GarveMex
                 }
                 else
                 {
-                    cb.Esenatextoalineado(0, heding[24] + " " + heding[23], ifareall, aresg - 8, 0);
+                    cb.ShowTextAligned(0, heding[24] + " " + heding[23], ifareall, aresg - 8, 0);
 
 
                     if (tIp == 1)
                     {
-                        cb.Esenatextoalineado(0, heding[22], ifareall + 200, aresg - 8, 0);
+                        cb.ShowTextAligned(0, heding[22], ifareall + 200, aresg - 8, 0);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, heding[22], ifareall + 180, aresg - 8, 0);
+                        cb.ShowTextAligned(0, heding[22], ifareall + 180, aresg - 8, 0);
                     }
 
-                    cb.Esenatextoalineado(0, heding[28], ifareall + 350, aresg - 8, 0);
+                    cb.ShowTextAligned(0, heding[28], ifareall + 350, aresg - 8, 0);
                 }
                 // Address line: with tIp 1 it is at y 100 (105 - 5), x 175. aresg then becomes
                 // 102, so the city row lands at y 74.
@@ -241,7 +241,7 @@ namespace GarveMex
                     aresg = aresg - 5;
 
                 }
-                cb.Esenatextoalineado(0, heding[4] + " " + heding[5], ifareall, aresg, 0);
+                cb.ShowTextAligned(0, heding[4] + " " + heding[5], ifareall, aresg, 0);
 
                 if (tIp == 1)
                 {
@@ -253,20 +253,20 @@ namespace GarveMex
 
                 // heding[76] follows the address's x, while heding[74] and the joined
                 // heding[6]-heding[83] use absolute x values of 420 (or 365) and 500.
-                cb.Esenatextoalineado(0, heding[76], ifareall, aresg - 28, 0);
+                cb.ShowTextAligned(0, heding[76], ifareall, aresg - 28, 0);
 
                 if (tIp == 1)
                 {
 
-                    cb.Esenatextoalineado(0, heding[74], 420, aresg - 28, 0);
+                    cb.ShowTextAligned(0, heding[74], 420, aresg - 28, 0);
                 }
                 else
                 {
-                    cb.Esenatextoalineado(0, heding[74], 365, aresg - 28, 0);
+                    cb.ShowTextAligned(0, heding[74], 365, aresg - 28, 0);
 
                 }
 
-                cb.Esenatextoalineado(0, heding[6] + "-" + heding[83], 500, aresg - 28, 0);
+                cb.ShowTextAligned(0, heding[6] + "-" + heding[83], 500, aresg - 28, 0);
 
 
                 // The text block is closed before the rectangle because PDF path operators are not
@@ -298,12 +298,12 @@ namespace GarveMex
 
                     cb.BeginText();
 
-                    cb.Esenatextoalineado(2,
+                    cb.ShowTextAligned(2,
                         "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",
                         itxall - 420, dityargall - 52, 90);
 
 
-                    cb.Esenatextoalineado(2,
+                    cb.ShowTextAligned(2,
                         "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",
                         itxall - 220, dityargall - 52, 90);
 
@@ -319,7 +319,7 @@ namespace GarveMex
                     cb.SetFontAndSize(bf_negrita, 100);
                     cb.BeginText();
 
-                    cb.Esenatextoalineado(2, "VOID", itxall - 20, dityargall - 660, 0);
+                    cb.ShowTextAligned(2, "VOID", itxall - 20, dityargall - 660, 0);
                     cb.EndText();
 
                 }
@@ -361,12 +361,12 @@ namespace GarveMex
 
                 if (tIp == 1)
                 {
-                    cb.Esenatextoalineado(2, datas[34].Replace(".", "  "), ifareall + 438, aresg, 0);
+                    cb.ShowTextAligned(2, datas[34].Replace(".", "  "), ifareall + 438, aresg, 0);
 
                 }
                 else
                 {
-                    cb.Esenatextoalineado(2, datas[34].Replace(".", "  "), ifareall + 417, aresg, 0);
+                    cb.ShowTextAligned(2, datas[34].Replace(".", "  "), ifareall + 417, aresg, 0);
 
                 }
 
@@ -386,7 +386,7 @@ namespace GarveMex
                 aresg = aresg - 27;
                 if (!conyugeprimario)
                 {
-                    cb.Esenatextoalineado(0, heding[24] + "  " + heding[23], ifareall, aresg, 0);
+                    cb.ShowTextAligned(0, heding[24] + "  " + heding[23], ifareall, aresg, 0);
 
                     if (tIp == 1)
                     {
@@ -398,22 +398,22 @@ namespace GarveMex
 
 
 
-                    cb.Esenatextoalineado(0, heding[22], ifareall + 200, aresg, 0);
-                    cb.Esenatextoalineado(0, heding[28], ifareall + 350, aresg, 0);
+                    cb.ShowTextAligned(0, heding[22], ifareall + 200, aresg, 0);
+                    cb.ShowTextAligned(0, heding[28], ifareall + 350, aresg, 0);
 
                 }
                 else
                 {
-                    cb.Esenatextoalineado(0, heding[43] + "  " + heding[59], ifareall, aresg, 0);
+                    cb.ShowTextAligned(0, heding[43] + "  " + heding[59], ifareall, aresg, 0);
 
 
                     if (tIp == 1)
                     {
                         ifareall = ifareall + 29;
                     }
-                    cb.Esenatextoalineado(0, heding[44], ifareall + 200, aresg, 0);
+                    cb.ShowTextAligned(0, heding[44], ifareall + 200, aresg, 0);
 
-                    cb.Esenatextoalineado(0, heding[46], ifareall + 350, aresg, 0);
+                    cb.ShowTextAligned(0, heding[46], ifareall + 350, aresg, 0);
                 }
 
                 if (tIp == 1)
@@ -429,7 +429,7 @@ namespace GarveMex
                 {
                     if (datas[19] != "1")
                     {
-                        cb.Esenatextoalineado(0, heding[43] + " " + heding[59], ifareall, aresg, 0);
+                        cb.ShowTextAligned(0, heding[43] + " " + heding[59], ifareall, aresg, 0);
 
                         if (tIp == 1)
                         {
@@ -437,17 +437,17 @@ namespace GarveMex
                         }
 
 
-                        cb.Esenatextoalineado(0, heding[44], ifareall + 210, aresg, 0);
-                        cb.Esenatextoalineado(0, heding[46], ifareall + 350, aresg, 0);
+                        cb.ShowTextAligned(0, heding[44], ifareall + 210, aresg, 0);
+                        cb.ShowTextAligned(0, heding[46], ifareall + 350, aresg, 0);
                     }
 
                 }
                 else
                 {
-                    cb.Esenatextoalineado(0, heding[24] + " " + heding[23], ifareall, aresg, 0);
+                    cb.ShowTextAligned(0, heding[24] + " " + heding[23], ifareall, aresg, 0);
 
-                    cb.Esenatextoalineado(0, heding[22], ifareall + 210, aresg, 0);
-                    cb.Esenatextoalineado(0, heding[28], ifareall + 350, aresg, 0);
+                    cb.ShowTextAligned(0, heding[22], ifareall + 210, aresg, 0);
+                    cb.ShowTextAligned(0, heding[28], ifareall + 350, aresg, 0);
                 }
 
 
@@ -456,7 +456,7 @@ namespace GarveMex
                 aresg = aresg - 25;
                 ifareall = 110;
 
-                cb.Esenatextoalineado(0, heding[4] + " " + heding[5], ifareall, aresg, 0);
+                cb.ShowTextAligned(0, heding[4] + " " + heding[5], ifareall, aresg, 0);
 
                 if (tIp == 1)
                 {
@@ -465,18 +465,18 @@ namespace GarveMex
 
                 }
 
-                cb.Esenatextoalineado(0, heding[76], ifareall, aresg - 28, 0);
+                cb.ShowTextAligned(0, heding[76], ifareall, aresg - 28, 0);
 
                 if (tIp == 1)
                 {
-                    cb.Esenatextoalineado(0, heding[74], 422, aresg - 28, 0);
+                    cb.ShowTextAligned(0, heding[74], 422, aresg - 28, 0);
                 }
                 else
                 {
-                    cb.Esenatextoalineado(0, heding[74], 365, aresg - 28, 0);
+                    cb.ShowTextAligned(0, heding[74], 365, aresg - 28, 0);
 
                 }
-                cb.Esenatextoalineado(0, heding[6] + "-" + heding[83], 500, aresg - 28, 0);
+                cb.ShowTextAligned(0, heding[6] + "-" + heding[83], 500, aresg - 28, 0);
 
                 // Middle voucher, measured from the top one's address: 607 - 181 - 7 gives 419
                 // with tIp 1, and the amount is drawn 24 higher at y 443, x 576.
@@ -497,11 +497,11 @@ namespace GarveMex
 
                 if (tIp == 1)
                 {
-                    cb.Esenatextoalineado(2, datas[33], ifareall + 433, aresg + 24, 0);
+                    cb.ShowTextAligned(2, datas[33], ifareall + 433, aresg + 24, 0);
                 }
                 else
                 {
-                    cb.Esenatextoalineado(2, datas[33], ifareall + 410, aresg + 24, 0);
+                    cb.ShowTextAligned(2, datas[33], ifareall + 410, aresg + 24, 0);
                 }
 
                 // Another 7 down with tIp 1 puts the name row at y 412, starting at x 98. The +15
@@ -517,7 +517,7 @@ namespace GarveMex
 
                 if (!conyugeprimario)
                 {
-                    cb.Esenatextoalineado(0, heding[24] + "  " + heding[23], ifareall, aresg, 0);
+                    cb.ShowTextAligned(0, heding[24] + "  " + heding[23], ifareall, aresg, 0);
 
                     if (tIp == 1)
                     {
@@ -527,8 +527,8 @@ namespace GarveMex
 
 
 
-                    cb.Esenatextoalineado(0, heding[22], ifareall + 215, aresg, 0);
-                    cb.Esenatextoalineado(0, heding[28], ifareall + 350, aresg, 0);
+                    cb.ShowTextAligned(0, heding[22], ifareall + 215, aresg, 0);
+                    cb.ShowTextAligned(0, heding[28], ifareall + 350, aresg, 0);
 
                     if (tIp == 1)
                     {
@@ -540,16 +540,16 @@ namespace GarveMex
                 }
                 else
                 {
-                    cb.Esenatextoalineado(0, heding[43] + "  " + heding[59], ifareall, aresg, 0);
+                    cb.ShowTextAligned(0, heding[43] + "  " + heding[59], ifareall, aresg, 0);
 
 
                     if (tIp == 1)
                     {
                         ifareall = ifareall + 15;
                     }
-                    cb.Esenatextoalineado(0, heding[44], ifareall + 215, aresg, 0);
+                    cb.ShowTextAligned(0, heding[44], ifareall + 215, aresg, 0);
 
-                    cb.Esenatextoalineado(0, heding[46], ifareall + 350, aresg, 0);
+                    cb.ShowTextAligned(0, heding[46], ifareall + 350, aresg, 0);
 
                     if (tIp == 1)
                     {
@@ -563,7 +563,7 @@ namespace GarveMex
                 {
                     if (datas[19] != "1")
                     {
-                        cb.Esenatextoalineado(0, heding[43] + " " + heding[59], ifareall, aresg, 0);
+                        cb.ShowTextAligned(0, heding[43] + " " + heding[59], ifareall, aresg, 0);
 
                         if (tIp == 1)
                         {
@@ -571,8 +571,8 @@ namespace GarveMex
                         }
 
 
-                        cb.Esenatextoalineado(0, heding[44], ifareall + 210, aresg, 0);
-                        cb.Esenatextoalineado(0, heding[46], ifareall + 350, aresg, 0);
+                        cb.ShowTextAligned(0, heding[44], ifareall + 210, aresg, 0);
+                        cb.ShowTextAligned(0, heding[46], ifareall + 350, aresg, 0);
                         if (tIp == 1)
                         {
                             ifareall = ifareall - 0;
@@ -585,10 +585,10 @@ namespace GarveMex
                 }
                 else
                 {
-                    cb.Esenatextoalineado(0, heding[24] + " " + heding[23], ifareall, aresg, 0);
+                    cb.ShowTextAligned(0, heding[24] + " " + heding[23], ifareall, aresg, 0);
 
-                    cb.Esenatextoalineado(0, heding[22], ifareall + 210, aresg, 0);
-                    cb.Esenatextoalineado(0, heding[28], ifareall + 350, aresg, 0);
+                    cb.ShowTextAligned(0, heding[22], ifareall + 210, aresg, 0);
+                    cb.ShowTextAligned(0, heding[28], ifareall + 350, aresg, 0);
                 }
 
 
@@ -597,25 +597,25 @@ namespace GarveMex
                 aresg = aresg - 20;
                 ifareall = 110;
 
-                cb.Esenatextoalineado(0, heding[4] + " " + heding[5], ifareall, aresg, 0);
+                cb.ShowTextAligned(0, heding[4] + " " + heding[5], ifareall, aresg, 0);
 
 
 
-                cb.Esenatextoalineado(0, heding[76], ifareall, aresg - 28, 0);
+                cb.ShowTextAligned(0, heding[76], ifareall, aresg - 28, 0);
 
                 if (tIp == 1)
                 {
-                    cb.Esenatextoalineado(0, heding[74], 420, aresg - 28, 0);
+                    cb.ShowTextAligned(0, heding[74], 420, aresg - 28, 0);
                 }
                 else
                 {
-                    cb.Esenatextoalineado(0, heding[74], 365, aresg - 28, 0);
+                    cb.ShowTextAligned(0, heding[74], 365, aresg - 28, 0);
 
                 }
 
 
 
-                cb.Esenatextoalineado(0, heding[6] + "-" + heding[83], 500, aresg - 28, 0);
+                cb.ShowTextAligned(0, heding[6] + "-" + heding[83], 500, aresg - 28, 0);
 
 
                 // Bottom voucher: 355 - 195 gives y 160 for the names and y 184 for the amount
@@ -639,13 +639,13 @@ namespace GarveMex
                 if (tIp == 1)
                 {
 
-                    cb.Esenatextoalineado(2, datas[26], ifareall + 433, aresg + 24, 0);
+                    cb.ShowTextAligned(2, datas[26], ifareall + 433, aresg + 24, 0);
 
 
                 }
                 else
                 {
-                    cb.Esenatextoalineado(2, datas[26], ifareall + 411, aresg + 27, 0);
+                    cb.ShowTextAligned(2, datas[26], ifareall + 411, aresg + 27, 0);
 
                 }
 
@@ -661,7 +661,7 @@ namespace GarveMex
                 ifareall = ifareall - 45;
                 if (!conyugeprimario)
                 {
-                    cb.Esenatextoalineado(0, heding[24] + "  " + heding[23], ifareall, aresg, 0);
+                    cb.ShowTextAligned(0, heding[24] + "  " + heding[23], ifareall, aresg, 0);
 
                     if (tIp == 1)
                     {
@@ -671,8 +671,8 @@ namespace GarveMex
 
 
 
-                    cb.Esenatextoalineado(0, heding[22], ifareall + 220, aresg, 0);
-                    cb.Esenatextoalineado(0, heding[28], ifareall + 365, aresg, 0);
+                    cb.ShowTextAligned(0, heding[22], ifareall + 220, aresg, 0);
+                    cb.ShowTextAligned(0, heding[28], ifareall + 365, aresg, 0);
 
                     if (tIp == 1)
                     {
@@ -684,7 +684,7 @@ namespace GarveMex
                 }
                 else
                 {
-                    cb.Esenatextoalineado(0, heding[43] + "  " + heding[59], ifareall, aresg, 0);
+                    cb.ShowTextAligned(0, heding[43] + "  " + heding[59], ifareall, aresg, 0);
 
 
                     if (tIp == 1)
@@ -693,9 +693,9 @@ namespace GarveMex
 
 
                     }
-                    cb.Esenatextoalineado(0, heding[44], ifareall + 220, aresg, 0);
+                    cb.ShowTextAligned(0, heding[44], ifareall + 220, aresg, 0);
 
-                    cb.Esenatextoalineado(0, heding[46], ifareall + 365, aresg, 0);
+                    cb.ShowTextAligned(0, heding[46], ifareall + 365, aresg, 0);
                     if (tIp == 1)
                     {
                         ifareall = ifareall - 0;
@@ -708,7 +708,7 @@ namespace GarveMex
                 {
                     if (datas[19] != "1")
                     {
-                        cb.Esenatextoalineado(0, heding[43] + " " + heding[59], ifareall, aresg, 0);
+                        cb.ShowTextAligned(0, heding[43] + " " + heding[59], ifareall, aresg, 0);
 
                         if (tIp == 1)
                         {
@@ -717,8 +717,8 @@ namespace GarveMex
                         }
 
 
-                        cb.Esenatextoalineado(0, heding[44], ifareall + 220, aresg, 0);
-                        cb.Esenatextoalineado(0, heding[46], ifareall + 365, aresg, 0);
+                        cb.ShowTextAligned(0, heding[44], ifareall + 220, aresg, 0);
+                        cb.ShowTextAligned(0, heding[46], ifareall + 365, aresg, 0);
                         if (tIp == 1)
                         {
                             ifareall = ifareall - 0;
@@ -730,10 +730,10 @@ namespace GarveMex
                 }
                 else
                 {
-                    cb.Esenatextoalineado(0, heding[24] + " " + heding[23], ifareall, aresg, 0);
+                    cb.ShowTextAligned(0, heding[24] + " " + heding[23], ifareall, aresg, 0);
 
-                    cb.Esenatextoalineado(0, heding[22], ifareall + 220, aresg, 0);
-                    cb.Esenatextoalineado(0, heding[28], ifareall + 365, aresg, 0);
+                    cb.ShowTextAligned(0, heding[22], ifareall + 220, aresg, 0);
+                    cb.ShowTextAligned(0, heding[28], ifareall + 365, aresg, 0);
                 }
 
                 // Address at y 98 and city row at y 74, reached by an explicit 24-point step
@@ -741,24 +741,24 @@ namespace GarveMex
                 aresg = aresg - 27;
                 ifareall = 110;
 
-                cb.Esenatextoalineado(0, heding[4] + " " + heding[5], ifareall, aresg, 0);
+                cb.ShowTextAligned(0, heding[4] + " " + heding[5], ifareall, aresg, 0);
 
                 aresg = aresg - 24;
 
-                cb.Esenatextoalineado(0, heding[76], ifareall, aresg, 0);
+                cb.ShowTextAligned(0, heding[76], ifareall, aresg, 0);
 
 
                 if (tIp == 1)
                 {
-                    cb.Esenatextoalineado(0, heding[74], 420, aresg, 0);
+                    cb.ShowTextAligned(0, heding[74], 420, aresg, 0);
                 }
                 else
                 {
-                    cb.Esenatextoalineado(0, heding[74], 365, aresg, 0);
+                    cb.ShowTextAligned(0, heding[74], 365, aresg, 0);
 
                 }
 
-                cb.Esenatextoalineado(0, heding[6] + "-" + heding[83], 500, aresg, 0);
+                cb.ShowTextAligned(0, heding[6] + "-" + heding[83], 500, aresg, 0);
 
 
                 // These watermark and VOID calls run inside the text block opened for this page,
@@ -771,12 +771,12 @@ namespace GarveMex
 
                     cb.SetFontAndSize(bf_courier_new, 17);
 
-                    cb.Esenatextoalineado(2,
+                    cb.ShowTextAligned(2,
                         "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",
                         itxall - 420, dityargall - 52, 90);
 
 
-                    cb.Esenatextoalineado(2,
+                    cb.ShowTextAligned(2,
                         "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",
                         itxall - 220, dityargall - 52, 90);
                 }
@@ -787,11 +787,11 @@ namespace GarveMex
 
                     // Three VOID marks, at 352, 652 and 152 below the top edge, each 20 left of
                     // the right edge.
-                    cb.Esenatextoalineado(2, "VOID", itxall - 20, dityargall - 352, 0);
+                    cb.ShowTextAligned(2, "VOID", itxall - 20, dityargall - 352, 0);
 
-                    cb.Esenatextoalineado(2, "VOID", itxall - 20, dityargall - 652, 0);
+                    cb.ShowTextAligned(2, "VOID", itxall - 20, dityargall - 652, 0);
 
-                    cb.Esenatextoalineado(2, "VOID", itxall - 20, dityargall - 152, 0);
+                    cb.ShowTextAligned(2, "VOID", itxall - 20, dityargall - 152, 0);
                 }
 
                 cb.EndText();

@@ -351,7 +351,7 @@ namespace GarveMex
                     // month at 376, heding[15] at 419 and the sequence number at 530. With tIp 1
                     // they land at 229, 250, 281 and 353, the month at 369, heding[15] at 403 and
                     // the sequence number at 514.
-                    cb.Esenatextoalineado(0, heding[12], current_x, current_y, 0);
+                    cb.ShowTextAligned(0, heding[12], current_x, current_y, 0);
                     current_x = current_x + 30;
                     if (tIp == 1)
                     {
@@ -365,20 +365,20 @@ namespace GarveMex
                     }
 
 
-                    cb.Esenatextoalineado(0, dd1, current_x, current_y, 0);
+                    cb.ShowTextAligned(0, dd1, current_x, current_y, 0);
                     current_x = current_x + 40;
                     if (tIp == 1)
                     {
                         current_x = current_x - 9;
                     }
-                    cb.Esenatextoalineado(0, heding[14], current_x, current_y, 0);
+                    cb.ShowTextAligned(0, heding[14], current_x, current_y, 0);
 
                     if (tIp == 1)
                     {
                         current_x = current_x + 20;
                     }
                     current_x = current_x + 52;
-                    cb.Esenatextoalineado(0, heding[21], current_x, current_y, 0);
+                    cb.ShowTextAligned(0, heding[21], current_x, current_y, 0);
 
                     if (tIp == 1)
                     {
@@ -404,13 +404,13 @@ namespace GarveMex
                         dd1 = "";
                     }
 
-                    cb.Esenatextoalineado(0, dd1, current_x - 3, current_y, 0);
+                    cb.ShowTextAligned(0, dd1, current_x - 3, current_y, 0);
                     current_x = current_x + 40;
                     if (tIp == 1)
                     {
                         current_x = current_x - 9;
                     }
-                    cb.Esenatextoalineado(0, heding[15], current_x, current_y, 0);
+                    cb.ShowTextAligned(0, heding[15], current_x, current_y, 0);
 
                     // A heding[10] ending in this suffix forces section 1 into summary form and
                     // onto continuation pages, however few rows it has.
@@ -424,7 +424,7 @@ namespace GarveMex
                     // nothing is drawn and the counter is left as it was.
                     numerosecuenciaE = (numerosecuenciaE) + 1;
 
-                    cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), current_x + 111, current_y, 0);
+                    cb.ShowTextAligned(0, numerosecuenciaE.ToString(), current_x + 111, current_y, 0);
 
                     cb.SetFontAndSize(Plane, 14);
 
@@ -482,11 +482,11 @@ namespace GarveMex
                         y1 = y1 + 3;
                     }
 
-                    cb.Esenatextoalineado(0, heding[37], x1, y1, 0);
+                    cb.ShowTextAligned(0, heding[37], x1, y1, 0);
 
 
                     x1 = x1 + 430;
-                    cb.Esenatextoalineado(0, heding[10], x1, y1, 0);
+                    cb.ShowTextAligned(0, heding[10], x1, y1, 0);
 
 
                     string d = "Ver Detalle 12";
@@ -546,22 +546,22 @@ namespace GarveMex
                                         // flagged for continuation pages once it has been drawn.
                                         if (heding[10].EndsWith("9877"))
                                         {
-                                            cb.Esenatextoalineado(0, d, x, x1, 0);
+                                            cb.ShowTextAligned(0, d, x, x1, 0);
                                         }
                                         else
                                         {
-                                            cb.Esenatextoalineado(0, strg1E[1 + i], x, x1, 0);
+                                            cb.ShowTextAligned(0, strg1E[1 + i], x, x1, 0);
                                         }
                                         x += x4;
-                                        cb.Esenatextoalineado(0, strg1E[3 + i], x, x1, 0);
+                                        cb.ShowTextAligned(0, strg1E[3 + i], x, x1, 0);
                                         x += x5;
-                                        cb.Esenatextoalineado(2, strg1E[4 + i], x, x1, 0);
+                                        cb.ShowTextAligned(2, strg1E[4 + i], x, x1, 0);
                                         x += x6;
-                                        cb.Esenatextoalineado(2, strg1E[6 + i], x, x1, 0);
+                                        cb.ShowTextAligned(2, strg1E[6 + i], x, x1, 0);
                                         x += x7;
-                                        cb.Esenatextoalineado(0, strg1E[7 + i], x, x1, 0);
+                                        cb.ShowTextAligned(0, strg1E[7 + i], x, x1, 0);
                                         x += x8;
-                                        cb.Esenatextoalineado(2, strg1E[8 + i], x2, x1, 0);
+                                        cb.ShowTextAligned(2, strg1E[8 + i], x2, x1, 0);
                                         x1 -= ypluss;
                                     }
                                 }
@@ -569,8 +569,8 @@ namespace GarveMex
                             // The field-6 total uses the x 427 column and the field-8 total uses x
                             // left by the last drawn row, which is 572. Both go at the fixed total
                             // line, y 475.
-                            cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(total1042[1].ToString()), 427, 475, 0);
-                            cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(totalporcad[1].ToString()), x, 475, 0);
+                            cb.ShowTextAligned(2, aut.quitarcentabosSolamente(total1042[1].ToString()), 427, 475, 0);
+                            cb.ShowTextAligned(2, aut.quitarcentabosSolamente(totalporcad[1].ToString()), x, 475, 0);
 
                         }
                     }
@@ -594,25 +594,25 @@ namespace GarveMex
                         valorP = totalporcad[1];
 
                         x = x3;
-                        cb.Esenatextoalineado(0, d, x, x1, 0);
+                        cb.ShowTextAligned(0, d, x, x1, 0);
                         x += x4;
-                        cb.Esenatextoalineado(0, "Varios", x, x1, 0);
+                        cb.ShowTextAligned(0, "Varios", x, x1, 0);
                         x += x5;
-                        cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(total1041[1].ToString()), x, x1, 0);
+                        cb.ShowTextAligned(2, aut.quitarcentabosSolamente(total1041[1].ToString()), x, x1, 0);
                         x += x6;
                         x += x7;
-                        cb.Esenatextoalineado(0, "Varios", x, x1, 0);
+                        cb.ShowTextAligned(0, "Varios", x, x1, 0);
                         x += x8;
                         // x2 now holds 572, which sections 2 to 5 reuse for their amounts.
                         x2 = x;
-                        cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
+                        cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
 
                         x1 -= ypluss;
                         x = x3;
                         x1 -= ypluss;
                         x1 -= ypluss;
-                        cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(valorP.ToString()), x - 145, x1, 0);
-                        cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
+                        cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorP.ToString()), x - 145, x1, 0);
+                        cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
                     }
 
                     // This is set after section 1 has already been drawn, so it only adds
@@ -646,17 +646,17 @@ namespace GarveMex
                                     if (existe == 2)
                                     {
                                         x = x3;
-                                        cb.Esenatextoalineado(0, strg2E[1 + i], x, x1, 0);
+                                        cb.ShowTextAligned(0, strg2E[1 + i], x, x1, 0);
                                         x += x4;
-                                        cb.Esenatextoalineado(0, strg2E[3 + i], x, x1, 0);
+                                        cb.ShowTextAligned(0, strg2E[3 + i], x, x1, 0);
                                         x += x5;
-                                        cb.Esenatextoalineado(2, strg2E[4 + i], x, x1, 0);
+                                        cb.ShowTextAligned(2, strg2E[4 + i], x, x1, 0);
                                         x += x6;
-                                        cb.Esenatextoalineado(2, strg2E[6 + i], x, x1, 0);
+                                        cb.ShowTextAligned(2, strg2E[6 + i], x, x1, 0);
                                         x += x7;
-                                        cb.Esenatextoalineado(0, strg2E[7 + i], x, x1, 0);
+                                        cb.ShowTextAligned(0, strg2E[7 + i], x, x1, 0);
                                         x += x8;
-                                        cb.Esenatextoalineado(2, strg2E[8 + i], x, x1, 0);
+                                        cb.ShowTextAligned(2, strg2E[8 + i], x, x1, 0);
                                         x1 -= ypluss;
                                     }
                                 }
@@ -667,13 +667,13 @@ namespace GarveMex
                     {
                         // In summary form, the section total appears on the first line and again
                         // three row steps lower, in the amount column x2.
-                        cb.Esenatextoalineado(0, d, x, x1, 0);
+                        cb.ShowTextAligned(0, d, x, x1, 0);
                         valorP = totalporcad[2];
-                        cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
+                        cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
                         x1 -= ypluss;
                         x1 -= ypluss;
                         x1 -= ypluss;
-                        cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
+                        cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
                     }
 
                     //3
@@ -700,17 +700,17 @@ namespace GarveMex
                                     if (existe == 2)
                                     {
                                         x = x3;
-                                        cb.Esenatextoalineado(0, strg3E[1 + i], x, x1, 0);
+                                        cb.ShowTextAligned(0, strg3E[1 + i], x, x1, 0);
                                         x += x4;
-                                        cb.Esenatextoalineado(0, strg3E[3 + i], x, x1, 0);
+                                        cb.ShowTextAligned(0, strg3E[3 + i], x, x1, 0);
                                         x += x5;
-                                        cb.Esenatextoalineado(2, strg3E[4 + i], x, x1, 0);
+                                        cb.ShowTextAligned(2, strg3E[4 + i], x, x1, 0);
                                         x += x6;
-                                        cb.Esenatextoalineado(2, strg3E[6 + i], x, x1, 0);
+                                        cb.ShowTextAligned(2, strg3E[6 + i], x, x1, 0);
                                         x += x7;
-                                        cb.Esenatextoalineado(0, strg3E[7 + i], x, x1, 0);
+                                        cb.ShowTextAligned(0, strg3E[7 + i], x, x1, 0);
                                         x += x8;
-                                        cb.Esenatextoalineado(2, strg3E[8 + i], x, x1, 0);
+                                        cb.ShowTextAligned(2, strg3E[8 + i], x, x1, 0);
                                         x1 -= ypluss;
                                     }
                                 }
@@ -719,15 +719,15 @@ namespace GarveMex
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, d, x, x1, 0);
+                        cb.ShowTextAligned(0, d, x, x1, 0);
                         valorP = totalporcad[3];
-                        cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
+                        cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
                         x1 -= ypluss;
-                        cb.Esenatextoalineado(0, d, x, x1, 0);
+                        cb.ShowTextAligned(0, d, x, x1, 0);
                         x1 -= ypluss;
                         x = x3;
                         x1 -= ypluss;
-                        cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
+                        cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
                     }
 
                     //4
@@ -752,17 +752,17 @@ namespace GarveMex
                                     if (existe == 2)
                                     {
                                         x = x3;
-                                        cb.Esenatextoalineado(0, strg4E[1 + i], x, x1, 0);
+                                        cb.ShowTextAligned(0, strg4E[1 + i], x, x1, 0);
                                         x += x4;
-                                        cb.Esenatextoalineado(0, strg4E[3 + i], x, x1, 0);
+                                        cb.ShowTextAligned(0, strg4E[3 + i], x, x1, 0);
                                         x += x5;
-                                        cb.Esenatextoalineado(2, strg4E[4 + i], x, x1, 0);
+                                        cb.ShowTextAligned(2, strg4E[4 + i], x, x1, 0);
                                         x += x6;
-                                        cb.Esenatextoalineado(2, strg4E[6 + i], x, x1, 0);
+                                        cb.ShowTextAligned(2, strg4E[6 + i], x, x1, 0);
                                         x += x7;
-                                        cb.Esenatextoalineado(0, strg4E[7 + i], x, x1, 0);
+                                        cb.ShowTextAligned(0, strg4E[7 + i], x, x1, 0);
                                         x += x8;
-                                        cb.Esenatextoalineado(2, strg4E[8 + i], x, x1, 0);
+                                        cb.ShowTextAligned(2, strg4E[8 + i], x, x1, 0);
                                         x1 -= ypluss;
                                     }
                                 }
@@ -777,13 +777,13 @@ namespace GarveMex
                             x1 = x1 - 0;
                         }
 
-                        cb.Esenatextoalineado(0, d, x, x1, 0);
+                        cb.ShowTextAligned(0, d, x, x1, 0);
                         valorP = totalporcad[4];
-                        cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
+                        cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
                         x1 -= ypluss;
                         x1 -= ypluss;
                         x1 -= ypluss;
-                        cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
+                        cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
                     }
 
                     x1 = 151;
@@ -807,17 +807,17 @@ namespace GarveMex
                                     if (existe == 2)
                                     {
                                         x = x3;
-                                        cb.Esenatextoalineado(0, strg5E[1 + i], x, x1, 0);
+                                        cb.ShowTextAligned(0, strg5E[1 + i], x, x1, 0);
                                         x += x4;
-                                        cb.Esenatextoalineado(0, strg5E[3 + i], x, x1, 0);
+                                        cb.ShowTextAligned(0, strg5E[3 + i], x, x1, 0);
                                         x += x5;
-                                        cb.Esenatextoalineado(2, strg5E[4 + i], x, x1, 0);
+                                        cb.ShowTextAligned(2, strg5E[4 + i], x, x1, 0);
                                         x += x6;
-                                        cb.Esenatextoalineado(2, strg5E[6 + i], x, x1, 0);
+                                        cb.ShowTextAligned(2, strg5E[6 + i], x, x1, 0);
                                         x += x7;
-                                        cb.Esenatextoalineado(0, strg5E[7 + i], x, x1, 0);
+                                        cb.ShowTextAligned(0, strg5E[7 + i], x, x1, 0);
                                         x += x8;
-                                        cb.Esenatextoalineado(2, strg5E[8 + i], x, x1, 0);
+                                        cb.ShowTextAligned(2, strg5E[8 + i], x, x1, 0);
                                         x1 -= ypluss;
                                     }
                                 }
@@ -826,12 +826,12 @@ namespace GarveMex
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, d, x, x1, 0);
-                        cb.Esenatextoalineado(2, totalporcad[5].ToString(), x2, x1, 0);
+                        cb.ShowTextAligned(0, d, x, x1, 0);
+                        cb.ShowTextAligned(2, totalporcad[5].ToString(), x2, x1, 0);
                         x1 -= ypluss;
                         x1 -= ypluss;
                         x1 -= ypluss;
-                        cb.Esenatextoalineado(2, totalporcad[5].ToString(), x2, x1, 0);
+                        cb.ShowTextAligned(2, totalporcad[5].ToString(), x2, x1, 0);
                     }
 
                     // total por casillero 
@@ -844,13 +844,13 @@ namespace GarveMex
                     }
                     // Column 7's total goes 174 left of the amount column, at 572 - 174 = 398. The
                     // tIp adjustments to x around it cancel out and do not move either total.
-                    cb.Esenatextoalineado(2, totalporcad[7].ToString(), x2 - 174, x1, 0);
+                    cb.ShowTextAligned(2, totalporcad[7].ToString(), x2 - 174, x1, 0);
 
                     if (tIp == 1)
                     {
                         x += 95;
                     }
-                    cb.Esenatextoalineado(2, totalporcad[6].ToString(), x2, x1, 0);
+                    cb.ShowTextAligned(2, totalporcad[6].ToString(), x2, x1, 0);
                     x1 -= ypluss * 1.2F;
 
                     // The grand total adds sections 1 to 6. Column 7 is printed beside column 6
@@ -865,7 +865,7 @@ namespace GarveMex
 
                     x1 = 44;
 
-                    cb.Esenatextoalineado(2, valorP.ToString(), x2, x1, 0);
+                    cb.ShowTextAligned(2, valorP.ToString(), x2, x1, 0);
                     cb.SetFontAndSize(Plane, 6);
 
 
@@ -874,9 +874,9 @@ namespace GarveMex
                     if (ef.EfileConfirmado == 3)
                     {
                         cb.SetFontAndSize(PlaneCourier, 17);
-                        cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                        cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                         cb.SetFontAndSize(PlaneCourier, 10);
-                        cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40f, 6f, 0);
+                        cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40f, 6f, 0);
 
                     }
 
@@ -1117,7 +1117,7 @@ namespace GarveMex
                     string ss1 = "";
 
 
-                    cb.Esenatextoalineado(0, heding[12], current_x, current_y, 0);
+                    cb.ShowTextAligned(0, heding[12], current_x, current_y, 0);
                     current_x = current_x + 30;
                     if (tIp == 1)
                     {
@@ -1130,20 +1130,20 @@ namespace GarveMex
                         ss1 = "";
                     }
 
-                    cb.Esenatextoalineado(0, ss1, current_x, current_y, 0);
+                    cb.ShowTextAligned(0, ss1, current_x, current_y, 0);
                     current_x = current_x + 44;
                     if (tIp == 1)
                     {
                         current_x = current_x - 9;
                     }
-                    cb.Esenatextoalineado(0, heding[14], current_x, current_y, 0);
+                    cb.ShowTextAligned(0, heding[14], current_x, current_y, 0);
 
                     if (tIp == 1)
                     {
                         current_x = current_x + 20;
                     }
                     current_x = current_x + 55;
-                    cb.Esenatextoalineado(0, heding[21], current_x, current_y, 0);
+                    cb.ShowTextAligned(0, heding[21], current_x, current_y, 0);
 
                     if (tIp == 1)
                     {
@@ -1166,17 +1166,17 @@ namespace GarveMex
                     {
                         ss1 = "";
                     }
-                    cb.Esenatextoalineado(0, ss1, current_x - 3, current_y, 0);
+                    cb.ShowTextAligned(0, ss1, current_x - 3, current_y, 0);
                     current_x = current_x + 45;
                     if (tIp == 1)
                     {
                         current_x = current_x - 9;
                     }
-                    cb.Esenatextoalineado(0, heding[15], current_x, current_y, 0);
+                    cb.ShowTextAligned(0, heding[15], current_x, current_y, 0);
 
                     // numerosecuenciaE arrives by value and is not incremented here. This page
                     // prints the number exactly as the caller passed it.
-                    cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), current_x + 100, current_y, 0);
+                    cb.ShowTextAligned(0, numerosecuenciaE.ToString(), current_x + 100, current_y, 0);
 
                     cb.SetFontAndSize(Plane, 9);
                     cb.EndText();
@@ -1215,11 +1215,11 @@ namespace GarveMex
                         y2 = y2 + 3;
                     }
 
-                    cb.Esenatextoalineado(0, heding[37], x2, y2, 0);
+                    cb.ShowTextAligned(0, heding[37], x2, y2, 0);
 
                     x2 = x2 + 430F;
 
-                    cb.Esenatextoalineado(0, heding[10], x2, y2, 0);
+                    cb.ShowTextAligned(0, heding[10], x2, y2, 0);
 
 
                     cb.SetFontAndSize(Plane, 7.5F);
@@ -1258,7 +1258,7 @@ namespace GarveMex
                     long valorCad = totalporcad[1];
 
                     x2 = x1;
-                    cb.Esenatextoalineado(0, d, x2, y1, 0);
+                    cb.ShowTextAligned(0, d, x2, y1, 0);
                     x2 += x3;
                     x2 += x4;
                     x2 += x5;
@@ -1266,31 +1266,31 @@ namespace GarveMex
                     x2 += x7;
                     x = x2;
                     x2 = x1;
-                    cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(valorCad.ToString()), x, y1, 0);
+                    cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorCad.ToString()), x, y1, 0);
 
                     // From y 605 (610 for tIp 1), the steps are 5 rows down (95.5), then 2.2 rows,
                     // 5, 2.5, 5 and finally 1.2 rows. The lines land at 605, 509.5, 467.48,
                     // 371.98, 324.23 and 228.73, with the grand total at 205.81.
                     y1 -= ypluss * 5;
 
-                    cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(valorCad.ToString()), x, y1, 0);
+                    cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorCad.ToString()), x, y1, 0);
                     y1 -= ypluss * 2.2F;
 
-                    cb.Esenatextoalineado(0, d, x2, y1, 0);
+                    cb.ShowTextAligned(0, d, x2, y1, 0);
 
                     valorCad = totalporcad[2];
 
-                    cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(valorCad.ToString()), x, y1, 0);
+                    cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorCad.ToString()), x, y1, 0);
                     y1 -= ypluss * 5;
-                    cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(valorCad.ToString()), x, y1, 0);
+                    cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorCad.ToString()), x, y1, 0);
                     y1 -= ypluss * 2.5F;
-                    cb.Esenatextoalineado(0, d, x2, y1, 0);
+                    cb.ShowTextAligned(0, d, x2, y1, 0);
 
                     valorCad = totalporcad[3];
 
-                    cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(valorCad.ToString()), x, y1, 0);
+                    cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorCad.ToString()), x, y1, 0);
                     y1 -= ypluss * 5;
-                    cb.Esenatextoalineado(2, aut.quitarcentabosSolamente(valorCad.ToString()), x, y1, 0);
+                    cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorCad.ToString()), x, y1, 0);
                     y1 -= ypluss * 1.2F;
 
                     //TOTAL 
@@ -1299,7 +1299,7 @@ namespace GarveMex
                     valorCad += totalporcad[3];
 
 
-                    cb.Esenatextoalineado(2, valorCad.ToString(), x, y1, 0);
+                    cb.ShowTextAligned(2, valorCad.ToString(), x, y1, 0);
                     cb.SetFontAndSize(Plane, 6);
 
 
@@ -1308,9 +1308,9 @@ namespace GarveMex
                     if (ef.EfileConfirmado == 3)
                     {
                         cb.SetFontAndSize(PlaneCourier, 17);
-                        cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                        cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                         cb.SetFontAndSize(PlaneCourier, 10);
-                        cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40f, 6f, 0);
+                        cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40f, 6f, 0);
 
 
                     }
@@ -1324,22 +1324,22 @@ namespace GarveMex
                     {
                         cb.SetFontAndSize(Plane, 15);
 
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, y1a - 652, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, y1a - 500, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, y1a - 400, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, y1a - 252, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, y1a - 100, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, y1a - 652, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, y1a - 500, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, y1a - 400, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, y1a - 252, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, y1a - 100, 0);
                     }
 
                     if (datasalidasyactivado == true && ef.EfileConfirmado==0)
                     {
                         cb.SetFontAndSize(Plane, 15);
 
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, y1a - 652, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, y1a - 500, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, y1a - 400, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, y1a - 252, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, y1a - 100, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, y1a - 652, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, y1a - 500, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, y1a - 400, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, y1a - 252, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, y1a - 100, 0);
 
                        
                     }

@@ -118,26 +118,26 @@ namespace GarveMex
                             x2 += 16f;
                         }
                         string texto = "";
-                        cb.Esenatextoalineado(0, heding[12], x2, y2, 0f);
+                        cb.ShowTextAligned(0, heding[12], x2, y2, 0f);
                         x2 += 34f;
                         if (tIp == 1)
                         {
                             x2 -= 7f;
                         }
                         texto = heding[13];
-                        cb.Esenatextoalineado(0, texto, x2, y2, 0f);
+                        cb.ShowTextAligned(0, texto, x2, y2, 0f);
                         x2 += 54f;
                         if (tIp == 1)
                         {
                             x2 -= 14f;
                         }
-                        cb.Esenatextoalineado(0, heding[14], x2, y2, 0f);
+                        cb.ShowTextAligned(0, heding[14], x2, y2, 0f);
                         x2 += 80f;
                         if (tIp == 1)
                         {
                             x2 += 6f;
                         }
-                        cb.Esenatextoalineado(0, heding[21], x2, y2, 0f);
+                        cb.ShowTextAligned(0, heding[21], x2, y2, 0f);
                         x2 += 45f;
                         texto = "diciembre";
                         texto = heding[16];
@@ -147,9 +147,9 @@ namespace GarveMex
                         {
                             texto = "";
                         }
-                        cb.Esenatextoalineado(0, texto, x2 - 3f, y2, 0f);
+                        cb.ShowTextAligned(0, texto, x2 - 3f, y2, 0f);
                         x2 += 40f;
-                        cb.Esenatextoalineado(0, heding[15], x2, y2, 0f);
+                        cb.ShowTextAligned(0, heding[15], x2, y2, 0f);
                         cb.SetFontAndSize(bff, 9f);
                         cb.EndText();
                         xl = 165f;
@@ -157,9 +157,9 @@ namespace GarveMex
                         cb.BeginText();
                         if (!basio)
                         {
-                            cb.Esenatextoalineado(0, heding[37], xl, yl, 0f);
+                            cb.ShowTextAligned(0, heding[37], xl, yl, 0f);
                             yl -= 20f;
-                            cb.Esenatextoalineado(0, heding[10], xl + 45f, yl, 0f);
+                            cb.ShowTextAligned(0, heding[10], xl + 45f, yl, 0f);
                             cb.SetFontAndSize(bff, 8f);
                             yl = 421;
                             xl = 76;
@@ -168,32 +168,32 @@ namespace GarveMex
                             // to "5" marks nothing.
                             if (tipodep == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", xl, yl, 0f);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 141f, yl, 0f);
+                                cb.ShowTextAligned(0, "X", xl, yl, 0f);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 141f, yl, 0f);
                             }
                             yl -= 16;
                             if (tipodep == "2")
                             {
-                                cb.Esenatextoalineado(0, "X", xl, yl, 0f);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 141f, yl, 0f);
+                                cb.ShowTextAligned(0, "X", xl, yl, 0f);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 141f, yl, 0f);
                             }
                             yl -= 16;
                             if (tipodep == "3")
                             {
-                                cb.Esenatextoalineado(0, "X", xl, yl, 0f);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 141f, yl, 0f);
+                                cb.ShowTextAligned(0, "X", xl, yl, 0f);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 141f, yl, 0f);
                             }
                             yl -= 16;
                             if (tipodep == "4")
                             {
-                                cb.Esenatextoalineado(0, "X", xl, yl, 0f);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 141f, yl, 0f);
+                                cb.ShowTextAligned(0, "X", xl, yl, 0f);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 141f, yl, 0f);
                             }
                             yl -= 17;
                             if (tipodep == "5")
                             {
-                                cb.Esenatextoalineado(0, "X", xl, yl, 0f);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 141f, yl, 0f);
+                                cb.ShowTextAligned(0, "X", xl, yl, 0f);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 141f, yl, 0f);
                             }
                             cb.SetFontAndSize(bff, 7f);
                             // The first row sits at 277 and each next row 12.5 points lower, so
@@ -239,25 +239,25 @@ namespace GarveMex
                                     if (cantEN == 2)
                                     {
                                         xcanti++;
-                                        cb.Esenatextoalineado(0, cadenadinamica1[i2 + 1], widthszszxx[0], yl, 0f);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[i2 + 3].ToString(), widthszszxx[1], yl, 0f);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[i2 + 4].ToString(), widthszszxx[2], yl, 0f);
+                                        cb.ShowTextAligned(0, cadenadinamica1[i2 + 1], widthszszxx[0], yl, 0f);
+                                        cb.ShowTextAligned(2, cadenadinamica1[i2 + 3].ToString(), widthszszxx[1], yl, 0f);
+                                        cb.ShowTextAligned(2, cadenadinamica1[i2 + 4].ToString(), widthszszxx[2], yl, 0f);
                                         // Field 6 adds into the first total and field 8 into the
                                         // second. Both are converted to long by
                                         // CA.tranformacadealong, while the text is printed exactly
                                         // as stored.
                                         totalxr1 += CA.tranformacadealong(cadenadinamica1[i2 + 6].ToString());
-                                        cb.Esenatextoalineado(2, cadenadinamica1[i2 + 6].ToString(), widthszszxx[3], yl, 0f);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[i2 + 7], widthszszxx[4], yl, 0f);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[i2 + 8], widthszszxx[5], yl, 0f);
+                                        cb.ShowTextAligned(2, cadenadinamica1[i2 + 6].ToString(), widthszszxx[3], yl, 0f);
+                                        cb.ShowTextAligned(2, cadenadinamica1[i2 + 7], widthszszxx[4], yl, 0f);
+                                        cb.ShowTextAligned(2, cadenadinamica1[i2 + 8], widthszszxx[5], yl, 0f);
                                         totalxr2 += CA.tranformacadealong(cadenadinamica1[i2 + 8].ToString());
                                         yl -= fnst;
                                     }
                                 }
                             }
                             yl = 65;
-                            cb.Esenatextoalineado(2, totalxr1.ToString(), widthszszxx[3], yl, 0f);
-                            cb.Esenatextoalineado(2, totalxr2.ToString(), widthszszxx[5], yl, 0f);
+                            cb.ShowTextAligned(2, totalxr1.ToString(), widthszszxx[3], yl, 0f);
+                            cb.ShowTextAligned(2, totalxr2.ToString(), widthszszxx[5], yl, 0f);
                         }
                         cb.SetFontAndSize(bff, 6f);
                         // A confirmation state of 3 adds a gray stamp rotated 90 degrees and
@@ -266,21 +266,21 @@ namespace GarveMex
                         {
                             cb.SetColorFill(iTextSharp.text.Color.GRAY);
                             cb.SetFontAndSize(helv, 12f);
-                            cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 360f, 652f, 90f);
+                            cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 360f, 652f, 90f);
                             cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.SetFontAndSize(bff, 7f);
-                            cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40f, 20f, 0f);
+                            cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40f, 20f, 0f);
                         }
                         // Every page gets five draft watermark lines unless datasalidasyactivado
                         // is set.
                         if (!datasalidasyactivado)
                         {
                             cb.SetFontAndSize(bff, 15f);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 652f, 0f);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 500f, 0f);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 400f, 0f);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 252f, 0f);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 100f, 0f);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 652f, 0f);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 500f, 0f);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 400f, 0f);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 252f, 0f);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 100f, 0f);
                         }
                         cb.EndText();
                         hayotraque = false;
@@ -413,7 +413,7 @@ namespace GarveMex
                             x2 += 16f;
                         }
                         string texto = "";
-                        cb.Esenatextoalineado(0, heding[12], x2, y2, 0f);
+                        cb.ShowTextAligned(0, heding[12], x2, y2, 0f);
                         x2 += 40f;
                         if (tIp == 1)
                         {
@@ -424,19 +424,19 @@ namespace GarveMex
                         {
                             texto = "";
                         }
-                        cb.Esenatextoalineado(0, heding[13], x2, y2, 0f);
+                        cb.ShowTextAligned(0, heding[13], x2, y2, 0f);
                         x2 += 56f;
                         if (tIp == 1)
                         {
                             x2 -= 14f;
                         }
-                        cb.Esenatextoalineado(0, heding[14], x2, y2, 0f);
+                        cb.ShowTextAligned(0, heding[14], x2, y2, 0f);
                         x2 += 92f;
                         if (tIp == 1)
                         {
                             x2 += 6f;
                         }
-                        cb.Esenatextoalineado(0, heding[21], x2, y2, 0f);
+                        cb.ShowTextAligned(0, heding[21], x2, y2, 0f);
                         x2 += 45f;
                         texto = "diciembre";
                         texto = heding[16];
@@ -444,9 +444,9 @@ namespace GarveMex
                         {
                             texto = "";
                         }
-                        cb.Esenatextoalineado(0, texto, x2 - 3f, y2, 0f);
+                        cb.ShowTextAligned(0, texto, x2 - 3f, y2, 0f);
                         x2 += 47f;
-                        cb.Esenatextoalineado(0, heding[15], x2, y2, 0f);
+                        cb.ShowTextAligned(0, heding[15], x2, y2, 0f);
                         cb.SetFontAndSize(bff, 9f);
                         cb.EndText();
                         xl = 181f;
@@ -454,9 +454,9 @@ namespace GarveMex
                         cb.BeginText();
                         if (!basio)
                         {
-                            cb.Esenatextoalineado(0, heding[37], xl, yl, 0f);
+                            cb.ShowTextAligned(0, heding[37], xl, yl, 0f);
                             yl -= 20f;
-                            cb.Esenatextoalineado(0, heding[10], xl + 35f, yl, 0f);
+                            cb.ShowTextAligned(0, heding[10], xl + 35f, yl, 0f);
                             cb.SetFontAndSize(bff, 8f);
                             yl = 407;
                             xl = 66;
@@ -465,20 +465,20 @@ namespace GarveMex
                             // or 1 point up for box 3, to sit in its cell.
                             if (tipodep == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", xl, yl, 0f);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 155f, yl - 2f, 0f);
+                                cb.ShowTextAligned(0, "X", xl, yl, 0f);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 155f, yl - 2f, 0f);
                             }
                             yl -= 18;
                             if (tipodep == "2")
                             {
-                                cb.Esenatextoalineado(0, "X", xl, yl, 0f);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 155f, yl - 2f, 0f);
+                                cb.ShowTextAligned(0, "X", xl, yl, 0f);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 155f, yl - 2f, 0f);
                             }
                             yl -= 19;
                             if (tipodep == "3")
                             {
-                                cb.Esenatextoalineado(0, "X", xl, yl, 0f);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 155f, yl + 1f, 0f);
+                                cb.ShowTextAligned(0, "X", xl, yl, 0f);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 155f, yl + 1f, 0f);
                             }
                             cb.SetFontAndSize(bff, 7f);
                             // Rows start at 311 and step 14.5 points, so the fifteenth row lands
@@ -520,39 +520,39 @@ namespace GarveMex
                                     if (cantEN == 3)
                                     {
                                         xcanti++;
-                                        cb.Esenatextoalineado(0, cadenadinamica1[i2 + 1], widthszszxx[0], yl, 0f);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[i2 + 3].ToString(), widthszszxx[1], yl, 0f);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[i2 + 4].ToString(), widthszszxx[2], yl, 0f);
+                                        cb.ShowTextAligned(0, cadenadinamica1[i2 + 1], widthszszxx[0], yl, 0f);
+                                        cb.ShowTextAligned(2, cadenadinamica1[i2 + 3].ToString(), widthszszxx[1], yl, 0f);
+                                        cb.ShowTextAligned(2, cadenadinamica1[i2 + 4].ToString(), widthszszxx[2], yl, 0f);
                                         totalxr1 += CA.tranformacadealong(cadenadinamica1[i2 + 6].ToString());
-                                        cb.Esenatextoalineado(2, cadenadinamica1[i2 + 6].ToString(), widthszszxx[3], yl, 0f);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[i2 + 7], widthszszxx[4], yl, 0f);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[i2 + 8], widthszszxx[5], yl, 0f);
+                                        cb.ShowTextAligned(2, cadenadinamica1[i2 + 6].ToString(), widthszszxx[3], yl, 0f);
+                                        cb.ShowTextAligned(2, cadenadinamica1[i2 + 7], widthszszxx[4], yl, 0f);
+                                        cb.ShowTextAligned(2, cadenadinamica1[i2 + 8], widthszszxx[5], yl, 0f);
                                         totalxr2 += CA.tranformacadealong(cadenadinamica1[i2 + 8].ToString());
                                         yl -= fnst;
                                     }
                                 }
                             }
                             yl = 100;
-                            cb.Esenatextoalineado(2, totalxr2.ToString(), widthszszxx[5], yl, 0f);
+                            cb.ShowTextAligned(2, totalxr2.ToString(), widthszszxx[5], yl, 0f);
                         }
                         cb.SetFontAndSize(bff, 6f);
                         if (ef.EfileConfirmado == 3)
                         {
                             cb.SetColorFill(iTextSharp.text.Color.GRAY);
                             cb.SetFontAndSize(helv, 12f);
-                            cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 360f, 652f, 90f);
+                            cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 360f, 652f, 90f);
                             cb.SetColorFill(iTextSharp.text.Color.BLACK);
                             cb.SetFontAndSize(bff, 7f);
-                            cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40f, 20f, 0f);
+                            cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40f, 20f, 0f);
                         }
                         if (!datasalidasyactivado)
                         {
                             cb.SetFontAndSize(bff, 15f);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 652f, 0f);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 500f, 0f);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 400f, 0f);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 252f, 0f);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 100f, 0f);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 652f, 0f);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 500f, 0f);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 400f, 0f);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 252f, 0f);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500f, 100f, 0f);
                         }
                         cb.EndText();
                         // Page continuation and the page budget follow the same rules as in

@@ -227,11 +227,11 @@ namespace GarveMex
                     cb.BeginText();
                     cb.SetFontAndSize(bf_helvetica_bold, 9);
                     
-                    cb.Esenatextoalineado(0, datas[1], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[1], Posi_x, Posi_y, sspacios);
                     
                     
                     Posi_y-= espacios_y*2.4f;
-                    cb.Esenatextoalineado(0, datas[2] + " " + datas[3] + " " + datas[4], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[2] + " " + datas[3] + " " + datas[4], Posi_x, Posi_y, sspacios);
                     #region
                     espacios_x2 = 283;
 
@@ -255,64 +255,64 @@ namespace GarveMex
                     // 18.2 = 428.6.
                     if (datas[lug].Length > 8)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2+=espacio;
                     if (datas[lug].Length > 7)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 6)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length != 0)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     #endregion
                     cb.SetFontAndSize(bf_helvetica_bold, 8);
                     Posi_y-= espacios_y*2.4f;
-                    cb.Esenatextoalineado(0, datas[25] + " " + datas[6], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[25] + " " + datas[6], Posi_x, Posi_y, sspacios);
                     Posi_y -= espacios_y * 2.4f;
-                    cb.Esenatextoalineado(0, datas[7], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[7], Posi_x, Posi_y, sspacios);
                     Posi_y -= espacios_y * 2.4f;
-                    cb.Esenatextoalineado(0, datas[8], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[8], Posi_x, Posi_y, sspacios);
                     Posi_y -= espacios_y * 2.4f;
-                    cb.Esenatextoalineado(0, datas[9], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[9], Posi_x, Posi_y, sspacios);
                     Posi_y -= espacios_y * 2.4f;
-                    cb.Esenatextoalineado(0, datas[10], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[10], Posi_x, Posi_y, sspacios);
                     Posi_y -= espacios_y * 2.4f;
-                    cb.Esenatextoalineado(0, datas[11], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[11], Posi_x, Posi_y, sspacios);
                     Posi_y -= espacios_y * 2.3f;
-                    cb.Esenatextoalineado(0, datas[12], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[12], Posi_x, Posi_y, sspacios);
                     #region
                    
                     espacios_x2 = 283;
@@ -329,22 +329,22 @@ namespace GarveMex
                     cb.SetFontAndSize(bf_helvetica_bold, 10);
                     if (datas[lug].Length > 8)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 7)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 6)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     // The gap after the fourth box is 3 points narrower than the others. Boxes
                     // five to nine therefore sit 3 points further left than an even 18.2 spacing
@@ -352,27 +352,27 @@ namespace GarveMex
                     espacios_x2 += espacio-3;
                     if (datas[lug].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length != 0)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     #endregion
                     // The datas[14] line sits 12.1 points lower, indented 30. The datas[24] line
@@ -380,12 +380,12 @@ namespace GarveMex
                     // 271 and datas[16] at x 351.
                     cb.SetFontAndSize(bf_helvetica_bold, 7);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(0, datas[14], Posi_x+30, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[14], Posi_x+30, Posi_y, sspacios);
                     Posi_y -= espacios_y * 0.7f;
-                    cb.Esenatextoalineado(0, datas[24], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[24], Posi_x, Posi_y, sspacios);
                     cb.SetFontAndSize(bf_helvetica_bold, 8);
-                    cb.Esenatextoalineado(0, datas[15], Posi_x + 240, Posi_y, sspacios);
-                    cb.Esenatextoalineado(0, datas[16], Posi_x + 320, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[15], Posi_x + 240, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[16], Posi_x + 320, Posi_y, sspacios);
                     Posi_y -= espacios_y *1.9f;
                     // This mark has a fixed page position, independent of the running x and y.
                     // Moving the lines above does not move it.
@@ -395,7 +395,7 @@ namespace GarveMex
                         
 
                         float LX1 = 478;
-                        cb.Esenatextoalineado(0, "X", LX1, LY1, sspacios);
+                        cb.ShowTextAligned(0, "X", LX1, LY1, sspacios);
                     }
                     
                     // Paired checkboxes at LX3 = 31 + 512 = 543 and LX4 = 31 + 537 = 568. In each
@@ -406,83 +406,83 @@ namespace GarveMex
                     float LX4 = Posi_x + 537;
                     if (datas[41] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", LX3, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX3, Posi_y, sspacios);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", LX4, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX4, Posi_y, sspacios);
                     }
                     Posi_y -= espacios_y * 1.7f;
                     if (datas[42] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", LX3, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX3, Posi_y, sspacios);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", LX4, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX4, Posi_y, sspacios);
                     }
                     Posi_y -= espacios_y * 3.4f;
                     if (datas[43] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", LX3, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX3, Posi_y, sspacios);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", LX4, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX4, Posi_y, sspacios);
                     }
                     Posi_y -= espacios_y * 1.7f;
                     if (datas[44] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", LX3, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX3, Posi_y, sspacios);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", LX4, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX4, Posi_y, sspacios);
                     }
                     // These two fields go 12 points below the fourth pair of checkboxes, at x 74
                     // and 261.
-                    cb.Esenatextoalineado(0, datas[17], Posi_x + 43, Posi_y - 12, sspacios);
-                    cb.Esenatextoalineado(0, datas[18], Posi_x + 230, Posi_y - 12, sspacios);
+                    cb.ShowTextAligned(0, datas[17], Posi_x + 43, Posi_y - 12, sspacios);
+                    cb.ShowTextAligned(0, datas[18], Posi_x + 230, Posi_y - 12, sspacios);
                     Posi_y -= espacios_y * 2.8f;
                     if (datas[45] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", LX3, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX3, Posi_y, sspacios);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", LX4, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX4, Posi_y, sspacios);
                     }
                     Posi_y -= espacios_y * 2.1f;
                     if (datas[46] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", LX3, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX3, Posi_y, sspacios);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", LX4, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX4, Posi_y, sspacios);
                     }
-                    cb.Esenatextoalineado(0, datas[19], Posi_x + 280, Posi_y - 12, sspacios);
+                    cb.ShowTextAligned(0, datas[19], Posi_x + 280, Posi_y - 12, sspacios);
                     Posi_y -= espacios_y * 2.7f;
                     // These three boxes are independent of each other. Each is marked only for
                     // "1", and none is drawn otherwise.
                     if (datas[47] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", Posi_x + 234, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", Posi_x + 234, Posi_y, sspacios);
                     }
                     if (datas[48] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", Posi_x + 334, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", Posi_x + 334, Posi_y, sspacios);
                     }
                     if (datas[49] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", Posi_x + 434, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", Posi_x + 434, Posi_y, sspacios);
                     }
-                    cb.Esenatextoalineado(0, datas[20], Posi_x + 215, Posi_y - 18, sspacios);
-                    cb.Esenatextoalineado(0, datas[21], Posi_x + 382, Posi_y - 18, sspacios);
+                    cb.ShowTextAligned(0, datas[20], Posi_x + 215, Posi_y - 18, sspacios);
+                    cb.ShowTextAligned(0, datas[21], Posi_x + 382, Posi_y - 18, sspacios);
                     Posi_y -= espacios_y * 3.5f;
                     cb.SetFontAndSize(bf_helvetica_bold, 9);
-                    cb.Esenatextoalineado(0, datas[22], Posi_x+5, Posi_y, sspacios);
-                    cb.Esenatextoalineado(0, datas[23], Posi_x+5, Posi_y - 9, sspacios);
+                    cb.ShowTextAligned(0, datas[22], Posi_x+5, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[23], Posi_x+5, Posi_y - 9, sspacios);
 
                     // Fallback used when no preparer record is read: 22 entries of two spaces,
                     // enough for every index up to 21 used below. With it, each box row fills its
@@ -519,37 +519,37 @@ namespace GarveMex
                     data_gn[lug] = data_gn[lug].Replace(",", "");
                     if (data_gn[lug].Length > 6)
                     {
-                        cb.Esenatextoalineado(0, data_gn[12].Substring(data_gn[lug].Length -7, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[12].Substring(data_gn[lug].Length -7, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 6, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 6, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 5, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 5, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 4, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 4, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 3, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 3, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 2, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 2, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length != 0)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 1, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 1, 1), Posi_x, Posi_y, sspacios);
                     }
                     // Worked positions: 288.2 + 130 = 418.2 for the mark from data_gn[16], then
                     // 468.2 where the nine boxes of data_gn[8] start. Those boxes are spaced 11.2
@@ -557,7 +557,7 @@ namespace GarveMex
                     Posi_x += 130;
                     if (data_gn[16] == "1")
                     {
-                        cb.Esenatextoalineado(0, "XX", Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "XX", Posi_x, Posi_y, sspacios);
                     }
                     Posi_x +=50;
                     
@@ -571,57 +571,57 @@ namespace GarveMex
                     data_gn[lug] = data_gn[lug].Replace(",", "");
                     if (data_gn[lug].Length > 8)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 9, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 9, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 7)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 8, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 8, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 6)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 7, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 7, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 6, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 6, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 5, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 5, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 4, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 4, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 3, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 3, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 2, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 2, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length != 0)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 1, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 1, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_y -= espacios_y * 2.2f;
-                    cb.Esenatextoalineado(0, data_gn[1] + " " + data_gn[2] + " " + data_gn[6] + " " + data_gn[7], 50, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, data_gn[1] + " " + data_gn[2] + " " + data_gn[6] + " " + data_gn[7], 50, Posi_y, sspacios);
                     // Positioned from the x left by the last box: 571.4 − 250 = 321.4.
-                    cb.Esenatextoalineado(0, data_gn[3], Posi_x - 250, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, data_gn[3], Posi_x - 250, Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.2f;
                     Posi_x = 40;
                     string dap = data_gn[4];
-                    cb.Esenatextoalineado(0, dap + "  " + data_gn[10] + "  " + data_gn[11] + "  " + data_gn[13] + "", Posi_x + 25, Posi_y, sspacios);
-                    cb.Esenatextoalineado(0, data_gn[14]+"  "+data_gn[21], Posi_x + 470, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, dap + "  " + data_gn[10] + "  " + data_gn[11] + "  " + data_gn[13] + "", Posi_x + 25, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, data_gn[14]+"  "+data_gn[21], Posi_x + 470, Posi_y, sspacios);
                     // The watermark is drawn inside the still-open text block, with its own font
                     // and a last argument of 90 where the fields use 0. Its positions are x =
                     // width − 420 and width − 220, 52 points below the top.
@@ -629,8 +629,8 @@ namespace GarveMex
                     {
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(bftimes_fixedb, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
                     }
 
 
@@ -680,7 +680,7 @@ namespace GarveMex
 
                         Posi_y -= espacios_y * 8.5f;
                         Posi_x = 50;
-                        cb.Esenatextoalineado(0, datas[2] + " " + datas[3] + " " + datas[4], Posi_x, Posi_y, 0f);
+                        cb.ShowTextAligned(0, datas[2] + " " + datas[3] + " " + datas[4], Posi_x, Posi_y, 0f);
                         // 18.2 − 0.88 = 17.32, so the nine ID boxes run from x 425 to 425 + 8 ×
                         // 17.32 = 563.56.
                         espacio -= 0.88f;
@@ -696,47 +696,47 @@ namespace GarveMex
                         cb.SetFontAndSize(bf_helvetica_bold, 10);
                         if (datas[lug].Length > 8)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2+=espacio;
                         if (datas[lug].Length > 7)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 6)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 5)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 4)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 3)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 2)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 1)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length != 0)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, 0f);
                         }
                         #endregion
                         cb.SetFontAndSize(bf_helvetica_bold, 8);
@@ -781,22 +781,22 @@ namespace GarveMex
                                 Posi_x = sspacios;
                                 if (datas2[nx] != null)
                                 {
-                                    cb.Esenatextoalineado(0, datas2[nx], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(0, datas2[nx], Posi_x, Posi_y, 0f);
                                 }
                                 Posi_x += columnWidths[0];
                                 if (datas2[nx + 1] != null)
                                 {
-                                    cb.Esenatextoalineado(0, datas2[nx + 1], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(0, datas2[nx + 1], Posi_x, Posi_y, 0f);
                                 }
                                 Posi_x += columnWidths[1];
                                 if (datas2[nx + 2] != null)
                                 {
-                                    cb.Esenatextoalineado(0, datas2[nx + 2], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(0, datas2[nx + 2], Posi_x, Posi_y, 0f);
                                 }
                                 Posi_x+= columnWidths[2];
                                 if (datas2[nx + 3] != null)
                                 {
-                                    cb.Esenatextoalineado(2, datas2[nx + 3], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(2, datas2[nx + 3], Posi_x, Posi_y, 0f);
                                     // Only non-null amounts are parsed and added. The text shown
                                     // and the value summed come from the same entry.
                                     acumulleintsgsal += utilidades.tranformacadeadouble(datas2[nx + 3]);
@@ -804,7 +804,7 @@ namespace GarveMex
                                 Posi_x += columnWidths[3];
                                 if (datas2[nx + 4] != null)
                                 {
-                                    cb.Esenatextoalineado(2, datas2[nx + 4], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(2, datas2[nx + 4], Posi_x, Posi_y, 0f);
                                     acumulleintsgent += utilidades.tranformacadeadouble(datas2[nx + 4]);
                                 }
                                 
@@ -822,8 +822,8 @@ namespace GarveMex
                         Posi_y =40;
                         // The sum becomes text through the default double formatting for the
                         // current culture before FormatNumeroComayCent receives it.
-                        cb.Esenatextoalineado(2, utilidades.FormatNumeroComayCent(acumulleintsgsal.ToString(), 5), 583f - columnWidths[3], Posi_y, 0f);
-                        cb.Esenatextoalineado(2, utilidades.FormatNumeroComayCent(acumulleintsgent.ToString(), 5), 583f, Posi_y, 0f);
+                        cb.ShowTextAligned(2, utilidades.FormatNumeroComayCent(acumulleintsgsal.ToString(), 5), 583f - columnWidths[3], Posi_y, 0f);
+                        cb.ShowTextAligned(2, utilidades.FormatNumeroComayCent(acumulleintsgent.ToString(), 5), 583f, Posi_y, 0f);
                         // This is integer division, so a trailing group of fewer than five entries
                         // does not count as a row for deciding whether another page follows.
                         if (cobruador < datas2.Length / puntero_listar)
@@ -839,8 +839,8 @@ namespace GarveMex
 
                             cb.SetFontAndSize(bftimes_fixedb, 17);
                             cb.BeginText();
-                            cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
-                            cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
+                            cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
+                            cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
                             cb.EndText();
                         }
                         // The stamp is drawn only when neither the caller nor a student licence
@@ -849,7 +849,7 @@ namespace GarveMex
                         {
                             cb.SetFontAndSize(bf_helvetica_bold, 170);
                             cb.BeginText();
-                            cb.Esenatextoalineado(2, "VOID", width  - 20, (height) - 352f, 0f);
+                            cb.ShowTextAligned(2, "VOID", width  - 20, (height) - 352f, 0f);
                             cb.EndText();
                         }
                     } while (aedf);
@@ -882,7 +882,7 @@ namespace GarveMex
 
                         Posi_y -= espacios_y * 8.5f;
                         Posi_x = 50;
-                        cb.Esenatextoalineado(0, datas[2] + " " + datas[3] + " " + datas[4], Posi_x, Posi_y, 0f);
+                        cb.ShowTextAligned(0, datas[2] + " " + datas[3] + " " + datas[4], Posi_x, Posi_y, 0f);
                         // 18.2 − 0.28 = 17.92, so the ID boxes run from x 429 to 429 + 8 × 17.92 =
                         // 572.36.
                         espacio -= 0.28f;
@@ -898,47 +898,47 @@ namespace GarveMex
                         cb.SetFontAndSize(bf_helvetica_bold, 10);
                         if (datas[lug].Length > 8)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2+=espacio;
                         if (datas[lug].Length > 7)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 6)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 5)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 4)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 3)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 2)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 1)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length != 0)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, 0f);
                         }
                         #endregion
                         cb.SetFontAndSize(bf_helvetica_bold, 8);
@@ -972,28 +972,28 @@ namespace GarveMex
                                 Posi_x = sspacios;
                                 if (datas3[nx] != null)
                                 {
-                                    cb.Esenatextoalineado(0, datas3[nx], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(0, datas3[nx], Posi_x, Posi_y, 0f);
                                 }
                                 Posi_x += columnWidths[0];
                                 if (datas3[nx + 1] != null)
                                 {
-                                    cb.Esenatextoalineado(0, datas3[nx + 1], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(0, datas3[nx + 1], Posi_x, Posi_y, 0f);
                                 }
                                 Posi_x += columnWidths[1];
                                 if (datas3[nx + 2] != null)
                                 {
-                                    cb.Esenatextoalineado(0, datas3[nx + 2], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(0, datas3[nx + 2], Posi_x, Posi_y, 0f);
                                 }
                                 Posi_x += columnWidths[2];
                                 if (datas3[nx + 3] != null)
                                 {
-                                    cb.Esenatextoalineado(2, datas3[nx + 3], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(2, datas3[nx + 3], Posi_x, Posi_y, 0f);
                                     acumulleintsgsal += utilidades.tranformacadeadouble(datas3[nx + 3]);
                                 }
                                 Posi_x += columnWidths[3];
                                 if (datas3[nx + 4] != null)
                                 {
-                                    cb.Esenatextoalineado(2, datas3[nx + 4], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(2, datas3[nx + 4], Posi_x, Posi_y, 0f);
                                     acumulleintsgent += utilidades.tranformacadeadouble(datas3[nx + 4]);
                                 }
                                 
@@ -1008,8 +1008,8 @@ namespace GarveMex
                         // Totals sit 60 points above the bottom here, at 582 − 100 = 482 and at
                         // 583. The first follows columnWidths[3].
                         Posi_y = 60;
-                        cb.Esenatextoalineado(2, utilidades.FormatNumeroComayCent(acumulleintsgsal.ToString(),5), 582f - columnWidths[3], Posi_y, 0f);
-                        cb.Esenatextoalineado(2, utilidades.FormatNumeroComayCent(acumulleintsgent.ToString(), 5), 583f, Posi_y, 0f);
+                        cb.ShowTextAligned(2, utilidades.FormatNumeroComayCent(acumulleintsgsal.ToString(),5), 582f - columnWidths[3], Posi_y, 0f);
+                        cb.ShowTextAligned(2, utilidades.FormatNumeroComayCent(acumulleintsgent.ToString(), 5), 583f, Posi_y, 0f);
                         // Example: 250 entries are 50 groups. The first page draws groups 1–38
                         // (cobruador 39), the second draws groups 39–49, and cobruador 50 ends the
                         // loop.
@@ -1024,8 +1024,8 @@ namespace GarveMex
 
                             cb.SetFontAndSize(bftimes_fixedb, 17);
                             cb.BeginText();
-                            cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
-                            cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
+                            cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
+                            cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
                             cb.EndText();
    
                         }
@@ -1148,11 +1148,11 @@ namespace GarveMex
                    
                     cb.BeginText();
                     cb.SetFontAndSize(bf_helvetica_bold, 9);
-                    cb.Esenatextoalineado(0, datas[1], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[1], Posi_x, Posi_y, sspacios);
 
 
                     Posi_y -= espacios_y * 2.4f;
-                    cb.Esenatextoalineado(0, datas[2] + " " + datas[3] + " " + datas[4], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[2] + " " + datas[3] + " " + datas[4], Posi_x, Posi_y, sspacios);
                     // 18.2 + 1 = 19.2, so the nine ID boxes run from x 283 to 283 + 8 × 19.2 =
                     // 436.6. The same spacing is used for the datas[13] boxes.
                     espacio+=1;
@@ -1171,64 +1171,64 @@ namespace GarveMex
                     cb.SetFontAndSize(bf_helvetica_bold, 10);
                     if (datas[lug].Length > 8)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2+=espacio;
                     if (datas[lug].Length > 7)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 6)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length != 0)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     #endregion
                     cb.SetFontAndSize(bf_helvetica_bold, 8);
                     Posi_y -= espacios_y * 2.4f;
-                    cb.Esenatextoalineado(0, datas[25] + " " + datas[6], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[25] + " " + datas[6], Posi_x, Posi_y, sspacios);
                     Posi_y -= espacios_y * 2.4f;
-                    cb.Esenatextoalineado(0, datas[7], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[7], Posi_x, Posi_y, sspacios);
                     Posi_y -= espacios_y * 2.4f;
-                    cb.Esenatextoalineado(0, datas[8], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[8], Posi_x, Posi_y, sspacios);
                     Posi_y -= espacios_y * 2.4f;
-                    cb.Esenatextoalineado(0, datas[9], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[9], Posi_x, Posi_y, sspacios);
                     Posi_y -= espacios_y * 2.4f;
-                    cb.Esenatextoalineado(0, datas[10], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[10], Posi_x, Posi_y, sspacios);
                     Posi_y -= espacios_y * 2.7f;
-                    cb.Esenatextoalineado(0, datas[11], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[11], Posi_x, Posi_y, sspacios);
                     Posi_y -= espacios_y * 2.4f;
-                    cb.Esenatextoalineado(0, datas[12], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[12], Posi_x, Posi_y, sspacios);
                     espacios_x2 = 283;
                     #region
                     
@@ -1243,59 +1243,59 @@ namespace GarveMex
                     cb.SetFontAndSize(bf_helvetica_bold, 10);
                     if (datas[lug].Length > 8)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2+=espacio;
                     if (datas[lug].Length > 7)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 6)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     // As on the short form, the gap after the fourth box is 3 points narrower than
                     // the rest.
                     espacios_x2 += espacio-3;
                     if (datas[lug].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     espacios_x2 += espacio;
                     if (datas[lug].Length != 0)
                     {
-                        cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, sspacios);
+                        cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, sspacios);
                     }
                     #endregion
                     cb.SetFontAndSize(bf_helvetica_bold, 7);
                     Posi_y -= espacios_y * 1.3f;
-                    cb.Esenatextoalineado(0, datas[14], Posi_x + 30, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[14], Posi_x + 30, Posi_y, sspacios);
                     Posi_y -= espacios_y * 0.7f;
-                    cb.Esenatextoalineado(0, datas[24], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[24], Posi_x, Posi_y, sspacios);
                     cb.SetFontAndSize(bf_helvetica_bold, 8);
-                    cb.Esenatextoalineado(0, datas[15], Posi_x + 240, Posi_y, sspacios);
-                    cb.Esenatextoalineado(0, datas[16], Posi_x + 320, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[15], Posi_x + 240, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[16], Posi_x + 320, Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.9f;
                     // Shifts every later x by 3, so the paired checkboxes sit at 34 + 512 = 546
                     // and 34 + 539 = 573.
@@ -1307,85 +1307,85 @@ namespace GarveMex
                         
 
                         float LX1 = 480f;
-                        cb.Esenatextoalineado(0, "X", LX1, LY1, sspacios);
+                        cb.ShowTextAligned(0, "X", LX1, LY1, sspacios);
                     }
                     float LX3 = Posi_x + 512;
                     float LX4 = Posi_x + 539;
                     if (datas[41] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", LX3, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX3, Posi_y, sspacios);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", LX4, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX4, Posi_y, sspacios);
                     }
                     Posi_y -= espacios_y * 1.7f;
                     if (datas[42] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", LX3, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX3, Posi_y, sspacios);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", LX4, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX4, Posi_y, sspacios);
                     }
                     Posi_y -= espacios_y * 3.4f;
                     if (datas[43] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", LX3, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX3, Posi_y, sspacios);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", LX4, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX4, Posi_y, sspacios);
                     }
                     Posi_y -= espacios_y * 1.7f;
                     if (datas[44] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", LX3, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX3, Posi_y, sspacios);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", LX4, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX4, Posi_y, sspacios);
                     }
-                    cb.Esenatextoalineado(0, datas[17], Posi_x + 43, Posi_y - 12, sspacios);
-                    cb.Esenatextoalineado(0, datas[18], Posi_x + 220, Posi_y - 12, sspacios);
+                    cb.ShowTextAligned(0, datas[17], Posi_x + 43, Posi_y - 12, sspacios);
+                    cb.ShowTextAligned(0, datas[18], Posi_x + 220, Posi_y - 12, sspacios);
                     Posi_y -= espacios_y * 2.9f;
                     if (datas[45] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", LX3, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX3, Posi_y, sspacios);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", LX4, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX4, Posi_y, sspacios);
                     }
                     Posi_y -= espacios_y * 2.3f;
                     if (datas[46] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", LX3, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX3, Posi_y, sspacios);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", LX4, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", LX4, Posi_y, sspacios);
                     }
-                    cb.Esenatextoalineado(0, datas[19], Posi_x + 270, Posi_y - 12, sspacios);
+                    cb.ShowTextAligned(0, datas[19], Posi_x + 270, Posi_y - 12, sspacios);
                     Posi_y -= espacios_y * 2.8f;
                     if (datas[47] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", Posi_x + 226, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", Posi_x + 226, Posi_y, sspacios);
                     }
                     if (datas[48] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", Posi_x + 326, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", Posi_x + 326, Posi_y, sspacios);
                     }
                     if (datas[49] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", Posi_x + 432, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", Posi_x + 432, Posi_y, sspacios);
                     }
-                    cb.Esenatextoalineado(0, datas[20], Posi_x + 185, Posi_y - 16, sspacios);
-                    cb.Esenatextoalineado(0, datas[21], Posi_x + 362, Posi_y - 16, sspacios);
+                    cb.ShowTextAligned(0, datas[20], Posi_x + 185, Posi_y - 16, sspacios);
+                    cb.ShowTextAligned(0, datas[21], Posi_x + 362, Posi_y - 16, sspacios);
                     Posi_y -= espacios_y * 3.5f;
                     cb.SetFontAndSize(bf_helvetica_bold, 9);
-                    cb.Esenatextoalineado(0, datas[22], Posi_x+5, Posi_y, sspacios);
-                    cb.Esenatextoalineado(0, datas[23], Posi_x+5, Posi_y - 9, sspacios);
+                    cb.ShowTextAligned(0, datas[22], Posi_x+5, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[23], Posi_x+5, Posi_y - 9, sspacios);
 
                     string[] datas_generales = new string[22];
                     for (int nik = 0; nik < datas_generales.Length; nik++)
@@ -1416,42 +1416,42 @@ namespace GarveMex
                     data_gn[lug] = data_gn[lug].Replace(",", "");
                     if (data_gn[lug].Length > 6)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 7, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 7, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 6, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 6, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 5, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 5, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 4, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 4, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 3, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 3, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 2, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 2, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length != 0)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 1, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 1, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x +=128;
                     if (data_gn[16] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", Posi_x-10, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, "X", Posi_x-10, Posi_y, sspacios);
                     }
                     Posi_x +=50;
                     espacio +=1.7f;
@@ -1464,66 +1464,66 @@ namespace GarveMex
                     data_gn[lug] = data_gn[lug].Replace(",", "");
                     if (data_gn[lug].Length > 8)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 9, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 9, 1), Posi_x, Posi_y, sspacios);
                     }
                     
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 7)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 8, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 8, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 6)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 7, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 7, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 6, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 6, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 5, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 5, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 4, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 4, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 3, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 3, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 2, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 2, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_x += espacio;
                     if (data_gn[lug].Length != 0)
                     {
-                        cb.Esenatextoalineado(0, data_gn[lug].Substring(data_gn[lug].Length - 1, 1), Posi_x, Posi_y, sspacios);
+                        cb.ShowTextAligned(0, data_gn[lug].Substring(data_gn[lug].Length - 1, 1), Posi_x, Posi_y, sspacios);
                     }
                     Posi_y -= espacios_y * 2.2f;
-                    cb.Esenatextoalineado(0, data_gn[1] + " " + data_gn[2] + " " + data_gn[6] + " " + data_gn[7], 50, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, data_gn[1] + " " + data_gn[2] + " " + data_gn[6] + " " + data_gn[7], 50, Posi_y, sspacios);
                     // Positioned from the x after the last box: 469.2 + 8 × 13.4 − 250 = 326.4.
-                    cb.Esenatextoalineado(0, data_gn[3], Posi_x - 250, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, data_gn[3], Posi_x - 250, Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.2f;
                     Posi_x = 40;
                     string dap = data_gn[4];
 
-                    cb.Esenatextoalineado(0, dap + "  " + data_gn[10] + "  " + data_gn[11] + "  " + data_gn[13] + "", Posi_x + 25, Posi_y, sspacios);
-                    cb.Esenatextoalineado(0, data_gn[14] + "  " + data_gn[21], Posi_x + 470, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, dap + "  " + data_gn[10] + "  " + data_gn[11] + "  " + data_gn[13] + "", Posi_x + 25, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, data_gn[14] + "  " + data_gn[21], Posi_x + 470, Posi_y, sspacios);
                     if (Vercionestudiantyl == true)
                     {
                         datasalidasyactivado = true;
 
                         cb.SetFontAndSize(bftimes_fixedb, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
                     }
 
                     if (datasalidasyactivado == false)
@@ -1557,7 +1557,7 @@ namespace GarveMex
                     Posi_x = 150;
                     // datas[5] is appended to the name line. Its separators have been removed only
                     // if the first page ran earlier in the same call.
-                    cb.Esenatextoalineado(0, datas[2] + " " + datas[3] + " " + datas[4] + " " + datas[5], Posi_x, Posi_y, sspacios);
+                    cb.ShowTextAligned(0, datas[2] + " " + datas[3] + " " + datas[4] + " " + datas[5], Posi_x, Posi_y, sspacios);
 
                     Posi_y -= espacios_y * 3.5f;
                     // The line step is 13.1 for the upper block and drops to 12.29 further down.
@@ -1567,90 +1567,90 @@ namespace GarveMex
                     columnWidths[1] = 590;
                     // sspacios is still 0 here, because no listing page has run yet in this
                     // method.
-                    cb.Esenatextoalineado(2, datas2[1], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[1], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[2], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[2], columnWidths[0], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[3], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[3], columnWidths[0], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[4], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[4], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[5], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[5], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[6], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[6], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.7f;
                     espacios_y -= 0.81f;
-                    cb.Esenatextoalineado(2, datas2[7], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[7], columnWidths[0], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[8], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[8], columnWidths[0], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[9], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[9], columnWidths[0], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[10], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[10], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.5f;
-                    cb.Esenatextoalineado(2, datas2[11], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[11], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 7.0f;
-                    cb.Esenatextoalineado(2, datas2[12], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[13], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[12], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[13], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[14], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[15], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[14], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[15], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[16], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[17], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[16], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[17], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[18], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[19], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[18], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[19], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[20], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[21], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[20], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[21], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[22], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[23], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[22], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[23], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[24], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[25], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[24], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[25], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[26], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[27], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[26], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[27], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[28], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[29], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[28], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[29], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.5f;
-                    cb.Esenatextoalineado(2, datas2[30], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[31], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[30], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[31], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 7.2f;
-                    cb.Esenatextoalineado(2, datas2[32], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[33], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[32], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[33], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[34], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[35], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[34], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[35], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[36], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[37], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[36], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[37], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[38], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[39], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[38], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[39], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[40], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[41], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[40], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[41], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[42], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[43], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[42], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[43], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[44], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[45], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[44], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[45], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.5f;
-                    cb.Esenatextoalineado(2, datas2[46], columnWidths[0], Posi_y, sspacios);
-                    cb.Esenatextoalineado(2, datas2[47], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[46], columnWidths[0], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[47], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 6.2f;
-                    cb.Esenatextoalineado(2, datas2[48], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[48], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[49], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[49], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 1.0f;
-                    cb.Esenatextoalineado(2, datas2[50], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[50], columnWidths[1], Posi_y, sspacios);
                     Posi_y -= espacios_y * 2.0f;
-                    cb.Esenatextoalineado(2, datas2[51], columnWidths[1], Posi_y, sspacios);
+                    cb.ShowTextAligned(2, datas2[51], columnWidths[1], Posi_y, sspacios);
                     cb.EndText();
                     if (Vercionestudiantyl == true)
                     {
@@ -1658,8 +1658,8 @@ namespace GarveMex
 
                         cb.SetFontAndSize(bftimes_fixedb, 17);
                         cb.BeginText();
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
                         cb.EndText();
                     }
                     if (datasalidasyactivado == false)
@@ -1699,7 +1699,7 @@ namespace GarveMex
                         // row sits a further 12.1 × 2 + 67 = 91.2 points lower.
                         Posi_y -= espacios_y * 11.5f;
                         Posi_x = 50;
-                        cb.Esenatextoalineado(0, datas[2] + " " + datas[3] + " " + datas[4], Posi_x, Posi_y, 0f);
+                        cb.ShowTextAligned(0, datas[2] + " " + datas[3] + " " + datas[4], Posi_x, Posi_y, 0f);
                         // 18.2 + 0.4 = 18.6, so the ID boxes run from x 425 to 573.8. The espacio
                         // reset at the loop top keeps this from adding up on continuation pages.
                         espacio+=0.4f;
@@ -1715,47 +1715,47 @@ namespace GarveMex
                         cb.SetFontAndSize(bf_helvetica_bold, 10);
                         if (datas[lug].Length > 8)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2+=espacio;
                         if (datas[lug].Length > 7)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 6)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 5)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 4)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 3)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 2)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 1)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length != 0)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, 0f);
                         }
                         #endregion
                         cb.SetFontAndSize(bf_helvetica_bold, 8);
@@ -1789,28 +1789,28 @@ namespace GarveMex
                                 Posi_x = sspacios;
                                 if (datas3[nx] != null)
                                 {
-                                    cb.Esenatextoalineado(0, datas3[nx], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(0, datas3[nx], Posi_x, Posi_y, 0f);
                                 }
                                 Posi_x += columnWidths[0];
                                 if (datas3[nx + 1] != null)
                                 {
-                                    cb.Esenatextoalineado(0, datas3[nx + 1], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(0, datas3[nx + 1], Posi_x, Posi_y, 0f);
                                 }
                                 Posi_x += columnWidths[1];
                                 if (datas3[nx + 2] != null)
                                 {
-                                    cb.Esenatextoalineado(0, datas3[nx + 2], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(0, datas3[nx + 2], Posi_x, Posi_y, 0f);
                                 }
                                 Posi_x += columnWidths[2];
                                 if (datas3[nx + 3] != null)
                                 {
-                                    cb.Esenatextoalineado(2, datas3[nx + 3], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(2, datas3[nx + 3], Posi_x, Posi_y, 0f);
                                     acumulleintsgsal += utilidades.tranformacadeadouble(datas3[nx + 3]);
                                 }
                                 Posi_x += columnWidths[3];
                                 if (datas3[nx + 4] != null)
                                 {
-                                    cb.Esenatextoalineado(2, datas3[nx + 4], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(2, datas3[nx + 4], Posi_x, Posi_y, 0f);
                                     acumulleintsgent += utilidades.tranformacadeadouble(datas3[nx + 4]);
                                 }
                                 // Here the count advances only for rows actually drawn, after
@@ -1832,8 +1832,8 @@ namespace GarveMex
                         Posi_y = 40;
                         // Totals sit 40 points above the bottom, at x 588 − 75 = 513 and 588. The
                         // first follows columnWidths[3].
-                        cb.Esenatextoalineado(2, utilidades.FormatNumeroComayCent(acumulleintsgsal.ToString(), 5), 588f - columnWidths[3], Posi_y, 0f);
-                        cb.Esenatextoalineado(2, utilidades.FormatNumeroComayCent(acumulleintsgent.ToString(), 5), 588f, Posi_y, 0f);
+                        cb.ShowTextAligned(2, utilidades.FormatNumeroComayCent(acumulleintsgsal.ToString(), 5), 588f - columnWidths[3], Posi_y, 0f);
+                        cb.ShowTextAligned(2, utilidades.FormatNumeroComayCent(acumulleintsgent.ToString(), 5), 588f, Posi_y, 0f);
                         if (cobruador < datas3.Length / puntero_listar)
                         {
                             aedf = true;
@@ -1845,8 +1845,8 @@ namespace GarveMex
 
                             cb.SetFontAndSize(bftimes_fixedb, 17);
                             cb.BeginText();
-                            cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
-                            cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
+                            cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
+                            cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
                             cb.EndText();
                  
                         }
@@ -1888,7 +1888,7 @@ namespace GarveMex
 
                         Posi_y -= espacios_y * 11.5f;
                         Posi_x = 50;
-                        cb.Esenatextoalineado(0, datas[2] + " " + datas[3] + " " + datas[4], Posi_x, Posi_y, 0f);
+                        cb.ShowTextAligned(0, datas[2] + " " + datas[3] + " " + datas[4], Posi_x, Posi_y, 0f);
                         espacio+=0.4f;
                         espacios_x2 = 425;
                         #region
@@ -1902,47 +1902,47 @@ namespace GarveMex
                         cb.SetFontAndSize(bf_helvetica_bold, 10);
                         if (datas[lug].Length > 8)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2+=espacio;
                         if (datas[lug].Length > 7)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 6)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 5)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 4)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 3)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 2)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 1)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length != 0)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, 0f);
                         }
                         #endregion
                         cb.SetFontAndSize(bf_helvetica_bold, 8);
@@ -1979,28 +1979,28 @@ namespace GarveMex
                                 Posi_x = sspacios;
                                 if (datas4[nx] != null)
                                 {
-                                    cb.Esenatextoalineado(0, datas4[nx], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(0, datas4[nx], Posi_x, Posi_y, 0f);
                                 }
                                 Posi_x += columnWidths[0];
                                 if (datas4[nx + 1] != null)
                                 {
-                                    cb.Esenatextoalineado(0, datas4[nx + 1], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(0, datas4[nx + 1], Posi_x, Posi_y, 0f);
                                 }
                                 Posi_x += columnWidths[1];
                                 if (datas4[nx + 2] != null)
                                 {
-                                    cb.Esenatextoalineado(0, datas4[nx + 2], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(0, datas4[nx + 2], Posi_x, Posi_y, 0f);
                                 }
                                 Posi_x += columnWidths[2];
                                 if (datas4[nx + 3] != null)
                                 {
-                                    cb.Esenatextoalineado(2, datas4[nx + 3], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(2, datas4[nx + 3], Posi_x, Posi_y, 0f);
                                     acumulleintsgsal += utilidades.tranformacadeadouble(datas4[nx + 3]);
                                 }
                                 Posi_x += columnWidths[3];
                                 if (datas4[nx + 4] != null)
                                 {
-                                    cb.Esenatextoalineado(2, datas4[nx + 4], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(2, datas4[nx + 4], Posi_x, Posi_y, 0f);
                                     acumulleintsgent += utilidades.tranformacadeadouble(datas4[nx + 4]);
                                 }
                                 cobruador += 1;
@@ -2015,8 +2015,8 @@ namespace GarveMex
 
                         Posi_y = 40;
                         // Totals at x 590 − 75 = 515 and 590.
-                        cb.Esenatextoalineado(2, utilidades.FormatNumeroComayCent(acumulleintsgsal.ToString(), 5), 590f - columnWidths[3], Posi_y, 0f);
-                        cb.Esenatextoalineado(2, utilidades.FormatNumeroComayCent(acumulleintsgent.ToString(), 5), 590f, Posi_y, 0f);
+                        cb.ShowTextAligned(2, utilidades.FormatNumeroComayCent(acumulleintsgsal.ToString(), 5), 590f - columnWidths[3], Posi_y, 0f);
+                        cb.ShowTextAligned(2, utilidades.FormatNumeroComayCent(acumulleintsgent.ToString(), 5), 590f, Posi_y, 0f);
                         if (cobruador < datas4.Length / puntero_listar)
                         {
                             aedf = true;
@@ -2028,8 +2028,8 @@ namespace GarveMex
 
                             cb.SetFontAndSize(bftimes_fixedb, 17);
                             cb.BeginText();
-                            cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
-                            cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
+                            cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
+                            cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
                             cb.EndText();
    
                         }
@@ -2071,7 +2071,7 @@ namespace GarveMex
 
                         Posi_y -= espacios_y * 11.5f;
                         Posi_x = 50;
-                        cb.Esenatextoalineado(0, datas[2] + " " + datas[3] + " " + datas[4], Posi_x, Posi_y, 0f);
+                        cb.ShowTextAligned(0, datas[2] + " " + datas[3] + " " + datas[4], Posi_x, Posi_y, 0f);
                         espacio+=0.4f;
                         espacios_x2 = 425;
                         #region
@@ -2085,47 +2085,47 @@ namespace GarveMex
                         cb.SetFontAndSize(bf_helvetica_bold, 10);
                         if (datas[lug].Length > 8)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 9, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2+=espacio;
                         if (datas[lug].Length > 7)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 8, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 6)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 7, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 5)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 6, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 4)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 5, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 3)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 4, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 2)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 3, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length > 1)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 2, 1), espacios_x2, esapocios_x, 0f);
                         }
                         espacios_x2 += espacio;
                         if (datas[lug].Length != 0)
                         {
-                            cb.Esenatextoalineado(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, 0f);
+                            cb.ShowTextAligned(0, datas[lug].Substring(datas[lug].Length - 1, 1), espacios_x2, esapocios_x, 0f);
                         }
                         #endregion
                         cb.SetFontAndSize(bf_helvetica_bold, 8);
@@ -2160,28 +2160,28 @@ namespace GarveMex
                                 Posi_x = sspacios;
                                 if (datas5[nx] != null)
                                 {
-                                    cb.Esenatextoalineado(0, datas5[nx], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(0, datas5[nx], Posi_x, Posi_y, 0f);
                                 }
                                 Posi_x += columnWidths[0];
                                 if (datas5[nx + 1] != null)
                                 {
-                                    cb.Esenatextoalineado(0, datas5[nx + 1], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(0, datas5[nx + 1], Posi_x, Posi_y, 0f);
                                 }
                                 Posi_x += columnWidths[1];
                                 if (datas5[nx + 2] != null)
                                 {
-                                    cb.Esenatextoalineado(0, datas5[nx + 2], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(0, datas5[nx + 2], Posi_x, Posi_y, 0f);
                                 }
                                 Posi_x += columnWidths[2];
                                 if (datas5[nx + 3] != null)
                                 {
-                                    cb.Esenatextoalineado(2, datas5[nx + 3], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(2, datas5[nx + 3], Posi_x, Posi_y, 0f);
                                     acumulleintsgsal += utilidades.tranformacadeadouble(datas5[nx + 3]);
                                 }
                                 Posi_x += columnWidths[3];
                                 if (datas5[nx + 4] != null)
                                 {
-                                    cb.Esenatextoalineado(2, datas5[nx + 4], Posi_x, Posi_y, 0f);
+                                    cb.ShowTextAligned(2, datas5[nx + 4], Posi_x, Posi_y, 0f);
                                     acumulleintsgent += utilidades.tranformacadeadouble(datas5[nx + 4]);
                                 }
                                 cobruador += 1;
@@ -2198,8 +2198,8 @@ namespace GarveMex
 
                         Posi_y = 40;
                         // Totals at x 586 − 77 = 509 and 587.
-                        cb.Esenatextoalineado(2, utilidades.FormatNumeroComayCent(acumulleintsgsal.ToString(), 5), 586f - columnWidths[3], Posi_y, 0f);
-                        cb.Esenatextoalineado(2, utilidades.FormatNumeroComayCent(acumulleintsgent.ToString(),5), 587f, Posi_y, 0f);
+                        cb.ShowTextAligned(2, utilidades.FormatNumeroComayCent(acumulleintsgsal.ToString(), 5), 586f - columnWidths[3], Posi_y, 0f);
+                        cb.ShowTextAligned(2, utilidades.FormatNumeroComayCent(acumulleintsgent.ToString(),5), 587f, Posi_y, 0f);
                         if (cobruador < datas5.Length / puntero_listar)
                         {
                             aedf = true;
@@ -2211,8 +2211,8 @@ namespace GarveMex
 
                             cb.SetFontAndSize(bftimes_fixedb, 17);
                             cb.BeginText();
-                            cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
-                            cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
+                            cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, (height) - 52f, 90f);
+                            cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, (height) - 52f, 90f);
                             cb.EndText();
                         }
                         if (datasalidasyactivado == false)

@@ -286,11 +286,11 @@ namespace GarveMex
                     posVertsdsd = 31;
                     planilla.BeginText();
                     planilla.SetFontAndSize(bf, 9);
-                    planilla.Esenatextoalineado(0, datas[1], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[1], posVertsdsd, oop, 0);
                     oop -= tam * 2.4f;
                     // The name is built from datas[2], datas[4] and datas[3], in that order,
                     // joined by single spaces.
-                    planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
                     // medi becomes 19.2 for the two nine-box values on this page. The settings
                     // boxes near the bottom derive their spacing from this value too.
                     medi += 1;
@@ -314,32 +314,32 @@ namespace GarveMex
                     // nine.
                     if (datas[Codigo].Length > 8)
                     {
-                        planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                        planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                     }
                     posHori += medi;
                     if (datas[Codigo].Length > 7)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 6)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 5)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 4)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 3)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 2)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 1)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 0)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
 
                     // Address lines use font size 8 with the usual 2.4 × tam step.
                     planilla.SetFontAndSize(bf, 8);
@@ -347,21 +347,21 @@ namespace GarveMex
                     // datas[25] is written just before datas[6] on one line. On the next line
                     // datas[26], datas[27] and datas[28] are joined with slashes, ahead of
                     // datas[7].
-                    planilla.Esenatextoalineado(0, datas[25] + " " + datas[6], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[25] + " " + datas[6], posVertsdsd, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[26] + "/" + datas[27] + "/" + datas[28] + " " + datas[7], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[26] + "/" + datas[27] + "/" + datas[28] + " " + datas[7], posVertsdsd, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[8], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[8], posVertsdsd, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[9], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[9], posVertsdsd, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[10], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[10], posVertsdsd, oop, 0);
                     // This step is 2.7 × tam = 32.67 instead of 29.04, leaving a wider gap above
                     // datas[11].
                     oop -= tam * 2.7f;
-                    planilla.Esenatextoalineado(0, datas[11], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[11], posVertsdsd, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[12], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[12], posVertsdsd, oop, 0);
                     posHori = 283f;
                     posver = oop;
                     // Second nine-box value, datas[13], on the same line as datas[12] and starting
@@ -375,45 +375,45 @@ namespace GarveMex
                     planilla.SetFontAndSize(bf, 10);
                     if (datas[Codigo].Length > 8)
                     {
-                        planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0); }
+                        planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 7)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 6)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 5)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                     // medi − 3 pulls the fifth box 3 units back, so the boxes run 283, 302.2,
                     // 321.4, 340.6, 356.8, 376, 395.2, 414.4 and 433.6.
                     posHori += medi - 3;
                     if (datas[Codigo].Length > 4)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 3)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 2)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 1)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 0)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                     // datas[14] goes 30 units in at size 7, 1.3 × tam lower. datas[24] follows
                     // only 0.7 × tam = 8.47 below it, on the line that also carries datas[15] and
                     // datas[16].
                     planilla.SetFontAndSize(bf, 7);
                     oop -= tam * 1.3f;
-                    planilla.Esenatextoalineado(0, datas[14], posVertsdsd + 30, oop, 0);
+                    planilla.ShowTextAligned(0, datas[14], posVertsdsd + 30, oop, 0);
                     oop -= tam * 0.7f;
-                    planilla.Esenatextoalineado(0, datas[24], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[24], posVertsdsd, oop, 0);
 
                     planilla.SetFontAndSize(bf, 8);
-                    planilla.Esenatextoalineado(0, datas[15], posVertsdsd + 240, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[16], posVertsdsd + 320, oop, 0);
+                    planilla.ShowTextAligned(0, datas[15], posVertsdsd + 240, oop, 0);
+                    planilla.ShowTextAligned(0, datas[16], posVertsdsd + 320, oop, 0);
                      oop -= tam * 1.9f;
                      // posVertsdsd moves to 34, so the answer pair below sits at 34 + 512 = 546
                      // and 34 + 539 = 573.
@@ -425,7 +425,7 @@ namespace GarveMex
 
                          float posxfe = 704 - 10;
                          float posyfef = 480;
-                         planilla.Esenatextoalineado(0, "X", posyfef, posxfe, 0);
+                         planilla.ShowTextAligned(0, "X", posyfef, posxfe, 0);
                      }
                      float vhje = posVertsdsd + 512;
                      float vhje2 = posVertsdsd + 539;
@@ -434,91 +434,91 @@ namespace GarveMex
                      // vhje2, so a pair is never left blank.
                      if (datas[41] == "1")
                      {
-                         planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                         planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                      }
                      else
                      {
-                         planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                         planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                      }
                      oop -= tam * 1.7f;
                      if (datas[42] == "1")
                      {
-                         planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                         planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                      }
                      else
                      {
-                         planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                         planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                      }
                      // A gap of 3.4 × tam = 41.14 separates the second pair from the third.
                      oop -= tam * 3.4f;
                      if (datas[43] == "1")
                      {
-                         planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                         planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                      }
                      else
                      {
-                         planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                         planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                      }
                      oop -= tam * 1.7f;
                      if (datas[44] == "1")
                      {
-                         planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                         planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                      }
                      else
                      {
-                         planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                         planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                      }
                      // datas[17] and datas[18] go 12 units below the fourth pair's line, at 77 and
                      // 254.
-                     planilla.Esenatextoalineado(0, datas[17], posVertsdsd + 43, oop - 12, 0);
-                     planilla.Esenatextoalineado(0, datas[18], posVertsdsd + 220, oop - 12, 0);
+                     planilla.ShowTextAligned(0, datas[17], posVertsdsd + 43, oop - 12, 0);
+                     planilla.ShowTextAligned(0, datas[18], posVertsdsd + 220, oop - 12, 0);
                      oop -= tam * 2.9f;
                      if (datas[45] == "1")
                      {
-                         planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                         planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                      }
                      else
                      {
-                         planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                         planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                      }
                      oop -= tam * 2.3f;
                      if (datas[46] == "1")
                      {
-                         planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                         planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                      }
                      else
                      {
-                         planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                         planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                      }
-                     planilla.Esenatextoalineado(0, datas[19], posVertsdsd + 270, oop - 12, 0);
+                     planilla.ShowTextAligned(0, datas[19], posVertsdsd + 270, oop - 12, 0);
                      oop -= tam * 2.8f;
                      // Unlike the pairs, datas[47], datas[48] and datas[49] are tested separately,
                      // so none, one or several of the boxes at 260, 360 and 466 can be marked.
                      if (datas[47] == "1")
                      {
-                         planilla.Esenatextoalineado(0, "X", posVertsdsd + 226, oop, 0);
+                         planilla.ShowTextAligned(0, "X", posVertsdsd + 226, oop, 0);
                      }
                      if (datas[48] == "1")
                      {
-                         planilla.Esenatextoalineado(0, "X", posVertsdsd + 326, oop, 0);
+                         planilla.ShowTextAligned(0, "X", posVertsdsd + 326, oop, 0);
                      }
                      if (datas[49] == "1")
                      {
-                         planilla.Esenatextoalineado(0, "X", posVertsdsd + 432, oop, 0);
+                         planilla.ShowTextAligned(0, "X", posVertsdsd + 432, oop, 0);
                      }
                     // datas[20] and datas[21] sit 16 units below the check row, at 219 and 396.
-                    planilla.Esenatextoalineado(0, datas[20], posVertsdsd + 185, oop - 16, 0);
-                    planilla.Esenatextoalineado(0, datas[21], posVertsdsd + 362, oop - 16, 0);
+                    planilla.ShowTextAligned(0, datas[20], posVertsdsd + 185, oop - 16, 0);
+                    planilla.ShowTextAligned(0, datas[21], posVertsdsd + 362, oop - 16, 0);
                      oop -= tam * 3.5f;
                     planilla.SetFontAndSize(bf, 9);
-                    planilla.Esenatextoalineado(0, datas[22], posVertsdsd + 5, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[23], posVertsdsd + 5, oop - 9, 0);
+                    planilla.ShowTextAligned(0, datas[22], posVertsdsd + 5, oop, 0);
+                    planilla.ShowTextAligned(0, datas[23], posVertsdsd + 5, oop - 9, 0);
                      // A gap of 7.3 × tam = 88.33 comes before datas[29] to datas[31]; datas[30]
                      // is drawn 12 units lower and datas[31] 7 lower.
                      oop -= tam * 7.3f;
-                    planilla.Esenatextoalineado(0, datas[29], posVertsdsd + 130, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[30], posVertsdsd + 5, oop - 12, 0);
-                    planilla.Esenatextoalineado(0, datas[31], posVertsdsd + 430, oop - 7, 0);
+                    planilla.ShowTextAligned(0, datas[29], posVertsdsd + 130, oop, 0);
+                    planilla.ShowTextAligned(0, datas[30], posVertsdsd + 5, oop - 12, 0);
+                    planilla.ShowTextAligned(0, datas[31], posVertsdsd + 430, oop - 7, 0);
                      string[] darmal = new string[20];
                      for (int x = 0; x < darmal.Length; x++)
                          darmal[x] = "  ";
@@ -548,30 +548,30 @@ namespace GarveMex
                      // shows its last seven.
                      if (settin[Codigo].Length > 6)
                      {
-                         planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 7, 1), posVertsdsd, oop, 0); }
+                         planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 7, 1), posVertsdsd, oop, 0); }
                      posVertsdsd += medi;
                      if (settin[Codigo].Length > 5)
-                     { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 6, 1), posVertsdsd, oop, 0); }
+                     { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 6, 1), posVertsdsd, oop, 0); }
                      posVertsdsd += medi;
                      if (settin[Codigo].Length > 4)
-                     { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 5, 1), posVertsdsd, oop, 0); }
+                     { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 5, 1), posVertsdsd, oop, 0); }
                      posVertsdsd += medi;
                      if (settin[Codigo].Length > 3)
-                     { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 4, 1), posVertsdsd, oop, 0); }
+                     { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 4, 1), posVertsdsd, oop, 0); }
                      posVertsdsd += medi;
                      if (settin[Codigo].Length > 2)
-                     { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 3, 1), posVertsdsd, oop, 0); }
+                     { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 3, 1), posVertsdsd, oop, 0); }
                      posVertsdsd += medi;
                      if (settin[Codigo].Length > 1)
-                     { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 2, 1), posVertsdsd, oop, 0); }
+                     { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 2, 1), posVertsdsd, oop, 0); }
                      posVertsdsd += medi;
                      if (settin[Codigo].Length > 0)
-                     { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 1, 1), posVertsdsd, oop, 0); }
+                     { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 1, 1), posVertsdsd, oop, 0); }
                      // Adding 128 gives 419.2; when settin[16] is "1", an X goes 10 units before
                      // that, at 409.2.
                      posVertsdsd += 128;
                      if(settin[16] == "1")
-                         planilla.Esenatextoalineado(0, "X", posVertsdsd -10, oop, 0);
+                         planilla.ShowTextAligned(0, "X", posVertsdsd -10, oop, 0);
                      // Adding 50 gives 469.2, and medi rises to 13.4, so the nine boxes of
                      // settin[8] run from 469.2 to 576.4.
                      posVertsdsd += 50;
@@ -583,45 +583,45 @@ namespace GarveMex
                      settin[Codigo] = settin[Codigo].Replace(@".", "");
                      settin[Codigo] = settin[Codigo].Replace(@",", "");
                      if (settin[Codigo].Length > 8)
-                     { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 9, 1), posVertsdsd, oop, 0); }
+                     { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 9, 1), posVertsdsd, oop, 0); }
                      posVertsdsd += medi;
                      if (settin[Codigo].Length > 7)
-                     { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 8, 1), posVertsdsd, oop, 0); }
+                     { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 8, 1), posVertsdsd, oop, 0); }
                      posVertsdsd += medi;
                      if (settin[Codigo].Length > 6)
-                     { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 7, 1), posVertsdsd, oop, 0); }
+                     { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 7, 1), posVertsdsd, oop, 0); }
                      posVertsdsd += medi;
                      if (settin[Codigo].Length > 5)
-                     { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 6, 1), posVertsdsd, oop, 0); }
+                     { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 6, 1), posVertsdsd, oop, 0); }
                      posVertsdsd += medi;
                      if (settin[Codigo].Length > 4)
-                     { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 5, 1), posVertsdsd, oop, 0); }
+                     { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 5, 1), posVertsdsd, oop, 0); }
                      posVertsdsd += medi;
                      if (settin[Codigo].Length > 3)
-                     { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 4, 1), posVertsdsd, oop, 0); }
+                     { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 4, 1), posVertsdsd, oop, 0); }
                      posVertsdsd += medi;
                      if (settin[Codigo].Length > 2)
-                     { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 3, 1), posVertsdsd, oop, 0); }
+                     { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 3, 1), posVertsdsd, oop, 0); }
                      posVertsdsd += medi;
                      if (settin[Codigo].Length > 1)
-                     { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 2, 1), posVertsdsd, oop, 0); }
+                     { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 2, 1), posVertsdsd, oop, 0); }
                      posVertsdsd += medi;
                      if (settin[Codigo].Length > 0)
-                     { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 1, 1), posVertsdsd, oop, 0); }
+                     { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 1, 1), posVertsdsd, oop, 0); }
                      oop -= tam * 2.2f;
                      // settin[1], settin[2], settin[6] and settin[7], joined by spaces, start at
                      // the fixed 50. settin[3] is placed at posVertsdsd − 250 = 576.4 − 250 =
                      // 326.4, so its position follows the last box of settin[8].
-                     planilla.Esenatextoalineado(0, settin[1] + " " + settin[2] + " " + settin[6] + " " + settin[7], 50, oop, 0);
-                     planilla.Esenatextoalineado(0, settin[3], posVertsdsd - 250, oop, 0);
+                     planilla.ShowTextAligned(0, settin[1] + " " + settin[2] + " " + settin[6] + " " + settin[7], 50, oop, 0);
+                     planilla.ShowTextAligned(0, settin[3], posVertsdsd - 250, oop, 0);
                      oop -= tam * 1.2f;
                      posVertsdsd = 40;
                      // settin[4], settin[10], settin[11] and settin[13] share one line, joined by
                      // two spaces each; settin[14] and settin[21] go at 510 on the same line.
                      string horatransmision = settin[4];
 
-                     planilla.Esenatextoalineado(0, horatransmision + "  " + settin[10] + "  " + settin[11] + "  " + settin[13], posVertsdsd + 25, oop, 0);
-                     planilla.Esenatextoalineado(0, settin[14] + "  " + settin[21], posVertsdsd + 470, oop, 0);
+                     planilla.ShowTextAligned(0, horatransmision + "  " + settin[10] + "  " + settin[11] + "  " + settin[13], posVertsdsd + 25, oop, 0);
+                     planilla.ShowTextAligned(0, settin[14] + "  " + settin[21], posVertsdsd + 470, oop, 0);
 
                      // Inside the page 1 text block, two LICENCIA ESTUDIANTIL lines are drawn at
                      // Ancho − 420 and Ancho − 220, both at Largo − 52, with 90 as the last
@@ -631,8 +631,8 @@ namespace GarveMex
                      if (this.Vercionestudiantyl){
                          this.datasalidasyactivado = true;
                          planilla.SetFontAndSize(cor, 17);
-                                 planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                     planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);}
+                                 planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                     planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);}
                      // When the flag is still false, only the font size changes to 170 before
                      // EndText; nothing is drawn with it.
                      if (this.datasalidasyactivado == false)
@@ -659,7 +659,7 @@ namespace GarveMex
                     // which is already stripped if page 1 ran in the same call.
                     oop -= tam * 2.4f;
                     posVertsdsd = 150;
-                    planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3] + " " + datas[5], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3] + " " + datas[5], posVertsdsd, oop, 0);
                     // After a 3.5 × 12.1 = 42.35 gap, tam becomes 13.1 for the first six figures.
                     // Further down, tam −= 0.81 brings it to 12.29 for the lines after that.
                     oop -= tam *3.5f;
@@ -669,95 +669,95 @@ namespace GarveMex
                     // go at 500, while datas2[1] and datas2[4] to datas2[6] go at 590.
                     widths[0] = 500;
                     widths[1] = 590;
-                    planilla.Esenatextoalineado(2, datas2[1], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[1], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[2], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[2], widths[0], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[3], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[3], widths[0], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[4], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[4], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[5], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[5], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[6], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[6], widths[1], oop, 0);
                     oop -= tam * 1.7f;
                     tam -= 0.81f;
-                    planilla.Esenatextoalineado(2, datas2[7], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[7], widths[0], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[8], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[8], widths[0], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[9], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[9], widths[0], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[10], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[10], widths[1], oop, 0);
                     oop -= tam * 1.5f;
-                    planilla.Esenatextoalineado(2, datas2[11], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[11], widths[1], oop, 0);
                     // From datas2[12] to datas2[47], lines carry two entries each, even indices at
                     // 500 and odd ones at 590. The groups are separated by gaps of 7, 7.2 and 6.2
                     // × tam.
                     oop -= tam * 7f;
-                    planilla.Esenatextoalineado(2, datas2[12], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[13], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[12], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[13], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[14], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[15], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[14], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[15], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[16], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[17], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[16], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[17], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[18], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[19], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[18], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[19], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[20], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[21], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[20], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[21], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[22], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[23], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[22], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[23], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[24], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[25], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[24], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[25], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[26], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[27], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[26], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[27], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[28], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[29], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[28], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[29], widths[1], oop, 0);
                     oop -= tam * 1.5f;
-                    planilla.Esenatextoalineado(2, datas2[30], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[31], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[30], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[31], widths[1], oop, 0);
                     oop -= tam * 7.2f;
-                    planilla.Esenatextoalineado(2, datas2[32], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[33], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[32], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[33], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[34], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[35], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[34], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[35], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[36], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[37], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[36], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[37], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[38], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[39], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[38], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[39], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[40], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[41], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[40], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[41], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[42], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[43], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[42], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[43], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[44], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[45], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[44], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[45], widths[1], oop, 0);
                     oop -= tam * 1.5f;
-                    planilla.Esenatextoalineado(2, datas2[46], widths[0], oop, 0);
-                    planilla.Esenatextoalineado(2, datas2[47], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[46], widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[47], widths[1], oop, 0);
                     // datas2[48] to datas2[51] close the page as single figures at 590, with a 2 ×
                     // tam gap before the last one.
                     oop -= tam * 6.2f;
-                    planilla.Esenatextoalineado(2, datas2[48], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[48], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[49], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[49], widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, datas2[50], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[50], widths[1], oop, 0);
                     oop -= tam * 2f;
-                    planilla.Esenatextoalineado(2, datas2[51], widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, datas2[51], widths[1], oop, 0);
                     // The form text block is closed before the watermark, which opens its own text
                     // block.
                     planilla.EndText();
@@ -766,8 +766,8 @@ namespace GarveMex
                         this.datasalidasyactivado = true;
                         planilla.SetFontAndSize(cor, 17);
                         planilla.BeginText();
-                        planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                        planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                        planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                        planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                         planilla.EndText();
                     }
                     // Only a font change inside an empty text block; this page gets no draft text.
@@ -810,7 +810,7 @@ namespace GarveMex
                     oop -= tam * 11.5f;
                     
                     posVertsdsd = 50;
-                    planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
                     // medi becomes 18.7, which spaces the nine boxes of datas[5] from 425 to
                     // 574.6.
                     medi += 0.4f;
@@ -825,31 +825,31 @@ namespace GarveMex
                     planilla.SetFontAndSize(bf, 10);
                     if (datas[Codigo].Length > 8)
                     {
-                        planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0); }
+                        planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 7)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 6)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 5)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 4)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 3)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 2)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 1)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 0)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                     planilla.SetFontAndSize(bf, 8);
                     // Rows begin 24.2 + 67 = 91.2 below the header line and step down by 1.2 × tam
                     // = 14.52.
@@ -882,23 +882,23 @@ namespace GarveMex
                             // A null entry is neither drawn nor, for the two amount columns, added
                             // to the totals.
                             if (datas3[mier3] != null)
-                            {planilla.Esenatextoalineado(0, datas3[mier3], posVertsdsd, oop, 0); }
+                            {planilla.ShowTextAligned(0, datas3[mier3], posVertsdsd, oop, 0); }
                             posVertsdsd += widths[0];
                             if (datas3[mier3 + 1] != null)
-                            { planilla.Esenatextoalineado(0, datas3[mier3 + 1], posVertsdsd, oop, 0); }
+                            { planilla.ShowTextAligned(0, datas3[mier3 + 1], posVertsdsd, oop, 0); }
                             posVertsdsd += widths[1];
                             if (datas3[mier3 + 2] != null)
-                            { planilla.Esenatextoalineado(0, datas3[mier3 + 2], posVertsdsd, oop, 0); }
+                            { planilla.ShowTextAligned(0, datas3[mier3 + 2], posVertsdsd, oop, 0); }
                             posVertsdsd += widths[2];
                             // The fourth and fifth entries are drawn with 2 at 28 + 37 + 340 + 109
                             // = 514 and at 589. Their values pass through tranformacadeadouble
                             // into the page totals.
                             if (datas3[mier3 + 3] != null)
-                            { planilla.Esenatextoalineado(2, datas3[mier3 + 3], posVertsdsd, oop, 0);
+                            { planilla.ShowTextAligned(2, datas3[mier3 + 3], posVertsdsd, oop, 0);
                             tota33 += aut.tranformacadeadouble(datas3[mier3 + 3]);}
                             posVertsdsd += widths[3];
                             if (datas3[mier3 + 4] != null)
-                            {planilla.Esenatextoalineado(2, datas3[mier3 + 4], posVertsdsd, oop, 0);
+                            {planilla.ShowTextAligned(2, datas3[mier3 + 4], posVertsdsd, oop, 0);
                             tota77 += aut.tranformacadeadouble(datas3[mier3 + 4]);}
                             d2++;
  
@@ -917,8 +917,8 @@ namespace GarveMex
                     // The totals print at the fixed height 40: the fourth-column sum at 588 − 75 =
                     // 513 and the fifth at 588, both through FormatNumeroComayCent with 5.
                     oop = 40;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota33.ToString(), 5), 588 - widths[3], oop, 0);
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent (tota77.ToString (),5), 588, oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota33.ToString(), 5), 588 - widths[3], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent (tota77.ToString (),5), 588, oop, 0);
                     // Integer division means a trailing group of fewer than five entries does not
                     // count as a row, so it never forces another page.
                     if (d2 < datas3.Length / cantidad)
@@ -929,8 +929,8 @@ namespace GarveMex
                         this.datasalidasyactivado = true;
                         planilla.SetFontAndSize(cor, 17);
                         planilla.BeginText();
-                        planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                        planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                        planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                        planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                         planilla.EndText();
                     }
                     if (this.datasalidasyactivado == false)
@@ -992,7 +992,7 @@ namespace GarveMex
                         oop -= tam * 11.5f;
                         
                         posVertsdsd = 50;
-                        planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
                         medi += 0.4f;
                         posHori = 425f;
                         posver = oop;
@@ -1004,31 +1004,31 @@ namespace GarveMex
                         datas[Codigo] = datas[Codigo].Replace(@",", "");
                         planilla.SetFontAndSize(bf, 10);
                         if (datas[Codigo].Length > 8)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 7)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 6)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 5)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 4)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 3)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 2)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 1)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 0)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                         planilla.SetFontAndSize(bf, 8);
                         // This schedule starts 36.3 + 67 = 103.3 below the header line, one tam
                         // lower than the page 3 schedule.
@@ -1059,25 +1059,25 @@ namespace GarveMex
                                 posVertsdsd = Va;
                                 if (datas4[fs] != null)
                                 {
-                                    planilla.Esenatextoalineado(0, datas4[fs + 1], posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(0, datas4[fs + 1], posVertsdsd, oop, 0);
                                 }
                                 // The five columns fall at 25, 62, 407, 513 and 588; the last two
                                 // are drawn with 2.
                                 posVertsdsd += widths[0];
                                 if (datas4[fs + 1] != null)
-                                { planilla.Esenatextoalineado(0, datas4[fs + 2], posVertsdsd, oop, 0); }
+                                { planilla.ShowTextAligned(0, datas4[fs + 2], posVertsdsd, oop, 0); }
                                 posVertsdsd += widths[1];
                                 if (datas4[fs + 2] != null)
-                                { planilla.Esenatextoalineado(0, datas4[fs + 3], posVertsdsd, oop, 0); }
+                                { planilla.ShowTextAligned(0, datas4[fs + 3], posVertsdsd, oop, 0); }
                                 posVertsdsd += widths[2];
                                 if (datas4[fs + 3] != null)
                                 {
-                                    planilla.Esenatextoalineado(2, datas4[fs + 4], posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(2, datas4[fs + 4], posVertsdsd, oop, 0);
                                     tota3 += aut.tranformacadeadouble(datas4[fs + 3]);}
                                 posVertsdsd += widths[3];
                                 if (datas4[fs + 4] != null)
                                 {
-                                    planilla.Esenatextoalineado(2, datas4[fs + 5], posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(2, datas4[fs + 5], posVertsdsd, oop, 0);
                                     tota7 += aut.tranformacadeadouble(datas4[fs + 4]);}
 
                                 d2++;
@@ -1102,8 +1102,8 @@ namespace GarveMex
                         // Page totals are drawn at height 40, at 590 − 75 = 515 and at 590.
                         oop = 40;
                        
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 590f - widths[3], oop, 0);
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 590 , oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 590f - widths[3], oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 590 , oop, 0);
                        // The next scan must begin after the last drawn marker, not on it, or that
                        // record would be drawn again.
                        conS++;
@@ -1118,8 +1118,8 @@ namespace GarveMex
                             this.datasalidasyactivado = true;
                         planilla.SetFontAndSize(cor, 17);
                         planilla.BeginText();
-                        planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                        planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                        planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                        planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                         planilla.EndText();
                     }
                         if (this.datasalidasyactivado == false)
@@ -1175,12 +1175,12 @@ namespace GarveMex
                         // mas_pag (this page's number within the schedule) and conpag (the count
                         // from the first pass) go on one line at 357, 690, separated by twelve tab
                         // characters; mas_pag then advances for the next page.
-                        planilla.Esenatextoalineado(0, mas_pag.ToString() + "\t\t\t\t\t\t\t\t\t\t\t\t" + conpag.ToString(), 357, 690, 0);
+                        planilla.ShowTextAligned(0, mas_pag.ToString() + "\t\t\t\t\t\t\t\t\t\t\t\t" + conpag.ToString(), 357, 690, 0);
                         mas_pag++;
                         // oop is set to the absolute 652 here instead of being derived from Largo.
                         oop = 652;
                         posVertsdsd = 50;
-                        planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
                         medi += 0.4f;
                         posHori = 425f;
                         posver = oop;
@@ -1192,31 +1192,31 @@ namespace GarveMex
                         datas[Codigo] = datas[Codigo].Replace(@",", "");
                         planilla.SetFontAndSize(bf, 10);
                         if (datas[Codigo].Length > 8)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 7)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 6)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 5)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 4)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 3)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 2)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 1)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 0)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                         planilla.SetFontAndSize(bf, 8);
                         oop -= tam * 3f;
                         oop -= 67;
@@ -1238,15 +1238,15 @@ namespace GarveMex
                             if (datas5[fs] == dt.DSP)
                             {
                                 posVertsdsd = Va;
-                                planilla.Esenatextoalineado(0, datas5[fs + 1], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(0, datas5[fs + 1], posVertsdsd, oop, 0);
                                 posVertsdsd += widths[0];
-                                planilla.Esenatextoalineado(0, datas5[fs + 2], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(0, datas5[fs + 2], posVertsdsd, oop, 0);
                                 posVertsdsd += widths[1];
-                                planilla.Esenatextoalineado(0, datas5[fs + 3], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(0, datas5[fs + 3], posVertsdsd, oop, 0);
                                 posVertsdsd += widths[2];
-                                planilla.Esenatextoalineado(2, datas5[fs + 4], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(2, datas5[fs + 4], posVertsdsd, oop, 0);
                                 posVertsdsd += widths[3];
-                                planilla.Esenatextoalineado(2, datas5[fs + 5], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(2, datas5[fs + 5], posVertsdsd, oop, 0);
                                 posVertsdsd += widths[4];
                                 // The page totals take the two fields drawn with 2, the fourth and
                                 // the fifth.
@@ -1268,8 +1268,8 @@ namespace GarveMex
                         // The second assignment is the one that holds, so the totals sit at height
                         // 45, at 511.5 and 589.
                         oop = 45;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 511.5f, oop, 0);
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 589, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 511.5f, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 589, oop, 0);
                         conS++;
                         // Another page follows while contdteee has not reached the marker count
                         // from the first pass.
@@ -1282,8 +1282,8 @@ namespace GarveMex
                             this.datasalidasyactivado = true;
                             planilla.SetFontAndSize(cor, 17);
                             planilla.BeginText();
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                             planilla.EndText();
                         }
                         // While datasalidasyactivado is false, three BORRADOR lines at font 15 are
@@ -1293,9 +1293,9 @@ namespace GarveMex
                         {
                             planilla.BeginText();
                             planilla.SetFontAndSize(bf, 15);
-                            planilla.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 652, 0);
-                            planilla.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 400, 0);
-                            planilla.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 200, 0);
+                            planilla.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 652, 0);
+                            planilla.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 400, 0);
+                            planilla.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 200, 0);
                             planilla.EndText();}
                     } while (wwsw);
                 }
@@ -1378,9 +1378,9 @@ namespace GarveMex
                     posVert = 31;
                     planilla.BeginText();
                     planilla.SetFontAndSize(bf, 9);
-                    planilla.Esenatextoalineado(0, datas[1], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[1], posVert, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVert, oop, 0);
                     posHori = 283f;
                     posver = oop;
                     Codigo = 5;
@@ -1394,50 +1394,50 @@ namespace GarveMex
                     // × 18.2 = 428.6.
                     if (datas[Codigo].Length > 8)
                     {
-                        planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                        planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                     }
                     posHori += medi;
                     if (datas[Codigo].Length > 7)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 6)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 5)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 4)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 3)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 2)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 1)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 0)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
 
                     planilla.SetFontAndSize(bf, 8);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[25] + " " + datas[6], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[25] + " " + datas[6], posVert, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[26] + "/" + datas[27] + "/" + datas[28] + " " + datas[7], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[26] + "/" + datas[27] + "/" + datas[28] + " " + datas[7], posVert, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[8], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[8], posVert, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[9], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[9], posVert, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[10], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[10], posVert, oop, 0);
                     // Every address line uses 2.4 × tam, except a final 2.3 × tam step before
                     // datas[12].
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[11], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[11], posVert, oop, 0);
                     oop -= tam * 2.3f;
-                    planilla.Esenatextoalineado(0, datas[12], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[12], posVert, oop, 0);
                     posHori = 283f;
                     posver = oop;
                     Codigo = 13;
@@ -1449,52 +1449,52 @@ namespace GarveMex
                     planilla.SetFontAndSize(bf, 10);
                     if (datas[Codigo].Length > 8)
                     {
-                        planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                        planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                     }
                     posHori += medi;
                     if (datas[Codigo].Length > 7)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 6)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 5)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                     // The shortened fifth step gives boxes at 283, 301.2, 319.4, 337.6, 352.8,
                     // 371, 389.2, 407.4 and 425.6.
                     posHori += medi - 3;
                     if (datas[Codigo].Length > 4)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 3)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 2)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 1)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 0)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                     planilla.SetFontAndSize(bf, 7);
                     // datas[14] goes 1 × tam lower and datas[24] a further 0.9 × tam, slightly
                     // wider spacing than in caudalrelicLarga.
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(0, datas[14], posVert + 30, oop, 0);
+                    planilla.ShowTextAligned(0, datas[14], posVert + 30, oop, 0);
                     oop -= tam * 0.9f;
-                    planilla.Esenatextoalineado(0, datas[24], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[24], posVert, oop, 0);
 
                     planilla.SetFontAndSize(bf, 8);
-                    planilla.Esenatextoalineado(0, datas[15], posVert + 240, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[16], posVert + 320, oop, 0);
+                    planilla.ShowTextAligned(0, datas[15], posVert + 240, oop, 0);
+                    planilla.ShowTextAligned(0, datas[16], posVert + 320, oop, 0);
                     oop -= tam * 1.9f;
                     // The datas[50] mark uses the fixed spot 480, 694, with no offset arithmetic.
                     if (datas[50] == "1")
                     {
                         float posxfe = 694;
                         float posyfef = 480;
-                        planilla.Esenatextoalineado(0, "X", posyfef, posxfe, 0);
+                        planilla.ShowTextAligned(0, "X", posyfef, posxfe, 0);
                     }
                     // No extra 3-unit shift here, so the answer pair sits at 31 + 514 = 545 and 31
                     // + 541 = 572.
@@ -1502,91 +1502,91 @@ namespace GarveMex
                     float po2 = posVert + 541;
                     if (datas[41] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", po, oop, 0);
+                        planilla.ShowTextAligned(0, "X", po, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", po2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", po2, oop, 0);
                     }
                     oop -= tam * 1.7f;
                     if (datas[42] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", po, oop, 0);
+                        planilla.ShowTextAligned(0, "X", po, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", po2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", po2, oop, 0);
                     }
                     oop -= tam * 3.4f;
                     if (datas[43] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", po, oop, 0);
+                        planilla.ShowTextAligned(0, "X", po, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", po2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", po2, oop, 0);
                     }
                     oop -= tam * 1.7f;
                     if (datas[44] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", po, oop, 0);
+                        planilla.ShowTextAligned(0, "X", po, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", po2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", po2, oop, 0);
                     }
-                    planilla.Esenatextoalineado(0, datas[17], posVert + 43, oop - 12, 0);
+                    planilla.ShowTextAligned(0, datas[17], posVert + 43, oop - 12, 0);
                     // datas[18] sits 10 units further than in caudalrelicLarga, at 261.
-                    planilla.Esenatextoalineado(0, datas[18], posVert + 230, oop - 12, 0);
+                    planilla.ShowTextAligned(0, datas[18], posVert + 230, oop - 12, 0);
                     oop -= tam * 2.95f;
                     if (datas[45] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", po, oop, 0);
+                        planilla.ShowTextAligned(0, "X", po, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", po2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", po2, oop, 0);
                     }
                     oop -= tam * 2.2f;
                     if (datas[46] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", po, oop, 0);
+                        planilla.ShowTextAligned(0, "X", po, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", po2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", po2, oop, 0);
                     }
                     // datas[19] gets a line of its own 1.2 × tam lower; the three independent
                     // marks follow 1.5 × tam below it.
                     oop -= tam * 1.2f;
-                    planilla.Esenatextoalineado(0, datas[19], posVert + 280, oop, 0);
+                    planilla.ShowTextAligned(0, datas[19], posVert + 280, oop, 0);
                     oop -= tam * 1.5f;
                     // The marks at 265, 365 and 465 are independent, so any combination of
                     // datas[47], datas[48] and datas[49] can show.
                     if (datas[47] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", posVert + 234, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVert + 234, oop, 0);
                     }
                     if (datas[48] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", posVert + 334, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVert + 334, oop, 0);
                     }
                     if (datas[49] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", posVert + 434, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVert + 434, oop, 0);
                     }
                     // datas[20] and datas[21] go 18 units below the mark row, at 246 and 413.
-                    planilla.Esenatextoalineado(0, datas[20], posVert + 215, oop - 18, 0);
-                    planilla.Esenatextoalineado(0, datas[21], posVert + 382, oop - 18, 0);
+                    planilla.ShowTextAligned(0, datas[20], posVert + 215, oop - 18, 0);
+                    planilla.ShowTextAligned(0, datas[21], posVert + 382, oop - 18, 0);
                     oop -= tam * 3.5f;
                     planilla.SetFontAndSize(bf, 9);
-                    planilla.Esenatextoalineado(0, datas[22], posVert + 5, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[23], posVert + 5, oop - 9, 0);
+                    planilla.ShowTextAligned(0, datas[22], posVert + 5, oop, 0);
+                    planilla.ShowTextAligned(0, datas[23], posVert + 5, oop - 9, 0);
                     // A gap of 7.8 × tam = 94.38 before datas[29] to datas[31].
                     oop -= tam * 7.8f;
-                    planilla.Esenatextoalineado(0, datas[29], posVert + 125, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[30], posVert + 5, oop - 11, 0);
-                    planilla.Esenatextoalineado(0, datas[31], posVert + 435, oop - 8, 0);
+                    planilla.ShowTextAligned(0, datas[29], posVert + 125, oop, 0);
+                    planilla.ShowTextAligned(0, datas[30], posVert + 5, oop - 11, 0);
+                    planilla.ShowTextAligned(0, datas[31], posVert + 435, oop - 8, 0);
                     // Fallback for a null settings record: 100 entries of two spaces, so every
                     // settin index used below exists. After stripping, settin[12] and settin[8]
                     // stay two characters long and fill only their last two boxes, with blanks.
@@ -1610,31 +1610,31 @@ namespace GarveMex
                     settin[Codigo] = settin[Codigo].Replace(@".", "");
                     settin[Codigo] = settin[Codigo].Replace(@",", "");
                     if (settin[Codigo].Length > 6)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 7, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 7, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 5)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 6, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 6, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 4)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 5, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 5, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 3)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 4, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 4, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 2)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 3, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 3, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 1)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 2, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 2, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 0)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 1, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 1, 1), posVert, oop, 0); }
 
                     // Adding 130 gives 418.2; when settin[16] is "1", "XX" is drawn exactly there,
                     // with no further offset.
                     posVert += 130;
                     if (settin[16] == "1")
-                        planilla.Esenatextoalineado(0, "XX", posVert, oop, 0);
+                        planilla.ShowTextAligned(0, "XX", posVert, oop, 0);
                     posVert += 50;
                     // medi becomes 13.5 and posVert 468.2, so the nine boxes of settin[8] end at
                     // 576.2 and settin[3] lands at 576.2 − 250 = 326.2.
@@ -1646,39 +1646,39 @@ namespace GarveMex
                     settin[Codigo] = settin[Codigo].Replace(@".", "");
                     settin[Codigo] = settin[Codigo].Replace(@",", "");
                     if (settin[Codigo].Length > 8)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 9, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 9, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 7)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 8, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 8, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 6)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 7, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 7, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 5)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 6, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 6, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 4)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 5, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 5, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 3)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 4, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 4, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 2)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 3, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 3, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 1)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 2, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 2, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 0)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 1, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 1, 1), posVert, oop, 0); }
                     oop -= tam * 1.9f;
-                    planilla.Esenatextoalineado(0, settin[1] + " " + settin[2] + " " + settin[6] + " " + settin[7], 50, oop, 0);
-                    planilla.Esenatextoalineado(0, settin[3], posVert - 250, oop, 0);
+                    planilla.ShowTextAligned(0, settin[1] + " " + settin[2] + " " + settin[6] + " " + settin[7], 50, oop, 0);
+                    planilla.ShowTextAligned(0, settin[3], posVert - 250, oop, 0);
                     oop -= tam * 1.2f;
                     posVert = 40;
                     string horatransmision = settin[4];
-                    planilla.Esenatextoalineado(0, horatransmision + "  " + settin[10] + "  " + settin[11] + "  " + settin[13], posVert + 25, oop, 0);
-                    planilla.Esenatextoalineado(0, settin[14] + "  " + settin[21], posVert + 470, oop, 0);
+                    planilla.ShowTextAligned(0, horatransmision + "  " + settin[10] + "  " + settin[11] + "  " + settin[13], posVert + 25, oop, 0);
+                    planilla.ShowTextAligned(0, settin[14] + "  " + settin[21], posVert + 470, oop, 0);
 
                     // As on the other first pages, the student lines go into the same text block
                     // as the form text, before EndText.
@@ -1686,8 +1686,8 @@ namespace GarveMex
                     {
                         this.datasalidasyactivado = true;
                         planilla.SetFontAndSize(cor, 17);
-                        planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52 , 90);
-                        planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                        planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52 , 90);
+                        planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                        
                     }
                     if (this.datasalidasyactivado == false)
@@ -1720,7 +1720,7 @@ namespace GarveMex
                         oop -= tam * 7.8f;
 
                         posVert = 50;
-                        planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVert, oop, 0);
+                        planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVert, oop, 0);
                         posHori = 425f;
                         posver = oop;
                         Codigo = 5;
@@ -1732,32 +1732,32 @@ namespace GarveMex
                         planilla.SetFontAndSize(bf, 10);
                         if (datas[Codigo].Length > 8)
                         {
-                            planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                            planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                         }
                         posHori += medi;
                         if (datas[Codigo].Length > 7)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 6)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 5)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 4)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 3)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 2)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 1)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 0)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                         planilla.SetFontAndSize(bf, 8);
                         // Rows begin 14.52 + 67 = 81.52 below the header line.
                         oop -= tam * 1.2f;
@@ -1785,23 +1785,23 @@ namespace GarveMex
                             {
                                 posVert = Va;
                                 if (datas2[mier3] != null)
-                                { planilla.Esenatextoalineado(0, datas2[mier3], posVert, oop, 0); }
+                                { planilla.ShowTextAligned(0, datas2[mier3], posVert, oop, 0); }
                                 posVert += widths[0];
                                 if (datas2[mier3 + 1] != null)
-                                { planilla.Esenatextoalineado(0, datas2[mier3 + 1], posVert, oop, 0); }
+                                { planilla.ShowTextAligned(0, datas2[mier3 + 1], posVert, oop, 0); }
                                 posVert += widths[1];
                                 if (datas2[mier3 + 2] != null)
-                                { planilla.Esenatextoalineado(0, datas2[mier3 + 2], posVert, oop, 0); }
+                                { planilla.ShowTextAligned(0, datas2[mier3 + 2], posVert, oop, 0); }
                                 posVert += widths[2];
                                 if (datas2[mier3 + 3] != null)
                                 {
-                                    planilla.Esenatextoalineado(2, datas2[mier3 + 3], posVert, oop, 0);
+                                    planilla.ShowTextAligned(2, datas2[mier3 + 3], posVert, oop, 0);
                                     tota3 += aut.tranformacadeadouble(datas2[mier3 + 3]);
                                 }
                                 posVert += widths[3];
                                 if (datas2[mier3 + 4] != null)
                                 {
-                                    planilla.Esenatextoalineado(2, datas2[mier3 + 4], posVert, oop, 0);
+                                    planilla.ShowTextAligned(2, datas2[mier3 + 4], posVert, oop, 0);
                                     tota7 += aut.tranformacadeadouble(datas2[mier3 + 4]);
                                 }
                                 // A page ends after its 38th group (d = 38). With 50 rows, page
@@ -1818,8 +1818,8 @@ namespace GarveMex
                         oop = 40;
                         // The page totals go at 587 − 75 = 512 and 587, in line with the two
                         // amount columns, at height 40.
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 587 - widths[3], oop, 0);
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 587, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 587 - widths[3], oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 587, oop, 0);
                         // Integer division: the comparison counts only complete groups of five
                         // entries.
                         if (d2 < datas2.Length / cantidad)
@@ -1830,8 +1830,8 @@ namespace GarveMex
                             this.datasalidasyactivado = true;
                             planilla.SetFontAndSize(cor, 17);
                             planilla.BeginText();
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                             planilla.EndText();
                         }
                         // While datasalidasyactivado is false, VOID is drawn at font 170 with 2,
@@ -1840,7 +1840,7 @@ namespace GarveMex
                         {
                             planilla.SetFontAndSize(bf, 170);
                             planilla.BeginText();
-                            planilla.Esenatextoalineado(2, "VOID", Ancho - 20, Largo - 352, 0);
+                            planilla.ShowTextAligned(2, "VOID", Ancho - 20, Largo - 352, 0);
                             planilla.EndText();
                         }
                     } while (wwsw);
@@ -1891,7 +1891,7 @@ namespace GarveMex
                         oop -= tam * 7.8f;
 
                         posVert = 50;
-                        planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVert, oop, 0);
+                        planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVert, oop, 0);
                         // medi = 18.2 − 0.28 = 17.92 with the first box at 429, so the nine boxes
                         // end at 429 + 8 × 17.92 = 572.36.
                         medi -= 0.28f;
@@ -1906,32 +1906,32 @@ namespace GarveMex
                         planilla.SetFontAndSize(bf, 10);
                         if (datas[Codigo].Length > 8)
                         {
-                            planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                            planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                         }
                         posHori += medi;
                         if (datas[Codigo].Length > 7)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 6)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 5)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 4)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 3)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 2)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 1)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 0)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                         planilla.SetFontAndSize(bf, 8);
                         oop -= tam * 1.2f;
                         oop -= 67;
@@ -1956,20 +1956,20 @@ namespace GarveMex
                             {
                                 posVert = Va;
 
-                                planilla.Esenatextoalineado(0, datas3[fs + 1], posVert, oop, 0);
+                                planilla.ShowTextAligned(0, datas3[fs + 1], posVert, oop, 0);
                                 posVert += widths[0];
 
-                                planilla.Esenatextoalineado(0, datas3[fs + 2], posVert, oop, 0);
+                                planilla.ShowTextAligned(0, datas3[fs + 2], posVert, oop, 0);
                                 posVert += widths[1];
 
-                                planilla.Esenatextoalineado(0, datas3[fs + 3], posVert, oop, 0);
+                                planilla.ShowTextAligned(0, datas3[fs + 3], posVert, oop, 0);
                                 posVert += widths[2] + 3;
 
-                                planilla.Esenatextoalineado(2, datas3[fs + 4], posVert, oop, 0);
+                                planilla.ShowTextAligned(2, datas3[fs + 4], posVert, oop, 0);
                                 tota3 += aut.tranformacadeadouble(datas3[fs + 4]);
                                 posVert += widths[3] + 3;
 
-                                planilla.Esenatextoalineado(2, datas3[fs + 5], posVert, oop, 0);
+                                planilla.ShowTextAligned(2, datas3[fs + 5], posVert, oop, 0);
                                 tota7 += aut.tranformacadeadouble(datas3[fs + 5]);
 
                                 
@@ -1987,8 +1987,8 @@ namespace GarveMex
                         }
                         // Page totals at height 60, at 586 − 100 = 486 and 587.
                         oop = 60;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 586 - widths[3], oop, 0);
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 587, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 586 - widths[3], oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 587, oop, 0);
                         d2++;
                         // Another page follows while fewer records have been drawn than the first
                         // pass counted.
@@ -2000,8 +2000,8 @@ namespace GarveMex
                             this.datasalidasyactivado = true;
                             planilla.SetFontAndSize(cor, 17);
                             planilla.BeginText();
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                             planilla.EndText();
                         }
                         if (this.datasalidasyactivado == false)
@@ -2106,9 +2106,9 @@ namespace GarveMex
                     posVertsdsd = 31;
                     planilla.BeginText();
                     planilla.SetFontAndSize(bf, 9);
-                    planilla.Esenatextoalineado(0, datas[1], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[1], posVertsdsd, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
                     // As in caudalrelicLarga, medi 19.2 spaces the nine boxes of datas[5] from 283
                     // to 436.6.
                     medi += 1;
@@ -2123,48 +2123,48 @@ namespace GarveMex
                     planilla.SetFontAndSize(bf, 10);
                     if (datas[Codigo].Length > 8)
                     {
-                        planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                        planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                     }
                     posHori += medi;
                     if (datas[Codigo].Length > 7)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 6)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 5)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 4)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 3)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 2)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 1)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 0)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
 
                     planilla.SetFontAndSize(bf, 8);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[25] + " " + datas[6], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[25] + " " + datas[6], posVertsdsd, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[26] + "/" + datas[27] + "/" + datas[28] + " " + datas[7], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[26] + "/" + datas[27] + "/" + datas[28] + " " + datas[7], posVertsdsd, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[8], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[8], posVertsdsd, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[9], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[9], posVertsdsd, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[10], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[10], posVertsdsd, oop, 0);
                     oop -= tam * 2.7f;
-                    planilla.Esenatextoalineado(0, datas[11], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[11], posVertsdsd, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[12], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[12], posVertsdsd, oop, 0);
                     posHori = 283f;
                     posver = oop;
                     Codigo = 13;
@@ -2176,43 +2176,43 @@ namespace GarveMex
                     planilla.SetFontAndSize(bf, 10);
                     if (datas[Codigo].Length > 8)
                     {
-                        planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                        planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                     }
                     posHori += medi;
                     if (datas[Codigo].Length > 7)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 6)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 5)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                     // The shortened fifth step gives the same nine positions as in
                     // caudalrelicLarga, 283 through 433.6.
                     posHori += medi - 3;
                     if (datas[Codigo].Length > 4)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 3)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 2)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 1)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 0)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                     planilla.SetFontAndSize(bf, 7);
                     oop -= tam * 1.3f;
-                    planilla.Esenatextoalineado(0, datas[14], posVertsdsd + 30, oop, 0);
+                    planilla.ShowTextAligned(0, datas[14], posVertsdsd + 30, oop, 0);
                     oop -= tam * 0.7f;
-                    planilla.Esenatextoalineado(0, datas[24], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[24], posVertsdsd, oop, 0);
 
                     planilla.SetFontAndSize(bf, 8);
-                    planilla.Esenatextoalineado(0, datas[15], posVertsdsd + 240, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[16], posVertsdsd + 320, oop, 0);
+                    planilla.ShowTextAligned(0, datas[15], posVertsdsd + 240, oop, 0);
+                    planilla.ShowTextAligned(0, datas[16], posVertsdsd + 320, oop, 0);
                     oop -= tam * 1.9f;
                     posVertsdsd += 3f;
                     if (datas[50] == "1")
@@ -2221,26 +2221,26 @@ namespace GarveMex
                         // The datas[50] mark is at 480, 694, the same spot caudalrelic uses.
                         float posxfe = 694;
                         float posyfef = 480;
-                        planilla.Esenatextoalineado(0, "X", posyfef, posxfe, 0);
+                        planilla.ShowTextAligned(0, "X", posyfef, posxfe, 0);
                     }
                     float vhje = posVertsdsd + 512;
                     float vhje2 = posVertsdsd + 539;
                     if (datas[41] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                     }
                     oop -= tam * 1.7f;
                     if (datas[42] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                     }
                     oop -= tam * 3.4f;
                     // Fixed corrections of +5, +2, +15 and +10 move the following lines up.
@@ -2249,104 +2249,104 @@ namespace GarveMex
                     oop += 5;
                     if (datas[43] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                     }
                     oop -= tam * 1.7f;
                     oop += 2;
                     if (datas[44] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                     }
                     // datas[17] and datas[18] sit 2 units above the fourth pair's line, at 259 and
                     // 429, not 12 below it as in caudalrelicLarga.
-                    planilla.Esenatextoalineado(0, datas[17], posVertsdsd + 225, oop + 2, 0);
-                    planilla.Esenatextoalineado(0, datas[18], posVertsdsd + 395, oop + 2 , 0);
+                    planilla.ShowTextAligned(0, datas[17], posVertsdsd + 225, oop + 2, 0);
+                    planilla.ShowTextAligned(0, datas[18], posVertsdsd + 395, oop + 2 , 0);
                     oop += 15;
                     oop -= tam * 2.9f;
                     if (datas[45] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                     }
                     oop -= tam * 2.3f;
                     oop += 10;
                     if (datas[46] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                     }
                     oop -= tam * 1.5f;
                     // datas[51], datas[52] and datas[53] are independent marks. datas[29] to
                     // datas[32] share the 344 to 454 area on the same and following lines.
                     if (datas[51] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", posVertsdsd + 225, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVertsdsd + 225, oop, 0);
                     }
                     if (datas[52] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", posVertsdsd + 275, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVertsdsd + 275, oop, 0);
                     }
-                    planilla.Esenatextoalineado(0, datas[29], posVertsdsd + 310F + 0.5f, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[30], posVertsdsd + 420, oop, 0);
+                    planilla.ShowTextAligned(0, datas[29], posVertsdsd + 310F + 0.5f, oop, 0);
+                    planilla.ShowTextAligned(0, datas[30], posVertsdsd + 420, oop, 0);
                     oop -= tam * 0.9f;
                     if (datas[53] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", posVertsdsd + 227, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVertsdsd + 227, oop, 0);
                     }
-                    planilla.Esenatextoalineado(0, datas[31], posVertsdsd + 310, oop, 0);
+                    planilla.ShowTextAligned(0, datas[31], posVertsdsd + 310, oop, 0);
                     oop -= tam * 0.71f;
-                    planilla.Esenatextoalineado(0, datas[32], posVertsdsd + 310, oop, 0);
+                    planilla.ShowTextAligned(0, datas[32], posVertsdsd + 310, oop, 0);
                     oop -= tam * 0.4f; 
                    
                     
                     
                     // datas[19] is drawn 12 below the current line after small steps of 0.71 and
                     // 0.4 × tam.
-                    planilla.Esenatextoalineado(0, datas[19], posVertsdsd + 270, oop-12, 0);
+                    planilla.ShowTextAligned(0, datas[19], posVertsdsd + 270, oop-12, 0);
                     oop -= tam * 2.8f;
                     if (datas[47] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", posVertsdsd + 226, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVertsdsd + 226, oop, 0);
                     }
                     if (datas[48] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", posVertsdsd + 326, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVertsdsd + 326, oop, 0);
                     }
                     if (datas[49] == "1")
                     {
                         // The third independent mark sits at 409 here rather than the 466 of
                         // caudalrelicLarga.
-                        planilla.Esenatextoalineado(0, "X", posVertsdsd +  375, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVertsdsd +  375, oop, 0);
                     }
-                    planilla.Esenatextoalineado(0, datas[20], posVertsdsd + 185, oop - 16, 0);
-                    planilla.Esenatextoalineado(0, datas[21], posVertsdsd + 362, oop - 16, 0);
+                    planilla.ShowTextAligned(0, datas[20], posVertsdsd + 185, oop - 16, 0);
+                    planilla.ShowTextAligned(0, datas[21], posVertsdsd + 362, oop - 16, 0);
                     oop -= tam * 3.5f;
                     planilla.SetFontAndSize(bf, 9);
                     // oop moves back up one tam after the 3.5 step, so the net drop is 2.5 × tam =
                     // 30.25.
                     oop += tam * 1f;
-                    planilla.Esenatextoalineado(0, datas[22], posVertsdsd + 150, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[23], posVertsdsd + 5, oop - 9, 0);
+                    planilla.ShowTextAligned(0, datas[22], posVertsdsd + 150, oop, 0);
+                    planilla.ShowTextAligned(0, datas[23], posVertsdsd + 5, oop - 9, 0);
                     oop -= tam * 7.4f;
                     // datas[33] to datas[35] take the places that datas[29] to datas[31] have in
                     // caudalrelicLarga; datas[34] is 14 units lower and datas[35] 8 lower.
-                    planilla.Esenatextoalineado(0, datas[33], posVertsdsd + 125, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[34], posVertsdsd + 5, oop - 14, 0);
-                    planilla.Esenatextoalineado(0, datas[35], posVertsdsd + 435, oop - 8, 0);
+                    planilla.ShowTextAligned(0, datas[33], posVertsdsd + 125, oop, 0);
+                    planilla.ShowTextAligned(0, datas[34], posVertsdsd + 5, oop - 14, 0);
+                    planilla.ShowTextAligned(0, datas[35], posVertsdsd + 435, oop - 8, 0);
                     string[] darmal = new string[20];
                     for (int x = 0; x < darmal.Length; x++)
                         darmal[x] = "  ";
@@ -2369,28 +2369,28 @@ namespace GarveMex
                     settin[Codigo] = settin[Codigo].Replace(@".", "");
                     settin[Codigo] = settin[Codigo].Replace(@",", "");
                     if (settin[Codigo].Length > 6)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 7, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 7, 1), posVertsdsd, oop, 0); }
                     posVertsdsd += medi;
                     if (settin[Codigo].Length > 5)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 6, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 6, 1), posVertsdsd, oop, 0); }
                     posVertsdsd += medi;
                     if (settin[Codigo].Length > 4)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 5, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 5, 1), posVertsdsd, oop, 0); }
                     posVertsdsd += medi;
                     if (settin[Codigo].Length > 3)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 4, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 4, 1), posVertsdsd, oop, 0); }
                     posVertsdsd += medi;
                     if (settin[Codigo].Length > 2)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 3, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 3, 1), posVertsdsd, oop, 0); }
                     posVertsdsd += medi;
                     if (settin[Codigo].Length > 1)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 2, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 2, 1), posVertsdsd, oop, 0); }
                     posVertsdsd += medi;
                     if (settin[Codigo].Length > 0)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 1, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 1, 1), posVertsdsd, oop, 0); }
                     posVertsdsd += 128;
                     if (settin[16] == "1")
-                        planilla.Esenatextoalineado(0, "X", posVertsdsd - 10, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVertsdsd - 10, oop, 0);
                     posVertsdsd += 50;
                     medi += 1.7f;
                     Codigo = 8;
@@ -2400,47 +2400,47 @@ namespace GarveMex
                     settin[Codigo] = settin[Codigo].Replace(@".", "");
                     settin[Codigo] = settin[Codigo].Replace(@",", "");
                     if (settin[Codigo].Length > 8)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 9, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 9, 1), posVertsdsd, oop, 0); }
                     posVertsdsd += medi;
                     if (settin[Codigo].Length > 7)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 8, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 8, 1), posVertsdsd, oop, 0); }
                     posVertsdsd += medi;
                     if (settin[Codigo].Length > 6)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 7, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 7, 1), posVertsdsd, oop, 0); }
                     posVertsdsd += medi;
                     if (settin[Codigo].Length > 5)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 6, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 6, 1), posVertsdsd, oop, 0); }
                     posVertsdsd += medi;
                     if (settin[Codigo].Length > 4)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 5, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 5, 1), posVertsdsd, oop, 0); }
                     posVertsdsd += medi;
                     if (settin[Codigo].Length > 3)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 4, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 4, 1), posVertsdsd, oop, 0); }
                     posVertsdsd += medi;
                     if (settin[Codigo].Length > 2)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 3, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 3, 1), posVertsdsd, oop, 0); }
                     posVertsdsd += medi;
                     if (settin[Codigo].Length > 1)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 2, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 2, 1), posVertsdsd, oop, 0); }
                     posVertsdsd += medi;
                     if (settin[Codigo].Length > 0)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 1, 1), posVertsdsd, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 1, 1), posVertsdsd, oop, 0); }
                     oop -= tam * 2.2f;
-                    planilla.Esenatextoalineado(0, settin[1] + " " + settin[2] + " " + settin[6] + " " + settin[7], 50, oop, 0);
-                    planilla.Esenatextoalineado(0, settin[3], posVertsdsd - 250, oop, 0);
+                    planilla.ShowTextAligned(0, settin[1] + " " + settin[2] + " " + settin[6] + " " + settin[7], 50, oop, 0);
+                    planilla.ShowTextAligned(0, settin[3], posVertsdsd - 250, oop, 0);
                     oop -= tam * 1.2f;
                     posVertsdsd = 40;
                     string horatransmision = settin[4];
 
-                    planilla.Esenatextoalineado(0, horatransmision + "  " + settin[10] + "  " + settin[11] + "  " + settin[13], posVertsdsd + 25, oop, 0);
-                    planilla.Esenatextoalineado(0, settin[14] + "  " + settin[21], posVertsdsd + 470, oop, 0);
+                    planilla.ShowTextAligned(0, horatransmision + "  " + settin[10] + "  " + settin[11] + "  " + settin[13], posVertsdsd + 25, oop, 0);
+                    planilla.ShowTextAligned(0, settin[14] + "  " + settin[21], posVertsdsd + 470, oop, 0);
 
                     if (this.Vercionestudiantyl)
                     {
                         this.datasalidasyactivado = true;
                         planilla.SetFontAndSize(cor, 17);
-                        planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                        planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                        planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                        planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
 
                     }
                     if (this.datasalidasyactivado == false)
@@ -2473,7 +2473,7 @@ namespace GarveMex
                     posVertsdsd = 150;
                     // The name line is drawn while oop still equals Largo, before oop moves to
                     // 724; datas[5] is included and is already stripped if page 1 ran.
-                    planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3] + " " + datas[5], posVertsdsd, oop, 0);
+                    planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3] + " " + datas[5], posVertsdsd, oop, 0);
                     // Figure lines start at 770 − 46 = 724 and step by tam = 12.1 − 0.1 = 12.0.
                     oop = 770 -46;
                     tam -= 0.1f;
@@ -2482,49 +2482,49 @@ namespace GarveMex
                     // Each of daddy[1] to daddy[22] goes through FormatNumeroComayCent with 5 and
                     // is drawn at 590, except daddy[16] to daddy[18] at 500. The larger gaps come
                     // after daddy[10] (1.5 × tam) and daddy[11] (3.5 × tam).
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[1], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[1], 5), widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[2], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[2], 5), widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[3], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[3], 5), widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[4], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[4], 5), widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[5], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[5], 5), widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[6], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[6], 5), widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[7], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[7], 5), widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[8], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[8], 5), widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[9], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[9], 5), widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[10], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[10], 5), widths[1], oop, 0);
                     oop -= tam * 1.5f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[11], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[11], 5), widths[1], oop, 0);
                     oop -= tam * 3.5f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[12], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[12], 5), widths[1], oop, 0);
            oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[13], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[13], 5), widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[14], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[14], 5), widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[15], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[15], 5), widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[16], 5), widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[16], 5), widths[0], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[17], 5), widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[17], 5), widths[0], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[18], 5), widths[0], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[18], 5), widths[0], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[19], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[19], 5), widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[20], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[20], 5), widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[21], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[21], 5), widths[1], oop, 0);
                     oop -= tam * 1f;
-                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(daddy[22], 5), widths[1], oop, 0);
+                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(daddy[22], 5), widths[1], oop, 0);
         
                     planilla.EndText();
                     if (this.Vercionestudiantyl)
@@ -2532,8 +2532,8 @@ namespace GarveMex
                         this.datasalidasyactivado = true;
                         planilla.SetFontAndSize(cor, 17);
                         planilla.BeginText();
-                        planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                        planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                        planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                        planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                         planilla.EndText();
                     }
                     if (this.datasalidasyactivado == false)
@@ -2576,7 +2576,7 @@ namespace GarveMex
                         // spaced 16.5, ending at 758.5.
                         oop = 495;
                         posVertsdsd = 50;
-                        planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
                         medi = 16.5f;
                         posHori = 626.5f;
                         posver = oop;
@@ -2589,32 +2589,32 @@ namespace GarveMex
                         planilla.SetFontAndSize(bf, 10);
                         if (datas[Codigo].Length > 8)
                         {
-                            planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                            planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                         }
                         posHori += medi;
                         if (datas[Codigo].Length > 7)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 6)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 5)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 4)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 3)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 2)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 1)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 0)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                         planilla.SetFontAndSize(bf, 8);
                         posVertsdsd = 20;
                         // Table rows start at 400 and step down by 27.
@@ -2672,25 +2672,25 @@ namespace GarveMex
                                     contDatos = d;
                                     contanb3--;
                                     posVertsdsd = tot1;
-                                    planilla.Esenatextoalineado(0, arr1[d + 1], posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(0, arr1[d + 1], posVertsdsd, oop, 0);
                                     posVertsdsd += widths[0];
-                                    planilla.Esenatextoalineado(0, arr1[d + 2], posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(0, arr1[d + 2], posVertsdsd, oop, 0);
                                     posVertsdsd += widths[1];
-                                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(arr1[d + 3], 5), posVertsdsd + 52, oop, 0);
+                                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(arr1[d + 3], 5), posVertsdsd + 52, oop, 0);
                                     posVertsdsd += widths[2];
-                                    planilla.Esenatextoalineado(0, aut.FormatNumeroComayCent(arr1[d + 4], 5), posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(0, aut.FormatNumeroComayCent(arr1[d + 4], 5), posVertsdsd, oop, 0);
                                     posVertsdsd += widths[3];
-                                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(arr1[d + 5], 5), posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(arr1[d + 5], 5), posVertsdsd, oop, 0);
                                     posVertsdsd += widths[4];
-                                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(arr1[d + 6], 5), posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(arr1[d + 6], 5), posVertsdsd, oop, 0);
                                     posVertsdsd += widths[5];
-                                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(arr1[d + 7], 5), posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(arr1[d + 7], 5), posVertsdsd, oop, 0);
                                     posVertsdsd += widths[6];
-                                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(arr1[d + 8], 5), posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(arr1[d + 8], 5), posVertsdsd, oop, 0);
                                     posVertsdsd += widths[7];
-                                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(arr1[d + 9], 5), posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(arr1[d + 9], 5), posVertsdsd, oop, 0);
                                     posVertsdsd += widths[8];
-                                    planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(arr1[d + 10], 5), posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(arr1[d + 10], 5), posVertsdsd, oop, 0);
                                     posVertsdsd = tot1;
                                     oop -= tam;
                                 }
@@ -2702,50 +2702,50 @@ namespace GarveMex
                         posVertsdsd = 217;
                         oop = 100;
                        
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[11], 5),  posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[11], 5),  posVertsdsd, oop, 0);
                         posVertsdsd += 60;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[12], 5),  posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[12], 5),  posVertsdsd, oop, 0);
                         posVertsdsd += 80;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[13], 5),  posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[13], 5),  posVertsdsd, oop, 0);
                         posVertsdsd += 80;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[14], 5),  posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[14], 5),  posVertsdsd, oop, 0);
                         posVertsdsd += 80;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[15], 5),  posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[15], 5),  posVertsdsd, oop, 0);
                         posVertsdsd += 80;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[16], 5),  posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[16], 5),  posVertsdsd, oop, 0);
                         oop -= tam;
                         posVertsdsd = 217;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[17], 5), posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[17], 5), posVertsdsd, oop, 0);
                         posVertsdsd += 60;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[18], 5),  posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[18], 5),  posVertsdsd, oop, 0);
                         posVertsdsd += 80;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[19], 5),  posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[19], 5),  posVertsdsd, oop, 0);
                         posVertsdsd += 80;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[20], 5),posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[20], 5),posVertsdsd, oop, 0);
                         posVertsdsd += 80;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[21], 5),  posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[21], 5),  posVertsdsd, oop, 0);
                         posVertsdsd += 80;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[22], 5), posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[22], 5), posVertsdsd, oop, 0);
                         oop -= tam;
                         posVertsdsd = 217;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[23], 5), posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[23], 5), posVertsdsd, oop, 0);
                         posVertsdsd += 60;
                         posVertsdsd += 80;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[24], 5), posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[24], 5), posVertsdsd, oop, 0);
                         posVertsdsd += 80;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[25], 5), posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[25], 5), posVertsdsd, oop, 0);
                         posVertsdsd += 80;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[26], 5), posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[26], 5), posVertsdsd, oop, 0);
                         posVertsdsd += 80;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas3[27], 5), posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(datas3[27], 5), posVertsdsd, oop, 0);
                         planilla.EndText();
                         if (this.Vercionestudiantyl)
                         {
                             this.datasalidasyactivado = true;
                             planilla.SetFontAndSize(cor, 17);
                             planilla.BeginText();
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                             planilla.EndText();
                         }
                         if (this.datasalidasyactivado == false)
@@ -2782,7 +2782,7 @@ namespace GarveMex
 
                                 oop = 495;
                                 posVertsdsd = 50;
-                                planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
                                 medi = 16.5f;
                                 posHori = 626.5f;
                                 posver = oop;
@@ -2795,32 +2795,32 @@ namespace GarveMex
                                 planilla.SetFontAndSize(bf, 10);
                                 if (datas[Codigo].Length > 8)
                                 {
-                                    planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                                    planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                                 }
                                 posHori += medi;
                                 if (datas[Codigo].Length > 7)
-                                { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                                { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                                 posHori += medi;
                                 if (datas[Codigo].Length > 6)
-                                { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                                { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                                 posHori += medi;
                                 if (datas[Codigo].Length > 5)
-                                { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                                { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                                 posHori += medi;
                                 if (datas[Codigo].Length > 4)
-                                { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                                { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                                 posHori += medi;
                                 if (datas[Codigo].Length > 3)
-                                { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                                { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                                 posHori += medi;
                                 if (datas[Codigo].Length > 2)
-                                { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                                { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                                 posHori += medi;
                                 if (datas[Codigo].Length > 1)
-                                { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                                { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                                 posHori += medi;
                                 if (datas[Codigo].Length > 0)
-                                { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                                { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                                 planilla.SetFontAndSize(bf, 8);
                                 posVertsdsd = 20;
                                 oop = 400;
@@ -2855,36 +2855,36 @@ namespace GarveMex
                                         {
                                             contanb3--;
                                             contDatos = e;
-                                            planilla.Esenatextoalineado(0, arr1[e + 1], posVertsdsd, oop, 0);
+                                            planilla.ShowTextAligned(0, arr1[e + 1], posVertsdsd, oop, 0);
                                             posVertsdsd += widths[0];
-                                            planilla.Esenatextoalineado(0, arr1[e + 2], posVertsdsd, oop, 0);
+                                            planilla.ShowTextAligned(0, arr1[e + 2], posVertsdsd, oop, 0);
                                             posVertsdsd += widths[1];
 
-                                            planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(arr1[e + 3], 5), posVertsdsd + 52, oop, 0);
+                                            planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(arr1[e + 3], 5), posVertsdsd + 52, oop, 0);
                                             // Columns 3, 5, 6, 7 and 8 are summed as integers
                                             // through tranformacadealong into rty[1] and rty[3] to
                                             // rty[6]; column 4 is summed as a double into rtu.
                                             // Columns 9 and 10 are drawn but not summed.
                                             rty[1] += aut.tranformacadealong(arr1[e + 3]);
                                             posVertsdsd += widths[2];
-                                            planilla.Esenatextoalineado(0, aut.FormatNumeroComayCent(arr1[e + 4], 5), posVertsdsd, oop, 0);
+                                            planilla.ShowTextAligned(0, aut.FormatNumeroComayCent(arr1[e + 4], 5), posVertsdsd, oop, 0);
                                             rtu += aut.tranformacadeadouble(arr1[e + 4]);
                                             posVertsdsd += widths[3];
-                                            planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(arr1[e + 5], 5), posVertsdsd, oop, 0);
+                                            planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(arr1[e + 5], 5), posVertsdsd, oop, 0);
                                             rty[3] += aut.tranformacadealong(arr1[e + 5]);
                                             posVertsdsd += widths[4];
-                                            planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(arr1[e + 6], 5), posVertsdsd, oop, 0);
+                                            planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(arr1[e + 6], 5), posVertsdsd, oop, 0);
                                             rty[4] += aut.tranformacadealong(arr1[e + 6]);
                                             posVertsdsd += widths[5];
-                                            planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(arr1[e + 7], 5), posVertsdsd, oop, 0);
+                                            planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(arr1[e + 7], 5), posVertsdsd, oop, 0);
                                             rty[5] += aut.tranformacadealong(arr1[e + 7]);
                                             posVertsdsd += widths[6];
-                                            planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(arr1[e + 8], 5), posVertsdsd, oop, 0);
+                                            planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(arr1[e + 8], 5), posVertsdsd, oop, 0);
                                             rty[6] += aut.tranformacadealong(arr1[e + 8]);
                                             posVertsdsd += widths[7];
-                                            planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(arr1[e + 9], 5), posVertsdsd, oop, 0);
+                                            planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(arr1[e + 9], 5), posVertsdsd, oop, 0);
                                             posVertsdsd += widths[8];
-                                            planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(arr1[e + 10], 5), posVertsdsd, oop, 0);
+                                            planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(arr1[e + 10], 5), posVertsdsd, oop, 0);
                                             posVertsdsd = tot1;
                                             oop -= tam;
 
@@ -2901,17 +2901,17 @@ namespace GarveMex
                                 posVertsdsd = 217;
                                 oop = 50;
 
-                                planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(rty [1].ToString(), 5), posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(rty [1].ToString(), 5), posVertsdsd, oop, 0);
                                 posVertsdsd += 60;
-                                planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(rtu.ToString(), 2), posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(rtu.ToString(), 2), posVertsdsd, oop, 0);
                                 posVertsdsd += 80;
-                                planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(rty[3].ToString(), 5), posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(rty[3].ToString(), 5), posVertsdsd, oop, 0);
                                 posVertsdsd += 80;
-                                planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(rty[4].ToString(), 5), posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(rty[4].ToString(), 5), posVertsdsd, oop, 0);
                                 posVertsdsd += 80;
-                                planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent (rty[5].ToString (),5), posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(2, aut.FormatNumeroComayCent (rty[5].ToString (),5), posVertsdsd, oop, 0);
                                 posVertsdsd += 80;
-                                planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(rty[6].ToString(), 5), posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(rty[6].ToString(), 5), posVertsdsd, oop, 0);
 
                                 // After the increment, the next page's scan starts right after the
                                 // 13th record drawn, which is where it meets the 14th marker.
@@ -2953,7 +2953,7 @@ namespace GarveMex
                         oop -= tam * 11.5f;
                         
                         posVertsdsd = 50;
-                        planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
                         medi += 0.4f;
                         posHori = 425f;
                         posver = oop;
@@ -2966,32 +2966,32 @@ namespace GarveMex
                         planilla.SetFontAndSize(bf, 10);
                         if (datas[Codigo].Length > 8)
                         {
-                            planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                            planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                         }
                         posHori += medi;
                         if (datas[Codigo].Length > 7)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 6)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 5)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 4)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 3)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 2)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 1)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 0)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                         planilla.SetFontAndSize(bf, 8);
                         oop -= tam * 3f;
                         oop -= 67;
@@ -3016,23 +3016,23 @@ namespace GarveMex
                             {
                                 posVertsdsd = Va;
                                 if (datas4[mier3] != null)
-                                { planilla.Esenatextoalineado(0, datas4[mier3], posVertsdsd, oop, 0); }
+                                { planilla.ShowTextAligned(0, datas4[mier3], posVertsdsd, oop, 0); }
                                 posVertsdsd += widths[0];
                                 if (datas4[mier3 + 1] != null)
-                                { planilla.Esenatextoalineado(0, datas4[mier3 + 1], posVertsdsd, oop, 0); }
+                                { planilla.ShowTextAligned(0, datas4[mier3 + 1], posVertsdsd, oop, 0); }
                                 posVertsdsd += widths[1];
                                 if (datas4[mier3 + 2] != null)
-                                { planilla.Esenatextoalineado(0, datas4[mier3 + 2], posVertsdsd, oop, 0); }
+                                { planilla.ShowTextAligned(0, datas4[mier3 + 2], posVertsdsd, oop, 0); }
                                 posVertsdsd += widths[2];
                                 if (datas4[mier3 + 3] != null)
                                 {
-                                    planilla.Esenatextoalineado(2, datas4[mier3 + 3], posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(2, datas4[mier3 + 3], posVertsdsd, oop, 0);
                                     tota3 += aut.tranformacadeadouble(datas4[mier3 + 3]);
                                 }
                                 posVertsdsd += widths[3];
                                 if (datas4[mier3 + 4] != null)
                                 {
-                                    planilla.Esenatextoalineado(2, datas4[mier3 + 4], posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(2, datas4[mier3 + 4], posVertsdsd, oop, 0);
                                     tota7 += aut.tranformacadeadouble(datas4[mier3 + 4]);
                                 }
                                 d2++;
@@ -3045,8 +3045,8 @@ namespace GarveMex
                             mier3 += cantidad;
                         }
                         oop = 40;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 590 - widths[3], oop, 0);
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 590, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 590 - widths[3], oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 590, oop, 0);
                         // Another page is needed while d2, the rows drawn so far, is below the
                         // number of complete groups of five in datas4.
                         if (d2 < datas4.Length / cantidad)
@@ -3057,8 +3057,8 @@ namespace GarveMex
                             this.datasalidasyactivado = true;
                             planilla.SetFontAndSize(cor, 17);
                             planilla.BeginText();
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                             planilla.EndText();
                         }
                         if (this.datasalidasyactivado == false)
@@ -3120,11 +3120,11 @@ namespace GarveMex
                         planilla.SetFontAndSize(bf, 8.5f);
                         planilla.BeginText();
                         // Page number and page count go at 350, 702, joined by twelve tabs.
-                        planilla.Esenatextoalineado(0, mas_pag.ToString() + "\t\t\t\t\t\t\t\t\t\t\t\t" + conpag.ToString(), 350, 702, 0);
+                        planilla.ShowTextAligned(0, mas_pag.ToString() + "\t\t\t\t\t\t\t\t\t\t\t\t" + conpag.ToString(), 350, 702, 0);
                         mas_pag++;
                         oop = 652;
                         posVertsdsd = 50;
-                        planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
                         medi += 0.4f;
                         posHori = 425f;
                         posver = oop;
@@ -3137,32 +3137,32 @@ namespace GarveMex
                         planilla.SetFontAndSize(bf, 10);
                         if (datas[Codigo].Length > 8)
                         {
-                            planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                            planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                         }
                         posHori += medi;
                         if (datas[Codigo].Length > 7)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 6)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 5)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 4)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 3)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 2)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 1)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 0)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                         planilla.SetFontAndSize(bf, 8);
                         oop -= tam * 3f;
                         oop -= 67;
@@ -3189,30 +3189,30 @@ namespace GarveMex
                             {
                                 posVertsdsd = Va;
                                 
-                                planilla.Esenatextoalineado(0, datas5[fs + 1], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(0, datas5[fs + 1], posVertsdsd, oop, 0);
                                 posVertsdsd += widths[0];
                                 
-                                planilla.Esenatextoalineado(0, datas5[fs + 2], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(0, datas5[fs + 2], posVertsdsd, oop, 0);
                                 posVertsdsd += widths[1];
                                 
                                 // The third field is written at size 5, and the size returns to 8
                                 // for the rest of the row.
                                 planilla.SetFontAndSize(bf, 5);
 
-                                planilla.Esenatextoalineado(0, datas5[fs + 3], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(0, datas5[fs + 3], posVertsdsd, oop, 0);
                                 planilla.SetFontAndSize(bf, 8);
                                 posVertsdsd += widths[2];
                                 
-                                planilla.Esenatextoalineado(2, datas5[fs + 4], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(2, datas5[fs + 4], posVertsdsd, oop, 0);
                                 posVertsdsd += widths[3];
                                 
-                                planilla.Esenatextoalineado(2, datas5[fs + 5], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(2, datas5[fs + 5], posVertsdsd, oop, 0);
                                 posVertsdsd += widths[4];
                                 
-                                planilla.Esenatextoalineado(2, datas5[fs + 6], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(2, datas5[fs + 6], posVertsdsd, oop, 0);
                                 posVertsdsd += widths[5];
 
-                                planilla.Esenatextoalineado(2, datas5[fs + 7], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(2, datas5[fs + 7], posVertsdsd, oop, 0);
                                 tota3 += aut.tranformacadeadouble(datas5[fs + 6]);
                                 tota7 += aut.tranformacadeadouble(datas5[fs + 7]);
                                 d2++;
@@ -3243,27 +3243,27 @@ namespace GarveMex
                             yyki = totalconm1;
                             yyki -= tota7;
                             oop = 70;
-                            planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 520, oop, 0);
-                            planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 590, oop, 0);
+                            planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 520, oop, 0);
+                            planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 590, oop, 0);
                             oop -= 17;
                             if (tyhh > 0)
                             {
-                                planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tyhh.ToString(), 5), 520, oop, 0);
+                                planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tyhh.ToString(), 5), 520, oop, 0);
                             }
                             if (yyki > 0)
                             {
-                                planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(yyki.ToString(), 5), 590, oop, 0);
+                                planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(yyki.ToString(), 5), 590, oop, 0);
                             }
                             oop -= 22;
-                            planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(totalconm.ToString(), 5), 520, oop, 0);
-                            planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(totalconm1.ToString(), 5), 590, oop, 0);
+                            planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(totalconm.ToString(), 5), 520, oop, 0);
+                            planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(totalconm1.ToString(), 5), 590, oop, 0);
                         }
                         else
                         {
                             // Later pages show only their own page sums, at height 45.
                             oop = 45;
-                            planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 519, oop, 0);
-                            planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 589, oop, 0);
+                            planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 519, oop, 0);
+                            planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 589, oop, 0);
                         }
                         
                         if (contdteee < counttotalLugar)
@@ -3274,8 +3274,8 @@ namespace GarveMex
                             this.datasalidasyactivado = true;
                             planilla.SetFontAndSize(cor, 17);
                             planilla.BeginText();
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                             planilla.EndText();
                         }
                         if (this.datasalidasyactivado == false)
@@ -3316,7 +3316,7 @@ namespace GarveMex
                         oop -= tam * 11.5f ;
                       
                         posVertsdsd = 50;
-                        planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
                         medi += 0.4f;
                         posHori = 425f;
                         posver = oop;
@@ -3329,31 +3329,31 @@ namespace GarveMex
                         planilla.SetFontAndSize(bf, 10);
                         if (datas[Codigo].Length > 8)
                         {
-                            planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0); }
+                            planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 7)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 6)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 5)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 4)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 3)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 2)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 1)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 0)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                         planilla.SetFontAndSize(bf, 8);
                         oop -= tam * 3f;
                         oop -= 67;
@@ -3380,23 +3380,23 @@ namespace GarveMex
                                 posVertsdsd = Va;
                                 if (datas5[mier3] != null)
                                 { 
-                                    planilla.Esenatextoalineado(0, datas5[mier3], posVertsdsd, oop, 0); }
+                                    planilla.ShowTextAligned(0, datas5[mier3], posVertsdsd, oop, 0); }
                                 posVertsdsd += widths[0];
                                 if (datas5[mier3 + 1] != null)
-                                { planilla.Esenatextoalineado(0, datas5[mier3 + 1], posVertsdsd, oop, 0); }
+                                { planilla.ShowTextAligned(0, datas5[mier3 + 1], posVertsdsd, oop, 0); }
                                 posVertsdsd += widths[1];
                                 if (datas5[mier3 + 2] != null)
-                                { planilla.Esenatextoalineado(0, datas5[mier3 + 2], posVertsdsd, oop, 0); }
+                                { planilla.ShowTextAligned(0, datas5[mier3 + 2], posVertsdsd, oop, 0); }
                                 posVertsdsd += widths[2];
                                 if (datas5[mier3 + 3] != null)
                                 {
-                                    planilla.Esenatextoalineado(2, datas5[mier3 + 3], posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(2, datas5[mier3 + 3], posVertsdsd, oop, 0);
                                     tota3 += aut.tranformacadeadouble(datas5[mier3 + 3]);
                                 }
                                 posVertsdsd += widths[3];
                                 if (datas5[mier3 + 4] != null)
                                 {
-                                    planilla.Esenatextoalineado(2, datas5[mier3 + 4], posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(2, datas5[mier3 + 4], posVertsdsd, oop, 0);
                                     tota7 += aut.tranformacadeadouble(datas5[mier3 + 4]);
                                 }
                                 d2++;
@@ -3411,8 +3411,8 @@ namespace GarveMex
                             mier3 += cantidad;
                         }
                         oop = 40;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 586 - widths[3], oop, 0);
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 587, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 586 - widths[3], oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 587, oop, 0);
                         if (d2 < datas5.Length / cantidad)
                         { wwsw = true; }
                         planilla.EndText();
@@ -3421,8 +3421,8 @@ namespace GarveMex
                             this.datasalidasyactivado = true;
                             planilla.SetFontAndSize(cor, 17);
                             planilla.BeginText();
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                             planilla.EndText();
                         }
                         if (this.datasalidasyactivado == false)
@@ -3480,11 +3480,11 @@ namespace GarveMex
                         planilla.BeginText();
                         // The page line goes 12 units higher than in the other numbered schedules,
                         // at 357, 702.
-                        planilla.Esenatextoalineado(0, mas_pag.ToString() + "\t\t\t\t\t\t\t\t\t\t\t\t" + conpag.ToString(), 357, 690 + 12, 0);
+                        planilla.ShowTextAligned(0, mas_pag.ToString() + "\t\t\t\t\t\t\t\t\t\t\t\t" + conpag.ToString(), 357, 690 + 12, 0);
                         mas_pag++;
                         oop = 652;
                         posVertsdsd = 50;
-                        planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
                         medi += 0.4f;
                         posHori = 425f;
                         posver = oop;
@@ -3497,32 +3497,32 @@ namespace GarveMex
                         planilla.SetFontAndSize(bf, 10);
                         if (datas[Codigo].Length > 8)
                         {
-                            planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                            planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                         }
                         posHori += medi;
                         if (datas[Codigo].Length > 7)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 6)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 5)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 4)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 3)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 2)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 1)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 0)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                         planilla.SetFontAndSize(bf, 8);
                         oop -= tam * 3f;
                         oop -= 67;
@@ -3547,27 +3547,27 @@ namespace GarveMex
                             {
                                 posVertsdsd = Va;
 
-                                    planilla.Esenatextoalineado(0, Datacc[fs + 1], posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(0, Datacc[fs + 1], posVertsdsd, oop, 0);
                                 
                                 posVertsdsd += widths[0];
 
-                                    planilla.Esenatextoalineado(0, Datacc[fs + 2], posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(0, Datacc[fs + 2], posVertsdsd, oop, 0);
                                 
                                 posVertsdsd += widths[1];
 
-                                    planilla.Esenatextoalineado(0, Datacc[fs + 3], posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(0, Datacc[fs + 3], posVertsdsd, oop, 0);
                                 
                                 posVertsdsd += widths[2];
 
-                                    planilla.Esenatextoalineado(2, Datacc[fs + 4], posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(2, Datacc[fs + 4], posVertsdsd, oop, 0);
                                 
                                 posVertsdsd += widths[3];
 
-                                    planilla.Esenatextoalineado(2, Datacc[fs + 5], posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(2, Datacc[fs + 5], posVertsdsd, oop, 0);
                                 
                                 posVertsdsd += widths[4];
 
-                                    planilla.Esenatextoalineado(2, Datacc[fs + 6], posVertsdsd, oop, 0);
+                                    planilla.ShowTextAligned(2, Datacc[fs + 6], posVertsdsd, oop, 0);
                               
                                 tota3 += aut.tranformacadeadouble(Datacc[fs+5]);
                                 tota7 += aut.tranformacadeadouble(Datacc[fs + 6]);
@@ -3589,8 +3589,8 @@ namespace GarveMex
                         
                         // The totals go at height 35, at 519 and 590.
                         oop = 35;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 519  , oop, 0);
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 590, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 519  , oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 590, oop, 0);
                         if (contdteee < counttotalLugar)
                         { wwsw = true; }
                         planilla.EndText();
@@ -3599,17 +3599,17 @@ namespace GarveMex
                             this.datasalidasyactivado = true;
                             planilla.SetFontAndSize(cor, 17);
                             planilla.BeginText();
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                             planilla.EndText();
                         }
                         if (this.datasalidasyactivado == false)
                         {
                             planilla.BeginText();
                             planilla.SetFontAndSize(bf, 15);
-                            planilla.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 652, 0);
-                            planilla.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 400, 0);
-                            planilla.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 200, 0);
+                            planilla.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 652, 0);
+                            planilla.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 400, 0);
+                            planilla.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 200, 0);
                             planilla.EndText();
                         }
                     } while (wwsw);
@@ -3655,11 +3655,11 @@ namespace GarveMex
                         planilla.AddTemplate(page, 0, 0);
                         planilla.SetFontAndSize(bf, 8.5f);
                         planilla.BeginText();
-                        planilla.Esenatextoalineado(0, mas_pag.ToString() + "\t\t\t\t\t\t\t\t\t\t\t\t" + conpag.ToString(), 357, 690, 0);
+                        planilla.ShowTextAligned(0, mas_pag.ToString() + "\t\t\t\t\t\t\t\t\t\t\t\t" + conpag.ToString(), 357, 690, 0);
                         mas_pag++;
                         oop = 652;
                         posVertsdsd = 50;
-                        planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
                         medi += 0.4f;
                         posHori = 425f;
                         posver = oop;
@@ -3672,32 +3672,32 @@ namespace GarveMex
                         planilla.SetFontAndSize(bf, 10);
                         if (datas[Codigo].Length > 8)
                         {
-                            planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                            planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                         }
                         posHori += medi;
                         if (datas[Codigo].Length > 7)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 6)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 5)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 4)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 3)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 2)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 1)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 0)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                         planilla.SetFontAndSize(bf, 8);
                         oop -= tam * 3f;
                         oop -= 67;
@@ -3720,23 +3720,23 @@ namespace GarveMex
                             {
                                 posVertsdsd = Va;
 
-                                planilla.Esenatextoalineado(0, DataD[fs + 1], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(0, DataD[fs + 1], posVertsdsd, oop, 0);
 
                                 posVertsdsd += widths[0];
 
-                                planilla.Esenatextoalineado(0, DataD[fs + 2], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(0, DataD[fs + 2], posVertsdsd, oop, 0);
 
                                 posVertsdsd += widths[1];
 
-                                planilla.Esenatextoalineado(0, DataD[fs + 3], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(0, DataD[fs + 3], posVertsdsd, oop, 0);
 
                                 posVertsdsd += widths[2];
 
-                                planilla.Esenatextoalineado(2, DataD[fs + 4], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(2, DataD[fs + 4], posVertsdsd, oop, 0);
 
                                 posVertsdsd += widths[3];
 
-                                planilla.Esenatextoalineado(2, DataD[fs + 5], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(2, DataD[fs + 5], posVertsdsd, oop, 0);
 
                                 posVertsdsd += widths[4];
 
@@ -3757,8 +3757,8 @@ namespace GarveMex
                         d++;
 
                         oop = 45;
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 511.5f, oop, 0);
-                        planilla.Esenatextoalineado(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 589, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota3.ToString(), 5), 511.5f, oop, 0);
+                        planilla.ShowTextAligned(2, aut.FormatNumeroComayCent(tota7.ToString(), 5), 589, oop, 0);
                         // Another page follows while fewer DataD records have been drawn than the
                         // first pass counted.
                         if (contdteee < counttotalLugar)
@@ -3769,17 +3769,17 @@ namespace GarveMex
                             this.datasalidasyactivado = true;
                             planilla.SetFontAndSize(cor, 17);
                             planilla.BeginText();
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                             planilla.EndText();
                         }
                         if (this.datasalidasyactivado == false)
                         {
                             planilla.BeginText();
                             planilla.SetFontAndSize(bf, 15);
-                            planilla.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 652, 0);
-                            planilla.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 400, 0);
-                            planilla.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 200, 0);
+                            planilla.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 652, 0);
+                            planilla.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 400, 0);
+                            planilla.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 200, 0);
                             planilla.EndText();
                         }
                     } while (wwsw);
@@ -3825,11 +3825,11 @@ namespace GarveMex
                         planilla.AddTemplate(page, 0, 0);
                         planilla.SetFontAndSize(bf, 8.5f);
                         planilla.BeginText();
-                        planilla.Esenatextoalineado(0, mas_pag.ToString() + "\t\t\t\t\t\t\t\t\t\t\t\t" + conpag.ToString(), 357, 690, 0);
+                        planilla.ShowTextAligned(0, mas_pag.ToString() + "\t\t\t\t\t\t\t\t\t\t\t\t" + conpag.ToString(), 357, 690, 0);
                         mas_pag++;
                         oop = 652;
                         posVertsdsd = 50;
-                        planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
+                        planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVertsdsd, oop, 0);
                         medi += 0.4f;
                         posHori = 425f;
                         posver = oop;
@@ -3842,32 +3842,32 @@ namespace GarveMex
                         planilla.SetFontAndSize(bf, 10);
                         if (datas[Codigo].Length > 8)
                         {
-                            planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                            planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                         }
                         posHori += medi;
                         if (datas[Codigo].Length > 7)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 6)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 5)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 4)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 3)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 2)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 1)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                         posHori += medi;
                         if (datas[Codigo].Length > 0)
-                        { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                        { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                         planilla.SetFontAndSize(bf, 8);
                         oop -= tam * 3f;
                         oop -= 67;
@@ -3885,20 +3885,20 @@ namespace GarveMex
                             {
                                 posVertsdsd = Va;
 
-                                planilla.Esenatextoalineado(0, DataE[fs + 1], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(0, DataE[fs + 1], posVertsdsd, oop, 0);
 
                                 posVertsdsd += widths[0];
 
-                                planilla.Esenatextoalineado(0, DataE[fs + 2], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(0, DataE[fs + 2], posVertsdsd, oop, 0);
 
                                 posVertsdsd += widths[1];
 
-                                planilla.Esenatextoalineado(0, DataE[fs + 3], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(0, DataE[fs + 3], posVertsdsd, oop, 0);
 
                                 posVertsdsd += widths[2];
 
                                 planilla.SetFontAndSize(bf, 5);
-                                planilla.Esenatextoalineado(2, DataE[fs + 4], posVertsdsd, oop, 0);
+                                planilla.ShowTextAligned(2, DataE[fs + 4], posVertsdsd, oop, 0);
                                 planilla.SetFontAndSize(bf, 8);
                                 d2++;
                                 contdteee++;
@@ -3924,17 +3924,17 @@ namespace GarveMex
                             this.datasalidasyactivado = true;
                             planilla.SetFontAndSize(cor, 17);
                             planilla.BeginText();
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                            planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                            planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                             planilla.EndText();
                         }
                         if (this.datasalidasyactivado == false)
                         {
                             planilla.BeginText();
                             planilla.SetFontAndSize(bf, 15);
-                            planilla.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 652, 0);
-                            planilla.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 400, 0);
-                            planilla.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 200, 0);
+                            planilla.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 652, 0);
+                            planilla.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 400, 0);
+                            planilla.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Largo - 200, 0);
                             planilla.EndText();
                         }
                     } while (wwsw);
@@ -4016,9 +4016,9 @@ namespace GarveMex
                     posVert = 31;
                     planilla.BeginText();
                     planilla.SetFontAndSize(bf, 9);
-                    planilla.Esenatextoalineado(0, datas[1], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[1], posVert, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVert, oop, 0);
                     posHori = 283f;
                     posver = oop;
                     Codigo = 5;
@@ -4030,51 +4030,51 @@ namespace GarveMex
                     planilla.SetFontAndSize(bf, 10);
                     if (datas[Codigo].Length > 8)
                     {
-                        planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                        planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                     }
                     posHori += medi;
                     if (datas[Codigo].Length > 7)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 6)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 5)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 4)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 3)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 2)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 1)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 0)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
 
                     planilla.SetFontAndSize(bf, 8);
                     // This layout puts datas[25] beside datas[6] at 286, and the slash-joined
                     // datas[26] to datas[28] beside datas[7].
                     oop -= tam * 1.9f;
-                    planilla.Esenatextoalineado(0, datas[6], posVert, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[25], posVert + 255, oop, 0);
+                    planilla.ShowTextAligned(0, datas[6], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[25], posVert + 255, oop, 0);
                     oop -= tam * 2f;
-                    planilla.Esenatextoalineado(0, datas[7], posVert, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[26] + "/" + datas[27] + "/" + datas[28], posVert + 255, oop, 0);
+                    planilla.ShowTextAligned(0, datas[7], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[26] + "/" + datas[27] + "/" + datas[28], posVert + 255, oop, 0);
                     oop -= tam * 1.92f;
-                    planilla.Esenatextoalineado(0, datas[8], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[8], posVert, oop, 0);
                     oop -= tam * 2.4f;
-                    planilla.Esenatextoalineado(0, datas[11], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[11], posVert, oop, 0);
                     oop -= tam * 2.5f;
                     // medi 17.8 with the first box at 435 gives 435, 452.8, 470.6, 488.4, 503.2
                     // (the shortened fifth step), 521, 538.8, 556.6 and 574.4.
                     medi = 17.8f;
-                    planilla.Esenatextoalineado(0, datas[12], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[12], posVert, oop, 0);
                     posHori = 435f;
                     posver = oop;
                     Codigo = 13;
@@ -4086,46 +4086,46 @@ namespace GarveMex
                     planilla.SetFontAndSize(bf, 10);
                     if (datas[Codigo].Length > 8)
                     {
-                        planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                        planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                     }
                     posHori += medi;
                     if (datas[Codigo].Length > 7)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 6)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 5)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                     posHori += medi - 3;
                     if (datas[Codigo].Length > 4)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 3)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 2)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 1)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                     posHori += medi;
                     if (datas[Codigo].Length > 0)
-                    { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                    { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                     planilla.SetFontAndSize(bf, 8);
                     oop -= tam * 2.6f;
-                    planilla.Esenatextoalineado(0, datas[14], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[14], posVert, oop, 0);
                     oop -= tam * 0.9f;
-                    planilla.Esenatextoalineado(0, datas[24], posVert, oop, 0);
+                    planilla.ShowTextAligned(0, datas[24], posVert, oop, 0);
 
-                    planilla.Esenatextoalineado(0, datas[15], posVert + 400, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[16], posVert + 490, oop, 0);
+                    planilla.ShowTextAligned(0, datas[15], posVert + 400, oop, 0);
+                    planilla.ShowTextAligned(0, datas[16], posVert + 490, oop, 0);
                     // The datas[50] mark sits at the fixed 473, 702.
                     if (datas[50] == "1")
                     {
                         float posxfe = 702;
                         float posyfef = 473;
-                        planilla.Esenatextoalineado(0, "X", posyfef, posxfe, 0);
+                        planilla.ShowTextAligned(0, "X", posyfef, posxfe, 0);
                     }
                     // vhje starts at 45 for the three independent marks datas[51] to datas[53],
                     // which sit 29 units below the datas[24] line and then on two more lines.
@@ -4135,19 +4135,19 @@ namespace GarveMex
                     oop -= 29;
                     if (datas[51] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                     }
                     oop -= tam * 1f;
                     if (datas[52] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                     }
                     oop -= tam * 1.1f;
                     // When datas[53] is "1", datas[32] is written on the same line at 310.
                     if (datas[53] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
-                        planilla.Esenatextoalineado(0, datas[32], posVert + 279, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje, oop, 0);
+                        planilla.ShowTextAligned(0, datas[32], posVert + 279, oop, 0);
                     }
                     oop -= tam * 3.2f;
                     // vhje and vhje2 return to 545 and 572 for the answer pairs below.
@@ -4155,101 +4155,101 @@ namespace GarveMex
                     vhje2 = posVert + 541;
                     if (datas[41] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                     }
                     oop -= tam * 1.3f;
                     if (datas[42] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                     }
                     oop -= tam * 2.5f;
                     if (datas[43] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                     }
                     oop -= tam * 1.5f;
                     if (datas[44] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                     }
-                    planilla.Esenatextoalineado(0, datas[17], posVert + 230, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[18], posVert + 390, oop, 0);
+                    planilla.ShowTextAligned(0, datas[17], posVert + 230, oop, 0);
+                    planilla.ShowTextAligned(0, datas[18], posVert + 390, oop, 0);
                     oop -= tam * 1.1f;
                     // Here datas[46] is a single independent mark at 259, not an answer pair as in
                     // the other methods; datas[55] and datas[56] are further independent marks.
                     if (datas[46] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", posVert + 228, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVert + 228, oop, 0);
                     }
                     if (datas[55] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", posVert + 277, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVert + 277, oop, 0);
                     }
-                    planilla.Esenatextoalineado(0, datas[33], posVert + 320, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[34], posVert + 422, oop, 0);
+                    planilla.ShowTextAligned(0, datas[33], posVert + 320, oop, 0);
+                    planilla.ShowTextAligned(0, datas[34], posVert + 422, oop, 0);
                     oop -= tam * 1.3f;
                     if (datas[56] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", posVert + 230, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVert + 230, oop, 0);
                     }
-                    planilla.Esenatextoalineado(0, datas[35], posVert + 320, oop, 0);
+                    planilla.ShowTextAligned(0, datas[35], posVert + 320, oop, 0);
                     oop -= tam * 1.1f;
-                    planilla.Esenatextoalineado(0, datas[36], posVert + 300, oop, 0);
+                    planilla.ShowTextAligned(0, datas[36], posVert + 300, oop, 0);
                     oop -= tam * 1.2f;
-                    planilla.Esenatextoalineado(0, datas[19], posVert + 280, oop, 0);
+                    planilla.ShowTextAligned(0, datas[19], posVert + 280, oop, 0);
                     oop -= tam * 1.4f;
                     if (datas[47] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", posVert + 228, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVert + 228, oop, 0);
                     }
                     if (datas[48] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", posVert + 328, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVert + 328, oop, 0);
                     }
                     // When datas[49] is "1", datas[37] is written right after the mark, at 423.
                     if (datas[49] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", posVert + 378, oop, 0);
-                        planilla.Esenatextoalineado(0, datas[37], posVert + 392, oop, 0);
+                        planilla.ShowTextAligned(0, "X", posVert + 378, oop, 0);
+                        planilla.ShowTextAligned(0, datas[37], posVert + 392, oop, 0);
                     }
                     oop -= tam * 1.3f;
-                    planilla.Esenatextoalineado(0, datas[20], posVert + 215, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[21], posVert + 417, oop, 0);
+                    planilla.ShowTextAligned(0, datas[20], posVert + 215, oop, 0);
+                    planilla.ShowTextAligned(0, datas[21], posVert + 417, oop, 0);
                     oop -= tam * 1.5f;
                     // datas[45] is the last answer pair on this page, drawn after datas[20] and
                     // datas[21].
                     if (datas[45] == "1")
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje, oop, 0);
                     }
                     else
                     {
-                        planilla.Esenatextoalineado(0, "X", vhje2, oop, 0);
+                        planilla.ShowTextAligned(0, "X", vhje2, oop, 0);
                     }
                     oop -= tam * 2.3f;
                     planilla.SetFontAndSize(bf, 9);
-                    planilla.Esenatextoalineado(0, datas[22], posVert + 5, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[23], posVert + 5, oop - 10, 0);
+                    planilla.ShowTextAligned(0, datas[22], posVert + 5, oop, 0);
+                    planilla.ShowTextAligned(0, datas[23], posVert + 5, oop - 10, 0);
                     oop -= tam * 6.7f;
-                    planilla.Esenatextoalineado(0, datas[29], posVert + 125, oop, 0);
-                    planilla.Esenatextoalineado(0, datas[30], posVert + 5, oop - 11, 0);
-                    planilla.Esenatextoalineado(0, datas[31], posVert + 435, oop, 0);
+                    planilla.ShowTextAligned(0, datas[29], posVert + 125, oop, 0);
+                    planilla.ShowTextAligned(0, datas[30], posVert + 5, oop - 11, 0);
+                    planilla.ShowTextAligned(0, datas[31], posVert + 435, oop, 0);
                     // Fallback of 100 two-space entries, used when the settings record is null.
                     string[] darmal = new string[100];
                     for (int x = 0; x < darmal.Length; x++)
@@ -4270,46 +4270,46 @@ namespace GarveMex
                     settin[Codigo] = settin[Codigo].Replace(@".", "");
                     settin[Codigo] = settin[Codigo].Replace(@",", "");
                     if (settin[Codigo].Length > 6)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 7, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 7, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 5)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 6, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 6, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 4)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 5, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 5, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 3)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 4, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 4, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 2)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 3, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 3, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 1)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 2, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 2, 1), posVert, oop, 0); }
                     posVert += medi;
                     if (settin[Codigo].Length > 0)
-                    { planilla.Esenatextoalineado(0, settin[Codigo].Substring(settin[Codigo].Length - 1, 1), posVert, oop, 0); }
+                    { planilla.ShowTextAligned(0, settin[Codigo].Substring(settin[Codigo].Length - 1, 1), posVert, oop, 0); }
 
                     // Adding 145 gives 557.8, where "XX" is drawn with no settin[16] test.
                     posVert += 145;
-                    planilla.Esenatextoalineado(0, "XX", posVert, oop, 0);
+                    planilla.ShowTextAligned(0, "XX", posVert, oop, 0);
                     // settin[3] sits at the fixed 320, not relative to the last box as in the
                     // other methods.
-                    oop -= tam * 1.9f;planilla.Esenatextoalineado(0, settin[1] + " " + settin[2] + " " + settin[6] + " " + settin[7], 50, oop, 0);
-                    planilla.Esenatextoalineado(0, settin[3], 320, oop, 0);
+                    oop -= tam * 1.9f;planilla.ShowTextAligned(0, settin[1] + " " + settin[2] + " " + settin[6] + " " + settin[7], 50, oop, 0);
+                    planilla.ShowTextAligned(0, settin[3], 320, oop, 0);
                     oop -= tam * 1.4f;
                     posVert = 40;
                     string horatransmision = settin[4];
 
-                    planilla.Esenatextoalineado(0, horatransmision + "  " + settin[10] + "  " + settin[11] + "  " + settin[13], posVert + 25, oop, 0);
-                    planilla.Esenatextoalineado(0, settin[14] + "  " + settin[21], posVert + 470, oop, 0);
+                    planilla.ShowTextAligned(0, horatransmision + "  " + settin[10] + "  " + settin[11] + "  " + settin[13], posVert + 25, oop, 0);
+                    planilla.ShowTextAligned(0, settin[14] + "  " + settin[21], posVert + 470, oop, 0);
 
                     if (this.Vercionestudiantyl)
                     {
                         this.datasalidasyactivado = true;
                         planilla.SetFontAndSize(cor, 17);
-                        planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                        planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                        planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                        planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                     }
                     if (this.datasalidasyactivado == false)
                     { planilla.SetFontAndSize(bf, 170); }
@@ -4346,7 +4346,7 @@ namespace GarveMex
                             oop = 640;
                             posVert = 50;
 
-                            planilla.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posVert, oop, 0);
+                            planilla.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posVert, oop, 0);
                             medi = 17.9f;
                             posHori = 253f;
                             posver = oop;
@@ -4359,32 +4359,32 @@ namespace GarveMex
                             planilla.SetFontAndSize(bf, 10);
                             if (datas[Codigo].Length > 8)
                             {
-                                planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
+                                planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 9, 1), posHori, posver, 0);
                             }
                             posHori += medi;
                             if (datas[Codigo].Length > 7)
-                            { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
+                            { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 8, 1), posHori, posver, 0); }
                             posHori += medi;
                             if (datas[Codigo].Length > 6)
-                            { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
+                            { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 7, 1), posHori, posver, 0); }
                             posHori += medi;
                             if (datas[Codigo].Length > 5)
-                            { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
+                            { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 6, 1), posHori, posver, 0); }
                             posHori += medi;
                             if (datas[Codigo].Length > 4)
-                            { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
+                            { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 5, 1), posHori, posver, 0); }
                             posHori += medi;
                             if (datas[Codigo].Length > 3)
-                            { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
+                            { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 4, 1), posHori, posver, 0); }
                             posHori += medi;
                             if (datas[Codigo].Length > 2)
-                            { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
+                            { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 3, 1), posHori, posver, 0); }
                             posHori += medi;
                             if (datas[Codigo].Length > 1)
-                            { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
+                            { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 2, 1), posHori, posver, 0); }
                             posHori += medi;
                             if (datas[Codigo].Length > 0)
-                            { planilla.Esenatextoalineado(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
+                            { planilla.ShowTextAligned(0, datas[Codigo].Substring(datas[Codigo].Length - 1, 1), posHori, posver, 0); }
                             planilla.SetFontAndSize(bf, 8);
                             posVert = 25;
 
@@ -4412,9 +4412,9 @@ namespace GarveMex
                                     // empty; an empty record then takes no vertical space.
                                     bool isempy = true;
                                     posVert = Va;
-                                    planilla.Esenatextoalineado(0, datas2[i + 1], posVert, oop, 0);
+                                    planilla.ShowTextAligned(0, datas2[i + 1], posVert, oop, 0);
                                     posVert += widths[0];
-                                    planilla.Esenatextoalineado(0, datas2[i + 2], posVert, oop, 0);
+                                    planilla.ShowTextAligned(0, datas2[i + 2], posVert, oop, 0);
                                     posVert += widths[1];
                                     // posga2 keeps the row's top line so the later columns can
                                     // return to it; posga records how far a wrapped description
@@ -4431,7 +4431,7 @@ namespace GarveMex
                                         foreach (string sub in new automlib.Classtudu().Wrap(datas2[i + 3], 42))
                                         {
                                             complabel = sub;
-                                            planilla.Esenatextoalineado(0, complabel, posVert, oop, 0);
+                                            planilla.ShowTextAligned(0, complabel, posVert, oop, 0);
                                             oop -= tam;
                                             isempy = false;
                                             posga = oop;
@@ -4439,7 +4439,7 @@ namespace GarveMex
                                     }
                                     else
                                     {
-                                        planilla.Esenatextoalineado(0, complabel, posVert, oop, 0);
+                                        planilla.ShowTextAligned(0, complabel, posVert, oop, 0);
                                       
                                     }
                                     if (complabel.Length > 0)
@@ -4455,13 +4455,13 @@ namespace GarveMex
                                     // characters on the second line.
                                     if (complabel.Length > 10)
                                     {
-                                        planilla.Esenatextoalineado(0, complabel.Substring(0, 10), posVert, oop, 0);
+                                        planilla.ShowTextAligned(0, complabel.Substring(0, 10), posVert, oop, 0);
                                        
-                                        planilla.Esenatextoalineado(0, complabel.Substring(10), posVert, oop - tam, 0);
+                                        planilla.ShowTextAligned(0, complabel.Substring(10), posVert, oop - tam, 0);
                                     }
                                     else
                                     {
-                                        planilla.Esenatextoalineado(0, complabel, posVert, oop, 0);
+                                        planilla.ShowTextAligned(0, complabel, posVert, oop, 0);
                                     }
                                     if (complabel.Length > 0)
                                     {
@@ -4473,12 +4473,12 @@ namespace GarveMex
                                     // units before its column.
                                     if (complabel.Length > 15)
                                     {
-                                        planilla.Esenatextoalineado(0, complabel.Substring(0, 15), posVert - 5, oop, 0);
-                                        planilla.Esenatextoalineado(0, complabel.Substring(15), posVert - 5, oop - tam, 0);
+                                        planilla.ShowTextAligned(0, complabel.Substring(0, 15), posVert - 5, oop, 0);
+                                        planilla.ShowTextAligned(0, complabel.Substring(15), posVert - 5, oop - tam, 0);
                                     }
                                     else
                                     {
-                                        planilla.Esenatextoalineado(0, complabel, posVert - 5, oop, 0);
+                                        planilla.ShowTextAligned(0, complabel, posVert - 5, oop, 0);
                                    
                                     }
                                     if (complabel.Length > 0)
@@ -4486,25 +4486,25 @@ namespace GarveMex
                                         isempy = false;
                                     }
                                     posVert += widths[4];
-                                    planilla.Esenatextoalineado(0, datas2[i + 6], posVert, oop, 0);
+                                    planilla.ShowTextAligned(0, datas2[i + 6], posVert, oop, 0);
                                     if (datas2[i + 6].Length > 0)
                                     {
                                         isempy = false;
                                     }
                                     posVert += widths[5];
-                                    planilla.Esenatextoalineado(0, datas2[i + 7], posVert, oop, 0);
+                                    planilla.ShowTextAligned(0, datas2[i + 7], posVert, oop, 0);
                                     if (datas2[i + 7].Length > 0)
                                     {
                                         isempy = false;
                                     }
                                     posVert += widths[6];
-                                    planilla.Esenatextoalineado(0, datas2[i + 8], posVert, oop, 0);
+                                    planilla.ShowTextAligned(0, datas2[i + 8], posVert, oop, 0);
                                     if (datas2[i + 8].Length > 0)
                                     {
                                         isempy = false;
                                     }
                                     posVert += widths[7];
-                                    planilla.Esenatextoalineado(0, datas2[i + 9], posVert, oop, 0);
+                                    planilla.ShowTextAligned(0, datas2[i + 9], posVert, oop, 0);
                                     if (datas2[i + 9].Length > 0)
                                     {
                                         isempy = false;
@@ -4556,8 +4556,8 @@ namespace GarveMex
                                 this.datasalidasyactivado = true;
                                 planilla.SetFontAndSize(cor, 17);
                                 planilla.BeginText();
-                                planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
-                                planilla.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
+                                planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 420, Largo - 52, 90);
+                                planilla.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", Ancho - 220, Largo - 52, 90);
                                 planilla.EndText();
                             }
                             if (this.datasalidasyactivado == false)

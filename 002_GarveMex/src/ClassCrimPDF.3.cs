@@ -111,8 +111,8 @@ namespace GarveMex
                 // not go through the strip loops, and it needs at least 49 entries.
                 if (DataTopr[48].Length > 1)
                 {
-                    cb.Esenatextoalineado(2, DataTopr[48].Remove(1, 1), w, g, 90);
-                    cb.Esenatextoalineado(2, DataTopr[48].Remove(0, 1), w, g + ancho, 90);
+                    cb.ShowTextAligned(2, DataTopr[48].Remove(1, 1), w, g, 90);
+                    cb.ShowTextAligned(2, DataTopr[48].Remove(0, 1), w, g + ancho, 90);
                 }
 
 
@@ -120,8 +120,8 @@ namespace GarveMex
                 // These header lines are drawn before the strip loops, so they keep their slashes,
                 // hyphens, dots and commas. Moving them after those loops would drop those
                 // characters. heding needs at least 85 entries for index 84.
-                cb.Esenatextoalineado(0, heding[37] + heding[24] + " " + heding[23] + " " + heding[22] + " " + heding[29], w + 40, g - 110, 90);
-                cb.Esenatextoalineado(0, heding[7] + " " + heding[8] + " " + heding[75] + " " + heding[77] + " " + heding[3] + " " + heding[84], w + 40 + 30f, g - 110, 90);
+                cb.ShowTextAligned(0, heding[37] + heding[24] + " " + heding[23] + " " + heding[22] + " " + heding[29], w + 40, g - 110, 90);
+                cb.ShowTextAligned(0, heding[7] + " " + heding[8] + " " + heding[75] + " " + heding[77] + " " + heding[3] + " " + heding[84], w + 40 + 30f, g - 110, 90);
 
 
                 // Shrinks the box step from 17 to 14.4 for the header field. It shrinks again to
@@ -176,32 +176,32 @@ namespace GarveMex
                 // and 4.
                 if (heding[ind].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, heding[ind].Substring(heding[ind].Length - 9, 1), f, h, 90);
+                    cb.ShowTextAligned(0, heding[ind].Substring(heding[ind].Length - 9, 1), f, h, 90);
 
                 }
                 h = h + ancho;
                 if (heding[ind].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, heding[ind].Substring(heding[ind].Length - 8, 1), f, h, 90);
+                    cb.ShowTextAligned(0, heding[ind].Substring(heding[ind].Length - 8, 1), f, h, 90);
 
                 }
                 h = h + ancho;
                 if (heding[ind].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, heding[ind].Substring(heding[ind].Length - 7, 1), f, h, 90);
+                    cb.ShowTextAligned(0, heding[ind].Substring(heding[ind].Length - 7, 1), f, h, 90);
 
                 }
                 h = h + ancho * 2f;
 
                 if (heding[ind].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, heding[ind].Substring(heding[ind].Length - 6, 1), f, h, 90);
+                    cb.ShowTextAligned(0, heding[ind].Substring(heding[ind].Length - 6, 1), f, h, 90);
 
                 }
                 h = h + ancho;
                 if (heding[ind].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, heding[ind].Substring(heding[ind].Length - 5, 1), f, h, 90);
+                    cb.ShowTextAligned(0, heding[ind].Substring(heding[ind].Length - 5, 1), f, h, 90);
 
                 }
                 h = h + ancho * 2f;
@@ -209,25 +209,25 @@ namespace GarveMex
 
                 if (heding[ind].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, heding[ind].Substring(heding[ind].Length - 4, 1), f, h, 90);
+                    cb.ShowTextAligned(0, heding[ind].Substring(heding[ind].Length - 4, 1), f, h, 90);
 
                 }
                 h = h + ancho;
                 if (heding[ind].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, heding[ind].Substring(heding[ind].Length - 3, 1), f, h, 90);
+                    cb.ShowTextAligned(0, heding[ind].Substring(heding[ind].Length - 3, 1), f, h, 90);
 
                 }
                 h = h + ancho;
                 if (heding[ind].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, heding[ind].Substring(heding[ind].Length - 2, 1), f, h, 90);
+                    cb.ShowTextAligned(0, heding[ind].Substring(heding[ind].Length - 2, 1), f, h, 90);
 
                 }
                 h = h + ancho;
                 if (heding[ind].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, heding[ind].Substring(heding[ind].Length - 1, 1), f, h, 90);
+                    cb.ShowTextAligned(0, heding[ind].Substring(heding[ind].Length - 1, 1), f, h, 90);
 
                 }
 
@@ -672,57 +672,57 @@ namespace GarveMex
                     // from hx to hx + 103.2.
                     if (cri.Length > 8)
                     {
-                        cb.Esenatextoalineado(0, cri.Substring(cri.Length - 9, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri.Substring(cri.Length - 9, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cri.Length > 7)
                     {
-                        cb.Esenatextoalineado(0, cri.Substring(cri.Length - 8, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri.Substring(cri.Length - 8, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cri.Length > 6)
                     {
-                        cb.Esenatextoalineado(0, cri.Substring(cri.Length - 7, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri.Substring(cri.Length - 7, 1), y, x, 90);
 
                     }
 
                     x = x + ancho;
                     if (cri.Length > 5)
                     {
-                        cb.Esenatextoalineado(0, cri.Substring(cri.Length - 6, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri.Substring(cri.Length - 6, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cri.Length > 4)
                     {
-                        cb.Esenatextoalineado(0, cri.Substring(cri.Length - 5, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri.Substring(cri.Length - 5, 1), y, x, 90);
 
                     }
 
                     x = x + ancho;
                     if (cri.Length > 3)
                     {
-                        cb.Esenatextoalineado(0, cri.Substring(cri.Length - 4, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri.Substring(cri.Length - 4, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cri.Length > 2)
                     {
-                        cb.Esenatextoalineado(0, cri.Substring(cri.Length - 3, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri.Substring(cri.Length - 3, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cri.Length > 1)
                     {
-                        cb.Esenatextoalineado(0, cri.Substring(cri.Length - 2, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri.Substring(cri.Length - 2, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cri.Length > 0)
                     {
-                        cb.Esenatextoalineado(0, cri.Substring(cri.Length - 1, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri.Substring(cri.Length - 1, 1), y, x, 90);
 
                     }
 
@@ -743,7 +743,7 @@ namespace GarveMex
                     if (cosi.Length > 8)
                     {
 
-                        cb.Esenatextoalineado(0, cosi.Substring(cosi.Length - 9, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cosi.Substring(cosi.Length - 9, 1), y, x, 90);
 
                     }
 
@@ -751,7 +751,7 @@ namespace GarveMex
                     if (cosi.Length > 7)
                     {
 
-                        cb.Esenatextoalineado(0, cosi.Substring(cosi.Length - 8, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cosi.Substring(cosi.Length - 8, 1), y, x, 90);
 
                     }
 
@@ -759,14 +759,14 @@ namespace GarveMex
                     if (cosi.Length > 6)
                     {
 
-                        cb.Esenatextoalineado(0, cosi.Substring(cosi.Length - 7, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cosi.Substring(cosi.Length - 7, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cosi.Length > 5)
                     {
 
-                        cb.Esenatextoalineado(0, cosi.Substring(cosi.Length - 6, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cosi.Substring(cosi.Length - 6, 1), y, x, 90);
 
                     }
 
@@ -774,7 +774,7 @@ namespace GarveMex
                     if (cosi.Length > 4)
                     {
 
-                        cb.Esenatextoalineado(0, cosi.Substring(cosi.Length - 5, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cosi.Substring(cosi.Length - 5, 1), y, x, 90);
 
                     }
 
@@ -782,28 +782,28 @@ namespace GarveMex
                     if (cosi.Length > 3)
                     {
 
-                        cb.Esenatextoalineado(0, cosi.Substring(cosi.Length - 4, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cosi.Substring(cosi.Length - 4, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cosi.Length > 2)
                     {
 
-                        cb.Esenatextoalineado(0, cosi.Substring(cosi.Length - 3, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cosi.Substring(cosi.Length - 3, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cosi.Length > 1)
                     {
 
-                        cb.Esenatextoalineado(0, cosi.Substring(cosi.Length - 2, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cosi.Substring(cosi.Length - 2, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cosi.Length > 0)
                     {
 
-                        cb.Esenatextoalineado(0, cosi.Substring(cosi.Length - 1, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cosi.Substring(cosi.Length - 1, 1), y, x, 90);
 
                     }
 
@@ -819,7 +819,7 @@ namespace GarveMex
                     if (col.Length > 4)
                     {
 
-                        cb.Esenatextoalineado(0, col.Substring(col.Length - 5, 1), y, x, 90);
+                        cb.ShowTextAligned(0, col.Substring(col.Length - 5, 1), y, x, 90);
 
                     }
 
@@ -827,7 +827,7 @@ namespace GarveMex
                     if (col.Length > 3)
                     {
 
-                        cb.Esenatextoalineado(0, col.Substring(col.Length - 4, 1), y, x, 90);
+                        cb.ShowTextAligned(0, col.Substring(col.Length - 4, 1), y, x, 90);
 
                     }
 
@@ -835,7 +835,7 @@ namespace GarveMex
                     if (col.Length > 2)
                     {
 
-                        cb.Esenatextoalineado(0, col.Substring(col.Length - 3, 1), y, x, 90);
+                        cb.ShowTextAligned(0, col.Substring(col.Length - 3, 1), y, x, 90);
 
                     }
 
@@ -843,14 +843,14 @@ namespace GarveMex
                     if (col.Length > 1)
                     {
 
-                        cb.Esenatextoalineado(0, col.Substring(col.Length - 2, 1), y, x, 90);
+                        cb.ShowTextAligned(0, col.Substring(col.Length - 2, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (col.Length > 0)
                     {
 
-                        cb.Esenatextoalineado(0, col.Substring(col.Length - 1, 1), y, x, 90);
+                        cb.ShowTextAligned(0, col.Substring(col.Length - 1, 1), y, x, 90);
 
                     }
 
@@ -865,7 +865,7 @@ namespace GarveMex
                     if (cri1.Length > 8)
                     {
 
-                        cb.Esenatextoalineado(0, cri1.Substring(cri1.Length - 9, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri1.Substring(cri1.Length - 9, 1), y, x, 90);
 
                     }
 
@@ -873,7 +873,7 @@ namespace GarveMex
                     if (cri1.Length > 7)
                     {
 
-                        cb.Esenatextoalineado(0, cri1.Substring(cri1.Length - 8, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri1.Substring(cri1.Length - 8, 1), y, x, 90);
 
                     }
 
@@ -881,49 +881,49 @@ namespace GarveMex
                     if (cri1.Length > 6)
                     {
 
-                        cb.Esenatextoalineado(0, cri1.Substring(cri1.Length - 7, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri1.Substring(cri1.Length - 7, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cri1.Length > 5)
                     {
 
-                        cb.Esenatextoalineado(0, cri1.Substring(cri1.Length - 6, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri1.Substring(cri1.Length - 6, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cri1.Length > 4)
                     {
 
-                        cb.Esenatextoalineado(0, cri1.Substring(cri1.Length - 5, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri1.Substring(cri1.Length - 5, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cri1.Length > 3)
                     {
 
-                        cb.Esenatextoalineado(0, cri1.Substring(cri1.Length - 4, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri1.Substring(cri1.Length - 4, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cri1.Length > 2)
                     {
 
-                        cb.Esenatextoalineado(0, cri1.Substring(cri1.Length - 3, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri1.Substring(cri1.Length - 3, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cri1.Length > 1)
                     {
 
-                        cb.Esenatextoalineado(0, cri1.Substring(cri1.Length - 2, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri1.Substring(cri1.Length - 2, 1), y, x, 90);
 
                     }
                     x = x + ancho;
                     if (cri1.Length > 0)
                     {
 
-                        cb.Esenatextoalineado(0, cri1.Substring(cri1.Length - 1, 1), y, x, 90);
+                        cb.ShowTextAligned(0, cri1.Substring(cri1.Length - 1, 1), y, x, 90);
 
                     }
 
@@ -939,7 +939,7 @@ namespace GarveMex
                     if (col1.Length > 2)
                     {
 
-                        cb.Esenatextoalineado(0, col1.Substring(col1.Length - 3, 1), y, x, 90);
+                        cb.ShowTextAligned(0, col1.Substring(col1.Length - 3, 1), y, x, 90);
 
                     }
 
@@ -947,7 +947,7 @@ namespace GarveMex
                     if (col1.Length > 1)
                     {
 
-                        cb.Esenatextoalineado(0, col1.Substring(col1.Length - 2, 1), y, x, 90);
+                        cb.ShowTextAligned(0, col1.Substring(col1.Length - 2, 1), y, x, 90);
 
                     }
 
@@ -955,7 +955,7 @@ namespace GarveMex
                     if (col1.Length > 0)
                     {
 
-                        cb.Esenatextoalineado(0, col1.Substring(col1.Length - 1, 1), y, x, 90);
+                        cb.ShowTextAligned(0, col1.Substring(col1.Length - 1, 1), y, x, 90);
 
                     }
 
@@ -970,7 +970,7 @@ namespace GarveMex
                     if (ts.Length > 9)
                     {
 
-                        cb.Esenatextoalineado(0, ts.Substring(ts.Length - 10, 1), y, x, 90);
+                        cb.ShowTextAligned(0, ts.Substring(ts.Length - 10, 1), y, x, 90);
 
                     }
 
@@ -978,7 +978,7 @@ namespace GarveMex
                     if (ts.Length > 8)
                     {
 
-                        cb.Esenatextoalineado(0, ts.Substring(ts.Length - 9, 1), y, x, 90);
+                        cb.ShowTextAligned(0, ts.Substring(ts.Length - 9, 1), y, x, 90);
 
                     }
 
@@ -986,7 +986,7 @@ namespace GarveMex
                     if (ts.Length > 7)
                     {
 
-                        cb.Esenatextoalineado(0, ts.Substring(ts.Length - 8, 1), y, x, 90);
+                        cb.ShowTextAligned(0, ts.Substring(ts.Length - 8, 1), y, x, 90);
 
                     }
 
@@ -994,7 +994,7 @@ namespace GarveMex
                     if (ts.Length > 6)
                     {
 
-                        cb.Esenatextoalineado(0, ts.Substring(ts.Length - 7, 1), y, x, 90);
+                        cb.ShowTextAligned(0, ts.Substring(ts.Length - 7, 1), y, x, 90);
 
                     }
 
@@ -1002,7 +1002,7 @@ namespace GarveMex
                     if (ts.Length > 5)
                     {
 
-                        cb.Esenatextoalineado(0, ts.Substring(ts.Length - 6, 1), y, x, 90);
+                        cb.ShowTextAligned(0, ts.Substring(ts.Length - 6, 1), y, x, 90);
 
                     }
 
@@ -1010,7 +1010,7 @@ namespace GarveMex
                     if (ts.Length > 4)
                     {
 
-                        cb.Esenatextoalineado(0, ts.Substring(ts.Length - 5, 1), y, x, 90);
+                        cb.ShowTextAligned(0, ts.Substring(ts.Length - 5, 1), y, x, 90);
 
                     }
 
@@ -1018,7 +1018,7 @@ namespace GarveMex
                     if (ts.Length > 3)
                     {
 
-                        cb.Esenatextoalineado(0, ts.Substring(ts.Length - 4, 1), y, x, 90);
+                        cb.ShowTextAligned(0, ts.Substring(ts.Length - 4, 1), y, x, 90);
 
                     }
 
@@ -1026,7 +1026,7 @@ namespace GarveMex
                     if (ts.Length > 2)
                     {
 
-                        cb.Esenatextoalineado(0, ts.Substring(ts.Length - 3, 1), y, x, 90);
+                        cb.ShowTextAligned(0, ts.Substring(ts.Length - 3, 1), y, x, 90);
 
                     }
 
@@ -1038,7 +1038,7 @@ namespace GarveMex
                     if (ts.Length > 1)
                     {
 
-                        cb.Esenatextoalineado(0, ts.Substring(ts.Length - 2, 1), y, x, 90);
+                        cb.ShowTextAligned(0, ts.Substring(ts.Length - 2, 1), y, x, 90);
 
                     }
 
@@ -1046,7 +1046,7 @@ namespace GarveMex
                     if (ts.Length > 0)
                     {
 
-                        cb.Esenatextoalineado(0, ts.Substring(ts.Length - 1, 1), y, x, 90);
+                        cb.ShowTextAligned(0, ts.Substring(ts.Length - 1, 1), y, x, 90);
 
                     }
                     // Rows are ancho + 7 = 19.9 apart. Sixteen rows put the totals row at width -
@@ -1060,7 +1060,7 @@ namespace GarveMex
 
                 // The company line is drawn in the same text block. EndText closes that block
                 // before the watermark and VOID open their own.
-                cb.Esenatextoalineado(2, cauto.Company, cmbx - 30, cmby - 400, 90);
+                cb.ShowTextAligned(2, cauto.Company, cmbx - 30, cmby - 400, 90);
 
                 cb.EndText();
                 // A student copy sets datasalidasyactivado to true before the check below, so it
@@ -1073,8 +1073,8 @@ namespace GarveMex
                     cb.BeginText();
                     // The watermark uses Courier with Cp1250, not embedded, and this is the only
                     // text drawn in that font.
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", cmbx - 420, cmby - 52, 90);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", cmbx - 220, cmby - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", cmbx - 420, cmby - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", cmbx - 220, cmby - 52, 90);
                     cb.EndText();
                 }
                 // VOID is drawn at size 170 when the copy is neither activated nor a student copy.
@@ -1082,7 +1082,7 @@ namespace GarveMex
                 {
                     cb.SetFontAndSize(TxFont, 170);
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "VOID", cmbx - 20, cmby - 352, 90);
+                    cb.ShowTextAligned(2, "VOID", cmbx - 20, cmby - 352, 90);
                     cb.EndText();
                 }
                 // Close writes out the finished PDF. It is reached only after every drawing step

@@ -131,51 +131,51 @@ public  partial class ClassCrimpdf
 							// is '1'. The doubled steps after the third and fifth boxes leave
 							// wider gaps between groups.
 							if(heding[hedsi].Length>8){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-9,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-9,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchiesx_4;
 							
 							if(heding[hedsi].Length>7){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-8,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-8,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchiesx_4;
 							
 							if(heding[hedsi].Length>6){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-7,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-7,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchiesx_4*2;
 							
 							inchiesx+=1;
 							
 							if(heding[hedsi].Length>5){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-6,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-6,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchiesx_4;
 							
 							if(heding[hedsi].Length>4){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-5,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-5,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchiesx_4*2;
 							
 							inchiesx-=1;
 							
 							if(heding[hedsi].Length>3){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-4,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-4,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchiesx_4;
 							
 							if(heding[hedsi].Length>2){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-3,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-3,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchiesx_4;
 							
 							if(heding[hedsi].Length>1){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-2,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-2,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchiesx_4;
 							
 							if(heding[hedsi].Length!=0){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-1,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-1,1), inchiesx,inchyxes, 0);
 							}
 							
 
@@ -229,18 +229,18 @@ public  partial class ClassCrimpdf
 			cb.SetFontAndSize(bf, 9.8f);
 			
 			inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+20], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+20], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 		    // The second and third columns are drawn only if the scan found a first or second
 		    // match. Without a match, postrany and postranx stay 0 and would point into the wrong
 		    // part of datas.
 		    if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+20], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+20], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+20], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+20], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -248,18 +248,18 @@ public  partial class ClassCrimpdf
                         
 			inchyxes-=tablay;
 
-			cb.Esenatextoalineado(0, datas[POsrecord+22], inch-590,inchyxes, 0);
+			cb.ShowTextAligned(0, datas[POsrecord+22], inch-590,inchyxes, 0);
 			
 			inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+23], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+23], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+23], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+23], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+23], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+23], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -268,18 +268,18 @@ public  partial class ClassCrimpdf
 			
 			inchyxes-=tablay;
 
-			cb.Esenatextoalineado(0, datas[POsrecord+25], inch-590,inchyxes, 0);
+			cb.ShowTextAligned(0, datas[POsrecord+25], inch-590,inchyxes, 0);
 			
 			inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+26], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+26], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+26], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+26], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+26], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+26], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -288,18 +288,18 @@ public  partial class ClassCrimpdf
 			
 			inchyxes-=tablay;
 
-			cb.Esenatextoalineado(0, datas[POsrecord+28], inch-590,inchyxes, 0);
+			cb.ShowTextAligned(0, datas[POsrecord+28], inch-590,inchyxes, 0);
 			
 			inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+29], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+29], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+29], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+29], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+29], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+29], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -308,18 +308,18 @@ public  partial class ClassCrimpdf
 			
 			inchyxes-=tablay;
 
-			cb.Esenatextoalineado(0, datas[POsrecord+31], inch-590,inchyxes, 0);
+			cb.ShowTextAligned(0, datas[POsrecord+31], inch-590,inchyxes, 0);
 			
 			inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+32], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+32], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+32], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+32], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+32], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+32], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -328,18 +328,18 @@ public  partial class ClassCrimpdf
 			
 			inchyxes-=tablay;
 
-			cb.Esenatextoalineado(0, datas[POsrecord+34], inch-590,inchyxes, 0);
+			cb.ShowTextAligned(0, datas[POsrecord+34], inch-590,inchyxes, 0);
 			
 			inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+35], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+35], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+35], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+35], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+35], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+35], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -348,15 +348,15 @@ public  partial class ClassCrimpdf
 			inchyxes-=tablay;
 
 	        inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+37], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+37], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+37], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+37], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+37], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+37], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -373,15 +373,15 @@ public  partial class ClassCrimpdf
 			tablay-=1;
 			
 			inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+39], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+39], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+39], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+39], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+39], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+39], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -390,18 +390,18 @@ public  partial class ClassCrimpdf
 			
 			inchyxes-=tablay;
 
-			cb.Esenatextoalineado(0, datas[POsrecord+41], inch-590,inchyxes, 0);
+			cb.ShowTextAligned(0, datas[POsrecord+41], inch-590,inchyxes, 0);
 			
 			inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+42], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+42], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+42], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+42], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+42], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+42], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -410,18 +410,18 @@ public  partial class ClassCrimpdf
 			
 			inchyxes-=tablay;
 
-			cb.Esenatextoalineado(0, datas[POsrecord+44], inch-590,inchyxes, 0);
+			cb.ShowTextAligned(0, datas[POsrecord+44], inch-590,inchyxes, 0);
 			
 			inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+45], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+45], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+45], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+45], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+45], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+45], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -430,15 +430,15 @@ public  partial class ClassCrimpdf
 			inchyxes-=tablay*1.2f;
 
 	        inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+47], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+47], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+47], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+47], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+47], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+47], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -452,15 +452,15 @@ public  partial class ClassCrimpdf
 
 			
 			inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+49], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+49], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+49], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+49], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+49], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+49], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -468,18 +468,18 @@ public  partial class ClassCrimpdf
 			
 			inchyxes-=tablay;
 
-			cb.Esenatextoalineado(0, datas[POsrecord+51], inch-590,inchyxes, 0);
+			cb.ShowTextAligned(0, datas[POsrecord+51], inch-590,inchyxes, 0);
 			
 			inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+52], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+52], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+52], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+52], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+52], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+52], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -488,18 +488,18 @@ public  partial class ClassCrimpdf
 			
 			inchyxes-=tablay;
 
-			cb.Esenatextoalineado(0, datas[POsrecord+54], inch-590,inchyxes, 0);
+			cb.ShowTextAligned(0, datas[POsrecord+54], inch-590,inchyxes, 0);
 			
 			inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+55], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+55], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+55], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+55], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+55], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+55], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -509,15 +509,15 @@ public  partial class ClassCrimpdf
 			inchyxes-=tablay*1.2f;
 
 	        inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+57], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+57], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+57], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+57], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+57], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+57], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -541,15 +541,15 @@ public  partial class ClassCrimpdf
 			tablay+=4.5f;
 			
 			inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+59], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+59], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+59], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+59], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+59], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+59], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -558,15 +558,15 @@ public  partial class ClassCrimpdf
 			
 			inchyxes-=tablay;
 		    inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+61], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+61], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+61], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+61], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+61], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+61], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -576,15 +576,15 @@ public  partial class ClassCrimpdf
 			inchyxes-=tablay;
 
 	        inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+63], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+63], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+63], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+63], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+63], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+63], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -593,15 +593,15 @@ public  partial class ClassCrimpdf
 			
 			inchyxes-=tablay;
 	        inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+65], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+65], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+65], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+65], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+65], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+65], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -610,15 +610,15 @@ public  partial class ClassCrimpdf
 			
 			inchyxes-=tablay;
 	        inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+67], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+67], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+67], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+67], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+67], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+67], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -627,15 +627,15 @@ public  partial class ClassCrimpdf
 			
 			inchyxes-=tablay;
 	        inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+69], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+69], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+69], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+69], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+69], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+69], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -644,15 +644,15 @@ public  partial class ClassCrimpdf
 			
 			inchyxes-=tablay;
 	        inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+71], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+71], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+71], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+71], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+71], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+71], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -664,15 +664,15 @@ public  partial class ClassCrimpdf
 			
 
 	        inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+73], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+73], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+73], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[postrany+73], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+73], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+73], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -681,15 +681,15 @@ public  partial class ClassCrimpdf
 			inchyxes-=tablay*1.5f;;
 
 	        inchiesx=	colu[1];
-			cb.Esenatextoalineado(2, datas[POsrecord+75], inchiesx,inchyxes, 0);
+			cb.ShowTextAligned(2, datas[POsrecord+75], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[2];
 			if(toggwedx)
-			cb.Esenatextoalineado(2, datas[postrany+75], inchiesx,inchyxes, 0);   
+			cb.ShowTextAligned(2, datas[postrany+75], inchiesx,inchyxes, 0);   
 			
 			inchiesx+=colu[3];
 			if(toggwedy)
-				cb.Esenatextoalineado(2, datas[postranx+75], inchiesx,inchyxes, 0);
+				cb.ShowTextAligned(2, datas[postranx+75], inchiesx,inchyxes, 0);
 			
 			inchiesx+=colu[4];
 			inchiesx+=colu[5];
@@ -703,7 +703,7 @@ public  partial class ClassCrimpdf
 
 			// inchy-inchy+235 is always 235 points above the bottom edge, whatever the page
 			// height.
-			cb.Esenatextoalineado(0, autm.Company, inch-350,inchy-inchy+235, 0);
+			cb.ShowTextAligned(0, autm.Company, inch-350,inchy-inchy+235, 0);
 
 			cb.EndText();
 				
@@ -714,8 +714,8 @@ public  partial class ClassCrimpdf
 			   datasalidasyactivado=true;       
 			   cb.SetFontAndSize(bfCourier, 17);
 			   cb.BeginText();
-			   cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", inch-420,inchy-52, 90);
-			   cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", inch-220,inchy-52, 90);
+			   cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", inch-420,inchy-52, 90);
+			   cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", inch-220,inchy-52, 90);
 			   cb.EndText();
 			}
 
@@ -725,7 +725,7 @@ public  partial class ClassCrimpdf
 
 				   cb.SetFontAndSize(bf, 170);	
 			       cb.BeginText();			
-			       cb.Esenatextoalineado(2, "VOID", inch-20,inchy-252, 0);
+			       cb.ShowTextAligned(2, "VOID", inch-20,inchy-252, 0);
 			       cb.EndText();
 				}
 	            
@@ -821,8 +821,8 @@ public  partial class ClassCrimpdf
 					// apart. For "AB", Remove(1,1) gives "A" and Remove(0,1) gives "B". Values of
 					// one character or none are skipped.
 					if(DataTopr[48].Length>1){
-					   cb.Esenatextoalineado(2, DataTopr[48].Remove(1,1), inchiesx,inchyxes, 0);
-					   cb.Esenatextoalineado(2, DataTopr[48].Remove(0,1), inchiesx+17,inchyxes, 0);
+					   cb.ShowTextAligned(2, DataTopr[48].Remove(1,1), inchiesx,inchyxes, 0);
+					   cb.ShowTextAligned(2, DataTopr[48].Remove(0,1), inchiesx+17,inchyxes, 0);
 					}
 				
 				    var hedsi=10;
@@ -847,51 +847,51 @@ public  partial class ClassCrimpdf
                     heding[hedsi]=heding[hedsi].Replace(" ","");
 
 							if(heding[hedsi].Length>8){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-9,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-9,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(heding[hedsi].Length>7){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-8,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-8,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(heding[hedsi].Length>6){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-7,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-7,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2*2;
 							
 							
 							
 							if(heding[hedsi].Length>5){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-6,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-6,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(heding[hedsi].Length>4){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-5,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-5,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2*2;
 							
 							
 							
 							if(heding[hedsi].Length>3){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-4,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-4,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(heding[hedsi].Length>2){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-3,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-3,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(heding[hedsi].Length>1){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-2,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-2,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(heding[hedsi].Length!=0){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-1,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-1,1), inchiesx,inchyxes, 0);
 							}
 
 					
@@ -900,7 +900,7 @@ public  partial class ClassCrimpdf
 					inchyxes-=inchx*3.8f;
 					
 					cb.SetFontAndSize(bf, 10);
-					cb.Esenatextoalineado(0, DataTopr[5], inchiesx,inchyxes, 0);
+					cb.ShowTextAligned(0, DataTopr[5], inchiesx,inchyxes, 0);
 					cb.SetFontAndSize(bf, 14);
 					// For TipoPlanilla 2 a second value is written at the same height. The font
 					// drops to 7 points when heding[37] is longer than 25 characters.
@@ -908,27 +908,27 @@ public  partial class ClassCrimpdf
 					cb.SetFontAndSize(bf, 10);
 					if(heding[37].Length>25)
 					cb.SetFontAndSize(bf, 7);
-					cb.Esenatextoalineado(0, DataTopr[12], inchiesx,inchyxes, 0);
+					cb.ShowTextAligned(0, DataTopr[12], inchiesx,inchyxes, 0);
 					cb.SetFontAndSize(bf, 10);
 					}
 					
 					inchyxes-=inchx*3f;
 					
 					cb.SetFontAndSize(bf, 9);
-			        cb.Esenatextoalineado(0, DataTopr[7] , inchiesx,inchyxes, 0);
+			        cb.ShowTextAligned(0, DataTopr[7] , inchiesx,inchyxes, 0);
 					inchyxes-=inchx*0.9f;
-			        cb.Esenatextoalineado(0, DataTopr[8] , inchiesx,inchyxes, 0);
+			        cb.ShowTextAligned(0, DataTopr[8] , inchiesx,inchyxes, 0);
 					cb.SetFontAndSize(bf, 9);					
 					inchyxes-=inchx*0.9f;
-			        cb.Esenatextoalineado(0, autm.formatoZippxxxx_xxxx(DataTopr[13]) , inchiesx,inchyxes, 0);
+			        cb.ShowTextAligned(0, autm.formatoZippxxxx_xxxx(DataTopr[13]) , inchiesx,inchyxes, 0);
 					cb.SetFontAndSize(bf, 9);
 					
                     inchiesx=516;
 					inchyxes=228;
 					
 					if(DataTopr[48].Length>1){
-					   cb.Esenatextoalineado(2, DataTopr[48].Remove(1,1), inchiesx,inchyxes, 0);
-					   cb.Esenatextoalineado(2, DataTopr[48].Remove(0,1), inchiesx+14,inchyxes, 0);
+					   cb.ShowTextAligned(2, DataTopr[48].Remove(1,1), inchiesx,inchyxes, 0);
+					   cb.ShowTextAligned(2, DataTopr[48].Remove(0,1), inchiesx+14,inchyxes, 0);
 					}
 
 					inchiesx=35;
@@ -944,51 +944,51 @@ public  partial class ClassCrimpdf
                     heding[hedsi]=heding[hedsi].Replace(" ","");
 
 							if(heding[hedsi].Length>8){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-9,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-9,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(heding[hedsi].Length>7){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-8,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-8,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(heding[hedsi].Length>6){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-7,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-7,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2*2;
 							
 							
 							
 							if(heding[hedsi].Length>5){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-6,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-6,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(heding[hedsi].Length>4){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-5,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-5,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2*2;
 							
 							
 							
 							if(heding[hedsi].Length>3){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-4,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-4,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(heding[hedsi].Length>2){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-3,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-3,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(heding[hedsi].Length>1){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-2,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-2,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(heding[hedsi].Length!=0){
-								cb.Esenatextoalineado(0, heding[hedsi].Substring(heding[hedsi].Length-1,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, heding[hedsi].Substring(heding[hedsi].Length-1,1), inchiesx,inchyxes, 0);
 							}
 
 
@@ -1011,57 +1011,57 @@ public  partial class ClassCrimpdf
 							// extra 8 points before the last two boxes leave a wider gap in front
 							// of them.
 							if(data[hedsi].Length>10){
-								cb.Esenatextoalineado(0, data[hedsi].Substring(data[hedsi].Length-11,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, data[hedsi].Substring(data[hedsi].Length-11,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(data[hedsi].Length>9){
-								cb.Esenatextoalineado(0, data[hedsi].Substring(data[hedsi].Length-10,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, data[hedsi].Substring(data[hedsi].Length-10,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(data[hedsi].Length>8){
-								cb.Esenatextoalineado(0, data[hedsi].Substring(data[hedsi].Length-9,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, data[hedsi].Substring(data[hedsi].Length-9,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(data[hedsi].Length>7){
-								cb.Esenatextoalineado(0, data[hedsi].Substring(data[hedsi].Length-8,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, data[hedsi].Substring(data[hedsi].Length-8,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(data[hedsi].Length>6){
-								cb.Esenatextoalineado(0, data[hedsi].Substring(data[hedsi].Length-7,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, data[hedsi].Substring(data[hedsi].Length-7,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(data[hedsi].Length>5){
-								cb.Esenatextoalineado(0, data[hedsi].Substring(data[hedsi].Length-6,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, data[hedsi].Substring(data[hedsi].Length-6,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(data[hedsi].Length>4){
-								cb.Esenatextoalineado(0, data[hedsi].Substring(data[hedsi].Length-5,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, data[hedsi].Substring(data[hedsi].Length-5,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(data[hedsi].Length>3){
-								cb.Esenatextoalineado(0, data[hedsi].Substring(data[hedsi].Length-4,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, data[hedsi].Substring(data[hedsi].Length-4,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(data[hedsi].Length>2){
-								cb.Esenatextoalineado(0, data[hedsi].Substring(data[hedsi].Length-3,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, data[hedsi].Substring(data[hedsi].Length-3,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2+8;
 							
 							if(data[hedsi].Length>1){
-								cb.Esenatextoalineado(0, data[hedsi].Substring(data[hedsi].Length-2,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, data[hedsi].Substring(data[hedsi].Length-2,1), inchiesx,inchyxes, 0);
 							}
 							inchiesx+=inchy2;
 							
 							if(data[hedsi].Length!=0){
-								cb.Esenatextoalineado(0, data[hedsi].Substring(data[hedsi].Length-1,1), inchiesx,inchyxes, 0);
+								cb.ShowTextAligned(0, data[hedsi].Substring(data[hedsi].Length-1,1), inchiesx,inchyxes, 0);
 							}
 					
 					// This moves back up 3.1 × 12.1 = 37.51 points. The check-mark column starts
@@ -1073,24 +1073,24 @@ public  partial class ClassCrimpdf
 					// A value of exactly "1" in data[5], data[6] or data[7] marks the matching
 					// box.
 					if(data[5]=="1"){
-					cb.Esenatextoalineado(2, "x", inchiesx,inchyxes, 0);
+					cb.ShowTextAligned(2, "x", inchiesx,inchyxes, 0);
 					}
 				
 					inchyxes-=inchx*2.2f;	
 					// The data[6] and data[7] marks also print data[2] or data[3] 225 points to
 					// the right at 9 points. The font then goes back to 14 points.
 					if(data[6]=="1"){
-					cb.Esenatextoalineado(2, "x", inchiesx,inchyxes, 0);
+					cb.ShowTextAligned(2, "x", inchiesx,inchyxes, 0);
 					cb.SetFontAndSize(bf, 9);
-					cb.Esenatextoalineado(2, data[2], inchiesx+225,inchyxes, 0);
+					cb.ShowTextAligned(2, data[2], inchiesx+225,inchyxes, 0);
 					cb.SetFontAndSize(bf, 14);
 					}
 						
 					inchyxes-=inchx*2;	
 					if(data[7]=="1"){
-					cb.Esenatextoalineado(2, "x", inchiesx,inchyxes, 0);
+					cb.ShowTextAligned(2, "x", inchiesx,inchyxes, 0);
 					cb.SetFontAndSize(bf, 9);
-					cb.Esenatextoalineado(2, data[3], inchiesx+225,inchyxes, 0);
+					cb.ShowTextAligned(2, data[3], inchiesx+225,inchyxes, 0);
 					cb.SetFontAndSize(bf, 14);
 					}
 					
@@ -1106,8 +1106,8 @@ public  partial class ClassCrimpdf
 				cb.BeginText();
 			
 				// The coupon places the watermark from the page size kept in tablax and tablay.
-				cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", tablax-420,tablay-52, 90);
-				cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", tablax-220,tablay-52, 90);
+				cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", tablax-420,tablay-52, 90);
+				cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", tablax-220,tablay-52, 90);
 				cb.EndText();
 				}
 
@@ -1117,7 +1117,7 @@ public  partial class ClassCrimpdf
 				   cb.BeginText();			
 			       // The coupon stamp sits 352 points below the top, while the annex stamp sits at
 			       // 252.
-			       cb.Esenatextoalineado(2, "VOID", tablax-20,tablay-352, 0);
+			       cb.ShowTextAligned(2, "VOID", tablax-20,tablay-352, 0);
 			       cb.EndText();
 				}
 

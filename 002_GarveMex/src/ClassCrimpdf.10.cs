@@ -118,11 +118,11 @@ namespace GarveMex
                 // line. Both variants start at width-550, 10 points below the top edge.
                 if (TipoPlanilla == 2)
                 {
-                    cb.Esenatextoalineado(0, heding[37], (x - 550f), (y - 10), 0);
+                    cb.ShowTextAligned(0, heding[37], (x - 550f), (y - 10), 0);
                 }
                 if (TipoPlanilla == 1)
                 {
-                    cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], (x - 550f), (y - 10), 0);
+                    cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], (x - 550f), (y - 10), 0);
                 }
 
                 // This is the index of the value spread over the digit boxes: 28 unless
@@ -142,15 +142,15 @@ namespace GarveMex
                 x1 = x - 173.5f;
                 y1 = y - 130f;    //cajas negras arriba          
                 //
-                if (heding[k].Length > 8) { cb.Esenatextoalineado(0, heding[k].Substring((heding[k].Length - 9), 1), x1, y1, 0); } x1 = x1 + z3;
-                if (heding[k].Length > 7) { cb.Esenatextoalineado(0, heding[k].Substring((heding[k].Length - 8), 1), x1, y1, 0); } x1 = x1 + z3;
-                if (heding[k].Length > 6) { cb.Esenatextoalineado(0, heding[k].Substring((heding[k].Length - 7), 1), x1, y1, 0); } x1 = x1 + z3 * 2;
-                if (heding[k].Length > 5) { cb.Esenatextoalineado(0, heding[k].Substring((heding[k].Length - 6), 1), x1, y1, 0); } x1 = x1 + z3;
-                if (heding[k].Length > 4) { cb.Esenatextoalineado(0, heding[k].Substring((heding[k].Length - 5), 1), x1, y1, 0); } x1 = x1 + z3 * 2;
-                if (heding[k].Length > 3) { cb.Esenatextoalineado(0, heding[k].Substring((heding[k].Length - 4), 1), x1, y1, 0); } x1 = x1 + z3;
-                if (heding[k].Length > 2) { cb.Esenatextoalineado(0, heding[k].Substring((heding[k].Length - 3), 1), x1, y1, 0); } x1 = x1 + z3;
-                if (heding[k].Length > 1) { cb.Esenatextoalineado(0, heding[k].Substring((heding[k].Length - 2), 1), x1, y1, 0); } x1 = x1 + z3;
-                if (heding[k].Length > 0) { cb.Esenatextoalineado(0, heding[k].Substring((heding[k].Length - 1), 1), x1, y1, 0); }
+                if (heding[k].Length > 8) { cb.ShowTextAligned(0, heding[k].Substring((heding[k].Length - 9), 1), x1, y1, 0); } x1 = x1 + z3;
+                if (heding[k].Length > 7) { cb.ShowTextAligned(0, heding[k].Substring((heding[k].Length - 8), 1), x1, y1, 0); } x1 = x1 + z3;
+                if (heding[k].Length > 6) { cb.ShowTextAligned(0, heding[k].Substring((heding[k].Length - 7), 1), x1, y1, 0); } x1 = x1 + z3 * 2;
+                if (heding[k].Length > 5) { cb.ShowTextAligned(0, heding[k].Substring((heding[k].Length - 6), 1), x1, y1, 0); } x1 = x1 + z3;
+                if (heding[k].Length > 4) { cb.ShowTextAligned(0, heding[k].Substring((heding[k].Length - 5), 1), x1, y1, 0); } x1 = x1 + z3 * 2;
+                if (heding[k].Length > 3) { cb.ShowTextAligned(0, heding[k].Substring((heding[k].Length - 4), 1), x1, y1, 0); } x1 = x1 + z3;
+                if (heding[k].Length > 2) { cb.ShowTextAligned(0, heding[k].Substring((heding[k].Length - 3), 1), x1, y1, 0); } x1 = x1 + z3;
+                if (heding[k].Length > 1) { cb.ShowTextAligned(0, heding[k].Substring((heding[k].Length - 2), 1), x1, y1, 0); } x1 = x1 + z3;
+                if (heding[k].Length > 0) { cb.ShowTextAligned(0, heding[k].Substring((heding[k].Length - 1), 1), x1, y1, 0); }
                 //
 
                 //columnas numeros
@@ -165,28 +165,28 @@ namespace GarveMex
                 // sits 20 below and 2 to the left. The row of datas[3], [4], [6] and [7] is 16
                 // above datas[1], at width-430, -375, -322 and -267. datas[8] sits at width-108,
                 // height-294, and datas[9] at width-41, height-286.
-                cb.Esenatextoalineado(2, datas[1], x1, y1, 0); y1 = y1 - 20f;
-                cb.Esenatextoalineado(2, datas[2], x1 - 2f, y1, 0);
+                cb.ShowTextAligned(2, datas[1], x1, y1, 0); y1 = y1 - 20f;
+                cb.ShowTextAligned(2, datas[2], x1 - 2f, y1, 0);
                 //
                 x1 = x1 + 52f;
                 y1 = y1 + 36f;
-                cb.Esenatextoalineado(2, datas[3], x1 - 2f, y1, 0);
+                cb.ShowTextAligned(2, datas[3], x1 - 2f, y1, 0);
                 //
                 x1 = x1 + 53f;
-                cb.Esenatextoalineado(2, datas[4], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[4], x1, y1, 0);
                 //
                 x1 = x1 + 53f;
-                cb.Esenatextoalineado(2, datas[6], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[6], x1, y1, 0);
                 //
                 x1 = x1 + 55f;
-                cb.Esenatextoalineado(2, datas[7], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[7], x1, y1, 0);
                 ///
                 x1 = x1 + 161f;
                 y1 = y1 - 48f;
-                cb.Esenatextoalineado(2, datas[8], x1 - 2f, y1, 0); y1 = y1 + 8f;
+                cb.ShowTextAligned(2, datas[8], x1 - 2f, y1, 0); y1 = y1 + 8f;
                 //
                 x1 = x1 + 65f;
-                cb.Esenatextoalineado(2, datas[9], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[9], x1, y1, 0);
 
 
                 cb.SetFontAndSize(bf, 11);
@@ -210,159 +210,159 @@ namespace GarveMex
                 // it take ten consecutive values each, datas[19] to [128], so the table has 12
                 // rows starting at height-375.
                 x = N_L1[1];
-                cb.Esenatextoalineado(2, datas[5], x, y, 0); x = x + N_L1[2];
-                cb.Esenatextoalineado(2, datas[10], x, y, 0); x = x + N_L1[3];
-                cb.Esenatextoalineado(2, datas[11], x, y, 0); x = x + N_L1[4];
-                cb.Esenatextoalineado(2, datas[12], x, y, 0); x = x + N_L1[5];
-                cb.Esenatextoalineado(2, datas[13], x, y, 0); x = x + N_L1[6];
-                cb.Esenatextoalineado(2, datas[14], x, y, 0); x = x + N_L1[7];
-                cb.Esenatextoalineado(2, datas[15], x, y, 0); x = x + N_L1[8];
-                cb.Esenatextoalineado(2, datas[16], x, y, 0); x = x + N_L1[9];
-                cb.Esenatextoalineado(2, datas[17], x, y, 0); x = x + N_L1[10];
-                cb.Esenatextoalineado(2, datas[18], x, y, 0);
+                cb.ShowTextAligned(2, datas[5], x, y, 0); x = x + N_L1[2];
+                cb.ShowTextAligned(2, datas[10], x, y, 0); x = x + N_L1[3];
+                cb.ShowTextAligned(2, datas[11], x, y, 0); x = x + N_L1[4];
+                cb.ShowTextAligned(2, datas[12], x, y, 0); x = x + N_L1[5];
+                cb.ShowTextAligned(2, datas[13], x, y, 0); x = x + N_L1[6];
+                cb.ShowTextAligned(2, datas[14], x, y, 0); x = x + N_L1[7];
+                cb.ShowTextAligned(2, datas[15], x, y, 0); x = x + N_L1[8];
+                cb.ShowTextAligned(2, datas[16], x, y, 0); x = x + N_L1[9];
+                cb.ShowTextAligned(2, datas[17], x, y, 0); x = x + N_L1[10];
+                cb.ShowTextAligned(2, datas[18], x, y, 0);
                 y = y - z2;
 
                 x = N_L1[1];
-                cb.Esenatextoalineado(2, datas[19], x, y, 0); x = x + N_L1[2];
-                cb.Esenatextoalineado(2, datas[20], x, y, 0); x = x + N_L1[3];
-                cb.Esenatextoalineado(2, datas[21], x, y, 0); x = x + N_L1[4];
-                cb.Esenatextoalineado(2, datas[22], x, y, 0); x = x + N_L1[5];
-                cb.Esenatextoalineado(2, datas[23], x, y, 0); x = x + N_L1[6];
-                cb.Esenatextoalineado(2, datas[24], x, y, 0); x = x + N_L1[7];
-                cb.Esenatextoalineado(2, datas[25], x, y, 0); x = x + N_L1[8];
-                cb.Esenatextoalineado(2, datas[26], x, y, 0); x = x + N_L1[9];
-                cb.Esenatextoalineado(2, datas[27], x, y, 0); x = x + N_L1[10];
-                cb.Esenatextoalineado(2, datas[28], x, y, 0);
+                cb.ShowTextAligned(2, datas[19], x, y, 0); x = x + N_L1[2];
+                cb.ShowTextAligned(2, datas[20], x, y, 0); x = x + N_L1[3];
+                cb.ShowTextAligned(2, datas[21], x, y, 0); x = x + N_L1[4];
+                cb.ShowTextAligned(2, datas[22], x, y, 0); x = x + N_L1[5];
+                cb.ShowTextAligned(2, datas[23], x, y, 0); x = x + N_L1[6];
+                cb.ShowTextAligned(2, datas[24], x, y, 0); x = x + N_L1[7];
+                cb.ShowTextAligned(2, datas[25], x, y, 0); x = x + N_L1[8];
+                cb.ShowTextAligned(2, datas[26], x, y, 0); x = x + N_L1[9];
+                cb.ShowTextAligned(2, datas[27], x, y, 0); x = x + N_L1[10];
+                cb.ShowTextAligned(2, datas[28], x, y, 0);
                 y = y - z2;
 
                 x = N_L1[1];
-                cb.Esenatextoalineado(2, datas[29], x, y, 0); x = x + N_L1[2];
-                cb.Esenatextoalineado(2, datas[30], x, y, 0); x = x + N_L1[3];
-                cb.Esenatextoalineado(2, datas[31], x, y, 0); x = x + N_L1[4];
-                cb.Esenatextoalineado(2, datas[32], x, y, 0); x = x + N_L1[5];
-                cb.Esenatextoalineado(2, datas[33], x, y, 0); x = x + N_L1[6];
-                cb.Esenatextoalineado(2, datas[34], x, y, 0); x = x + N_L1[7];
-                cb.Esenatextoalineado(2, datas[35], x, y, 0); x = x + N_L1[8];
-                cb.Esenatextoalineado(2, datas[36], x, y, 0); x = x + N_L1[9];
-                cb.Esenatextoalineado(2, datas[37], x, y, 0); x = x + N_L1[10];
-                cb.Esenatextoalineado(2, datas[38], x, y, 0);
+                cb.ShowTextAligned(2, datas[29], x, y, 0); x = x + N_L1[2];
+                cb.ShowTextAligned(2, datas[30], x, y, 0); x = x + N_L1[3];
+                cb.ShowTextAligned(2, datas[31], x, y, 0); x = x + N_L1[4];
+                cb.ShowTextAligned(2, datas[32], x, y, 0); x = x + N_L1[5];
+                cb.ShowTextAligned(2, datas[33], x, y, 0); x = x + N_L1[6];
+                cb.ShowTextAligned(2, datas[34], x, y, 0); x = x + N_L1[7];
+                cb.ShowTextAligned(2, datas[35], x, y, 0); x = x + N_L1[8];
+                cb.ShowTextAligned(2, datas[36], x, y, 0); x = x + N_L1[9];
+                cb.ShowTextAligned(2, datas[37], x, y, 0); x = x + N_L1[10];
+                cb.ShowTextAligned(2, datas[38], x, y, 0);
                 y = y - z2;
 
                 x = N_L1[1];
-                cb.Esenatextoalineado(2, datas[39], x, y, 0); x = x + N_L1[2];
-                cb.Esenatextoalineado(2, datas[40], x, y, 0); x = x + N_L1[3];
-                cb.Esenatextoalineado(2, datas[41], x, y, 0); x = x + N_L1[4];
-                cb.Esenatextoalineado(2, datas[42], x, y, 0); x = x + N_L1[5];
-                cb.Esenatextoalineado(2, datas[43], x, y, 0); x = x + N_L1[6];
-                cb.Esenatextoalineado(2, datas[44], x, y, 0); x = x + N_L1[7];
-                cb.Esenatextoalineado(2, datas[45], x, y, 0); x = x + N_L1[8];
-                cb.Esenatextoalineado(2, datas[46], x, y, 0); x = x + N_L1[9];
-                cb.Esenatextoalineado(2, datas[47], x, y, 0); x = x + N_L1[10];
-                cb.Esenatextoalineado(2, datas[48], x, y, 0);
+                cb.ShowTextAligned(2, datas[39], x, y, 0); x = x + N_L1[2];
+                cb.ShowTextAligned(2, datas[40], x, y, 0); x = x + N_L1[3];
+                cb.ShowTextAligned(2, datas[41], x, y, 0); x = x + N_L1[4];
+                cb.ShowTextAligned(2, datas[42], x, y, 0); x = x + N_L1[5];
+                cb.ShowTextAligned(2, datas[43], x, y, 0); x = x + N_L1[6];
+                cb.ShowTextAligned(2, datas[44], x, y, 0); x = x + N_L1[7];
+                cb.ShowTextAligned(2, datas[45], x, y, 0); x = x + N_L1[8];
+                cb.ShowTextAligned(2, datas[46], x, y, 0); x = x + N_L1[9];
+                cb.ShowTextAligned(2, datas[47], x, y, 0); x = x + N_L1[10];
+                cb.ShowTextAligned(2, datas[48], x, y, 0);
                 y = y - z2;
 
                 x = N_L1[1];
-                cb.Esenatextoalineado(2, datas[49], x, y, 0); x = x + N_L1[2];
-                cb.Esenatextoalineado(2, datas[50], x, y, 0); x = x + N_L1[3];
-                cb.Esenatextoalineado(2, datas[51], x, y, 0); x = x + N_L1[4];
-                cb.Esenatextoalineado(2, datas[52], x, y, 0); x = x + N_L1[5];
-                cb.Esenatextoalineado(2, datas[53], x, y, 0); x = x + N_L1[6];
-                cb.Esenatextoalineado(2, datas[54], x, y, 0); x = x + N_L1[7];
-                cb.Esenatextoalineado(2, datas[55], x, y, 0); x = x + N_L1[8];
-                cb.Esenatextoalineado(2, datas[56], x, y, 0); x = x + N_L1[9];
-                cb.Esenatextoalineado(2, datas[57], x, y, 0); x = x + N_L1[10];
-                cb.Esenatextoalineado(2, datas[58], x, y, 0);
+                cb.ShowTextAligned(2, datas[49], x, y, 0); x = x + N_L1[2];
+                cb.ShowTextAligned(2, datas[50], x, y, 0); x = x + N_L1[3];
+                cb.ShowTextAligned(2, datas[51], x, y, 0); x = x + N_L1[4];
+                cb.ShowTextAligned(2, datas[52], x, y, 0); x = x + N_L1[5];
+                cb.ShowTextAligned(2, datas[53], x, y, 0); x = x + N_L1[6];
+                cb.ShowTextAligned(2, datas[54], x, y, 0); x = x + N_L1[7];
+                cb.ShowTextAligned(2, datas[55], x, y, 0); x = x + N_L1[8];
+                cb.ShowTextAligned(2, datas[56], x, y, 0); x = x + N_L1[9];
+                cb.ShowTextAligned(2, datas[57], x, y, 0); x = x + N_L1[10];
+                cb.ShowTextAligned(2, datas[58], x, y, 0);
                 y = y - z2;
 
                 x = N_L1[1];
-                cb.Esenatextoalineado(2, datas[59], x, y, 0); x = x + N_L1[2];
-                cb.Esenatextoalineado(2, datas[60], x, y, 0); x = x + N_L1[3];
-                cb.Esenatextoalineado(2, datas[61], x, y, 0); x = x + N_L1[4];
-                cb.Esenatextoalineado(2, datas[62], x, y, 0); x = x + N_L1[5];
-                cb.Esenatextoalineado(2, datas[63], x, y, 0); x = x + N_L1[6];
-                cb.Esenatextoalineado(2, datas[64], x, y, 0); x = x + N_L1[7];
-                cb.Esenatextoalineado(2, datas[65], x, y, 0); x = x + N_L1[8];
-                cb.Esenatextoalineado(2, datas[66], x, y, 0); x = x + N_L1[9];
-                cb.Esenatextoalineado(2, datas[67], x, y, 0); x = x + N_L1[10];
-                cb.Esenatextoalineado(2, datas[68], x, y, 0);
+                cb.ShowTextAligned(2, datas[59], x, y, 0); x = x + N_L1[2];
+                cb.ShowTextAligned(2, datas[60], x, y, 0); x = x + N_L1[3];
+                cb.ShowTextAligned(2, datas[61], x, y, 0); x = x + N_L1[4];
+                cb.ShowTextAligned(2, datas[62], x, y, 0); x = x + N_L1[5];
+                cb.ShowTextAligned(2, datas[63], x, y, 0); x = x + N_L1[6];
+                cb.ShowTextAligned(2, datas[64], x, y, 0); x = x + N_L1[7];
+                cb.ShowTextAligned(2, datas[65], x, y, 0); x = x + N_L1[8];
+                cb.ShowTextAligned(2, datas[66], x, y, 0); x = x + N_L1[9];
+                cb.ShowTextAligned(2, datas[67], x, y, 0); x = x + N_L1[10];
+                cb.ShowTextAligned(2, datas[68], x, y, 0);
                 y = y - z2;
 
                 x = N_L1[1];
-                cb.Esenatextoalineado(2, datas[69], x, y, 0); x = x + N_L1[2];
-                cb.Esenatextoalineado(2, datas[70], x, y, 0); x = x + N_L1[3];
-                cb.Esenatextoalineado(2, datas[71], x, y, 0); x = x + N_L1[4];
-                cb.Esenatextoalineado(2, datas[72], x, y, 0); x = x + N_L1[5];
-                cb.Esenatextoalineado(2, datas[73], x, y, 0); x = x + N_L1[6];
-                cb.Esenatextoalineado(2, datas[74], x, y, 0); x = x + N_L1[7];
-                cb.Esenatextoalineado(2, datas[75], x, y, 0); x = x + N_L1[8];
-                cb.Esenatextoalineado(2, datas[76], x, y, 0); x = x + N_L1[9];
-                cb.Esenatextoalineado(2, datas[77], x, y, 0); x = x + N_L1[10];
-                cb.Esenatextoalineado(2, datas[78], x, y, 0);
+                cb.ShowTextAligned(2, datas[69], x, y, 0); x = x + N_L1[2];
+                cb.ShowTextAligned(2, datas[70], x, y, 0); x = x + N_L1[3];
+                cb.ShowTextAligned(2, datas[71], x, y, 0); x = x + N_L1[4];
+                cb.ShowTextAligned(2, datas[72], x, y, 0); x = x + N_L1[5];
+                cb.ShowTextAligned(2, datas[73], x, y, 0); x = x + N_L1[6];
+                cb.ShowTextAligned(2, datas[74], x, y, 0); x = x + N_L1[7];
+                cb.ShowTextAligned(2, datas[75], x, y, 0); x = x + N_L1[8];
+                cb.ShowTextAligned(2, datas[76], x, y, 0); x = x + N_L1[9];
+                cb.ShowTextAligned(2, datas[77], x, y, 0); x = x + N_L1[10];
+                cb.ShowTextAligned(2, datas[78], x, y, 0);
                 y = y - z2;
 
                 x = N_L1[1];
-                cb.Esenatextoalineado(2, datas[79], x, y, 0); x = x + N_L1[2];
-                cb.Esenatextoalineado(2, datas[80], x, y, 0); x = x + N_L1[3];
-                cb.Esenatextoalineado(2, datas[81], x, y, 0); x = x + N_L1[4];
-                cb.Esenatextoalineado(2, datas[82], x, y, 0); x = x + N_L1[5];
-                cb.Esenatextoalineado(2, datas[83], x, y, 0); x = x + N_L1[6];
-                cb.Esenatextoalineado(2, datas[84], x, y, 0); x = x + N_L1[7];
-                cb.Esenatextoalineado(2, datas[85], x, y, 0); x = x + N_L1[8];
-                cb.Esenatextoalineado(2, datas[86], x, y, 0); x = x + N_L1[9];
-                cb.Esenatextoalineado(2, datas[87], x, y, 0); x = x + N_L1[10];
-                cb.Esenatextoalineado(2, datas[88], x, y, 0);
+                cb.ShowTextAligned(2, datas[79], x, y, 0); x = x + N_L1[2];
+                cb.ShowTextAligned(2, datas[80], x, y, 0); x = x + N_L1[3];
+                cb.ShowTextAligned(2, datas[81], x, y, 0); x = x + N_L1[4];
+                cb.ShowTextAligned(2, datas[82], x, y, 0); x = x + N_L1[5];
+                cb.ShowTextAligned(2, datas[83], x, y, 0); x = x + N_L1[6];
+                cb.ShowTextAligned(2, datas[84], x, y, 0); x = x + N_L1[7];
+                cb.ShowTextAligned(2, datas[85], x, y, 0); x = x + N_L1[8];
+                cb.ShowTextAligned(2, datas[86], x, y, 0); x = x + N_L1[9];
+                cb.ShowTextAligned(2, datas[87], x, y, 0); x = x + N_L1[10];
+                cb.ShowTextAligned(2, datas[88], x, y, 0);
                 y = y - z2;
 
                 x = N_L1[1];
-                cb.Esenatextoalineado(2, datas[89], x, y, 0); x = x + N_L1[2];
-                cb.Esenatextoalineado(2, datas[90], x, y, 0); x = x + N_L1[3];
-                cb.Esenatextoalineado(2, datas[91], x, y, 0); x = x + N_L1[4];
-                cb.Esenatextoalineado(2, datas[92], x, y, 0); x = x + N_L1[5];
-                cb.Esenatextoalineado(2, datas[93], x, y, 0); x = x + N_L1[6];
-                cb.Esenatextoalineado(2, datas[94], x, y, 0); x = x + N_L1[7];
-                cb.Esenatextoalineado(2, datas[95], x, y, 0); x = x + N_L1[8];
-                cb.Esenatextoalineado(2, datas[96], x, y, 0); x = x + N_L1[9];
-                cb.Esenatextoalineado(2, datas[97], x, y, 0); x = x + N_L1[10];
-                cb.Esenatextoalineado(2, datas[98], x, y, 0);
+                cb.ShowTextAligned(2, datas[89], x, y, 0); x = x + N_L1[2];
+                cb.ShowTextAligned(2, datas[90], x, y, 0); x = x + N_L1[3];
+                cb.ShowTextAligned(2, datas[91], x, y, 0); x = x + N_L1[4];
+                cb.ShowTextAligned(2, datas[92], x, y, 0); x = x + N_L1[5];
+                cb.ShowTextAligned(2, datas[93], x, y, 0); x = x + N_L1[6];
+                cb.ShowTextAligned(2, datas[94], x, y, 0); x = x + N_L1[7];
+                cb.ShowTextAligned(2, datas[95], x, y, 0); x = x + N_L1[8];
+                cb.ShowTextAligned(2, datas[96], x, y, 0); x = x + N_L1[9];
+                cb.ShowTextAligned(2, datas[97], x, y, 0); x = x + N_L1[10];
+                cb.ShowTextAligned(2, datas[98], x, y, 0);
                 y = y - z2;
 
                 x = N_L1[1];
-                cb.Esenatextoalineado(2, datas[99], x, y, 0); x = x + N_L1[2];
-                cb.Esenatextoalineado(2, datas[100], x, y, 0); x = x + N_L1[3];
-                cb.Esenatextoalineado(2, datas[101], x, y, 0); x = x + N_L1[4];
-                cb.Esenatextoalineado(2, datas[102], x, y, 0); x = x + N_L1[5];
-                cb.Esenatextoalineado(2, datas[103], x, y, 0); x = x + N_L1[6];
-                cb.Esenatextoalineado(2, datas[104], x, y, 0); x = x + N_L1[7];
-                cb.Esenatextoalineado(2, datas[105], x, y, 0); x = x + N_L1[8];
-                cb.Esenatextoalineado(2, datas[106], x, y, 0); x = x + N_L1[9];
-                cb.Esenatextoalineado(2, datas[107], x, y, 0); x = x + N_L1[10];
-                cb.Esenatextoalineado(2, datas[108], x, y, 0);
+                cb.ShowTextAligned(2, datas[99], x, y, 0); x = x + N_L1[2];
+                cb.ShowTextAligned(2, datas[100], x, y, 0); x = x + N_L1[3];
+                cb.ShowTextAligned(2, datas[101], x, y, 0); x = x + N_L1[4];
+                cb.ShowTextAligned(2, datas[102], x, y, 0); x = x + N_L1[5];
+                cb.ShowTextAligned(2, datas[103], x, y, 0); x = x + N_L1[6];
+                cb.ShowTextAligned(2, datas[104], x, y, 0); x = x + N_L1[7];
+                cb.ShowTextAligned(2, datas[105], x, y, 0); x = x + N_L1[8];
+                cb.ShowTextAligned(2, datas[106], x, y, 0); x = x + N_L1[9];
+                cb.ShowTextAligned(2, datas[107], x, y, 0); x = x + N_L1[10];
+                cb.ShowTextAligned(2, datas[108], x, y, 0);
                 y = y - z2;
 
                 x = N_L1[1];
-                cb.Esenatextoalineado(2, datas[109], x, y, 0); x = x + N_L1[2];
-                cb.Esenatextoalineado(2, datas[110], x, y, 0); x = x + N_L1[3];
-                cb.Esenatextoalineado(2, datas[111], x, y, 0); x = x + N_L1[4];
-                cb.Esenatextoalineado(2, datas[112], x, y, 0); x = x + N_L1[5];
-                cb.Esenatextoalineado(2, datas[113], x, y, 0); x = x + N_L1[6];
-                cb.Esenatextoalineado(2, datas[114], x, y, 0); x = x + N_L1[7];
-                cb.Esenatextoalineado(2, datas[115], x, y, 0); x = x + N_L1[8];
-                cb.Esenatextoalineado(2, datas[116], x, y, 0); x = x + N_L1[9];
-                cb.Esenatextoalineado(2, datas[117], x, y, 0); x = x + N_L1[10];
-                cb.Esenatextoalineado(2, datas[118], x, y, 0);
+                cb.ShowTextAligned(2, datas[109], x, y, 0); x = x + N_L1[2];
+                cb.ShowTextAligned(2, datas[110], x, y, 0); x = x + N_L1[3];
+                cb.ShowTextAligned(2, datas[111], x, y, 0); x = x + N_L1[4];
+                cb.ShowTextAligned(2, datas[112], x, y, 0); x = x + N_L1[5];
+                cb.ShowTextAligned(2, datas[113], x, y, 0); x = x + N_L1[6];
+                cb.ShowTextAligned(2, datas[114], x, y, 0); x = x + N_L1[7];
+                cb.ShowTextAligned(2, datas[115], x, y, 0); x = x + N_L1[8];
+                cb.ShowTextAligned(2, datas[116], x, y, 0); x = x + N_L1[9];
+                cb.ShowTextAligned(2, datas[117], x, y, 0); x = x + N_L1[10];
+                cb.ShowTextAligned(2, datas[118], x, y, 0);
                 y = y - z2;
 
                 x = N_L1[1];
-                cb.Esenatextoalineado(2, datas[119], x, y, 0); x = x + N_L1[2];
-                cb.Esenatextoalineado(2, datas[120], x, y, 0); x = x + N_L1[3];
-                cb.Esenatextoalineado(2, datas[121], x, y, 0); x = x + N_L1[4];
-                cb.Esenatextoalineado(2, datas[122], x, y, 0); x = x + N_L1[5];
-                cb.Esenatextoalineado(2, datas[123], x, y, 0); x = x + N_L1[6];
-                cb.Esenatextoalineado(2, datas[124], x, y, 0); x = x + N_L1[7];
-                cb.Esenatextoalineado(2, datas[125], x, y, 0); x = x + N_L1[8];
-                cb.Esenatextoalineado(2, datas[126], x, y, 0); x = x + N_L1[9];
-                cb.Esenatextoalineado(2, datas[127], x, y, 0); x = x + N_L1[10];
-                cb.Esenatextoalineado(2, datas[128], x, y, 0);
+                cb.ShowTextAligned(2, datas[119], x, y, 0); x = x + N_L1[2];
+                cb.ShowTextAligned(2, datas[120], x, y, 0); x = x + N_L1[3];
+                cb.ShowTextAligned(2, datas[121], x, y, 0); x = x + N_L1[4];
+                cb.ShowTextAligned(2, datas[122], x, y, 0); x = x + N_L1[5];
+                cb.ShowTextAligned(2, datas[123], x, y, 0); x = x + N_L1[6];
+                cb.ShowTextAligned(2, datas[124], x, y, 0); x = x + N_L1[7];
+                cb.ShowTextAligned(2, datas[125], x, y, 0); x = x + N_L1[8];
+                cb.ShowTextAligned(2, datas[126], x, y, 0); x = x + N_L1[9];
+                cb.ShowTextAligned(2, datas[127], x, y, 0); x = x + N_L1[10];
+                cb.ShowTextAligned(2, datas[128], x, y, 0);
                 y = y - z2;
                 //
 
@@ -381,57 +381,57 @@ namespace GarveMex
                 // width-479, and the rest are steps. There are six rows of six values, datas[129]
                 // to [164].
                 x2 = N_L[1];
-                cb.Esenatextoalineado(2, datas[129], x2, y, 0); x2 = x2 + N_L[2];
-                cb.Esenatextoalineado(2, datas[130], x2, y, 0); x2 = x2 + N_L[3];
-                cb.Esenatextoalineado(2, datas[131], x2, y, 0); x2 = x2 + N_L[4];
-                cb.Esenatextoalineado(2, datas[132], x2, y, 0); x2 = x2 + N_L[5];
-                cb.Esenatextoalineado(2, datas[133], x2, y, 0); x2 = x2 + N_L[6];
-                cb.Esenatextoalineado(2, datas[134], x2, y, 0);
+                cb.ShowTextAligned(2, datas[129], x2, y, 0); x2 = x2 + N_L[2];
+                cb.ShowTextAligned(2, datas[130], x2, y, 0); x2 = x2 + N_L[3];
+                cb.ShowTextAligned(2, datas[131], x2, y, 0); x2 = x2 + N_L[4];
+                cb.ShowTextAligned(2, datas[132], x2, y, 0); x2 = x2 + N_L[5];
+                cb.ShowTextAligned(2, datas[133], x2, y, 0); x2 = x2 + N_L[6];
+                cb.ShowTextAligned(2, datas[134], x2, y, 0);
                 y = y - z2;
 
                 x2 = N_L[1];
-                cb.Esenatextoalineado(2, datas[135], x2, y, 0); x2 = x2 + N_L[2];
-                cb.Esenatextoalineado(2, datas[136], x2, y, 0); x2 = x2 + N_L[3];
-                cb.Esenatextoalineado(2, datas[137], x2, y, 0); x2 = x2 + N_L[4];
-                cb.Esenatextoalineado(2, datas[138], x2, y, 0); x2 = x2 + N_L[5];
-                cb.Esenatextoalineado(2, datas[139], x2, y, 0); x2 = x2 + N_L[6];
-                cb.Esenatextoalineado(2, datas[140], x2, y, 0);
+                cb.ShowTextAligned(2, datas[135], x2, y, 0); x2 = x2 + N_L[2];
+                cb.ShowTextAligned(2, datas[136], x2, y, 0); x2 = x2 + N_L[3];
+                cb.ShowTextAligned(2, datas[137], x2, y, 0); x2 = x2 + N_L[4];
+                cb.ShowTextAligned(2, datas[138], x2, y, 0); x2 = x2 + N_L[5];
+                cb.ShowTextAligned(2, datas[139], x2, y, 0); x2 = x2 + N_L[6];
+                cb.ShowTextAligned(2, datas[140], x2, y, 0);
                 y = y - z2;
 
                 x2 = N_L[1];
-                cb.Esenatextoalineado(2, datas[141], x2, y, 0); x2 = x2 + N_L[2];
-                cb.Esenatextoalineado(2, datas[142], x2, y, 0); x2 = x2 + N_L[3];
-                cb.Esenatextoalineado(2, datas[143], x2, y, 0); x2 = x2 + N_L[4];
-                cb.Esenatextoalineado(2, datas[144], x2, y, 0); x2 = x2 + N_L[5];
-                cb.Esenatextoalineado(2, datas[145], x2, y, 0); x2 = x2 + N_L[6];
-                cb.Esenatextoalineado(2, datas[146], x2, y, 0);
+                cb.ShowTextAligned(2, datas[141], x2, y, 0); x2 = x2 + N_L[2];
+                cb.ShowTextAligned(2, datas[142], x2, y, 0); x2 = x2 + N_L[3];
+                cb.ShowTextAligned(2, datas[143], x2, y, 0); x2 = x2 + N_L[4];
+                cb.ShowTextAligned(2, datas[144], x2, y, 0); x2 = x2 + N_L[5];
+                cb.ShowTextAligned(2, datas[145], x2, y, 0); x2 = x2 + N_L[6];
+                cb.ShowTextAligned(2, datas[146], x2, y, 0);
                 y = y - z2;
 
                 x2 = N_L[1];
-                cb.Esenatextoalineado(2, datas[147], x2, y, 0); x2 = x2 + N_L[2];
-                cb.Esenatextoalineado(2, datas[148], x2, y, 0); x2 = x2 + N_L[3];
-                cb.Esenatextoalineado(2, datas[149], x2, y, 0); x2 = x2 + N_L[4];
-                cb.Esenatextoalineado(2, datas[150], x2, y, 0); x2 = x2 + N_L[5];
-                cb.Esenatextoalineado(2, datas[151], x2, y, 0); x2 = x2 + N_L[6];
-                cb.Esenatextoalineado(2, datas[152], x2, y, 0);
+                cb.ShowTextAligned(2, datas[147], x2, y, 0); x2 = x2 + N_L[2];
+                cb.ShowTextAligned(2, datas[148], x2, y, 0); x2 = x2 + N_L[3];
+                cb.ShowTextAligned(2, datas[149], x2, y, 0); x2 = x2 + N_L[4];
+                cb.ShowTextAligned(2, datas[150], x2, y, 0); x2 = x2 + N_L[5];
+                cb.ShowTextAligned(2, datas[151], x2, y, 0); x2 = x2 + N_L[6];
+                cb.ShowTextAligned(2, datas[152], x2, y, 0);
                 y = y - z2;
 
                 x2 = N_L[1];
-                cb.Esenatextoalineado(2, datas[153], x2, y, 0); x2 = x2 + N_L[2];
-                cb.Esenatextoalineado(2, datas[154], x2, y, 0); x2 = x2 + N_L[3];
-                cb.Esenatextoalineado(2, datas[155], x2, y, 0); x2 = x2 + N_L[4];
-                cb.Esenatextoalineado(2, datas[156], x2, y, 0); x2 = x2 + N_L[5];
-                cb.Esenatextoalineado(2, datas[157], x2, y, 0); x2 = x2 + N_L[6];
-                cb.Esenatextoalineado(2, datas[158], x2, y, 0);
+                cb.ShowTextAligned(2, datas[153], x2, y, 0); x2 = x2 + N_L[2];
+                cb.ShowTextAligned(2, datas[154], x2, y, 0); x2 = x2 + N_L[3];
+                cb.ShowTextAligned(2, datas[155], x2, y, 0); x2 = x2 + N_L[4];
+                cb.ShowTextAligned(2, datas[156], x2, y, 0); x2 = x2 + N_L[5];
+                cb.ShowTextAligned(2, datas[157], x2, y, 0); x2 = x2 + N_L[6];
+                cb.ShowTextAligned(2, datas[158], x2, y, 0);
                 y = y - z2;
 
                 x2 = N_L[1];
-                cb.Esenatextoalineado(2, datas[159], x2, y, 0); x2 = x2 + N_L[2];
-                cb.Esenatextoalineado(2, datas[160], x2, y, 0); x2 = x2 + N_L[3];
-                cb.Esenatextoalineado(2, datas[161], x2, y, 0); x2 = x2 + N_L[4];
-                cb.Esenatextoalineado(2, datas[162], x2, y, 0); x2 = x2 + N_L[5];
-                cb.Esenatextoalineado(2, datas[163], x2, y, 0); x2 = x2 + N_L[6];
-                cb.Esenatextoalineado(2, datas[164], x2, y, 0);
+                cb.ShowTextAligned(2, datas[159], x2, y, 0); x2 = x2 + N_L[2];
+                cb.ShowTextAligned(2, datas[160], x2, y, 0); x2 = x2 + N_L[3];
+                cb.ShowTextAligned(2, datas[161], x2, y, 0); x2 = x2 + N_L[4];
+                cb.ShowTextAligned(2, datas[162], x2, y, 0); x2 = x2 + N_L[5];
+                cb.ShowTextAligned(2, datas[163], x2, y, 0); x2 = x2 + N_L[6];
+                cb.ShowTextAligned(2, datas[164], x2, y, 0);
                 y = y - z2;
 
 
@@ -440,7 +440,7 @@ namespace GarveMex
 
                 cb.SetFontAndSize(bf, 6);
                 // height - height + 50 is 50 points above the bottom edge, printed at 6 points.
-                cb.Esenatextoalineado(0, trampa.Company, width - 350, height - height + 50, 0);
+                cb.ShowTextAligned(0, trampa.Company, width - 350, height - height + 50, 0);
 
 
 
@@ -458,9 +458,9 @@ namespace GarveMex
 
                     cb.SetFontAndSize(bc, 17);
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (width - 420), height - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (width - 420), height - 52, 90);
 
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (width - 220), height - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (width - 220), height - 52, 90);
                     cb.EndText();
 
                 }
@@ -472,7 +472,7 @@ namespace GarveMex
                 {
                     cb.SetFontAndSize(bf, 170);
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "VOID", width - 20, height - 252, 0);
+                    cb.ShowTextAligned(2, "VOID", width - 20, height - 252, 0);
                     cb.EndText();
                 }
 

@@ -108,20 +108,20 @@ namespace GarveMex
 				// anything before the last nine is never drawn.
 				if (heding[posarena].Length > 8)
 				{
-					cb.Esenatextoalineado(0, heding[posarena].Substring(heding[posarena].Length - 9, 1), x01, y01);
+					cb.ShowTextAligned(0, heding[posarena].Substring(heding[posarena].Length - 9, 1), x01, y01, 0);
 				}
 
 				x01 += espaciohorizdatos;
 
 				if (heding[posarena].Length > 7)
 				{
-					cb.Esenatextoalineado(0, heding[posarena].Substring(heding[posarena].Length - 8, 1), x01, y01);
+					cb.ShowTextAligned(0, heding[posarena].Substring(heding[posarena].Length - 8, 1), x01, y01, 0);
 				}
 
 				x01 += espaciohorizdatos;
 				if (heding[posarena].Length > 6)
 				{
-					cb.Esenatextoalineado(0, heding[posarena].Substring(heding[posarena].Length - 7, 1), x01, y01);
+					cb.ShowTextAligned(0, heding[posarena].Substring(heding[posarena].Length - 7, 1), x01, y01, 0);
 				}
 
 				// A double step, nudged by one point, separates the first group of three boxes
@@ -131,38 +131,38 @@ namespace GarveMex
 				x01 += 1;
 				if (heding[posarena].Length > 5)
 				{
-					cb.Esenatextoalineado(0, heding[posarena].Substring(heding[posarena].Length - 6, 1), x01, y01);
+					cb.ShowTextAligned(0, heding[posarena].Substring(heding[posarena].Length - 6, 1), x01, y01, 0);
 				}
 
 				x01 += espaciohorizdatos;
 				if (heding[posarena].Length > 4)
 				{
-					cb.Esenatextoalineado(0, heding[posarena].Substring(heding[posarena].Length - 5, 1), x01, y01);
+					cb.ShowTextAligned(0, heding[posarena].Substring(heding[posarena].Length - 5, 1), x01, y01, 0);
 				}
 
 				x01 += espaciohorizdatos*2;
 				x01 -= 1;
 				if (heding[posarena].Length > 3)
 				{
-					cb.Esenatextoalineado(0, heding[posarena].Substring(heding[posarena].Length - 4, 1), x01, y01);
+					cb.ShowTextAligned(0, heding[posarena].Substring(heding[posarena].Length - 4, 1), x01, y01, 0);
 				}
 
 				x01 += espaciohorizdatos;
 				if (heding[posarena].Length > 2)
 				{
-					cb.Esenatextoalineado(0, heding[posarena].Substring(heding[posarena].Length - 3, 1), x01, y01);
+					cb.ShowTextAligned(0, heding[posarena].Substring(heding[posarena].Length - 3, 1), x01, y01, 0);
 				}
 
 				x01 += espaciohorizdatos;
 				if (heding[posarena].Length > 1)
 				{
-					cb.Esenatextoalineado(0, heding[posarena].Substring(heding[posarena].Length - 2, 1), x01, y01);
+					cb.ShowTextAligned(0, heding[posarena].Substring(heding[posarena].Length - 2, 1), x01, y01, 0);
 				}
 
 				x01 += espaciohorizdatos;
 				if (heding[posarena].Length > 0)
 				{
-					cb.Esenatextoalineado(0, heding[posarena].Substring(heding[posarena].Length - 1, 1), x01, y01);
+					cb.ShowTextAligned(0, heding[posarena].Substring(heding[posarena].Length - 1, 1), x01, y01, 0);
 				}
 				x = leftside - 400;
 				y = headserinch - 100;
@@ -172,7 +172,7 @@ namespace GarveMex
 				// This field is written only when DataTopr is set.
 				if (DataTopr != null)
 				{
-					cb.Esenatextoalineado(2, DataTopr[48], x + 59, y + 17);
+					cb.ShowTextAligned(2, DataTopr[48], x + 59, y + 17, 0);
 				}
 				string Nenter="";
 				string EMail="";
@@ -201,12 +201,12 @@ namespace GarveMex
 				{
 					cb.SetFontAndSize(bf, 8);
 				}
-				cb.Esenatextoalineado(0, Nenter, x, y);
+				cb.ShowTextAligned(0, Nenter, x, y, 0);
 
 				y -= espaciovertodos + 2;
 				// Resets the size, since the name line may have switched to 8.
 				cb.SetFontAndSize(bf, 11);
-				cb.Esenatextoalineado(0, EMail, x, y);
+				cb.ShowTextAligned(0, EMail, x, y, 0);
 
 
 
@@ -261,20 +261,20 @@ namespace GarveMex
 				// entries from its start (up to +78). A shorter array throws, and the method
 				// returns false.
 				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord+1], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord+1], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 1], x, y);
+					cb.ShowTextAligned(2, datas[pri + 1], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 1], x, y);
+					cb.ShowTextAligned(2, datas[pro + 1], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -282,20 +282,20 @@ namespace GarveMex
 				x += anchodatos[6];
 				y -= espaciovertodos;
 				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord + 4], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 4], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 4], x, y);
+					cb.ShowTextAligned(2, datas[pri + 4], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 4], x, y);
+					cb.ShowTextAligned(2, datas[pro + 4], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -304,20 +304,20 @@ namespace GarveMex
 				y -= espaciovertodos;
 				x = anchodatos[1];
 
-				cb.Esenatextoalineado(2, datas[POsrecord + 7], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 7], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 7], x, y);
+					cb.ShowTextAligned(2, datas[pri + 7], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 7], x, y);
+					cb.ShowTextAligned(2, datas[pro + 7], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -325,20 +325,20 @@ namespace GarveMex
 				x += anchodatos[6];
 				y -= espaciovertodos;
 				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord + 9], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 9], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 9], x, y);
+					cb.ShowTextAligned(2, datas[pri + 9], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 9], x, y);
+					cb.ShowTextAligned(2, datas[pro + 9], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -347,20 +347,20 @@ namespace GarveMex
 				y -= espaciovertodos * 4.5f;
 				x = anchodatos[1];
 
-				cb.Esenatextoalineado(2, datas[POsrecord + 11], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 11], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 11], x, y);
+					cb.ShowTextAligned(2, datas[pri + 11], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 11], x, y);
+					cb.ShowTextAligned(2, datas[pro + 11], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -370,20 +370,20 @@ namespace GarveMex
 				x = anchodatos[1];
 
 
-				cb.Esenatextoalineado(2, datas[POsrecord + 14], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 14], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 14], x, y);
+					cb.ShowTextAligned(2, datas[pri + 14], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 14], x, y);
+					cb.ShowTextAligned(2, datas[pro + 14], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -391,20 +391,20 @@ namespace GarveMex
 				x += anchodatos[6];
 				y -= espaciovertodos;
 				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord + 17], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 17], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 17], x, y);
+					cb.ShowTextAligned(2, datas[pri + 17], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 17], x, y);
+					cb.ShowTextAligned(2, datas[pro + 17], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -412,20 +412,20 @@ namespace GarveMex
 				x += anchodatos[6];
 				y -= espaciovertodos;
 				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord + 19], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 19], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 19], x, y);
+					cb.ShowTextAligned(2, datas[pri + 19], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 19], x, y);
+					cb.ShowTextAligned(2, datas[pro + 19], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -436,20 +436,20 @@ namespace GarveMex
 				espaciovertodos += 3;
 				cb.SetFontAndSize(bf, 11);
 				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord + 21], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 21], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 21], x, y);
+					cb.ShowTextAligned(2, datas[pri + 21], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 21], x, y);
+					cb.ShowTextAligned(2, datas[pro + 21], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -457,20 +457,20 @@ namespace GarveMex
 				x += anchodatos[6];
 				y -= espaciovertodos *1.3f;
 				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord + 23], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 23], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 23], x, y);
+					cb.ShowTextAligned(2, datas[pri + 23], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 23], x, y);
+					cb.ShowTextAligned(2, datas[pro + 23], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -479,20 +479,20 @@ namespace GarveMex
 				y -= espaciovertodos;
 				espaciovertodos += 1.5f;
 				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord + 25], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 25], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 25], x, y);
+					cb.ShowTextAligned(2, datas[pri + 25], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 25], x, y);
+					cb.ShowTextAligned(2, datas[pro + 25], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -500,19 +500,19 @@ namespace GarveMex
 				x += anchodatos[6];
 				y -= espaciovertodos;
 				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord + 27], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 27], x, y, 0);
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 27], x, y);
+					cb.ShowTextAligned(2, datas[pri + 27], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 27], x, y);
+					cb.ShowTextAligned(2, datas[pro + 27], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -520,42 +520,20 @@ namespace GarveMex
 				x += anchodatos[6];
 				y -= espaciovertodos;
 				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord + 29], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 29], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 29], x, y);
+					cb.ShowTextAligned(2, datas[pri + 29], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 29], x, y);
-				}
-
-				x += anchodatos[4];
-				x += anchodatos[5];
-				x += anchodatos[6];
-				y -= espaciovertodos;
-				x = anchodatos[1];
-
-				cb.Esenatextoalineado(2, datas[POsrecord + 31], x, y);
-
-
-				x += anchodatos[2];
-				if (Note)
-				{
-					cb.Esenatextoalineado(2, datas[pri + 31], x, y);
-				}
-
-
-				x += anchodatos[3];
-				if (Notet)
-				{
-					cb.Esenatextoalineado(2, datas[pro + 31], x, y);
+					cb.ShowTextAligned(2, datas[pro + 29], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -564,104 +542,20 @@ namespace GarveMex
 				y -= espaciovertodos;
 				x = anchodatos[1];
 
-				cb.Esenatextoalineado(2, datas[POsrecord + 33], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 31], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 33], x, y);
+					cb.ShowTextAligned(2, datas[pri + 31], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 33], x, y);
-				}
-
-				x += anchodatos[4];
-				x += anchodatos[5];
-				x += anchodatos[6];
-				y -= espaciovertodos;
-				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord + 35], x, y);
-
-
-				x += anchodatos[2];
-				if (Note)
-				{
-					cb.Esenatextoalineado(2, datas[pri + 35], x, y);
-				}
-
-
-				x += anchodatos[3];
-				if (Notet)
-				{
-					cb.Esenatextoalineado(2, datas[pro + 35], x, y);
-				}
-
-				x += anchodatos[4];
-				x += anchodatos[5];
-				x += anchodatos[6];
-				y -= espaciovertodos;
-				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord + 37], x, y);
-
-
-				x += anchodatos[2];
-				if (Note)
-				{
-					cb.Esenatextoalineado(2, datas[pri + 37], x, y);
-				}
-
-
-				x += anchodatos[3];
-				if (Notet)
-				{
-					cb.Esenatextoalineado(2, datas[pro + 37], x, y);
-				}
-
-				x += anchodatos[4];
-				x += anchodatos[5];
-				x += anchodatos[6];
-				y -= espaciovertodos;
-				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord + 39], x, y);
-
-
-				x += anchodatos[2];
-				if (Note)
-				{
-					cb.Esenatextoalineado(2, datas[pri + 39], x, y);
-				}
-
-
-				x += anchodatos[3];
-				if (Notet)
-				{
-					cb.Esenatextoalineado(2, datas[pro + 39], x, y);
-				}
-
-				x += anchodatos[4];
-				x += anchodatos[5];
-				x += anchodatos[6];
-				y -= espaciovertodos;
-				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord + 41], x, y);
-
-
-				x += anchodatos[2];
-				if (Note)
-				{
-					cb.Esenatextoalineado(2, datas[pri + 41], x, y);
-				}
-
-
-				x += anchodatos[3];
-				if (Notet)
-				{
-					cb.Esenatextoalineado(2, datas[pro + 41], x, y);
+					cb.ShowTextAligned(2, datas[pro + 31], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -670,20 +564,104 @@ namespace GarveMex
 				y -= espaciovertodos;
 				x = anchodatos[1];
 
-				cb.Esenatextoalineado(2, datas[POsrecord + 43], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 33], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 43], x, y);
+					cb.ShowTextAligned(2, datas[pri + 33], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 43], x, y);
+					cb.ShowTextAligned(2, datas[pro + 33], x, y, 0);
+				}
+
+				x += anchodatos[4];
+				x += anchodatos[5];
+				x += anchodatos[6];
+				y -= espaciovertodos;
+				x = anchodatos[1];
+				cb.ShowTextAligned(2, datas[POsrecord + 35], x, y, 0);
+
+
+				x += anchodatos[2];
+				if (Note)
+				{
+					cb.ShowTextAligned(2, datas[pri + 35], x, y, 0);
+				}
+
+
+				x += anchodatos[3];
+				if (Notet)
+				{
+					cb.ShowTextAligned(2, datas[pro + 35], x, y, 0);
+				}
+
+				x += anchodatos[4];
+				x += anchodatos[5];
+				x += anchodatos[6];
+				y -= espaciovertodos;
+				x = anchodatos[1];
+				cb.ShowTextAligned(2, datas[POsrecord + 37], x, y, 0);
+
+
+				x += anchodatos[2];
+				if (Note)
+				{
+					cb.ShowTextAligned(2, datas[pri + 37], x, y, 0);
+				}
+
+
+				x += anchodatos[3];
+				if (Notet)
+				{
+					cb.ShowTextAligned(2, datas[pro + 37], x, y, 0);
+				}
+
+				x += anchodatos[4];
+				x += anchodatos[5];
+				x += anchodatos[6];
+				y -= espaciovertodos;
+				x = anchodatos[1];
+				cb.ShowTextAligned(2, datas[POsrecord + 39], x, y, 0);
+
+
+				x += anchodatos[2];
+				if (Note)
+				{
+					cb.ShowTextAligned(2, datas[pri + 39], x, y, 0);
+				}
+
+
+				x += anchodatos[3];
+				if (Notet)
+				{
+					cb.ShowTextAligned(2, datas[pro + 39], x, y, 0);
+				}
+
+				x += anchodatos[4];
+				x += anchodatos[5];
+				x += anchodatos[6];
+				y -= espaciovertodos;
+				x = anchodatos[1];
+				cb.ShowTextAligned(2, datas[POsrecord + 41], x, y, 0);
+
+
+				x += anchodatos[2];
+				if (Note)
+				{
+					cb.ShowTextAligned(2, datas[pri + 41], x, y, 0);
+				}
+
+
+				x += anchodatos[3];
+				if (Notet)
+				{
+					cb.ShowTextAligned(2, datas[pro + 41], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -692,19 +670,41 @@ namespace GarveMex
 				y -= espaciovertodos;
 				x = anchodatos[1];
 
-				cb.Esenatextoalineado(2, datas[POsrecord + 45], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 43], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 45], x, y);
+					cb.ShowTextAligned(2, datas[pri + 43], x, y, 0);
+				}
+
+
+				x += anchodatos[3];
+				if (Notet)
+				{
+					cb.ShowTextAligned(2, datas[pro + 43], x, y, 0);
+				}
+
+				x += anchodatos[4];
+				x += anchodatos[5];
+				x += anchodatos[6];
+				y -= espaciovertodos;
+				x = anchodatos[1];
+
+				cb.ShowTextAligned(2, datas[POsrecord + 45], x, y, 0);
+
+
+				x += anchodatos[2];
+				if (Note)
+				{
+					cb.ShowTextAligned(2, datas[pri + 45], x, y, 0);
 				}
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 45], x, y);
+					cb.ShowTextAligned(2, datas[pro + 45], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -712,19 +712,19 @@ namespace GarveMex
 				x += anchodatos[6];
 				y -= espaciovertodos*1.2f;
 				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord + 47], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 47], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 47], x, y);
+					cb.ShowTextAligned(2, datas[pri + 47], x, y, 0);
 				}
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 47], x, y);
+					cb.ShowTextAligned(2, datas[pro + 47], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -732,19 +732,19 @@ namespace GarveMex
 				x += anchodatos[6];
 				y -= espaciovertodos *1.4f;
 				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord + 49], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 49], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 49], x, y);
+					cb.ShowTextAligned(2, datas[pri + 49], x, y, 0);
 				}
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 49], x, y);
+					cb.ShowTextAligned(2, datas[pro + 49], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -756,20 +756,20 @@ namespace GarveMex
 				cb.SetFontAndSize(bf, 9);
 				x = anchodatos[1];
 
-				cb.Esenatextoalineado(2, datas[POsrecord +61], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord +61], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 61], x, y);
+					cb.ShowTextAligned(2, datas[pri + 61], x, y, 0);
 				}
 
 
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 61], x, y);
+					cb.ShowTextAligned(2, datas[pro + 61], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -783,17 +783,17 @@ namespace GarveMex
 
 				// A label is written at the left edge, one entry before the value drawn in the
 				// columns on the same row.
-				cb.Esenatextoalineado(0, datas[POsrecord + 63], leftside - 590, y);
+				cb.ShowTextAligned(0, datas[POsrecord + 63], leftside - 590, y, 0);
 
 				x = anchodatos[1];
 
-				cb.Esenatextoalineado(2, datas[POsrecord + 64], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 64], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 64], x, y);
+					cb.ShowTextAligned(2, datas[pri + 64], x, y, 0);
 				}
 
 
@@ -801,7 +801,7 @@ namespace GarveMex
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 64], x, y);
+					cb.ShowTextAligned(2, datas[pro + 64], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -809,16 +809,16 @@ namespace GarveMex
 				x += anchodatos[6];
 				y -= espaciovertodos;
 
-				cb.Esenatextoalineado(0, datas[POsrecord+ 66], leftside - 590, y);
+				cb.ShowTextAligned(0, datas[POsrecord+ 66], leftside - 590, y, 0);
 
 				x = anchodatos[1];
 
-				cb.Esenatextoalineado(2, datas[POsrecord + 67], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 67], x, y, 0);
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 67], x, y);
+					cb.ShowTextAligned(2, datas[pri + 67], x, y, 0);
 				}
 
 
@@ -826,24 +826,24 @@ namespace GarveMex
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 67], x, y);
+					cb.ShowTextAligned(2, datas[pro + 67], x, y, 0);
 				}
 				x += anchodatos[4];
 				x += anchodatos[5];
 				x += anchodatos[6];
 				y -= espaciovertodos;
 
-				cb.Esenatextoalineado(0, datas[POsrecord + 69], leftside - 590, y);
+				cb.ShowTextAligned(0, datas[POsrecord + 69], leftside - 590, y, 0);
 
 				x = anchodatos[1];
 
-				cb.Esenatextoalineado(2, datas[POsrecord + 70], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 70], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 70], x, y);
+					cb.ShowTextAligned(2, datas[pri + 70], x, y, 0);
 				}
 
 
@@ -851,33 +851,7 @@ namespace GarveMex
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 70], x, y);
-				}
-
-				x += anchodatos[4];
-				x += anchodatos[5];
-				x += anchodatos[6];
-				y -= espaciovertodos;
-
-				cb.Esenatextoalineado(0, datas[POsrecord + 72], leftside - 590, y);
-
-				x = anchodatos[1];
-
-				cb.Esenatextoalineado(2, datas[POsrecord + 73], x, y);
-
-
-				x += anchodatos[2];
-				if (Note)
-				{
-					cb.Esenatextoalineado(2, datas[pri + 73], x, y);
-				}
-
-
-
-				x += anchodatos[3];
-				if (Notet)
-				{
-					cb.Esenatextoalineado(2, datas[pro + 73], x, y);
+					cb.ShowTextAligned(2, datas[pro + 70], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -885,17 +859,17 @@ namespace GarveMex
 				x += anchodatos[6];
 				y -= espaciovertodos;
 
-				cb.Esenatextoalineado(0, datas[POsrecord + 75], leftside - 590, y);
+				cb.ShowTextAligned(0, datas[POsrecord + 72], leftside - 590, y, 0);
 
 				x = anchodatos[1];
 
-				cb.Esenatextoalineado(2, datas[POsrecord + 76], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord + 73], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 76], x, y);
+					cb.ShowTextAligned(2, datas[pri + 73], x, y, 0);
 				}
 
 
@@ -903,7 +877,33 @@ namespace GarveMex
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 76], x, y);
+					cb.ShowTextAligned(2, datas[pro + 73], x, y, 0);
+				}
+
+				x += anchodatos[4];
+				x += anchodatos[5];
+				x += anchodatos[6];
+				y -= espaciovertodos;
+
+				cb.ShowTextAligned(0, datas[POsrecord + 75], leftside - 590, y, 0);
+
+				x = anchodatos[1];
+
+				cb.ShowTextAligned(2, datas[POsrecord + 76], x, y, 0);
+
+
+				x += anchodatos[2];
+				if (Note)
+				{
+					cb.ShowTextAligned(2, datas[pri + 76], x, y, 0);
+				}
+
+
+
+				x += anchodatos[3];
+				if (Notet)
+				{
+					cb.ShowTextAligned(2, datas[pro + 76], x, y, 0);
 				}
 				x += anchodatos[4];
 				x += anchodatos[5];
@@ -912,13 +912,13 @@ namespace GarveMex
 
 				y -= espaciovertodos;
 				x = anchodatos[1];
-				cb.Esenatextoalineado(2, datas[POsrecord +78], x, y);
+				cb.ShowTextAligned(2, datas[POsrecord +78], x, y, 0);
 
 
 				x += anchodatos[2];
 				if (Note)
 				{
-					cb.Esenatextoalineado(2, datas[pri + 78], x, y);
+					cb.ShowTextAligned(2, datas[pri + 78], x, y, 0);
 				}
 
 
@@ -926,7 +926,7 @@ namespace GarveMex
 				x += anchodatos[3];
 				if (Notet)
 				{
-					cb.Esenatextoalineado(2, datas[pro + 78], x, y);
+					cb.ShowTextAligned(2, datas[pro + 78], x, y, 0);
 				}
 
 				x += anchodatos[4];
@@ -935,7 +935,7 @@ namespace GarveMex
 
 				y -= espaciovertodos;
 				cb.SetFontAndSize(bf, 6);
-				cb.Esenatextoalineado(0, c.Company, leftside-350, headserinch-headserinch+15);
+				cb.ShowTextAligned(0, c.Company, leftside-350, headserinch-headserinch+15, 0);
 
 				cb.EndText();
 
@@ -947,8 +947,8 @@ namespace GarveMex
 					datasalidasyactivado = true;
 					cb.SetFontAndSize(bfbar, 17);
 					cb.BeginText();
-					cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", leftside-420, headserinch - 52, 90);
-					cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", leftside-220, headserinch - 52, 90);
+					cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", leftside-420, headserinch - 52, 90);
+					cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", leftside-220, headserinch - 52, 90);
 
 					cb.EndText();
 
@@ -960,7 +960,7 @@ namespace GarveMex
 				{
 					cb.SetFontAndSize(bf, 170);
 					cb.BeginText();
-					cb.Esenatextoalineado(2, "VOID", leftside-20, headserinch - 252);
+					cb.ShowTextAligned(2, "VOID", leftside-20, headserinch - 252, 0);
 					cb.EndText();
 
 

@@ -112,12 +112,12 @@ namespace GarveMex
                     // The heading choice depends on the TipoPlanilla field, not on the tIp
                     // parameter. With 2, heding needs at least 38 elements; with 1, at least 30.
                     // Any other value prints no heading.
-                    cb.Esenatextoalineado(0, heding[37], px - 550, py - 10, 0);
+                    cb.ShowTextAligned(0, heding[37], px - 550, py - 10, 0);
 
                 }
                 if (TipoPlanilla == 1)
                 {
-                    cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], px - 550, py - 10, 0);
+                    cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], px - 550, py - 10, 0);
                 }
                 if (TipoPlanilla == 1)
                 {
@@ -138,17 +138,17 @@ namespace GarveMex
                 // drawn. The guards also keep Substring from receiving a negative start index.
                 if (heding[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, heding[dts].Substring(heding[dts].Length - 9, 1), cpx, cpy, 0);
+                    cb.ShowTextAligned(0, heding[dts].Substring(heding[dts].Length - 9, 1), cpx, cpy, 0);
                 }
                 cpx = cpx + numl;
                 if (heding[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, heding[dts].Substring(heding[dts].Length - 8, 1), cpx, cpy, 0);
+                    cb.ShowTextAligned(0, heding[dts].Substring(heding[dts].Length - 8, 1), cpx, cpy, 0);
                 }
                 cpx = cpx + numl;
                 if (heding[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, heding[dts].Substring(heding[dts].Length - 7, 1), cpx, cpy, 0);
+                    cb.ShowTextAligned(0, heding[dts].Substring(heding[dts].Length - 7, 1), cpx, cpy, 0);
                 }
                 // Two pitches here, and again below, leave one box empty. The nine characters
                 // therefore fall into groups of three, two and four, at 0, 18.75, 37.5, 75, 93.75,
@@ -156,32 +156,32 @@ namespace GarveMex
                 cpx = cpx + numl + numl;
                 if (heding[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, heding[dts].Substring(heding[dts].Length - 6, 1), cpx, cpy, 0);
+                    cb.ShowTextAligned(0, heding[dts].Substring(heding[dts].Length - 6, 1), cpx, cpy, 0);
                 }
                 cpx = cpx + numl;
                 if (heding[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, heding[dts].Substring(heding[dts].Length - 5, 1), cpx, cpy, 0);
+                    cb.ShowTextAligned(0, heding[dts].Substring(heding[dts].Length - 5, 1), cpx, cpy, 0);
                 }
                 cpx = cpx + numl + numl;
                 if (heding[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, heding[dts].Substring(heding[dts].Length - 4, 1), cpx, cpy, 0);
+                    cb.ShowTextAligned(0, heding[dts].Substring(heding[dts].Length - 4, 1), cpx, cpy, 0);
                 }
                 cpx = cpx + numl;
                 if (heding[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, heding[dts].Substring(heding[dts].Length - 3, 1), cpx, cpy, 0);
+                    cb.ShowTextAligned(0, heding[dts].Substring(heding[dts].Length - 3, 1), cpx, cpy, 0);
                 }
                 cpx = cpx + numl;
                 if (heding[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, heding[dts].Substring(heding[dts].Length - 2, 1), cpx, cpy, 0);
+                    cb.ShowTextAligned(0, heding[dts].Substring(heding[dts].Length - 2, 1), cpx, cpy, 0);
                 }
                 cpx = cpx + numl;
                 if (heding[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, heding[dts].Substring(heding[dts].Length - 1, 1), cpx, cpy, 0);
+                    cb.ShowTextAligned(0, heding[dts].Substring(heding[dts].Length - 1, 1), cpx, cpy, 0);
                 }
 
                 canxx = px - 209;
@@ -199,47 +199,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14);
                 if (datas[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 9, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 9, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 8, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 8, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 7, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 7, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 6, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 6, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 5, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 5, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 4, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 4, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 3, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 3, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 2, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 2, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 1, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 1, 1), canxx, canyy, 0);
                 }
                 canyy = canyy - yl * (float)(2.3);
                 // Each nine-box row advances canxx eight pitches. Subtracting numl × 8 returns to
@@ -249,47 +249,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14);
                 if (datas[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 9, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 9, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 8, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 8, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 7, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 7, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 6, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 6, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 5, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 5, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 4, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 4, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 3, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 3, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 2, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 2, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 1, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 1, 1), canxx, canyy, 0);
                 }
                 canyy = canyy - yl * (float)(2.2);
                 canxx = canxx - numl * 8;
@@ -297,47 +297,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14);
                 if (datas[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 9, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 9, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 8, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 8, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 7, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 7, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 6, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 6, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 5, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 5, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 4, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 4, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 3, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 3, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 2, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 2, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 1, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 1, 1), canxx, canyy, 0);
                 }
                 canyy = canyy - yl * (float)(2.3);
                 canxx = canxx - numl * 8;
@@ -345,47 +345,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14);
                 if (datas[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 9, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 9, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 8, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 8, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 7, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 7, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 6, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 6, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 5, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 5, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 4, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 4, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 3, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 3, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 2, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 2, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 1, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 1, 1), canxx, canyy, 0);
                 }
                 canyy = canyy - yl * (float)(2.3);
                 canxx = canxx - numl * 8;
@@ -395,47 +395,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14);
                 if (datas[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 9, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 9, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 8, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 8, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 7, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 7, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 6, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 6, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 5, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 5, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 4, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 4, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 3, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 3, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 2, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 2, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 1, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 1, 1), canxx, canyy, 0);
                 }
                 dts = 7;
                 //7 y 8
@@ -447,17 +447,17 @@ namespace GarveMex
                 // Only the last two characters of datas[7] are drawn.
                 if (datas[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 2, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 2, 1), canxx, canyy, 0);
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 1, 1), canxx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 1, 1), canxx, canyy, 0);
                 }
 
                 cb.SetFontAndSize(bf, 10);
                 //numero de la dilnea
-                cb.Esenatextoalineado(2, datas[6] + "", canxx-69, canyy, 0);
+                cb.ShowTextAligned(2, datas[6] + "", canxx-69, canyy, 0);
                 cb.SetFontAndSize(bf, 14);
                 //combernado
                 cb.SetFontAndSize(bf, 10);
@@ -468,7 +468,7 @@ namespace GarveMex
                     // "1.25" and "7" as "7.". The empty check is needed because Insert at index 1
                     // of an empty string throws ArgumentOutOfRangeException. Only the returned
                     // string is drawn; datas[8] itself is unchanged by this call.
-                    cb.Esenatextoalineado(2, (datas[8].Insert(1, ".")) + "", canxx - 69, canyy - 25, 0);
+                    cb.ShowTextAligned(2, (datas[8].Insert(1, ".")) + "", canxx - 69, canyy - 25, 0);
                 }
                 cb.SetFontAndSize(bf, 14);
                 //nombres
@@ -492,17 +492,17 @@ namespace GarveMex
 
                 if (datas[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 3, 1), canxx, canyy - 25, 0);//mio
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 3, 1), canxx, canyy - 25, 0);//mio
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 2, 1), canxx, canyy - 25, 0);//mio
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 2, 1), canxx, canyy - 25, 0);//mio
                 }
                 canxx = canxx + numl;
                 if (datas[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 1, 1), canxx, canyy - 25, 0);//mio
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 1, 1), canxx, canyy - 25, 0);//mio
                 }
                 numl = numl + 4;
                 cb.SetFontAndSize(bf, 14);
@@ -519,19 +519,19 @@ namespace GarveMex
                 if (datas[21] == "1")//Liek
                 {
 
-                    cb.Esenatextoalineado(2, "X", px, py, 0);//x
-                    cb.Esenatextoalineado(2, "X", px, py, 0);//x
+                    cb.ShowTextAligned(2, "X", px, py, 0);//x
+                    cb.ShowTextAligned(2, "X", px, py, 0);//x
                 }
                 py = py - (float)(yl * 1.9);
                 if (datas[22] == "1")//comercial
                 {
                     cb.SetFontAndSize(bf, 12);
-                    cb.Esenatextoalineado(2, "X", px, py, 0);
-                    cb.Esenatextoalineado(2, "X", px, py, 0);
+                    cb.ShowTextAligned(2, "X", px, py, 0);
+                    cb.ShowTextAligned(2, "X", px, py, 0);
                 }
                 // datas[10] is placed relative to the second checkbox, 211 right of it and 8 above
                 // it.
-                cb.Esenatextoalineado(2, datas[10], px + 211, py + 8, 0);
+                cb.ShowTextAligned(2, datas[10], px + 211, py + 8, 0);
 
                 canyy = canyy - (float)(yl * 9.2);
                 // Ten-box rows start 9 points left of the nine-box rows, so their last box lines
@@ -544,52 +544,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14);
                 if (datas[dts].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 10, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 10, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 9, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 9, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 8, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 8, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 7, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 7, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 6, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 6, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 5, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 5, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 4, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 4, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 3, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 3, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 2, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 2, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 1, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 1, 1), cicpx, canyy, 0);
                 }
                 // After ten boxes cicpx has advanced nine pitches. Subtracting numl × 9 puts the
                 // next row back under the first box. Every later ten-box row relies on this.
@@ -599,52 +599,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14);
                 if (datas[dts].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 10, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 10, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 9, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 9, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 8, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 8, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 7, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 7, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 6, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 6, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 5, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 5, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 4, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 4, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 3, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 3, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 2, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 2, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 1, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 1, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx - (float)(numl * 9);
                 canyy = canyy - (float)(yl * 2.3);
@@ -654,60 +654,60 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 9);
                 // These three texts are offset from px, the checkbox column, not from cicpx. They
                 // share the baseline of the datas[16] row drawn next.
-                cb.Esenatextoalineado(0, datas[12], px + 50, canyy, 0);
-                cb.Esenatextoalineado(0, datas[13], px + 150, canyy, 0);
-                cb.Esenatextoalineado(0, datas[14], px + 250, canyy, 0);
+                cb.ShowTextAligned(0, datas[12], px + 50, canyy, 0);
+                cb.ShowTextAligned(0, datas[13], px + 150, canyy, 0);
+                cb.ShowTextAligned(0, datas[14], px + 250, canyy, 0);
                 //fin color ojos y dpi
                 dts = 16;
                 cb.SetFontAndSize(bf, 14);
                 if (datas[dts].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 10, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 10, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 9, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 9, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 8, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 8, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 7, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 7, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 6, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 6, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 5, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 5, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 4, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 4, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 3, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 3, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 2, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 2, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas[dts].Substring(datas[dts].Length - 1, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas[dts].Substring(datas[dts].Length - 1, 1), cicpx, canyy, 0);
                 }
                 //orl1
 
@@ -719,52 +719,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14);
                 if (datas2[dts].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 10, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 10, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 9, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 9, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 8, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 8, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 7, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 7, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 6, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 6, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 5, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 5, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 4, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 4, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 3, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 3, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 2, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 2, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 1, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 1, 1), cicpx, canyy, 0);
                 }
                 //15 a 17
                 px = 67;
@@ -772,20 +772,20 @@ namespace GarveMex
                 if (datas2[15] == "1")
                 {
 
-                    cb.Esenatextoalineado(2, "X", px, py, 0);//x
+                    cb.ShowTextAligned(2, "X", px, py, 0);//x
                 }
                 // Each checkbox sits yl × 2 = 24.2 points below the previous one.
                 py = py - (float)(yl * 2);
                 if (datas2[16] == "1")
                 {
 
-                    cb.Esenatextoalineado(2, "X", px, py, 0);//x
+                    cb.ShowTextAligned(2, "X", px, py, 0);//x
                 }
                 py = py - (float)(yl * 2);
                 if (datas2[17] == "1")
                 {
 
-                    cb.Esenatextoalineado(2, "X", px, py, 0);//x
+                    cb.ShowTextAligned(2, "X", px, py, 0);//x
                 }
                 //19 20 21
                 cicpx = cicpx - (float)(numl * 9);
@@ -803,52 +803,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14);
                 if (datas2[dts].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 10, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 10, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 9, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 9, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 8, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 8, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 7, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 7, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 6, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 6, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 5, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 5, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 4, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 4, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 3, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 3, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 2, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 2, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 1, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 1, 1), cicpx, canyy, 0);
                 }
 
                 cicpx = cicpx - (float)(numl * 9);
@@ -857,52 +857,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14);
                 if (datas2[dts].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 10, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 10, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 9, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 9, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 8, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 8, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 7, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 7, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 6, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 6, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 5, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 5, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 4, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 4, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 3, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 3, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 2, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 2, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 1, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 1, 1), cicpx, canyy, 0);
                 }
 
                 // This backs off only four pitches of 14.2, which leaves cicpx at the shifted
@@ -914,47 +914,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14);
                 if (datas2[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 9, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 9, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 8, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 8, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 7, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 7, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 6, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 6, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 5, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 5, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 4, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 4, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 3, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 3, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 2, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 2, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 1, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 1, 1), cicpx, canyy, 0);
                 }
 
 
@@ -967,52 +967,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14);
                 if (datas2[dts].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 10, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 10, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 9, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 9, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 8, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 8, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 7, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 7, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 6, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 6, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 5, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 5, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 4, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 4, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 3, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 3, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 2, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 2, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 1, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 1, 1), cicpx, canyy, 0);
                 }
 
 
@@ -1026,52 +1026,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14);
                 if (datas2[dts].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 10, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 10, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 9, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 9, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 8, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 8, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 7, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 7, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 6, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 6, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 5, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 5, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 4, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 4, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 3, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 3, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 2, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 2, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 1, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 1, 1), cicpx, canyy, 0);
                 }
 
 
@@ -1083,65 +1083,65 @@ namespace GarveMex
                 // At this point px still holds 67 from the checkbox column set further up. These
                 // two texts therefore land at x = 207 and x = 127, and are not measured from the
                 // right edge like the digit rows.
-                cb.Esenatextoalineado(0, datas2[10] + "   " + datas2[7], px + 140, canyy + 20, 0);
-                cb.Esenatextoalineado(0, datas2[8] + "", px + 60, canyy, 0);
+                cb.ShowTextAligned(0, datas2[10] + "   " + datas2[7], px + 140, canyy + 20, 0);
+                cb.ShowTextAligned(0, datas2[8] + "", px + 60, canyy, 0);
                 dts = 9;
                 cb.SetFontAndSize(bf, 14);
                 if (datas2[dts].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 10, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 10, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 9, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 9, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 8, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 8, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 7, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 7, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 6, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 6, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 5, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 5, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 4, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 4, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 3, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 3, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 2, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 2, 1), cicpx, canyy, 0);
                 }
                 cicpx = cicpx + numl;
                 if (datas2[dts].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[dts].Substring(datas2[dts].Length - 1, 1), cicpx, canyy, 0);
+                    cb.ShowTextAligned(0, datas2[dts].Substring(datas2[dts].Length - 1, 1), cicpx, canyy, 0);
                 }
 
                 //nombre de quein hijo
                 cb.SetFontAndSize(bf, 6);
                 // height − height + 55 is always 55 points above the bottom edge, whatever the
                 // page size.
-                cb.Esenatextoalineado(0, obcomp.Company, width - 340, height - height + 55, 0);
+                cb.ShowTextAligned(0, obcomp.Company, width - 340, height - height + 55, 0);
 
 
 
@@ -1159,8 +1159,8 @@ namespace GarveMex
                     cb.SetFontAndSize(f_cnro7, 17);
                     cb.BeginText();
                     // The two banner lines differ only in x, 200 points apart.
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
                     cb.EndText();
                 }
 
@@ -1170,7 +1170,7 @@ namespace GarveMex
                     cb.SetFontAndSize(bf, 170);
                     cb.BeginText();
 
-                    cb.Esenatextoalineado(2, "VOID", width - 20, height - 352, 0);
+                    cb.ShowTextAligned(2, "VOID", width - 20, height - 352, 0);
                     cb.EndText();
 
                 }

@@ -122,11 +122,11 @@ namespace GarveMex
 				// Type 2 needs at least 38 heding entries and type 1 at least 30. A shorter array
 				// throws and the call returns false. Any other type writes no header line.
 				if(TipoPlanilla == 2){
-				cb4crim.Esenatextoalineado (0,heding[37], wc_crim-600, hc_crim-650, 90);
+				cb4crim.ShowTextAligned (0,heding[37], wc_crim-600, hc_crim-650, 90);
 				}
 				
 				if(TipoPlanilla == 1){
-				cb4crim.Esenatextoalineado (0,heding[24]+"  "+heding[23]+"  "+heding[22]+"  "+heding[29], wc_crim-600, hc_crim-650, 90);
+				cb4crim.ShowTextAligned (0,heding[24]+"  "+heding[23]+"  "+heding[22]+"  "+heding[29], wc_crim-600, hc_crim-650, 90);
 				}
 				
 			    // Header boxes are 14.4 points apart (17 - 2.6).
@@ -150,23 +150,23 @@ namespace GarveMex
 				// the ninth box, a shorter value leaves the leading boxes empty, and only the last
 				// nine characters are ever shown. Double steps after the third and fifth boxes
 				// skip gaps, so "123456789" fills 123 | 45 | 6789.
-				if(heding[unaposi].Length>8)cb4crim.Esenatextoalineado (0,heding[unaposi].Substring(heding[unaposi].Length-9,1),psesd, psesc, 90);
+				if(heding[unaposi].Length>8)cb4crim.ShowTextAligned (0,heding[unaposi].Substring(heding[unaposi].Length-9,1),psesd, psesc, 90);
 				psesc+=increm_crim;
-				if(heding[unaposi].Length>7)cb4crim.Esenatextoalineado (0,heding[unaposi].Substring(heding[unaposi].Length-8,1),psesd, psesc, 90);
+				if(heding[unaposi].Length>7)cb4crim.ShowTextAligned (0,heding[unaposi].Substring(heding[unaposi].Length-8,1),psesd, psesc, 90);
 				psesc+=increm_crim;
-				if(heding[unaposi].Length>6)cb4crim.Esenatextoalineado (0,heding[unaposi].Substring(heding[unaposi].Length-7,1),psesd, psesc, 90);
+				if(heding[unaposi].Length>6)cb4crim.ShowTextAligned (0,heding[unaposi].Substring(heding[unaposi].Length-7,1),psesd, psesc, 90);
 				psesc+=increm_crim*2;
-				if(heding[unaposi].Length>5)cb4crim.Esenatextoalineado (0,heding[unaposi].Substring(heding[unaposi].Length-6,1),psesd, psesc, 90);
+				if(heding[unaposi].Length>5)cb4crim.ShowTextAligned (0,heding[unaposi].Substring(heding[unaposi].Length-6,1),psesd, psesc, 90);
 				psesc+=increm_crim;
-				if(heding[unaposi].Length>4)cb4crim.Esenatextoalineado (0,heding[unaposi].Substring(heding[unaposi].Length-5,1),psesd, psesc, 90);
+				if(heding[unaposi].Length>4)cb4crim.ShowTextAligned (0,heding[unaposi].Substring(heding[unaposi].Length-5,1),psesd, psesc, 90);
 				psesc+=increm_crim*2;
-				if(heding[unaposi].Length>3)cb4crim.Esenatextoalineado (0,heding[unaposi].Substring(heding[unaposi].Length-4,1),psesd, psesc, 90);
+				if(heding[unaposi].Length>3)cb4crim.ShowTextAligned (0,heding[unaposi].Substring(heding[unaposi].Length-4,1),psesd, psesc, 90);
 				psesc+=increm_crim;
-				if(heding[unaposi].Length>2)cb4crim.Esenatextoalineado (0,heding[unaposi].Substring(heding[unaposi].Length-3,1),psesd, psesc, 90);
+				if(heding[unaposi].Length>2)cb4crim.ShowTextAligned (0,heding[unaposi].Substring(heding[unaposi].Length-3,1),psesd, psesc, 90);
 				psesc+=increm_crim;
-				if(heding[unaposi].Length>1)cb4crim.Esenatextoalineado (0,heding[unaposi].Substring(heding[unaposi].Length-2,1),psesd, psesc, 90);
+				if(heding[unaposi].Length>1)cb4crim.ShowTextAligned (0,heding[unaposi].Substring(heding[unaposi].Length-2,1),psesd, psesc, 90);
 				psesc+=increm_crim;
-				if(heding[unaposi].Length!=0)cb4crim.Esenatextoalineado (0,heding[unaposi].Substring(heding[unaposi].Length-1,1),psesd, psesc, 90);
+				if(heding[unaposi].Length!=0)cb4crim.ShowTextAligned (0,heding[unaposi].Substring(heding[unaposi].Length-1,1),psesd, psesc, 90);
 				
 				
 				cb4crim.SetFontAndSize(bfcrim, 11);
@@ -647,110 +647,110 @@ namespace GarveMex
 				// Each value is right-aligned into a fixed number of boxes. This value and the
 				// second and fourth get nine boxes, the third gets five, the offset 5 value gets
 				// three and the last gets ten. Extra leading characters are dropped.
-				if(mugen.Length>8)cb4crim.Esenatextoalineado (0, mugen.Substring(mugen.Length-9,1),  dbxx, dbyy, 90);
+				if(mugen.Length>8)cb4crim.ShowTextAligned (0, mugen.Substring(mugen.Length-9,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(mugen.Length>7)cb4crim.Esenatextoalineado (0, mugen.Substring(mugen.Length-8,1),  dbxx, dbyy, 90);
+				if(mugen.Length>7)cb4crim.ShowTextAligned (0, mugen.Substring(mugen.Length-8,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(mugen.Length>6)cb4crim.Esenatextoalineado (0, mugen.Substring(mugen.Length-7,1),  dbxx, dbyy, 90);
+				if(mugen.Length>6)cb4crim.ShowTextAligned (0, mugen.Substring(mugen.Length-7,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(mugen.Length>5)cb4crim.Esenatextoalineado (0, mugen.Substring(mugen.Length-6,1),  dbxx, dbyy, 90);
+				if(mugen.Length>5)cb4crim.ShowTextAligned (0, mugen.Substring(mugen.Length-6,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(mugen.Length>4)cb4crim.Esenatextoalineado (0, mugen.Substring(mugen.Length-5,1),  dbxx, dbyy, 90);
+				if(mugen.Length>4)cb4crim.ShowTextAligned (0, mugen.Substring(mugen.Length-5,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(mugen.Length>3)cb4crim.Esenatextoalineado (0, mugen.Substring(mugen.Length-4,1),  dbxx, dbyy, 90);
+				if(mugen.Length>3)cb4crim.ShowTextAligned (0, mugen.Substring(mugen.Length-4,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(mugen.Length>2)cb4crim.Esenatextoalineado (0, mugen.Substring(mugen.Length-3,1),  dbxx, dbyy, 90);
+				if(mugen.Length>2)cb4crim.ShowTextAligned (0, mugen.Substring(mugen.Length-3,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(mugen.Length>1)cb4crim.Esenatextoalineado (0, mugen.Substring(mugen.Length-2,1),  dbxx, dbyy, 90);
+				if(mugen.Length>1)cb4crim.ShowTextAligned (0, mugen.Substring(mugen.Length-2,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(mugen.Length!=0)cb4crim.Esenatextoalineado (0, mugen.Substring(mugen.Length-1,1),  dbxx, dbyy, 90);
+				if(mugen.Length!=0)cb4crim.ShowTextAligned (0, mugen.Substring(mugen.Length-1,1),  dbxx, dbyy, 90);
 				// Steps back from the ninth box to this field's start and then 130 points on. Each
 				// field therefore begins a fixed distance after the previous one, whatever the box
 				// step: 130 here.
 				dbyy+=130f;
 				dbyy-=increm_crim*8;
-				if(populik.Length>8)cb4crim.Esenatextoalineado (0, populik.Substring(populik.Length-9,1),  dbxx, dbyy, 90);
+				if(populik.Length>8)cb4crim.ShowTextAligned (0, populik.Substring(populik.Length-9,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(populik.Length>7)cb4crim.Esenatextoalineado (0, populik.Substring(populik.Length-8,1),  dbxx, dbyy, 90);
+				if(populik.Length>7)cb4crim.ShowTextAligned (0, populik.Substring(populik.Length-8,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(populik.Length>6)cb4crim.Esenatextoalineado (0, populik.Substring(populik.Length-7,1),  dbxx, dbyy, 90);
+				if(populik.Length>6)cb4crim.ShowTextAligned (0, populik.Substring(populik.Length-7,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(populik.Length>5)cb4crim.Esenatextoalineado (0, populik.Substring(populik.Length-6,1),  dbxx, dbyy, 90);
+				if(populik.Length>5)cb4crim.ShowTextAligned (0, populik.Substring(populik.Length-6,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(populik.Length>4)cb4crim.Esenatextoalineado (0, populik.Substring(populik.Length-5,1),  dbxx, dbyy, 90);
+				if(populik.Length>4)cb4crim.ShowTextAligned (0, populik.Substring(populik.Length-5,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(populik.Length>3)cb4crim.Esenatextoalineado (0, populik.Substring(populik.Length-4,1),  dbxx, dbyy, 90);
+				if(populik.Length>3)cb4crim.ShowTextAligned (0, populik.Substring(populik.Length-4,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(populik.Length>2)cb4crim.Esenatextoalineado (0, populik.Substring(populik.Length-3,1),  dbxx, dbyy, 90);
+				if(populik.Length>2)cb4crim.ShowTextAligned (0, populik.Substring(populik.Length-3,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(populik.Length>1)cb4crim.Esenatextoalineado (0, populik.Substring(populik.Length-2,1),  dbxx, dbyy, 90);
+				if(populik.Length>1)cb4crim.ShowTextAligned (0, populik.Substring(populik.Length-2,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(populik.Length!=0)cb4crim.Esenatextoalineado (0, populik.Substring(populik.Length-1,1),  dbxx, dbyy, 90);
+				if(populik.Length!=0)cb4crim.ShowTextAligned (0, populik.Substring(populik.Length-1,1),  dbxx, dbyy, 90);
 				dbyy+=130f;
 				dbyy-=increm_crim*8;
-				if(telnas.Length>4)cb4crim.Esenatextoalineado (0, telnas.Substring(telnas.Length-5,1),  dbxx, dbyy, 90);
+				if(telnas.Length>4)cb4crim.ShowTextAligned (0, telnas.Substring(telnas.Length-5,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(telnas.Length>3)cb4crim.Esenatextoalineado (0, telnas.Substring(telnas.Length-4,1),  dbxx, dbyy, 90);
+				if(telnas.Length>3)cb4crim.ShowTextAligned (0, telnas.Substring(telnas.Length-4,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(telnas.Length>2)cb4crim.Esenatextoalineado (0, telnas.Substring(telnas.Length-3,1),  dbxx, dbyy, 90);
+				if(telnas.Length>2)cb4crim.ShowTextAligned (0, telnas.Substring(telnas.Length-3,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(telnas.Length>1)cb4crim.Esenatextoalineado (0, telnas.Substring(telnas.Length-2,1),  dbxx, dbyy, 90);
+				if(telnas.Length>1)cb4crim.ShowTextAligned (0, telnas.Substring(telnas.Length-2,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(telnas.Length!=0)cb4crim.Esenatextoalineado (0, telnas.Substring(telnas.Length-1,1),  dbxx, dbyy, 90);
+				if(telnas.Length!=0)cb4crim.ShowTextAligned (0, telnas.Substring(telnas.Length-1,1),  dbxx, dbyy, 90);
 				// Together with the four steps taken back, the five-box field starts the next one
 				// 78.5 points after its own start.
 				dbyy+=78.5f;
 				
 				
 				dbyy-=increm_crim*4;
-				if(sagi.Length>8)cb4crim.Esenatextoalineado (0, sagi.Substring(sagi.Length-9,1),  dbxx, dbyy, 90);
+				if(sagi.Length>8)cb4crim.ShowTextAligned (0, sagi.Substring(sagi.Length-9,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(sagi.Length>7)cb4crim.Esenatextoalineado (0, sagi.Substring(sagi.Length-8,1),  dbxx, dbyy, 90);
+				if(sagi.Length>7)cb4crim.ShowTextAligned (0, sagi.Substring(sagi.Length-8,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(sagi.Length>6)cb4crim.Esenatextoalineado (0, sagi.Substring(sagi.Length-7,1),  dbxx, dbyy, 90);
+				if(sagi.Length>6)cb4crim.ShowTextAligned (0, sagi.Substring(sagi.Length-7,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(sagi.Length>5)cb4crim.Esenatextoalineado (0, sagi.Substring(sagi.Length-6,1),  dbxx, dbyy, 90);
+				if(sagi.Length>5)cb4crim.ShowTextAligned (0, sagi.Substring(sagi.Length-6,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(sagi.Length>4)cb4crim.Esenatextoalineado (0, sagi.Substring(sagi.Length-5,1),  dbxx, dbyy, 90);
+				if(sagi.Length>4)cb4crim.ShowTextAligned (0, sagi.Substring(sagi.Length-5,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(sagi.Length>3)cb4crim.Esenatextoalineado (0, sagi.Substring(sagi.Length-4,1),  dbxx, dbyy, 90);
+				if(sagi.Length>3)cb4crim.ShowTextAligned (0, sagi.Substring(sagi.Length-4,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(sagi.Length>2)cb4crim.Esenatextoalineado (0, sagi.Substring(sagi.Length-3,1),  dbxx, dbyy, 90);
+				if(sagi.Length>2)cb4crim.ShowTextAligned (0, sagi.Substring(sagi.Length-3,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(sagi.Length>1)cb4crim.Esenatextoalineado (0, sagi.Substring(sagi.Length-2,1),  dbxx, dbyy, 90);
+				if(sagi.Length>1)cb4crim.ShowTextAligned (0, sagi.Substring(sagi.Length-2,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(sagi.Length!=0)cb4crim.Esenatextoalineado (0, sagi.Substring(sagi.Length-1,1),  dbxx, dbyy, 90);
+				if(sagi.Length!=0)cb4crim.ShowTextAligned (0, sagi.Substring(sagi.Length-1,1),  dbxx, dbyy, 90);
 				// The next field starts 129 points after this one.
 				dbyy+=129f;
 				dbyy-=increm_crim*8;
-				if(treomai.Length>2)cb4crim.Esenatextoalineado (0, treomai.Substring(treomai.Length-3,1),  dbxx, dbyy, 90);
+				if(treomai.Length>2)cb4crim.ShowTextAligned (0, treomai.Substring(treomai.Length-3,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(treomai.Length>1)cb4crim.Esenatextoalineado (0, treomai.Substring(treomai.Length-2,1),  dbxx, dbyy, 90);
+				if(treomai.Length>1)cb4crim.ShowTextAligned (0, treomai.Substring(treomai.Length-2,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(treomai.Length!=0)cb4crim.Esenatextoalineado (0, treomai.Substring(treomai.Length-1,1),  dbxx, dbyy, 90);
+				if(treomai.Length!=0)cb4crim.ShowTextAligned (0, treomai.Substring(treomai.Length-1,1),  dbxx, dbyy, 90);
 				// The three-box field spans 40.5 points from its start to the next field's start.
 				dbyy+=40.5f;
 				dbyy-=increm_crim*2;
-				if(simbad.Length>9)cb4crim.Esenatextoalineado (0, simbad.Substring(simbad.Length-10,1),  dbxx, dbyy, 90);
+				if(simbad.Length>9)cb4crim.ShowTextAligned (0, simbad.Substring(simbad.Length-10,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(simbad.Length>8)cb4crim.Esenatextoalineado (0, simbad.Substring(simbad.Length-9,1),  dbxx, dbyy, 90);
+				if(simbad.Length>8)cb4crim.ShowTextAligned (0, simbad.Substring(simbad.Length-9,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(simbad.Length>7)cb4crim.Esenatextoalineado (0, simbad.Substring(simbad.Length-8,1),  dbxx, dbyy, 90);
+				if(simbad.Length>7)cb4crim.ShowTextAligned (0, simbad.Substring(simbad.Length-8,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(simbad.Length>6)cb4crim.Esenatextoalineado (0, simbad.Substring(simbad.Length-7,1),  dbxx, dbyy, 90);
+				if(simbad.Length>6)cb4crim.ShowTextAligned (0, simbad.Substring(simbad.Length-7,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(simbad.Length>5)cb4crim.Esenatextoalineado (0, simbad.Substring(simbad.Length-6,1),  dbxx, dbyy, 90);
+				if(simbad.Length>5)cb4crim.ShowTextAligned (0, simbad.Substring(simbad.Length-6,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(simbad.Length>4)cb4crim.Esenatextoalineado (0, simbad.Substring(simbad.Length-5,1),  dbxx, dbyy, 90);
+				if(simbad.Length>4)cb4crim.ShowTextAligned (0, simbad.Substring(simbad.Length-5,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(simbad.Length>3)cb4crim.Esenatextoalineado (0, simbad.Substring(simbad.Length-4,1),  dbxx, dbyy, 90);
+				if(simbad.Length>3)cb4crim.ShowTextAligned (0, simbad.Substring(simbad.Length-4,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(simbad.Length>2)cb4crim.Esenatextoalineado (0, simbad.Substring(simbad.Length-3,1),  dbxx, dbyy, 90);
+				if(simbad.Length>2)cb4crim.ShowTextAligned (0, simbad.Substring(simbad.Length-3,1),  dbxx, dbyy, 90);
 				// An extra 5 points is added before the last two boxes of this field.
 				dbyy+=increm_crim+5;
-				if(simbad.Length>1)cb4crim.Esenatextoalineado (0, simbad.Substring(simbad.Length-2,1),  dbxx, dbyy, 90);
+				if(simbad.Length>1)cb4crim.ShowTextAligned (0, simbad.Substring(simbad.Length-2,1),  dbxx, dbyy, 90);
 				dbyy+=increm_crim;
-				if(simbad.Length!=0)cb4crim.Esenatextoalineado (0, simbad.Substring(simbad.Length-1,1),  dbxx, dbyy, 90);
+				if(simbad.Length!=0)cb4crim.ShowTextAligned (0, simbad.Substring(simbad.Length-1,1),  dbxx, dbyy, 90);
 				
 				// The next row is 19.9 points further along x (12.9 + 7).
 				dbxx+=increm_crim+7;
@@ -768,7 +768,7 @@ namespace GarveMex
 				// 6-point text for the company line.
 				cb4crim.SetFontAndSize(bfcrim, 6);
 				
-		cb4crim.Esenatextoalineado (2, noni_c_crim.Company, wc_crim-30, hc_crim-400, 90);
+		cb4crim.ShowTextAligned (2, noni_c_crim.Company, wc_crim-30, hc_crim-400, 90);
 		
 		// Closes the text block opened before the header. The watermark and the stamp each open
 		// their own.
@@ -781,8 +781,8 @@ namespace GarveMex
 				// Courier is opened with CP1250 and is not embedded.
 				cb4crim.SetFontAndSize(fontparavoid, 17);
 				cb4crim.BeginText();
-		cb4crim.Esenatextoalineado (2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",wc_crim-420, hc_crim-52, 90);
-		cb4crim.Esenatextoalineado (2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",wc_crim-220, hc_crim-52, 90);
+		cb4crim.ShowTextAligned (2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",wc_crim-420, hc_crim-52, 90);
+		cb4crim.ShowTextAligned (2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",wc_crim-220, hc_crim-52, 90);
 		
 		cb4crim.EndText();
 		}
@@ -791,7 +791,7 @@ namespace GarveMex
 		if(!datasalidasyactivado){
 			cb4crim.SetFontAndSize(bfcrim, 170);
 			cb4crim.BeginText();
-			cb4crim.Esenatextoalineado (2, "VOID", wc_crim-20, hc_crim-352, 90);
+			cb4crim.ShowTextAligned (2, "VOID", wc_crim-20, hc_crim-352, 90);
 			cb4crim.EndText();
 		
 		}

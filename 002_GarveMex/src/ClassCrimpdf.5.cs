@@ -119,11 +119,11 @@ namespace GarveMex
                 // least 38 entries for type 2 and 30 for type 1.
                 if (TipoPlanilla == 2)
                 {
-                    cb.Esenatextoalineado(0, heding[37], h - 600, w - 650, 90);
+                    cb.ShowTextAligned(0, heding[37], h - 600, w - 650, 90);
 
                 }
                 if (TipoPlanilla == 1)
-                    cb.Esenatextoalineado(0, heding[24] + "  " +
+                    cb.ShowTextAligned(0, heding[24] + "  " +
                 heding[23] + "  " +
                 heding[22] + "  " + heding[29],
                                                                h - 600, w - 650, 90);
@@ -148,34 +148,34 @@ namespace GarveMex
                 // blank, and longer strings show only their last nine characters. "12345" fills
                 // boxes 5 to 9.
                 if (heding[dell].Length > 8)
-                    cb.Esenatextoalineado(0, heding[dell].Substring(heding[dell].Length - 9, 1), h10, w11, 90);
+                    cb.ShowTextAligned(0, heding[dell].Substring(heding[dell].Length - 9, 1), h10, w11, 90);
                 w11 += azrusti1;
                 if (heding[dell].Length > 7)
-                    cb.Esenatextoalineado(0, heding[dell].Substring(heding[dell].Length - 8, 1), h10, w11, 90);
+                    cb.ShowTextAligned(0, heding[dell].Substring(heding[dell].Length - 8, 1), h10, w11, 90);
                 w11 += azrusti1;
                 if (heding[dell].Length > 6)
-                    cb.Esenatextoalineado(0, heding[dell].Substring(heding[dell].Length - 7, 1), h10, w11, 90);
+                    cb.ShowTextAligned(0, heding[dell].Substring(heding[dell].Length - 7, 1), h10, w11, 90);
                 // The doubled step leaves a gap after box 3, and again after box 5, grouping the
                 // boxes 3-2-4. Offsets from w - 215 are 0, 14.4, 28.8, 57.6, 72.0, 100.8, 115.2,
                 // 129.6 and 144.0.
                 w11 += azrusti1 * 2;
                 if (heding[dell].Length > 5)
-                    cb.Esenatextoalineado(0, heding[dell].Substring(heding[dell].Length - 6, 1), h10, w11, 90);
+                    cb.ShowTextAligned(0, heding[dell].Substring(heding[dell].Length - 6, 1), h10, w11, 90);
                 w11 += azrusti1;
                 if (heding[dell].Length > 4)
-                    cb.Esenatextoalineado(0, heding[dell].Substring(heding[dell].Length - 5, 1), h10, w11, 90);
+                    cb.ShowTextAligned(0, heding[dell].Substring(heding[dell].Length - 5, 1), h10, w11, 90);
                 w11 += azrusti1 * 2;
                 if (heding[dell].Length > 3)
-                    cb.Esenatextoalineado(0, heding[dell].Substring(heding[dell].Length - 4, 1), h10, w11, 90);
+                    cb.ShowTextAligned(0, heding[dell].Substring(heding[dell].Length - 4, 1), h10, w11, 90);
                 w11 += azrusti1;
                 if (heding[dell].Length > 2)
-                    cb.Esenatextoalineado(0, heding[dell].Substring(heding[dell].Length - 3, 1), h10, w11, 90);
+                    cb.ShowTextAligned(0, heding[dell].Substring(heding[dell].Length - 3, 1), h10, w11, 90);
                 w11 += azrusti1;
                 if (heding[dell].Length > 1)
-                    cb.Esenatextoalineado(0, heding[dell].Substring(heding[dell].Length - 2, 1), h10, w11, 90);
+                    cb.ShowTextAligned(0, heding[dell].Substring(heding[dell].Length - 2, 1), h10, w11, 90);
                 w11 += azrusti1;
                 if (heding[dell].Length > 0)
-                    cb.Esenatextoalineado(0, heding[dell].Substring(heding[dell].Length - 1, 1), h10, w11, 90);
+                    cb.ShowTextAligned(0, heding[dell].Substring(heding[dell].Length - 1, 1), h10, w11, 90);
 
 
                 // Table text is 11 points with a box spacing of 14.4 - 1.59 = 12.81.
@@ -1108,40 +1108,40 @@ namespace GarveMex
                     // Column 1 has nine boxes, filled from the right as in the header. "4000"
                     // leaves boxes 1 to 5 blank and fills boxes 6 to 9.
                     if (lablemax.Length > 8)
-                        cb.Esenatextoalineado(0, lablemax.Substring(lablemax.Length - 9, 1),
+                        cb.ShowTextAligned(0, lablemax.Substring(lablemax.Length - 9, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax.Length > 7)
-                        cb.Esenatextoalineado(0, lablemax.Substring(lablemax.Length - 8, 1),
+                        cb.ShowTextAligned(0, lablemax.Substring(lablemax.Length - 8, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax.Length > 6)
-                        cb.Esenatextoalineado(0, lablemax.Substring(lablemax.Length - 7, 1),
+                        cb.ShowTextAligned(0, lablemax.Substring(lablemax.Length - 7, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax.Length > 5)
-                        cb.Esenatextoalineado(0, lablemax.Substring(lablemax.Length - 6, 1),
+                        cb.ShowTextAligned(0, lablemax.Substring(lablemax.Length - 6, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax.Length > 4)
-                        cb.Esenatextoalineado(0, lablemax.Substring(lablemax.Length - 5, 1),
+                        cb.ShowTextAligned(0, lablemax.Substring(lablemax.Length - 5, 1),
                                       h1, w1, 90);
 
                     w1 += azrusti1;
                     if (lablemax.Length > 3)
-                        cb.Esenatextoalineado(0, lablemax.Substring(lablemax.Length - 4, 1),
+                        cb.ShowTextAligned(0, lablemax.Substring(lablemax.Length - 4, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax.Length > 2)
-                        cb.Esenatextoalineado(0, lablemax.Substring(lablemax.Length - 3, 1),
+                        cb.ShowTextAligned(0, lablemax.Substring(lablemax.Length - 3, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax.Length > 1)
-                        cb.Esenatextoalineado(0, lablemax.Substring(lablemax.Length - 2, 1),
+                        cb.ShowTextAligned(0, lablemax.Substring(lablemax.Length - 2, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax.Length > 0)
-                        cb.Esenatextoalineado(0, lablemax.Substring(lablemax.Length - 1, 1),
+                        cb.ShowTextAligned(0, lablemax.Substring(lablemax.Length - 1, 1),
                                       h1, w1, 90);
 
 
@@ -1158,40 +1158,40 @@ namespace GarveMex
 
                     // Column 2 starts at row start + 130 and also has nine boxes.
                     if (lablemax2.Length > 8)
-                        cb.Esenatextoalineado(0, lablemax2.Substring(lablemax2.Length - 9, 1),
+                        cb.ShowTextAligned(0, lablemax2.Substring(lablemax2.Length - 9, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax2.Length > 7)
-                        cb.Esenatextoalineado(0, lablemax2.Substring(lablemax2.Length - 8, 1),
+                        cb.ShowTextAligned(0, lablemax2.Substring(lablemax2.Length - 8, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax2.Length > 6)
-                        cb.Esenatextoalineado(0, lablemax2.Substring(lablemax2.Length - 7, 1),
+                        cb.ShowTextAligned(0, lablemax2.Substring(lablemax2.Length - 7, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax2.Length > 5)
-                        cb.Esenatextoalineado(0, lablemax2.Substring(lablemax2.Length - 6, 1),
+                        cb.ShowTextAligned(0, lablemax2.Substring(lablemax2.Length - 6, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax2.Length > 4)
-                        cb.Esenatextoalineado(0, lablemax2.Substring(lablemax2.Length - 5, 1),
+                        cb.ShowTextAligned(0, lablemax2.Substring(lablemax2.Length - 5, 1),
                                       h1, w1, 90);
 
                     w1 += azrusti1;
                     if (lablemax2.Length > 3)
-                        cb.Esenatextoalineado(0, lablemax2.Substring(lablemax2.Length - 4, 1),
+                        cb.ShowTextAligned(0, lablemax2.Substring(lablemax2.Length - 4, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax2.Length > 2)
-                        cb.Esenatextoalineado(0, lablemax2.Substring(lablemax2.Length - 3, 1),
+                        cb.ShowTextAligned(0, lablemax2.Substring(lablemax2.Length - 3, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax2.Length > 1)
-                        cb.Esenatextoalineado(0, lablemax2.Substring(lablemax2.Length - 2, 1),
+                        cb.ShowTextAligned(0, lablemax2.Substring(lablemax2.Length - 2, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax2.Length > 0)
-                        cb.Esenatextoalineado(0, lablemax2.Substring(lablemax2.Length - 1, 1),
+                        cb.ShowTextAligned(0, lablemax2.Substring(lablemax2.Length - 1, 1),
                                       h1, w1, 90);
 
 
@@ -1204,23 +1204,23 @@ namespace GarveMex
                     // Column 3 starts at row start + 260 and has only five boxes, so a longer
                     // string shows only its last five characters.
                     if (lablemax3.Length > 4)
-                        cb.Esenatextoalineado(0, lablemax3.Substring(lablemax3.Length - 5, 1),
+                        cb.ShowTextAligned(0, lablemax3.Substring(lablemax3.Length - 5, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax3.Length > 3)
-                        cb.Esenatextoalineado(0, lablemax3.Substring(lablemax3.Length - 4, 1),
+                        cb.ShowTextAligned(0, lablemax3.Substring(lablemax3.Length - 4, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax3.Length > 2)
-                        cb.Esenatextoalineado(0, lablemax3.Substring(lablemax3.Length - 3, 1),
+                        cb.ShowTextAligned(0, lablemax3.Substring(lablemax3.Length - 3, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax3.Length > 1)
-                        cb.Esenatextoalineado(0, lablemax3.Substring(lablemax3.Length - 2, 1),
+                        cb.ShowTextAligned(0, lablemax3.Substring(lablemax3.Length - 2, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax3.Length > 0)
-                        cb.Esenatextoalineado(0, lablemax3.Substring(lablemax3.Length - 1, 1),
+                        cb.ShowTextAligned(0, lablemax3.Substring(lablemax3.Length - 1, 1),
                                       h1, w1, 90);
                     // Adding 78.5 and taking back the four steps already made puts column 4 at row
                     // start + 338.5.
@@ -1229,40 +1229,40 @@ namespace GarveMex
                     w1 -= azrusti1 * 4;
                     // Column 4 has nine boxes, filled from the right like the first two.
                     if (lablemax4.Length > 8)
-                        cb.Esenatextoalineado(0, lablemax4.Substring(lablemax4.Length - 9, 1),
+                        cb.ShowTextAligned(0, lablemax4.Substring(lablemax4.Length - 9, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax4.Length > 7)
-                        cb.Esenatextoalineado(0, lablemax4.Substring(lablemax4.Length - 8, 1),
+                        cb.ShowTextAligned(0, lablemax4.Substring(lablemax4.Length - 8, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax4.Length > 6)
-                        cb.Esenatextoalineado(0, lablemax4.Substring(lablemax4.Length - 7, 1),
+                        cb.ShowTextAligned(0, lablemax4.Substring(lablemax4.Length - 7, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax4.Length > 5)
-                        cb.Esenatextoalineado(0, lablemax4.Substring(lablemax4.Length - 6, 1),
+                        cb.ShowTextAligned(0, lablemax4.Substring(lablemax4.Length - 6, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax4.Length > 4)
-                        cb.Esenatextoalineado(0, lablemax4.Substring(lablemax4.Length - 5, 1),
+                        cb.ShowTextAligned(0, lablemax4.Substring(lablemax4.Length - 5, 1),
                                       h1, w1, 90);
 
                     w1 += azrusti1;
                     if (lablemax4.Length > 3)
-                        cb.Esenatextoalineado(0, lablemax4.Substring(lablemax4.Length - 4, 1),
+                        cb.ShowTextAligned(0, lablemax4.Substring(lablemax4.Length - 4, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax4.Length > 2)
-                        cb.Esenatextoalineado(0, lablemax4.Substring(lablemax4.Length - 3, 1),
+                        cb.ShowTextAligned(0, lablemax4.Substring(lablemax4.Length - 3, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax4.Length > 1)
-                        cb.Esenatextoalineado(0, lablemax4.Substring(lablemax4.Length - 2, 1),
+                        cb.ShowTextAligned(0, lablemax4.Substring(lablemax4.Length - 2, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax4.Length > 0)
-                        cb.Esenatextoalineado(0, lablemax4.Substring(lablemax4.Length - 1, 1),
+                        cb.ShowTextAligned(0, lablemax4.Substring(lablemax4.Length - 1, 1),
                                       h1, w1, 90);
 
                     // Column 5 starts at row start + 467.5, which is 338.5 + 129.
@@ -1274,15 +1274,15 @@ namespace GarveMex
                     // Three boxes for the raw +5 string; a longer one shows only its last three
                     // characters.
                     if (lablemax5.Length > 2)
-                        cb.Esenatextoalineado(0, lablemax5.Substring(lablemax5.Length - 3, 1),
+                        cb.ShowTextAligned(0, lablemax5.Substring(lablemax5.Length - 3, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax5.Length > 1)
-                        cb.Esenatextoalineado(0, lablemax5.Substring(lablemax5.Length - 2, 1),
+                        cb.ShowTextAligned(0, lablemax5.Substring(lablemax5.Length - 2, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax5.Length > 0)
-                        cb.Esenatextoalineado(0, lablemax5.Substring(lablemax5.Length - 1, 1),
+                        cb.ShowTextAligned(0, lablemax5.Substring(lablemax5.Length - 1, 1),
                                       h1, w1, 90);
                     // Column 6 starts at row start + 508.
                     w1 += 40.5f;
@@ -1294,43 +1294,43 @@ namespace GarveMex
                     // "56" lands past the gap. Box offsets from the column start run from 0 to
                     // 89.67 for the first eight, then 107.48 and 120.29.
                     if (lablemax6.Length > 9)
-                        cb.Esenatextoalineado(0, lablemax6.Substring(lablemax6.Length - 10, 1),
+                        cb.ShowTextAligned(0, lablemax6.Substring(lablemax6.Length - 10, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax6.Length > 8)
-                        cb.Esenatextoalineado(0, lablemax6.Substring(lablemax6.Length - 9, 1),
+                        cb.ShowTextAligned(0, lablemax6.Substring(lablemax6.Length - 9, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax6.Length > 7)
-                        cb.Esenatextoalineado(0, lablemax6.Substring(lablemax6.Length - 8, 1),
+                        cb.ShowTextAligned(0, lablemax6.Substring(lablemax6.Length - 8, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax6.Length > 6)
-                        cb.Esenatextoalineado(0, lablemax6.Substring(lablemax6.Length - 7, 1),
+                        cb.ShowTextAligned(0, lablemax6.Substring(lablemax6.Length - 7, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax6.Length > 5)
-                        cb.Esenatextoalineado(0, lablemax6.Substring(lablemax6.Length - 6, 1),
+                        cb.ShowTextAligned(0, lablemax6.Substring(lablemax6.Length - 6, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax6.Length > 4)
-                        cb.Esenatextoalineado(0, lablemax6.Substring(lablemax6.Length - 5, 1),
+                        cb.ShowTextAligned(0, lablemax6.Substring(lablemax6.Length - 5, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax6.Length > 3)
-                        cb.Esenatextoalineado(0, lablemax6.Substring(lablemax6.Length - 4, 1),
+                        cb.ShowTextAligned(0, lablemax6.Substring(lablemax6.Length - 4, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax6.Length > 2)
-                        cb.Esenatextoalineado(0, lablemax6.Substring(lablemax6.Length - 3, 1),
+                        cb.ShowTextAligned(0, lablemax6.Substring(lablemax6.Length - 3, 1),
                                       h1, w1, 90);
                     w1 += azrusti1 + 5f;
                     if (lablemax6.Length > 1)
-                        cb.Esenatextoalineado(0, lablemax6.Substring(lablemax6.Length - 2, 1),
+                        cb.ShowTextAligned(0, lablemax6.Substring(lablemax6.Length - 2, 1),
                                       h1, w1, 90);
                     w1 += azrusti1;
                     if (lablemax6.Length > 0)
-                        cb.Esenatextoalineado(0, lablemax6.Substring(lablemax6.Length - 1, 1),
+                        cb.ShowTextAligned(0, lablemax6.Substring(lablemax6.Length - 1, 1),
                                       h1, w1, 90);
 
                     // Moves up to the next row: 12.81 + 7 = 19.81.
@@ -1339,7 +1339,7 @@ namespace GarveMex
                 // The footer is 6 points and is written inside the same text block as the table,
                 // before EndText.
                 cb.SetFontAndSize(arial1, 6);
-                cb.Esenatextoalineado(2, txt.Company, h - 30, w - 400, 90);
+                cb.ShowTextAligned(2, txt.Company, h - 30, w - 400, 90);
                 cb.EndText();
 
                 // A student licence sets datasalidasyactivado, so the VOID stamp below is skipped.
@@ -1351,11 +1351,11 @@ namespace GarveMex
                     cb.BeginText();
                     // Two banners at the same w - 52, one at h - 420 and one at h - 220. Each
                     // repeats the phrase twice with a run of spaces between.
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL" +
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL" +
                                  "                      " +
                                  "LICENCIA ESTUDIANTIL", h - 420, w - 52, 90);
 
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL" +
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL" +
                                  "                      " +
                                  "LICENCIA ESTUDIANTIL", h - 220, w - 52, 90);
                     cb.EndText();
@@ -1367,7 +1367,7 @@ namespace GarveMex
                 {
                     cb.SetFontAndSize(arial1, 170);
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "VOID", h - 20, w - 352, 90);
+                    cb.ShowTextAligned(2, "VOID", h - 20, w - 352, 90);
                     cb.EndText();
 
                 }

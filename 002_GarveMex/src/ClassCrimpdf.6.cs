@@ -145,7 +145,7 @@ namespace GarveMex
                 // heding array ends in the catch block.
                 if (TipoPlanilla == 2)
                 {
-                    cb.Esenatextoalineado(0, heding[37], LocROlocV - 600F, LocROlocH - 650, 90F);
+                    cb.ShowTextAligned(0, heding[37], LocROlocV - 600F, LocROlocH - 650, 90F);
                 }
 
                 //MET DE TANQUE
@@ -153,7 +153,7 @@ namespace GarveMex
                 {
                     // This needs heding to hold at least 30 entries. The four values are joined by
                     // two spaces in the order 24, 23, 22, 29.
-                    cb.Esenatextoalineado(0, heding[24 ] + "  " + heding[23 ] + "  " + heding[22 ] + "  " +heding[29 ] , LocROlocV - 600F, LocROlocH - 650, 90F);
+                    cb.ShowTextAligned(0, heding[24 ] + "  " + heding[23 ] + "  " + heding[22 ] + "  " +heding[29 ] , LocROlocV - 600F, LocROlocH - 650, 90F);
                 }
               
 
@@ -186,47 +186,47 @@ namespace GarveMex
                 // groups arrives here as nine characters because the cleaning step stripped them.
                 if (heding[adj].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, heding[adj].Substring(heding[adj].Length - 9, 1), loca1, locb1, 90F);
+                    cb.ShowTextAligned(0, heding[adj].Substring(heding[adj].Length - 9, 1), loca1, locb1, 90F);
                 }
                 locb1 += spacelinea;
                 if (heding[adj].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, heding[adj].Substring(heding[adj].Length - 8, 1), loca1, locb1, 90F);
+                    cb.ShowTextAligned(0, heding[adj].Substring(heding[adj].Length - 8, 1), loca1, locb1, 90F);
                 }
                 locb1 += spacelinea;
                 if (heding[adj].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, heding[adj].Substring(heding[adj].Length - 7, 1), loca1, locb1, 90F);
+                    cb.ShowTextAligned(0, heding[adj].Substring(heding[adj].Length - 7, 1), loca1, locb1, 90F);
                 }
                 locb1 += spacelinea * 2F;
                 if (heding[adj].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, heding[adj].Substring(heding[adj].Length - 6, 1), loca1, locb1, 90F);
+                    cb.ShowTextAligned(0, heding[adj].Substring(heding[adj].Length - 6, 1), loca1, locb1, 90F);
                 }
                 locb1 += spacelinea;
                 if (heding[adj].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, heding[adj].Substring(heding[adj].Length - 5, 1), loca1, locb1, 90F);
+                    cb.ShowTextAligned(0, heding[adj].Substring(heding[adj].Length - 5, 1), loca1, locb1, 90F);
                 }
                 locb1 += spacelinea * 2F;
                 if (heding[adj].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, heding[adj].Substring(heding[adj].Length - 4, 1), loca1, locb1, 90F);
+                    cb.ShowTextAligned(0, heding[adj].Substring(heding[adj].Length - 4, 1), loca1, locb1, 90F);
                 }
                 locb1 += spacelinea;
                 if (heding[adj].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, heding[adj].Substring(heding[adj].Length - 3, 1), loca1, locb1, 90F);
+                    cb.ShowTextAligned(0, heding[adj].Substring(heding[adj].Length - 3, 1), loca1, locb1, 90F);
                 }
                 locb1 += spacelinea;
                 if (heding[adj].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, heding[adj].Substring(heding[adj].Length - 2, 1), loca1, locb1, 90F);
+                    cb.ShowTextAligned(0, heding[adj].Substring(heding[adj].Length - 2, 1), loca1, locb1, 90F);
                 }
                 locb1 += spacelinea;
                 if (heding[adj].Length > 0)
                 {
-                    cb.Esenatextoalineado(0, heding[adj].Substring(heding[adj].Length - 1, 1), loca1, locb1, 90F);
+                    cb.ShowTextAligned(0, heding[adj].Substring(heding[adj].Length - 1, 1), loca1, locb1, 90F);
                 }
 
 
@@ -1567,47 +1567,47 @@ namespace GarveMex
                     if (s1.Length > 8)
                     {
 
-                        cb.Esenatextoalineado(0, s1.Substring(s1.Length - 9, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s1.Substring(s1.Length - 9, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s1.Length > 7)
                     {
-                        cb.Esenatextoalineado(0, s1.Substring(s1.Length - 8, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s1.Substring(s1.Length - 8, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s1.Length > 6)
                     {
-                        cb.Esenatextoalineado(0, s1.Substring(s1.Length - 7, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s1.Substring(s1.Length - 7, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s1.Length > 5)
                     {
-                        cb.Esenatextoalineado(0, s1.Substring(s1.Length - 6, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s1.Substring(s1.Length - 6, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s1.Length > 4)
                     {
-                        cb.Esenatextoalineado(0, s1.Substring(s1.Length - 5, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s1.Substring(s1.Length - 5, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s1.Length > 3)
                     {
-                        cb.Esenatextoalineado(0, s1.Substring(s1.Length - 4, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s1.Substring(s1.Length - 4, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s1.Length > 2)
                     {
-                        cb.Esenatextoalineado(0, s1.Substring(s1.Length - 3, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s1.Substring(s1.Length - 3, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s1.Length > 1)
                     {
-                        cb.Esenatextoalineado(0, s1.Substring(s1.Length - 2, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s1.Substring(s1.Length - 2, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s1.Length > 0)
                     {
-                        cb.Esenatextoalineado(0, s1.Substring(s1.Length - 1, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s1.Substring(s1.Length - 1, 1), loca, locb, 90F);
                     }
 
 
@@ -1620,47 +1620,47 @@ namespace GarveMex
 
                     if (s2.Length > 8)
                     {
-                        cb.Esenatextoalineado(0, s2.Substring(s2.Length - 9, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s2.Substring(s2.Length - 9, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s2.Length > 7)
                     {
-                        cb.Esenatextoalineado(0, s2.Substring(s2.Length - 8, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s2.Substring(s2.Length - 8, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s2.Length > 6)
                     {
-                        cb.Esenatextoalineado(0, s2.Substring(s2.Length - 7, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s2.Substring(s2.Length - 7, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s2.Length > 5)
                     {
-                        cb.Esenatextoalineado(0, s2.Substring(s2.Length - 6, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s2.Substring(s2.Length - 6, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s2.Length > 4)
                     {
-                        cb.Esenatextoalineado(0, s2.Substring(s2.Length - 5, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s2.Substring(s2.Length - 5, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s2.Length > 3)
                     {
-                        cb.Esenatextoalineado(0, s2.Substring(s2.Length - 4, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s2.Substring(s2.Length - 4, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s2.Length > 2)
                     {
-                        cb.Esenatextoalineado(0, s2.Substring(s2.Length - 3, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s2.Substring(s2.Length - 3, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s2.Length > 1)
                     {
-                        cb.Esenatextoalineado(0, s2.Substring(s2.Length - 2, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s2.Substring(s2.Length - 2, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s2.Length > 0)
                     {
-                        cb.Esenatextoalineado(0, s2.Substring(s2.Length - 1, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s2.Substring(s2.Length - 1, 1), loca, locb, 90F);
                     }
 
 
@@ -1675,27 +1675,27 @@ namespace GarveMex
                     // s3 has only five boxes. Only its last five characters are placed.
                     if (s3.Length > 4)
                     {
-                        cb.Esenatextoalineado(0, s3.Substring(s3.Length - 5, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s3.Substring(s3.Length - 5, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s3.Length > 3)
                     {
-                        cb.Esenatextoalineado(0, s3.Substring(s3.Length - 4, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s3.Substring(s3.Length - 4, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s3.Length > 2)
                     {
-                        cb.Esenatextoalineado(0, s3.Substring(s3.Length - 3, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s3.Substring(s3.Length - 3, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s3.Length > 1)
                     {
-                        cb.Esenatextoalineado(0, s3.Substring(s3.Length - 2, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s3.Substring(s3.Length - 2, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (s3.Length > 0)
                     {
-                        cb.Esenatextoalineado(0, s3.Substring(s3.Length - 1, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, s3.Substring(s3.Length - 1, 1), loca, locb, 90F);
                     }
                     // s3 has five boxes, so its last box is 4 × 12.9 = 51.6 past its start. Adding
                     // 78.5 and then subtracting 51.6 puts multa 78.5 past the start of s3, which
@@ -1706,47 +1706,47 @@ namespace GarveMex
 
                     if (multa.Length > 8)
                     {
-                        cb.Esenatextoalineado(0, multa.Substring(multa.Length - 9, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, multa.Substring(multa.Length - 9, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (multa.Length > 7)
                     {
-                        cb.Esenatextoalineado(0, multa.Substring(multa.Length - 8, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, multa.Substring(multa.Length - 8, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (multa.Length > 6)
                     {
-                        cb.Esenatextoalineado(0, multa.Substring(multa.Length - 7, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, multa.Substring(multa.Length - 7, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (multa.Length > 5)
                     {
-                        cb.Esenatextoalineado(0, multa.Substring(multa.Length - 6, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, multa.Substring(multa.Length - 6, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (multa.Length > 4)
                     {
-                        cb.Esenatextoalineado(0, multa.Substring(multa.Length - 5, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, multa.Substring(multa.Length - 5, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (multa.Length > 3)
                     {
-                        cb.Esenatextoalineado(0, multa.Substring(multa.Length - 4, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, multa.Substring(multa.Length - 4, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (multa.Length > 2)
                     {
-                        cb.Esenatextoalineado(0, multa.Substring(multa.Length - 3, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, multa.Substring(multa.Length - 3, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (multa.Length > 1)
                     {
-                        cb.Esenatextoalineado(0, multa.Substring(multa.Length - 2, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, multa.Substring(multa.Length - 2, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (multa.Length > 0)
                     {
-                        cb.Esenatextoalineado(0, multa.Substring(multa.Length - 1, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, multa.Substring(multa.Length - 1, 1), loca, locb, 90F);
                     }
 
 
@@ -1764,17 +1764,17 @@ namespace GarveMex
                     // so these boxes stay blank on those rows.
                     if (p3740021a.Length > 2)
                     {
-                        cb.Esenatextoalineado(0, p3740021a.Substring(p3740021a.Length - 3, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, p3740021a.Substring(p3740021a.Length - 3, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (p3740021a.Length > 1)
                     {
-                        cb.Esenatextoalineado(0, p3740021a.Substring(p3740021a.Length - 2, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, p3740021a.Substring(p3740021a.Length - 2, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (p3740021a.Length > 0)
                     {
-                        cb.Esenatextoalineado(0, p3740021a.Substring(p3740021a.Length - 1, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, p3740021a.Substring(p3740021a.Length - 1, 1), loca, locb, 90F);
                     }
                     // p3740021a has three boxes, last at 2 × 12.9 = 25.8. The net step to the next
                     // column is 40.5, with 14.7 actually added, which is 508 from the row start.
@@ -1787,42 +1787,42 @@ namespace GarveMex
                     // extra leading character.
                     if (Manual_Suspension_Licencia_Residen.Length > 9)
                     {
-                        cb.Esenatextoalineado(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 10, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 10, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (Manual_Suspension_Licencia_Residen.Length > 8)
                     {
-                        cb.Esenatextoalineado(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 9, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 9, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (Manual_Suspension_Licencia_Residen.Length > 7)
                     {
-                        cb.Esenatextoalineado(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 8, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 8, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (Manual_Suspension_Licencia_Residen.Length > 6)
                     {
-                        cb.Esenatextoalineado(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 7, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 7, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (Manual_Suspension_Licencia_Residen.Length > 5)
                     {
-                        cb.Esenatextoalineado(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 6, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 6, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (Manual_Suspension_Licencia_Residen.Length > 4)
                     {
-                        cb.Esenatextoalineado(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 5, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 5, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (Manual_Suspension_Licencia_Residen.Length > 3)
                     {
-                        cb.Esenatextoalineado(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 4, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 4, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (Manual_Suspension_Licencia_Residen.Length > 2)
                     {
-                        cb.Esenatextoalineado(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 3, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 3, 1), loca, locb, 90F);
                     }
 
                     // This field has ten boxes. The last two get an extra 5-point gap. With
@@ -1831,12 +1831,12 @@ namespace GarveMex
                     locb += spacelinea+5f;
                     if (Manual_Suspension_Licencia_Residen.Length > 1)
                     {
-                        cb.Esenatextoalineado(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 2, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 2, 1), loca, locb, 90F);
                     }
                     locb += spacelinea;
                     if (Manual_Suspension_Licencia_Residen.Length > 0)
                     {
-                        cb.Esenatextoalineado(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 1, 1), loca, locb, 90F);
+                        cb.ShowTextAligned(0, Manual_Suspension_Licencia_Residen.Substring(Manual_Suspension_Licencia_Residen.Length - 1, 1), loca, locb, 90F);
                     }
 
                     // Each row moves 12.9 + 7 = 19.9 across. Row 22 ends up 437.8 from the first
@@ -1848,7 +1848,7 @@ namespace GarveMex
             
                 // The company line is small and placed along the page edge, outside the table.
                 cb.SetFontAndSize(bfLara, 6);
-                cb.Esenatextoalineado(2, autom.Company, LocROlocV-30F , LocROlocH - 400, 90F);
+                cb.ShowTextAligned(2, autom.Company, LocROlocV-30F , LocROlocH - 400, 90F);
              
                 // This text block must be closed before the watermark blocks open. PDF text
                 // objects cannot be nested.
@@ -1866,8 +1866,8 @@ namespace GarveMex
 
                     // The same watermark line is drawn twice at two positions, so both halves of
                     // the page carry it.
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", LocROlocV - 410 - 10, LocROlocH - 150 + 98, 90F);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", LocROlocV - 220, LocROlocH - 150 + 98, 90F);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", LocROlocV - 410 - 10, LocROlocH - 150 + 98, 90F);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", LocROlocV - 220, LocROlocH - 150 + 98, 90F);
 
 
                     cb.EndText();
@@ -1883,7 +1883,7 @@ namespace GarveMex
                     cb.SetFontAndSize(bfLara, 170);
                     cb.BeginText();
 
-                    cb.Esenatextoalineado(2, "VOID", LocROlocV - 20, LocROlocH - 300 - 52, 90F);
+                    cb.ShowTextAligned(2, "VOID", LocROlocV - 20, LocROlocH - 300 - 52, 90F);
 
                     cb.EndText();
                 }

@@ -114,33 +114,33 @@ namespace GarveMex
             // last nine, a shorter one leaves the leftmost boxes blank, and an empty value draws
             // nothing.
             if (heding[signo].Length > 8)
-                cb.Esenatextoalineado(0, heding[signo].Substring((heding[signo].Length - 9), 1), Pdf_x, Pdf_y, 0);
+                cb.ShowTextAligned(0, heding[signo].Substring((heding[signo].Length - 9), 1), Pdf_x, Pdf_y, 0);
             Pdf_x += xtotdiv1;
             if (heding[signo].Length > 7)
-                cb.Esenatextoalineado(0, heding[signo].Substring((heding[signo].Length - 8), 1), Pdf_x, Pdf_y, 0);
+                cb.ShowTextAligned(0, heding[signo].Substring((heding[signo].Length - 8), 1), Pdf_x, Pdf_y, 0);
             Pdf_x += xtotdiv1;
             if (heding[signo].Length > 6)
-                cb.Esenatextoalineado(0, heding[signo].Substring((heding[signo].Length - 7), 1), Pdf_x, Pdf_y, 0);
+                cb.ShowTextAligned(0, heding[signo].Substring((heding[signo].Length - 7), 1), Pdf_x, Pdf_y, 0);
             Pdf_x += xtotdiv1 * 2;
             Pdf_x++;
             if (heding[signo].Length > 5)
-                cb.Esenatextoalineado(0, heding[signo].Substring((heding[signo].Length - 6), 1), Pdf_x, Pdf_y, 0);
+                cb.ShowTextAligned(0, heding[signo].Substring((heding[signo].Length - 6), 1), Pdf_x, Pdf_y, 0);
             Pdf_x += xtotdiv1;
             if (heding[signo].Length > 4)
-                cb.Esenatextoalineado(0, heding[signo].Substring((heding[signo].Length - 5), 1), Pdf_x, Pdf_y, 0);
+                cb.ShowTextAligned(0, heding[signo].Substring((heding[signo].Length - 5), 1), Pdf_x, Pdf_y, 0);
             Pdf_x += xtotdiv1 * 2;
             Pdf_x--;
             if (heding[signo].Length > 3)
-                cb.Esenatextoalineado(0, heding[signo].Substring((heding[signo].Length - 4), 1), Pdf_x, Pdf_y, 0);
+                cb.ShowTextAligned(0, heding[signo].Substring((heding[signo].Length - 4), 1), Pdf_x, Pdf_y, 0);
             Pdf_x += xtotdiv1;
             if (heding[signo].Length > 2)
-                cb.Esenatextoalineado(0, heding[signo].Substring((heding[signo].Length - 3), 1), Pdf_x, Pdf_y, 0);
+                cb.ShowTextAligned(0, heding[signo].Substring((heding[signo].Length - 3), 1), Pdf_x, Pdf_y, 0);
             Pdf_x += xtotdiv1;
             if (heding[signo].Length > 1)
-                cb.Esenatextoalineado(0, heding[signo].Substring((heding[signo].Length - 2), 1), Pdf_x, Pdf_y, 0);
+                cb.ShowTextAligned(0, heding[signo].Substring((heding[signo].Length - 2), 1), Pdf_x, Pdf_y, 0);
             Pdf_x += xtotdiv1;
             if (heding[signo].Length > 0)
-                cb.Esenatextoalineado(0, heding[signo].Substring((heding[signo].Length - 1), 1), Pdf_x, Pdf_y, 0);
+                cb.ShowTextAligned(0, heding[signo].Substring((heding[signo].Length - 1), 1), Pdf_x, Pdf_y, 0);
             
 
 
@@ -159,8 +159,8 @@ namespace GarveMex
                     numpro = "10";
                 if (DataTopr[48] == "10")
                     numpro = "11";
-                cb.Esenatextoalineado((int)2, numpro, Pdf_x + 227, Pdf_y - 25, 0);
-                cb.Esenatextoalineado((int)2, DataTopr[48], Pdf_x - 75, Pdf_y - 43, 0);
+                cb.ShowTextAligned((int)2, numpro, Pdf_x + 227, Pdf_y - 25, 0);
+                cb.ShowTextAligned((int)2, DataTopr[48], Pdf_x - 75, Pdf_y - 43, 0);
             }
 
             Pdf_x -= 150;
@@ -193,14 +193,14 @@ namespace GarveMex
             if ( heding[37].Length > 25)
                 cb.SetFontAndSize(Arial_tipegrafica, 8);
 
-            cb.Esenatextoalineado((int)0, c, Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)0, c, Pdf_x, Pdf_y, 0);
 
             cb.SetFontAndSize(Arial_tipegrafica, 11);
 
 
              Pdf_y = Pdf_y - rectHeight - (float)2 ;
 
-            cb.Esenatextoalineado((int)0, d, Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)0, d, Pdf_x, Pdf_y, 0);
             
              
             float[] Param_x = new float[10];
@@ -222,33 +222,33 @@ namespace GarveMex
             // Each row fills four consecutive datas entries left to right. datas[0] is never read,
             // and datas must hold at least 135 entries; otherwise the index error is caught and
             // false is returned.
-            cb.Esenatextoalineado((int)2, datas[1], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[1], Pdf_x, Pdf_y, 0);
             Pdf_x +=Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[2], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[2], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[3], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[3], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[4], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[4], Pdf_x, Pdf_y, 0);
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[5], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[5], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[6], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[6], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[7], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[7], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[8], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[8], Pdf_x, Pdf_y, 0);
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[9], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[9], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[10], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[10], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[11], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[11], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[12], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[12], Pdf_x, Pdf_y, 0);
 
             // Rows that write nothing are blank lines on the form. They still advance Pdf_y, so
             // removing one shifts every row below it.
@@ -261,44 +261,44 @@ namespace GarveMex
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[13], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[13], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[14], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[14], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[15], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[15], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[16], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[16], Pdf_x, Pdf_y, 0);
 
             // A double step here leaves one row's height empty before datas[17].
             Pdf_y -= rectHeight * 2;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[17], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[17], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[18], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[18], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[19], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[19], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[20], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[20], Pdf_x, Pdf_y, 0);
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[21], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[21], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[22], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[22], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[23], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[23], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[24], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[24], Pdf_x, Pdf_y, 0);
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[25], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[25], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[26], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[26], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[27], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[27], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[28], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[28], Pdf_x, Pdf_y, 0);
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
@@ -309,54 +309,54 @@ namespace GarveMex
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[29], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[29], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[30], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[30], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[31], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[31], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[32], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[32], Pdf_x, Pdf_y, 0);
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[33], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[33], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[34], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[34], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[35], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[35], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[36], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[36], Pdf_x, Pdf_y, 0);
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[37], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[37], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[38], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[38], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[39], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[39], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[40], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[40], Pdf_x, Pdf_y, 0);
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[41], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[41], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[42], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[42], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[43], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[43], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[44], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[44], Pdf_x, Pdf_y, 0);
 
             // Only 0.9 of a row here, about 11 pt.
             Pdf_y -= rectHeight * 0.9F;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[45], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[45], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[46], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[46], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[47], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[47], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[48], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[48], Pdf_x, Pdf_y, 0);
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
@@ -367,150 +367,43 @@ namespace GarveMex
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[49], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[49], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[50], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[50], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[51], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[51], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[52], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[52], Pdf_x, Pdf_y, 0);
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[53], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[53], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[54], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[54], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[55], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[55], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[56], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[56], Pdf_x, Pdf_y, 0);
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[57], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[57], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[58], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[58], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[59], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[59], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[60], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[60], Pdf_x, Pdf_y, 0);
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[61], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[61], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[62], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[62], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[63], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[63], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[64], Pdf_x, Pdf_y, 0);
-
-            Pdf_y -= rectHeight;
-            Pdf_x = Param_x[1];
-
-            Pdf_x += Param_x[2];
-            Pdf_x += Param_x[3];
-            Pdf_x += Param_x[4];
-
-            Pdf_y -= rectHeight;
-            Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[65], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[66], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[67], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[68], Pdf_x, Pdf_y, 0);
-
-            Pdf_y -= rectHeight;
-            Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[69], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[70], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[71], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[72], Pdf_x, Pdf_y, 0);
-
-            Pdf_y -= rectHeight;
-            Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[73], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[74], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[75], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[76], Pdf_x, Pdf_y, 0);
-
-            Pdf_y -= rectHeight;
-            Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[77], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[78], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[79], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[80], Pdf_x, Pdf_y, 0);
-
-            Pdf_y -= rectHeight;
-            Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[81], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[82], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[83], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[84], Pdf_x, Pdf_y, 0);
-
-            Pdf_y -= rectHeight;
-            Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[85], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[86], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[87], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[88], Pdf_x, Pdf_y, 0);
-
-            Pdf_y -= rectHeight;
-            Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[89], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[90], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[91], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[92], Pdf_x, Pdf_y, 0);
-
-            Pdf_y -= rectHeight;
-            Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[93], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[94], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[95], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[96], Pdf_x, Pdf_y, 0);
-
-            Pdf_y -= rectHeight;
-            Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[97], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[98], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[99], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[100], Pdf_x, Pdf_y, 0);
-
-            Pdf_y -= rectHeight;
-            Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[101], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[102], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[103], Pdf_x, Pdf_y, 0);
-            Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[104], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[64], Pdf_x, Pdf_y, 0);
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
@@ -521,13 +414,120 @@ namespace GarveMex
 
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[105], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[65], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[106], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[66], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[107], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[67], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[108], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[68], Pdf_x, Pdf_y, 0);
+
+            Pdf_y -= rectHeight;
+            Pdf_x = Param_x[1];
+            cb.ShowTextAligned((int)2, datas[69], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[2];
+            cb.ShowTextAligned((int)2, datas[70], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[3];
+            cb.ShowTextAligned((int)2, datas[71], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[4];
+            cb.ShowTextAligned((int)2, datas[72], Pdf_x, Pdf_y, 0);
+
+            Pdf_y -= rectHeight;
+            Pdf_x = Param_x[1];
+            cb.ShowTextAligned((int)2, datas[73], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[2];
+            cb.ShowTextAligned((int)2, datas[74], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[3];
+            cb.ShowTextAligned((int)2, datas[75], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[4];
+            cb.ShowTextAligned((int)2, datas[76], Pdf_x, Pdf_y, 0);
+
+            Pdf_y -= rectHeight;
+            Pdf_x = Param_x[1];
+            cb.ShowTextAligned((int)2, datas[77], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[2];
+            cb.ShowTextAligned((int)2, datas[78], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[3];
+            cb.ShowTextAligned((int)2, datas[79], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[4];
+            cb.ShowTextAligned((int)2, datas[80], Pdf_x, Pdf_y, 0);
+
+            Pdf_y -= rectHeight;
+            Pdf_x = Param_x[1];
+            cb.ShowTextAligned((int)2, datas[81], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[2];
+            cb.ShowTextAligned((int)2, datas[82], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[3];
+            cb.ShowTextAligned((int)2, datas[83], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[4];
+            cb.ShowTextAligned((int)2, datas[84], Pdf_x, Pdf_y, 0);
+
+            Pdf_y -= rectHeight;
+            Pdf_x = Param_x[1];
+            cb.ShowTextAligned((int)2, datas[85], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[2];
+            cb.ShowTextAligned((int)2, datas[86], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[3];
+            cb.ShowTextAligned((int)2, datas[87], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[4];
+            cb.ShowTextAligned((int)2, datas[88], Pdf_x, Pdf_y, 0);
+
+            Pdf_y -= rectHeight;
+            Pdf_x = Param_x[1];
+            cb.ShowTextAligned((int)2, datas[89], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[2];
+            cb.ShowTextAligned((int)2, datas[90], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[3];
+            cb.ShowTextAligned((int)2, datas[91], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[4];
+            cb.ShowTextAligned((int)2, datas[92], Pdf_x, Pdf_y, 0);
+
+            Pdf_y -= rectHeight;
+            Pdf_x = Param_x[1];
+            cb.ShowTextAligned((int)2, datas[93], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[2];
+            cb.ShowTextAligned((int)2, datas[94], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[3];
+            cb.ShowTextAligned((int)2, datas[95], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[4];
+            cb.ShowTextAligned((int)2, datas[96], Pdf_x, Pdf_y, 0);
+
+            Pdf_y -= rectHeight;
+            Pdf_x = Param_x[1];
+            cb.ShowTextAligned((int)2, datas[97], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[2];
+            cb.ShowTextAligned((int)2, datas[98], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[3];
+            cb.ShowTextAligned((int)2, datas[99], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[4];
+            cb.ShowTextAligned((int)2, datas[100], Pdf_x, Pdf_y, 0);
+
+            Pdf_y -= rectHeight;
+            Pdf_x = Param_x[1];
+            cb.ShowTextAligned((int)2, datas[101], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[2];
+            cb.ShowTextAligned((int)2, datas[102], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[3];
+            cb.ShowTextAligned((int)2, datas[103], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[4];
+            cb.ShowTextAligned((int)2, datas[104], Pdf_x, Pdf_y, 0);
+
+            Pdf_y -= rectHeight;
+            Pdf_x = Param_x[1];
+
+            Pdf_x += Param_x[2];
+            Pdf_x += Param_x[3];
+            Pdf_x += Param_x[4];
+
+            Pdf_y -= rectHeight;
+            Pdf_x = Param_x[1];
+            cb.ShowTextAligned((int)2, datas[105], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[2];
+            cb.ShowTextAligned((int)2, datas[106], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[3];
+            cb.ShowTextAligned((int)2, datas[107], Pdf_x, Pdf_y, 0);
+            Pdf_x += Param_x[4];
+            cb.ShowTextAligned((int)2, datas[108], Pdf_x, Pdf_y, 0);
 
             //109
             Pdf_y -= rectHeight;
@@ -536,7 +536,7 @@ namespace GarveMex
             // sit 75 left of the first amount column and 2 above the row. The size returns to 11
             // before any amount on the same row is drawn.
             cb.SetFontAndSize(Arial_tipegrafica, 9);
-            cb.Esenatextoalineado((int)2, datas[109], Pdf_x - 75, Pdf_y + 2, 0);
+            cb.ShowTextAligned((int)2, datas[109], Pdf_x - 75, Pdf_y + 2, 0);
             cb.SetFontAndSize(Arial_tipegrafica, 11);
 
             Pdf_x += Param_x[2];
@@ -548,43 +548,43 @@ namespace GarveMex
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
             cb.SetFontAndSize(Arial_tipegrafica, 9);
-            cb.Esenatextoalineado((int)2, datas[110], Pdf_x - 75, Pdf_y + 2, 0);
+            cb.ShowTextAligned((int)2, datas[110], Pdf_x - 75, Pdf_y + 2, 0);
             cb.SetFontAndSize(Arial_tipegrafica, 11);
-            cb.Esenatextoalineado((int)2, datas[111], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[111], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[112], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[112], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[113], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[113], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[114], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[114], Pdf_x, Pdf_y, 0);
 
             //115
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[115], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[115], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[116], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[116], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[117], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[117], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[118], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[118], Pdf_x, Pdf_y, 0);
 
             //119
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
-            cb.Esenatextoalineado((int)2, datas[119], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[119], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[120], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[120], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[121], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[121], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[122], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[122], Pdf_x, Pdf_y, 0);
 
             //123
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
             cb.SetFontAndSize(Arial_tipegrafica, 9);
-            cb.Esenatextoalineado((int)2, datas[123], Pdf_x - 75, Pdf_y + 2, 0);
+            cb.ShowTextAligned((int)2, datas[123], Pdf_x - 75, Pdf_y + 2, 0);
             cb.SetFontAndSize(Arial_tipegrafica, 11);
 
             Pdf_x += Param_x[2];
@@ -595,21 +595,21 @@ namespace GarveMex
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
             cb.SetFontAndSize(Arial_tipegrafica, 9);
-            cb.Esenatextoalineado((int)2, datas[124], Pdf_x - 75, Pdf_y + 2, 0);
+            cb.ShowTextAligned((int)2, datas[124], Pdf_x - 75, Pdf_y + 2, 0);
             cb.SetFontAndSize(Arial_tipegrafica, 11);
-            cb.Esenatextoalineado((int)2, datas[125], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[125], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[2];
-            cb.Esenatextoalineado((int)2, datas[126], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[126], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[127], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[127], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[128], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[128], Pdf_x, Pdf_y, 0);
 
             //129
             Pdf_y -= rectHeight;
             Pdf_x = Param_x[1];
             cb.SetFontAndSize(Arial_tipegrafica, 9);
-            cb.Esenatextoalineado((int)2, datas[129], Pdf_x - 75, Pdf_y + 2, 0);
+            cb.ShowTextAligned((int)2, datas[129], Pdf_x - 75, Pdf_y + 2, 0);
             cb.SetFontAndSize(Arial_tipegrafica, 11);
             Pdf_x += Param_x[2];
             Pdf_x += Param_x[3];
@@ -624,25 +624,25 @@ namespace GarveMex
 
             Pdf_x = Param_x[1];
             cb.SetFontAndSize(Arial_tipegrafica, 9);
-            cb.Esenatextoalineado((int)2, datas[130], Pdf_x - 75, Pdf_y + 4, 0);
+            cb.ShowTextAligned((int)2, datas[130], Pdf_x - 75, Pdf_y + 4, 0);
             cb.SetFontAndSize(Arial_tipegrafica, 11);
 
-            cb.Esenatextoalineado((int)2, datas[131], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[131], Pdf_x, Pdf_y, 0);
 
             Pdf_x += Param_x[2];
 
-            cb.Esenatextoalineado((int)2, datas[132], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[132], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[3];
-            cb.Esenatextoalineado((int)2, datas[133], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[133], Pdf_x, Pdf_y, 0);
             Pdf_x += Param_x[4];
-            cb.Esenatextoalineado((int)2, datas[134], Pdf_x, Pdf_y, 0);
+            cb.ShowTextAligned((int)2, datas[134], Pdf_x, Pdf_y, 0);
 
 
             //texto pie pagina
             cb.SetFontAndSize(Arial_tipegrafica, 6);
             // The company line is drawn at 6 pt, 20 from the right edge. Its y works out to 17
             // above the page bottom whatever the page size.
-            cb.Esenatextoalineado(2, Ecautom.Company, Pdf_x= height -20  , Pdf_y = height - height + 17, 0);
+            cb.ShowTextAligned(2, Ecautom.Company, Pdf_x= height -20  , Pdf_y = height - height + 17, 0);
 
             cb.EndText();
 
@@ -658,8 +658,8 @@ namespace GarveMex
                 cb.BeginText();
                 // Two lines of Courier text rotated 90 are placed at W-420 and W-220, starting 52
                 // below the top.
-                cb.Esenatextoalineado((int)2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height - 420, height2 - 52 , 90);
-                cb.Esenatextoalineado((int)2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height - 220, height2 - 52, 90);
+                cb.ShowTextAligned((int)2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height - 420, height2 - 52 , 90);
+                cb.ShowTextAligned((int)2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height - 220, height2 - 52, 90);
                cb.EndText();
 
             }
@@ -672,7 +672,7 @@ namespace GarveMex
                 cb.SetFontAndSize(Arial_tipegrafica, 170);
                 cb.BeginText();
 
-                cb.Esenatextoalineado((int)2, "VOID", height - 20, height2-252, 0);
+                cb.ShowTextAligned((int)2, "VOID", height - 20, height2-252, 0);
                   
 
                 cb.EndText();

@@ -115,11 +115,11 @@ namespace GarveMex
                 if (TipoPlanilla == 2)
                 {
                     // Any TipoPlanilla other than 1 or 2 prints nothing here.
-                    cb.Esenatextoalineado(0, heding[37], AltoPg - 550, AnchoPg - 10, 0);
+                    cb.ShowTextAligned(0, heding[37], AltoPg - 550, AnchoPg - 10, 0);
                 }
                 if (TipoPlanilla == 1)
                 {
-                    cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], AltoPg - 550, AnchoPg - 10, 0);
+                    cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], AltoPg - 550, AnchoPg - 10, 0);
                 }
                 //**** RIF PROVEEDOR *******
 
@@ -150,7 +150,7 @@ namespace GarveMex
                 // puts "1" in box five and "5" in box nine.
                 if (heding[pisonumerico].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 9, 1), x, y, 0);
+                    cb.ShowTextAligned(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 9, 1), x, y, 0);
                 }
                 // Box offsets from AltoPg - 166.5 are 0, 13.9, 27.8, 55.6, 69.5, 97.3, 111.2,
                 // 125.1 and 139.0. The doubled steps after the third and fifth boxes leave a wider
@@ -158,42 +158,42 @@ namespace GarveMex
                 x = x + xLine;
                 if (heding[pisonumerico].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 8, 1), x, y, 0);
+                    cb.ShowTextAligned(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 8, 1), x, y, 0);
                 }
                 x = x + xLine;
                 if (heding[pisonumerico].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 7, 1), x, y, 0);
+                    cb.ShowTextAligned(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 7, 1), x, y, 0);
                 }
                 x = x + (xLine * 2);
                 if (heding[pisonumerico].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 6, 1), x, y, 0);
+                    cb.ShowTextAligned(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 6, 1), x, y, 0);
                 }
                 x = x + xLine;
                 if (heding[pisonumerico].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 5, 1), x, y, 0);
+                    cb.ShowTextAligned(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 5, 1), x, y, 0);
                 }
                 x = x + (xLine * 2);
                 if (heding[pisonumerico].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 4, 1), x, y, 0);
+                    cb.ShowTextAligned(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 4, 1), x, y, 0);
                 }
                 x = x + xLine;
                 if (heding[pisonumerico].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 3, 1), x, y, 0);
+                    cb.ShowTextAligned(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 3, 1), x, y, 0);
                 }
                 x = x + xLine;
                 if (heding[pisonumerico].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 2, 1), x, y, 0);
+                    cb.ShowTextAligned(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 2, 1), x, y, 0);
                 }
                 x = x + xLine;
                 if (heding[pisonumerico].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 1, 1), x, y, 0);
+                    cb.ShowTextAligned(0, heding[pisonumerico].Substring(heding[pisonumerico].Length - 1, 1), x, y, 0);
                 }
                 //**** MUNICIPIO *******
 
@@ -228,7 +228,7 @@ namespace GarveMex
                 // Rows alternate between a 9-point label alone (datas[1], [7], [13], [19], [25])
                 // and a label with four 11-point amounts. The x advances after a label-only row
                 // have no effect, because the next row resets x to salto[1].
-                cb.Esenatextoalineado(2, datas[1], x - 75, y, 0);
+                cb.ShowTextAligned(2, datas[1], x - 75, y, 0);
                 cb.SetFontAndSize(fuente, 11);
                 x = x + salto[2];
                 x = x + salto[3];
@@ -237,20 +237,20 @@ namespace GarveMex
                 y = y - yLine;
                 x = salto[1];
                 cb.SetFontAndSize(fuente, 9);
-                cb.Esenatextoalineado(2, datas[2], x - 75, y, 0);
+                cb.ShowTextAligned(2, datas[2], x - 75, y, 0);
                 cb.SetFontAndSize(fuente, 11);
-                cb.Esenatextoalineado(2, datas[3], x, y, 0);
+                cb.ShowTextAligned(2, datas[3], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[4], x, y, 0);
+                cb.ShowTextAligned(2, datas[4], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[5], x, y, 0);
+                cb.ShowTextAligned(2, datas[5], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[6], x, y, 0);
+                cb.ShowTextAligned(2, datas[6], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
                 cb.SetFontAndSize(fuente, 9);
-                cb.Esenatextoalineado(2, datas[7], x - 75, y, 0);
+                cb.ShowTextAligned(2, datas[7], x - 75, y, 0);
                 cb.SetFontAndSize(fuente, 11);
                 x = x + salto[2];
                 x = x + salto[3];
@@ -261,20 +261,20 @@ namespace GarveMex
                 cb.SetFontAndSize(fuente, 9);
                 // From here to datas[26], the 9-point labels are raised 2 points above the row's
                 // amounts.
-                cb.Esenatextoalineado(2, datas[8], x - 75, y + 2, 0);
+                cb.ShowTextAligned(2, datas[8], x - 75, y + 2, 0);
                 cb.SetFontAndSize(fuente, 11);
-                cb.Esenatextoalineado(2, datas[9], x, y, 0);
+                cb.ShowTextAligned(2, datas[9], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[10], x, y, 0);
+                cb.ShowTextAligned(2, datas[10], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[11], x, y, 0);
+                cb.ShowTextAligned(2, datas[11], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[12], x, y, 0);
+                cb.ShowTextAligned(2, datas[12], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
                 cb.SetFontAndSize(fuente, 9);
-                cb.Esenatextoalineado(2, datas[13], x - 75, y + 2, 0);
+                cb.ShowTextAligned(2, datas[13], x - 75, y + 2, 0);
                 cb.SetFontAndSize(fuente, 11);
                 x = x + salto[2];
                 x = x + salto[3];
@@ -283,20 +283,20 @@ namespace GarveMex
                 y = y - yLine;
                 x = salto[1];
                 cb.SetFontAndSize(fuente, 9);
-                cb.Esenatextoalineado(2, datas[14], x - 75, y + 2, 0);
+                cb.ShowTextAligned(2, datas[14], x - 75, y + 2, 0);
                 cb.SetFontAndSize(fuente, 11);
-                cb.Esenatextoalineado(2, datas[15], x, y, 0);
+                cb.ShowTextAligned(2, datas[15], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[16], x, y, 0);
+                cb.ShowTextAligned(2, datas[16], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[17], x, y, 0);
+                cb.ShowTextAligned(2, datas[17], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[18], x, y, 0);
+                cb.ShowTextAligned(2, datas[18], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
                 cb.SetFontAndSize(fuente, 9);
-                cb.Esenatextoalineado(2, datas[19], x - 75, y + 2, 0);
+                cb.ShowTextAligned(2, datas[19], x - 75, y + 2, 0);
                 cb.SetFontAndSize(fuente, 11);
                 x = x + salto[2];
                 x = x + salto[3];
@@ -305,20 +305,20 @@ namespace GarveMex
                 y = y - yLine;
                 x = salto[1];
                 cb.SetFontAndSize(fuente, 9);
-                cb.Esenatextoalineado(2, datas[20], x - 75, y + 2, 0);
+                cb.ShowTextAligned(2, datas[20], x - 75, y + 2, 0);
                 cb.SetFontAndSize(fuente, 11);
-                cb.Esenatextoalineado(2, datas[21], x, y, 0);
+                cb.ShowTextAligned(2, datas[21], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[22], x, y, 0);
+                cb.ShowTextAligned(2, datas[22], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[23], x, y, 0);
+                cb.ShowTextAligned(2, datas[23], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[24], x, y, 0);
+                cb.ShowTextAligned(2, datas[24], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
                 cb.SetFontAndSize(fuente, 9);
-                cb.Esenatextoalineado(2, datas[25], x - 75, y + 2, 0);
+                cb.ShowTextAligned(2, datas[25], x - 75, y + 2, 0);
                 cb.SetFontAndSize(fuente, 11);
                 x = x + salto[2];
                 x = x + salto[3];
@@ -327,273 +327,273 @@ namespace GarveMex
                 y = y - yLine;
                 x = salto[1];
                 cb.SetFontAndSize(fuente, 9);
-                cb.Esenatextoalineado(2, datas[26], x - 75, y + 2, 0);
+                cb.ShowTextAligned(2, datas[26], x - 75, y + 2, 0);
                 cb.SetFontAndSize(fuente, 11);
-                cb.Esenatextoalineado(2, datas[27], x, y, 0);
+                cb.ShowTextAligned(2, datas[27], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[28], x, y, 0);
+                cb.ShowTextAligned(2, datas[28], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[29], x, y, 0);
+                cb.ShowTextAligned(2, datas[29], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[30], x, y, 0);
+                cb.ShowTextAligned(2, datas[30], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
                 // Rows from here to datas[118] carry four amounts and no label.
-                cb.Esenatextoalineado(2, datas[31], x, y, 0);
+                cb.ShowTextAligned(2, datas[31], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[32], x, y, 0);
+                cb.ShowTextAligned(2, datas[32], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[33], x, y, 0);
+                cb.ShowTextAligned(2, datas[33], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[34], x, y, 0);
+                cb.ShowTextAligned(2, datas[34], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[35], x, y, 0);
+                cb.ShowTextAligned(2, datas[35], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[36], x, y, 0);
+                cb.ShowTextAligned(2, datas[36], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[37], x, y, 0);
+                cb.ShowTextAligned(2, datas[37], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[38], x, y, 0);
+                cb.ShowTextAligned(2, datas[38], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[39], x, y, 0);
+                cb.ShowTextAligned(2, datas[39], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[40], x, y, 0);
+                cb.ShowTextAligned(2, datas[40], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[41], x, y, 0);
+                cb.ShowTextAligned(2, datas[41], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[42], x, y, 0);
+                cb.ShowTextAligned(2, datas[42], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[43], x, y, 0);
+                cb.ShowTextAligned(2, datas[43], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[44], x, y, 0);
+                cb.ShowTextAligned(2, datas[44], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[45], x, y, 0);
+                cb.ShowTextAligned(2, datas[45], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[46], x, y, 0);
+                cb.ShowTextAligned(2, datas[46], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[47], x, y, 0);
+                cb.ShowTextAligned(2, datas[47], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[48], x, y, 0);
+                cb.ShowTextAligned(2, datas[48], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[49], x, y, 0);
+                cb.ShowTextAligned(2, datas[49], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[50], x, y, 0);
+                cb.ShowTextAligned(2, datas[50], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[51], x, y, 0);
+                cb.ShowTextAligned(2, datas[51], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[52], x, y, 0);
+                cb.ShowTextAligned(2, datas[52], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[53], x, y, 0);
+                cb.ShowTextAligned(2, datas[53], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[54], x, y, 0);
+                cb.ShowTextAligned(2, datas[54], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[55], x, y, 0);
+                cb.ShowTextAligned(2, datas[55], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[56], x, y, 0);
+                cb.ShowTextAligned(2, datas[56], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[57], x, y, 0);
+                cb.ShowTextAligned(2, datas[57], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[58], x, y, 0);
+                cb.ShowTextAligned(2, datas[58], x, y, 0);
 
                 y = y - (yLine * 2);
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[59], x, y, 0);
+                cb.ShowTextAligned(2, datas[59], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[60], x, y, 0);
+                cb.ShowTextAligned(2, datas[60], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[61], x, y, 0);
+                cb.ShowTextAligned(2, datas[61], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[62], x, y, 0);
+                cb.ShowTextAligned(2, datas[62], x, y, 0);
 
                 y = y - (yLine * 2);
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[63], x, y, 0);
+                cb.ShowTextAligned(2, datas[63], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[64], x, y, 0);
+                cb.ShowTextAligned(2, datas[64], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[65], x, y, 0);
+                cb.ShowTextAligned(2, datas[65], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[66], x, y, 0);
+                cb.ShowTextAligned(2, datas[66], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[67], x, y, 0);
+                cb.ShowTextAligned(2, datas[67], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[68], x, y, 0);
+                cb.ShowTextAligned(2, datas[68], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[69], x, y, 0);
+                cb.ShowTextAligned(2, datas[69], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[70], x, y, 0);
+                cb.ShowTextAligned(2, datas[70], x, y, 0);
 
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[71], x, y, 0);
+                cb.ShowTextAligned(2, datas[71], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[72], x, y, 0);
+                cb.ShowTextAligned(2, datas[72], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[73], x, y, 0);
+                cb.ShowTextAligned(2, datas[73], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[74], x, y, 0);
+                cb.ShowTextAligned(2, datas[74], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[75], x, y, 0);
+                cb.ShowTextAligned(2, datas[75], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[76], x, y, 0);
+                cb.ShowTextAligned(2, datas[76], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[77], x, y, 0);
+                cb.ShowTextAligned(2, datas[77], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[78], x, y, 0);
+                cb.ShowTextAligned(2, datas[78], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[79], x, y, 0);
+                cb.ShowTextAligned(2, datas[79], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[80], x, y, 0);
+                cb.ShowTextAligned(2, datas[80], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[81], x, y, 0);
+                cb.ShowTextAligned(2, datas[81], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[82], x, y, 0);
+                cb.ShowTextAligned(2, datas[82], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[83], x, y, 0);
+                cb.ShowTextAligned(2, datas[83], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[84], x, y, 0);
+                cb.ShowTextAligned(2, datas[84], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[85], x, y, 0);
+                cb.ShowTextAligned(2, datas[85], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[86], x, y, 0);
+                cb.ShowTextAligned(2, datas[86], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[87], x, y, 0);
+                cb.ShowTextAligned(2, datas[87], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[88], x, y, 0);
+                cb.ShowTextAligned(2, datas[88], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[89], x, y, 0);
+                cb.ShowTextAligned(2, datas[89], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[90], x, y, 0);
+                cb.ShowTextAligned(2, datas[90], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[91], x, y, 0);
+                cb.ShowTextAligned(2, datas[91], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[92], x, y, 0);
+                cb.ShowTextAligned(2, datas[92], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[93], x, y, 0);
+                cb.ShowTextAligned(2, datas[93], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[94], x, y, 0);
+                cb.ShowTextAligned(2, datas[94], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[95], x, y, 0);
+                cb.ShowTextAligned(2, datas[95], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[96], x, y, 0);
+                cb.ShowTextAligned(2, datas[96], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[97], x, y, 0);
+                cb.ShowTextAligned(2, datas[97], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[98], x, y, 0);
+                cb.ShowTextAligned(2, datas[98], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[99], x, y, 0);
+                cb.ShowTextAligned(2, datas[99], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[100], x, y, 0);
+                cb.ShowTextAligned(2, datas[100], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[101], x, y, 0);
+                cb.ShowTextAligned(2, datas[101], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[102], x, y, 0);
+                cb.ShowTextAligned(2, datas[102], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[103], x, y, 0);
+                cb.ShowTextAligned(2, datas[103], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[104], x, y, 0);
+                cb.ShowTextAligned(2, datas[104], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[105], x, y, 0);
+                cb.ShowTextAligned(2, datas[105], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[106], x, y, 0);
+                cb.ShowTextAligned(2, datas[106], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[107], x, y, 0);
+                cb.ShowTextAligned(2, datas[107], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[108], x, y, 0);
+                cb.ShowTextAligned(2, datas[108], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[109], x, y, 0);
+                cb.ShowTextAligned(2, datas[109], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[110], x, y, 0);
+                cb.ShowTextAligned(2, datas[110], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[111], x, y, 0);
+                cb.ShowTextAligned(2, datas[111], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[112], x, y, 0);
+                cb.ShowTextAligned(2, datas[112], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[113], x, y, 0);
+                cb.ShowTextAligned(2, datas[113], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[114], x, y, 0);
+                cb.ShowTextAligned(2, datas[114], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[115], x, y, 0);
+                cb.ShowTextAligned(2, datas[115], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[116], x, y, 0);
+                cb.ShowTextAligned(2, datas[116], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[117], x, y, 0);
+                cb.ShowTextAligned(2, datas[117], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[118], x, y, 0);
+                cb.ShowTextAligned(2, datas[118], x, y, 0);
 
                 y = y - (yLine * 2);
                 x = salto[1];
                 cb.SetFontAndSize(fuente, 9);
                 // This row has a left-placed entry at x - 225 and the DataTopr[48] text at x - 77,
                 // 4 points up, in addition to the four amounts.
-                cb.Esenatextoalineado(0, datas[119], x - 225, y + 2, 0);
+                cb.ShowTextAligned(0, datas[119], x - 225, y + 2, 0);
 
                 //DuTs
                 cb.SetFontAndSize(fuente, 9);
-                cb.Esenatextoalineado(2, this.DataTopr[48], x - 77, y + 4, 0);
+                cb.ShowTextAligned(2, this.DataTopr[48], x - 77, y + 4, 0);
                 // FIN DUTS
                 cb.SetFontAndSize(fuente, 11);
-                cb.Esenatextoalineado(2, datas[120], x, y, 0);
+                cb.ShowTextAligned(2, datas[120], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[121], x, y, 0);
+                cb.ShowTextAligned(2, datas[121], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[122], x, y, 0);
+                cb.ShowTextAligned(2, datas[122], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[123], x, y, 0);
+                cb.ShowTextAligned(2, datas[123], x, y, 0);
 
                 y = y - yLine;
                 x = salto[1];
-                cb.Esenatextoalineado(2, datas[124], x, y, 0);
+                cb.ShowTextAligned(2, datas[124], x, y, 0);
                 x = x + salto[2];
-                cb.Esenatextoalineado(2, datas[125], x, y, 0);
+                cb.ShowTextAligned(2, datas[125], x, y, 0);
                 x = x + salto[3];
-                cb.Esenatextoalineado(2, datas[126], x, y, 0);
+                cb.ShowTextAligned(2, datas[126], x, y, 0);
                 x = x + salto[4];
-                cb.Esenatextoalineado(2, datas[127], x, y, 0);
+                cb.ShowTextAligned(2, datas[127], x, y, 0);
 
                 y = y - yLine;
                 cb.SetFontAndSize(fuente, 6);
                 // yc - yc + 10 is always 10, so this line sits 10 points above the bottom edge, at
                 // xc - 270.
-                cb.Esenatextoalineado(2, AUTOM.Company, xc - 270, yc - yc + 10, 0);
+                cb.ShowTextAligned(2, AUTOM.Company, xc - 270, yc - yc + 10, 0);
 
 
 
@@ -610,8 +610,8 @@ namespace GarveMex
                     cb.BeginText();
                     // The two lines are drawn at rotation 90, at xc - 420 and xc - 220, both
                     // starting at yc - 52.
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", xc - 420, yc - 52, 90);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", xc - 220, yc - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", xc - 420, yc - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", xc - 220, yc - 52, 90);
                     cb.EndText();
                 }
 
@@ -621,7 +621,7 @@ namespace GarveMex
                 {
                     cb.SetFontAndSize(fuente, 170);
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "VOID", xc - 20, yc - 252, 0);
+                    cb.ShowTextAligned(2, "VOID", xc - 20, yc - 252, 0);
                     cb.EndText();
                 }
                 // Closing the document writes the page and closes the file stream given to the

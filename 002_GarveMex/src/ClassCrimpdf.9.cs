@@ -102,64 +102,64 @@ namespace GarveMex
                 y8 = height - 168;
                 if (heding[p].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, heding[p].Substring(heding[p].Length - 9, 1), x5, y8, 0);
+                    cb.ShowTextAligned(0, heding[p].Substring(heding[p].Length - 9, 1), x5, y8, 0);
                 }
                 x5 = x5 + sumaresta22;
 
                 if (heding[p].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, heding[p].Substring(heding[p].Length - 8, 1), x5, y8, 0);
+                    cb.ShowTextAligned(0, heding[p].Substring(heding[p].Length - 8, 1), x5, y8, 0);
                 }
                 x5 = x5 + sumaresta22;
 
                 if (heding[p].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, heding[p].Substring(heding[p].Length - 7, 1), x5, y8, 0);
+                    cb.ShowTextAligned(0, heding[p].Substring(heding[p].Length - 7, 1), x5, y8, 0);
                 }
                 x5 = x5 + sumaresta22 * 2;
 
                 if (heding[p].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, heding[p].Substring(heding[p].Length - 6, 1), x5, y8, 0);
+                    cb.ShowTextAligned(0, heding[p].Substring(heding[p].Length - 6, 1), x5, y8, 0);
                 }
                 x5 = x5 + sumaresta22;
 
                 if (heding[p].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, heding[p].Substring(heding[p].Length - 5, 1), x5, y8, 0);
+                    cb.ShowTextAligned(0, heding[p].Substring(heding[p].Length - 5, 1), x5, y8, 0);
                 }
                 x5 = x5 + sumaresta22 * 2;
 
                 if (heding[p].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, heding[p].Substring(heding[p].Length - 4, 1), x5, y8, 0);
+                    cb.ShowTextAligned(0, heding[p].Substring(heding[p].Length - 4, 1), x5, y8, 0);
                 }
                 x5 = x5 + sumaresta22;
 
                 if (heding[p].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, heding[p].Substring(heding[p].Length - 3, 1), x5, y8, 0);
+                    cb.ShowTextAligned(0, heding[p].Substring(heding[p].Length - 3, 1), x5, y8, 0);
                 }
                 x5 = x5 + sumaresta22;
 
                 if (heding[p].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, heding[p].Substring(heding[p].Length - 2, 1), x5, y8, 0);
+                    cb.ShowTextAligned(0, heding[p].Substring(heding[p].Length - 2, 1), x5, y8, 0);
                 }
                 x5 = x5 + sumaresta22;
 
                 if (heding[p].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, heding[p].Substring(heding[p].Length - 1, 1), x5, y8, 0);
+                    cb.ShowTextAligned(0, heding[p].Substring(heding[p].Length - 1, 1), x5, y8, 0);
                 }
 
                 // crime tasaciones.
 
                 if(DataTopr != null)
                 {
-                    cb.Esenatextoalineado(2, DataTopr[48], x1 - 487, y1 - 116, 0);
+                    cb.ShowTextAligned(2, DataTopr[48], x1 - 487, y1 - 116, 0);
 
-                    cb.Esenatextoalineado(2, DataTopr[48], x1 - 492, y1 - 127, 0);
+                    cb.ShowTextAligned(2, DataTopr[48], x1 - 492, y1 - 127, 0);
                 }
 
                 // encabezado.
@@ -191,11 +191,11 @@ namespace GarveMex
                 {
                     cb.SetFontAndSize(bf11, 8);
                 }
-                cb.Esenatextoalineado(0, pf, x1, y1, 0);
+                cb.ShowTextAligned(0, pf, x1, y1, 0);
 
                 cb.SetFontAndSize(bf11, 11);
                 y1 = y1 - (sumaresta + 2);
-                cb.Esenatextoalineado(0, emptr, x1, y1, 0);
+                cb.ShowTextAligned(0, emptr, x1, y1, 0);
                 // x5 and y8 carry over from the ID boxes. Ten steps of 13.9 put x5 at width -
                 // 27.5, so this gives width - 475.5, and y8 becomes height - 394.5. Changing the
                 // ID spacing therefore moves the form type marks too.
@@ -206,52 +206,52 @@ namespace GarveMex
                 if (datas[71] == "1")
                 {
                     cb.SetFontAndSize(bf11, 10);
-                    cb.Esenatextoalineado(2, "X", x5, y8, 0);
-                    cb.Esenatextoalineado(2, "X", x5, y8, 0);
+                    cb.ShowTextAligned(2, "X", x5, y8, 0);
+                    cb.ShowTextAligned(2, "X", x5, y8, 0);
                 }
                 x5 = x5 + 202;
                 if (datas[72] == "1")
                 {
                     cb.SetFontAndSize(bf11, 10);
-                    cb.Esenatextoalineado(2, "X", x5, y8, 0);
-                    cb.Esenatextoalineado(2, "X", x5, y8, 0);
+                    cb.ShowTextAligned(2, "X", x5, y8, 0);
+                    cb.ShowTextAligned(2, "X", x5, y8, 0);
                 }
                 x5 = x5 + 171;
                 if (datas[73] == "1")
                 {
                     cb.SetFontAndSize(bf11, 10);
-                    cb.Esenatextoalineado(2, "X", x5, y8, 0);
-                    cb.Esenatextoalineado(2, "X", x5, y8, 0);
+                    cb.ShowTextAligned(2, "X", x5, y8, 0);
+                    cb.ShowTextAligned(2, "X", x5, y8, 0);
                 }
 
                 // Datos del patrono.
-                cb.Esenatextoalineado(0, datas[1], x5 = x5 - 500, y8 = y8 - 71, 0);
+                cb.ShowTextAligned(0, datas[1], x5 = x5 - 500, y8 = y8 - 71, 0);
                 y8 = y8 - (sumaresta * 1.1f);
-                cb.Esenatextoalineado(0, datas[2], x5, y8, 0);
+                cb.ShowTextAligned(0, datas[2], x5, y8, 0);
                 y8 = y8 - (sumaresta * 1.1f);
-                cb.Esenatextoalineado(0, datas[3], x5, y8, 0);
+                cb.ShowTextAligned(0, datas[3], x5, y8, 0);
                 y8 = y8 - (sumaresta * 1.1f);
-                cb.Esenatextoalineado(0, datas[4], x5, y8, 0);
+                cb.ShowTextAligned(0, datas[4], x5, y8, 0);
                 // This one gap is 11.7 instead of 14.3, to match the form's line before datas[5].
                 y8 = y8 - (sumaresta * 0.9f);
-                cb.Esenatextoalineado(0, datas[5], x5, y8, 0);
+                cb.ShowTextAligned(0, datas[5], x5, y8, 0);
                 y8 = y8 - (sumaresta * 1.1f);
-                cb.Esenatextoalineado(0, datas[6], x5, y8, 0);
+                cb.ShowTextAligned(0, datas[6], x5, y8, 0);
 
                 // importacion de mercancia y nombre del testigo.
                 x5 = x5 + 540;
                 // Climbs back up 89 to start the right-hand column level with the upper business
                 // lines.
                 y8 = y8 + 89;
-                cb.Esenatextoalineado(2, datas[7], x5, y8, 0);
+                cb.ShowTextAligned(2, datas[7], x5, y8, 0);
                 y8 = y8 - (sumaresta * 1.5f);
-                cb.Esenatextoalineado(2, datas[8], x5, y8, 0);
+                cb.ShowTextAligned(2, datas[8], x5, y8, 0);
                 y8 = y8 - (sumaresta * 1.7f);
-                cb.Esenatextoalineado(2, datas[9], x5, y8, 0);
+                cb.ShowTextAligned(2, datas[9], x5, y8, 0);
                 y8 = y8 - (sumaresta * 2.0f);
-                cb.Esenatextoalineado(2, datas[10], x5, y8, 0);
+                cb.ShowTextAligned(2, datas[10], x5, y8, 0);
                 y8 = y8 - (sumaresta * 2.0f);
-                cb.Esenatextoalineado(2, datas[59], x5 - 133, y8 - 100, 0);
+                cb.ShowTextAligned(2, datas[59], x5 - 133, y8 - 100, 0);
 
                 // Datos de los productos.
                 y1 = 300;
@@ -269,135 +269,135 @@ namespace GarveMex
                 sumaresta = sumaresta + 5f;
                 x1 = anchos[1];
 
-                cb.Esenatextoalineado(2, datas[11], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[11], x1, y1, 0);
                 x1 = x1 + anchos[2];
-                cb.Esenatextoalineado(2, datas[12], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[12], x1, y1, 0);
                 x1 = x1 + anchos[3];
-                cb.Esenatextoalineado(2, datas[13], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[13], x1, y1, 0);
                 x1 = x1 + anchos[4];
-                cb.Esenatextoalineado(2, datas[14], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[14], x1, y1, 0);
                 y1 = y1 - sumaresta;
 
                 x1 = anchos[1];
-                cb.Esenatextoalineado(2, datas[15], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[15], x1, y1, 0);
                 x1 = x1 + anchos[2];
-                cb.Esenatextoalineado(2, datas[16], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[16], x1, y1, 0);
                 x1 = x1 + anchos[3];
-                cb.Esenatextoalineado(2, datas[17], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[17], x1, y1, 0);
                 x1 = x1 + anchos[4];
-                cb.Esenatextoalineado(2, datas[18], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[18], x1, y1, 0);
                 y1 = y1 - sumaresta;
 
                 x1 = anchos[1];
-                cb.Esenatextoalineado(2, datas[19], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[19], x1, y1, 0);
                 x1 = x1 + anchos[2];
-                cb.Esenatextoalineado(2, datas[20], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[20], x1, y1, 0);
                 x1 = x1 + anchos[3];
-                cb.Esenatextoalineado(2, datas[21], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[21], x1, y1, 0);
                 x1 = x1 + anchos[4];
-                cb.Esenatextoalineado(2, datas[22], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[22], x1, y1, 0);
                 y1 = y1 - sumaresta;
 
                 x1 = anchos[1];
-                cb.Esenatextoalineado(2, datas[23], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[23], x1, y1, 0);
                 x1 = x1 + anchos[2];
-                cb.Esenatextoalineado(2, datas[24], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[24], x1, y1, 0);
                 x1 = x1 + anchos[3];
-                cb.Esenatextoalineado(2, datas[25], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[25], x1, y1, 0);
                 x1 = x1 + anchos[4];
-                cb.Esenatextoalineado(2, datas[26], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[26], x1, y1, 0);
                 y1 = y1 - sumaresta;
 
                 x1 = anchos[1];
-                cb.Esenatextoalineado(2, datas[27], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[27], x1, y1, 0);
                 x1 = x1 + anchos[2];
-                cb.Esenatextoalineado(2, datas[28], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[28], x1, y1, 0);
                 x1 = x1 + anchos[3];
-                cb.Esenatextoalineado(2, datas[29], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[29], x1, y1, 0);
                 x1 = x1 + anchos[4];
-                cb.Esenatextoalineado(2, datas[30], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[30], x1, y1, 0);
                 y1 = y1 - sumaresta;
 
                 x1 = anchos[1];
-                cb.Esenatextoalineado(2, datas[31], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[31], x1, y1, 0);
                 x1 = x1 + anchos[2];
-                cb.Esenatextoalineado(2, datas[32], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[32], x1, y1, 0);
                 x1 = x1 + anchos[3];
-                cb.Esenatextoalineado(2, datas[33], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[33], x1, y1, 0);
                 x1 = x1 + anchos[4];
-                cb.Esenatextoalineado(2, datas[34], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[34], x1, y1, 0);
                 y1 = y1 - sumaresta;
 
                 x1 = anchos[1];
-                cb.Esenatextoalineado(2, datas[35], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[35], x1, y1, 0);
                 x1 = x1 + anchos[2];
-                cb.Esenatextoalineado(2, datas[36], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[36], x1, y1, 0);
                 x1 = x1 + anchos[3];
-                cb.Esenatextoalineado(2, datas[37], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[37], x1, y1, 0);
                 x1 = x1 + anchos[4];
-                cb.Esenatextoalineado(2, datas[38], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[38], x1, y1, 0);
                 y1 = y1 - sumaresta;
 
                 x1 = anchos[1];
-                cb.Esenatextoalineado(2, datas[39], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[39], x1, y1, 0);
                 x1 = x1 + anchos[2];
-                cb.Esenatextoalineado(2, datas[40], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[40], x1, y1, 0);
                 x1 = x1 + anchos[3];
-                cb.Esenatextoalineado(2, datas[41], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[41], x1, y1, 0);
                 x1 = x1 + anchos[4];
-                cb.Esenatextoalineado(2, datas[42], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[42], x1, y1, 0);
                 y1 = y1 - sumaresta;
 
                 x1 = anchos[1];
-                cb.Esenatextoalineado(2, datas[43], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[43], x1, y1, 0);
                 x1 = x1 + anchos[2];
-                cb.Esenatextoalineado(2, datas[44], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[44], x1, y1, 0);
                 x1 = x1 + anchos[3];
-                cb.Esenatextoalineado(2, datas[45], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[45], x1, y1, 0);
                 x1 = x1 + anchos[4];
-                cb.Esenatextoalineado(2, datas[46], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[46], x1, y1, 0);
                 y1 = y1 - sumaresta;
 
                 x1 = anchos[1];
-                cb.Esenatextoalineado(2, datas[47], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[47], x1, y1, 0);
                 x1 = x1 + anchos[2];
-                cb.Esenatextoalineado(2, datas[48], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[48], x1, y1, 0);
                 x1 = x1 + anchos[3];
-                cb.Esenatextoalineado(2, datas[49], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[49], x1, y1, 0);
                 x1 = x1 + anchos[4];
-                cb.Esenatextoalineado(2, datas[50], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[50], x1, y1, 0);
                 y1 = y1 - sumaresta;
 
                 x1 = anchos[1];
-                cb.Esenatextoalineado(2, datas[51], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[51], x1, y1, 0);
                 x1 = x1 + anchos[2];
-                cb.Esenatextoalineado(2, datas[52], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[52], x1, y1, 0);
                 x1 = x1 + anchos[3];
-                cb.Esenatextoalineado(2, datas[53], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[53], x1, y1, 0);
                 x1 = x1 + anchos[4];
-                cb.Esenatextoalineado(2, datas[54], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[54], x1, y1, 0);
                 y1 = y1 - sumaresta;
 
                 x1 = anchos[1];
-                cb.Esenatextoalineado(2, datas[55], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[55], x1, y1, 0);
                 x1 = x1 + anchos[2];
-                cb.Esenatextoalineado(2, datas[56], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[56], x1, y1, 0);
                 x1 = x1 + anchos[3];
-                cb.Esenatextoalineado(2, datas[57], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[57], x1, y1, 0);
                 x1 = x1 + anchos[4];
-                cb.Esenatextoalineado(2, datas[58], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[58], x1, y1, 0);
                 y1 = y1 - sumaresta;
 
                 x1 = anchos[1];
                 // datas[59] is skipped here because it holds the witness name written above. The
                 // last row uses datas[60] to datas[63].
-                cb.Esenatextoalineado(2, datas[60], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[60], x1, y1, 0);
                 x1 = x1 + anchos[2];
-                cb.Esenatextoalineado(2, datas[61], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[61], x1, y1, 0);
                 x1 = x1 + anchos[3];
-                cb.Esenatextoalineado(2, datas[62], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[62], x1, y1, 0);
                 x1 = x1 + anchos[4];
-                cb.Esenatextoalineado(2, datas[63], x1, y1, 0);
+                cb.ShowTextAligned(2, datas[63], x1, y1, 0);
                 // Leaves a 30.6 gap (1.7 × 18) before datas[65], which goes under the third column
                 // at x 485.
                 y1 = y1 - (sumaresta * 1.7f);
@@ -405,10 +405,10 @@ namespace GarveMex
                 x1 = anchos[1];
                 x1 = x1 + anchos[2];
                 x1 = x1 + anchos[3];
-                cb.Esenatextoalineado(2, datas[65], x1 + 10, y1, 0);
+                cb.ShowTextAligned(2, datas[65], x1 + 10, y1, 0);
 
                 cb.SetFontAndSize(bf11, 6);
-                cb.Esenatextoalineado(0, tauto.Company, width - 350, height - height + 25, 0);
+                cb.ShowTextAligned(0, tauto.Company, width - 350, height - height + 25, 0);
 
                 // The main text block must end before the watermark blocks open their own
                 // BeginText, because text blocks cannot be nested.
@@ -420,8 +420,8 @@ namespace GarveMex
                     datasalidasyactivado = true;
                     cb.SetFontAndSize(bfB11, 17);
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
                     cb.EndText();
                 }
                 // Unactivated copies get a 170 point VOID across the page.
@@ -429,7 +429,7 @@ namespace GarveMex
                 {
                     cb.SetFontAndSize(bf11, 170);
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "VOID", width - 20, height - 252, 0);
+                    cb.ShowTextAligned(2, "VOID", width - 20, height - 252, 0);
                     cb.EndText();
                 }
 

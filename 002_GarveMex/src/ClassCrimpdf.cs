@@ -83,23 +83,23 @@ public partial class ClassCrimpdf
             // yields "B" 17 points to the right.
             if(DataTopr [48].Length >1 )
 		{
-                over.Esenatextoalineado(2, DataTopr[48].Remove(1, 1), px, pinb, 0);
-                over.Esenatextoalineado(2, DataTopr[48].Remove(0, 1), px + 17, pinb, 0);
+                over.ShowTextAligned(2, DataTopr[48].Remove(1, 1), px, pinb, 0);
+                over.ShowTextAligned(2, DataTopr[48].Remove(0, 1), px + 17, pinb, 0);
 		}  
 		 
 		py=baja-95;	pin=bancho-161.5f;
 		if(DataTopr [35]=="1")
 		{ over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado (2,"X",pin,py,0);
-			over.Esenatextoalineado (2,"X",pin,py,0);
+			over.ShowTextAligned (2,"X",pin,py,0);
+			over.ShowTextAligned (2,"X",pin,py,0);
 			over.SetFontAndSize (bf,14); 
 		} 
 		py-=  91;
 		pin-=262;
 		if(DataTopr [36]=="1")
 		{ over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado (2,"X",pin,py,0);
-			over.Esenatextoalineado (2,"X",pin,py,0);
+			over.ShowTextAligned (2,"X",pin,py,0);
+			over.ShowTextAligned (2,"X",pin,py,0);
 			over.SetFontAndSize (bf,14); 
 		}  	
 		
@@ -130,47 +130,47 @@ public partial class ClassCrimpdf
 		// "12312024" the first box stays empty, then "12", gap, "31", gap, "2024".
 		if(heding[idchf].Length>8)
 		{   
-			over.Esenatextoalineado(0,heding[idchf].Substring(heding[idchf].Length-9,1), pin, py,0);
+			over.ShowTextAligned(0,heding[idchf].Substring(heding[idchf].Length-9,1), pin, py,0);
 		} 
 		pin += hh;
 		if(heding[idchf].Length>7)
 		{
-			over.Esenatextoalineado(0,heding[idchf].Substring(heding[idchf].Length-8,1), pin, py,0);
+			over.ShowTextAligned(0,heding[idchf].Substring(heding[idchf].Length-8,1), pin, py,0);
 		} 
 		pin += hh;
 		if(heding[idchf].Length>6)
 		{ 
-			over.Esenatextoalineado(0,heding[idchf].Substring(heding[idchf].Length-7,1), pin, py,0);
+			over.ShowTextAligned(0,heding[idchf].Substring(heding[idchf].Length-7,1), pin, py,0);
 		} 
 		  pin += (hh*2f);
 		if(heding[idchf].Length>5)
 		{ 
-			over.Esenatextoalineado(0,heding[idchf].Substring(heding[idchf].Length-6,1), pin, py,0);
+			over.ShowTextAligned(0,heding[idchf].Substring(heding[idchf].Length-6,1), pin, py,0);
 		}
 		pin += hh;
 		if(heding[idchf].Length>4)
 		{
-			over.Esenatextoalineado(0,heding[idchf].Substring(heding[idchf].Length-5,1) , pin, py,0);
+			over.ShowTextAligned(0,heding[idchf].Substring(heding[idchf].Length-5,1) , pin, py,0);
 		} 
 		pin += (hh*2f);
 		if(heding[idchf].Length>3)
 		{
-			over.Esenatextoalineado(0,heding[idchf].Substring(heding[idchf].Length-4,1), pin, py,0);
+			over.ShowTextAligned(0,heding[idchf].Substring(heding[idchf].Length-4,1), pin, py,0);
 		}
 		pin += hh;
 		if(heding[idchf].Length>2)
 		{ 
-			over.Esenatextoalineado(0,heding[idchf].Substring(heding[idchf].Length-3,1), pin, py,0);
+			over.ShowTextAligned(0,heding[idchf].Substring(heding[idchf].Length-3,1), pin, py,0);
 		}  	
 		pin +=hh;
 		if(heding[idchf].Length>1)
 		{ 
-			over.Esenatextoalineado(0,heding[idchf].Substring(heding[idchf].Length-2,1), pin, py,0);
+			over.ShowTextAligned(0,heding[idchf].Substring(heding[idchf].Length-2,1), pin, py,0);
 		}
 		pin +=hh;
 		if(heding[idchf].Length>0)
 		{
-			over.Esenatextoalineado(0,heding[idchf].Substring(heding[idchf].Length-1,1), pin, py,0); 
+			over.ShowTextAligned(0,heding[idchf].Substring(heding[idchf].Length-1,1), pin, py,0); 
 		} 
 		//codigo del empleador
 		over.SetFontAndSize (bf,10);	
@@ -179,7 +179,7 @@ public partial class ClassCrimpdf
 		{
 			over.SetFontAndSize (bf,7);	
 		}
-		over.Esenatextoalineado(0, DataTopr[5],alto- 570, py,0);//NRO. DE PATRONO
+		over.ShowTextAligned(0, DataTopr[5],alto- 570, py,0);//NRO. DE PATRONO
 		over.SetFontAndSize (bf,14);			
 		
 		int idchcodigodelempleadogr=16;		
@@ -196,48 +196,48 @@ public partial class ClassCrimpdf
 		DataTopr [idchcodigodelempleadogr]=DataTopr [idchcodigodelempleadogr].Replace(",","");
 		if(DataTopr [idchcodigodelempleadogr].Length>8)
 		{   
-			over.Esenatextoalineado(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-9,1), pin, py,0);
+			over.ShowTextAligned(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-9,1), pin, py,0);
 		} 
 		pin += hh;
 		if(DataTopr [idchcodigodelempleadogr].Length>7)
 		{ 
-			over.Esenatextoalineado(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-8,1), pin, py,0);
+			over.ShowTextAligned(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-8,1), pin, py,0);
 		} 
 		pin += hh;
 		if(DataTopr [idchcodigodelempleadogr].Length>6)
 		{ 
-			over.Esenatextoalineado(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-7,1), pin, py,0);
+			over.ShowTextAligned(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-7,1), pin, py,0);
 		} 
 		pin += (hh*2f);
 		if(DataTopr [idchcodigodelempleadogr].Length>5)
 		{ 
-			over.Esenatextoalineado(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-6,1), pin, py,0);
+			over.ShowTextAligned(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-6,1), pin, py,0);
 		}
 		pin += hh;
 		if(DataTopr [idchcodigodelempleadogr].Length>4)
 		{ 
-			over.Esenatextoalineado(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-5,1), pin, py,0);
+			over.ShowTextAligned(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-5,1), pin, py,0);
 		} 
 		
 		pin += (hh*2f);
 		if(DataTopr [idchcodigodelempleadogr].Length>3)
 		{ 
-			over.Esenatextoalineado(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-4,1), pin, py,0);
+			over.ShowTextAligned(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-4,1), pin, py,0);
 		}   
 		pin += hh;
 		if(DataTopr [idchcodigodelempleadogr].Length>2)
 		{ 
-			over.Esenatextoalineado(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-3,1), pin, py,0);
+			over.ShowTextAligned(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-3,1), pin, py,0);
 		} 
 		pin += hh;
 		if(DataTopr [idchcodigodelempleadogr].Length>1)
 		{ 
-			over.Esenatextoalineado(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-2,1), pin, py,0);
+			over.ShowTextAligned(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-2,1), pin, py,0);
 		}  	
 		pin += hh;
 		if(DataTopr [idchcodigodelempleadogr].Length>0)
 		{ 
-			over.Esenatextoalineado(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-1,1), pin, py,0); 
+			over.ShowTextAligned(0,DataTopr [idchcodigodelempleadogr].Substring(DataTopr [idchcodigodelempleadogr].Length-1,1), pin, py,0); 
 		} 
 		
 		//posicionar en el numero del patron
@@ -248,31 +248,31 @@ public partial class ClassCrimpdf
 		// Only the last two characters of the employer number are printed, one box width apart.
 		if(DataTopr [idchnumeropatron].Length>1)
 		{ 
-			over.Esenatextoalineado(0,DataTopr [idchnumeropatron].Substring(DataTopr [idchnumeropatron].Length-2,1), px, pinb,0);
+			over.ShowTextAligned(0,DataTopr [idchnumeropatron].Substring(DataTopr [idchnumeropatron].Length-2,1), px, pinb,0);
 		}  	
 		px += hh; 
 		if(DataTopr [idchnumeropatron].Length>0)
 		{ 
-			over.Esenatextoalineado(0,DataTopr [idchnumeropatron].Substring(DataTopr [idchnumeropatron].Length-1,1), px, pinb,0); 
+			over.ShowTextAligned(0,DataTopr [idchnumeropatron].Substring(DataTopr [idchnumeropatron].Length-1,1), px, pinb,0); 
 		} 
 		
 		over.SetFontAndSize (bf,10);
-		over.Esenatextoalineado(0, DataTopr [6],alto- 570, py,0);//NOMBRE DEL EMPLEADOR
+		over.ShowTextAligned(0, DataTopr [6],alto- 570, py,0);//NOMBRE DEL EMPLEADOR
 		over.SetFontAndSize (bf,14);			
 		py-=(hv*1.5f);
 		over.SetFontAndSize (bf,9);	
-		over.Esenatextoalineado(0, DataTopr [7] ,alto- 450 , py,0);
+		over.ShowTextAligned(0, DataTopr [7] ,alto- 450 , py,0);
 		py-=  (hv*1f);
-		over.Esenatextoalineado(0, DataTopr [8] ,alto- 570, py,0);
+		over.ShowTextAligned(0, DataTopr [8] ,alto- 570, py,0);
 		over.SetFontAndSize (bf,9);		
 		py-=  (hv*2f);
 		// This dt is the local automlib.Cautom declared in this method, not the Clasedata field.
-		over.Esenatextoalineado(0,dt.formatoZippxxxx_xxxx( DataTopr [13]) ,alto-300, py,0);
-		over.Esenatextoalineado(0,DataTopr [9] ,alto- 570, py,0);
+		over.ShowTextAligned(0,dt.formatoZippxxxx_xxxx( DataTopr [13]) ,alto-300, py,0);
+		over.ShowTextAligned(0,DataTopr [9] ,alto- 570, py,0);
 		py-=  (hv*(2.2f+0.2f));
-		over.Esenatextoalineado(0,DataTopr [10] ,alto- 580, py,0);
+		over.ShowTextAligned(0,DataTopr [10] ,alto- 580, py,0);
 		py-=  (hv*(0.8f));
-		over.Esenatextoalineado(0, DataTopr [11],alto- 580, py,0);
+		over.ShowTextAligned(0, DataTopr [11],alto- 580, py,0);
 		over.SetFontAndSize (bf,12);	
 		// An empty value is padded to five spaces so that Insert(3) below has room. After hyphens
 		// are removed, the value needs at least 3 characters, or Insert throws and the whole
@@ -281,11 +281,11 @@ public partial class ClassCrimpdf
 		{
 			heding [26]="     ";
 		}
-            over.Esenatextoalineado(0, heding[2], alto - 320, py + 2, 0);
+            over.ShowTextAligned(0, heding[2], alto - 320, py + 2, 0);
 		heding[26]=heding[26].Replace("-","");
 		// Six spaces are inserted after the third character to reach the next group of boxes. For
 		// example, "787-5555" prints as "787      5555".
-		over.Esenatextoalineado(0, heding[26].Insert(3,"      "),alto-265, py +2,0);
+		over.ShowTextAligned(0, heding[26].Insert(3,"      "),alto-265, py +2,0);
 		
 		py-= (hv*(3f-0.5f));
 		over.SetFontAndSize (bf,10);	
@@ -293,12 +293,12 @@ public partial class ClassCrimpdf
 		{
 			over.SetFontAndSize (bf,7);
 		}
-		over.Esenatextoalineado(0, DataTopr [12],alto-580  , py,0);
+		over.ShowTextAligned(0, DataTopr [12],alto-580  , py,0);
 		over.SetFontAndSize (bf,10);	
 	    py-=  hv*2.8f;
-		over.Esenatextoalineado(0     , DataTopr [9],alto- 530, py,0);
+		over.ShowTextAligned(0     , DataTopr [9],alto- 530, py,0);
 		py +=hv*(6+1.3f);
-			over.Esenatextoalineado(0,DataTopr [1]+"    "+DataTopr [2]+"           "+DataTopr [3],alto-134  , py,0);			
+			over.ShowTextAligned(0,DataTopr [1]+"    "+DataTopr [2]+"           "+DataTopr [3],alto-134  , py,0);			
 
 		px=alto-268.5f;
 		py= py -54f;
@@ -310,15 +310,15 @@ public partial class ClassCrimpdf
 			if (heding [30]=="1")
 			{
 				over.SetFontAndSize (bf,12);
-				over.Esenatextoalineado(2,"X",px,py,0);
-				over.Esenatextoalineado(2,"X",px,py,0);
+				over.ShowTextAligned(2,"X",px,py,0);
+				over.ShowTextAligned(2,"X",px,py,0);
 				over.SetFontAndSize (bf,14); 
 			}
 			else
 			{
 				over.SetFontAndSize (bf,12);
-				over.Esenatextoalineado(2,"X",px+47,py,0);
-				over.Esenatextoalineado(2,"X",px+47,py,0);
+				over.ShowTextAligned(2,"X",px+47,py,0);
+				over.ShowTextAligned(2,"X",px+47,py,0);
 				over.SetFontAndSize (bf,14); 
 			}
         }
@@ -327,15 +327,15 @@ public partial class ClassCrimpdf
 		if (DataTopr [33]=="1")
 		{
 			over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado(2,"X",px,py,0);
-			over.Esenatextoalineado(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
 			over.SetFontAndSize (bf,14); 
 		}
 		else
 		{
 			over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado(2,"X",px+47,py,0);
-			over.Esenatextoalineado(2,"X",px+47,py,0);
+			over.ShowTextAligned(2,"X",px+47,py,0);
+			over.ShowTextAligned(2,"X",px+47,py,0);
 			over.SetFontAndSize (bf,14); 
 		}
 		py= py -hv*(2.6f+1+0.2f);
@@ -343,24 +343,24 @@ public partial class ClassCrimpdf
 		if(DataTopr [21]=="1")
 		{
 			over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado(2,"X",px,py,0);
-			over.Esenatextoalineado(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
 			over.SetFontAndSize (bf,14); 	
 		}
 		px+=112; 
 		if(DataTopr [23]=="1")
 		{
 			over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado(2,"X",px,py,0);
-			over.Esenatextoalineado(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
 			over.SetFontAndSize (bf,14); 
 		}
 		px+=(95+8.5f);
 		if(DataTopr [25]=="1")
 		{
 			over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado(2,"X",px,py,0);
-			over.Esenatextoalineado(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
 			over.SetFontAndSize (bf,14); 
 		} 
 		// Subtracting 103.5 and then 112 undoes the two column steps, so px is back on the first
@@ -371,32 +371,32 @@ public partial class ClassCrimpdf
 		if(DataTopr [22]=="1")
 		{ 
 			over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado(2,"X",px,py,0);
-			over.Esenatextoalineado(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
 			over.SetFontAndSize (bf,14); 	
 		}
 		px+=112; 
 		if(DataTopr [24]=="1")
 		{
 			over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado(2,"X",px,py,0);
-			over.Esenatextoalineado(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
 			over.SetFontAndSize (bf,14); 
 		}
 		px+=(95+8.5f); 
 		if(DataTopr [26]=="1")
 		{ 
 			over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado(2,"X",px,py,0);
-			over.Esenatextoalineado(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
 			over.SetFontAndSize (bf,14); 
 		}
 		px+=95;
 		if(DataTopr [27]=="1")
 		{
 			over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado(2,"X",px,py,0);
-			over.Esenatextoalineado(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
 			over.SetFontAndSize (bf,14); 
 		}   
 		py= py -hv*3.2f;
@@ -406,50 +406,50 @@ public partial class ClassCrimpdf
 		if(DataTopr [28]=="1")
 		{   
 			over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado(2,"X",px,py,0);
-			over.Esenatextoalineado(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
 			over.SetFontAndSize (bf,14); 	
 		}
 		px+=68; 
 		if(DataTopr [29]=="1")
 		{   
 			over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado(2,"X",px,py,0);
-			over.Esenatextoalineado(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
 			over.SetFontAndSize (bf,14); 
 		}
 		px+=64; 
 		if(DataTopr [30]=="1")
 		{   
 			over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado(2,"X",px,py,0);
-			over.Esenatextoalineado(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
 			over.SetFontAndSize (bf,14); 
 		}
 		px+=85;
 		if(DataTopr [31]=="1")
 		{   
 			over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado(2,"X",px,py,0);
-			over.Esenatextoalineado(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
 			over.SetFontAndSize (bf,14); 
 		}
 		px+=77;
 		if(DataTopr [32]=="1")
 		{   
 			over.SetFontAndSize (bf,12);
-			over.Esenatextoalineado(2,"X",px,py,0);
-			over.Esenatextoalineado(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
+			over.ShowTextAligned(2,"X",px,py,0);
 			over.SetFontAndSize (bf,14); 
 		}		
 
 		over.SetFontAndSize (bf,8);
 			baja=195 ;
-		over.Esenatextoalineado(0, DataTopr [4],alto-570, baja,0);
+		over.ShowTextAligned(0, DataTopr [4],alto-570, baja,0);
 		over.SetFontAndSize (bf,6);
 	
 		// compania
-		over.Esenatextoalineado(0, dt.Company,alto-340, y-y+62,0);
+		over.ShowTextAligned(0, dt.Company,alto-340, y-y+62,0);
 		over.EndText();
 		// Setting datasalidasyactivado here means a student copy never gets the VOID stamp. The
 		// flag also stays true on this instance for later calls.
@@ -459,8 +459,8 @@ public partial class ClassCrimpdf
 			over.SetFontAndSize(arial ,17);
 			over.BeginText();
 			// A rotation of 90 prints the watermark vertically.
-			over.Esenatextoalineado(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",alto-420,ancho-52,90);
-			over.Esenatextoalineado(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",alto-220,ancho-52,90);
+			over.ShowTextAligned(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",alto-420,ancho-52,90);
+			over.ShowTextAligned(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",alto-220,ancho-52,90);
 			over.EndText();
 		}     
 		if(!datasalidasyactivado)
@@ -468,7 +468,7 @@ public partial class ClassCrimpdf
 			over.SetFontAndSize(bf ,170);
 			
 			over.BeginText(); 
-			over.Esenatextoalineado(2,"VOID",alto-20,ancho-352,0);
+			over.ShowTextAligned(2,"VOID",alto-20,ancho-352,0);
 			
 			over.EndText();
 		}

@@ -209,11 +209,11 @@ namespace GarveMex
                 // clean heding before printing their header.
                 if (TipoPlanilla == 2)
                 {
-                    cb.Esenatextoalineado(0, heding[37], anchoH - 550, altoH - 10, 0);
+                    cb.ShowTextAligned(0, heding[37], anchoH - 550, altoH - 10, 0);
                 }
                 if (TipoPlanilla == 1)
                 {
-                    cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], anchoH - 550, altoH - 10, 0);
+                    cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], anchoH - 550, altoH - 10, 0);
                 }
                 //quitar guiones
                 for (int ff = 0; ff < datas.Length; ff++)
@@ -271,7 +271,7 @@ namespace GarveMex
                 // after heding[21] and heding[16], which are joined by a backslash.
                 if (heding[15].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, heding[21] + "\\" + heding[16] + "         " + heding[15].Remove(0, 2), anchoH - 86, f2 + 6, 0);
+                    cb.ShowTextAligned(0, heding[21] + "\\" + heding[16] + "         " + heding[15].Remove(0, 2), anchoH - 86, f2 + 6, 0);
                 }
                 cb.SetFontAndSize(bf, 14); //editar
                 //proviene contra pv
@@ -280,48 +280,48 @@ namespace GarveMex
                     // The top field is nine boxes in groups of 3, 2 and 4. The steps after the
                     // third and fifth boxes are two box widths, leaving one empty box width
                     // between groups. "123456789" prints as 123, 45, 6789.
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 9, 1), anchoH, altoH, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 9, 1), anchoH, altoH, 0);
                 }
                 anchoH = anchoH + incremento;
                 if (heding[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 8, 1), anchoH, altoH, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 8, 1), anchoH, altoH, 0);
                 }
                 anchoH = anchoH + incremento;
                 if (heding[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 7, 1), anchoH, altoH, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 7, 1), anchoH, altoH, 0);
                 }
                 // Double step: one empty box width separates the first and second groups.
                 anchoH = anchoH + incremento*2;
                 if (heding[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 6, 1), anchoH, altoH, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 6, 1), anchoH, altoH, 0);
                 }
                 anchoH = anchoH + incremento;
                 if (heding[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 5, 1), anchoH, altoH, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 5, 1), anchoH, altoH, 0);
                 }
                 anchoH = anchoH + incremento*2;
                 if (heding[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 4, 1), anchoH, altoH, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 4, 1), anchoH, altoH, 0);
                 }
                 anchoH = anchoH + incremento;
                 if (heding[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 3, 1), anchoH, altoH, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 3, 1), anchoH, altoH, 0);
                 }
                 anchoH = anchoH + incremento;
                 if (heding[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 2, 1), anchoH, altoH, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 2, 1), anchoH, altoH, 0);
                 }
                 anchoH = anchoH + incremento;
                 if (heding[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 1, 1), anchoH, altoH, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 1, 1), anchoH, altoH, 0);
                 }
                 // The steps above add up to ten box widths (1+1+2+1+2+1+1+1 = 10, which is 187.5
                 // points), so this puts anchoH back on the first box of the top field.
@@ -344,52 +344,52 @@ namespace GarveMex
                 // returns false.
                 if (datas[ddd].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // After ten boxes f1 is at S + 9 boxes. Moving back 19.5 boxes leaves it at S -
                 // 10.5 boxes, 196.875 points left of S, where the nine-box fields datas[2] to
@@ -400,47 +400,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // Going back over the eight steps of a nine-box field makes the next field start
                 // in the same column.
@@ -450,47 +450,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 1.5f);
@@ -498,47 +498,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // From the end of datas[4] (S - 2.5 boxes), 2.5 boxes to the right lands exactly
                 // on S. datas[5] therefore shares the row of datas[4], since f2 is not changed,
@@ -548,47 +548,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // Back to S for the ten-box field datas[6], one 2-unit row (24.2 points) lower.
                 f1 = f1 - incremento * 8;
@@ -597,52 +597,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // From S + 9 boxes, going back 14.9 boxes leaves S - 5.9 boxes, 110.625 points
                 // left of S. That is the column of datas[7] to datas[10].
@@ -652,47 +652,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 1.3f);
@@ -700,47 +700,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 1.3f);
@@ -748,47 +748,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 1.3f);
@@ -796,47 +796,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // From the end of datas[10] (S + 2.1 boxes), this returns to S for datas[14].
                 // datas[11] to datas[13] are not boxed; they are printed as text after datas[15].
@@ -846,52 +846,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f2 = f2 - (ayuda * 1.6f);
                 // datas[14] had ten boxes, so going back nine steps starts datas[15] at S again.
@@ -900,58 +900,58 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // f1 is on the last box of datas[15], S + 150 points. datas[11], [12] and [13]
                 // therefore go at S - 125, S - 30 and S + 56, 15 points below that row.
                 float f3 = f1 - 275;
                 float ff1 = 15;
                 cb.SetFontAndSize(bf, 9); //asignar
-                cb.Esenatextoalineado(2, datas[11], f3, f2 - ff1, 0);
+                cb.ShowTextAligned(2, datas[11], f3, f2 - ff1, 0);
                 f3 = f3 + 95;
-                cb.Esenatextoalineado(2, datas[12], f3, f2 - ff1, 0);
+                cb.ShowTextAligned(2, datas[12], f3, f2 - ff1, 0);
                 f3 = f3 + 86;
-                cb.Esenatextoalineado(2, datas[13], f3, f2 - ff1, 0);
+                cb.ShowTextAligned(2, datas[13], f3, f2 - ff1, 0);
                 f2 = f2 - (ayuda * 4.3f);
                 // S + 8 boxes - 7.1 boxes = S + 0.9 boxes, 16.875 points right of S. This is the
                 // column for datas2[1] to datas2[8], 4.3 units (52.03 points) lower.
@@ -960,47 +960,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // datas2 rows are 24.2 points apart, and each starts in the same column because f1
                 // goes back over the eight steps.
@@ -1010,47 +1010,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 2);
@@ -1058,47 +1058,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 2);
@@ -1106,47 +1106,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 2);
@@ -1154,47 +1154,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 2);
@@ -1202,47 +1202,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 2);
@@ -1250,47 +1250,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 // The last gap, before datas2[8], is 2.1 units (25.41 points) instead of 2.
@@ -1299,47 +1299,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // The 7-point text rows start 5 units (60.5 points) below the last boxed row.
                 f2 = f2 - (ayuda * 5);
@@ -1349,31 +1349,31 @@ namespace GarveMex
                 float delta = f1 - 500;
                 cb.SetFontAndSize(bf, 7); //asignar
                 f1 = delta;
-                cb.Esenatextoalineado(0, datas2[9], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[9], f1, f2, 0);
                 f1 = f1 + 140;
-                cb.Esenatextoalineado(0, datas2[10], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[10], f1, f2, 0);
                 f1 = f1 + 385;
-                cb.Esenatextoalineado(2, datas2[11], f1, f2, 0);
+                cb.ShowTextAligned(2, datas2[11], f1, f2, 0);
                 f2 = f2 - (ayuda * 1.2f);
                 f1 = delta;
-                cb.Esenatextoalineado(0, datas2[12], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[12], f1, f2, 0);
                 f1 = f1 + 140;
-                cb.Esenatextoalineado(0, datas2[13], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[13], f1, f2, 0);
                 f1 = f1 + 385;
-                cb.Esenatextoalineado(2, datas2[14], f1, f2, 0);
+                cb.ShowTextAligned(2, datas2[14], f1, f2, 0);
                 f2 = f2 - (ayuda * 1.2f);
                 f1 = delta;
-                cb.Esenatextoalineado(0, datas2[15], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[15], f1, f2, 0);
                 f1 = f1 + 140;
-                cb.Esenatextoalineado(0, datas2[16], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[16], f1, f2, 0);
                 f1 = f1 + 385;
-                cb.Esenatextoalineado(2, datas2[17], f1, f2, 0);
+                cb.ShowTextAligned(2, datas2[17], f1, f2, 0);
                 f2 = f2 - (ayuda * 2);
                 // delta + 525 - 260 = delta + 265. datas2[19] goes 85 points further right on the
                 // same row.
                 f1 = f1 - (260 );
-                cb.Esenatextoalineado(2, datas2[18], f1, f2, 0);
-                cb.Esenatextoalineado(2, datas2[19], f1 + 85, f2, 0);
+                cb.ShowTextAligned(2, datas2[18], f1, f2, 0);
+                cb.ShowTextAligned(2, datas2[19], f1 + 85, f2, 0);
                 // The last block is a four-column table starting 5 points left of delta. Its
                 // columns sit at +0, +120, +195 and +395 from there, with rows 12.1 to 13.31
                 // points apart.
@@ -1381,45 +1381,45 @@ namespace GarveMex
                 //Datoadicionale
                 f2 = f2 - (ayuda * 3.1f);
                 f1 = delta;
-                cb.Esenatextoalineado(0, datas2[20], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[20], f1, f2, 0);
                 f1 = f1 + 120;
-                cb.Esenatextoalineado(0, datas2[21], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[21], f1, f2, 0);
                 f1 = f1 + 75;
-                cb.Esenatextoalineado(0, datas2[22], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[22], f1, f2, 0);
                 f1 = f1 + 200;
-                cb.Esenatextoalineado(0, datas2[23], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[23], f1, f2, 0);
                 f2 = f2 - (ayuda * 1.1f);
                 f1 = delta;
-                cb.Esenatextoalineado(0, datas2[24], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[24], f1, f2, 0);
                 f1 = f1 + 120;
-                cb.Esenatextoalineado(0, datas2[25], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[25], f1, f2, 0);
                 f1 = f1 + 75;
-                cb.Esenatextoalineado(0, datas2[26], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[26], f1, f2, 0);
                 f1 = f1 + 200;
-                cb.Esenatextoalineado(0, datas2[27], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[27], f1, f2, 0);
                 f2 = f2 - (ayuda * 1);
                 f1 = delta;
-                cb.Esenatextoalineado(0, datas2[28], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[28], f1, f2, 0);
                 f1 = f1 + 120;
-                cb.Esenatextoalineado(0, datas2[29], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[29], f1, f2, 0);
                 f1 = f1 + 75;
-                cb.Esenatextoalineado(0, datas2[30], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[30], f1, f2, 0);
                 f1 = f1 + 200;
-                cb.Esenatextoalineado(0, datas2[31], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[31], f1, f2, 0);
                 f2 = f2 - (ayuda * 1);
                 f1 = delta;
-                cb.Esenatextoalineado(0, datas2[32], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[32], f1, f2, 0);
                 f1 = f1 + 120;
-                cb.Esenatextoalineado(0, datas2[33], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[33], f1, f2, 0);
                 f1 = f1 + 75;
-                cb.Esenatextoalineado(0, datas2[34], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[34], f1, f2, 0);
                 f1 = f1 + 200;
-                cb.Esenatextoalineado(0, datas2[35], f1, f2, 0);
+                cb.ShowTextAligned(0, datas2[35], f1, f2, 0);
                 cb.SetFontAndSize(bf, 6);
                 // The footer is 6-point text 340 points in from the right edge. Its y of 55 is
                 // measured from the bottom edge, so unlike most positions here it does not follow
                 // the page height.
-                cb.Esenatextoalineado(0, autom.Company, anchoE - 340, 55, 0);
+                cb.ShowTextAligned(0, autom.Company, anchoE - 340, 55, 0);
                 // The text block is closed here, so the watermark and VOID each get their own
                 // block.
                 cb.EndText();
@@ -1432,8 +1432,8 @@ namespace GarveMex
                     datasalidasyactivado = true;
                     cb.SetFontAndSize(bf2, 17); //editar
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 420, altoE - 52, 90);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 220, altoE - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 420, altoE - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 220, altoE - 52, 90);
                     cb.EndText();
                 }
                 // This check runs after the watermark block, which may just have set the flag, so
@@ -1442,7 +1442,7 @@ namespace GarveMex
                 {
                     cb.SetFontAndSize(bf, 170); //editar
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "VOID", anchoE - 20, altoE - 352, 0);
+                    cb.ShowTextAligned(2, "VOID", anchoE - 20, altoE - 352, 0);
                     cb.EndText();
                 }
                 // Only this path closes the document and returns true.
@@ -1541,11 +1541,11 @@ namespace GarveMex
                 }
                 if (TipoPlanilla == 2)
                 {
-                    cb.Esenatextoalineado(0, heding[37], anchoH - 550, altoH - 10, 0);
+                    cb.ShowTextAligned(0, heding[37], anchoH - 550, altoH - 10, 0);
                 }
                 if (TipoPlanilla == 1)
                 {
-                    cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], anchoH - 550, altoH - 10, 0);
+                    cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], anchoH - 550, altoH - 10, 0);
                 }
                 f1 = finicialx - 245;
                 f2 = altoH - 77;
@@ -1554,47 +1554,47 @@ namespace GarveMex
                 if (heding[ff2].Length > 8)
                 {
                     // Same 3-2-4 box layout as the top field on page 3.
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento*2;
                 if (heding[ff2].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento*2;
                 if (heding[ff2].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 1, 1), f1, f2, 0);
                 }
                 // DataTopr[5] goes 4.5 units (54.45 points) lower. f1 moves from the end of the
                 // field (start + 10 boxes) back 11 boxes, one box width left of the field's first
@@ -1602,7 +1602,7 @@ namespace GarveMex
                 f2 = f2 - (ayuda * 4.5f);
                 f1 = f1 - incremento*11;
                 cb.SetFontAndSize(bf, 10); //editar
-                cb.Esenatextoalineado(0, DataTopr[5], f1, f2, 0);
+                cb.ShowTextAligned(0, DataTopr[5], f1, f2, 0);
                 //datos adicionales
                 Clasedata csc = new Clasedata();
                 // For TipoPlanilla 2 the record comes from BinRecordLector, for 1 from
@@ -1625,40 +1625,40 @@ namespace GarveMex
                     // other value prints entry 3 alone on that line.
                     if (datastotal[16] == "1")// registras
                     {
-                        cb.Esenatextoalineado(0, datastotal[1] + " " + datastotal[2] + " " + datastotal[6] + " " + datastotal[7], ff1, ff22, 0);
+                        cb.ShowTextAligned(0, datastotal[1] + " " + datastotal[2] + " " + datastotal[6] + " " + datastotal[7], ff1, ff22, 0);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, datastotal[3], ff1, ff22, 0);
+                        cb.ShowTextAligned(0, datastotal[3], ff1, ff22, 0);
                     }
                     ff22 = ff22 - (ayuda * 2);
                     // The second line is 24.2 points lower. Entries 14 and 21 go 350 points
                     // further right on the same line.
-                    cb.Esenatextoalineado(0, datastotal[4] + " " + datastotal[10] + "  " + datastotal[11] + "  " + datastotal[13], ff1, ff22, 0);
-                    cb.Esenatextoalineado(0, datastotal[14] + "  " + datastotal[21], ff1 + 350, ff22, 0);
+                    cb.ShowTextAligned(0, datastotal[4] + " " + datastotal[10] + "  " + datastotal[11] + "  " + datastotal[13], ff1, ff22, 0);
+                    cb.ShowTextAligned(0, datastotal[14] + "  " + datastotal[21], ff1 + 350, ff22, 0);
                     // Entry 8 goes 2.7 units (32.67 points) lower and 250 points right of the
                     // block's left edge.
                     ff22 = ff22 - (ayuda * 2.7f);
-                    cb.Esenatextoalineado(0, datastotal[8], ff1+250, ff22, 0);
+                    cb.ShowTextAligned(0, datastotal[8], ff1+250, ff22, 0);
                 }
                 cb.SetFontAndSize(bf, 6);
                 // Footer at a fixed 52 points above the bottom edge.
-                cb.Esenatextoalineado(0, autom.Company, anchoE - 340, 52, 0);
+                cb.ShowTextAligned(0, autom.Company, anchoE - 340, 52, 0);
                 cb.EndText();
                 if (Vercionestudiantyl == true)
                 {
                     datasalidasyactivado = true;
                     cb.SetFontAndSize(bf2, 17); //editar
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 420, altoE - 52, 90);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 220, altoE - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 420, altoE - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 220, altoE - 52, 90);
                     cb.EndText();
                 }
                 if (datasalidasyactivado == false)
                 {
                     cb.SetFontAndSize(bf, 170); //editar
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "VOID", anchoE - 20, altoE - 352, 0);
+                    cb.ShowTextAligned(2, "VOID", anchoE - 20, altoE - 352, 0);
                     cb.EndText();
                 }
                 document.Close();
@@ -1756,11 +1756,11 @@ namespace GarveMex
                 }
                 if (TipoPlanilla == 2)
                 {
-                    cb.Esenatextoalineado(0, heding[37], anchoH - 550, altoH - 10, 0);
+                    cb.ShowTextAligned(0, heding[37], anchoH - 550, altoH - 10, 0);
                 }
                 if (TipoPlanilla == 1)
                 {
-                    cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], anchoH - 550, altoH - 10, 0);
+                    cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], anchoH - 550, altoH - 10, 0);
                 }
                 f1 = finicialx - 227;
                 f2 = altoH - 88;
@@ -1768,59 +1768,59 @@ namespace GarveMex
                 //proviene contra pv
                 if (heding[ff2].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento*2;
                 if (heding[ff2].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento*2;
                 if (heding[ff2].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 1, 1), f1, f2, 0);
                 }
                 cb.SetFontAndSize(bf, 9); //editar
                 // datas[1] goes 11 points below the top field, 300 points in from the right edge.
                 // datas[2] and datas[3] go 24 points lower, at 450 and 300 points in.
                 float altoH2 = f2 - (11);
                 float anchoH2 = anchoH - (300);
-                cb.Esenatextoalineado(0, datas[1], anchoH2, altoH2, 0);
+                cb.ShowTextAligned(0, datas[1], anchoH2, altoH2, 0);
                 altoH2 = altoH2 - (24);
                 anchoH2 = anchoH2 - (150);
-                cb.Esenatextoalineado(0, datas[2], anchoH2, altoH2, 0);
+                cb.ShowTextAligned(0, datas[2], anchoH2, altoH2, 0);
                 anchoH2 = anchoH2 + 150;
-                cb.Esenatextoalineado(0, datas[3], anchoH2, altoH2, 0);
+                cb.ShowTextAligned(0, datas[3], anchoH2, altoH2, 0);
                 // The box width is 18.70 points for the rest of this page.
                 incremento = incremento - 0.05f;
                 // From the end of the top field (anchoE - 39.5), going back 13.4 × 18.70 = 250.58
@@ -1832,47 +1832,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 // Boxed rows on this part of the page are 2.2 units (26.62 points) apart.
@@ -1881,47 +1881,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 2.2f);
@@ -1929,47 +1929,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 2.2f);
@@ -1977,47 +1977,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // From C + 8 boxes, going back 3.2 gives C + 4.8 boxes, 89.76 points right of C.
                 // datas[8] is shifted right so its last box sits at C + 12.8 boxes.
@@ -2027,59 +2027,59 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 cb.SetFontAndSize(bf, 9); //editar
                 // datas[9] goes 29 points below datas[8], 250 points in from the right edge.
                 // datas[10] and datas[11] go 38 points lower, at 440 and 270 points in.
                 altoH2 = f2 - (29);
                 anchoH2 = anchoH2 + (50);
-                cb.Esenatextoalineado(0, datas[9], anchoH2, altoH2, 0);
+                cb.ShowTextAligned(0, datas[9], anchoH2, altoH2, 0);
                 altoH2 = altoH2 - (38);
                 anchoH2 = anchoH2 - (190);
-                cb.Esenatextoalineado(0, datas[10], anchoH2, altoH2, 0);
+                cb.ShowTextAligned(0, datas[10], anchoH2, altoH2, 0);
                 anchoH2 = anchoH2 + 170;
-                cb.Esenatextoalineado(0, datas[11], anchoH2, altoH2, 0);
+                cb.ShowTextAligned(0, datas[11], anchoH2, altoH2, 0);
                 // C + 12.8 - 11.6 = C + 1.2 boxes (22.44 points) is the column for datas[12] to
                 // datas[16]. They start 8.2 units (99.22 points) below datas[8].
                 f1 = f1 - incremento*11.6f;
@@ -2088,47 +2088,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 2.75f);
@@ -2136,47 +2136,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 2.75f);
@@ -2184,47 +2184,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 2.5f);
@@ -2232,47 +2232,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 2.6f);
@@ -2280,47 +2280,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // From C + 9.2 boxes, going back 4.4 gives C + 4.8 boxes, the column of datas[8].
                 // datas[17] and datas[18] use it too, so their last boxes line up at C + 12.8
@@ -2331,99 +2331,99 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 2.3f);
                 cb.SetFontAndSize(bf, 9); //editar
                 // datas[22] is printed as given, at 9 points, 240 points left of datas[18] on the
                 // same row.
-                cb.Esenatextoalineado(0, datas[22], f1 - 240, f2, 0);
+                cb.ShowTextAligned(0, datas[22], f1 - 240, f2, 0);
                 ddd = 18;
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // Going back nine starts the ten-box field datas[19] at C + 3.8 boxes, so it also
                 // ends at C + 12.8 boxes.
@@ -2433,52 +2433,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 6;
                 f2 = f2 - (ayuda * 5.7f);
@@ -2490,32 +2490,32 @@ namespace GarveMex
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // datas[21] uses the same six columns without the extra step, 3 units (36.3
                 // points) lower.
@@ -2524,51 +2524,51 @@ namespace GarveMex
                 ddd = 21;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 cb.SetFontAndSize(bf, 6);
                 // Footer at a fixed 57 points above the bottom edge.
-                cb.Esenatextoalineado(0, autom.Company, anchoE - 350, 57, 0);
+                cb.ShowTextAligned(0, autom.Company, anchoE - 350, 57, 0);
                 cb.EndText();
                 if (Vercionestudiantyl == true)
                 {
                     datasalidasyactivado = true;
                     cb.SetFontAndSize(bf2, 17); //editar
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 420, altoE - 52, 90);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 220, altoE - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 420, altoE - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 220, altoE - 52, 90);
                     cb.EndText();
                 }
                 if (datasalidasyactivado == false)
                 {
                     cb.SetFontAndSize(bf, 170); //editar
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "VOID", anchoE - 20, altoE - 352, 0);
+                    cb.ShowTextAligned(2, "VOID", anchoE - 20, altoE - 352, 0);
                     cb.EndText();
                 }
                 document.Close();
@@ -2656,47 +2656,47 @@ namespace GarveMex
                 //proviene contra pv
                 if (heding[ff2].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento*2;
                 if (heding[ff2].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento*2;
                 if (heding[ff2].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ff2].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, heding[ff2].Substring(heding[ff2].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ff2].Substring(heding[ff2].Length - 1, 1), f1, f2, 0);
                 }
                 ff2 = 16;
                 // f1 goes back ten boxes to the first column. DataTopr[16] uses the same 3-2-4
@@ -2711,47 +2711,47 @@ namespace GarveMex
                 DataTopr[16] = DataTopr[16].Replace(@",", "");
                 if (DataTopr[16].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, DataTopr[16].Substring(DataTopr[16].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, DataTopr[16].Substring(DataTopr[16].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (DataTopr[16].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, DataTopr[16].Substring(DataTopr[16].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, DataTopr[16].Substring(DataTopr[16].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (DataTopr[16].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, DataTopr[16].Substring(DataTopr[16].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, DataTopr[16].Substring(DataTopr[16].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento*2;
                 if (DataTopr[16].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, DataTopr[16].Substring(DataTopr[16].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, DataTopr[16].Substring(DataTopr[16].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (DataTopr[16].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, DataTopr[16].Substring(DataTopr[16].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, DataTopr[16].Substring(DataTopr[16].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento * 2;
                 if (DataTopr[16].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, DataTopr[16].Substring(DataTopr[16].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, DataTopr[16].Substring(DataTopr[16].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (DataTopr[16].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, DataTopr[16].Substring(DataTopr[16].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, DataTopr[16].Substring(DataTopr[16].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (DataTopr[16].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, DataTopr[16].Substring(DataTopr[16].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, DataTopr[16].Substring(DataTopr[16].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (DataTopr[16].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, DataTopr[16].Substring(DataTopr[16].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, DataTopr[16].Substring(DataTopr[16].Length - 1, 1), f1, f2, 0);
                 }
                 // altoH now holds the y of the DataTopr[16] row (altoE - 286.14). The address
                 // lines below are laid out from it, while f2 is reused for the boxes.
@@ -2766,8 +2766,8 @@ namespace GarveMex
                 // shorter than two characters prints nothing.
                 if (DataTopr[48].Length > 1)
                 {
-                    cb.Esenatextoalineado(2, DataTopr[48].Remove(1, 1), f1, f2, 0);
-                    cb.Esenatextoalineado(2, DataTopr[48].Remove(0, 1), f1 + 17, f2, 0);
+                    cb.ShowTextAligned(2, DataTopr[48].Remove(1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(2, DataTopr[48].Remove(0, 1), f1 + 17, f2, 0);
                 }
                 ff2 = 17;
                 // This row is 26 units (314.6 points) lower and 216.5 points further left.
@@ -2777,20 +2777,20 @@ namespace GarveMex
                 f1 = f1 - 216.5f;
                 if (DataTopr[ff2].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, DataTopr[ff2].Substring(DataTopr[ff2].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, DataTopr[ff2].Substring(DataTopr[ff2].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (DataTopr[ff2].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, DataTopr[ff2].Substring(DataTopr[ff2].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, DataTopr[ff2].Substring(DataTopr[ff2].Length - 1, 1), f1, f2, 0);
                 }
                 cb.SetFontAndSize(bf, 10); //editar
                 // DataTopr[5] goes 35 points above the DataTopr[16] row and DataTopr[6] on that
                 // row, both 570 points in from the right edge.
-                cb.Esenatextoalineado(0, DataTopr[5], anchoE - 570, altoH+35, 0);
+                cb.ShowTextAligned(0, DataTopr[5], anchoE - 570, altoH+35, 0);
                 cb.SetFontAndSize(bf, 14); //editar
                 cb.SetFontAndSize(bf, 10); //editar
-                cb.Esenatextoalineado(0, DataTopr[6], anchoE - 570, altoH, 0);
+                cb.ShowTextAligned(0, DataTopr[6], anchoE - 570, altoH, 0);
                 cb.SetFontAndSize(bf, 14); //editar
 
                 // The address lines step down from altoH: 30.25 points to DataTopr[7] and
@@ -2800,18 +2800,18 @@ namespace GarveMex
                 altoH = altoH - ayuda * 1.5f;
                 cb.SetFontAndSize(bf, 7); //editar
                 altoH = altoH - ayuda * 1;
-                cb.Esenatextoalineado(0, DataTopr[7] + " " + DataTopr[8], anchoE - 570, altoH, 0);
+                cb.ShowTextAligned(0, DataTopr[7] + " " + DataTopr[8], anchoE - 570, altoH, 0);
                 cb.SetFontAndSize(bf, 9); //editar
                 altoH = altoH - ayuda * 2;
                 // The formatted DataTopr[13] goes 300 points in from the right edge, on the same
                 // line as DataTopr[9].
-                cb.Esenatextoalineado(0, autom.formatoZippxxxx_xxxx(DataTopr[13]), anchoE - 300, altoH, 0);
-                cb.Esenatextoalineado(0, DataTopr[9], anchoE - 570, altoH, 0);
+                cb.ShowTextAligned(0, autom.formatoZippxxxx_xxxx(DataTopr[13]), anchoE - 300, altoH, 0);
+                cb.ShowTextAligned(0, DataTopr[9], anchoE - 570, altoH, 0);
                 altoH = altoH - (ayuda * 2.7f);
                 cb.SetFontAndSize(bf, 7); //editar
-                cb.Esenatextoalineado(0, DataTopr[10], anchoE - 580, altoH-2, 0);
+                cb.ShowTextAligned(0, DataTopr[10], anchoE - 580, altoH-2, 0);
                 altoH = altoH - (ayuda * 0.8f);
-                cb.Esenatextoalineado(0, DataTopr[11], anchoE - 580, altoH, 0);
+                cb.ShowTextAligned(0, DataTopr[11], anchoE - 580, altoH, 0);
 
                 cb.SetFontAndSize(bf, 9); //editar
                 cb.SetFontAndSize(bf, 12); //editar
@@ -2825,9 +2825,9 @@ namespace GarveMex
                 {
                     heding[26] = "     ";
                 }
-                cb.Esenatextoalineado(0, heding[2], anchoE - 320, altoH+2, 0);
+                cb.ShowTextAligned(0, heding[2], anchoE - 320, altoH+2, 0);
                 heding[26]=heding[26].Replace("-", "");
-                cb.Esenatextoalineado(0, heding[26].Insert(3, "      "), anchoE - 265, altoH+2, 0);
+                cb.ShowTextAligned(0, heding[26].Insert(3, "      "), anchoE - 265, altoH+2, 0);
                 altoH = altoH - (ayuda * 2.7f);
                 cb.SetFontAndSize(bf, 10); //editar
                 // Values longer than 25 characters drop to 8 points; the size goes back to 10
@@ -2836,18 +2836,18 @@ namespace GarveMex
                 {
                     cb.SetFontAndSize(bf, 8); //editar
                 }
-                cb.Esenatextoalineado(0, DataTopr[12], anchoE - 580, altoH, 0);
+                cb.ShowTextAligned(0, DataTopr[12], anchoE - 580, altoH, 0);
                 cb.SetFontAndSize(bf, 10); //editar
                 altoH = altoH - (ayuda * 2.8f);
                 // DataTopr[9] appears twice on this page. This second copy is 30 points further
                 // right and about 104 points lower than the first.
-                cb.Esenatextoalineado(0, DataTopr[9], anchoE - 540, altoH+5, 0);
+                cb.ShowTextAligned(0, DataTopr[9], anchoE - 540, altoH+5, 0);
                 // Moving back up 7.8 units (94.38 points) leaves altoH 68.97 points below the
                 // DataTopr[16] row (13.5 units down, 7.8 up). DataTopr[1] to DataTopr[3] go there,
                 // 134 points in from the right edge.
                 altoH = altoH + (ayuda * 7.8f);
 
-                cb.Esenatextoalineado(0, DataTopr[1] + "    " + DataTopr[2] + "           " + DataTopr[3], anchoE - 134, altoH, 0);
+                cb.ShowTextAligned(0, DataTopr[1] + "    " + DataTopr[2] + "           " + DataTopr[3], anchoE - 134, altoH, 0);
                 f1 = anchoE - 461;
                 f2 = altoE - (ayuda * 16.9f);
                 // "1" in DataTopr[36] marks the box at anchoE - 461, 204.49 points below the top
@@ -2857,8 +2857,8 @@ namespace GarveMex
                     cb.SetFontAndSize(bf, 12); //editar
                     // Both calls place the same glyph at the same point. Keep their coordinates
                     // together when moving a mark.
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
                     cb.SetFontAndSize(bf, 14); //editar
                 }
                 f1 = anchoE - 248.5f;
@@ -2873,15 +2873,15 @@ namespace GarveMex
                     if (heding[30] == "1")
                     {
                         cb.SetFontAndSize(bf, 12); //editar
-                        cb.Esenatextoalineado(2, "X", f1, f2, 0);
-                        cb.Esenatextoalineado(2, "X", f1, f2, 0);
+                        cb.ShowTextAligned(2, "X", f1, f2, 0);
+                        cb.ShowTextAligned(2, "X", f1, f2, 0);
                         cb.SetFontAndSize(bf, 14); //editar
                     }
                     else
                     {
                         cb.SetFontAndSize(bf, 12); //editar
-                        cb.Esenatextoalineado(2, "X", f1+40, f2, 0);
-                        cb.Esenatextoalineado(2, "X", f1+40, f2, 0);
+                        cb.ShowTextAligned(2, "X", f1+40, f2, 0);
+                        cb.ShowTextAligned(2, "X", f1+40, f2, 0);
                         cb.SetFontAndSize(bf, 14); //editar
                     }
                 }
@@ -2891,15 +2891,15 @@ namespace GarveMex
                     if (DataTopr[33] == "1")
                     {
                         cb.SetFontAndSize(bf, 12); //editar
-                        cb.Esenatextoalineado(2, "X", f1, f2, 0);
-                        cb.Esenatextoalineado(2, "X", f1, f2, 0);
+                        cb.ShowTextAligned(2, "X", f1, f2, 0);
+                        cb.ShowTextAligned(2, "X", f1, f2, 0);
                         cb.SetFontAndSize(bf, 14); //editar
                     }
                     else
                     {
                         cb.SetFontAndSize(bf, 12); //editar
-                        cb.Esenatextoalineado(2, "X", f1+40, f2, 0);
-                        cb.Esenatextoalineado(2, "X", f1+40, f2, 0);
+                        cb.ShowTextAligned(2, "X", f1+40, f2, 0);
+                        cb.ShowTextAligned(2, "X", f1+40, f2, 0);
                         cb.SetFontAndSize(bf, 14); //editar
                     }
 
@@ -2911,24 +2911,24 @@ namespace GarveMex
                 if (DataTopr[21] == "1")
                 {
                     cb.SetFontAndSize(bf, 12); //editar
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
                     cb.SetFontAndSize(bf, 14); //editar
                 }
                 f1 = f1 + 112;
                 if (DataTopr[23] == "1")
                 {
                     cb.SetFontAndSize(bf, 12); //editar
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
                     cb.SetFontAndSize(bf, 14); //editar
                 }
                 f1 = f1 + 105;
                 if (DataTopr[25] == "1")
                 {
                     cb.SetFontAndSize(bf, 12); //editar
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
                     cb.SetFontAndSize(bf, 14); //editar
                 }
                 f2 = f2 - ayuda * 2.2f;
@@ -2938,32 +2938,32 @@ namespace GarveMex
                 if (DataTopr[22] == "1")
                 {
                     cb.SetFontAndSize(bf, 12); //editar
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
                     cb.SetFontAndSize(bf, 14); //editar
                 }
                 f1 = f1 + 112;
                 if (DataTopr[24] == "1")
                 {
                     cb.SetFontAndSize(bf, 12); //editar
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
                     cb.SetFontAndSize(bf, 14); //editar
                 }
                 f1 = f1 + 103.5f;
                 if (DataTopr[26] == "1")
                 {
                     cb.SetFontAndSize(bf, 12); //editar
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
                     cb.SetFontAndSize(bf, 14); //editar
                 }
                 f1 = f1 + 94;
                 if (DataTopr[27] == "1")
                 {
                     cb.SetFontAndSize(bf, 12); //editar
-                    cb.Esenatextoalineado(2, "X", f1, f2 + 3, 0);
-                    cb.Esenatextoalineado(2, "X", f1, f2 + 3, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2 + 3, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2 + 3, 0);
                     cb.SetFontAndSize(bf, 14); //editar
                 }
                 f2 = f2 - ayuda * 2.8f;
@@ -2973,61 +2973,61 @@ namespace GarveMex
                 if (DataTopr[28] == "1")
                 {
                     cb.SetFontAndSize(bf, 12); //editar
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
                     cb.SetFontAndSize(bf, 14); //editar
                 }
                 f1 = f1 + 68;
                 if (DataTopr[29] == "1")
                 {
                     cb.SetFontAndSize(bf, 12); //editar
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
                     cb.SetFontAndSize(bf, 14); //editar
                 }
                 f1 = f1 + 64;
                 if (DataTopr[30] == "1")
                 {
                     cb.SetFontAndSize(bf, 12); //editar
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
                     cb.SetFontAndSize(bf, 14); //editar
                 }
                 f1 = f1 + 85;
                 if (DataTopr[31] == "1")
                 {
                     cb.SetFontAndSize(bf, 12); //editar
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
                     cb.SetFontAndSize(bf, 14); //editar
                 }
                 f1 = f1 + 78.5f;
                 if (DataTopr[32] == "1")
                 {
                     cb.SetFontAndSize(bf, 12); //editar
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
-                    cb.Esenatextoalineado(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
+                    cb.ShowTextAligned(2, "X", f1, f2, 0);
                     cb.SetFontAndSize(bf, 14); //editar
                 }
                 cb.SetFontAndSize(bf, 10); //editar
                 // DataTopr[4] goes 44 points below the last checkbox row, at y 204.66.
-                cb.Esenatextoalineado(0, DataTopr[4], anchoE - 580, f2 - 44, 0);
+                cb.ShowTextAligned(0, DataTopr[4], anchoE - 580, f2 - 44, 0);
                 cb.SetFontAndSize(bf, 6);
                 // Footer at a fixed 59 points above the bottom edge.
-                cb.Esenatextoalineado(0, autom.Company, anchoE - 350, 59, 0);
+                cb.ShowTextAligned(0, autom.Company, anchoE - 350, 59, 0);
                 // On this page the watermark and VOID are written inside the same text block as
                 // the form text, which is closed once below.
                 if (Vercionestudiantyl == true)
                 {
                     datasalidasyactivado = true;
                     cb.SetFontAndSize(bf2, 17); //editar
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 420, altoE - 52, 90);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 220, altoE - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 420, altoE - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 220, altoE - 52, 90);
                 }
                 if (datasalidasyactivado == false)
                 {
                     cb.SetFontAndSize(bf, 170); //editar
-                    cb.Esenatextoalineado(2, "VOID", anchoE - 20, altoE - 352, 0);
+                    cb.ShowTextAligned(2, "VOID", anchoE - 20, altoE - 352, 0);
                 }
                 cb.EndText();
                 document.Close();
@@ -3116,11 +3116,11 @@ namespace GarveMex
                 cb.BeginText();
                                 if (TipoPlanilla == 2)
                 {
-                    cb.Esenatextoalineado(0, heding[37], anchoH - 550, altoH - 10, 0);
+                    cb.ShowTextAligned(0, heding[37], anchoH - 550, altoH - 10, 0);
                 }
                     if (TipoPlanilla == 1)
                     {
-                        cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], anchoH - 550, altoH - 10, 0);
+                        cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], anchoH - 550, altoH - 10, 0);
                     }
                     cb.SetFontAndSize(bf, 14); //editar
                 Int32 ddd = 28;
@@ -3139,47 +3139,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (heding[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento * 2;
                 if (heding[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento * 2;
                 if (heding[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // The top field ends at anchoE - 40.3 (start + 10 × 18.62). Going back 8.5 boxes
                 // (158.27 points) gives S = anchoE - 198.57 for datas[1] to datas[5], 2.6 units
@@ -3190,47 +3190,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 // Rows datas[1] to datas[5] are 2.3 units (27.83 points) apart.
@@ -3239,47 +3239,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - ayuda * 2.3f;
@@ -3287,47 +3287,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - ayuda * 2.3f;
@@ -3335,47 +3335,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - ayuda * 2.3f;
@@ -3383,47 +3383,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 ddd = 7;
                 f2 = f2 - ayuda * 2.4f;
@@ -3432,12 +3432,12 @@ namespace GarveMex
                 f1 = f1 - 303;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // 6.8 boxes right of datas[7]'s second box is S + 15.8 × 18.62 - 303 = S - 8.80.
                 // That is column X for the ten-box fields datas[11], datas[12] and datas[17].
@@ -3446,13 +3446,13 @@ namespace GarveMex
                 // anchoE still holds the page width at this point. datas[6] and the dotted
                 // datas[8] go 400 points in from the right edge, 5 points above and 20 below the
                 // datas[7] row.
-                cb.Esenatextoalineado(2, datas[6], anchoE - 400, f2 + 5, 0);
+                cb.ShowTextAligned(2, datas[6], anchoE - 400, f2 + 5, 0);
                 if (datas[8].Length > 0)
                 {
                     // Insert(1, ".") puts a dot after the first character: "125" prints as "1.25"
                     // and "5" as "5.". The empty case is skipped because Insert at index 1 would
                     // throw on an empty string.
-                    cb.Esenatextoalineado(2, datas[8].Insert(1, "."), anchoE - 400, f2 - 20, 0);
+                    cb.ShowTextAligned(2, datas[8].Insert(1, "."), anchoE - 400, f2 - 20, 0);
                 }
                 cb.SetFontAndSize(bf, 14); //editar
                 ddd = 8;
@@ -3465,17 +3465,17 @@ namespace GarveMex
                 anchoE = anchoE-incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), anchoE=anchoE - 43, f2 - 20, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), anchoE=anchoE - 43, f2 - 20, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), anchoE, f2 - 20, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), anchoE, f2 - 20, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), anchoE - 4, f2 - 20, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), anchoE - 4, f2 - 20, 0);
                 }
                 // datas[11] starts 7.9 units (95.59 points) below the datas[7] row.
                 f2 = f2 - ayuda * 7.9f;
@@ -3485,52 +3485,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1 , f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1 , f2, 0);
                 }
                 // Going back nine steps restarts each ten-box field at X.
                 f1 = f1 - incremento * 9;
@@ -3541,52 +3541,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                  f1 = f1 - incremento * 9;
                 f2 = f2 - ayuda * 2.35f;
@@ -3596,52 +3596,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // altoFila keeps the y of the datas[17] row. The datas[18] to datas[21] group
                 // below moves f2 freely, and the datas2 block is placed from this saved row rather
@@ -3657,52 +3657,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), anchoE, f2, 0);
                 }
                 // The box width drops again, to 14.02 points, for datas[19].
                 incremento = incremento - 1.4f;
@@ -3720,47 +3720,47 @@ namespace GarveMex
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE +deltax;
                 // Back to 18.62 points for datas[20] and datas[21].
@@ -3772,52 +3772,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), anchoE, f2, 0);
                 }
                 f2 = f2 - ayuda * 2.5f;
                 // datas[21] goes under datas[20], 2.5 units (30.25 points) lower, starting in the
@@ -3829,52 +3829,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), anchoE, f2, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), anchoE, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), anchoE, f2, 0);
                 }
                 // f2 returns to the datas[17] row, and the datas2 block starts 9.6 units (116.16
                 // points) below it. f1 goes from the end of datas[17] (X + 9 boxes) back 8.5
@@ -3888,47 +3888,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // From here the row unit is 12.07, so datas2 rows are 24.14 points apart.
                 ayuda = ayuda - 0.03f;
@@ -3940,47 +3940,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - ayuda * 2;
@@ -3988,47 +3988,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - ayuda * 2;
@@ -4036,47 +4036,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - ayuda * 2;
@@ -4084,47 +4084,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - ayuda * 2;
@@ -4132,47 +4132,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - ayuda * 2;
@@ -4180,47 +4180,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - ayuda * 2;
@@ -4228,64 +4228,64 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas2[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas2[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas2[ddd].Substring(datas2[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 cb.SetFontAndSize(bf, 6);
                 // anchoH is used here, not anchoE, because anchoE was turned into a cursor above.
                 // anchoH still equals the template page width, so the footer, watermark and VOID
                 // land in the same places as on the other pages.
-                cb.Esenatextoalineado(0, autom.Company, anchoH - 350, 52, 0);
+                cb.ShowTextAligned(0, autom.Company, anchoH - 350, 52, 0);
                 if (Vercionestudiantyl == true)
                 {
                     datasalidasyactivado = true;
                     cb.SetFontAndSize(bf2, 17); //editar
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoH - 420, altoE - 52, 90);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoH - 220, altoE - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoH - 420, altoE - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoH - 220, altoE - 52, 90);
                 }
                 if (datasalidasyactivado == false)
                 {
                     cb.SetFontAndSize(bf, 170); //editar
-                    cb.Esenatextoalineado(2, "VOID", anchoH - 20, altoE - 352, 0);
+                    cb.ShowTextAligned(2, "VOID", anchoH - 20, altoE - 352, 0);
                 }
                 cb.EndText();
                 document.Close();
@@ -4387,47 +4387,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (heding[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento * 2;
                 if (heding[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento * 2;
                 if (heding[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (heding[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, heding[ddd].Substring(heding[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, heding[ddd].Substring(heding[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // datas[1] goes 303 points in from the right edge, 15 points below the top field.
                 // datas[2] and datas[3] go 18 points lower, at 400 and 260 points in.
@@ -4435,12 +4435,12 @@ namespace GarveMex
                 float altoH2 = f2 - 15;
 
                 cb.SetFontAndSize(bf, 9); //editar
-                cb.Esenatextoalineado(0, datas[1], anchoE2-28, altoH2, 0);
+                cb.ShowTextAligned(0, datas[1], anchoE2-28, altoH2, 0);
                 altoH2 = altoH2 - 18;
                 anchoE2 = anchoE2 - 125;
-                cb.Esenatextoalineado(2, datas[2], anchoE2, altoH2, 0);
+                cb.ShowTextAligned(2, datas[2], anchoE2, altoH2, 0);
                 anchoE2 = anchoE2 + 140;
-                cb.Esenatextoalineado(2, datas[3], anchoE2, altoH2, 0);
+                cb.ShowTextAligned(2, datas[3], anchoE2, altoH2, 0);
 
                 // The box width is 18.70 points for the rest of this page.
                 incremento = incremento - 0.05f;
@@ -4452,47 +4452,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - ayuda * 2.2f;
@@ -4500,47 +4500,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - ayuda * 2.2f;
@@ -4548,47 +4548,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - ayuda * 2.2f;
@@ -4596,47 +4596,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // From C + 8 boxes, going back 2.4 gives C + 5.6 boxes for datas[8], so its last
                 // box sits at C + 13.6 boxes.
@@ -4646,59 +4646,59 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // datas[9] goes 260 points in from the right edge, 20 points below datas[8].
                 // datas[10] and datas[11] go 35 points lower, at 405 and 245 points in.
                 altoH2 = f2-20;
                 cb.SetFontAndSize(bf, 9); //editar
-                cb.Esenatextoalineado(2, datas[9], anchoE2, altoH2, 0);
+                cb.ShowTextAligned(2, datas[9], anchoE2, altoH2, 0);
                 altoH2 = altoH2 - 35;
                 anchoE2 = anchoE2 - 145;
-                cb.Esenatextoalineado(2, datas[10], anchoE2, altoH2, 0);
+                cb.ShowTextAligned(2, datas[10], anchoE2, altoH2, 0);
 
                 anchoE2 = anchoE2 + 160;
-                cb.Esenatextoalineado(2, datas[11], anchoE2, altoH2, 0);
+                cb.ShowTextAligned(2, datas[11], anchoE2, altoH2, 0);
 
                 // C + 13.6 - 13.5 = C + 0.1 box is the column for datas[12] to datas[16], 7.2
                 // units (87.12 points) lower.
@@ -4708,47 +4708,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - ayuda * 2.75f;
@@ -4756,47 +4756,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - ayuda * 2.65f;
@@ -4804,47 +4804,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 2.4f);
@@ -4852,47 +4852,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 2.4f);
@@ -4900,47 +4900,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // From C + 8.1 boxes, going back 2.5 gives C + 5.6 boxes, the column of datas[8].
                 // datas[17] and datas[18] both use it.
@@ -4950,47 +4950,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 8;
                 f2 = f2 - (ayuda * 2.3f);
@@ -4998,47 +4998,47 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // The ten-box field datas[19] starts at C + 4.6 boxes, so its last box matches
                 // datas[18]'s at C + 13.6 boxes.
@@ -5048,52 +5048,52 @@ namespace GarveMex
                 cb.SetFontAndSize(bf, 14); //editar
                 if (datas[ddd].Length > 9)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 10, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 8)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 9, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 7)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 8, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 6)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 7, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 f1 = f1 - incremento * 6.1f;
                 f2 = f2 - (ayuda * 6.2f);
@@ -5103,32 +5103,32 @@ namespace GarveMex
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 // datas[21] uses the same six columns, 4.7 units (56.87 points) lower.
                 f1 = f1 - incremento * 5;
@@ -5136,51 +5136,51 @@ namespace GarveMex
                 ddd = 21;
                 if (datas[ddd].Length > 5)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 6, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 4)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 5, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 3)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 4, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length > 1)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 2, 1), f1, f2, 0);
                 }
                 f1 = f1 + incremento;
                 if (datas[ddd].Length != 0)
                 {
-                    cb.Esenatextoalineado(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 1, 1), f1, f2, 0);
                 }
                 cb.SetFontAndSize(bf, 6);
                 // Footer at a fixed 52 points above the bottom edge.
-                cb.Esenatextoalineado(0, autom.Company, anchoE - 350, 52, 0);
+                cb.ShowTextAligned(0, autom.Company, anchoE - 350, 52, 0);
                 cb.EndText();
                 if (Vercionestudiantyl == true)
                 {
                     datasalidasyactivado = true;
                     cb.SetFontAndSize(bf2, 17); //editar
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 420, altoE - 52, 90);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 220, altoE - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 420, altoE - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchoE - 220, altoE - 52, 90);
                     cb.EndText();
                 }
                 if (datasalidasyactivado == false)
                 {
                     cb.SetFontAndSize(bf, 170); //editar
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "VOID", anchoE - 20, altoE - 352, 0);
+                    cb.ShowTextAligned(2, "VOID", anchoE - 20, altoE - 352, 0);
                     cb.EndText();
                 }
                 document.Close();

@@ -266,7 +266,7 @@ namespace GarveMex
                     
                     // heding[12] is written at (320, 565), or (320, 575) for tIp 1. First and last
                     // arguments are 0, as for every header item.
-                    cb.Esenatextoalineado(0, heding[12], terminadoxbybrarevel0_1, terminadoxbybrarevel0_2,0);
+                    cb.ShowTextAligned(0, heding[12], terminadoxbybrarevel0_1, terminadoxbybrarevel0_2,0);
 
 
                     terminadoxbybrarevel0_1 += 30;
@@ -290,14 +290,14 @@ namespace GarveMex
                     }
 
 
-                    cb.Esenatextoalineado(0, tmpr1y, terminadoxbybrarevel0_1, terminadoxbybrarevel0_2, 0);
+                    cb.ShowTextAligned(0, tmpr1y, terminadoxbybrarevel0_1, terminadoxbybrarevel0_2, 0);
                     terminadoxbybrarevel0_1 += 34;
                     if (tIp == 1)
                     {
                         terminadoxbybrarevel0_1 -= (-0);
                     }
                     // heding[14] is placed at x 384, 34 points right of the start date.
-                    cb.Esenatextoalineado(0, heding[14], terminadoxbybrarevel0_1, terminadoxbybrarevel0_2, 0);
+                    cb.ShowTextAligned(0, heding[14], terminadoxbybrarevel0_1, terminadoxbybrarevel0_2, 0);
 
                     
 
@@ -309,7 +309,7 @@ namespace GarveMex
                         terminadoxbybrarevel0_1 += (0);
                     }
                     // heding[21] is placed at x 438, after the widest step of the row, 54 points.
-                    cb.Esenatextoalineado(0, heding[21], terminadoxbybrarevel0_1, terminadoxbybrarevel0_2, 0);
+                    cb.ShowTextAligned(0, heding[21], terminadoxbybrarevel0_1, terminadoxbybrarevel0_2, 0);
 
                     terminadoxbybrarevel0_1 += 24;
                    
@@ -331,14 +331,14 @@ namespace GarveMex
                     {
                         tmpr1y = "";
                     }
-                    cb.Esenatextoalineado(0,tmpr1y, terminadoxbybrarevel0_1, terminadoxbybrarevel0_2 , 0);
+                    cb.ShowTextAligned(0,tmpr1y, terminadoxbybrarevel0_1, terminadoxbybrarevel0_2 , 0);
 
 
                     terminadoxbybrarevel0_1 += 40f;
 
                     
                     // heding[15] closes the header row at x 502.
-                    cb.Esenatextoalineado(0, heding[15], terminadoxbybrarevel0_1, terminadoxbybrarevel0_2 , 0);
+                    cb.ShowTextAligned(0, heding[15], terminadoxbybrarevel0_1, terminadoxbybrarevel0_2 , 0);
 
 
 
@@ -424,11 +424,11 @@ namespace GarveMex
                         // Prints page-number and page-total figures. With 5 entries the first page
                         // shows 1 and 2 and the second shows 2 and 2. Both are skipped when basio
                         // is set, but the counter below still advances.
-                        cb.Esenatextoalineado(0, tillperonasiddd.ToString(), (anclax + 294), anclay + 4, 0);
+                        cb.ShowTextAligned(0, tillperonasiddd.ToString(), (anclax + 294), anclay + 4, 0);
                     }
                     if (!basio)
                     {
-                        cb.Esenatextoalineado(0, helperanejosize2.ToString(), (anclax + 332), anclay + 4, 0);
+                        cb.ShowTextAligned(0, helperanejosize2.ToString(), (anclax + 332), anclay + 4, 0);
                     }
 
                     tillperonasiddd++;
@@ -438,13 +438,13 @@ namespace GarveMex
                         // The name line joins heding[24], heding[23], heding[22] and heding[29]
                         // with two spaces between each, at x 32. heding[28] goes 600 points to the
                         // right, at x 632.
-                        cb.Esenatextoalineado(0, "" + heding[24] + "  " + heding[23]
+                        cb.ShowTextAligned(0, "" + heding[24] + "  " + heding[23]
                   + "  " + heding[22] + "  " + heding[29], anclax, anclay, 0);
                     }
                     anclax += 600;
                     if (!basio)
                     {
-                        cb.Esenatextoalineado(0, heding[28], anclax, anclay, 0);
+                        cb.ShowTextAligned(0, heding[28], anclax, anclay, 0);
                     }
 
 
@@ -551,16 +551,16 @@ namespace GarveMex
                             }
                                 if (tipoanejor1 == 1 && tttt != "1")
                             {
-                                cb.Esenatextoalineado(0, "X", terminadoxbybrarevel0_1 - 40f, anclay, 0);
+                                cb.ShowTextAligned(0, "X", terminadoxbybrarevel0_1 - 40f, anclay, 0);
                             }
                             if (tipoanejor1 == 2)
                             {
-                                cb.Esenatextoalineado(0, "X", terminadoxbybrarevel0_1 + 16, anclay, 0);
+                                cb.ShowTextAligned(0, "X", terminadoxbybrarevel0_1 + 16, anclay, 0);
                             }
                             anclay -= 9;
                             if (tipoanejor1 == 3)
                             {
-                                cb.Esenatextoalineado(0, "X", terminadoxbybrarevel0_1 - 40f, anclay, 0);
+                                cb.ShowTextAligned(0, "X", terminadoxbybrarevel0_1 - 40f, anclay, 0);
                             }
 
 
@@ -575,7 +575,7 @@ namespace GarveMex
                             }
                             if (tttt == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", terminadoxbybrarevel0_1 + 9f, anclay, 0);
+                                cb.ShowTextAligned(0, "X", terminadoxbybrarevel0_1 + 9f, anclay, 0);
                             }
 
                             anclay -= 9;
@@ -604,11 +604,11 @@ namespace GarveMex
 
                             if (tttt == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", terminadoxbybrarevel0_1 + 2f, anclay, 0);
+                                cb.ShowTextAligned(0, "X", terminadoxbybrarevel0_1 + 2f, anclay, 0);
                             }
                             else
                             {
-                                cb.Esenatextoalineado(0, "X", terminadoxbybrarevel0_1 - 40f, anclay, 0);
+                                cb.ShowTextAligned(0, "X", terminadoxbybrarevel0_1 - 40f, anclay, 0);
                             }
 
 
@@ -640,11 +640,11 @@ namespace GarveMex
 
                             if (tttt == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", terminadoxbybrarevel0_1 - 40f, anclay, 0);
+                                cb.ShowTextAligned(0, "X", terminadoxbybrarevel0_1 - 40f, anclay, 0);
                             }
                             else
                             {
-                                cb.Esenatextoalineado(0, "X", terminadoxbybrarevel0_1 + 20f, anclay, 0);
+                                cb.ShowTextAligned(0, "X", terminadoxbybrarevel0_1 + 20f, anclay, 0);
                             }
 
 
@@ -670,7 +670,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 201];
                             }
-                            cb.Esenatextoalineado(0, tttt, terminadoxbybrarevel0_1 - 40f, anclay, 0);
+                            cb.ShowTextAligned(0, tttt, terminadoxbybrarevel0_1 - 40f, anclay, 0);
                             anclay -= 11;
 
                             if (tipoanejor1 == 1)
@@ -685,7 +685,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 202];
                             }
-                            cb.Esenatextoalineado(0, tttt, terminadoxbybrarevel0_1 - 40f, anclay, 0);
+                            cb.ShowTextAligned(0, tttt, terminadoxbybrarevel0_1 - 40f, anclay, 0);
                             anclay -= anclaxmod * 0.91f;
 
 
@@ -701,7 +701,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 203];
                             }
-                            cb.Esenatextoalineado(0, tttt, terminadoxbybrarevel0_1 - 40f, anclay, 0);
+                            cb.ShowTextAligned(0, tttt, terminadoxbybrarevel0_1 - 40f, anclay, 0);
                             anclay -= 11;
 
                             if (tipoanejor1 == 1)
@@ -716,7 +716,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 204];
                             }
-                            cb.Esenatextoalineado(0, tttt,  terminadoxbybrarevel0_1 - 40f, anclay, 0);
+                            cb.ShowTextAligned(0, tttt,  terminadoxbybrarevel0_1 - 40f, anclay, 0);
 
 
                            
@@ -748,7 +748,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 281];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
                             anclay -= anclaxmod * 1.8f;
 
 
@@ -764,7 +764,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 282];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
                             anclay -= 11;
 
                             if (tipoanejor1 == 1)
@@ -779,7 +779,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 283];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
                             anclay -= 11;
 
                             if (tipoanejor1 == 1)
@@ -794,7 +794,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 284];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
                             anclay -= (anclaxmod * 1.0f);
 
@@ -812,7 +812,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 205];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
                             // An 18.7 gap (11 × 1.7) puts offset 306 or 206 at y 368.49. The next
                             // four rows use steps of 8.91 (11 × 0.81) or 8.8 (11 × 0.8), giving
                             // 359.58, 350.67, 341.87 and 332.96 for offsets 307 to 310 or 207 to
@@ -831,7 +831,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 206];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
                             anclay -= 11 * 0.81f;
 
 
@@ -849,7 +849,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 207];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
                             anclay -= 11 * 0.81f;
 
 
@@ -866,7 +866,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 208];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0); anclay -= (11 * 0.8f);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0); anclay -= (11 * 0.8f);
 
 
 
@@ -882,7 +882,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 209];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
                             anclay -= 11 * 0.81f;
 
 
@@ -899,7 +899,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 210];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
                                 // Rows step by 9.9 (11 × 0.9), so offset 335 or 235 lands at
                                 // 323.06 and 311 or 211 at 313.16. The offsets do not follow their
                                 // order on the page, so moving a row means changing both its
@@ -920,7 +920,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 235];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
                             anclay -= (anclaxmod * 0.9f);
 
 
@@ -937,7 +937,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 211];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
                             if (tIp == 1)
                             {
                                 anclay -= (0);
@@ -958,7 +958,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 213];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
                             anclay -= (anclaxmod * 0.9f);
 
                             if (tipoanejor1 == 1)
@@ -973,7 +973,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 214];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
 
                             anclay -= (anclaxmod * 0.9f);
@@ -990,7 +990,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 215];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
 
 
@@ -1008,7 +1008,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 216];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
 
 
@@ -1027,7 +1027,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 217];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
 
 
@@ -1048,7 +1048,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 218];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
 
 
@@ -1066,7 +1066,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 219];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
                             anclay -= (anclaxmod * 0.91f);
 
@@ -1082,7 +1082,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 220];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
 
 
@@ -1101,7 +1101,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 221];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
 
 
@@ -1120,7 +1120,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 244];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
 
 
@@ -1139,7 +1139,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 222];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
                             // A full 11-point step gives 185.34 for offset 323 or 223. A 19.8 gap
                             // then starts the next block at 165.54 with offset 324 or 224.
                             anclay -= (anclaxmod * 1f);
@@ -1156,7 +1156,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 223];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
                             if (tIp == 1)
                             {
                                 anclay -= (0);
@@ -1175,7 +1175,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 224];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
                             // 9.9-point steps place offsets 325, 326, 312, 327, 328 and 329 (or
                             // 225, 226, 212, 227, 228 and 229) at 155.64, 145.74, 135.84, 125.94,
                             // 116.04 and 106.14.
@@ -1193,7 +1193,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 225];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
 
 
@@ -1211,7 +1211,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 226];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
 
 
@@ -1230,7 +1230,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 212];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
 
 
@@ -1249,7 +1249,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 227];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
                             anclay -= (anclaxmod * 0.9f);
 
@@ -1265,7 +1265,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 228];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
 
 
@@ -1284,7 +1284,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 229];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
 
 
@@ -1304,7 +1304,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 230];
                             }
-                            cb.Esenatextoalineado(2, tttt, terminadoxbybrarevel0_1, anclay,0);
+                            cb.ShowTextAligned(2, tttt, terminadoxbybrarevel0_1, anclay,0);
 
 
 
@@ -1322,7 +1322,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 231];
                             }
-                            cb.Esenatextoalineado(2, tttt,
+                            cb.ShowTextAligned(2, tttt,
                               terminadoxbybrarevel0_1, anclay,0);
                             if (tIp == 1)
                             {
@@ -1342,7 +1342,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 268];
                             }
-                            cb.Esenatextoalineado(2, tttt,
+                            cb.ShowTextAligned(2, tttt,
                               terminadoxbybrarevel0_1, anclay,0);
 
                             // The last two rows are the summed amounts. Offset 369 or 269 sits at
@@ -1361,7 +1361,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 269];
                             }
-                            cb.Esenatextoalineado(2, tttt,
+                            cb.ShowTextAligned(2, tttt,
                               terminadoxbybrarevel0_1, anclay,0);
 
                             // The string just printed is passed to c.tranformacadealong, and the
@@ -1383,7 +1383,7 @@ namespace GarveMex
                             {
                                 tttt = R1datas[i + 232];
                             }
-                            cb.Esenatextoalineado(2, tttt,
+                            cb.ShowTextAligned(2, tttt,
                               terminadoxbybrarevel0_1, anclay,0);
                             // totalie gathers the second summed field, offset 332 or 232, the same
                             // way.
@@ -1419,12 +1419,12 @@ namespace GarveMex
                     // columns, 2000 is printed. The assignment inside the call also leaves x at
                     // 757.
                     anclay = 42;
-                    cb.Esenatextoalineado(2, totalisr.ToString(), terminadoxbybrarevel0_1 = 757, anclay,0);
+                    cb.ShowTextAligned(2, totalisr.ToString(), terminadoxbybrarevel0_1 = 757, anclay,0);
 
 
                     anclay -= (anclaxmod * 1.1f);
 
-                    cb.Esenatextoalineado(2, totalie.ToString(), terminadoxbybrarevel0_1, anclay,0);
+                    cb.ShowTextAligned(2, totalie.ToString(), terminadoxbybrarevel0_1, anclay,0);
 
 
                     // The electronic-filing stamp appears only when ef.EfileConfirmado is 2. Other
@@ -1434,11 +1434,11 @@ namespace GarveMex
                         cb.SetFontAndSize(bf15help, 17f);
                         // The stamp repeats the same words twice, 17 points high at (300, 500). It
                         // is the only text in the method with a nonzero last argument, 90.
-                        cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 500, 90);
+                        cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 500, 90);
                         cb.SetFontAndSize(bf15help, 10f);
                         // The size drops to 10 points, and ef.Eileconfirmacionnum is appended to a
                         // fixed prefix near the bottom-left corner at (40, 15).
-                        cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 15, 0);
+                        cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 15, 0);
 
                     }
 
@@ -1536,7 +1536,7 @@ namespace GarveMex
 
                         if (!basio)
                         {
-                            cb.Esenatextoalineado(0, tmpstr2 + " " + heding[24] + "  " + heding[23]
+                            cb.ShowTextAligned(0, tmpstr2 + " " + heding[24] + "  " + heding[23]
                               + "  " + heding[22] + "  " + heding[28], granhurracaniol2ara, granhurracaniolay, 0);
                         }
 
@@ -1559,7 +1559,7 @@ namespace GarveMex
                         int masomenosdatoanalizado2 = contry12conyuge;
                         if (masomenosdatoanalizado2 == 1)
                         {
-                            cb.Esenatextoalineado(0,
+                            cb.ShowTextAligned(0,
                         "XX", traiganme3cervezas, somethinglmaomao, 0);
                         }
                         if (tIp == 1)
@@ -1570,7 +1570,7 @@ namespace GarveMex
 
                         if (masomenosdatoanalizado2 == 2)
                         {
-                            cb.Esenatextoalineado(0,
+                            cb.ShowTextAligned(0,
                               "XX", traiganme3cervezas, somethinglmaomao, 0);
                         }
 
@@ -1582,7 +1582,7 @@ namespace GarveMex
                         }
                         if (masomenosdatoanalizado2 == 3)
                         {
-                            cb.Esenatextoalineado(0,
+                            cb.ShowTextAligned(0,
                               "XX", traiganme3cervezas, somethinglmaomao, 0);
                         }
 
@@ -1682,7 +1682,7 @@ namespace GarveMex
                                         }
                                         if (tmps40 == "1")
                                         {
-                                            cb.Esenatextoalineado(0, "X",
+                                            cb.ShowTextAligned(0, "X",
                                               awhelpersexaxrrrry - (69f), awhelpersexaxrrrr, 0);
                                         }
 
@@ -1706,7 +1706,7 @@ namespace GarveMex
                                             {
                                                 awhelpersexaxrrrry += 0;
                                             }
-                                            cb.Esenatextoalineado(0, "X",
+                                            cb.ShowTextAligned(0, "X",
                                               awhelpersexaxrrrry - (27), awhelpersexaxrrrr, 0);
                                             if (tIp == 1)
                                             {
@@ -1738,12 +1738,12 @@ namespace GarveMex
 
                                         if (tmps40 == "1")
                                         {
-                                            cb.Esenatextoalineado(0, "X",
+                                            cb.ShowTextAligned(0, "X",
                                               awhelpersexaxrrrry - (69f), awhelpersexaxrrrr, 0);
                                         }
                                         if (tmps40 == "2")
                                         {
-                                            cb.Esenatextoalineado(0, "X",
+                                            cb.ShowTextAligned(0, "X",
                                               awhelpersexaxrrrry - (12f), awhelpersexaxrrrr, 0);
                                         }
                                         // A 14.52 drop (12.1 × 1.2) reaches y 528.48. Four text
@@ -1774,7 +1774,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 235]; 
                                         }
-                                        cb.Esenatextoalineado(0, tmps40,
+                                        cb.ShowTextAligned(0, tmps40,
                                           awhelpersexaxrrrry - 65f, awhelpersexaxrrrr, 0);
 
 
@@ -1794,7 +1794,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 236]; 
                                         }
-                                        cb.Esenatextoalineado(0, tmps40,
+                                        cb.ShowTextAligned(0, tmps40,
                                           awhelpersexaxrrrry - 65f, awhelpersexaxrrrr, 0);
 
 
@@ -1814,7 +1814,7 @@ namespace GarveMex
                                             tmps40 = R1datas[i + 237];
                                         }
 
-                                        cb.Esenatextoalineado(0, tmps40,
+                                        cb.ShowTextAligned(0, tmps40,
                                           awhelpersexaxrrrry - 65f, awhelpersexaxrrrr, 0);
 
 
@@ -1835,7 +1835,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 238];
                                         }
-                                        cb.Esenatextoalineado(0, tmps40,
+                                        cb.ShowTextAligned(0, tmps40,
                                           awhelpersexaxrrrry - 65f, awhelpersexaxrrrr, 0);
 
                                         // Amounts use first argument 2 at the column x. After a
@@ -1857,7 +1857,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 270];
                                         }
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
                                         awhelpersexaxrrrr -= rahiycaraluego * 2.2f;
@@ -1877,7 +1877,7 @@ namespace GarveMex
                                             tmps40 = R1datas[i + 271];
                                         }
 
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -1898,7 +1898,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 239];
                                         }
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                         awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -1931,7 +1931,7 @@ namespace GarveMex
                                             tmps40 = R1datas[i +  240];
                                         }
 
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -1953,7 +1953,7 @@ namespace GarveMex
                                             tmps40 = R1datas[i + 241];
                                         }
 
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -1975,7 +1975,7 @@ namespace GarveMex
                                             tmps40 = R1datas[i + 242];
                                         }
 
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
                                         awhelpersexaxrrrr -= (rahiycaraluego * 0.91f);
@@ -1996,7 +1996,7 @@ namespace GarveMex
                                             tmps40 = R1datas[i + 244];
                                         }
 
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -2018,7 +2018,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 245];
                                         }
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
                                         awhelpersexaxrrrr -= (rahiycaraluego * 1f);
 
@@ -2040,7 +2040,7 @@ namespace GarveMex
                                             tmps40 =R1datas[346 - 100 + i];
                                         }
 
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -2064,7 +2064,7 @@ namespace GarveMex
                                             tmps40 = R1datas[i + 247];
                                         }
 
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
                                         awhelpersexaxrrrr -= (rahiycaraluego * 0.71f);
@@ -2088,7 +2088,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 248];
                                         }
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
                                         awhelpersexaxrrrr -= (rahiycaraluego * 1f);
 
@@ -2108,7 +2108,7 @@ namespace GarveMex
                                             tmps40 = R1datas[i +  249];
                                         }
 
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -2126,7 +2126,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 250];
                                         }
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
                                         awhelpersexaxrrrr -= (rahiycaraluego * 1f);
 
@@ -2149,7 +2149,7 @@ namespace GarveMex
                                             tmps40 = R1datas[i + 251];
                                         }
 
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
                                         awhelpersexaxrrrr -= (rahiycaraluego * 1f);
 
@@ -2165,7 +2165,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 252];
                                         }
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -2193,7 +2193,7 @@ namespace GarveMex
                                             tmps40 = R1datas[i + 253];
                                         }
 
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -2217,7 +2217,7 @@ namespace GarveMex
                                             tmps40 = R1datas[i + 254];
                                         }
 
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
                                         awhelpersexaxrrrr -= (rahiycaraluego * 0.91f);
@@ -2235,7 +2235,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 255];
                                         }
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
                                         awhelpersexaxrrrr -= (rahiycaraluego * 0.91f);
 
@@ -2252,7 +2252,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 256];
                                         }
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
                                         if (tIp == 1)
                                         {
@@ -2278,7 +2278,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 257];
                                         }
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
                                         awhelpersexaxrrrr -= (rahiycaraluego * 0.9f);
@@ -2295,7 +2295,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 258];
                                         }
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -2316,7 +2316,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 259];
                                         }
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -2335,7 +2335,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 260];
                                         }
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -2357,7 +2357,7 @@ namespace GarveMex
                                             tmps40 = R1datas[i + 261];
                                         }
 
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -2377,7 +2377,7 @@ namespace GarveMex
                                             tmps40 = R1datas[i + 262];
                                         }
 
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -2398,7 +2398,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 263];
                                         }
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
                                         awhelpersexaxrrrr -= (rahiycaraluego * 0.9f);
@@ -2416,7 +2416,7 @@ namespace GarveMex
                                         {
                                             tmps40 = R1datas[i + 264];
                                         }
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -2443,7 +2443,7 @@ namespace GarveMex
                                             tmps40 = R1datas[i + 265];
                                         }
 
-                                        cb.Esenatextoalineado(2, tmps40,
+                                        cb.ShowTextAligned(2, tmps40,
                                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
 
@@ -2474,12 +2474,12 @@ namespace GarveMex
                         // 13.31 points lower, at 76.2.
                         awhelpersexaxrrrr = 89.51f;
                         awhelpersexaxrrrry = 757;
-                        cb.Esenatextoalineado(2, totalisr1.ToString(),
+                        cb.ShowTextAligned(2, totalisr1.ToString(),
                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
                         awhelpersexaxrrrr -= (rahiycaraluego * 1.1f);
 
 
-                        cb.Esenatextoalineado(2, totalie1.ToString(),
+                        cb.ShowTextAligned(2, totalie1.ToString(),
                           awhelpersexaxrrrry, awhelpersexaxrrrr, 0);
 
                         // Same electronic-filing stamp as the first run, shown only when
@@ -2487,9 +2487,9 @@ namespace GarveMex
                         if (ef.EfileConfirmado == 2)
                         {
                             cb.SetFontAndSize(bf15help, 17f);
-                            cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 500, 90);
+                            cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 500, 90);
                             cb.SetFontAndSize(bf15help, 10f);
-                            cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 15, 0);
+                            cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 15, 0);
 
                         }
 
@@ -2503,11 +2503,11 @@ namespace GarveMex
                         {
                             cb.SetFontAndSize(bf15help, 15f);
 
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
                         }
 
 
@@ -2517,11 +2517,11 @@ namespace GarveMex
                         {
                             cb.SetFontAndSize(bf15help, 15f);
 
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
                         }
 
 
@@ -2536,11 +2536,11 @@ namespace GarveMex
                             cb.SetFontAndSize(bf15help, 15f);
 
 
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
                         }
 
 

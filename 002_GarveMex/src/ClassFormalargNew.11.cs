@@ -276,7 +276,7 @@ namespace GarveMex
                 if (true)
                 {
                     // heding[12] is printed as the form number at the start of the header row.
-                    cb.Esenatextoalineado(0, heding[12], x2, y2, 0);
+                    cb.ShowTextAligned(0, heding[12], x2, y2, 0);
 
                     x2 = x2 + 30;
 
@@ -298,7 +298,7 @@ namespace GarveMex
                     // The start month printed is heding[13]. When basio is set, an empty string is
                     // printed in its place.
                     if (basio) madre = "";
-                    cb.Esenatextoalineado(0, madre, x2, y2, 0);
+                    cb.ShowTextAligned(0, madre, x2, y2, 0);
 
                     // The year heding[14] lands at 299 with tIp 0, or at 290 with tIp 1. The day
                     // position that follows is 351 or 362.
@@ -306,14 +306,14 @@ namespace GarveMex
                     if (tIp == 1)
                         x2 = x2 - 9;
                     // * imprimimos el aï¿½o fiscal.	
-                    cb.Esenatextoalineado(0, heding[14], x2, y2, 0);
+                    cb.ShowTextAligned(0, heding[14], x2, y2, 0);
                     if (tIp == 1)
                         x2 = x2 + 20;
                     // * imprimimos el dï¿½a fiscal.
                     x2 = x2 + 52;
                     // After this, x2 moves on by 28, with an extra -9 for tIp 1. The end month
                     // therefore lands at 379 or 381, minus the 3 applied when it is drawn.
-                    cb.Esenatextoalineado(0, heding[21], x2, y2, 0);
+                    cb.ShowTextAligned(0, heding[21], x2, y2, 0);
                     if (tIp == 1)
                         x2 = x2 - 9;
                     x2 = x2 + 28;
@@ -324,15 +324,15 @@ namespace GarveMex
                     if (heding[38] == "1") madre = heding[16];
                     if (heding[200] == "1") madre = heding[16];
                     if (basio) madre = "";
-                    cb.Esenatextoalineado(0, madre, x2 - 3, y2, 0);
+                    cb.ShowTextAligned(0, madre, x2 - 3, y2, 0);
                     x2 = x2 + 40;
                     if (tIp == 1)
                         x2 = x2 - 9;
                     // * imprimimos el aï¿½o fiscal.        	         
-                    cb.Esenatextoalineado(0, heding[15], x2, y2, 0);
+                    cb.ShowTextAligned(0, heding[15], x2, y2, 0);
                     // The sequence number is placed 107 to the right of the end year, so it
                     // follows any shift applied to x2.
-                    cb.Esenatextoalineado(0, numerosecuenciaE + "", x2 + 107, y2, 0);
+                    cb.ShowTextAligned(0, numerosecuenciaE + "", x2 + 107, y2, 0);
 
                     // *---------------------------------------------------------*
                     // * Final de imprimimos el mes fiscal.
@@ -386,9 +386,9 @@ namespace GarveMex
 
                     // Four header fields are joined with two spaces into a single string:
                     // heding[24], [23], [22] and [29]. heding[28] is printed separately at x 472.
-                    cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x1, y1, 0);
+                    cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x1, y1, 0);
                     x1 = x1 + 430;
-                    cb.Esenatextoalineado(0, heding[28], x1, y1, 0);
+                    cb.ShowTextAligned(0, heding[28], x1, y1, 0);
 
                     // From here on, all body rows, subtotals and totals are drawn at 7.5 points
                     // until the font is changed for the notices.
@@ -461,20 +461,20 @@ namespace GarveMex
                                         // column total held in total1.
                                         total17 = total17 + c.tranformacadealong(anejo171sola[anej + 6]);
 
-                                        cb.Esenatextoalineado(0, anejo171sola[1 + anej], ym, x17reno, 0);//Cedula                 
-                                        cb.Esenatextoalineado(2, anejo171sola[3 + anej], ym1, x17reno, 0);      // Nombre            
-                                        cb.Esenatextoalineado(2, anejo171sola[4 + anej], ym2, x17reno, 0);   // Pro           
-                                        cb.Esenatextoalineado(2, anejo171sola[6 + anej], ym3, x17reno, 0); // Seccion                
-                                        cb.Esenatextoalineado(2, anejo171sola[7 + anej], ym4, x17reno, 0);  // Ruta y Secuencia       
-                                        cb.Esenatextoalineado(2, anejo171sola[8 + anej], x17col, x17reno, 0);
+                                        cb.ShowTextAligned(0, anejo171sola[1 + anej], ym, x17reno, 0);//Cedula                 
+                                        cb.ShowTextAligned(2, anejo171sola[3 + anej], ym1, x17reno, 0);      // Nombre            
+                                        cb.ShowTextAligned(2, anejo171sola[4 + anej], ym2, x17reno, 0);   // Pro           
+                                        cb.ShowTextAligned(2, anejo171sola[6 + anej], ym3, x17reno, 0); // Seccion                
+                                        cb.ShowTextAligned(2, anejo171sola[7 + anej], ym4, x17reno, 0);  // Ruta y Secuencia       
+                                        cb.ShowTextAligned(2, anejo171sola[8 + anej], x17col, x17reno, 0);
                                         // With three rows, the first section prints at 530, 510.9
                                         // and 491.8, which stays above its subtotal row at 475.
                                         x17reno = x17reno - y;
                                     }
                                 }
                             }
-                            cb.Esenatextoalineado(2, total17 + "", ym3, 475, 0);
-                            cb.Esenatextoalineado(2, total1[1] + "", x17col, 475, 0);
+                            cb.ShowTextAligned(2, total17 + "", ym3, 475, 0);
+                            cb.ShowTextAligned(2, total1[1] + "", x17col, 475, 0);
                         }
                         else
                         {
@@ -483,10 +483,10 @@ namespace GarveMex
                             // subtotal row. A total of zero still prints on the subtotal row but
                             // leaves the first row empty.
                             if (total1[1] > 0)
-                                cb.Esenatextoalineado(0, "Ver Detalle 17", (float) tama, x17reno, 0);
+                                cb.ShowTextAligned(0, "Ver Detalle 17", (float) tama, x17reno, 0);
                             if (total1[1] > 0)
-                                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(total1[1] + ""), x17col, x17reno, 0);
-                            cb.Esenatextoalineado(2, c.quitarcentabosSolamente(total1[1] + ""), x17col, 480, 0);
+                                cb.ShowTextAligned(2, c.quitarcentabosSolamente(total1[1] + ""), x17col, x17reno, 0);
+                            cb.ShowTextAligned(2, c.quitarcentabosSolamente(total1[1] + ""), x17col, 480, 0);
                         }
                     }
 
@@ -516,27 +516,27 @@ namespace GarveMex
 
                                         total17 = total17 + c.tranformacadealong(anejo172sola[anej + 6]);
 
-                                        cb.Esenatextoalineado(0, anejo172sola[1 + anej], ym, x17reno, 0); //Cedula                 
-                                        cb.Esenatextoalineado(2, anejo172sola[3 + anej], ym1, x17reno, 0); // Nombre            
-                                        cb.Esenatextoalineado(2, anejo172sola[4 + anej], ym2, x17reno, 0); // Pro           
-                                        cb.Esenatextoalineado(2, anejo172sola[6 + anej], ym3, x17reno, 0); // Seccion                
-                                        cb.Esenatextoalineado(2, anejo172sola[7 + anej], ym4, x17reno, 0); // Ruta y Secuencia       
-                                        cb.Esenatextoalineado(2, anejo172sola[8 + anej], x17col, x17reno, 0);
+                                        cb.ShowTextAligned(0, anejo172sola[1 + anej], ym, x17reno, 0); //Cedula                 
+                                        cb.ShowTextAligned(2, anejo172sola[3 + anej], ym1, x17reno, 0); // Nombre            
+                                        cb.ShowTextAligned(2, anejo172sola[4 + anej], ym2, x17reno, 0); // Pro           
+                                        cb.ShowTextAligned(2, anejo172sola[6 + anej], ym3, x17reno, 0); // Seccion                
+                                        cb.ShowTextAligned(2, anejo172sola[7 + anej], ym4, x17reno, 0); // Ruta y Secuencia       
+                                        cb.ShowTextAligned(2, anejo172sola[8 + anej], x17col, x17reno, 0);
                                         x17reno = x17reno - y;
                                     }
                                 }
                             }
                             // Subtotal row for the second section.
-                            cb.Esenatextoalineado(2, total17 + "", ym3, 380, 0);
-                            cb.Esenatextoalineado(2, total1[2] + "", x17col, 380, 0);
+                            cb.ShowTextAligned(2, total17 + "", ym3, 380, 0);
+                            cb.ShowTextAligned(2, total1[2] + "", x17col, 380, 0);
                         }
                         else
                         {
                             if (total1[2] > 0)
-                                cb.Esenatextoalineado(0, "Ver Detalle 17", (float) tama, x17reno, 0);
+                                cb.ShowTextAligned(0, "Ver Detalle 17", (float) tama, x17reno, 0);
                             if (total1[2] > 0)
-                                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(total1[2] + ""), x17col, x17reno, 0);
-                            cb.Esenatextoalineado(2, c.quitarcentabosSolamente(total1[2] + ""), x17col, 380, 0);
+                                cb.ShowTextAligned(2, c.quitarcentabosSolamente(total1[2] + ""), x17col, x17reno, 0);
+                            cb.ShowTextAligned(2, c.quitarcentabosSolamente(total1[2] + ""), x17col, 380, 0);
                         }
                     }
 
@@ -567,12 +567,12 @@ namespace GarveMex
 
                                         total17 = total17 + c.tranformacadealong(anejo173sola[anej + 6]);
 
-                                        cb.Esenatextoalineado(0, anejo173sola[1 + anej], ym, x17reno, 0); //Cedula                 
-                                        cb.Esenatextoalineado(2, anejo173sola[3 + anej], ym1, x17reno, 0); // Nombre            
-                                        cb.Esenatextoalineado(2, anejo173sola[4 + anej], ym2, x17reno, 0); // Pro           
-                                        cb.Esenatextoalineado(2, anejo173sola[6 + anej], ym3, x17reno, 0); // Seccion                
-                                        cb.Esenatextoalineado(2, anejo173sola[7 + anej], ym4, x17reno, 0); // Ruta y Secuencia       
-                                        cb.Esenatextoalineado(2, anejo173sola[8 + anej], x17col, x17reno, 0);
+                                        cb.ShowTextAligned(0, anejo173sola[1 + anej], ym, x17reno, 0); //Cedula                 
+                                        cb.ShowTextAligned(2, anejo173sola[3 + anej], ym1, x17reno, 0); // Nombre            
+                                        cb.ShowTextAligned(2, anejo173sola[4 + anej], ym2, x17reno, 0); // Pro           
+                                        cb.ShowTextAligned(2, anejo173sola[6 + anej], ym3, x17reno, 0); // Seccion                
+                                        cb.ShowTextAligned(2, anejo173sola[7 + anej], ym4, x17reno, 0); // Ruta y Secuencia       
+                                        cb.ShowTextAligned(2, anejo173sola[8 + anej], x17col, x17reno, 0);
                                         x17reno = x17reno - y;
                                     }
                                 }
@@ -580,22 +580,22 @@ namespace GarveMex
                             if (tIp == 1)
                             {
                                 // The third section's subtotal row is at 289 whatever tIp is.
-                                cb.Esenatextoalineado(2, total17 + "", ym3, 289, 0);
-                                cb.Esenatextoalineado(2, total1[3] + "", x17col, 289, 0);
+                                cb.ShowTextAligned(2, total17 + "", ym3, 289, 0);
+                                cb.ShowTextAligned(2, total1[3] + "", x17col, 289, 0);
                             }
                             else
                             {
-                                cb.Esenatextoalineado(2, total17 + "", ym3, 289, 0);
-                                cb.Esenatextoalineado(2, total1[3] + "", x17col, 289, 0);
+                                cb.ShowTextAligned(2, total17 + "", ym3, 289, 0);
+                                cb.ShowTextAligned(2, total1[3] + "", x17col, 289, 0);
                             }
                         }
                         else
                         {
                             if (total1[3] > 0)
-                                cb.Esenatextoalineado(0, "Ver Detalle 17", (float) tama, x17reno, 0);
+                                cb.ShowTextAligned(0, "Ver Detalle 17", (float) tama, x17reno, 0);
                             if (total1[3] > 0)
-                                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(total1[3] + ""), x17col, x17reno, 0);
-                            cb.Esenatextoalineado(2, c.quitarcentabosSolamente(total1[3] + ""), x17col, 289, 0);
+                                cb.ShowTextAligned(2, c.quitarcentabosSolamente(total1[3] + ""), x17col, x17reno, 0);
+                            cb.ShowTextAligned(2, c.quitarcentabosSolamente(total1[3] + ""), x17col, 289, 0);
                         }
                     }
                     // Fourth section: three rows fall at 250, 230.9 and 211.8, above the subtotal
@@ -623,26 +623,26 @@ namespace GarveMex
                                     {
                                         total17 = total17 + c.tranformacadealong(anejo174sola[anej + 6]);
 
-                                        cb.Esenatextoalineado(0, anejo174sola[1 + anej], ym, x17reno, 0); //Cedula                 
-                                        cb.Esenatextoalineado(2, anejo174sola[3 + anej], ym1, x17reno, 0); // Nombre            
-                                        cb.Esenatextoalineado(2, anejo174sola[4 + anej], ym2, x17reno, 0); // Pro           
-                                        cb.Esenatextoalineado(2, anejo174sola[6 + anej], ym3, x17reno, 0); // Seccion                
-                                        cb.Esenatextoalineado(2, anejo174sola[7 + anej], ym4, x17reno, 0); // Ruta y Secuencia       
-                                        cb.Esenatextoalineado(2, anejo174sola[8 + anej], x17col, x17reno, 0);
+                                        cb.ShowTextAligned(0, anejo174sola[1 + anej], ym, x17reno, 0); //Cedula                 
+                                        cb.ShowTextAligned(2, anejo174sola[3 + anej], ym1, x17reno, 0); // Nombre            
+                                        cb.ShowTextAligned(2, anejo174sola[4 + anej], ym2, x17reno, 0); // Pro           
+                                        cb.ShowTextAligned(2, anejo174sola[6 + anej], ym3, x17reno, 0); // Seccion                
+                                        cb.ShowTextAligned(2, anejo174sola[7 + anej], ym4, x17reno, 0); // Ruta y Secuencia       
+                                        cb.ShowTextAligned(2, anejo174sola[8 + anej], x17col, x17reno, 0);
                                         x17reno = x17reno - y;
                                     }
                                 }
                             }
-                            cb.Esenatextoalineado(2, total17 + "", ym3, 195, 0);
-                            cb.Esenatextoalineado(2, total1[4] + "", x17col, 195, 0);
+                            cb.ShowTextAligned(2, total17 + "", ym3, 195, 0);
+                            cb.ShowTextAligned(2, total1[4] + "", x17col, 195, 0);
                         }
                         else
                         {
                             if (total1[4] > 0)
-                                cb.Esenatextoalineado(0, "Ver Detalle 17", (float) tama, x17reno, 0);
+                                cb.ShowTextAligned(0, "Ver Detalle 17", (float) tama, x17reno, 0);
                             if (total1[4] > 0)
-                                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(total1[4] + ""), x17col, x17reno, 0);
-                            cb.Esenatextoalineado(2, c.quitarcentabosSolamente(total1[4] + ""), x17col, 195, 0);
+                                cb.ShowTextAligned(2, c.quitarcentabosSolamente(total1[4] + ""), x17col, x17reno, 0);
+                            cb.ShowTextAligned(2, c.quitarcentabosSolamente(total1[4] + ""), x17col, 195, 0);
                         }
                     }
 
@@ -676,26 +676,26 @@ namespace GarveMex
 
                                         total17 = total17 + c.tranformacadealong(anejo175sola[anej + 6]);
 
-                                        cb.Esenatextoalineado(0, anejo175sola[1 + anej], ym, x17reno, 0); //Cedula                 
-                                        cb.Esenatextoalineado(2, anejo175sola[3 + anej], ym1, x17reno, 0); // Nombre            
-                                        cb.Esenatextoalineado(2, anejo175sola[4 + anej], ym2, x17reno, 0); // Pro           
-                                        cb.Esenatextoalineado(2, anejo175sola[6 + anej], ym3, x17reno, 0); // Seccion                
-                                        cb.Esenatextoalineado(2, anejo175sola[7 + anej], ym4, x17reno, 0); // Ruta y Secuencia       
-                                        cb.Esenatextoalineado(2, anejo175sola[8 + anej], x17col, x17reno, 0);
+                                        cb.ShowTextAligned(0, anejo175sola[1 + anej], ym, x17reno, 0); //Cedula                 
+                                        cb.ShowTextAligned(2, anejo175sola[3 + anej], ym1, x17reno, 0); // Nombre            
+                                        cb.ShowTextAligned(2, anejo175sola[4 + anej], ym2, x17reno, 0); // Pro           
+                                        cb.ShowTextAligned(2, anejo175sola[6 + anej], ym3, x17reno, 0); // Seccion                
+                                        cb.ShowTextAligned(2, anejo175sola[7 + anej], ym4, x17reno, 0); // Ruta y Secuencia       
+                                        cb.ShowTextAligned(2, anejo175sola[8 + anej], x17col, x17reno, 0);
                                         x17reno = x17reno - y;
                                     }
                                 }
                             }
-                            cb.Esenatextoalineado(2, total17 + "", ym3, 95, 0);
-                            cb.Esenatextoalineado(2, total1[5] + "", x17col, 95, 0);
+                            cb.ShowTextAligned(2, total17 + "", ym3, 95, 0);
+                            cb.ShowTextAligned(2, total1[5] + "", x17col, 95, 0);
                         }
                         else
                         {
                             if (total1[5] > 0)
-                                cb.Esenatextoalineado(0, "Ver Detalle 17", (float) tama, x17reno, 0);
+                                cb.ShowTextAligned(0, "Ver Detalle 17", (float) tama, x17reno, 0);
                             if (total1[5] > 0)
-                                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(total1[5] + ""), x17col, x17reno, 0);
-                            cb.Esenatextoalineado(2, c.quitarcentabosSolamente(total1[5] + ""), x17col, 95, 0);
+                                cb.ShowTextAligned(2, c.quitarcentabosSolamente(total1[5] + ""), x17col, x17reno, 0);
+                            cb.ShowTextAligned(2, c.quitarcentabosSolamente(total1[5] + ""), x17col, 95, 0);
                         }
                     }
                     // Row 74 holds the sixth array's two amounts: total1[6] at x17col - 176 = 396
@@ -705,12 +705,12 @@ namespace GarveMex
                     if (tIp == 1)
                         ym = ym - 95;
 
-                    cb.Esenatextoalineado(2, total1[6] + "", x17col - 176, x17reno, 0);
+                    cb.ShowTextAligned(2, total1[6] + "", x17col - 176, x17reno, 0);
 
                     if (tIp == 1)
                         ym = ym + 95;
 
-                    cb.Esenatextoalineado(2, total1[7] + "", x17col, x17reno, 0);
+                    cb.ShowTextAligned(2, total1[7] + "", x17col, x17reno, 0);
 
                     // The grand total goes 1.3 row steps lower, at 74 - 19.1 × 1.3 ≈ 49.2.
                     x17reno = x17reno - y * 1.30f;
@@ -723,7 +723,7 @@ namespace GarveMex
                     // included. For example, section totals 100, 200, 0, 0 and 50 with total1[7] =
                     // 25 print 375, whatever total1[6] holds.
                     total17 = total17 + total1[7];
-                    cb.Esenatextoalineado(2, total17 + "", x17col, x17reno, 0);
+                    cb.ShowTextAligned(2, total17 + "", x17col, x17reno, 0);
 
                     cb.SetFontAndSize(STR_FONT_HELVETICA_BOLD, 6);
 
@@ -732,11 +732,11 @@ namespace GarveMex
                     if (ef.EfileConfirmado == 2)
                     {
                         cb.SetFontAndSize(STR_FONT_UNI, 17);
-                        cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE",
+                        cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE",
                             300, 652, 90);
 
                         cb.SetFontAndSize(STR_FONT_UNI, 10);
-                        cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40,
+                        cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40,
                             6, 0);
                     }
 
@@ -747,19 +747,19 @@ namespace GarveMex
                         cb.SetFontAndSize(STR_FONT_HELVETICA_BOLD, 15);
 
 
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500,
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500,
                             heightpagina - 652, 0);
 
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500,
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500,
                             heightpagina - 500, 0);
 
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500,
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500,
                             heightpagina - 400, 0);
 
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500,
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500,
                             heightpagina - 252, 0);
 
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500,
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500,
                             heightpagina - 100, 0);
                     }
                     // Borrador adds its own set of five lines at 140, 282, 382, 530 and 682. These
@@ -767,19 +767,19 @@ namespace GarveMex
                     if (Borrador)
                     {
                         cb.SetFontAndSize(STR_FONT_HELVETICA_BOLD, 15);
-                        cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500,
+                        cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500,
                             heightpagina - 622, 0);
 
-                        cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500,
+                        cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500,
                             heightpagina - 480, 0);
 
-                        cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500,
+                        cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500,
                             heightpagina - 380, 0);
 
-                        cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500,
+                        cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500,
                             heightpagina - 232, 0);
 
-                        cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500,
+                        cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500,
                             heightpagina - 80, 0);
                     }
 
@@ -789,19 +789,19 @@ namespace GarveMex
                     if (datasalidasyactivado && ef.EfileConfirmado == 0)
                     {
                         cb.SetFontAndSize(STR_FONT_HELVETICA_BOLD, 15);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500,
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500,
                             heightpagina - 652, 0);
 
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500,
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500,
                             heightpagina - 500, 0);
 
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500,
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500,
                             heightpagina - 400, 0);
 
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500,
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500,
                             heightpagina - 252, 0);
 
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500,
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500,
                             heightpagina - 100, 0);
                     }
 

@@ -202,7 +202,7 @@ namespace GarveMex
                 {
                     altpag += 9;
                 }
-                cb.Esenatextoalineado(0, heding[12], altpag, y, 0);
+                cb.ShowTextAligned(0, heding[12], altpag, y, 0);
                 altpag += 30;
                 if (tIp == 1)
                 {
@@ -226,21 +226,21 @@ namespace GarveMex
                     fechapara = "";
                 }
 
-                cb.Esenatextoalineado(0, fechapara, altpag, y, 0);
+                cb.ShowTextAligned(0, fechapara, altpag, y, 0);
 
                 altpag += 44;
                 if (tIp == 1)
                 {
                     altpag -= 9;
                 }
-                cb.Esenatextoalineado(0, heding[14], altpag, y, 0);
+                cb.ShowTextAligned(0, heding[14], altpag, y, 0);
 
                 if (tIp == 1)
                 {
                     altpag += 20;
                 }
                 altpag += 55;
-                cb.Esenatextoalineado(0, heding[21], altpag, y, 0);
+                cb.ShowTextAligned(0, heding[21], altpag, y, 0);
                 if (tIp == 1)
                 {
                     altpag -= 9;
@@ -268,16 +268,16 @@ namespace GarveMex
                     fechapara = "";
                 }
 
-                cb.Esenatextoalineado(0, fechapara, altpag - 3, y, 0);
+                cb.ShowTextAligned(0, fechapara, altpag - 3, y, 0);
                 altpag += 45;
                 if (tIp == 1)
                 {
                     altpag -= 9;
                 }
-                cb.Esenatextoalineado(0, heding[15], altpag, y, 0);
+                cb.ShowTextAligned(0, heding[15], altpag, y, 0);
                 // numerosecuenciaE is printed 100 points right of heding[15] on the same header
                 // row.
-                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), altpag + 100, y, 0);
+                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), altpag + 100, y, 0);
                 // Setting the 9-point size before EndText carries it over to the next text block,
                 // so the taxpayer line prints at 9 points.
                 cb.SetFontAndSize(f, (float)9);
@@ -293,9 +293,9 @@ namespace GarveMex
                 }
                 // The name line joins heding[24], [23], [22] and [29] with double spaces at (42,
                 // 682), or 685 when tIp == 1; heding[28] goes 430 points further right.
-                cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], xhoriz, whoriz, 0);
+                cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], xhoriz, whoriz, 0);
                 xhoriz += 430;
-                cb.Esenatextoalineado(0, heding[28], xhoriz, whoriz, 0);
+                cb.ShowTextAligned(0, heding[28], xhoriz, whoriz, 0);
 
                 cb.SetFontAndSize(f, (float)7.5);
                 whoriz = 605;
@@ -333,7 +333,7 @@ namespace GarveMex
                 if (cex > 0)
                 {
 
-                    cb.Esenatextoalineado(0, "Ver Detalle 18", x, whoriz, 0);
+                    cb.ShowTextAligned(0, "Ver Detalle 18", x, whoriz, 0);
 
                 }
                 x += base2;
@@ -344,13 +344,13 @@ namespace GarveMex
                 base5 = x;
                 x = base3;
 
-                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(cex.ToString()), base5, whoriz, 0);
+                cb.ShowTextAligned(2, c.quitarcentabosSolamente(cex.ToString()), base5, whoriz, 0);
 
 
                 // Each category's amount is repeated five steps lower, matching a second box for
                 // the same value on the template.
                 whoriz -= (xorgh * 5);
-                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(cex.ToString()), base5, whoriz, 0);
+                cb.ShowTextAligned(2, c.quitarcentabosSolamente(cex.ToString()), base5, whoriz, 0);
 
                 whoriz -= (xorgh * 2.2f);
 
@@ -359,18 +359,18 @@ namespace GarveMex
                 cex = dato18[2];
                 if (cex > 0)
                 {
-                    cb.Esenatextoalineado(0, "Ver Detalle 18", x, whoriz, 0);
+                    cb.ShowTextAligned(0, "Ver Detalle 18", x, whoriz, 0);
                 }
 
 
-                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(dato18check[1].ToString()), 290, whoriz, 0);
-                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(dato18check[2].ToString()), 380, whoriz, 0);
-                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(cex.ToString()), base5, whoriz, 0);
+                cb.ShowTextAligned(2, c.quitarcentabosSolamente(dato18check[1].ToString()), 290, whoriz, 0);
+                cb.ShowTextAligned(2, c.quitarcentabosSolamente(dato18check[2].ToString()), 380, whoriz, 0);
+                cb.ShowTextAligned(2, c.quitarcentabosSolamente(cex.ToString()), base5, whoriz, 0);
 
 
 
                 whoriz -= (xorgh * 5);
-                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(cex.ToString()), base5, whoriz, 0);
+                cb.ShowTextAligned(2, c.quitarcentabosSolamente(cex.ToString()), base5, whoriz, 0);
                 whoriz -= (xorgh * 2.5f);
 
                 // Category 3 line at about 324.2, with its repeat at about 228.7. A positive sum
@@ -378,21 +378,21 @@ namespace GarveMex
                 cex = dato18[3];
                 if (cex > 0)
                 {
-                    cb.Esenatextoalineado(0, "Ver Detalle 18", x, whoriz, 0);
-                    cb.Esenatextoalineado(0, "X", base5 - 6, whoriz + 27, 0);
+                    cb.ShowTextAligned(0, "Ver Detalle 18", x, whoriz, 0);
+                    cb.ShowTextAligned(0, "X", base5 - 6, whoriz + 27, 0);
                 }
 
-                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(dato18check[3].ToString()), 290, whoriz, 0);
-                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(dato18check[4].ToString()), 380, whoriz, 0);
-                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(cex.ToString()), base5, whoriz, 0);
+                cb.ShowTextAligned(2, c.quitarcentabosSolamente(dato18check[3].ToString()), 290, whoriz, 0);
+                cb.ShowTextAligned(2, c.quitarcentabosSolamente(dato18check[4].ToString()), 380, whoriz, 0);
+                cb.ShowTextAligned(2, c.quitarcentabosSolamente(cex.ToString()), base5, whoriz, 0);
 
 
 
 
                 // The category 3 amount is drawn twice at the same point before the repeat.
-                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(cex.ToString()), base5, whoriz, 0);
+                cb.ShowTextAligned(2, c.quitarcentabosSolamente(cex.ToString()), base5, whoriz, 0);
                 whoriz -= (xorgh * 5);
-                cb.Esenatextoalineado(2, c.quitarcentabosSolamente(cex.ToString()), base5, whoriz, 0);
+                cb.ShowTextAligned(2, c.quitarcentabosSolamente(cex.ToString()), base5, whoriz, 0);
 
 
                 // The grand total of the three categories goes 1.2 steps below (about 205.8 from
@@ -402,7 +402,7 @@ namespace GarveMex
                 cex = dato18[1];
                 cex += dato18[2];
                 cex += dato18[3];
-                cb.Esenatextoalineado(2, cex.ToString(), base5, whoriz, 0);
+                cb.ShowTextAligned(2, cex.ToString(), base5, whoriz, 0);
 
 
                 cb.SetFontAndSize(f, (float)6);
@@ -413,9 +413,9 @@ namespace GarveMex
                 if (ef.EfileConfirmado == 2)
                 {
                     cb.SetFontAndSize(g, (float)17);
-                    cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                    cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                     cb.SetFontAndSize(g, (float)10);
-                    cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 6, 0);
+                    cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 6, 0);
                 }
 
                 // The three mark blocks are tested independently, so more than one can print on
@@ -424,15 +424,15 @@ namespace GarveMex
                 {
                     cb.SetFontAndSize(f, (float)15);
 
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, altop - 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, altop - 652, 0);
 
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, altop - 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, altop - 500, 0);
 
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, altop - 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, altop - 400, 0);
 
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, altop - 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, altop - 252, 0);
 
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, altop - 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, altop - 100, 0);
 
                 }
                 // The Borrador set uses shorter text and sits 20 points higher (y 140, 282, 382,
@@ -441,15 +441,15 @@ namespace GarveMex
                 {
                     cb.SetFontAndSize(f, (float)15);
 
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, altop - 622, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, altop - 622, 0);
 
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, altop - 480, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, altop - 480, 0);
 
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, altop - 380, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, altop - 380, 0);
 
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, altop - 232, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, altop - 232, 0);
 
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, altop - 80, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, altop - 80, 0);
 
                 }
 
@@ -459,15 +459,15 @@ namespace GarveMex
                 if (datasalidasyactivado == true && ef.EfileConfirmado == 0)
                 {
                     cb.SetFontAndSize(f, (float)15);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, altop - 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, altop - 652, 0);
 
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, altop - 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, altop - 500, 0);
 
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, altop - 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, altop - 400, 0);
 
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, altop - 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, altop - 252, 0);
 
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, altop - 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, altop - 100, 0);
 
                 }
                 cb.EndText();
@@ -663,7 +663,7 @@ namespace GarveMex
 
 
                         string fechapara = "";
-                        cb.Esenatextoalineado(0, heding[12], x, y, 0);
+                        cb.ShowTextAligned(0, heding[12], x, y, 0);
 
                         x += 50;
                         if (tIp == 1)
@@ -680,7 +680,7 @@ namespace GarveMex
                         {
                             fechapara = "";
                         }
-                        cb.Esenatextoalineado(0, fechapara, x, y, 0);
+                        cb.ShowTextAligned(0, fechapara, x, y, 0);
 
                         x += 62;
                         if (tIp == 1)
@@ -688,14 +688,14 @@ namespace GarveMex
                             x -= 14;
                         }
 
-                        cb.Esenatextoalineado(0, heding[14], x, y, 0);
+                        cb.ShowTextAligned(0, heding[14], x, y, 0);
 
                         x += 80;
                         if (tIp == 1)
                         {
                             x += 6;
                         }
-                        cb.Esenatextoalineado(0, heding[21], x, y, 0);
+                        cb.ShowTextAligned(0, heding[21], x, y, 0);
 
                         x += 60;
                         fechapara = "diciembre";
@@ -711,9 +711,9 @@ namespace GarveMex
                         {
                             fechapara = "";
                         }
-                        cb.Esenatextoalineado(0, fechapara, x - 3, y, 0);
+                        cb.ShowTextAligned(0, fechapara, x - 3, y, 0);
                         x += 60;
-                        cb.Esenatextoalineado(0, heding[15], x, y, 0);
+                        cb.ShowTextAligned(0, heding[15], x, y, 0);
 
 
                         cb.SetFontAndSize(g, (float)9);
@@ -725,9 +725,9 @@ namespace GarveMex
                         // and the page keeps only the header, the background and the marks.
                         if (basio == false)
                         {
-                            cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], xhoriz, whoriz, 0);
+                            cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], xhoriz, whoriz, 0);
                             whoriz -= 20;
-                            cb.Esenatextoalineado(0, heding[28], xhoriz, whoriz, 0);
+                            cb.ShowTextAligned(0, heding[28], xhoriz, whoriz, 0);
                             cb.SetFontAndSize(g, (float)8);
 
                             whoriz = 427;
@@ -737,43 +737,43 @@ namespace GarveMex
                             // farther left (241/237 and 290).
                             if (tipodep == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", xhoriz - 2, whoriz, 0);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 120 - 0, whoriz, 0);
-                                cb.Esenatextoalineado(0, anejoqueletocajklm, 275 - 0, whoriz, 0);
-                                cb.Esenatextoalineado(0, numeroderecordenjklm, 315 - 0, whoriz, 0);
+                                cb.ShowTextAligned(0, "X", xhoriz - 2, whoriz, 0);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 120 - 0, whoriz, 0);
+                                cb.ShowTextAligned(0, anejoqueletocajklm, 275 - 0, whoriz, 0);
+                                cb.ShowTextAligned(0, numeroderecordenjklm, 315 - 0, whoriz, 0);
                             }
 
                             whoriz -= 18;
                             if (tipodep == "2")
                             {
-                                cb.Esenatextoalineado(0, "X", xhoriz - 2, whoriz, 0);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 120 - 0, whoriz, 0);
-                                cb.Esenatextoalineado(0, anejoqueletocajklm, 275 - 0, whoriz, 0);
-                                cb.Esenatextoalineado(0, numeroderecordenjklm, 315 - 0, whoriz, 0);
+                                cb.ShowTextAligned(0, "X", xhoriz - 2, whoriz, 0);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 120 - 0, whoriz, 0);
+                                cb.ShowTextAligned(0, anejoqueletocajklm, 275 - 0, whoriz, 0);
+                                cb.ShowTextAligned(0, numeroderecordenjklm, 315 - 0, whoriz, 0);
                             }
                             whoriz -= 17;
                             if (tipodep == "3")
                             {
-                                cb.Esenatextoalineado(0, "X", xhoriz - 2, whoriz, 0);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 120 - 0, whoriz, 0);
-                                cb.Esenatextoalineado(0, anejoqueletocajklm, 277 - 0, whoriz, 0);
-                                cb.Esenatextoalineado(0, numeroderecordenjklm, 315 - 0, whoriz, 0);
+                                cb.ShowTextAligned(0, "X", xhoriz - 2, whoriz, 0);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 120 - 0, whoriz, 0);
+                                cb.ShowTextAligned(0, anejoqueletocajklm, 277 - 0, whoriz, 0);
+                                cb.ShowTextAligned(0, numeroderecordenjklm, 315 - 0, whoriz, 0);
                             }
                             whoriz -= 16;
                             if (tipodep == "4")
                             {
-                                cb.Esenatextoalineado(0, "X", xhoriz - 2, whoriz, 0);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 120 - 0, whoriz, 0);
-                                cb.Esenatextoalineado(0, anejoqueletocajklm, 241 - 0, whoriz, 0);
-                                cb.Esenatextoalineado(0, numeroderecordenjklm, 290 - 0, whoriz, 0);
+                                cb.ShowTextAligned(0, "X", xhoriz - 2, whoriz, 0);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 120 - 0, whoriz, 0);
+                                cb.ShowTextAligned(0, anejoqueletocajklm, 241 - 0, whoriz, 0);
+                                cb.ShowTextAligned(0, numeroderecordenjklm, 290 - 0, whoriz, 0);
                             }
                             whoriz -= 16;
                             if (tipodep == "5")
                             {
-                                cb.Esenatextoalineado(0, "X", xhoriz - 2, whoriz, 0);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 120 - 0, whoriz, 0);
-                                cb.Esenatextoalineado(0, anejoqueletocajklm, 237 - 0, whoriz + 1, 0);
-                                cb.Esenatextoalineado(0, numeroderecordenjklm, 290 - 0, whoriz, 0);
+                                cb.ShowTextAligned(0, "X", xhoriz - 2, whoriz, 0);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 120 - 0, whoriz, 0);
+                                cb.ShowTextAligned(0, anejoqueletocajklm, 237 - 0, whoriz + 1, 0);
+                                cb.ShowTextAligned(0, numeroderecordenjklm, 290 - 0, whoriz, 0);
                             }
 
 
@@ -830,15 +830,15 @@ namespace GarveMex
                                     if (r == 3)
                                     {
                                         contcont10++;
-                                        cb.Esenatextoalineado(0, cadenadinamica1[p + 1], forlineto1a8[0], whoriz, 0);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[p + 3].ToString(), forlineto1a8[1], whoriz, 0);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[p + 4].ToString(), forlineto1a8[2], whoriz, 0);
+                                        cb.ShowTextAligned(0, cadenadinamica1[p + 1], forlineto1a8[0], whoriz, 0);
+                                        cb.ShowTextAligned(2, cadenadinamica1[p + 3].ToString(), forlineto1a8[1], whoriz, 0);
+                                        cb.ShowTextAligned(2, cadenadinamica1[p + 4].ToString(), forlineto1a8[2], whoriz, 0);
                                         // totsum4 adds the +6 field, the one shown in column 3,
                                         // and totsum8 adds the +8 field shown in the last column.
                                         totsum4 += c.tranformacadealong(cadenadinamica1[p + 6].ToString());
-                                        cb.Esenatextoalineado(2, cadenadinamica1[p + 6].ToString(), forlineto1a8[3], whoriz, 0);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[p + 7], forlineto1a8[4], whoriz, 0);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[p + 8], forlineto1a8[5], whoriz, 0);
+                                        cb.ShowTextAligned(2, cadenadinamica1[p + 6].ToString(), forlineto1a8[3], whoriz, 0);
+                                        cb.ShowTextAligned(2, cadenadinamica1[p + 7], forlineto1a8[4], whoriz, 0);
+                                        cb.ShowTextAligned(2, cadenadinamica1[p + 8], forlineto1a8[5], whoriz, 0);
                                         totsum8 += c.tranformacadealong(cadenadinamica1[p + 8].ToString());
                                         whoriz -= xorgh;
 
@@ -850,8 +850,8 @@ namespace GarveMex
 
                             whoriz = 61;
 
-                            cb.Esenatextoalineado(2, totsum4.ToString(), forlineto1a8[3], whoriz, 0);
-                            cb.Esenatextoalineado(2, totsum8.ToString(), forlineto1a8[5], whoriz, 0);
+                            cb.ShowTextAligned(2, totsum4.ToString(), forlineto1a8[3], whoriz, 0);
+                            cb.ShowTextAligned(2, totsum8.ToString(), forlineto1a8[5], whoriz, 0);
 
                         }
 
@@ -863,34 +863,34 @@ namespace GarveMex
                             // black so later text is not gray.
                             cb.SetColorFill(iTextSharp.text.Color.GRAY);
                             cb.SetFontAndSize(f, (float)12);
-                            cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 360, 652, 90);
+                            cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 360, 652, 90);
                             cb.SetColorFill(iTextSharp.text.Color.BLACK);
 
 
                             cb.SetFontAndSize(g, (float)7);
-                            cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
+                            cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
                         }
 
 
                         if (datasalidasyactivado == false)
                         {
                             cb.SetFontAndSize(g, (float)15);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
 
                         }
 
                         if (Borrador == true)
                         {
                             cb.SetFontAndSize(g, (float)15);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
 
                         }
 
@@ -898,11 +898,11 @@ namespace GarveMex
                         {
                             cb.SetFontAndSize(g, (float)15);
 
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
 
                         }
                         cb.EndText();

@@ -127,7 +127,7 @@ namespace GarveMex
                         xinicio = 300;
                         if (tIp == 1) { xinicio = xinicio + 16; }
                         string xxb = "";
-                        cb.Esenatextoalineado(0, heding[12], xinicio, yinicio, 0);//operaciones de contribullente
+                        cb.ShowTextAligned(0, heding[12], xinicio, yinicio, 0);//operaciones de contribullente
                         xinicio = xinicio + 50;//FECHA INICAL DEL PERIODO
                         if (tIp == 1) { xinicio = xinicio - 7; }
                         xxb = "enero";
@@ -135,22 +135,22 @@ namespace GarveMex
                         // set.
                         xxb = heding[13];
                         if (basio) { xxb = ""; }
-                        cb.Esenatextoalineado(0, xxb, xinicio, yinicio, 0);
+                        cb.ShowTextAligned(0, xxb, xinicio, yinicio, 0);
                         xinicio = xinicio + 62;
                         if (tIp == 1) { xinicio = xinicio - 14; }
-                        cb.Esenatextoalineado(0, heding[14], xinicio, yinicio, 0);
+                        cb.ShowTextAligned(0, heding[14], xinicio, yinicio, 0);
                         xinicio = xinicio + 83;
                         if (tIp == 1) { xinicio = xinicio + 6; }
-                        cb.Esenatextoalineado(0, heding[21], xinicio, yinicio, 0);// codigo de actividad de la corporacion
+                        cb.ShowTextAligned(0, heding[21], xinicio, yinicio, 0);// codigo de actividad de la corporacion
                         xinicio = xinicio + 60;
                         // The end date defaults to the text "diciembre" and takes heding[16] only
                         // when heding[38] is "1"; basio blanks it either way.
                         xxb = "diciembre";
                         if (heding[38] == "1") { xxb = heding[16]; }
                         if (basio) { xxb = ""; }
-                        cb.Esenatextoalineado(0, xxb, xinicio - 3, yinicio, 0);//fecha final del periodo
+                        cb.ShowTextAligned(0, xxb, xinicio - 3, yinicio, 0);//fecha final del periodo
                         xinicio = xinicio + 60;
-                        cb.Esenatextoalineado(0, heding[15], xinicio, yinicio, 0);//identiciafiacion contribullente
+                        cb.ShowTextAligned(0, heding[15], xinicio, yinicio, 0);//identiciafiacion contribullente
                         cb.SetFontAndSize(bf, 9);
                         cb.EndText();
                         x2 = 181;
@@ -162,9 +162,9 @@ namespace GarveMex
                         {
                             // The name line joins heding[24], [23], [22] and [29] with two spaces
                             // between each, and the schedule name goes 20 points below it.
-                            cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x2, y, 0);
+                            cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x2, y, 0);
                             y = y - 20;//niomrbre
-                            cb.Esenatextoalineado(0, heding[28], x2, y, 0);//nombre de anejo
+                            cb.ShowTextAligned(0, heding[28], x2, y, 0);//nombre de anejo
                             cb.SetFontAndSize(bf, 8);
                             y = 417;
                             x2 = 80;
@@ -174,29 +174,29 @@ namespace GarveMex
                             // its fixed position.
                             if (tipodep == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", x2, y, 0);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 165, y, 0);
-                                cb.Esenatextoalineado(0, anejoqueletocajklm, 452, y, 0);
-                                cb.Esenatextoalineado(0, v, 500, y, 0);
+                                cb.ShowTextAligned(0, "X", x2, y, 0);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 165, y, 0);
+                                cb.ShowTextAligned(0, anejoqueletocajklm, 452, y, 0);
+                                cb.ShowTextAligned(0, v, 500, y, 0);
                             }
 
                             y = y - 15;
                             if (tipodep == "2")
                             {
-                                cb.Esenatextoalineado(0, "X", x2, y, 0);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 164, y, 0);
-                                cb.Esenatextoalineado(0, anejoqueletocajklm, 580, y, 0);
-                                cb.Esenatextoalineado(0, v, 630, y, 0);
+                                cb.ShowTextAligned(0, "X", x2, y, 0);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 164, y, 0);
+                                cb.ShowTextAligned(0, anejoqueletocajklm, 580, y, 0);
+                                cb.ShowTextAligned(0, v, 630, y, 0);
                             }
 
                             y = y - 16;
                             if (tipodep == "3")
                             {
-                                cb.Esenatextoalineado(0, "X", x2, y, 0);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 164, y, 0);
+                                cb.ShowTextAligned(0, "X", x2, y, 0);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 164, y, 0);
                                 y = y - 15;
-                                cb.Esenatextoalineado(0, numeroderecordenjklm, 139, y, 0);
-                                cb.Esenatextoalineado(0, v, 194, y, 0);
+                                cb.ShowTextAligned(0, numeroderecordenjklm, 139, y, 0);
+                                cb.ShowTextAligned(0, v, 194, y, 0);
                             }
                             cb.SetFontAndSize(bf, 7);
                             // Detail rows start at y 314 and step down 14.5 points, so fifteen
@@ -249,13 +249,13 @@ namespace GarveMex
                                         // left to right.
                                         contadoR++;
                                         // codigo de model
-                                        cb.Esenatextoalineado(0, cadenadinamica1[i + 1], ar[0], y, 0);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[i + 3].ToString(), ar[1], y, 0);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[i + 4].ToString(), ar[2], y, 0);
+                                        cb.ShowTextAligned(0, cadenadinamica1[i + 1], ar[0], y, 0);
+                                        cb.ShowTextAligned(2, cadenadinamica1[i + 3].ToString(), ar[1], y, 0);
+                                        cb.ShowTextAligned(2, cadenadinamica1[i + 4].ToString(), ar[2], y, 0);
                                         totaln = totaln + c.tranformacadealong(cadenadinamica1[i + 6].ToString());
-                                        cb.Esenatextoalineado(2, cadenadinamica1[i + 6].ToString(), ar[3], y, 0);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[i + 7], ar[4], y, 0);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[i + 8], ar[5], y, 0);
+                                        cb.ShowTextAligned(2, cadenadinamica1[i + 6].ToString(), ar[3], y, 0);
+                                        cb.ShowTextAligned(2, cadenadinamica1[i + 7], ar[4], y, 0);
+                                        cb.ShowTextAligned(2, cadenadinamica1[i + 8], ar[5], y, 0);
                                         totan = totan + c.tranformacadealong(cadenadinamica1[i + 8].ToString());
                                         y = y - yinicio;
                                     }
@@ -265,8 +265,8 @@ namespace GarveMex
                             // Totals are written at the fixed y 79, under columns four and six, at
                             // the same x as those columns.
                             y = 79;
-                            cb.Esenatextoalineado(2, totaln.ToString(), ar[3], y, 0);
-                            cb.Esenatextoalineado(2, totan.ToString(), ar[5], y, 0);
+                            cb.ShowTextAligned(2, totaln.ToString(), ar[3], y, 0);
+                            cb.ShowTextAligned(2, totan.ToString(), ar[5], y, 0);
 
                         }
                         cb.SetFontAndSize(bf, 6);
@@ -278,10 +278,10 @@ namespace GarveMex
                         {
                             cb.SetColorFill(Color.GRAY);
                             cb.SetFontAndSize(bf4, 12);
-                            cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 360, 652, 90);
+                            cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 360, 652, 90);
                             cb.SetColorFill(Color.BLACK);
                             cb.SetFontAndSize(bf, 7);
-                            cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
+                            cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
                         }
                         // The three draft stamps test separate conditions and are not exclusive.
                         // With datasalidasyactivado false and Borrador true, both sets are drawn,
@@ -290,21 +290,21 @@ namespace GarveMex
                         {
                             cb.SetFontAndSize(bf, 15);
 
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
                         }
                         if (Borrador)
                         {
                             cb.SetFontAndSize(bf, 15);
 
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
                         }
                         // This stamp appears only when datasalidasyactivado is set and
                         // EfileConfirmado is 0. Any EfileConfirmado value other than 0 or 2 gets
@@ -313,11 +313,11 @@ namespace GarveMex
                         {
                             cb.SetFontAndSize(bf, 15);
 
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
                         }
                         cb.EndText();
                         // Another page follows only while the scan stopped before the array's last
@@ -412,26 +412,26 @@ namespace GarveMex
                         if (tIp == 1) { xinicio = xinicio + 16; }
 
                         string xxb = "";
-                        cb.Esenatextoalineado(0, heding[12], xinicio, yinicio, 0);//operaciones de contribullente
+                        cb.ShowTextAligned(0, heding[12], xinicio, yinicio, 0);//operaciones de contribullente
                         xinicio = xinicio + 48;//FECHA INICAL DEL PERIODO
                         if (tIp == 1) { xinicio = xinicio - 7; }
                         xxb = "enero";
                         xxb = heding[13];
                         if (basio) { xxb = ""; }
-                        cb.Esenatextoalineado(0, xxb, xinicio, yinicio, 0);
+                        cb.ShowTextAligned(0, xxb, xinicio, yinicio, 0);
                         xinicio = xinicio + 62;
                         if (tIp == 1) { xinicio = xinicio - 14; }
-                        cb.Esenatextoalineado(0, heding[14], xinicio, yinicio, 0);
+                        cb.ShowTextAligned(0, heding[14], xinicio, yinicio, 0);
                         xinicio = xinicio + 84;
                         if (tIp == 1) { xinicio = xinicio + 6; }
-                        cb.Esenatextoalineado(0, heding[21], xinicio, yinicio, 0);// codigo de actividad de la corporacion
+                        cb.ShowTextAligned(0, heding[21], xinicio, yinicio, 0);// codigo de actividad de la corporacion
                         xinicio = xinicio + 50;
                         xxb = "diciembre";
                         if (heding[38] == "1") { xxb = heding[16]; }
                         if (basio) { xxb = ""; }
-                        cb.Esenatextoalineado(0, xxb, xinicio - 3, yinicio, 0);//fecha final del periodo
+                        cb.ShowTextAligned(0, xxb, xinicio - 3, yinicio, 0);//fecha final del periodo
                         xinicio = xinicio + 55;
-                        cb.Esenatextoalineado(0, heding[15], xinicio, yinicio, 0);//identiciafiacion contribullente
+                        cb.ShowTextAligned(0, heding[15], xinicio, yinicio, 0);//identiciafiacion contribullente
                         cb.SetFontAndSize(bf, 9);
                         x2 = 200;
                         y = 660;
@@ -440,9 +440,9 @@ namespace GarveMex
                         {
 
 
-                            cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x2, y, 0);
+                            cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x2, y, 0);
                             y = y - 16;//niomrbre
-                            cb.Esenatextoalineado(0, heding[28], x2, y, 0);//nombre de anejo
+                            cb.ShowTextAligned(0, heding[28], x2, y, 0);//nombre de anejo
                             cb.SetFontAndSize(bf, 8);
 
                             y = 605;
@@ -453,33 +453,33 @@ namespace GarveMex
                             // vertical order.
                             if (tipodep == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", x2, y, 0);
+                                cb.ShowTextAligned(0, "X", x2, y, 0);
                             }
                             y = y - 26;
                             if (tipodep == "6")
                             {
-                                cb.Esenatextoalineado(0, "X", x2, y, 0);
+                                cb.ShowTextAligned(0, "X", x2, y, 0);
                             }
                             y = y - 25;
                             if (tipodep == "2")
                             {
-                                cb.Esenatextoalineado(0, "X", x2, y, 0);
+                                cb.ShowTextAligned(0, "X", x2, y, 0);
 
                             }
                             y = y - 16;
                             if (tipodep == "7")
                             {
-                                cb.Esenatextoalineado(0, "X", x2, y, 0);
+                                cb.ShowTextAligned(0, "X", x2, y, 0);
                             }
                             y = y - 25;
                             if (tipodep == "3")
                             {
-                                cb.Esenatextoalineado(0, "X", x2, y, 0);
+                                cb.ShowTextAligned(0, "X", x2, y, 0);
                             }
                             y = y - 26;
                             if (tipodep == "4")
                             {
-                                cb.Esenatextoalineado(0, "X", x2, y, 0);
+                                cb.ShowTextAligned(0, "X", x2, y, 0);
                             }
                             y = y - 27;
                             y = y - 27;
@@ -510,8 +510,8 @@ namespace GarveMex
                                     {
                                         kl++;
                                         cuantostotal++;
-                                        cb.Esenatextoalineado(0, datas2g[i + 1], arf[0], y, 0);
-                                        cb.Esenatextoalineado(2, datas2g[i + 2], arf[1], y, 0);
+                                        cb.ShowTextAligned(0, datas2g[i + 1], arf[0], y, 0);
+                                        cb.ShowTextAligned(2, datas2g[i + 2], arf[1], y, 0);
                                         totaln = totaln + c.tranformacadealong(datas2g[i + 2]);
                                         y = y - yinicio;
                                     }
@@ -526,7 +526,7 @@ namespace GarveMex
                                 exit = false;
                             }
                             y = 195;
-                            cb.Esenatextoalineado(2, totaln.ToString(), arf[1], y, 0);
+                            cb.ShowTextAligned(2, totaln.ToString(), arf[1], y, 0);
                         }
                         cb.SetFontAndSize(bf, 6);
                         // The filed stamp here is 17-point, rotated 90 degrees at x 300, with the
@@ -535,9 +535,9 @@ namespace GarveMex
                         if (ef.EfileConfirmado == 2)
                         {
                             cb.SetFontAndSize(bf, 17);
-                            cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                            cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                             cb.SetFontAndSize(bf, 7);
-                            cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
+                            cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
                         }
                         // As in anejo18, the three draft conditions are independent, and more than
                         // one set of stamps can land on the same page.
@@ -545,31 +545,31 @@ namespace GarveMex
                         {
                             cb.SetFontAndSize(bf, 15);
 
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
                         }
                         if (Borrador)
                         {
                             cb.SetFontAndSize(bf, 15);
 
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
                         }
                         if (datasalidasyactivado && ef.EfileConfirmado == 0)
                         {
                             cb.SetFontAndSize(bf, 15);
 
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
                         }
                         
                         cb.EndText();
@@ -638,35 +638,35 @@ namespace GarveMex
                     xinicio = 306;//importe inicio periodo
                     if (tIp == 1) { xinicio = xinicio + 16; }
                     string xxb = "";
-                    cb.Esenatextoalineado(0, heding[12], xinicio, yinicio, 0);//operaciones de contribullente
+                    cb.ShowTextAligned(0, heding[12], xinicio, yinicio, 0);//operaciones de contribullente
                     xinicio = xinicio + 48;//FECHA INICAL DEL PERIODO
                     if (tIp == 1) { xinicio = xinicio - 7; }
                     xxb = "enero";
                     xxb = heding[13];
                     if (basio) { xxb = ""; }
-                    cb.Esenatextoalineado(0, xxb, xinicio, yinicio, 0);
+                    cb.ShowTextAligned(0, xxb, xinicio, yinicio, 0);
                     xinicio = xinicio + 54;
                     if (tIp == 1) { xinicio = xinicio - 14; }
-                    cb.Esenatextoalineado(0, heding[14], xinicio, yinicio, 0);
+                    cb.ShowTextAligned(0, heding[14], xinicio, yinicio, 0);
                     xinicio = xinicio + 74;
                     if (tIp == 1) { xinicio = xinicio + 6; }
-                    cb.Esenatextoalineado(0, heding[21], xinicio, yinicio, 0);// codigo de actividad de la corporacion
+                    cb.ShowTextAligned(0, heding[21], xinicio, yinicio, 0);// codigo de actividad de la corporacion
                     xinicio = xinicio + 38;
                     xxb = "diciembre";
                     if (heding[38] == "1") { xxb = heding[16]; }
                     if (basio) { xxb = ""; }
-                    cb.Esenatextoalineado(0, xxb, xinicio - 3, yinicio, 0);//fecha final del periodo
+                    cb.ShowTextAligned(0, xxb, xinicio - 3, yinicio, 0);//fecha final del periodo
                     xinicio = xinicio + 51;
-                    cb.Esenatextoalineado(0, heding[15], xinicio, yinicio, 0);//identiciafiacion contribullente
+                    cb.ShowTextAligned(0, heding[15], xinicio, yinicio, 0);//identiciafiacion contribullente
                     cb.SetFontAndSize(bf, 9);
                     x2 = 190;
                     y = 492;
                     if (!basio)
                     {
 
-                        cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x2, y, 0);
+                        cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x2, y, 0);
                         y = y - 20;//niomrbre
-                        cb.Esenatextoalineado(0, heding[28], x2, y, 0);//nombre de anejo
+                        cb.ShowTextAligned(0, heding[28], x2, y, 0);//nombre de anejo
                         cb.SetFontAndSize(bf, 8);
                         y = 451;
                         x2 = 114;
@@ -676,15 +676,15 @@ namespace GarveMex
                         // case.
                         if ("1" == aquienletoca)
                         {
-                            cb.Esenatextoalineado(0, "X", x2, y, 0);
+                            cb.ShowTextAligned(0, "X", x2, y, 0);
                         }
                         if ("2" == aquienletoca)
                         {
-                            cb.Esenatextoalineado(0, "X", x2 + 80, y, 0);
+                            cb.ShowTextAligned(0, "X", x2 + 80, y, 0);
                         }
                         y = y - 25;
                         x2 = 54;
-                        cb.Esenatextoalineado(0, "X", x2, y, 0);
+                        cb.ShowTextAligned(0, "X", x2, y, 0);
 
                         // Rows start at y 354 and step down 11.1 points for each printed record.
                         yinicio = 11.1f;
@@ -716,15 +716,15 @@ namespace GarveMex
                             if (dataF1LISTVIEW3[ip] == dt.DSP && ip + 3 < dataF1LISTVIEW3.Length && dataF1LISTVIEW3[ip + 12] == aquienletoca)
                             {
 
-                                cb.Esenatextoalineado(0, dataF1LISTVIEW3[1 + ip], arf[0], y, 0);
-                                cb.Esenatextoalineado(0, dataF1LISTVIEW3[2 + ip], arf[1], y, 0);
-                                cb.Esenatextoalineado(0, dataF1LISTVIEW3[3 + ip], arf[2], y, 0);
-                                cb.Esenatextoalineado(2, c.Formatint2(dataF1LISTVIEW3[4 + ip]), arf[3], y, 0);
-                                cb.Esenatextoalineado(2, c.Formatint2(dataF1LISTVIEW3[5 + ip]), arf[4], y, 0);
-                                cb.Esenatextoalineado(2, c.Formatint2(dataF1LISTVIEW3[6 + ip]), arf[5], y, 0);
-                                cb.Esenatextoalineado(2, c.Formatint2(dataF1LISTVIEW3[7 + ip]), arf[6], y, 0);
-                                cb.Esenatextoalineado(2, c.Formatint2(dataF1LISTVIEW3[8 + ip]), arf[7], y, 0);
-                                cb.Esenatextoalineado(2, c.Formatint2(dataF1LISTVIEW3[9 + ip]), arf[8], y, 0);
+                                cb.ShowTextAligned(0, dataF1LISTVIEW3[1 + ip], arf[0], y, 0);
+                                cb.ShowTextAligned(0, dataF1LISTVIEW3[2 + ip], arf[1], y, 0);
+                                cb.ShowTextAligned(0, dataF1LISTVIEW3[3 + ip], arf[2], y, 0);
+                                cb.ShowTextAligned(2, c.Formatint2(dataF1LISTVIEW3[4 + ip]), arf[3], y, 0);
+                                cb.ShowTextAligned(2, c.Formatint2(dataF1LISTVIEW3[5 + ip]), arf[4], y, 0);
+                                cb.ShowTextAligned(2, c.Formatint2(dataF1LISTVIEW3[6 + ip]), arf[5], y, 0);
+                                cb.ShowTextAligned(2, c.Formatint2(dataF1LISTVIEW3[7 + ip]), arf[6], y, 0);
+                                cb.ShowTextAligned(2, c.Formatint2(dataF1LISTVIEW3[8 + ip]), arf[7], y, 0);
+                                cb.ShowTextAligned(2, c.Formatint2(dataF1LISTVIEW3[9 + ip]), arf[8], y, 0);
                                 bbarf[1] = bbarf[1] + c.tranformacadealong(dataF1LISTVIEW3[ip + 4]);
                                 bbarf[2] = bbarf[2] + c.tranformacadealong(dataF1LISTVIEW3[ip + 5]);
                                 bbarf[3] = bbarf[3] + c.tranformacadealong(dataF1LISTVIEW3[ip + 6]);
@@ -737,12 +737,12 @@ namespace GarveMex
                         // Totals go at y 98, each under its amount column, and are printed as raw
                         // sums without passing through c.Formatint2, unlike the row values.
                         y = 98;
-                        cb.Esenatextoalineado(2, bbarf[1].ToString(), arf[3], y, 0);//ordinary
-                        cb.Esenatextoalineado(2, bbarf[2].ToString(), arf[4], y, 0);//qualified 
-                        cb.Esenatextoalineado(2, bbarf[3].ToString(), arf[5], y, 0);
-                        cb.Esenatextoalineado(2, bbarf[4].ToString(), arf[6], y, 0);
-                        cb.Esenatextoalineado(2, bbarf[5].ToString(), arf[7], y, 0);
-                        cb.Esenatextoalineado(2, bbarf[6].ToString(), arf[8], y, 0);
+                        cb.ShowTextAligned(2, bbarf[1].ToString(), arf[3], y, 0);//ordinary
+                        cb.ShowTextAligned(2, bbarf[2].ToString(), arf[4], y, 0);//qualified 
+                        cb.ShowTextAligned(2, bbarf[3].ToString(), arf[5], y, 0);
+                        cb.ShowTextAligned(2, bbarf[4].ToString(), arf[6], y, 0);
+                        cb.ShowTextAligned(2, bbarf[5].ToString(), arf[7], y, 0);
+                        cb.ShowTextAligned(2, bbarf[6].ToString(), arf[8], y, 0);
 
                     }
                     cb.SetFontAndSize(bf, 6);
@@ -751,39 +751,39 @@ namespace GarveMex
                     if (ef.EfileConfirmado == 2)
                     {
                         cb.SetFontAndSize(bf, 17);
-                        cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                        cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                         cb.SetFontAndSize(bf, 7);
-                        cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
+                        cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
                     }
                     if (!datasalidasyactivado)
                     {
                         cb.SetFontAndSize(bf, 15);
 
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
                     }
                     if (Borrador)
                     {
                         cb.SetFontAndSize(bf, 15);
 
-                        cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
+                        cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
+                        cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
+                        cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
+                        cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
+                        cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
                     }
                     if (datasalidasyactivado && ef.EfileConfirmado == 0)
                     {
                         cb.SetFontAndSize(bf, 15);
 
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
                     }
 
                     cb.EndText();

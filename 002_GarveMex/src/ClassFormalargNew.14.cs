@@ -93,27 +93,27 @@ namespace GarveMex
                         string prr1j = "";
                         // Header fields run left to right on y=670 from x=203, advancing by fixed
                         // widths, so they land at x=203, 278, 326, 406, 460 and 525.
-                        cb.Esenatextoalineado(0, heding[12], wtf, height, 0);
+                        cb.ShowTextAligned(0, heding[12], wtf, height, 0);
                         wtf += 75;
                         if (tIp == 1) { wtf -= 0; }
                         prr1j = "enero";
                         prr1j = heding[13];
                         if (basio == true) { prr1j = ""; }
-                        cb.Esenatextoalineado(0, prr1j, wtf, height, 0);
+                        cb.ShowTextAligned(0, prr1j, wtf, height, 0);
                         wtf += 48;
-                        cb.Esenatextoalineado(0, heding[14], wtf, height, 0);
+                        cb.ShowTextAligned(0, heding[14], wtf, height, 0);
                         wtf += 80;
-                        cb.Esenatextoalineado(0, heding[21], wtf, height, 0);
+                        cb.ShowTextAligned(0, heding[21], wtf, height, 0);
                         wtf += 54;
                         prr1j = "diciembre";
                         // The period end is the month name "diciembre" unless heding[38] is "1",
                         // in which case heding[16] is written instead.
                         if (heding[38] == "1") { prr1j = heding[16]; }
                         if (basio == true) { prr1j = ""; }
-                        cb.Esenatextoalineado(0, prr1j, wtf, height, 0);
+                        cb.ShowTextAligned(0, prr1j, wtf, height, 0);
                         wtf += 65;
                         if (tIp == 1) { wtf -= 0; }
-                        cb.Esenatextoalineado(0, heding[15], wtf, height, 0);
+                        cb.ShowTextAligned(0, heding[15], wtf, height, 0);
                         cb.SetFontAndSize(bfBold2j, 9);
                         // Closing the header block here and opening a new one at the name line
                         // keeps BeginText and EndText paired; the second block is closed by the
@@ -129,9 +129,9 @@ namespace GarveMex
                         }
                         // The name line joins four heding parts with two spaces at (180,644), and
                         // heding[28] goes 20 points lower and 5 points further left.
-                        cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], fj, hj, 0);
+                        cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], fj, hj, 0);
                         hj -= 20;
-                        cb.Esenatextoalineado(0, heding[28], fj - 5, hj, 0);
+                        cb.ShowTextAligned(0, heding[28], fj - 5, hj, 0);
                         // Column positions: x=110 for the record text and x=491 and x=575 for the
                         // two amount slots.
                         xj[0] = 110;
@@ -160,9 +160,9 @@ namespace GarveMex
                             {
                                 if (aquienletoc == split2j[i + 4])
                                 {
-                                    cb.Esenatextoalineado(0, split2j[i + 1], xj[0], fb1j, 0);
-                                    cb.Esenatextoalineado(2, split2j[i + 2], xj[4], fb1j, 0);
-                                    cb.Esenatextoalineado(2, split2j[i + 3], xj[5], fb1j, 0);
+                                    cb.ShowTextAligned(0, split2j[i + 1], xj[0], fb1j, 0);
+                                    cb.ShowTextAligned(2, split2j[i + 2], xj[4], fb1j, 0);
+                                    cb.ShowTextAligned(2, split2j[i + 3], xj[5], fb1j, 0);
                                     if (split2j[i + 5] != "") { aquien = split2j[i + 5]; }
                                     // Both amount slots pass through c.tranformacadealong before
                                     // being added, and these long sums are what the totals show.
@@ -176,8 +176,8 @@ namespace GarveMex
                         // Totals sit at the fixed y=57 under the two amount columns and are
                         // formatted by c.FormatNumeroComayCent with 8 as its second argument.
                         fb1j = 57;
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(add[0].ToString(), 8), xj[4], fb1j, 0);
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(add[1].ToString(), 8), xj[5], fb1j, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(add[0].ToString(), 8), xj[4], fb1j, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(add[1].ToString(), 8), xj[5], fb1j, 0);
                         //aquien
                         gj = 139;
                         fb1j = 604;
@@ -186,23 +186,23 @@ namespace GarveMex
                         if (tIp == 1) { fb1j += 0; }
                         // Owner box: "1" marks x=137 and "2" marks x=247, both at y=602; any other
                         // value marks nothing.
-                        if (aquien == "1") { cb.Esenatextoalineado(2, "X", gj - 2, fb1j - 2, 0); }
+                        if (aquien == "1") { cb.ShowTextAligned(2, "X", gj - 2, fb1j - 2, 0); }
                         gj = gj + 110;
-                        if (aquien == "2") { cb.Esenatextoalineado(2, "X", gj - 2, fb1j - 2, 0); }
+                        if (aquien == "2") { cb.ShowTextAligned(2, "X", gj - 2, fb1j - 2, 0); }
                         gj = gj + 86;
                // The type boxes share x=61. With wh=21 the boxes for "1" to "5" fall at
                // y=604-39.9=564.1, then 551.5, 538.9, 524.2 and 509.5. The chosen box also gets
                // cntidaddeanejos at x=333 on the same line.
                gj= 61; fb1j = fb1j - wh * 1.9f;
-                        if (tipodejklm == "1") { cb.Esenatextoalineado(2, "X", gj, fb1j, 0); cb.Esenatextoalineado(2, cntidaddeanejos, 333, fb1j, 0); }
+                        if (tipodejklm == "1") { cb.ShowTextAligned(2, "X", gj, fb1j, 0); cb.ShowTextAligned(2, cntidaddeanejos, 333, fb1j, 0); }
                         fb1j = fb1j - wh * .6f;
-                        if (tipodejklm == "2") { cb.Esenatextoalineado(2, "X", gj, fb1j, 0); cb.Esenatextoalineado(2, cntidaddeanejos, 333, fb1j, 0); }
+                        if (tipodejklm == "2") { cb.ShowTextAligned(2, "X", gj, fb1j, 0); cb.ShowTextAligned(2, cntidaddeanejos, 333, fb1j, 0); }
                         fb1j = fb1j - wh * .6f;
-                        if (tipodejklm == "3") { cb.Esenatextoalineado(2, "X", gj, fb1j, 0); cb.Esenatextoalineado(2, cntidaddeanejos, 333, fb1j, 0); }
+                        if (tipodejklm == "3") { cb.ShowTextAligned(2, "X", gj, fb1j, 0); cb.ShowTextAligned(2, cntidaddeanejos, 333, fb1j, 0); }
                         fb1j = fb1j - wh * .7f;
-                        if (tipodejklm == "4") { cb.Esenatextoalineado(2, "X", gj, fb1j, 0); cb.Esenatextoalineado(2, cntidaddeanejos, 333, fb1j, 0); }
+                        if (tipodejklm == "4") { cb.ShowTextAligned(2, "X", gj, fb1j, 0); cb.ShowTextAligned(2, cntidaddeanejos, 333, fb1j, 0); }
                         fb1j = fb1j - wh * .7f;
-                        if (tipodejklm == "5") { cb.Esenatextoalineado(2, "X", gj, fb1j, 0); cb.Esenatextoalineado(2, cntidaddeanejos, 333, fb1j, 0); }
+                        if (tipodejklm == "5") { cb.ShowTextAligned(2, "X", gj, fb1j, 0); cb.ShowTextAligned(2, cntidaddeanejos, 333, fb1j, 0); }
 
                     }
 
@@ -213,9 +213,9 @@ namespace GarveMex
                     if (ef.EfileConfirmado == 2)
                     {
                         cb.SetFontAndSize(bfBold2j, 17);
-                        cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 150, 652, 90);
+                        cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 150, 652, 90);
                         cb.SetFontAndSize(bfBold2j, 7);
-                        cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 35, 0);
+                        cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 35, 0);
                     }
                     // With datasalidasyactivado false, five plain draft lines are drawn at x=500,
                     // y=652, 500, 400, 252 and 100. With it true and EfileConfirmado 0, the same
@@ -224,20 +224,20 @@ namespace GarveMex
                     if (datasalidasyactivado != true)
                     {
                         cb.SetFontAndSize(bfBold2j, 15);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
                     }
                     if (datasalidasyactivado == true && ef.EfileConfirmado == 0)
                     {
                         cb.SetFontAndSize(bfBold2j, 15);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
                     }
 
                     // Closes the text block opened either before the header or at the name line,
@@ -356,7 +356,7 @@ namespace GarveMex
                         // drawn 3 points left of the running position.
                         if (tIp == 1) { wq1 = wq1 + 16; }
                         string prr3j = "";
-                        cb.Esenatextoalineado(0, heding[12], wq1, fq1, 0);
+                        cb.ShowTextAligned(0, heding[12], wq1, fq1, 0);
                         wq1 += 48;
                         if (tIp == 1) { wq1 = wq1 - 7; }
                         prr3j = "enero";
@@ -365,21 +365,21 @@ namespace GarveMex
                         // [15] are still written, unlike anejo26, where basio skips the whole
                         // header.
                         if (basio == true) { prr3j = ""; }
-                        cb.Esenatextoalineado(0, prr3j, wq1, fq1, 0);
+                        cb.ShowTextAligned(0, prr3j, wq1, fq1, 0);
                         wq1 += 62;
                         if (tIp == 1) { wq1 = wq1 - 14; }
-                        cb.Esenatextoalineado(0, heding[14], wq1, fq1, 0);
+                        cb.ShowTextAligned(0, heding[14], wq1, fq1, 0);
                         wq1 += 84;
                         if (tIp == 1) { wq1 = wq1 + 6; }
-                        cb.Esenatextoalineado(0, heding[21], wq1, fq1, 0);
+                        cb.ShowTextAligned(0, heding[21], wq1, fq1, 0);
                         wq1 += 50;
                         prr3j = "diciembre";
                         if (heding[38] == "1") { prr3j = heding[16]; }
                         if (basio == true) { prr3j = ""; }
-                        cb.Esenatextoalineado(0, prr3j, wq1 - 3, fq1, 0);
+                        cb.ShowTextAligned(0, prr3j, wq1 - 3, fq1, 0);
                         wq1 += 55;
                        
-                        cb.Esenatextoalineado(0, heding[15], wq1, fq1, 0);
+                        cb.ShowTextAligned(0, heding[15], wq1, fq1, 0);
                         cb.SetFontAndSize(bfBold1q, 9);
                         fq1 = 190;
                         hq1 = 670;
@@ -387,27 +387,27 @@ namespace GarveMex
                         // template, header and watermarks.
                         if (basio != true)
                         {
-                            cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], fq1, hq1, 0);
+                            cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], fq1, hq1, 0);
                             hq1 -= 20;
-                            cb.Esenatextoalineado(0, heding[28], fq1, hq1, 0);
+                            cb.ShowTextAligned(0, heding[28], fq1, hq1, 0);
                             cb.SetFontAndSize(bfBold1q, 8);
                             hq1 = 624;
                             fq1 = 134;
                             // Owner boxes lie on y=624 at x=134, 231 and 307 for "1", "2" and "3".
-                            if (aquien == "1") { cb.Esenatextoalineado(0, "X", fq1, hq1, 0); }
-                            if (aquien == "2") { cb.Esenatextoalineado(0, "X", fq1 + 97, hq1, 0); }
-                            if (aquien == "3") { cb.Esenatextoalineado(0, "X", fq1 + 173, hq1, 0); }
+                            if (aquien == "1") { cb.ShowTextAligned(0, "X", fq1, hq1, 0); }
+                            if (aquien == "2") { cb.ShowTextAligned(0, "X", fq1 + 97, hq1, 0); }
+                            if (aquien == "3") { cb.ShowTextAligned(0, "X", fq1 + 173, hq1, 0); }
                             hq1 -= 39;
                             fq1 = 66;
                             // Type boxes lie at x=66 and y=585, 574, 559 and 546 for tipodep "1"
                             // to "4".
-                            if (tipodep == "1") { cb.Esenatextoalineado(0, "X", fq1, hq1, 0); }
+                            if (tipodep == "1") { cb.ShowTextAligned(0, "X", fq1, hq1, 0); }
                             hq1-=11;
-                            if (tipodep == "2") { cb.Esenatextoalineado(0, "X", fq1, hq1, 0); }
+                            if (tipodep == "2") { cb.ShowTextAligned(0, "X", fq1, hq1, 0); }
                             hq1-=15;
-                            if (tipodep == "3") { cb.Esenatextoalineado(0, "X", fq1, hq1, 0); }
+                            if (tipodep == "3") { cb.ShowTextAligned(0, "X", fq1, hq1, 0); }
                             hq1-=13;
-                            if (tipodep == "4") { cb.Esenatextoalineado(0, "X", fq1, hq1, 0); }
+                            if (tipodep == "4") { cb.ShowTextAligned(0, "X", fq1, hq1, 0); }
                             wh = 12;
                             cb.SetFontAndSize(bfBold1q, 7);
                             // Rows begin at y=512, 12 points apart, and i caps them at 25, so the
@@ -435,8 +435,8 @@ namespace GarveMex
                                             {
                                                 i = i + 1;
                                                 cc++;
-                                                cb.Esenatextoalineado(0, datas2g[x + 1], xq[0], hq1, 0);
-                                                cb.Esenatextoalineado(2, datas2g[x + 2], xq[1], hq1, 0);
+                                                cb.ShowTextAligned(0, datas2g[x + 1], xq[0], hq1, 0);
+                                                cb.ShowTextAligned(2, datas2g[x + 2], xq[1], hq1, 0);
                                                 // Slot +2 is drawn in the right column at x=575 and
                                                 // added to the running total through
                                                 // c.tranformacadealong.
@@ -461,7 +461,7 @@ namespace GarveMex
                             hq1 = 212;
                             // The total is written as the plain long from ToString, without the
                             // formatting used for totals in anejo26.
-                            cb.Esenatextoalineado(2,add.ToString(), xq[1], hq1, 0);
+                            cb.ShowTextAligned(2,add.ToString(), xq[1], hq1, 0);
                             
 
                         }
@@ -472,19 +472,19 @@ namespace GarveMex
                         if (ef.EfileConfirmado == 2)
                         {
                             cb.SetFontAndSize(bfBold1q, 17);
-                            cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                            cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                             cb.SetFontAndSize(bfBold1q, 7);
-                            cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
+                            cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
 
                         }
                         if (datasalidasyactivado != true)
                         {
                             cb.SetFontAndSize(bfBold1q, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
                         }
                         // Borrador true adds a second set of draft lines at y=622, 480, 380, 232
                         // and 80, regardless of the other watermark tests, so both sets can appear
@@ -492,20 +492,20 @@ namespace GarveMex
                         if (Borrador == true)
                         {
                             cb.SetFontAndSize(bfBold1q, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
                         }
                         if (datasalidasyactivado == true && ef.EfileConfirmado == 0)
                         {
                             cb.SetFontAndSize(bfBold1q, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
                         }
                         cb.EndText();
                         // The flag is cleared here, so the do-while makes exactly one pass, and
@@ -594,7 +594,7 @@ namespace GarveMex
                         wq1 = 205;
                         if (tIp == 1) { wq1 = wq1 + 16; }
                         string prr3j = "";
-                        cb.Esenatextoalineado(0, heding[12], wq1, fq1, 0);
+                        cb.ShowTextAligned(0, heding[12], wq1, fq1, 0);
                         wq1 += 48;
                         if (tIp == 1) { wq1 = wq1 - 7; }
                         prr3j = "enero";
@@ -602,35 +602,35 @@ namespace GarveMex
                         // As in anejo33, basio only blanks the period fields; the other header
                         // fields are always written once a page exists.
                         if (basio == true) { prr3j = ""; }
-                        cb.Esenatextoalineado(0, prr3j, wq1, fq1, 0);
+                        cb.ShowTextAligned(0, prr3j, wq1, fq1, 0);
                         wq1 += 62;
                         if (tIp == 1) { wq1 = wq1 - 14; }
-                        cb.Esenatextoalineado(0, heding[14], wq1, fq1, 0);
+                        cb.ShowTextAligned(0, heding[14], wq1, fq1, 0);
                         wq1 += 84;
                         if (tIp == 1) { wq1 = wq1 + 6; }
-                        cb.Esenatextoalineado(0, heding[21], wq1, fq1, 0);
+                        cb.ShowTextAligned(0, heding[21], wq1, fq1, 0);
                         wq1 += 50;
                         prr3j = "diciembre";
                         if (heding[38] == "1") { prr3j = heding[16]; }
                         if (basio == true) { prr3j = ""; }
-                        cb.Esenatextoalineado(0, prr3j, wq1 - 3, fq1, 0);
+                        cb.ShowTextAligned(0, prr3j, wq1 - 3, fq1, 0);
                         wq1 += 55;
 
-                        cb.Esenatextoalineado(0, heding[15], wq1, fq1, 0);
+                        cb.ShowTextAligned(0, heding[15], wq1, fq1, 0);
                         cb.SetFontAndSize(bfBold1q, 9);
                         fq1 = 190;
                         hq1 = 670;
                         if (basio != true)
                         {
-                            cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], fq1, hq1, 0);
+                            cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], fq1, hq1, 0);
                             hq1 -= 20;
-                            cb.Esenatextoalineado(0, heding[28], fq1, hq1, 0);
+                            cb.ShowTextAligned(0, heding[28], fq1, hq1, 0);
                             cb.SetFontAndSize(bfBold1q, 8);
                             hq1 = 624;
                             fq1 = 134;
-                            if (contribOconyoeOambos == "1") { cb.Esenatextoalineado(0, "X", fq1, hq1, 0); }
-                            if (contribOconyoeOambos == "2") { cb.Esenatextoalineado(0, "X", fq1 + 97, hq1, 0); }
-                            if (contribOconyoeOambos == "3") { cb.Esenatextoalineado(0, "X", fq1 + 173, hq1, 0); }
+                            if (contribOconyoeOambos == "1") { cb.ShowTextAligned(0, "X", fq1, hq1, 0); }
+                            if (contribOconyoeOambos == "2") { cb.ShowTextAligned(0, "X", fq1 + 97, hq1, 0); }
+                            if (contribOconyoeOambos == "3") { cb.ShowTextAligned(0, "X", fq1 + 173, hq1, 0); }
                             // The offsets of the first two type rows are still subtracted without
                             // drawing, so the "3" and "4" boxes land at y=559 and 546, the same
                             // places as in anejo33.
@@ -638,9 +638,9 @@ namespace GarveMex
                             fq1 = 66;
                             hq1 -= 11;
                             hq1 -= 15;
-                            if (tipodep == "3") { cb.Esenatextoalineado(0, "X", fq1, hq1, 0); }
+                            if (tipodep == "3") { cb.ShowTextAligned(0, "X", fq1, hq1, 0); }
                             hq1 -= 13;
-                            if (tipodep == "4") { cb.Esenatextoalineado(0, "X", fq1, hq1, 0); }
+                            if (tipodep == "4") { cb.ShowTextAligned(0, "X", fq1, hq1, 0); }
                             wh = 12;
                             cb.SetFontAndSize(bfBold1q, 7);
                             hq1 = 512;
@@ -667,8 +667,8 @@ namespace GarveMex
                                                 {
                                                     i = i + 1;
                                                     cc++;
-                                                    cb.Esenatextoalineado(0, datas2g[x + 1], xq[0], hq1, 0);
-                                                    cb.Esenatextoalineado(2, datas2g[x + 2], xq[1], hq1, 0);
+                                                    cb.ShowTextAligned(0, datas2g[x + 1], xq[0], hq1, 0);
+                                                    cb.ShowTextAligned(2, datas2g[x + 2], xq[1], hq1, 0);
                                                     add = add + c.tranformacadealong(datas2g[x + 2]);
                                                     hq1 = hq1 - wh;
                                                 }
@@ -690,7 +690,7 @@ namespace GarveMex
                             }
                             hq1 = 212;
                             // The total at y=212 sums only the type-matching rows drawn above.
-                            cb.Esenatextoalineado(2, add.ToString(), xq[1], hq1, 0);
+                            cb.ShowTextAligned(2, add.ToString(), xq[1], hq1, 0);
 
 
                         }
@@ -701,37 +701,37 @@ namespace GarveMex
                         if (ef.EfileConfirmado == 2)
                         {
                             cb.SetFontAndSize(bfBold1q, 17);
-                            cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                            cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                             cb.SetFontAndSize(bfBold1q, 7);
-                            cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
+                            cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
 
                         }
                         if (datasalidasyactivado != true)
                         {
                             cb.SetFontAndSize(bfBold1q, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
                         }
                         if (Borrador == true)
                         {
                             cb.SetFontAndSize(bfBold1q, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
                         }
                         if (datasalidasyactivado == true && ef.EfileConfirmado == 0)
                         {
                             cb.SetFontAndSize(bfBold1q, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
                         }
                         cb.EndText();
                         // Clearing the flag ends the do-while after its single pass, so at most

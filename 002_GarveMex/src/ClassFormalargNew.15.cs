@@ -98,7 +98,7 @@ namespace GarveMex
                         }
 
                         string mostrar = "";
-                        cb.Esenatextoalineado(0, heding[12], XEIL, Y, 0);
+                        cb.ShowTextAligned(0, heding[12], XEIL, Y, 0);
 
                         XEIL += 48;
 
@@ -116,7 +116,7 @@ namespace GarveMex
                             mostrar = "";
                         }
 
-                        cb.Esenatextoalineado(0, mostrar, XEIL, Y, 0);
+                        cb.ShowTextAligned(0, mostrar, XEIL, Y, 0);
                         XEIL += 62;
 
                         if (tIp == 1)
@@ -124,7 +124,7 @@ namespace GarveMex
                             XEIL -= 14;
                         }
 
-                        cb.Esenatextoalineado(0, heding[14], XEIL, Y, 0);
+                        cb.ShowTextAligned(0, heding[14], XEIL, Y, 0);
                         XEIL += 84;
 
                         if (tIp == 1)
@@ -132,7 +132,7 @@ namespace GarveMex
                             XEIL += 6;
                         }
 
-                        cb.Esenatextoalineado(0, heding[21], XEIL, Y, 0);
+                        cb.ShowTextAligned(0, heding[21], XEIL, Y, 0);
                         XEIL += 50;
 
                         // The period end keeps the literal default unless heding[38] is "1", in
@@ -148,11 +148,11 @@ namespace GarveMex
                             mostrar = "";
                         }
 
-                        cb.Esenatextoalineado(0, mostrar, XEIL - 3, Y, 0);
+                        cb.ShowTextAligned(0, mostrar, XEIL - 3, Y, 0);
 
 
                         XEIL += 55;
-                        cb.Esenatextoalineado(0, heding[15], XEIL, Y, 0);
+                        cb.ShowTextAligned(0, heding[15], XEIL, Y, 0);
 
                         cb.SetFontAndSize(bfBold, 9);
                         X = 200;
@@ -166,9 +166,9 @@ namespace GarveMex
 
                             // Four header fields joined by two spaces make the first line.
                             // heding[28] goes 17 points lower, at y 644.
-                            cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], X, Ye, 0);
+                            cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], X, Ye, 0);
                             Ye -= 17;
-                            cb.Esenatextoalineado(0, heding[28], X, Ye, 0);
+                            cb.ShowTextAligned(0, heding[28], X, Ye, 0);
 
                             cb.SetFontAndSize(bfBold, 8);
 
@@ -178,14 +178,14 @@ namespace GarveMex
                             // lower, y 568, for type "2". Any other tipodep marks neither box.
                             if (tipodep == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", X, Ye, 0);
+                                cb.ShowTextAligned(0, "X", X, Ye, 0);
                             }
 
                             Ye -= 37;
 
                             if (tipodep == "2")
                             {
-                                cb.Esenatextoalineado(0, "X", X, Ye, 0);
+                                cb.ShowTextAligned(0, "X", X, Ye, 0);
                             }
 
 
@@ -214,8 +214,8 @@ namespace GarveMex
                                     {
                                         ij++;
                                         tjj++;
-                                        cb.Esenatextoalineado(0, datas2g[i1j + 1], posiciones[0], Ye, 0);
-                                        cb.Esenatextoalineado(2, datas2g[i1j + 2], posiciones[1], Ye, 0);
+                                        cb.ShowTextAligned(0, datas2g[i1j + 1], posiciones[0], Ye, 0);
+                                        cb.ShowTextAligned(2, datas2g[i1j + 2], posiciones[1], Ye, 0);
                                         TOTALBASE = TOTALBASE + c.tranformacadealong(datas2g[i1j + 2]);
 
                                         Ye = Ye - Tam;
@@ -240,7 +240,7 @@ namespace GarveMex
                             Ye = 204;
                             // The total is printed as the plain long from ToString, without the
                             // number formatting that anejob2 applies to its amounts.
-                            cb.Esenatextoalineado(2, TOTALBASE.ToString(), posiciones[1], Ye, 0);
+                            cb.ShowTextAligned(2, TOTALBASE.ToString(), posiciones[1], Ye, 0);
                         }
                         cb.SetFontAndSize(bfBold, 6);
                         // The stamps below are independent tests and can stack on one page. The
@@ -252,9 +252,9 @@ namespace GarveMex
                         if (ef.EfileConfirmado == 2)
                         {
                             cb.SetFontAndSize(bfBold, 17);
-                            cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                            cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                             cb.SetFontAndSize(bfBold, 7);
-                            cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
+                            cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
                         }
 
 
@@ -263,11 +263,11 @@ namespace GarveMex
                         {
 
                             cb.SetFontAndSize(bfBold, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
 
                         }
 
@@ -275,21 +275,21 @@ namespace GarveMex
                         if (Borrador)
                         {
                             cb.SetFontAndSize(bfBold, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
 
                         }
                         if ((datasalidasyactivado) && (ef.EfileConfirmado == 0))
                         {
                             cb.SetFontAndSize(bfBold, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
 
                         }
 
@@ -420,7 +420,7 @@ namespace GarveMex
                 }
                 cb.BeginText();
                 cb.SetFontAndSize(bfBold, 6);
-                cb.Esenatextoalineado(0, heding[12], XEIL, Y, 0);
+                cb.ShowTextAligned(0, heding[12], XEIL, Y, 0);
 
 
                 XEIL += 25;
@@ -433,18 +433,18 @@ namespace GarveMex
                     mostrar = "";
                 }
 
-                cb.Esenatextoalineado(0, mostrar, XEIL, Y, 0);
+                cb.ShowTextAligned(0, mostrar, XEIL, Y, 0);
 
 
 
                 XEIL += 37;
 
-                cb.Esenatextoalineado(0, heding[14], XEIL, Y, 0);
+                cb.ShowTextAligned(0, heding[14], XEIL, Y, 0);
 
 
 
                 XEIL += 60;
-                cb.Esenatextoalineado(0, heding[21], XEIL, Y, 0);
+                cb.ShowTextAligned(0, heding[21], XEIL, Y, 0);
 
 
                 XEIL += 25;
@@ -462,11 +462,11 @@ namespace GarveMex
                     mostrar = "";
                 }
 
-                cb.Esenatextoalineado(0, mostrar, XEIL, Y, 0);
+                cb.ShowTextAligned(0, mostrar, XEIL, Y, 0);
 
 
                 XEIL += 40;
-                cb.Esenatextoalineado(0, heding[15], XEIL, Y, 0);
+                cb.ShowTextAligned(0, heding[15], XEIL, Y, 0);
 
 
 
@@ -495,7 +495,7 @@ namespace GarveMex
                     X = 19;
                     Ye = 507;
                     cb.SetFontAndSize(bfBold, 9);
-                    cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], X, Ye, 0);
+                    cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], X, Ye, 0);
 
 
                     // heding[28] is printed at x 648 on the same baseline as the taxpayer line.
@@ -504,7 +504,7 @@ namespace GarveMex
                     float yrs = Ye;
 
                     cb.SetFontAndSize(bfBold, 10);
-                    cb.Esenatextoalineado(0, heding[uy], xrs, yrs, 0);
+                    cb.ShowTextAligned(0, heding[uy], xrs, yrs, 0);
 
                     cb.SetFontAndSize(bfBold, 8.5f);
 
@@ -535,28 +535,28 @@ namespace GarveMex
                                 
                                 // descripcion
                                 Xdato = ja;
-                                cb.Esenatextoalineado(0, BNdatas[i1j + 1], Xdato, eY, 0);
+                                cb.ShowTextAligned(0, BNdatas[i1j + 1], Xdato, eY, 0);
 
-                                cb.Esenatextoalineado(2, BNdatas[i1j + 2], posiciones[1], eY + 15, 0);
+                                cb.ShowTextAligned(2, BNdatas[i1j + 2], posiciones[1], eY + 15, 0);
 
-                                cb.Esenatextoalineado(2, BNdatas[i1j + 3], posiciones[1], eY, 0);
+                                cb.ShowTextAligned(2, BNdatas[i1j + 3], posiciones[1], eY, 0);
 
-                                cb.Esenatextoalineado(2, c.FormatNumeroComayCent(BNdatas[i1j + 4], 0), posiciones[2], eY, 0);
+                                cb.ShowTextAligned(2, c.FormatNumeroComayCent(BNdatas[i1j + 4], 0), posiciones[2], eY, 0);
 
-                                cb.Esenatextoalineado(2, c.FormatNumeroComayCent(BNdatas[i1j + 5], 0), posiciones[3], eY, 0);
+                                cb.ShowTextAligned(2, c.FormatNumeroComayCent(BNdatas[i1j + 5], 0), posiciones[3], eY, 0);
 
-                                cb.Esenatextoalineado(2, c.FormatNumeroComayCent(BNdatas[i1j + 6], 0), posiciones[4], eY, 0);
+                                cb.ShowTextAligned(2, c.FormatNumeroComayCent(BNdatas[i1j + 6], 0), posiciones[4], eY, 0);
 
-                                cb.Esenatextoalineado(2, c.FormatNumeroComayCent(BNdatas[i1j + 7], 0), posiciones[5], eY, 0);
+                                cb.ShowTextAligned(2, c.FormatNumeroComayCent(BNdatas[i1j + 7], 0), posiciones[5], eY, 0);
 
-                                cb.Esenatextoalineado(2, c.FormatNumeroComayCent(BNdatas[i1j + 8], 0), posiciones[6], eY, 0);
+                                cb.ShowTextAligned(2, c.FormatNumeroComayCent(BNdatas[i1j + 8], 0), posiciones[6], eY, 0);
                                 totales[1] += c.tranformacadealong(BNdatas[i1j + 8]);
 
-                                cb.Esenatextoalineado(2, c.FormatNumeroComayCent(BNdatas[i1j + 9], 0), posiciones[7], eY, 0);
+                                cb.ShowTextAligned(2, c.FormatNumeroComayCent(BNdatas[i1j + 9], 0), posiciones[7], eY, 0);
                                 totales[2] += c.tranformacadealong(BNdatas[i1j + 9]);
 
                                 // TOTAL
-                                cb.Esenatextoalineado(2, c.FormatNumeroComayCent(BNdatas[i1j + 10], 0), posiciones[8], eY, 0);
+                                cb.ShowTextAligned(2, c.FormatNumeroComayCent(BNdatas[i1j + 10], 0), posiciones[8], eY, 0);
                                 totales[3] += c.tranformacadealong(BNdatas[i1j + 10]);
 
                                 eY -= Tam * 2.95f;
@@ -572,9 +572,9 @@ namespace GarveMex
 
                     // Totals are turned back into strings and formatted like the row amounts,
                     // under the last three columns.
-                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(totales[1].ToString(), 0), posiciones[6], eY, 0);
-                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(totales[2].ToString(), 0), posiciones[7], eY, 0);
-                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(totales[3].ToString(), 0), posiciones[8], eY, 0);
+                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(totales[1].ToString(), 0), posiciones[6], eY, 0);
+                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(totales[2].ToString(), 0), posiciones[7], eY, 0);
+                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(totales[3].ToString(), 0), posiciones[8], eY, 0);
                     c.pegaserosibasio = false;
                 }
 
@@ -587,10 +587,10 @@ namespace GarveMex
                 if (ef.EfileConfirmado == 2)
                 {
                     cb.SetFontAndSize(bfBold, 17);
-                    cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE", eX - 300, ey - 252, 90);
+                    cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE", eX - 300, ey - 252, 90);
                     cb.SetFontAndSize(bfBold, 9);
 
-                    cb.Esenatextoalineado(0, "Numero confirmacion: " + ef.Eileconfirmacionnum, 40, 20, 0);
+                    cb.ShowTextAligned(0, "Numero confirmacion: " + ef.Eileconfirmacionnum, 40, 20, 0);
                 }
 
 
@@ -598,32 +598,32 @@ namespace GarveMex
                 {
 
                     cb.SetFontAndSize(bfBold, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, ey - 652, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, ey - 500, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, ey - 400, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, ey - 252, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, ey - 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, ey - 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, ey - 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, ey - 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, ey - 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, ey - 100, 0);
 
                 }
 
                 if (Borrador)
                 {
                     cb.SetFontAndSize(bfBold, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, ey - 622, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, ey - 480, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, ey - 380, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, ey - 232, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, ey - 80, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, ey - 622, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, ey - 480, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, ey - 380, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, ey - 232, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, ey - 80, 0);
 
                 }
                 if ((datasalidasyactivado) && (ef.EfileConfirmado == 0))
                 {
                     cb.SetFontAndSize(bfBold, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, ey - 652, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, ey - 500, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, ey - 400, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, ey - 252, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, ey - 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, ey - 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, ey - 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, ey - 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, ey - 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, ey - 100, 0);
 
                 }
 
@@ -660,7 +660,7 @@ namespace GarveMex
 
                 // X still holds 19 from the first page's row branch, or 20 when basio skipped that
                 // branch, so this taxpayer line shifts by one point depending on basio.
-                cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], X, Ye, 0);
+                cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], X, Ye, 0);
 
                 X = 760;
                 eY = 564;
@@ -672,20 +672,20 @@ namespace GarveMex
                 Xdato = 675;
                 c.pegaserosibasio = true;
 
-                cb.Esenatextoalineado(2, c.FormatNumeroComayCent(sdsx[42], 0), Xdato, eY, 0);
+                cb.ShowTextAligned(2, c.FormatNumeroComayCent(sdsx[42], 0), Xdato, eY, 0);
                 eY -= Tam * 1.2f;
-                cb.Esenatextoalineado(2, c.FormatNumeroComayCent(sdsx[43], 0), Xdato, eY, 0);
+                cb.ShowTextAligned(2, c.FormatNumeroComayCent(sdsx[43], 0), Xdato, eY, 0);
 
                 eY -= Tam * 1.2f;
-                cb.Esenatextoalineado(2, c.FormatNumeroComayCent(sdsx[44], 0), Xdato, eY, 0);
+                cb.ShowTextAligned(2, c.FormatNumeroComayCent(sdsx[44], 0), Xdato, eY, 0);
 
                 eY -= Tam * 1.2f;
-                cb.Esenatextoalineado(2, c.FormatNumeroComayCent(sdsx[45], 0), Xdato, eY, 0);
+                cb.ShowTextAligned(2, c.FormatNumeroComayCent(sdsx[45], 0), Xdato, eY, 0);
 
                 eY -= Tam * 1.3f;
 
 
-                cb.Esenatextoalineado(2, c.FormatNumeroComayCent(sdsx[46], 0), X, eY, 0);
+                cb.ShowTextAligned(2, c.FormatNumeroComayCent(sdsx[46], 0), X, eY, 0);
 
                 c.pegaserosibasio = false;
 
@@ -698,10 +698,10 @@ namespace GarveMex
                 if (ef.EfileConfirmado == 2)
                 {
                     cb.SetFontAndSize(bfBold, 17);
-                    cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE", 300, 252, 90);
+                    cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE", 300, 252, 90);
                     cb.SetFontAndSize(bfBold, 9);
 
-                    cb.Esenatextoalineado(0, "Numero confirmacion: " + ef.Eileconfirmacionnum, 40, 58, 0);
+                    cb.ShowTextAligned(0, "Numero confirmacion: " + ef.Eileconfirmacionnum, 40, 58, 0);
                 }
 
 
@@ -709,11 +709,11 @@ namespace GarveMex
                 {
 
                     cb.SetFontAndSize(bfBold, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
 
                 }
 
@@ -721,21 +721,21 @@ namespace GarveMex
                 if (Borrador)
                 {
                     cb.SetFontAndSize(bfBold, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
 
                 }
                 if ((datasalidasyactivado) && (ef.EfileConfirmado == 0))
                 {
                     cb.SetFontAndSize(bfBold, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
 
                 }
 

@@ -200,7 +200,7 @@ namespace GarveMex
                                     // from it. The header line's values land at x 242.5, 272.5,
                                     // 310.5, 368.5, 395.5 and 438.5: heding[12], the start value,
                                     // heding[14], heding[21], the end value and heding[15].
-                                    cb.Esenatextoalineado(0, heding[12], WIDTH_T = WIDTH_T - 1.5f, Y, 0);
+                                    cb.ShowTextAligned(0, heding[12], WIDTH_T = WIDTH_T - 1.5f, Y, 0);
                                     WIDTH_T = WIDTH_T + 30;
                                     txt = "enero";
 
@@ -210,12 +210,12 @@ namespace GarveMex
                                     txt = heding[13];
 
 
-                                    cb.Esenatextoalineado(0, txt, WIDTH_T, Y, 0);
+                                    cb.ShowTextAligned(0, txt, WIDTH_T, Y, 0);
 
                                     WIDTH_T = WIDTH_T + 40;
-                                    cb.Esenatextoalineado(0, heding[14], WIDTH_T - 2, Y, 0);
+                                    cb.ShowTextAligned(0, heding[14], WIDTH_T - 2, Y, 0);
                                     WIDTH_T = WIDTH_T + 56;
-                                    cb.Esenatextoalineado(0, heding[21], WIDTH_T, Y, 0);
+                                    cb.ShowTextAligned(0, heding[21], WIDTH_T, Y, 0);
                                     WIDTH_T = WIDTH_T + 30;
                                     // The end value defaults to the literal diciembre. It is
                                     // replaced by heding[16] when heding[38] or heding[200] is
@@ -227,9 +227,9 @@ namespace GarveMex
                                         txt = heding[16];
 
 
-                                    cb.Esenatextoalineado(0, txt, WIDTH_T - 3, Y, 0);
+                                    cb.ShowTextAligned(0, txt, WIDTH_T - 3, Y, 0);
                                     WIDTH_T = WIDTH_T + 40;
-                                    cb.Esenatextoalineado(0, heding[15], WIDTH_T, Y, 0);
+                                    cb.ShowTextAligned(0, heding[15], WIDTH_T, Y, 0);
 
 
                                     // Closes the 6-point header block. HEIGHT still holds 792 from
@@ -244,7 +244,7 @@ namespace GarveMex
                                     // with two spaces into one line at x 50. heding[28] and
                                     // heding[46] then go at x 480, 18 units above and 4 units
                                     // below that line.
-                                    cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], WIDTH_T, Y, 0);
+                                    cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], WIDTH_T, Y, 0);
                                     WIDTH_T = WIDTH_T + 430;
 
                                     if (tIp == 1)
@@ -253,8 +253,8 @@ namespace GarveMex
                                         Y = Y + 0;
                                     }
 
-                                    cb.Esenatextoalineado(0, heding[28], WIDTH_T, Y + 18, 0);
-                                    cb.Esenatextoalineado(0, heding[46], WIDTH_T, Y - 4, 0);
+                                    cb.ShowTextAligned(0, heding[28], WIDTH_T, Y + 18, 0);
+                                    cb.ShowTextAligned(0, heding[46], WIDTH_T, Y - 4, 0);
                                     // The text object must end before the marks are drawn. PDF
                                     // does not allow path operators such as this ellipse inside a
                                     // text object, so every Ellipse below sits between this
@@ -632,7 +632,7 @@ namespace GarveMex
                                     // Offset 104 is written 76 units right of the last mark's x,
                                     // on the same row, so it moves with any change to the spacing
                                     // of the marks above.
-                                    cb.Esenatextoalineado(0, ac, WIDTH_T + 76, Y, 0);
+                                    cb.ShowTextAligned(0, ac, WIDTH_T + 76, Y, 0);
 
 
 
@@ -657,7 +657,7 @@ namespace GarveMex
                                         ac = Hdatastr[101 + s];
                                     }
 
-                                    cb.Esenatextoalineado(0, ac, X, Y, 0);
+                                    cb.ShowTextAligned(0, ac, X, Y, 0);
                                     if (tipodep == "w")
                                     {
                                         ac = Hdatastr[102 + s];
@@ -673,7 +673,7 @@ namespace GarveMex
                                         Y = Y + 0;
                                     }
 
-                                    cb.Esenatextoalineado(0, ac, X + 45, Y, 0);
+                                    cb.ShowTextAligned(0, ac, X + 45, Y, 0);
 
                                     ac = "";
                                     if (tipodep == "w")
@@ -686,7 +686,7 @@ namespace GarveMex
                                     }
 
 
-                                    cb.Esenatextoalineado(0, ac, X + 95, Y, 0);
+                                    cb.ShowTextAligned(0, ac, X + 95, Y, 0);
 
                                     if (tIp == 1)
                                     {
@@ -709,7 +709,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[58 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, Y, 0);
+                                    cb.ShowTextAligned(0, ac, X, Y, 0);
 
                                     // For h, the value at x 470 falls back from offset 88 to 151
                                     // to 12, taking the first non-empty string. A null entry is
@@ -730,7 +730,7 @@ namespace GarveMex
                                         ac = Hdatastr[32 + s];
 
                                     }
-                                    cb.Esenatextoalineado(0, ac, X + 420, Y, 0);
+                                    cb.ShowTextAligned(0, ac, X + 420, Y, 0);
 
                                     // Only h pages write this block: an X at x 54 and offset 19 at
                                     // x 229, then 10 lower, offset 44 at x 324.
@@ -740,18 +740,18 @@ namespace GarveMex
 
                                     if (tipodep == "h")
                                     {
-                                        cb.Esenatextoalineado(2, "X", X - 5, Y, 0);
+                                        cb.ShowTextAligned(2, "X", X - 5, Y, 0);
                                     }
 
                                     if (tipodep == "h")
                                     {
-                                        cb.Esenatextoalineado(0, Hdatastr[19 + s], X + 170, Y, 0);
+                                        cb.ShowTextAligned(0, Hdatastr[19 + s], X + 170, Y, 0);
                                     }
                                     Y = Y - 10;
 
                                     if (tipodep == "h")
                                     {
-                                        cb.Esenatextoalineado(0, Hdatastr[44 + s], X + 265, Y, 0);
+                                        cb.ShowTextAligned(0, Hdatastr[44 + s], X + 265, Y, 0);
 
                                     }
 
@@ -771,7 +771,7 @@ namespace GarveMex
                                     }
                                     if (ac == "1")
                                     {
-                                        cb.Esenatextoalineado(2, "X", X, Y, 0);
+                                        cb.ShowTextAligned(2, "X", X, Y, 0);
 
                                     }
 
@@ -798,10 +798,10 @@ namespace GarveMex
 
                                     if (ac == "1")
                                     {
-                                        cb.Esenatextoalineado(2, "X", X = X + 215, Y, 0);
+                                        cb.ShowTextAligned(2, "X", X = X + 215, Y, 0);
 
                                         ac = Hdatastr[104 + s];
-                                        cb.Esenatextoalineado(0, ac, X + 35, Y, 0);
+                                        cb.ShowTextAligned(0, ac, X + 35, Y, 0);
 
                                     }
 
@@ -830,7 +830,7 @@ namespace GarveMex
                                         ac = Hdatastr[105 + s];
 
                                     }
-                                    cb.Esenatextoalineado(2, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(2, ac, X, HEIGHT, 0);
                                     float xx2 = X;
 
                                     // Rows are spaced by multiples of interlineado, which is 12.1
@@ -854,7 +854,7 @@ namespace GarveMex
                                     }
 
 
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
                                     ac = "";
@@ -866,7 +866,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[120 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
                                     ac = "";
@@ -878,7 +878,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[121 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
                                     ac = "";
@@ -890,7 +890,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[122 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 60;
 
                                     ac = "";
@@ -902,7 +902,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[144 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
 
                                     // A drop of 20.57. The second row reads offsets 123 to 126,
                                     // then 143, and offset 106 goes at xx2 on the same line.
@@ -922,7 +922,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[123 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
 
@@ -935,7 +935,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[124 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
 
@@ -948,7 +948,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[125 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
 
@@ -961,7 +961,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[126 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 60;
 
                                     ac = "";
@@ -973,7 +973,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[143 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
 
                                     ac = "";
                                     if (tipodep == "h")
@@ -984,7 +984,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[106 + s];
                                     }
-                                    cb.Esenatextoalineado(2, ac, xx2, HEIGHT, 0);
+                                    cb.ShowTextAligned(2, ac, xx2, HEIGHT, 0);
 
                                     // A drop of 49.61, plus 7.381 more for tIp 1. The third row
                                     // reads offsets 127 to 130, then 146.
@@ -1005,7 +1005,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[127 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
                                     ac = "";
@@ -1017,7 +1017,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[128 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
 
@@ -1030,7 +1030,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[129 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
 
@@ -1043,7 +1043,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[130 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 60;
 
                                     ac = "";
@@ -1055,7 +1055,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[146 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     // A drop of 19.36. The fourth row reads offsets 131 to 134,
                                     // then 145, with offset 107 at x 484 (xx2 - 90) on the same
                                     // line.
@@ -1072,7 +1072,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[131 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
 
@@ -1085,7 +1085,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[132 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
 
@@ -1098,7 +1098,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[133 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
                                     ac = "";
@@ -1110,7 +1110,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[134 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 60;
 
                                     ac = "";
@@ -1122,7 +1122,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[145 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
 
 
                                     ac = "";
@@ -1134,7 +1134,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[107 + s];
                                     }
-                                    cb.Esenatextoalineado(2, ac, xx2 - 90, HEIGHT, 0);//TOTAL
+                                    cb.ShowTextAligned(2, ac, xx2 - 90, HEIGHT, 0);//TOTAL
 
 
 
@@ -1160,7 +1160,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[135 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
                                     ac = "";
@@ -1172,7 +1172,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[136 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
                                     ac = "";
@@ -1184,7 +1184,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[137 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
 
@@ -1197,7 +1197,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[138 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 60;
 
                                     ac = "";
@@ -1209,7 +1209,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[148 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
 
 
 
@@ -1240,7 +1240,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[139 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
                                     ac = "";
@@ -1252,7 +1252,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[140 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
 
@@ -1265,7 +1265,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[141 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 55;
 
 
@@ -1278,7 +1278,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[142 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
                                     X = X + 60;
 
                                     ac = "";
@@ -1290,7 +1290,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[147 + s];
                                     }
-                                    cb.Esenatextoalineado(0, ac, X, HEIGHT, 0);
+                                    cb.ShowTextAligned(0, ac, X, HEIGHT, 0);
 
 
                                     ac = "";
@@ -1303,7 +1303,7 @@ namespace GarveMex
                                         ac = Hdatastr[108 + s];
                                     }
 
-                                    cb.Esenatextoalineado(2, ac, xx2 - 90, HEIGHT, 0);
+                                    cb.ShowTextAligned(2, ac, xx2 - 90, HEIGHT, 0);
 
                                     // interlineado becomes 22.1 for the remaining amount lines
                                     // only. The reset at the top of the next page brings it back
@@ -1326,7 +1326,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[109 + s];
                                     }
-                                    cb.Esenatextoalineado(2, ac, xx2, HEIGHT, 0);
+                                    cb.ShowTextAligned(2, ac, xx2, HEIGHT, 0);
 
 
                                     HEIGHT = HEIGHT - interlineado;
@@ -1339,7 +1339,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[110 + s];
                                     }
-                                    cb.Esenatextoalineado(2, ac, xx2, HEIGHT, 0);
+                                    cb.ShowTextAligned(2, ac, xx2, HEIGHT, 0);
 
 
 
@@ -1354,7 +1354,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[111 + s];
                                     }
-                                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
+                                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
                                     // The remaining drops use interlineado 22.1: 28.73 before
                                     // offset 112, 22.1 before 113, and 17.901 before both 114 and
                                     // 115.
@@ -1379,7 +1379,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[112 + s];
                                     }
-                                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
+                                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
                                     if (tIp == 1)
                                     {
                                         X = X - 0;
@@ -1396,7 +1396,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[113 + s];
                                     }
-                                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
+                                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
                                     HEIGHT = HEIGHT - (interlineado * 0.81f);
                                     ac = "";
                                     if (tipodep == "h")
@@ -1408,7 +1408,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[114 + s];
                                     }
-                                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
+                                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
 
                                     HEIGHT = HEIGHT - (interlineado * 0.81f);
                                     ac = "";
@@ -1420,7 +1420,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[115 + s];
                                     }
-                                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
+                                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
                                     // Then 22.1 before offset 116 and 33.15 before 117; tIp 1 adds
                                     // one full step back, for a net drop of 11.05. A last drop of
                                     // 28.73 comes before 118.
@@ -1434,7 +1434,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[116 + s];
                                     }
-                                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
+                                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
                                     HEIGHT = HEIGHT - (interlineado * 1.5f);
                                     if (tIp == 1)
                                     {
@@ -1451,7 +1451,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[117 + s];
                                     }
-                                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
+                                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
 
                                     HEIGHT = HEIGHT - (interlineado * 1.3f);
 
@@ -1465,7 +1465,7 @@ namespace GarveMex
                                     {
                                         ac = Hdatastr[118 + s];
                                     }
-                                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
+                                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(ac, 8), xx2, HEIGHT, 0);
 
                                 }
 
@@ -1480,9 +1480,9 @@ namespace GarveMex
                                 if (ef.EfileConfirmado == 2)
                                 {
                                     cb.SetFontAndSize(Helvetica, 17);
-                                    cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                                    cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                                     cb.SetFontAndSize(Helvetica, 7);
-                                    cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 14, 0);
+                                    cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 14, 0);
 
                                 }
 
@@ -1497,8 +1497,8 @@ namespace GarveMex
                                     datasalidasyactivado = true;
 
                                     cb.SetFontAndSize(Helvetica, 17);
-                                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", WIDTH_MEDIOcarta - 420, HEIGHT_MEDIOcarta - 52, 90);
-                                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", WIDTH_MEDIOcarta - 220, HEIGHT_MEDIOcarta - 52, 90);
+                                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", WIDTH_MEDIOcarta - 420, HEIGHT_MEDIOcarta - 52, 90);
+                                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", WIDTH_MEDIOcarta - 220, HEIGHT_MEDIOcarta - 52, 90);
 
                                 }
                                 // Five lines at x 500 and y 140, 292, 392, 540 and 692, in
@@ -1507,11 +1507,11 @@ namespace GarveMex
                                 {
                                     cb.SetFontAndSize(Helvetica, 15);
 
-                                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, HEIGHT_MEDIOcarta - 652, 0);
-                                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, HEIGHT_MEDIOcarta - 500, 0);
-                                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, HEIGHT_MEDIOcarta - 400, 0);
-                                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, HEIGHT_MEDIOcarta - 252, 0);
-                                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, HEIGHT_MEDIOcarta - 100, 0);
+                                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, HEIGHT_MEDIOcarta - 652, 0);
+                                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, HEIGHT_MEDIOcarta - 500, 0);
+                                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, HEIGHT_MEDIOcarta - 400, 0);
+                                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, HEIGHT_MEDIOcarta - 252, 0);
+                                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, HEIGHT_MEDIOcarta - 100, 0);
 
                                 }
                                 // This is separate from the check above, so a page can carry both
@@ -1520,11 +1520,11 @@ namespace GarveMex
                                 {
                                     cb.SetFontAndSize(Helvetica, 15);
 
-                                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, HEIGHT_MEDIOcarta - 622, 0);
-                                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, HEIGHT_MEDIOcarta - 480, 0);
-                                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, HEIGHT_MEDIOcarta - 380, 0);
-                                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, HEIGHT_MEDIOcarta - 232, 0);
-                                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, HEIGHT_MEDIOcarta - 80, 0);
+                                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, HEIGHT_MEDIOcarta - 622, 0);
+                                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, HEIGHT_MEDIOcarta - 480, 0);
+                                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, HEIGHT_MEDIOcarta - 380, 0);
+                                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, HEIGHT_MEDIOcarta - 232, 0);
+                                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, HEIGHT_MEDIOcarta - 80, 0);
 
                                 }
 

@@ -243,20 +243,20 @@ namespace GarveMex
 
                             // The header line joins heding[24], [23], [22], [29] and [28] in that
                             // order and is drawn at the 8.5-point size set above.
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
 
                             // y moves from 750 to 719.75 for the year line, then to 695.55 for the
                             // part title, then to 665.3 for the column headings.
                             y -= espacio * 2.5f;
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
 
                             y -= espacio * 2;
 
                             cb.SetFontAndSize(f_cn, 12f);
                             // The title is drawn at 12 points from a fixed x of 180. The next
                             // SetFontAndSize returns to 7 points for the headings.
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, decla, 180, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, decla, 180, y, 0);
 
 
                             y -= espacio * 2.5f;
@@ -267,17 +267,17 @@ namespace GarveMex
                             // The headings line up with the columns used by the row calls below.
                             // The first heading sits at x 22 and the others at 20 plus a
                             // posiciones entry.
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "PERSONA ", x + 2, y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "#Patronal ", x + posiciones[0], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "Cuenta ", x + posiciones[1], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " A", x + posiciones[2], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " B", x + posiciones[3], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " C ", x + posiciones[4], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " D", x + posiciones[5], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " E", x + posiciones[6], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " F", x + posiciones[7], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " G", x + posiciones[8], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " H", x + posiciones[9], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "PERSONA ", x + 2, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "#Patronal ", x + posiciones[0], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "Cuenta ", x + posiciones[1], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " A", x + posiciones[2], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " B", x + posiciones[3], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " C ", x + posiciones[4], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " D", x + posiciones[5], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " E", x + posiciones[6], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " F", x + posiciones[7], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " G", x + posiciones[8], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " H", x + posiciones[9], y, 0);
                             
                             
                             // reinici tells the next loop step to restart the scan of dat from
@@ -320,18 +320,18 @@ namespace GarveMex
                                         // each later field is placed at x + posiciones[k]. i
                                         // counts this row toward the comparison with lineashojas
                                         // after the loop.
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 1].ToString(), x + 2, y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 2].ToString(), x + posiciones[0], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 3].ToString(), x + posiciones[1], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 4].ToString(), x + posiciones[2], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 5].ToString(), x + posiciones[3], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 6].ToString(), x + posiciones[4], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 7].ToString(), x + posiciones[5], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 8].ToString(), x + posiciones[6], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 9].ToString(), x + posiciones[7], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 10].ToString(), x + posiciones[8], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 11].ToString(), x + posiciones[8], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 12].ToString(), x + posiciones[8], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 1].ToString(), x + 2, y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 2].ToString(), x + posiciones[0], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 3].ToString(), x + posiciones[1], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 4].ToString(), x + posiciones[2], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 5].ToString(), x + posiciones[3], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 6].ToString(), x + posiciones[4], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 7].ToString(), x + posiciones[5], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 8].ToString(), x + posiciones[6], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 9].ToString(), x + posiciones[7], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 10].ToString(), x + posiciones[8], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 11].ToString(), x + posiciones[8], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 12].ToString(), x + posiciones[8], y, 0);
 
                                         // Each RemoveAt(j) shifts the remaining entries down one
                                         // place, so twelve calls at the same index take out the
@@ -354,7 +354,7 @@ namespace GarveMex
                                         // row takes 23 points in total.
                                         y -= 4;
                                         cb.SetFontAndSize(f_cn, 8.5f);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, "________________________________"+
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, "________________________________"+
                                             "____________________________________________________________________________________________", x, y, 0);
                                         y -= 4;
                                         reinici = true;
@@ -381,7 +381,7 @@ namespace GarveMex
                             cb.SetFontAndSize(f_cn, 7f);
                           // The footer is right-aligned 25 points from the page's right edge. Its
                           // baseline is at h − h + 29, which is always 29.
-                          cb.Esenatextoalineado(Element.ALIGN_RIGHT, m.Company, w - 25, h - h + 29, 0);
+                          cb.ShowTextAligned(Element.ALIGN_RIGHT, m.Company, w - 25, h - h + 29, 0);
                             // The draft stamps appear whenever datasalidasyactivado is false.
                             // Three lines are right-aligned at x 500 and y values h − 652, h − 400
                             // and h − 200. For a page 792 points tall, those are 140, 392 and 592.
@@ -389,9 +389,9 @@ namespace GarveMex
                             {
 
                                 cb.SetFontAndSize(f_cn, 15);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
 
 
                             }
@@ -495,16 +495,16 @@ namespace GarveMex
 
                             cb.BeginText();
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
 
                             y -= espacio * 2.5f;
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "  PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "  PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
 
                             y -= espacio * 2;
 
                             cb.SetFontAndSize(f_cn, 12f);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, decla, 180, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, decla, 180, y, 0);
 
 
                             y -= espacio * 2.5f;
@@ -514,13 +514,13 @@ namespace GarveMex
                             // This part prints four lettered columns, A to D, after the person,
                             // #Patronal and Cuenta columns, matching the seven fields drawn per
                             // row.
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "PERSONA ", x + 2, y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "#Patronal ", x + posiciones[0], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "Cuenta ", x + posiciones[1], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " A", x + posiciones[2], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " B", x + posiciones[3], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "C", x + posiciones[4], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "D", x + posiciones[5], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "PERSONA ", x + 2, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "#Patronal ", x + posiciones[0], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "Cuenta ", x + posiciones[1], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " A", x + posiciones[2], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " B", x + posiciones[3], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "C", x + posiciones[4], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "D", x + posiciones[5], y, 0);
 
                             bool reinici = false;
                             y -= 15;
@@ -544,13 +544,13 @@ namespace GarveMex
                                         cuanto++;
                                         i++;
                                         y -= 15;
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 1].ToString(), x + 2, y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 2].ToString(), x + posiciones[0], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 3].ToString(), x + posiciones[1], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 4].ToString(), x + posiciones[2], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 5].ToString(), x + posiciones[3], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 6].ToString(), x + posiciones[4], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 7].ToString(), x + posiciones[5], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 1].ToString(), x + 2, y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 2].ToString(), x + posiciones[0], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 3].ToString(), x + posiciones[1], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 4].ToString(), x + posiciones[2], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 5].ToString(), x + posiciones[3], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 6].ToString(), x + posiciones[4], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 7].ToString(), x + posiciones[5], y, 0);
 
 
                                         // Seven removals at index j drop the entries that started
@@ -564,7 +564,7 @@ namespace GarveMex
                                         dat.RemoveAt(j);
                                         y -= 4;
                                         cb.SetFontAndSize(f_cn, 8.5f);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, "________________________________" +
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, "________________________________" +
                                             "____________________________________________________________________________________________", x, y, 0);
                                         y -= 4;
                                         reinici = true;
@@ -585,14 +585,14 @@ namespace GarveMex
                             }
 
                             cb.SetFontAndSize(f_cn, 7f);
-                            cb.Esenatextoalineado(Element.ALIGN_RIGHT, m.Company, w - 25, h - h + 29, 0);
+                            cb.ShowTextAligned(Element.ALIGN_RIGHT, m.Company, w - 25, h - h + 29, 0);
                             if (!datasalidasyactivado)
                             {
 
                                 cb.SetFontAndSize(f_cn, 15);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
 
 
                             }
@@ -689,16 +689,16 @@ namespace GarveMex
 
                             cb.BeginText();
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
 
                             y -= espacio * 2.5f;
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "  PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "  PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
 
                             y -= espacio * 2;
 
                             cb.SetFontAndSize(f_cn, 12f);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, decla, 180, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, decla, 180, y, 0);
 
 
                             y -= espacio * 2.5f;
@@ -708,16 +708,16 @@ namespace GarveMex
 
                             // The headings for this part run up to the G column. x + posiciones[7]
                             // is 480.
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "PERSONA ", x + 2, y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "#Patronal ", x + posiciones[0], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "Cuenta ", x + posiciones[1], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " A", x + posiciones[2], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " B", x + posiciones[3], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " C", x + posiciones[4], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " D", x + posiciones[5], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " E", x + posiciones[6], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " F", x + posiciones[7], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " G", x + posiciones[7], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "PERSONA ", x + 2, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "#Patronal ", x + posiciones[0], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "Cuenta ", x + posiciones[1], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " A", x + posiciones[2], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " B", x + posiciones[3], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " C", x + posiciones[4], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " D", x + posiciones[5], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " E", x + posiciones[6], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " F", x + posiciones[7], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " G", x + posiciones[7], y, 0);
                             bool reinici = false;
                             y -= 15;
                             int cuanto = 0;
@@ -740,16 +740,16 @@ namespace GarveMex
                                         cuanto++;
                                         i++;
                                         y -= 15;
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 1].ToString(), x + 2, y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 2].ToString(), x + posiciones[0], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 3].ToString(), x + posiciones[1], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 4].ToString(), x + posiciones[2], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 5].ToString(), x + posiciones[3], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 6].ToString(), x + posiciones[4], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 7].ToString(), x + posiciones[5], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 8].ToString(), x + posiciones[6], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 9].ToString(), x + posiciones[7], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 10].ToString(), x + posiciones[3], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 1].ToString(), x + 2, y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 2].ToString(), x + posiciones[0], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 3].ToString(), x + posiciones[1], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 4].ToString(), x + posiciones[2], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 5].ToString(), x + posiciones[3], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 6].ToString(), x + posiciones[4], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 7].ToString(), x + posiciones[5], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 8].ToString(), x + posiciones[6], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 9].ToString(), x + posiciones[7], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 10].ToString(), x + posiciones[3], y, 0);
 
 
                                         // Ten removals at the same index shift out the entries
@@ -766,7 +766,7 @@ namespace GarveMex
                                         dat.RemoveAt(j);
                                         y -= 4;
                                         cb.SetFontAndSize(f_cn, 8.5f);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, "________________________________" +
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, "________________________________" +
                                             "____________________________________________________________________________________________", x, y, 0);
                                         y -= 4;
                                         reinici = true;
@@ -794,9 +794,9 @@ namespace GarveMex
                             {
 
                                 cb.SetFontAndSize(f_cn, 15);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
 
 
                             }
@@ -891,17 +891,17 @@ namespace GarveMex
 
                             cb.BeginText();
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
 
                             y -= espacio * 2.5f;
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "  PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "  PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
 
 
                             y -= espacio * 2;
 
                             cb.SetFontAndSize(f_cn, 12f);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, decla, 180, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, decla, 180, y, 0);
 
 
                             y -= espacio * 2.5f;
@@ -912,13 +912,13 @@ namespace GarveMex
 
                             // The first heading here is NOMBRE, not PERSONA. Four lettered columns
                             // follow #Patronal and Cuenta.
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "NOMBRE ", x + 2, y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "#Patronal ", x + posiciones[0], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "Cuenta ", x + posiciones[1], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " A", x + posiciones[2], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " B", x + posiciones[3], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " C ", x + posiciones[4], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " D", x + posiciones[5], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "NOMBRE ", x + 2, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "#Patronal ", x + posiciones[0], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "Cuenta ", x + posiciones[1], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " A", x + posiciones[2], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " B", x + posiciones[3], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " C ", x + posiciones[4], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " D", x + posiciones[5], y, 0);
                             bool reinici = false;
                             y -= 15;
                             int cuanto = 0;
@@ -941,14 +941,14 @@ namespace GarveMex
                                         cuanto++;
                                         i++;
                                         y -= 15;
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 1].ToString(), x + 2, y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 2].ToString(), x + posiciones[0], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 3].ToString(), x + posiciones[1], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 1].ToString(), x + 2, y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 2].ToString(), x + posiciones[0], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 3].ToString(), x + posiciones[1], y, 0);
                                         cb.SetFontAndSize(f_cn, 7f);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 4].ToString(), x + posiciones[2], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 5].ToString(), x + posiciones[3], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 6].ToString(), x + posiciones[4], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 7].ToString(), x + posiciones[5], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 4].ToString(), x + posiciones[2], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 5].ToString(), x + posiciones[3], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 6].ToString(), x + posiciones[4], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 7].ToString(), x + posiciones[5], y, 0);
 
 
                                         // Seven removals at j take out the entries that started at
@@ -963,7 +963,7 @@ namespace GarveMex
 
                                         y -= 4;
                                         cb.SetFontAndSize(f_cn, 8.5f);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, "________________________________" +
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, "________________________________" +
                                             "____________________________________________________________________________________________", x, y, 0);
                                         y -= 4;
                                         reinici = true;
@@ -987,9 +987,9 @@ namespace GarveMex
                             {
 
                                 cb.SetFontAndSize(f_cn, 15);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
 
 
                             }
@@ -1083,16 +1083,16 @@ namespace GarveMex
 
                             cb.BeginText();
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
 
                             y -= espacio * 2.5f;
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "  PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "  PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
 
                             y -= espacio * 2;
 
                             cb.SetFontAndSize(f_cn, 12f);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, decla, 180, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, decla, 180, y, 0);
 
 
                             y -= espacio * 2.5f;
@@ -1101,11 +1101,11 @@ namespace GarveMex
 
                             // Only two lettered columns follow #Patronal and Cuenta, so each row
                             // draws five fields.
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "NOMBRE ", x + 2, y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "#Patronal ", x + posiciones[0], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "Cuenta ", x + posiciones[1], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " A", x + posiciones[2], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " B", x + posiciones[3], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "NOMBRE ", x + 2, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "#Patronal ", x + posiciones[0], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "Cuenta ", x + posiciones[1], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " A", x + posiciones[2], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " B", x + posiciones[3], y, 0);
                             bool reinici = false;
                             y -= 15;
                             int cuanto = 0;
@@ -1126,11 +1126,11 @@ namespace GarveMex
                                         cuanto++;
                                         i++;
                                         y -= 15;
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 1].ToString(), x + 2, y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 2].ToString(), x + posiciones[0], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 3].ToString(), x + posiciones[1], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 4].ToString(), x + posiciones[2], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 5].ToString(), x + posiciones[3], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 1].ToString(), x + 2, y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 2].ToString(), x + posiciones[0], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 3].ToString(), x + posiciones[1], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 4].ToString(), x + posiciones[2], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 5].ToString(), x + posiciones[3], y, 0);
 
 
                                         // Seven removals match the seven entries stored per record
@@ -1144,7 +1144,7 @@ namespace GarveMex
                                         dat.RemoveAt(j);
                                         y -= 4;
                                         cb.SetFontAndSize(f_cn, 8.5f);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, "________________________________" +
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, "________________________________" +
                                             "____________________________________________________________________________________________", x, y, 0);
                                         y -= 4;
                                         reinici = true;
@@ -1163,14 +1163,14 @@ namespace GarveMex
                             }
 
                             cb.SetFontAndSize(f_cn, 7f);
-                            cb.Esenatextoalineado(Element.ALIGN_RIGHT, m.Company, w - 25, h - h + 29, 0);
+                            cb.ShowTextAligned(Element.ALIGN_RIGHT, m.Company, w - 25, h - h + 29, 0);
                             if (!datasalidasyactivado)
                             {
 
                                 cb.SetFontAndSize(f_cn, 15);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
 
 
                             }
@@ -1279,29 +1279,29 @@ namespace GarveMex
 
                             cb.BeginText();
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
 
                             y -= espacio * 2.5f;
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "  PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "  PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
 
                             y -= espacio * 2;
 
                             cb.SetFontAndSize(f_cn, 12f);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, decla, 180, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, decla, 180, y, 0);
 
 
                             y -= espacio * 2.5f;
                             x = 20;
                             cb.SetFontAndSize(f_cn, 7);
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "PROPIEDAD ", x + 2, y -= 15, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " A", x + posiciones[0], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " B", x + posiciones[1], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " C ", x + posiciones[2], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " D", x + posiciones[3], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " E", x + posiciones[4], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " F", x + posiciones[5], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "PROPIEDAD ", x + 2, y -= 15, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " A", x + posiciones[0], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " B", x + posiciones[1], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " C ", x + posiciones[2], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " D", x + posiciones[3], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " E", x + posiciones[4], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " F", x + posiciones[5], y, 0);
                             bool reinici = false;
                             y -= 15;
                             int cuanto = 0;
@@ -1331,14 +1331,14 @@ namespace GarveMex
                                         {
                                             dddd = dddd.Remove(30);
                                         }
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dddd, x + 2, y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dddd, x + 2, y, 0);
                                         cb.SetFontAndSize(f_cn, 7f);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 2].ToString(), x + posiciones[0], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 3].ToString(), x + posiciones[1], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 4].ToString(), x + posiciones[2], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 5].ToString(), x + posiciones[3], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 6].ToString(), x + posiciones[4], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 7].ToString(), x + posiciones[5], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 2].ToString(), x + posiciones[0], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 3].ToString(), x + posiciones[1], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 4].ToString(), x + posiciones[2], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 5].ToString(), x + posiciones[3], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 6].ToString(), x + posiciones[4], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 7].ToString(), x + posiciones[5], y, 0);
 
 
                                         // Ten removals match the ten entries stored per record in
@@ -1355,7 +1355,7 @@ namespace GarveMex
                                         dat.RemoveAt(j);
                                         y -= 4;
                                         cb.SetFontAndSize(f_cn, 8.5f);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, "________________________________" +
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, "________________________________" +
                                             "____________________________________________________________________________________________", x, y, 0);
                                         y -= 4;
                                         reinici = true;
@@ -1375,15 +1375,15 @@ namespace GarveMex
                             }
 
                             cb.SetFontAndSize(f_cn, 7f);
-                            cb.Esenatextoalineado(Element.ALIGN_RIGHT, m.Company, w - 25, h - h + 29, 0);
+                            cb.ShowTextAligned(Element.ALIGN_RIGHT, m.Company, w - 25, h - h + 29, 0);
 
                             if (!datasalidasyactivado)
                             {
 
                                 cb.SetFontAndSize(f_cn, 15);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
 
 
                             }
@@ -1498,16 +1498,16 @@ namespace GarveMex
 
                             cb.BeginText();
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
 
                             y -= espacio * 2.5f;
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "  PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "  PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
 
                             y -= espacio * 2;
 
                             cb.SetFontAndSize(f_cn, 12f);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, decla, 180, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, decla, 180, y, 0);
 
 
                             y -= espacio * 2.5f;
@@ -1516,16 +1516,16 @@ namespace GarveMex
                             // 7. The lettered columns use the widened posiciones values.
                             cb.SetFontAndSize(f_cn, 6f);
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "PROPIEDAD ", x + 2, y -= 15, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "PROPIEDAD ", x + 2, y -= 15, 0);
 
                             cb.SetFontAndSize(f_cn, 7);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " A", x + posiciones[0], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " B", x + posiciones[1], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " C ", x + posiciones[2], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " D", x + posiciones[3], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " E", x + posiciones[4], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " F", x + posiciones[5], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " G", x + posiciones[6], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " A", x + posiciones[0], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " B", x + posiciones[1], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " C ", x + posiciones[2], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " D", x + posiciones[3], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " E", x + posiciones[4], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " F", x + posiciones[5], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " G", x + posiciones[6], y, 0);
                             bool reinici = false;
                             y -= 15;
 
@@ -1553,18 +1553,18 @@ namespace GarveMex
                                         {
                                             dddd = dddd.Remove(30);
                                         }
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dddd, x + 2, y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dddd, x + 2, y, 0);
 
                                         // The amount fields are drawn at 8.5 points, larger than
                                         // the 6-point description before them.
                                         cb.SetFontAndSize(f_cn, 8.5f);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 2].ToString(), x + posiciones[0], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 3].ToString(), x + posiciones[1], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 4].ToString(), x + posiciones[2], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 5].ToString(), x + posiciones[3], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 6].ToString(), x + posiciones[4], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 7].ToString(), x + posiciones[5], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, dat[j + 8].ToString(), x + posiciones[6], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 2].ToString(), x + posiciones[0], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 3].ToString(), x + posiciones[1], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 4].ToString(), x + posiciones[2], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 5].ToString(), x + posiciones[3], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 6].ToString(), x + posiciones[4], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 7].ToString(), x + posiciones[5], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 8].ToString(), x + posiciones[6], y, 0);
 
                                         dat.RemoveAt(j);
                                         dat.RemoveAt(j);
@@ -1579,7 +1579,7 @@ namespace GarveMex
                                         
                                         y -= 4;
                                         cb.SetFontAndSize(f_cn, 8.5f);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, "________________________________" +
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, "________________________________" +
                                             "____________________________________________________________________________________________", x, y, 0);
                                         y -= 4;
                                         reinici = true;
@@ -1598,15 +1598,15 @@ namespace GarveMex
                             }
 
                             cb.SetFontAndSize(f_cn, 7f);
-                            cb.Esenatextoalineado(Element.ALIGN_RIGHT, m.Company, w - 25, h - h + 29, 0);
+                            cb.ShowTextAligned(Element.ALIGN_RIGHT, m.Company, w - 25, h - h + 29, 0);
 
                             if (!datasalidasyactivado)
                             {
 
                                 cb.SetFontAndSize(f_cn, 15);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
 
 
                             }
@@ -1705,16 +1705,16 @@ namespace GarveMex
 
                             cb.BeginText();
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " " + heding[28], velep, velace, 0);
 
                             y -= espacio * 2.5f;
 
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "  PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "  PARA EL AÑO CONTRIBUTIVO " + Ano, x + 3, y, 0);
 
                             y -= espacio * 2;
 
                             cb.SetFontAndSize(f_cn, 12f);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, decla, 180, y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, decla, 180, y, 0);
 
 
                             y -= espacio * 2.5f;
@@ -1726,14 +1726,14 @@ namespace GarveMex
 
                             // The headings take two lines, 15 points apart, matching the two lines
                             // drawn for each record. y ends at 620.3 after the step below.
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "Nombre ", x + 2, y -= 15, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, "Fecha Nac", x + posiciones[2], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " Parentesco", x + posiciones[3], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " Seguro Social ", x + posiciones[4], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " Institucion", x + posiciones[5], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " Numero Cuenta", x + posiciones[7], y, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " #Patronal", x, y -= 15, 0);
-                            cb.Esenatextoalineado(Element.ALIGN_LEFT, " Aportacion", x + posiciones[2], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "Nombre ", x + 2, y -= 15, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, "Fecha Nac", x + posiciones[2], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " Parentesco", x + posiciones[3], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " Seguro Social ", x + posiciones[4], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " Institucion", x + posiciones[5], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " Numero Cuenta", x + posiciones[7], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " #Patronal", x, y -= 15, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " Aportacion", x + posiciones[2], y, 0);
                             bool reinici = false;
                             y -= 15;
                             int cuanto = 0;
@@ -1759,14 +1759,14 @@ namespace GarveMex
                                         // Each value is drawn after its own label. The second line
                                         // is started by the y -= 15 inside the Numero Cuenta call,
                                         // and the next two fields are drawn on that line.
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, "Nombre " + dat[j + 1].ToString(), x + 2, y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, "Fecha Nac " + dat[j + 2].ToString(), x + posiciones[1], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, " Parentesco " + dat[j + 3].ToString(), x + posiciones[3], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, " Seguro Social " + dat[j + 4].ToString(), x + posiciones[5], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, " Institucion " + dat[j + 5].ToString(), x + posiciones[7], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, " Numero Cuenta " + dat[j + 6].ToString(), x, y -= 15, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, " #Patronal " + dat[j + 7].ToString(), x + posiciones[1], y, 0);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, " Aportacion " + dat[j + 8].ToString(), x + posiciones[3], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, "Nombre " + dat[j + 1].ToString(), x + 2, y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, "Fecha Nac " + dat[j + 2].ToString(), x + posiciones[1], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, " Parentesco " + dat[j + 3].ToString(), x + posiciones[3], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, " Seguro Social " + dat[j + 4].ToString(), x + posiciones[5], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, " Institucion " + dat[j + 5].ToString(), x + posiciones[7], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, " Numero Cuenta " + dat[j + 6].ToString(), x, y -= 15, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, " #Patronal " + dat[j + 7].ToString(), x + posiciones[1], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, " Aportacion " + dat[j + 8].ToString(), x + posiciones[3], y, 0);
 
                                         dat.RemoveAt(j);
                                         dat.RemoveAt(j);
@@ -1779,7 +1779,7 @@ namespace GarveMex
                                         dat.RemoveAt(j);
                                         y -= 4;
                                         cb.SetFontAndSize(f_cn, 8.5f);
-                                        cb.Esenatextoalineado(Element.ALIGN_LEFT, "________________________________" +
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, "________________________________" +
                                             "____________________________________________________________________________________________", x, y, 0);
                                         y -= 4;
                                         reinici = true;
@@ -1798,15 +1798,15 @@ namespace GarveMex
                             }
 
                             cb.SetFontAndSize(f_cn, 7f);
-                            cb.Esenatextoalineado(Element.ALIGN_RIGHT, m.Company, w - 25, h - h + 29, 0);
+                            cb.ShowTextAligned(Element.ALIGN_RIGHT, m.Company, w - 25, h - h + 29, 0);
 
                             if (!datasalidasyactivado)
                             {
 
                                 cb.SetFontAndSize(f_cn, 15);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
-                                cb.Esenatextoalineado(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 652, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 400, 0);
+                                cb.ShowTextAligned(Element.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - 200, 0);
 
 
                             }

@@ -149,22 +149,22 @@ namespace GarveMex
                         altolinea2 = 30;
                         altolinea = 670;                        
                         if (tIp == 1) { altolinea = altolinea - 8.0f; }
-                        cb.Esenatextoalineado(0, heding[24], altolinea2, altolinea, 0);
-                        cb.Esenatextoalineado(0, heding[23], altolinea2 + 90.0f, altolinea, 0);
+                        cb.ShowTextAligned(0, heding[24], altolinea2, altolinea, 0);
+                        cb.ShowTextAligned(0, heding[23], altolinea2 + 90.0f, altolinea, 0);
                         altolinea2 = 146;
-                        cb.Esenatextoalineado(0, heding[22], altolinea2, altolinea, 0);
-                        cb.Esenatextoalineado(0, heding[29], altolinea2 + 73.0f, altolinea, 0);
+                        cb.ShowTextAligned(0, heding[22], altolinea2, altolinea, 0);
+                        cb.ShowTextAligned(0, heding[29], altolinea2 + 73.0f, altolinea, 0);
                         // The row drops 12.1 × 2.9 = 35.09, from 670 to 634.91. The three address
                         // lines heding[4], heding[5] and heding[76] + heding[74] go 9 points apart
                         // below that.
                         altolinea = altolinea - (sebajatodo * 2.9f);
                         altolinea2 = 40;
-                        cb.Esenatextoalineado(0, heding[4], altolinea2, altolinea, 0);
-                        cb.Esenatextoalineado(0, heding[5], altolinea2, altolinea - 9.0f, 0);
-                        cb.Esenatextoalineado(0, heding[76] + " " + heding[74], altolinea2, altolinea - 18.0f, 0);
+                        cb.ShowTextAligned(0, heding[4], altolinea2, altolinea, 0);
+                        cb.ShowTextAligned(0, heding[5], altolinea2, altolinea - 9.0f, 0);
+                        cb.ShowTextAligned(0, heding[76] + " " + heding[74], altolinea2, altolinea - 18.0f, 0);
                         // The c.FormatZZ65 result from heding[6] and heding[83] is placed at x
                         // 238, 24 points below the row.
-                        cb.Esenatextoalineado(0, c.FormatZZ65(heding[6], heding[83]), altolinea2 + 198.0f, altolinea - 24.0f, 0);
+                        cb.ShowTextAligned(0, c.FormatZZ65(heding[6], heding[83]), altolinea2 + 198.0f, altolinea - 24.0f, 0);
                         // A drop of 12.1 × 4.9 = 59.29 gives 575.62 for tIp other than 1; tIp 1
                         // adds 2 back. The 7.5 font applies from here on.
                         altolinea = altolinea - (sebajatodo * 4.9f);
@@ -174,10 +174,10 @@ namespace GarveMex
                             altolinea = altolinea + 2.0f;
                         }
                         altolinea2 = 30;
-                        cb.Esenatextoalineado(0, heding[43] + "  " + heding[59], altolinea2, altolinea, 0);
+                        cb.ShowTextAligned(0, heding[43] + "  " + heding[59], altolinea2, altolinea, 0);
                         altolinea2 = 132;
-                        cb.Esenatextoalineado(0, heding[44], altolinea2, altolinea, 0);
-                        cb.Esenatextoalineado(0, heding[45], altolinea2 + 75.0f, altolinea, 0);
+                        cb.ShowTextAligned(0, heding[44], altolinea2, altolinea, 0);
+                        cb.ShowTextAligned(0, heding[45], altolinea2 + 75.0f, altolinea, 0);
                         // The second address block starts 14.52 (12.1 × 1.2) plus 5 lower, so
                         // 575.62 becomes 556.1. It holds heding[7], heding[8] and heding[75] +
                         // heding[77], again 9 points apart.
@@ -190,14 +190,14 @@ namespace GarveMex
 
                         altolinea2 = 40;
                         altolinea = altolinea - 5.0f;
-                        cb.Esenatextoalineado(0, heding[7], altolinea2, altolinea, 0);
-                        cb.Esenatextoalineado(0, heding[8], altolinea2, altolinea - 9.0f, 0);
-                        cb.Esenatextoalineado(0, heding[75] + " " + heding[77], altolinea2, altolinea - 18.0f, 0);//Zip
+                        cb.ShowTextAligned(0, heding[7], altolinea2, altolinea, 0);
+                        cb.ShowTextAligned(0, heding[8], altolinea2, altolinea - 9.0f, 0);
+                        cb.ShowTextAligned(0, heding[75] + " " + heding[77], altolinea2, altolinea - 18.0f, 0);//Zip
                         if (!sybasio)
                         {
                             // This uses the same formatter with heding[3] and heding[84], placed
                             // 18 points below the row instead of 24.
-                            cb.Esenatextoalineado(0, c.FormatZZ65(heding[3], heding[84]), altolinea2 + 198.0f, altolinea - 18.0f, 0);
+                            cb.ShowTextAligned(0, c.FormatZZ65(heding[3], heding[84]), altolinea2 + 198.0f, altolinea - 18.0f, 0);
                         }
 
                         // The right column restarts at y 670 (664 for tIp 1) with x near 310 to
@@ -209,35 +209,35 @@ namespace GarveMex
                         {
                             altolinea = altolinea - 6.0f; postexto = postexto - 0.0f;
                         }
-                        cb.Esenatextoalineado(0, heding[28], postexto, altolinea, 0);									//tipo de licencia
+                        cb.ShowTextAligned(0, heding[28], postexto, altolinea, 0);									//tipo de licencia
                         post1 = 310.5f;
                         // The date line is 21.78 lower, at 648.22. heding[40] sits at x 310.5 and
                         // heding[41] at 330.5 (2 × Yyposicion = 20 added). heding[42] goes 17
                         // further plus 3, at 350.5.
                         altolinea = altolinea - (sebajatodo * 1.8f); postexto = 310.5f; sumader = postexto;
-                        cb.Esenatextoalineado(0, heding[40], postexto, altolinea, 0);									//ano mes dia
+                        cb.ShowTextAligned(0, heding[40], postexto, altolinea, 0);									//ano mes dia
                         sumader = sumader + (Yyposicion * 2);
                         postexto = sumader;
-                        cb.Esenatextoalineado(0, heding[41], postexto, altolinea, 0);
+                        cb.ShowTextAligned(0, heding[41], postexto, altolinea, 0);
                         sumader = sumader + 17;
                         postexto = sumader;
-                        cb.Esenatextoalineado(0, heding[42], postexto + 3, altolinea, 0);
+                        cb.ShowTextAligned(0, heding[42], postexto + 3, altolinea, 0);
 
                         // The next row is 26.62 lower, at 621.6, and is drawn 2 below that.
                         // sumaySerial only carries the index 46.
                         altolinea = altolinea - (sebajatodo * 2.2f); sumaySerial = 46;
                         postexto = 315;
-                        cb.Esenatextoalineado(0, heding[sumaySerial], postexto, altolinea - 2.0f, 0);
+                        cb.ShowTextAligned(0, heding[sumaySerial], postexto, altolinea - 2.0f, 0);
 
                         // The row drops 22.99 to 598.61. Three parts go at x 309.5, 336.5 (309.5 +
                         // 21 + 6) and 365.5, all 2 above the row.
                         altolinea = altolinea - (sebajatodo * 1.9f);
                         postexto = 309.5f;
-                        cb.Esenatextoalineado(0, heding[47], postexto, altolinea + 2.0f, 0);							//jurisdiccion
+                        cb.ShowTextAligned(0, heding[47], postexto, altolinea + 2.0f, 0);							//jurisdiccion
                         postexto = postexto + (Yyposicion * 2.1f);
-                        cb.Esenatextoalineado(0, heding[48], postexto + 6.0f, altolinea + 2.0f, 0);						//Seccion
+                        cb.ShowTextAligned(0, heding[48], postexto + 6.0f, altolinea + 2.0f, 0);						//Seccion
                         postexto = postexto + 35;
-                        cb.Esenatextoalineado(0, heding[49], postexto, altolinea + 2.0f, 0);							//folio
+                        cb.ShowTextAligned(0, heding[49], postexto, altolinea + 2.0f, 0);							//folio
 
                         // The row is 24.2 lower, at 574.41, and fields start at x 318. The second
                         // field on each of the next two lines goes 29 to the right, at 347.
@@ -249,25 +249,25 @@ namespace GarveMex
                         {
                             altolinea = altolinea + 0.0f; postexto = postexto - 0.0f;
                         }
-                        cb.Esenatextoalineado(0, heding[1], postexto, altolinea + 1, 0);
+                        cb.ShowTextAligned(0, heding[1], postexto, altolinea + 1, 0);
                         string p1 = heding[25];
                         // Each dash in heding[25] becomes two spaces, so "12-34" prints as "12
                         // 34" and the parts are spread apart.
                         p1 = p1.Replace("-", "  ");
-                        cb.Esenatextoalineado(0, p1, postexto + 29, altolinea + 1, 0);
+                        cb.ShowTextAligned(0, p1, postexto + 29, altolinea + 1, 0);
 
                         altolinea = altolinea - (sebajatodo * 1.9f);
-                        cb.Esenatextoalineado(0, heding[2], postexto, altolinea - 2.0f, 0);							//telefono
+                        cb.ShowTextAligned(0, heding[2], postexto, altolinea - 2.0f, 0);							//telefono
                         p1 = heding[26];
                         p1 = p1.Replace("-", "  ");
-                        cb.Esenatextoalineado(0, p1, postexto + 29, altolinea - 2.0f, 0);  //ID Local
+                        cb.ShowTextAligned(0, p1, postexto + 29, altolinea - 2.0f, 0);  //ID Local
 
                         cb.SetFontAndSize(bfTimes1, 7.0f);
                         altolinea = altolinea - (sebajatodo * 1.9f);
                         post1 = 100.0f;
                         // heding[27] sits alone in 7-point type at x 100, one more 22.99 step down
                         // (528.43 with tIp other than 1).
-                        cb.Esenatextoalineado(0, heding[27], post1, altolinea, 0);									//licenciadas para
+                        cb.ShowTextAligned(0, heding[27], post1, altolinea, 0);									//licenciadas para
 
                     // The text object is closed before the ellipses are drawn, because the marks
                     // are drawn as paths rather than text.
@@ -454,7 +454,7 @@ namespace GarveMex
                     cb.BeginText();
                     // Mybase[41] is printed beside the third pair at x 304.5, y 485.64 (row 483.64
                     // plus 2).
-                    cb.Esenatextoalineado(0, Mybase[41], post1 + 231f, sumaderestarpos2 + 2f, 0);
+                    cb.ShowTextAligned(0, Mybase[41], post1 + 231f, sumaderestarpos2 + 2f, 0);
                     cb.EndText();
 
                     sumaderestarpos2 = sumaderestarpos2 - (sebajatodo * 0.8f);
@@ -567,7 +567,7 @@ namespace GarveMex
                         cb.Stroke();
                     }
                     cb.BeginText();
-                    cb.Esenatextoalineado(0, Mybase[54], post1 + 55f, sumaderestarpos2, 0);
+                    cb.ShowTextAligned(0, Mybase[54], post1 + 55f, sumaderestarpos2, 0);
                     cb.EndText();
 
                     sumaderestarpos2 = 342;
@@ -711,8 +711,8 @@ namespace GarveMex
                         if (tIp == 1) { sumaderestarpos2 = sumaderestarpos2 + 8.0f; }
                         // Entries 1, 2, 6 and 7 are joined by single spaces at x 50, y 114 (122
                         // for tIp 1), with entry 3 at x 315 on the same line.
-                        cb.Esenatextoalineado(0, MYARTEICULO[1] + " " + MYARTEICULO[2] + " " + MYARTEICULO[6] + " " + MYARTEICULO[7], 50, sumaderestarpos2, 0);   //BEGIN ADDLIC
-                        cb.Esenatextoalineado(0, MYARTEICULO[3], 315, sumaderestarpos2, 0);
+                        cb.ShowTextAligned(0, MYARTEICULO[1] + " " + MYARTEICULO[2] + " " + MYARTEICULO[6] + " " + MYARTEICULO[7], 50, sumaderestarpos2, 0);   //BEGIN ADDLIC
+                        cb.ShowTextAligned(0, MYARTEICULO[3], 315, sumaderestarpos2, 0);
                         cb.EndText();
                         sumaderestarpos2 = 99;
                         post1 = 383;
@@ -728,7 +728,7 @@ namespace GarveMex
                         }
                         cb.BeginText();
                         int cerot = 12;
-                        cb.Esenatextoalineado(0, MYARTEICULO[cerot], post1 + 24, sumaderestarpos2 - 5, 0);
+                        cb.ShowTextAligned(0, MYARTEICULO[cerot], post1 + 24, sumaderestarpos2 - 5, 0);
                         cb.EndText();
 
                         sumaderestarpos2 = 83.5f;
@@ -763,8 +763,8 @@ namespace GarveMex
                     {
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(bf22, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90f);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90f);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90f);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90f);
 
                     }
                     // When the output is neither final nor student, five rows of BORRADOR go at x
@@ -773,11 +773,11 @@ namespace GarveMex
                     if (!datasalidasyactivado)
                     {
                         cb.SetFontAndSize(bfTimes1, 15);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, height - 652, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, height - 500, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, height - 400, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, height - 252, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, height - 100, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, height - 652, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, height - 500, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, height - 400, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, height - 252, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, height - 100, 0);
                     }
                 }
                 cb.SetFontAndSize(bf22, 6f);
@@ -855,17 +855,17 @@ namespace GarveMex
                 float sinmover = altolinea3;
                 cb.BeginText();
                 cb.SetFontAndSize(bfTimes1, 6);
-                cb.Esenatextoalineado(0, datas[27], altolinea3, altolinea, 0);
+                cb.ShowTextAligned(0, datas[27], altolinea3, altolinea, 0);
                 altolinea3 = altolinea3 + 30.0f;
-                cb.Esenatextoalineado(0, datas[28], altolinea3, altolinea, 0);
+                cb.ShowTextAligned(0, datas[28], altolinea3, altolinea, 0);
                 altolinea3 = altolinea3 + 40.0f;
-                cb.Esenatextoalineado(0, datas[29], altolinea3, altolinea, 0);
+                cb.ShowTextAligned(0, datas[29], altolinea3, altolinea, 0);
                 altolinea3 = altolinea3 + 50.0f;
-                cb.Esenatextoalineado(0, datas[30], altolinea3, altolinea, 0);
+                cb.ShowTextAligned(0, datas[30], altolinea3, altolinea, 0);
                 altolinea3 = altolinea3 + 33.0f;
-                cb.Esenatextoalineado(0, datas[31], altolinea3, altolinea, 0);
+                cb.ShowTextAligned(0, datas[31], altolinea3, altolinea, 0);
                 altolinea3 = altolinea3 + 40.0f;
-                cb.Esenatextoalineado(0, datas[32], altolinea3, altolinea, 0);
+                cb.ShowTextAligned(0, datas[32], altolinea3, altolinea, 0);
                 cb.SetFontAndSize(bfTimes1, 9);
                 altolinea = altolinea - 10f;
                 altolinea3 = sinmover;
@@ -877,10 +877,10 @@ namespace GarveMex
                 //FECHA DE PRIMERA LICENCIA                
                 altolinea2 = altolinea2 - 460.0f;
                 altolinea4 = altolinea4 - 120.0f;
-                cb.Esenatextoalineado(0, datas[13], altolinea2, altolinea4, 0);
+                cb.ShowTextAligned(0, datas[13], altolinea2, altolinea4, 0);
                 float sindcho7 = altolinea2 + 170.0f;
                 float sindcho8 = altolinea4;
-                cb.Esenatextoalineado(0, heding[78], sindcho7 - 20f, sindcho8, 0);
+                cb.ShowTextAligned(0, heding[78], sindcho7 - 20f, sindcho8, 0);
 
                 cb.EndText();
                 // datas[15], [16] and [17] are marked across one row at x width-215.5, then +66.5
@@ -930,40 +930,40 @@ namespace GarveMex
                 // The left block starts with datas[1] at x width-588, y height-168 in 8.5-point
                 // type. In 7-point type follow two spaces at height-183, datas[24] at height-203
                 // and datas[25] at height-218.
-                cb.Esenatextoalineado(0, datas[1], altolinea - 380, altolinea5 + 80, 0);
+                cb.ShowTextAligned(0, datas[1], altolinea - 380, altolinea5 + 80, 0);
                 cb.SetFontAndSize(bfTimes1, 7.0f);
-                cb.Esenatextoalineado(0, "  ", altolinea - 380, altolinea5 + 65, 0);
-                cb.Esenatextoalineado(0, datas[24], altolinea - 380, altolinea5 + 45, 0);
-                cb.Esenatextoalineado(0, datas[25], altolinea - 380, altolinea5 + 30, 0);
+                cb.ShowTextAligned(0, "  ", altolinea - 380, altolinea5 + 65, 0);
+                cb.ShowTextAligned(0, datas[24], altolinea - 380, altolinea5 + 45, 0);
+                cb.ShowTextAligned(0, datas[25], altolinea - 380, altolinea5 + 30, 0);
                 cb.SetFontAndSize(bfTimes1, 8.5f);
                 // The right-hand values use mode 2 at x width-208, starting at y height-248.
                 // datas[2] to datas[5] are 30.25 (12.1 × 2.5) apart, then 26.62 steps follow, and
                 // datas[12] comes after a final 24.2 step.
-                cb.Esenatextoalineado(2, datas[2], altolinea, altolinea4, 0);
+                cb.ShowTextAligned(2, datas[2], altolinea, altolinea4, 0);
                 altolinea4 = altolinea4 - (sebajatodo * 2.5f);
-                cb.Esenatextoalineado(2, datas[3], altolinea, altolinea4, 0);
+                cb.ShowTextAligned(2, datas[3], altolinea, altolinea4, 0);
                 altolinea4 = altolinea4 - (sebajatodo * 2.5f);
-                cb.Esenatextoalineado(2, datas[4], altolinea, altolinea4, 0);
+                cb.ShowTextAligned(2, datas[4], altolinea, altolinea4, 0);
                 altolinea4 = altolinea4 - (sebajatodo * 2.5f);
-                cb.Esenatextoalineado(2, datas[5], altolinea, altolinea4, 0);
+                cb.ShowTextAligned(2, datas[5], altolinea, altolinea4, 0);
                 altolinea4 = altolinea4 - (sebajatodo * 2.2f);
-                cb.Esenatextoalineado(2, datas[6], altolinea, altolinea4, 0);
+                cb.ShowTextAligned(2, datas[6], altolinea, altolinea4, 0);
                 altolinea4 = altolinea4 - (sebajatodo * 2.2f);
                 // datas[7] and datas[8] are moved 170 to the right, and x returns for datas[9]
                 // onward.
                 altolinea = altolinea + 170.0f;
-                cb.Esenatextoalineado(2, datas[7], altolinea, altolinea4, 0);
+                cb.ShowTextAligned(2, datas[7], altolinea, altolinea4, 0);
                 altolinea4 = altolinea4 - (sebajatodo * 2.2f);
-                cb.Esenatextoalineado(2, datas[8], altolinea, altolinea4, 0);
+                cb.ShowTextAligned(2, datas[8], altolinea, altolinea4, 0);
                 altolinea = altolinea - 170.0f;
                 altolinea4 = altolinea4 - (sebajatodo * 2.2f);
-                cb.Esenatextoalineado(2, datas[9], altolinea, altolinea4, 0);
+                cb.ShowTextAligned(2, datas[9], altolinea, altolinea4, 0);
                 altolinea4 = altolinea4 - (sebajatodo * 2.2f);
-                cb.Esenatextoalineado(2, datas[10], altolinea, altolinea4, 0);
+                cb.ShowTextAligned(2, datas[10], altolinea, altolinea4, 0);
                 altolinea4 = altolinea4 - (sebajatodo * 2.2f);
-                cb.Esenatextoalineado(2, datas[11], altolinea, altolinea4, 0);
+                cb.ShowTextAligned(2, datas[11], altolinea, altolinea4, 0);
                 altolinea4 = altolinea4 - (sebajatodo * 2.0f);
-                cb.Esenatextoalineado(2, datas[12], altolinea, altolinea4, 0);
+                cb.ShowTextAligned(2, datas[12], altolinea, altolinea4, 0);
                 cb.EndText();
 
                 float nuevo1x = width;
@@ -982,7 +982,7 @@ namespace GarveMex
                 cb.SetFontAndSize(bfTimes1, 6);
                 // c.Company goes at x width-20, y 17 (height - height cancels out), in 6-point
                 // type.
-                cb.Esenatextoalineado(2, c.Company, width - 20, height - height + 17, 0);
+                cb.ShowTextAligned(2, c.Company, width - 20, height - height + 17, 0);
                 cb.EndText();
                 // This is the same student banner as in the credit form, and it also sets
                 // datasalidasyactivado so the VOID stamp is skipped.
@@ -991,8 +991,8 @@ namespace GarveMex
                     datasalidasyactivado = true;
                     cb.SetFontAndSize(bf2, 17);
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90f);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90f);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90f);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90f);
                     cb.EndText();
                 }
                 // Otherwise a single 170-point VOID goes at x width-20, y height-352.
@@ -1000,7 +1000,7 @@ namespace GarveMex
                 {
                     cb.SetFontAndSize(bfTimes1, 170);
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "VOID", width - 20, height - 352, 0);
+                    cb.ShowTextAligned(2, "VOID", width - 20, height - 352, 0);
                     cb.EndText();
                 }
 

@@ -314,7 +314,7 @@ namespace GarveMex
                             p = 712f;
                             cb.SetFontAndSize(helvetica, 6f);
                             string basio = "";
-                            cb.Esenatextoalineado(0, heding[12], exr, p, 0f);
+                            cb.ShowTextAligned(0, heding[12], exr, p, 0f);
                             exr += 30;
                             if (tIp == 1)
                             { exr -= 7; }
@@ -326,17 +326,17 @@ namespace GarveMex
                             {
                                 basio = "";
                             }
-                            cb.Esenatextoalineado(0, basio, exr, p, 0f);
+                            cb.ShowTextAligned(0, basio, exr, p, 0f);
                             exr += 42;
                             if (tIp == 1)
                             { exr -= 14; }
-                            cb.Esenatextoalineado(0, heding[14], exr, p, 0f);
+                            cb.ShowTextAligned(0, heding[14], exr, p, 0f);
                             exr += 62;
 
 
                             if (tIp == 1)
                             { exr += 6; }
-                            cb.Esenatextoalineado(0, heding[21], exr, p, 0f);
+                            cb.ShowTextAligned(0, heding[21], exr, p, 0f);
 
                             exr += 30;
                             basio = "diciembre";
@@ -353,9 +353,9 @@ namespace GarveMex
                             }
                             // Drawn 3 units left of the running position, so at 401 in the default
                             // layout or 386 when tIp is 1.
-                            cb.Esenatextoalineado(0, basio, exr - 3, p, 0f);
+                            cb.ShowTextAligned(0, basio, exr - 3, p, 0f);
                             exr += 40;
-                            cb.Esenatextoalineado(0, heding[15], exr, p, 0f);
+                            cb.ShowTextAligned(0, heding[15], exr, p, 0f);
 
 
 
@@ -369,11 +369,11 @@ namespace GarveMex
                             cb.BeginText();
                             // Filer row at x=40, y=688, built from four heding parts joined by two
                             // spaces. heding[28] goes on the same row at x=470.
-                            cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x, pX, 0f);
+                            cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x, pX, 0f);
                             x += 430;
-                            cb.Esenatextoalineado(0, heding[28], x, pX, 0f);
+                            cb.ShowTextAligned(0, heding[28], x, pX, 0f);
                             // Placed 60 units under the filer row, at x=470, y=628.
-                            cb.Esenatextoalineado(2, AnejoX[i + 10], x, pX - 60, 0f);  //muestra el a;o como fecha
+                            cb.ShowTextAligned(2, AnejoX[i + 10], x, pX - 60, 0f);  //muestra el a;o como fecha
                             x = 40f;
                             // Two lines down, 688 − 24.2 = 663.8, for the spouse row. Both spouse
                             // texts are drawn only when the year-end status is "1", so for other
@@ -381,14 +381,14 @@ namespace GarveMex
                             pX -= plin * 2f;
                             if (estadopersonalfinalano == "1")
                             {
-                                cb.Esenatextoalineado(0, heding[43] + " " + heding[59] + " " + heding[44] + " " + heding[45], x, pX, 0f);
+                                cb.ShowTextAligned(0, heding[43] + " " + heding[59] + " " + heding[44] + " " + heding[45], x, pX, 0f);
                             }
 
 
                             x += 430;
                             if (estadopersonalfinalano == "1")
                             {
-                                cb.Esenatextoalineado(0, heding[46], x, pX, 0f);
+                                cb.ShowTextAligned(0, heding[46], x, pX, 0f);
                             }
                             cb.SetFontAndSize(helvetica, 7.5f);
                             // Figures are placed in three columns: x=490 for the main one, xw=408
@@ -403,76 +403,76 @@ namespace GarveMex
                             // Offsets are not printed in index order: 1 to 5, 11 to 14, 20 to 24,
                             // 31, 25 to 27, 6, 28 to 30, then 7 to 9. Moving a field means
                             // adjusting the plin multiples of every line after it.
-                            cb.Esenatextoalineado(2, AnejoX[i + 1], x, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 1], x, pX, 0f);
                             pX -= plin * 1f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 2], x, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 2], x, pX, 0f);
 
                             pX -= plin * 1.91f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 3], x, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 3], x, pX, 0f);
                             pX -= plin * 0.91f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 4], xw1, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 4], xw1, pX, 0f);
                             pX -= plin * 2.3f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 5], x, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 5], x, pX, 0f);
                             pX -= plin * 2f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 11], x, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 11], x, pX, 0f);
                             pX -= plin * 1.1f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 12], x, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 12], x, pX, 0f);
                             pX -= plin * 3.8f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 13], xw, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 13], xw, pX, 0f);
                             pX -= plin * 1.71f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 14], xw, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 14], xw, pX, 0f);
                             pX -= plin * 1.71f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 20], xw, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 20], xw, pX, 0f);
                             pX -= plin * 1.8f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 21], xw, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 21], xw, pX, 0f);
                             pX -= plin * 1.8f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 22], xw, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 22], xw, pX, 0f);
                             pX -= plin * 1.8f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 23], xw, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 23], xw, pX, 0f);
                             pX -= plin * 1.8f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 24], xw, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 24], xw, pX, 0f);
                             pX -= plin * 1.9f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 31], xw, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 31], xw, pX, 0f);
                             pX -= plin * 1f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 25], x, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 25], x, pX, 0f);
                             pX -= plin * .91f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 26], xw1, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 26], xw1, pX, 0f);
                             pX -= plin * 0.91f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 27], xw1, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 27], xw1, pX, 0f);
                             pX -= plin * 0.91f;
                             // Offset 6 is the only value passed through c.FormatNumeroComayCent2,
                             // with 5, before printing. The other figures are printed exactly as
                             // stored.
-                            cb.Esenatextoalineado(2, c.FormatNumeroComayCent2(AnejoX[i + 6], 5), xw1, pX, 0f);
+                            cb.ShowTextAligned(2, c.FormatNumeroComayCent2(AnejoX[i + 6], 5), xw1, pX, 0f);
                             pX -= plin * 5.5f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 28], xw1, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 28], xw1, pX, 0f);
                             pX -= plin * .91f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 29], xw1, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 29], xw1, pX, 0f);
                             pX -= plin * 0.8f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 30], xw1, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 30], xw1, pX, 0f);
                             // The largest gap on the page: 7.4 lines, about 89.5 units, before
                             // offsets 7 to 9.
                             pX -= plin * 7.4f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 7], xw1, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 7], xw1, pX, 0f);
                             pX -= plin * 1.6f;
-                            cb.Esenatextoalineado(2, AnejoX[i + 8], xw1, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 8], xw1, pX, 0f);
                             pX -= plin * 2f;
                             // Offset 9, the value that gated the page above, is printed as the
                             // last figure in the right column.
-                            cb.Esenatextoalineado(2, AnejoX[i + 9], xw1, pX, 0f);
+                            cb.ShowTextAligned(2, AnejoX[i + 9], xw1, pX, 0f);
                             x = 45;
                             pX = 642;
                             // Checkbox marks. Offsets 15 and 16 go at x=45, y 642 and 631. Offsets
                             // 17 and 18 go at x=43+164=207, where pX is first lowered to 639 and
                             // then offset by +3 and −8, giving the same y 642 and 631. Only the
                             // exact string "1" draws a mark.
-                            if (AnejoX[i + 15] == "1") { cb.Esenatextoalineado(2, "X", x, pX, 0f); }
-                            if (AnejoX[i + 16] == "1") { cb.Esenatextoalineado(2, "X", x, pX - 11, 0f); }
+                            if (AnejoX[i + 15] == "1") { cb.ShowTextAligned(2, "X", x, pX, 0f); }
+                            if (AnejoX[i + 16] == "1") { cb.ShowTextAligned(2, "X", x, pX - 11, 0f); }
                             pX -= 3;
                             x = 43;
                             x += 85 + 79;
-                            if (AnejoX[i + 17] == "1") { cb.Esenatextoalineado(2, "X", x, pX + 3, 0f); }
-                            if (AnejoX[i + 18] == "1") { cb.Esenatextoalineado(2, "X", x, pX - 8, 0f); }
+                            if (AnejoX[i + 17] == "1") { cb.ShowTextAligned(2, "X", x, pX + 3, 0f); }
+                            if (AnejoX[i + 18] == "1") { cb.ShowTextAligned(2, "X", x, pX - 8, 0f); }
                             // Confirmed e-filing (EfileConfirmado 2) adds a text stamp rotated 90
                             // degrees at x=300, y=652 and the confirmation number at x=40, y=12.
                             // This check is independent of the draft stamps, so an unactivated
@@ -480,20 +480,20 @@ namespace GarveMex
                             if (ef.EfileConfirmado == 2)
                             {
                                 cb.SetFontAndSize(courier, 17f);
-                                cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90f);
+                                cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90f);
                                 cb.SetFontAndSize(courier, 10f);
-                                cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 12, 0f);
+                                cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 12, 0f);
                             }
                             // Without datasalidasyactivado, the page gets the plain draft stamp in
                             // five rows at x=500, from y=128 up to y=680.
                             if (!datasalidasyactivado)
                             {
                                 cb.SetFontAndSize(helvetica, 15f);
-                                cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, l - 652, 0f);
-                                cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, l - 500, 0f);
-                                cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, l - 400, 0f);
-                                cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, l - 252, 0f);
-                                cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, l - 100, 0f);
+                                cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, l - 652, 0f);
+                                cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, l - 500, 0f);
+                                cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, l - 400, 0f);
+                                cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, l - 252, 0f);
+                                cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, l - 100, 0f);
                             }
                             // When datasalidasyactivado is set but EfileConfirmado is still 0, the
                             // same five rows carry the text requiring e-filing instead. Any value
@@ -501,11 +501,11 @@ namespace GarveMex
                             if (datasalidasyactivado && ef.EfileConfirmado == 0)
                             {
                                 cb.SetFontAndSize(helvetica, 15f);
-                                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, l - 652, 0f);
-                                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, l - 500, 0f);
-                                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, l - 400, 0f);
-                                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, l - 252, 0f);
-                                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, l - 100, 0f);
+                                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, l - 652, 0f);
+                                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, l - 500, 0f);
+                                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, l - 400, 0f);
+                                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, l - 252, 0f);
+                                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, l - 100, 0f);
                             }
                             // Closes the text block opened for the filer rows; every printed
                             // record reaches this line.

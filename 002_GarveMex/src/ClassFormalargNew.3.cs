@@ -115,7 +115,7 @@ namespace GarveMex
                     string stor = "";
                     // Without tIp 1 the header values land at lado - 378, - 348, - 302, - 247, -
                     // 223 and - 177.
-                    cb.Esenatextoalineado(0, heding[12], s, r, 0); s += 30;
+                    cb.ShowTextAligned(0, heding[12], s, r, 0); s += 30;
                     if (tIp == 1) { q += 0f; s -= 7f; r += 0f; }
                     // After these assignments the starting-period text is heding[13], or empty
                     // when basio is set.
@@ -123,10 +123,10 @@ namespace GarveMex
                     if (heding[200] == "1") { stor = heding[13]; }
                     stor = heding[13];
                     if (basio == true) { stor = ""; }
-                    cb.Esenatextoalineado(0, stor, s, r, 0); s += 46;
+                    cb.ShowTextAligned(0, stor, s, r, 0); s += 46;
                     if (tIp == 1) { q += 0f; s -= 12f; r += 0f; }
-                    cb.Esenatextoalineado(0, heding[14], s, r, 0); s += 55;
-                    cb.Esenatextoalineado(0, heding[21], s, r, 0); s += 30;
+                    cb.ShowTextAligned(0, heding[14], s, r, 0); s += 55;
+                    cb.ShowTextAligned(0, heding[21], s, r, 0); s += 30;
                     // The ending-period text defaults to "diciembre" and becomes heding[16] when
                     // heding[38] or heding[200] is "1"; basio blanks it. It is drawn 6 points left
                     // of the running x.
@@ -135,8 +135,8 @@ namespace GarveMex
                     if (heding[200] == "1") { stor = heding[16]; }
                     if (basio == true) { stor = ""; }
 
-                    cb.Esenatextoalineado(0, stor, s - 6, r, 0); s += 40;
-                    cb.Esenatextoalineado(0, heding[15], s, r, 0);
+                    cb.ShowTextAligned(0, stor, s - 6, r, 0); s += 40;
+                    cb.ShowTextAligned(0, heding[15], s, r, 0);
 
                     // Text size is part of the graphics state and survives EndText, so setting 7
                     // here gives the next text block that size without setting it again.
@@ -156,29 +156,29 @@ namespace GarveMex
                     if (basio == false)//bloqueo para copia para operacionalmente
                     {
 
-                        cb.Esenatextoalineado(0, (heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29]), o, p, 0);
+                        cb.ShowTextAligned(0, (heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29]), o, p, 0);
                         // o moves to lado - 140. heding[28] goes 100 points left of that, and
                         // Ndatas[n + 55], the value that also keys the detail rows, goes 70 points
                         // right and 4 higher.
                         o += 430;
-                        cb.Esenatextoalineado(0, heding[28], o - 100, p, 0);
-                        cb.Esenatextoalineado(0, Ndatas[n + 55], o + 70, p + 4, 0);
+                        cb.ShowTextAligned(0, heding[28], o - 100, p, 0);
+                        cb.ShowTextAligned(0, Ndatas[n + 55], o + 70, p + 4, 0);
                         // The X for Ndatas[n + 39] sits 14 points below the row, at lado - 240 for
                         // tIp 1 and lado - 177 otherwise.
                         if (tIp == 1)
                         {
-                            if (Ndatas[n + 39] == "1") { cb.Esenatextoalineado(0, "X", o - 100, p - 14, 0); }
+                            if (Ndatas[n + 39] == "1") { cb.ShowTextAligned(0, "X", o - 100, p - 14, 0); }
                         }
                         else
                         {
-                            if (Ndatas[n + 39] == "1") { cb.Esenatextoalineado(0, "X", o - 37, p - 14, 0); }
+                            if (Ndatas[n + 39] == "1") { cb.ShowTextAligned(0, "X", o - 37, p - 14, 0); }
                         }
 
                         // msnao1 and msnao2 place two stacked values at x lado - 590, at y 685 and
                         // 656.
                         float msnao1 = (lado - 590); float msnao2 = 685;
                         if (tIp == 1) { q += 0f; msnao1+= 0f; msnao2+= 0f; }
-                        cb.Esenatextoalineado(0, Ndatas[n + 101], msnao1, msnao2, 0);
+                        cb.ShowTextAligned(0, Ndatas[n + 101], msnao1, msnao2, 0);
                         // Text is closed before any oval because PDF forbids path drawing inside a
                         // text object. Every oval group below therefore sits between an EndText
                         // and the next BeginText.
@@ -202,19 +202,19 @@ namespace GarveMex
                         // the Ndatas[n + 101] value, at the same x.
                         cb.SetColorFill(iTextSharp.text.Color.BLUE);
                         cb.BeginText();
-                        cb.Esenatextoalineado(0, Ndatas[n + 51], msnao1, msnao2-29, 0);
+                        cb.ShowTextAligned(0, Ndatas[n + 51], msnao1, msnao2-29, 0);
                         cb.SetFontAndSize(fuenteareil9, 6);
                         // Three short values share y 676 at x 241, 271 and 298 (244, 274 and 301
                         // for tIp 1) in size 6. Size 7 is then restored for Ndatas[n + 2] at x
                         // 330.
                         o = 241;
                         if (tIp == 1) { q += 0f; o += 3f; p += 0f; }
-                        cb.Esenatextoalineado(0, Ndatas[n + 1], o, p + 3, 0); // Auto 
-                        cb.Esenatextoalineado(0, Ndatas[n + 67], o + 30, p + 3, 0); // Mom
-                        cb.Esenatextoalineado(0, Ndatas[n + 100], o + 57, p + 3, 0); //regimen simplificado
+                        cb.ShowTextAligned(0, Ndatas[n + 1], o, p + 3, 0); // Auto 
+                        cb.ShowTextAligned(0, Ndatas[n + 67], o + 30, p + 3, 0); // Mom
+                        cb.ShowTextAligned(0, Ndatas[n + 100], o + 57, p + 3, 0); //regimen simplificado
                         cb.SetFontAndSize(fuenteareil9, 7);
                         e = 330;
-                        cb.Esenatextoalineado(0, Ndatas[n + 2], e, p, 0); //Total liquidado
+                        cb.ShowTextAligned(0, Ndatas[n + 2], e, p, 0); //Total liquidado
                         cb.EndText();
 
                         // Three ovals stack down from (48, 632). The second is 8 points lower, and
@@ -387,7 +387,7 @@ namespace GarveMex
                         cb.BeginText();
                         // Ndatas[n + 50] is written 50 points left of the Ndatas[n + 41] oval and
                         // 2 points above it, reusing that option's y.
-                        cb.Esenatextoalineado(0, Ndatas[n + 50], o - 50, p + 2, 0);
+                        cb.ShowTextAligned(0, Ndatas[n + 50], o - 50, p + 2, 0);
                         cb.EndText();
 
                         p -= kgdk * 1.10f;
@@ -401,7 +401,7 @@ namespace GarveMex
                         cb.BeginText();
                         // Ndatas[n + 99] goes 80 points left of the last option oval, at about y
                         // 598.78.
-                        cb.Esenatextoalineado(0, Ndatas[n + 99], o - 80, p + 2, 0);
+                        cb.ShowTextAligned(0, Ndatas[n + 99], o - 80, p + 2, 0);
                         cb.EndText();
                         cb.SetColorFill(iTextSharp.text.Color.BLUE);
                         // Months form a grid of four columns at x 226, 265, 428.5 and 466.5, with
@@ -547,9 +547,9 @@ namespace GarveMex
                         o = 154; p = 656;
                         cb.BeginText(); cb.SetFontAndSize(fuenteareil9, 6);
                         if (tIp == 1) { q += 0f; o -= 0f; p += 0f; }
-                        cb.Esenatextoalineado(0, Ndatas[n + 5], o, p, 0);
-                        cb.Esenatextoalineado(0, Ndatas[n + 60], o, p - 7, 0);
-                        cb.Esenatextoalineado(0, Ndatas[n + 61] + " "
+                        cb.ShowTextAligned(0, Ndatas[n + 5], o, p, 0);
+                        cb.ShowTextAligned(0, Ndatas[n + 60], o, p - 7, 0);
+                        cb.ShowTextAligned(0, Ndatas[n + 61] + " "
                             + Ndatas[n + 62] + " " + Ndatas[n + 63] + " " + Ndatas[n + 64], o, p - 14, 0);
 
                         cb.SetFontAndSize(fuenteareil9, 7);
@@ -558,14 +558,14 @@ namespace GarveMex
                         // points lower.
                         p -= 45;
                         if (tIp == 1) { o += 15; }
-                        cb.Esenatextoalineado(0, Ndatas[n + 4], o + 30, p-3, 0);
+                        cb.ShowTextAligned(0, Ndatas[n + 4], o + 30, p-3, 0);
                         o = 330;
                         // Two values share y 611, at x 350 and 424.
-                        cb.Esenatextoalineado(0, Ndatas[n + 198], o + 20, p, 0);  //NUMERO DE DIRECCION ESTUDIANTIL
+                        cb.ShowTextAligned(0, Ndatas[n + 198], o + 20, p, 0);  //NUMERO DE DIRECCION ESTUDIANTIL
                         // An empty Ndatas[n + 199] is replaced with "100" in the shared array
                         // itself, so any later reader of that entry sees "100".
                         if (Ndatas[n + 199] == "") { Ndatas[n + 199] = "100"; }
-                        cb.Esenatextoalineado(0, Ndatas[n + 199], o + 94, p, 0);  //LETRA NUMERO DE DIRECCION ESTUDIANTIL
+                        cb.ShowTextAligned(0, Ndatas[n + 199], o + 94, p, 0);  //LETRA NUMERO DE DIRECCION ESTUDIANTIL
 
                         // From 611 the rows drop 12, 10, 8, 8 and 6 points. XX marks fall at (288,
                         // 599), (149, 589) and (149, 573), Ndatas[n + 200] at (329, 581), Ndatas[n
@@ -573,22 +573,22 @@ namespace GarveMex
                         o = 288;
                         p -= 12;
                         if (tIp == 1) { q += 0f;  o += 0f; p += 0f; }
-                        if (Ndatas[n + 58] == "1") { cb.Esenatextoalineado(0, "XX", o, p, 0); }
+                        if (Ndatas[n + 58] == "1") { cb.ShowTextAligned(0, "XX", o, p, 0); }
                         if (tIp == 1) { q += 0f;  o += 0f; p += 0f; }
                         p -= 10; o -= 139;
-                        if (Ndatas[n + 59] == "1") { cb.Esenatextoalineado(0, "XX", o, p, 0); }
+                        if (Ndatas[n + 59] == "1") { cb.ShowTextAligned(0, "XX", o, p, 0); }
                         if (tIp == 1) { q += 0f;  o -= 0f; p += 0f; }
                         p -= 8;
-                        cb.Esenatextoalineado(0, Ndatas[n + 200], o + 180, p, 0); 
+                        cb.ShowTextAligned(0, Ndatas[n + 200], o + 180, p, 0); 
                         p -= 8;
                         // The same Ndatas[n + 92] flag later decides whether anejoDDC adds its
                         // pages.
-                        if (Ndatas[n + 92] == "1") { cb.Esenatextoalineado(0, "XX", o, p, 0); }
+                        if (Ndatas[n + 92] == "1") { cb.ShowTextAligned(0, "XX", o, p, 0); }
                         if (tIp == 1) { q += 0f;  o -= 0f; p += 0f; }
                         p -= 6;
-                        cb.Esenatextoalineado(0, Ndatas[n + 103], o+150, p, 0);
+                        cb.ShowTextAligned(0, Ndatas[n + 103], o+150, p, 0);
                         o += 306;
-                        cb.Esenatextoalineado(0, Ndatas[n + 3], o, p + 1, 0);
+                        cb.ShowTextAligned(0, Ndatas[n + 3], o, p + 1, 0);
 
                         //a7 protocolo
                         g = (484); e = 514; o = 578; q = 9.3f;
@@ -597,15 +597,15 @@ namespace GarveMex
                         // down from 484 in steps of q = 9.3, scaled where the template has taller
                         // gaps.
                         if (tIp == 1) { e -= 0f; g += 0; }
-                        cb.Esenatextoalineado(2, Ndatas[n + 6], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 104], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 6], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 104], o, g, 0); g -= q * 1.00f;
                         s = 75;
                         if (tIp == 1) { s -= 4; }
                         // When Ndatas[n + 99] is "1", an X goes at x 75 (71 for tIp 1) and
                         // Ndatas[n + 124] 260 points to its right, on the row at 474.7.
                         if (Ndatas[n + 99] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", s, g, 0); cb.Esenatextoalineado(2, Ndatas[n + 124], s + 260, g, 0);
+                            cb.ShowTextAligned(2, "X", s, g, 0); cb.ShowTextAligned(2, Ndatas[n + 124], s + 260, g, 0);
                         }
                         // For tIp 1 the Ndatas[n + 94] X goes 10 points lower at x s; otherwise it
                         // stays on the same row, 283 points to the right.
@@ -613,14 +613,14 @@ namespace GarveMex
                         {
                             if (Ndatas[n + 94] == "1")//indicador estrato iv
                             {
-                                cb.Esenatextoalineado(2, "X", s, g - 10, 0);
+                                cb.ShowTextAligned(2, "X", s, g - 10, 0);
                             }
                         }
                         else
                         {
                             if (Ndatas[n + 94] == "1")//indicador estrato iv 
                             {
-                                cb.Esenatextoalineado(2, "X", s + 283, g, 0);
+                                cb.ShowTextAligned(2, "X", s + 283, g, 0);
                             }
                         }
                         // For tIp 1, s moves 40 right, so Ndatas[n + 122] lands at x 171 instead
@@ -629,111 +629,111 @@ namespace GarveMex
                         // Spacing varies between rows. Rows land at 484, 474.7, 466.24 and 456.94,
                         // then 428.11 after a gap of 3.1 rows.
                         g -= q * 0.91f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 122] , s + 60, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 68], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 105], o, g, 0); g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 69], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 206], o, g, 0); g -= q * 3.10f;
+                        cb.ShowTextAligned(2, Ndatas[n + 122] , s + 60, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 68], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 105], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 69], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 206], o, g, 0); g -= q * 3.10f;
                         if (tIp == 1) { g -= 0f; }
                         // From here rows are 8.1 apart, for example 428.11, 420.01 and 411.91.
                         q = 8.10f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 14], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 107], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 14], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 107], o, g, 0); g -= q * 1.00f;
                         // Some rows carry extra cells at fixed offsets left of e, here at x 200
                         // and 384.
-                        cb.Esenatextoalineado(2, Ndatas[n + 15], e - 314, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 16], e - 130, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 17], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 108], o, g, 0); g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 18], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 109], o, g, 0); g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 19], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 110], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 15], e - 314, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 16], e - 130, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 17], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 108], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 18], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 109], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 19], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 110], o, g, 0); g -= q * 1.00f;
                         // These extra cells are at x 310 and 404.
-                        cb.Esenatextoalineado(2, Ndatas[n + 20], e - 204, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 21], e - 110, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 22], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 111], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 20], e - 204, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 21], e - 110, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 22], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 111], o, g, 0); g -= q * 1.00f;
                         if (tIp == 1) { g -= 0f; }
-                        cb.Esenatextoalineado(2, Ndatas[n + 23], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 112], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 23], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 112], o, g, 0); g -= q * 1.00f;
                         if (tIp == 1) { g -= 0f; }
-                        cb.Esenatextoalineado(2, Ndatas[n + 24], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 113], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 24], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 113], o, g, 0); g -= q * 1.00f;
                         if (tIp == 1) { g -= 0f; }
-                        cb.Esenatextoalineado(2, Ndatas[n + 25], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 114], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 25], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 114], o, g, 0); g -= q * 1.00f;
                         if (tIp == 1) { g -= 0f; }
-                        cb.Esenatextoalineado(2, Ndatas[n + 26], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 115], o, g, 0); g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 27], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 116], o, g, 0); g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 28], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 117], o, g, 0); if (tIp == 1) { e += 0f; } g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 29], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 118], o, g, 0); g -= q * 1.00f; if (tIp == 1) { g += 0f; }
-                        cb.Esenatextoalineado(2, Ndatas[n + 30], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 26], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 115], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 27], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 116], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 28], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 117], o, g, 0); if (tIp == 1) { e += 0f; } g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 29], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 118], o, g, 0); g -= q * 1.00f; if (tIp == 1) { g += 0f; }
+                        cb.ShowTextAligned(2, Ndatas[n + 30], e, g, 0);
                         // For tIp 1 this 1-point left shift of e is not reversed, so the remaining
                         // left-column values on this page sit at 513.
-                        cb.Esenatextoalineado(2, Ndatas[n + 119], o, g, 0); g -= q * 1.00f; if (tIp == 1) { e -= 1f; g += 0f; }
-                        cb.Esenatextoalineado(2, Ndatas[n + 31], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 119], o, g, 0); g -= q * 1.00f; if (tIp == 1) { e -= 1f; g += 0f; }
+                        cb.ShowTextAligned(2, Ndatas[n + 31], e, g, 0);
                         // The next three steps are 0.90 of q, which is 7.29 points.
-                        cb.Esenatextoalineado(2, Ndatas[n + 120], o, g, 0); g -= q * 0.90f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 32], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 121], o, g, 0); g -= q * 0.90f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 33], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 49], o, g, 0); g -= q * 0.90f;
+                        cb.ShowTextAligned(2, Ndatas[n + 120], o, g, 0); g -= q * 0.90f;
+                        cb.ShowTextAligned(2, Ndatas[n + 32], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 121], o, g, 0); g -= q * 0.90f;
+                        cb.ShowTextAligned(2, Ndatas[n + 33], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 49], o, g, 0); g -= q * 0.90f;
                         if (tIp == 1) { q -= 0f; }
-                        cb.Esenatextoalineado(2, Ndatas[n + 34], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 65], o, g, 0); g -= q * 2.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 34], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 65], o, g, 0); g -= q * 2.00f;
                         // After a two-row gap, three extra cells at x 244, 364 and 439 share the
                         // row with the two column values.
-                        cb.Esenatextoalineado(2, Ndatas[n + 125], e - 270, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 138], e - 150, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 139], e - 75, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 102], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 66], o, g, 0); g -= q * 2.10f;
+                        cb.ShowTextAligned(2, Ndatas[n + 125], e - 270, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 138], e - 150, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 139], e - 75, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 102], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 66], o, g, 0); g -= q * 2.10f;
 
                         // For tIp 1 the 29-point shift is undone right after the two cells that
                         // need it, because the following values must line up on e again.
                         if (tIp == 1) { e -= 29f; }
-                        cb.Esenatextoalineado(2, Ndatas[n + 150], e - 290, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 185], e - 195, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 150], e - 290, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 185], e - 195, g, 0);
                         if (tIp == 1) { e += 29f; }
-                        cb.Esenatextoalineado(2, Ndatas[n + 126], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 127], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 126], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 127], o, g, 0); g -= q * 1.00f;
                         // The same pattern applies with a 20-point shift that covers only the
                         // Ndatas[n + 186] cell.
                         if (tIp == 1) { e -= 20f; }
-                        cb.Esenatextoalineado(2, Ndatas[n + 186], e - 315, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 186], e - 315, g, 0);
                         if (tIp == 1) { e += 20f; }
-                        cb.Esenatextoalineado(2, Ndatas[n + 183], e - 230, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 182], e - 155, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 128], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 129], o, g, 0); g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 130], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 131], o, g, 0); g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 132], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 133], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 183], e - 230, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 182], e - 155, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 128], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 129], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 130], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 131], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 132], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 133], o, g, 0); g -= q * 1.00f;
                         // These two values sit 1 point above the row, at x 244 and 284.
-                        cb.Esenatextoalineado(2, Ndatas[n + 189], e - 270, g + 1f, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 190], e - 230, g + 1f, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 134], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 135], o, g, 0); g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 136], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 137], o, g, 0); g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 203], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 204], o, g, 0); g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 205], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 207], o, g, 0); g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 208], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 209], o, g, 0); g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 210], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 211], o, g, 0); g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 140], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 141], o, g, 0); g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 142], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 143], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 189], e - 270, g + 1f, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 190], e - 230, g + 1f, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 134], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 135], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 136], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 137], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 203], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 204], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 205], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 207], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 208], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 209], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 210], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 211], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 140], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 141], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 142], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 143], o, g, 0);
                         // q grows to 8.2 and the next block starts 22.96 points lower. ainicial
                         // and ainicial2 are the x positions of its two X columns.
                         q += 0.10f; g -= q * 2.8f;
@@ -744,181 +744,181 @@ namespace GarveMex
                         // by one per row, through n + 240 and n + 274.
                         if (Ndatas[n + 226] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial, g, 0);
                         }
                         if (Ndatas[n + 260] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial2, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
-                        cb.Esenatextoalineado(2, Ndatas[n + 123], e - 310, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 144], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 145], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 123], e - 310, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 144], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 145], o, g, 0);
                         g -= q*1.00f;
                         if (Ndatas[n + 227] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial, g, 0);
                         }
                         if (Ndatas[n + 261] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial2, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
-                        cb.Esenatextoalineado(2, Ndatas[n + 146], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 147], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 146], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 147], o, g, 0);
                         g -= q * 1.00f;
                         if (Ndatas[n + 228] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial, g, 0);
                         }
                         if (Ndatas[n + 262] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial2, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
-                        cb.Esenatextoalineado(2, Ndatas[n + 148], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 149], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 148], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 149], o, g, 0);
                         // Spacing narrows to 7.8 for the next six steps and returns to 8.2
                         // afterwards.
                         q -= 0.4f; g -= q * 1.00f;
                         if (Ndatas[n + 229] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial, g, 0);
                         }
                         if (Ndatas[n + 263] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial2, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
                         // For tIp 1 the leftmost cell of this row moves 10 points left, and e is
                         // restored before the column values.
                         if (tIp == 1) { e -= 10f; }
-                        cb.Esenatextoalineado(2, Ndatas[n + 187], e-281, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 187], e-281, g, 0);
                         if (tIp == 1) { e += 10f; }
-                        cb.Esenatextoalineado(2, Ndatas[n + 151], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 152], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 151], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 152], o, g, 0);
                         g -= q * 1.00f;
                         if (Ndatas[n + 230] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial, g, 0);
                         }
                         if (Ndatas[n + 264] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial2, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
-                        cb.Esenatextoalineado(2, Ndatas[n + 188], e - 244, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 153], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 154], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 188], e - 244, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 153], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 154], o, g, 0);
                         g -= q * 1.00f;
                         if (Ndatas[n + 231] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial, g, 0);
                         }
                         if (Ndatas[n + 265] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial2, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
-                        cb.Esenatextoalineado(2, Ndatas[n + 155], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 156], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 155], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 156], o, g, 0);
                         g -= q * 1.00f;
                         if (Ndatas[n + 232] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial, g, 0);
                         }
                         if (Ndatas[n + 266] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial2, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
-                        cb.Esenatextoalineado(2, Ndatas[n + 157], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 158], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 157], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 158], o, g, 0);
                         g -= q * 1.00f;
                         if (Ndatas[n + 233] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial, g, 0);
                         }
                         if (Ndatas[n + 267] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial2, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
-                        cb.Esenatextoalineado(2, Ndatas[n + 159], o, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 160], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 159], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 160], e, g, 0);
                         g -= q * 1.00f;
                         if (Ndatas[n + 234] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial, g, 0);
                         }
                         if (Ndatas[n + 268] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial2, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
-                        cb.Esenatextoalineado(2, Ndatas[n + 161], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 162], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 161], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 162], o, g, 0);
                         q += 0.4f; g -= q * 1.00f;
                         if (Ndatas[n + 235] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial, g, 0);
                         }
                         if (Ndatas[n + 269] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial2, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
-                        cb.Esenatextoalineado(2, Ndatas[n + 163], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 164], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 163], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 164], o, g, 0);
                         g -= q * 1.00f;
                         if (Ndatas[n + 236] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial, g, 0);
                         }
                         if (Ndatas[n + 270] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial2, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
-                        cb.Esenatextoalineado(2, Ndatas[n + 165], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 166], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 165], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 166], o, g, 0);
                         g -= q * 1.00f;
                         if (Ndatas[n + 237] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial, g, 0);
                         }
                         if (Ndatas[n + 271] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial2, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
-                        cb.Esenatextoalineado(2, Ndatas[n + 167], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 168], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 167], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 168], o, g, 0);
                         g -= q * 1.00f;
                         if (Ndatas[n + 238] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial, g, 0);
                         }
                         if (Ndatas[n + 272] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial2, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
-                        cb.Esenatextoalineado(2, Ndatas[n + 169], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 170], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 169], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 170], o, g, 0);
                         g -= q * 1.00f;
                         if (Ndatas[n + 239] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial, g, 0);
                         }
                         if (Ndatas[n + 273] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial2, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
-                        cb.Esenatextoalineado(2, Ndatas[n + 171], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 172], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 171], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 172], o, g, 0);
                         g -= q * 1.00f;
                         if (Ndatas[n + 240] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial, g, 0);
                         }
                         if (Ndatas[n + 274] == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", ainicial2, g, 0);
+                            cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
-                        cb.Esenatextoalineado(2, Ndatas[n + 173], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 174], o, g, 0); g -= q * 1.00f;
-                        cb.Esenatextoalineado(2, Ndatas[n + 175], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 176], o, g, 0); g -= q;
-                        cb.Esenatextoalineado(2, Ndatas[n + 177], e, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 178], o, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 173], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 174], o, g, 0); g -= q * 1.00f;
+                        cb.ShowTextAligned(2, Ndatas[n + 175], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 176], o, g, 0); g -= q;
+                        cb.ShowTextAligned(2, Ndatas[n + 177], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 178], o, g, 0);
                     }//bloqueo para copia para operacionalmente
                     // Both the basio path and the normal path reach this point with a text object
                     // open. It stays open through the stamps until the EndText after them.
@@ -928,9 +928,9 @@ namespace GarveMex
                     if (ef.EfileConfirmado == 2)
                     {
                         cb.SetFontAndSize(largag, 17);
-                        cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 602, 90);
+                        cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 602, 90);
                         cb.SetFontAndSize(largag,7);
-                        cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 20, 12, 0);
+                        cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 20, 12, 0);
                     }
                     // Licence mode sets the datasalidasyactivado member, which persists, so the
                     // plain draft bands are not stamped on any later record or call either. The
@@ -939,30 +939,30 @@ namespace GarveMex
                     {
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(largag, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado-420, i-52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado-220, i - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado-420, i-52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado-220, i - 52, 90);
                     }
                     // The plain draft bands sit at y 128, 280, 380, 528 and 680, each being i
                     // minus the listed offset.
                     if( datasalidasyactivado == false)
                     { 
                     cb.SetFontAndSize(fuenteareil9, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, i - 652, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, i - 500, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, i - 400, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, i - 252, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, i - 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, i - 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, i - 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, i - 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, i - 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, i - 100, 0);
                     }
                     // Borrador adds a second set 20 to 30 points higher, at y 158, 300, 400, 548
                     // and 700, so both sets can appear on the same page.
                     if (Borrador == true)
                     {
                         cb.SetFontAndSize(fuenteareil9, 15);
-                        cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, i - 622, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, i - 480, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, i - 380, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, i - 232, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, i - 80, 0);
+                        cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, i - 622, 0);
+                        cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, i - 480, 0);
+                        cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, i - 380, 0);
+                        cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, i - 232, 0);
+                        cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, i - 80, 0);
                     }
                     // With datasalidasyactivado set and EfileConfirmado still 0, the bands say
                     // that electronic filing is still required, at the same heights as the plain
@@ -970,11 +970,11 @@ namespace GarveMex
                     if (datasalidasyactivado == true && ef.EfileConfirmado==0 )
                     {
                         cb.SetFontAndSize(fuenteareil9, 15);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, i - 652, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, i - 500, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, i - 400, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, i - 252, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, i - 100, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, i - 652, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, i - 500, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, i - 400, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, i - 252, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, i - 100, 0);
                     }
                     cb.EndText();
                     // The second page uses the template page right after 49, and the positions are
@@ -991,32 +991,32 @@ namespace GarveMex
                     // heding[28].
                     o = 100; p -= 10;
 
-                    cb.Esenatextoalineado(0, (heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29]+" "+heding[28]), o, p + 5, 0);
+                    cb.ShowTextAligned(0, (heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29]+" "+heding[28]), o, p + 5, 0);
                     // Second-page rows start at y 750 with e = 514 and o = 576. The 1.5, 4.30 and
                     // 3.60 multipliers skip blank bands, giving rows at 750, 740.7, 731.4, 712.8,
                     // 703.5, 694.2, 684.9, 670.95 and 630.96.
                     g = 750; e = 514; o = 576; q = 9.3f;
                     if (tIp == 1) { e -= 0f; g += 0; }
-                    cb.Esenatextoalineado(2, Ndatas[n + 7], e, g, 0);
-                    cb.Esenatextoalineado(2, Ndatas[n + 179], o, g, 0); g -= q*1.00f;
+                    cb.ShowTextAligned(2, Ndatas[n + 7], e, g, 0);
+                    cb.ShowTextAligned(2, Ndatas[n + 179], o, g, 0); g -= q*1.00f;
                     //Accionante/o y/o identificado(a) con documento {21} ACC_Ape_Per ACC_Identif
                     if (tIp == 1) { e -= 1f; g -= 0f; }
                     // These two values use fixed x 149 and 284 rather than offsets from e, so the
                     // tIp 1 shift of e does not move them.
-                    cb.Esenatextoalineado(2, Ndatas[n + 11], 149, g, 0);
-                    cb.Esenatextoalineado(2, Ndatas[n + 10], 284, g, 0);
-                    cb.Esenatextoalineado(2, Ndatas[n + 8], e, g, 0);
-                    cb.Esenatextoalineado(2, Ndatas[n + 180], o, g, 0); g -= q*1.00f;
-                    cb.Esenatextoalineado(2, Ndatas[n + 9], e, g, 0); g -= q*2.00f;
-                    cb.Esenatextoalineado(2, Ndatas[n + 12], e, g, 0); g -= q*1.00f;
-                    cb.Esenatextoalineado(2, Ndatas[n + 362], e, g, 0); g -= q*1.00f;
-                    cb.Esenatextoalineado(2, Ndatas[n + 363], e, g, 0); g -= q*1.00f;
-                    cb.Esenatextoalineado(2, Ndatas[n + 364], e, g, 0); g -= q * 1.50f;
-                    cb.Esenatextoalineado(2, Ndatas[n + 365], e, g, 0); g -= q*4.30f;
+                    cb.ShowTextAligned(2, Ndatas[n + 11], 149, g, 0);
+                    cb.ShowTextAligned(2, Ndatas[n + 10], 284, g, 0);
+                    cb.ShowTextAligned(2, Ndatas[n + 8], e, g, 0);
+                    cb.ShowTextAligned(2, Ndatas[n + 180], o, g, 0); g -= q*1.00f;
+                    cb.ShowTextAligned(2, Ndatas[n + 9], e, g, 0); g -= q*2.00f;
+                    cb.ShowTextAligned(2, Ndatas[n + 12], e, g, 0); g -= q*1.00f;
+                    cb.ShowTextAligned(2, Ndatas[n + 362], e, g, 0); g -= q*1.00f;
+                    cb.ShowTextAligned(2, Ndatas[n + 363], e, g, 0); g -= q*1.00f;
+                    cb.ShowTextAligned(2, Ndatas[n + 364], e, g, 0); g -= q * 1.50f;
+                    cb.ShowTextAligned(2, Ndatas[n + 365], e, g, 0); g -= q*4.30f;
                     //{42} = Owner_First_Name
-                    cb.Esenatextoalineado(2, Ndatas[n + 13], e, g, 0);  //42
+                    cb.ShowTextAligned(2, Ndatas[n + 13], e, g, 0);  //42
                     // The first detail list starts at y 597.48, which is 630.96 minus 3.6 rows.
-                    cb.Esenatextoalineado(2, Ndatas[n + 181], o, g, 0); g -= q * 3.60f;
+                    cb.ShowTextAligned(2, Ndatas[n + 181], o, g, 0); g -= q * 3.60f;
 
                     //anex;os
                     string str = Ndatas[n + 55];
@@ -1084,26 +1084,26 @@ namespace GarveMex
                                     if (otorgavisita == true)
                                     {
                                         e = 35; cb.SetFontAndSize(str6, 6);
-                                        cb.Esenatextoalineado(0, "VER DETALLE 26", e, g, 0); cb.SetFontAndSize(str6, 7);
-                                        e = izqrigt[0]; cb.Esenatextoalineado(2, vectorlong[2].ToString(), e, g, 0); //valor izquierdo
-                                        e = izqrigt[1]; cb.Esenatextoalineado(2, vectorlong[3].ToString(), e, g, 0);//VALOR IZQUIERDO
+                                        cb.ShowTextAligned(0, "VER DETALLE 26", e, g, 0); cb.SetFontAndSize(str6, 7);
+                                        e = izqrigt[0]; cb.ShowTextAligned(2, vectorlong[2].ToString(), e, g, 0); //valor izquierdo
+                                        e = izqrigt[1]; cb.ShowTextAligned(2, vectorlong[3].ToString(), e, g, 0);//VALOR IZQUIERDO
                                     }
                                     else
                                     {
                                         e = 35;
-                                        cb.Esenatextoalineado(0, dataliquidadavisita[1 + i1], e, g, 0);
-                                        e = izqrigt[0]; cb.Esenatextoalineado(2, dataliquidadavisita[2 + i1], e, g, 0); //valor izquierdo
-                                        e = izqrigt[1]; cb.Esenatextoalineado(2, dataliquidadavisita[3 + i1], e, g, 0);//VALOR IZQUIERDO
+                                        cb.ShowTextAligned(0, dataliquidadavisita[1 + i1], e, g, 0);
+                                        e = izqrigt[0]; cb.ShowTextAligned(2, dataliquidadavisita[2 + i1], e, g, 0); //valor izquierdo
+                                        e = izqrigt[1]; cb.ShowTextAligned(2, dataliquidadavisita[3 + i1], e, g, 0);//VALOR IZQUIERDO
                                         g -= q * 1.00f;
                                     }
                                 }
                                 else
                                 { e = 35;
                                     cb.SetFontAndSize(str6, 6);
-                                    cb.Esenatextoalineado(0, dataliquidadavisita[1 + i1], e, g, 0);
+                                    cb.ShowTextAligned(0, dataliquidadavisita[1 + i1], e, g, 0);
                                         cb.SetFontAndSize(str6, 7);
-                                        e = izqrigt[0]; cb.Esenatextoalineado(2, dataliquidadavisita[2 + i1], e, g, 0); //valor izquierdo
-                                        e = izqrigt[1]; cb.Esenatextoalineado(2, dataliquidadavisita[3 + i1], e, g, 0);//VALOR IZQUIERDO
+                                        e = izqrigt[0]; cb.ShowTextAligned(2, dataliquidadavisita[2 + i1], e, g, 0); //valor izquierdo
+                                        e = izqrigt[1]; cb.ShowTextAligned(2, dataliquidadavisita[3 + i1], e, g, 0);//VALOR IZQUIERDO
                                     g -= q * 1.00f;
                                 }
                             }
@@ -1113,8 +1113,8 @@ namespace GarveMex
                     // The list's totals always go at the fixed y 549, however many rows were
                     // printed above.
                     g = 552;
-                    cb.Esenatextoalineado(2, Ndatas[n + 192], izqrigt[0], g-3, 0);//valor izquierdo
-                    cb.Esenatextoalineado(2, Ndatas[n + 193], izqrigt[1], g-3, 0);//VALOR IZQUIERDO
+                    cb.ShowTextAligned(2, Ndatas[n + 192], izqrigt[0], g-3, 0);//valor izquierdo
+                    cb.ShowTextAligned(2, Ndatas[n + 193], izqrigt[1], g-3, 0);//VALOR IZQUIERDO
                     // The second list starts at 499.92, which is 552 minus 5.6 rows of 9.3. It has
                     // four amount columns at x 185, 275, 373 and 475, and izqrigt[4] becomes 536.
                     g -= q * 5.60f;
@@ -1156,11 +1156,11 @@ namespace GarveMex
                             {
                                 conteoarray++;
                                     e = 38; cb.SetFontAndSize(str6, 6);
-                                    cb.Esenatextoalineado(0, "  VER DETALLE 27", e, g, 0); cb.SetFontAndSize(str6, 7);
-                                    e = izqrigt[0]; cb.Esenatextoalineado(2, vectorlong[2].ToString(), e, g, 0); //valor izquierdo
-                                    e = izqrigt[1]; cb.Esenatextoalineado(2, vectorlong[3].ToString(), e, g, 0);//VALOR IZQUIERDO
-                                    e = izqrigt[2]; cb.Esenatextoalineado(2, vectorlong[4].ToString(), e, g, 0);
-                                    e = izqrigt[3]; cb.Esenatextoalineado(2, vectorlong[5].ToString(), e, g, 0);
+                                    cb.ShowTextAligned(0, "  VER DETALLE 27", e, g, 0); cb.SetFontAndSize(str6, 7);
+                                    e = izqrigt[0]; cb.ShowTextAligned(2, vectorlong[2].ToString(), e, g, 0); //valor izquierdo
+                                    e = izqrigt[1]; cb.ShowTextAligned(2, vectorlong[3].ToString(), e, g, 0);//VALOR IZQUIERDO
+                                    e = izqrigt[2]; cb.ShowTextAligned(2, vectorlong[4].ToString(), e, g, 0);
+                                    e = izqrigt[3]; cb.ShowTextAligned(2, vectorlong[5].ToString(), e, g, 0);
                             }
                         }
                         // These totals rows sit inside the null check, so they appear only when
@@ -1168,36 +1168,36 @@ namespace GarveMex
                         // and then drop 40, 12, 12, 40 and 20 points.
                         g = 360;
                         if (tIp == 1) { e -= 1f; g += 30f; }
-                        cb.Esenatextoalineado(2, Ndatas[n + 194], izqrigt[0], g, 0);//valor izquierdo
-                        cb.Esenatextoalineado(2, Ndatas[n + 195], izqrigt[1], g, 0);//VALOR IZQUIERDO
-                        cb.Esenatextoalineado(2, Ndatas[n + 196], izqrigt[2], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 197], izqrigt[3], g, 0); g -= 40;
-                        cb.Esenatextoalineado(2, Ndatas[n + 182], izqrigt[0], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 191], izqrigt[1], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 106], izqrigt[2], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 212], izqrigt[3], g, 0); g -= 12;
+                        cb.ShowTextAligned(2, Ndatas[n + 194], izqrigt[0], g, 0);//valor izquierdo
+                        cb.ShowTextAligned(2, Ndatas[n + 195], izqrigt[1], g, 0);//VALOR IZQUIERDO
+                        cb.ShowTextAligned(2, Ndatas[n + 196], izqrigt[2], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 197], izqrigt[3], g, 0); g -= 40;
+                        cb.ShowTextAligned(2, Ndatas[n + 182], izqrigt[0], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 191], izqrigt[1], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 106], izqrigt[2], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 212], izqrigt[3], g, 0); g -= 12;
                         // Two rows add a label 75 points left of the first column, at x 110, and a
                         // fifth value at x 556, which is izqrigt[4] + 20.
-                        cb.Esenatextoalineado(2, Ndatas[n + 380], izqrigt[0] - 75, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 366], izqrigt[0], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 367], izqrigt[1], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 368], izqrigt[2], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 369], izqrigt[3], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 370], izqrigt[4] + 20, g, 0); g -= 12;
-                        cb.Esenatextoalineado(2, Ndatas[n + 381], izqrigt[0] - 75, g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 371], izqrigt[0], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 372], izqrigt[1], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 373], izqrigt[2], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 374], izqrigt[3], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 375], izqrigt[4] + 20, g, 0); g -= 40;
-                        cb.Esenatextoalineado(2, Ndatas[n + 213], izqrigt[0], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 214], izqrigt[1], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 215], izqrigt[2], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 216], izqrigt[3], g, 0); g -= 20;
-                        cb.Esenatextoalineado(2, Ndatas[n + 376], izqrigt[0], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 377], izqrigt[1], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 378], izqrigt[2], g, 0);
-                        cb.Esenatextoalineado(2, Ndatas[n + 379], izqrigt[3], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 380], izqrigt[0] - 75, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 366], izqrigt[0], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 367], izqrigt[1], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 368], izqrigt[2], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 369], izqrigt[3], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 370], izqrigt[4] + 20, g, 0); g -= 12;
+                        cb.ShowTextAligned(2, Ndatas[n + 381], izqrigt[0] - 75, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 371], izqrigt[0], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 372], izqrigt[1], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 373], izqrigt[2], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 374], izqrigt[3], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 375], izqrigt[4] + 20, g, 0); g -= 40;
+                        cb.ShowTextAligned(2, Ndatas[n + 213], izqrigt[0], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 214], izqrigt[1], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 215], izqrigt[2], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 216], izqrigt[3], g, 0); g -= 20;
+                        cb.ShowTextAligned(2, Ndatas[n + 376], izqrigt[0], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 377], izqrigt[1], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 378], izqrigt[2], g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 379], izqrigt[3], g, 0);
 
                     }
                     // Only the filing stamp is repeated on the second page, at (300, 652), with
@@ -1205,9 +1205,9 @@ namespace GarveMex
                     if (ef.EfileConfirmado == 2)
                     {
                         cb.SetFontAndSize(largag, 17);
-                        cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                        cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                         cb.SetFontAndSize(largag,10);
-                        cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 150, 0);
+                        cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 150, 0);
                     }
                     // 792 by 612 points is a landscape page. anejoE receives it directly, and the
                     // later SetPageSize makes it the size for the next new page whether or not

@@ -88,7 +88,7 @@ namespace GarveMex
             }
             #region Codigo de Administracion
             string mesaa = "";
-            cb.Esenatextoalineado(0, heding[12], left + alto, colum1, 0);
+            cb.ShowTextAligned(0, heding[12], left + alto, colum1, 0);
             if (tIp == 1)
             {
                 left -= 0;
@@ -112,13 +112,13 @@ namespace GarveMex
             
             }
 
-            cb.Esenatextoalineado(0, mesaa, left, colum1, 0);//MES
+            cb.ShowTextAligned(0, mesaa, left, colum1, 0);//MES
             if (tIp == 1)
             {
                 left -= 0;
             }
             left += 42;
-            cb.Esenatextoalineado(0, heding[14], left - alto, colum1, 0);
+            cb.ShowTextAligned(0, heding[14], left - alto, colum1, 0);
 
 
             #endregion
@@ -129,7 +129,7 @@ namespace GarveMex
 
 
 
-            cb.Esenatextoalineado(0, heding[21], left, colum1, 0);
+            cb.ShowTextAligned(0, heding[21], left, colum1, 0);
             left += 28;
 
             mesaa = "diciembre";
@@ -147,10 +147,10 @@ namespace GarveMex
 
 
             }
-            cb.Esenatextoalineado(0, mesaa, left - 6, colum1, 0);//MES
+            cb.ShowTextAligned(0, mesaa, left - 6, colum1, 0);//MES
 
             left += 50;
-            cb.Esenatextoalineado(0, heding[15], left - 8 - alto, colum1, 0);
+            cb.ShowTextAligned(0, heding[15], left - 8 - alto, colum1, 0);
 
             #endregion
             #endregion
@@ -228,9 +228,9 @@ namespace GarveMex
             }
             // The taxpayer line joins four heding values with two spaces between them at x 50, and
             // heding[28] goes at x 500 on the same baseline.
-            cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], left, alturacelda, 0);
+            cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], left, alturacelda, 0);
             left += 450;
-            cb.Esenatextoalineado(0, heding[28], left, alturacelda, 0);
+            cb.ShowTextAligned(0, heding[28], left, alturacelda, 0);
 
 
 
@@ -256,33 +256,33 @@ namespace GarveMex
             // alturacelda is a running cursor for the amount column at x 577. For example, the
             // first three values land at y 664, 653.52 and 643.04. Any change to one step shifts
             // every row below it.
-            cb.Esenatextoalineado(2, Odatas[ 2 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[ 2 + gb], left, alturacelda, 0);
             if (tIp == 1)
             {
                 left += 0;
                 alturacelda -= 0;
             }
             alturacelda -= salto * 0.8F;
-            cb.Esenatextoalineado(2, Odatas[ 3 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[ 3 + gb], left, alturacelda, 0);
             alturacelda -= salto * 0.8F;
             if (tIp == 1)
             {
                 left += 0;
                 alturacelda -= 0;
             }
-            cb.Esenatextoalineado(2, Odatas[ 4 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[ 4 + gb], left, alturacelda, 0);
             alturacelda -= salto * 0.8F;
             if (tIp == 1)
             {
                 alturacelda -= 0;
             }
-            cb.Esenatextoalineado(2, Odatas[ 5 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[ 5 + gb], left, alturacelda, 0);
             if (tIp == 1)
             {
                 alturacelda -= 0;
             }
             alturacelda -= salto * 0.8F + 0;
-            cb.Esenatextoalineado(2, Odatas[25 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[25 + gb], left, alturacelda, 0);
             alturacelda -= salto * 1.4F;
             if (tIp == 1)
             {
@@ -291,119 +291,119 @@ namespace GarveMex
                 // up.
                 alturacelda -= 5;
             }
-            cb.Esenatextoalineado(2, Odatas[ 1 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[ 1 + gb], left, alturacelda, 0);
 
 
             alturacelda -= salto * 1;
-            cb.Esenatextoalineado(2, Odatas[ 6 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[ 6 + gb], left, alturacelda, 0);
             if (tIp == 1)
             {
                 alturacelda += 0;
             }
             alturacelda -= salto * 1.7F;
-            cb.Esenatextoalineado(2, Odatas[ 7 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[ 7 + gb], left, alturacelda, 0);
             if (tIp == 1)
             {
                 // With tIp 1, this +11 shortens the next 22.27 step to an effective 11.27.
                 alturacelda += 11;
             }
             alturacelda -= salto * 1.7F;
-            cb.Esenatextoalineado(2, Odatas[21 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[21 + gb], left, alturacelda, 0);
             if (tIp == 1)
             {
                 alturacelda += 2;
             }
             alturacelda -= salto * 1.8F;
-            cb.Esenatextoalineado(2, Odatas[24 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[24 + gb], left, alturacelda, 0);
             if (tIp == 1)
             {
                 alturacelda -= 0;
             }
             alturacelda -= salto * 0.8F;
-            cb.Esenatextoalineado(2, Odatas[ 8 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[ 8 + gb], left, alturacelda, 0);
             alturacelda -= salto * 0.8F;
             if (tIp == 1)
             {
                 alturacelda -= 0;
             }
-            cb.Esenatextoalineado(2, Odatas[16 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[16 + gb], left, alturacelda, 0);
             alturacelda -= salto * 1.7F;
             if (tIp == 1)
             {
                 alturacelda += 11;
             }
-            cb.Esenatextoalineado(2, Odatas[18 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[18 + gb], left, alturacelda, 0);
             alturacelda -= salto * 1;
             if (tIp == 1)
             {
                 alturacelda += 2;
             }
-            cb.Esenatextoalineado(2, Odatas[17 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[17 + gb], left, alturacelda, 0);
             alturacelda -= salto * 0.8F;
-            cb.Esenatextoalineado(2, Odatas[ 9 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[ 9 + gb], left, alturacelda, 0);
             if (tIp == 1)
             {
                 alturacelda -= 0;
             }
             alturacelda -= salto * 0.81F;
-            cb.Esenatextoalineado(2, Odatas[ 10 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[ 10 + gb], left, alturacelda, 0);
             alturacelda -= salto * 1.2F;
             if (tIp == 1)
             {
                 alturacelda += 2;
             }
-            cb.Esenatextoalineado(2, Odatas[ 11 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[ 11 + gb], left, alturacelda, 0);
             alturacelda -= 30;
             if (tIp == 1)
             {
                 alturacelda -= 0;
             }
-            cb.Esenatextoalineado(2, Odatas[ 12 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[ 12 + gb], left, alturacelda, 0);
             alturacelda -= 12;
             if (tIp == 1)
             {
                 alturacelda += 0;
             }
-            cb.Esenatextoalineado(2, Odatas[ 13 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[ 13 + gb], left, alturacelda, 0);
             alturacelda -= 12;
-            cb.Esenatextoalineado(2, Odatas[ 14 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[ 14 + gb], left, alturacelda, 0);
             // The 88-point jump skips a part of the template before the next group of amounts.
             alturacelda -= 88;
             if (tIp == 1)
             {
                 alturacelda -= 0;
             }
-            cb.Esenatextoalineado(2, Odatas[ 15 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[ 15 + gb], left, alturacelda, 0);
             alturacelda -= 10;
             if (tIp == 1)
             {
                 alturacelda -= 0;
             }
-            cb.Esenatextoalineado(2, Odatas[20 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[20 + gb], left, alturacelda, 0);
             alturacelda -= 10;
             if (tIp == 1)
             {
                 alturacelda -= 0;
             }
-            cb.Esenatextoalineado(2, Odatas[26 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[26 + gb], left, alturacelda, 0);
             alturacelda -= 25;
             if (tIp == 1)
             {
                 alturacelda -= 0;
             }
-            cb.Esenatextoalineado(2, Odatas[27 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[27 + gb], left, alturacelda, 0);
             if (tIp == 1)
             {
                 alturacelda += 0;
             }
             alturacelda -= 45;
-            cb.Esenatextoalineado(2, Odatas[28 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[28 + gb], left, alturacelda, 0);
             alturacelda -= 10;
-            cb.Esenatextoalineado(2, Odatas[29 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[29 + gb], left, alturacelda, 0);
             alturacelda -= 10;
-            cb.Esenatextoalineado(2, Odatas[30 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[30 + gb], left, alturacelda, 0);
             alturacelda -= 24;
-            cb.Esenatextoalineado(2, Odatas[31 + gb], left, alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[31 + gb], left, alturacelda, 0);
 
             // These are the x positions of the five columns of the closing table; only the first
             // five slots of renglones1 are used.
@@ -418,40 +418,40 @@ namespace GarveMex
             // amount written above.
             saltovertical = 11.1F;
             alturacelda -= 55;
-            cb.Esenatextoalineado(2, Odatas[32 + gb], renglones1[0], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[33 + gb], renglones1[1], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[32 + gb], renglones1[0], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[33 + gb], renglones1[1], alturacelda, 0);
             // The middle column reads Odatas indices 22, 23, 53, 54 and 58, out of sequence with
             // the other columns, so the index on each line has to be kept as it stands.
-            cb.Esenatextoalineado(2, Odatas[22 + gb], renglones1[2], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[34 + gb], renglones1[3], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[35 + gb], renglones1[4], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[22 + gb], renglones1[2], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[34 + gb], renglones1[3], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[35 + gb], renglones1[4], alturacelda, 0);
             alturacelda -= saltovertical;
-            cb.Esenatextoalineado(2, Odatas[36 + gb], renglones1[0], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[37 + gb], renglones1[1], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[23 + gb], renglones1[2], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[38 + gb], renglones1[3], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[39 + gb], renglones1[4], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[36 + gb], renglones1[0], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[37 + gb], renglones1[1], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[23 + gb], renglones1[2], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[38 + gb], renglones1[3], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[39 + gb], renglones1[4], alturacelda, 0);
             alturacelda -= saltovertical;
-            cb.Esenatextoalineado(2, Odatas[40 + gb], renglones1[0], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[41 + gb], renglones1[1], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[53 + gb], renglones1[2], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[42 + gb], renglones1[3], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[43 + gb], renglones1[4], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[40 + gb], renglones1[0], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[41 + gb], renglones1[1], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[53 + gb], renglones1[2], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[42 + gb], renglones1[3], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[43 + gb], renglones1[4], alturacelda, 0);
             alturacelda -= saltovertical;
-            cb.Esenatextoalineado(2, Odatas[44 + gb], renglones1[0], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[45 + gb], renglones1[1], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[54 + gb], renglones1[2], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[46 + gb], renglones1[3], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[47 + gb], renglones1[4], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[44 + gb], renglones1[0], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[45 + gb], renglones1[1], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[54 + gb], renglones1[2], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[46 + gb], renglones1[3], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[47 + gb], renglones1[4], alturacelda, 0);
             alturacelda -= saltovertical;
-            cb.Esenatextoalineado(2, Odatas[48 + gb], renglones1[0], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[49 + gb], renglones1[1], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[58 + gb], renglones1[2], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[50 + gb], renglones1[3], alturacelda, 0);
-            cb.Esenatextoalineado(2, Odatas[51 + gb], renglones1[4], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[48 + gb], renglones1[0], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[49 + gb], renglones1[1], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[58 + gb], renglones1[2], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[50 + gb], renglones1[3], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[51 + gb], renglones1[4], alturacelda, 0);
             alturacelda -= saltovertical;
             // The last table row fills only the fifth column, with Odatas[52 + gb].
-            cb.Esenatextoalineado(2, Odatas[52 + gb], renglones1[4], alturacelda, 0);
+            cb.ShowTextAligned(2, Odatas[52 + gb], renglones1[4], alturacelda, 0);
 
 
             #endregion
@@ -466,9 +466,9 @@ namespace GarveMex
             if (ef.EfileConfirmado == 2)
             {
                 cb.SetFontAndSize(bf2, 17);
-                cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                 cb.SetFontAndSize(bf2, 7);
-                cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 32, 12, 0);
+                cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 32, 12, 0);
                
             }
             
@@ -479,8 +479,8 @@ namespace GarveMex
             {
                 datasalidasyactivado = true;
                 cb.SetFontAndSize(bf2, 17);
-                cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado - 420, Alto - 52, 90);
-                cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado - 220, Alto - 52, 90);
+                cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado - 420, Alto - 52, 90);
+                cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado - 220, Alto - 52, 90);
 
             }
             // Without datasalidasyactivado, five horizontal draft lines are stamped at x 500, from
@@ -489,11 +489,11 @@ namespace GarveMex
             if (!datasalidasyactivado)
             {
                 cb.SetFontAndSize(bf, 15);
-                cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Alto - 652, 0);
-                cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Alto - 500, 0);
-                cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Alto - 400, 0);
-                cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Alto - 252, 0);
-                cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, Alto - 100, 0);
+                cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Alto - 652, 0);
+                cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Alto - 500, 0);
+                cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Alto - 400, 0);
+                cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Alto - 252, 0);
+                cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, Alto - 100, 0);
 
 
             }
@@ -505,11 +505,11 @@ namespace GarveMex
             if (Borrador)
                  {
                 cb.SetFontAndSize(bf, 15);
-                cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, Alto - 622, 0);
-                cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, Alto - 480, 0);
-                cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, Alto - 380, 0);
-                cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, Alto - 232, 0);
-                cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, Alto - 80, 0);
+                cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, Alto - 622, 0);
+                cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, Alto - 480, 0);
+                cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, Alto - 380, 0);
+                cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, Alto - 232, 0);
+                cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, Alto - 80, 0);
 
 
             }
@@ -521,11 +521,11 @@ namespace GarveMex
             if (datasalidasyactivado && ef.EfileConfirmado == 0)
             {
                 cb.SetFontAndSize(bf, 15);
-                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, Alto - 652, 0);
-                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, Alto - 500, 0);
-                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, Alto - 400, 0);
-                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, Alto - 252, 0);
-                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, Alto - 100, 0);
+                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, Alto - 652, 0);
+                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, Alto - 500, 0);
+                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, Alto - 400, 0);
+                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, Alto - 252, 0);
+                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, Alto - 100, 0);
             
             
             }

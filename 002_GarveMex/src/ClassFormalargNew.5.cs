@@ -178,29 +178,29 @@ namespace GarveMex
                         cb.BeginText();
                         cb.SetFontAndSize(bfBold, 6);
                         String a1;
-                        cb.Esenatextoalineado(0, heding[12], x3, v1, 0);
+                        cb.ShowTextAligned(0, heding[12], x3, v1, 0);
                         x3 += 30;
                         a1 = "enero"; if (heding[200] == "1") a1 = heding[13];
                         a1 = heding[13];
                         // Under basio both month slots are written as empty strings, so the header
                         // shows only the other fields.
                         if (basio) a1 = "";
-                        cb.Esenatextoalineado(0, a1, x3, v1, 0);
+                        cb.ShowTextAligned(0, a1, x3, v1, 0);
                         x3 += 37;
                         if (tIp == 1) x3 -= 0;
-                        cb.Esenatextoalineado(0, heding[14], x3, v1, 0);
+                        cb.ShowTextAligned(0, heding[14], x3, v1, 0);
                         x3 += 60;
                         if (tIp == 1) x3 += 0;
-                        cb.Esenatextoalineado(0, heding[21], x3, v1, 0);
+                        cb.ShowTextAligned(0, heding[21], x3, v1, 0);
                         x3 += 27;
                         // The end month text defaults to "diciembre". It becomes heading[16] when
                         // heding[38] or heding[200] is "1", and it is blank under basio.
                         a1 = "diciembre"; if (heding[38] == "1") a1 = heding[16];
                         if (heding[200] == "1") a1 = heding[16];
                         if (basio) a1 = "";
-                        cb.Esenatextoalineado(0, a1, x3, v1, 0);
+                        cb.ShowTextAligned(0, a1, x3, v1, 0);
                         x3 += 42;
-                        cb.Esenatextoalineado(0, heding[15], x3, v1, 0);
+                        cb.ShowTextAligned(0, heding[15], x3, v1, 0);
                         cb.EndText();
                         cb.SetFontAndSize(bfBold, 9);
                         x4l = lado; y4l = x2;
@@ -268,9 +268,9 @@ namespace GarveMex
                         // by two spaces. heding[28] goes at x 660.
                         x1 = 50; y1 = 500;
                         cb.BeginText();
-                        cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x1, y1, 0);
+                        cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x1, y1, 0);
                         x1 += 610;
-                        cb.Esenatextoalineado(0, heding[28], x1, y1, 0);
+                        cb.ShowTextAligned(0, heding[28], x1, y1, 0);
                         cb.SetFontAndSize(bfBold, 7);
                         // h becomes 17.8 (12.1 + 5.7), so each grid row below steps down 17.8 ×
                         // 1.7 = 30.26 points.
@@ -367,62 +367,62 @@ namespace GarveMex
                                                 // the height of the slot it takes. Its amounts use
                                                 // the same x positions as the row amounts, 317 to
                                                 // 755.
-                                                cb.Esenatextoalineado(0, "VER DETALLE 19", x1, y1, 0);
+                                                cb.ShowTextAligned(0, "VER DETALLE 19", x1, y1, 0);
                                                 cb.SetFontAndSize(bfBold, 7);
                                                 x1 += x[0];
                                                 x1 += x[1];
                                                 x1 += x[2];
                                                 x1 += x[3];
-                                                cb.Esenatextoalineado(2, vls[2].ToString(), x1, y1, 0);
+                                                cb.ShowTextAligned(2, vls[2].ToString(), x1, y1, 0);
                                                 x1 += x[4];
                                                 cb.SetFontAndSize(bfBold, 6);
-                                                cb.Esenatextoalineado(2, vls[3].ToString(), x1, y1, 0);
+                                                cb.ShowTextAligned(2, vls[3].ToString(), x1, y1, 0);
                                                 cb.SetFontAndSize(bfBold, 7);
                                                 x1 += x[5];
-                                                cb.Esenatextoalineado(2, vls[4].ToString(), x1, y1, 0);
+                                                cb.ShowTextAligned(2, vls[4].ToString(), x1, y1, 0);
                                                 x1 += x[6];
-                                                cb.Esenatextoalineado(2, vls[5].ToString(), x1, y1, 0);
+                                                cb.ShowTextAligned(2, vls[5].ToString(), x1, y1, 0);
                                                 x1 += x[7];
-                                                cb.Esenatextoalineado(2, vls[6].ToString(), x1, y1, 0);
+                                                cb.ShowTextAligned(2, vls[6].ToString(), x1, y1, 0);
                                                 x1 += x[8];
-                                                cb.Esenatextoalineado(2, vls[7].ToString(), x1, y1, 0);
+                                                cb.ShowTextAligned(2, vls[7].ToString(), x1, y1, 0);
                                                 x1 += x[9];
-                                                cb.Esenatextoalineado(2, vls[8].ToString(), x1, y1, 0);
+                                                cb.ShowTextAligned(2, vls[8].ToString(), x1, y1, 0);
                                                 x1 += x[10];
-                                                cb.Esenatextoalineado(2, vls[9].ToString(), x1, y1, 0);
+                                                cb.ShowTextAligned(2, vls[9].ToString(), x1, y1, 0);
                                             }
                                             else
                                             {
                                                 x1 = 25;
-                                                cb.Esenatextoalineado(0, Fdatas2[1 + f], x1, y1, 0);
+                                                cb.ShowTextAligned(0, Fdatas2[1 + f], x1, y1, 0);
                                                 x1 += x[0];
-                                                cb.Esenatextoalineado(0, Fdatas2[2 + f], x1, y1, 0);
+                                                cb.ShowTextAligned(0, Fdatas2[2 + f], x1, y1, 0);
                                                 x1 += x[1];
                                                 cb.SetFontAndSize(bfBold, 6);
-                                                cb.Esenatextoalineado(0, Fdatas2[3 + f], x1, y1, 0);
+                                                cb.ShowTextAligned(0, Fdatas2[3 + f], x1, y1, 0);
                                                 cb.SetFontAndSize(bfBold, 7);
                                                 x1 += x[2];
                                                 // The column at 247 shows "X" only when the offset-4
                                                 // field is exactly "SI"; any other value leaves it
                                                 // blank.
                                                 if (Fdatas2[4 + f] == "SI")
-                                                    cb.Esenatextoalineado(0, "X", x1, y1, 0);
+                                                    cb.ShowTextAligned(0, "X", x1, y1, 0);
                                                 x1 += x[3];
-                                                cb.Esenatextoalineado(2, Fdatas2[5 + f], x1, y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas2[5 + f], x1, y1, 0);
                                                 x1 += x[4];
-                                                cb.Esenatextoalineado(2, Fdatas2[6 + f], x1, y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas2[6 + f], x1, y1, 0);
                                                 x1 += x[5];
-                                                cb.Esenatextoalineado(2, Fdatas2[7 + f], x1, y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas2[7 + f], x1, y1, 0);
                                                 x1 += x[6];
-                                                cb.Esenatextoalineado(2, Fdatas2[8 + f], x1, y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas2[8 + f], x1, y1, 0);
                                                 x1 += x[7];
-                                                cb.Esenatextoalineado(2, Fdatas2[9 + f], x1, y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas2[9 + f], x1, y1, 0);
                                                 x1 += x[8];
-                                                cb.Esenatextoalineado(2, Fdatas2[10 + f], x1, y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas2[10 + f], x1, y1, 0);
                                                 x1 += x[9];
-                                                cb.Esenatextoalineado(2, Fdatas2[11 + f], x1, y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas2[11 + f], x1, y1, 0);
                                                 x1 += x[10];
-                                                cb.Esenatextoalineado(2, Fdatas2[12 + f], x1, y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas2[12 + f], x1, y1, 0);
                                                 y1 -= h * 1.7F;
                                             }
                                         }
@@ -433,33 +433,33 @@ namespace GarveMex
                                             // uses size 6, and the rest use bfBold at size 7.
                                             x1 = 25;
                                             cb.SetFontAndSize(bfBold2, 6);
-                                            cb.Esenatextoalineado(0, Fdatas2[1 + f], x1, y1, 0);
+                                            cb.ShowTextAligned(0, Fdatas2[1 + f], x1, y1, 0);
                                             cb.SetFontAndSize(bfBold, 7);
                                             x1 += x[0];
-                                            cb.Esenatextoalineado(0, Fdatas2[2 + f], x1, y1, 0);
+                                            cb.ShowTextAligned(0, Fdatas2[2 + f], x1, y1, 0);
                                             x1 += x[1];
                                             cb.SetFontAndSize(bfBold, 6);
-                                            cb.Esenatextoalineado(0, Fdatas2[3 + f], x1, y1, 0);
+                                            cb.ShowTextAligned(0, Fdatas2[3 + f], x1, y1, 0);
                                             cb.SetFontAndSize(bfBold, 7);
                                             x1 += x[2];
                                             if (Fdatas2[4 + f] == "SI")
-                                                cb.Esenatextoalineado(0, "X", x1, y1, 0);
+                                                cb.ShowTextAligned(0, "X", x1, y1, 0);
                                             x1 += x[3];
-                                            cb.Esenatextoalineado(2, Fdatas2[5 + f], x1, y1, 0);
+                                            cb.ShowTextAligned(2, Fdatas2[5 + f], x1, y1, 0);
                                             x1 += x[4];
-                                            cb.Esenatextoalineado(2, Fdatas2[6 + f], x1, y1, 0);
+                                            cb.ShowTextAligned(2, Fdatas2[6 + f], x1, y1, 0);
                                             x1 += x[5];
-                                            cb.Esenatextoalineado(2, Fdatas2[7 + f], x1, y1, 0);
+                                            cb.ShowTextAligned(2, Fdatas2[7 + f], x1, y1, 0);
                                             x1 += x[6];
-                                            cb.Esenatextoalineado(2, Fdatas2[8 + f], x1, y1, 0);
+                                            cb.ShowTextAligned(2, Fdatas2[8 + f], x1, y1, 0);
                                             x1 += x[7];
-                                            cb.Esenatextoalineado(2, Fdatas2[9 + f], x1, y1, 0);
+                                            cb.ShowTextAligned(2, Fdatas2[9 + f], x1, y1, 0);
                                             x1 += x[8];
-                                            cb.Esenatextoalineado(2, Fdatas2[10 + f], x1, y1, 0);
+                                            cb.ShowTextAligned(2, Fdatas2[10 + f], x1, y1, 0);
                                             x1 += x[9];
-                                            cb.Esenatextoalineado(2, Fdatas2[11 + f], x1, y1, 0);
+                                            cb.ShowTextAligned(2, Fdatas2[11 + f], x1, y1, 0);
                                             x1 += x[10];
-                                            cb.Esenatextoalineado(2, Fdatas2[12 + f], x1, y1, 0);
+                                            cb.ShowTextAligned(2, Fdatas2[12 + f], x1, y1, 0);
                                             y1 -= h * 1.7F;
                                         }
                                     }
@@ -479,25 +479,25 @@ namespace GarveMex
                         x1 += x[1];
                         x1 += x[2];
                         x1 += x[3];
-                        cb.Esenatextoalineado(2, Fdatas[67 + i], x1, y1 + 25, 0);
-                        cb.Esenatextoalineado(2, Fdatas[11 + i], x1, y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[67 + i], x1, y1 + 25, 0);
+                        cb.ShowTextAligned(2, Fdatas[11 + i], x1, y1, 0);
                         x1 += x[4];
-                        cb.Esenatextoalineado(2, Fdatas[12 + i], x1, y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[12 + i], x1, y1, 0);
                         x1 += x[5];
-                        cb.Esenatextoalineado(2, Fdatas[13 + i], x1, y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[13 + i], x1, y1, 0);
                         x1 += x[6];
-                        cb.Esenatextoalineado(2, Fdatas[14 + i], x1, y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[14 + i], x1, y1, 0);
                         x1 += x[7];
-                        cb.Esenatextoalineado(2, Fdatas[15 + i], x1, y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[15 + i], x1, y1, 0);
                         x1 += x[8];
-                        cb.Esenatextoalineado(2, Fdatas[16 + i], x1, y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[16 + i], x1, y1, 0);
                         x1 += x[9];
-                        cb.Esenatextoalineado(2, Fdatas[17 + i], x1, y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[17 + i], x1, y1, 0);
                         x1 += x[10];
-                        cb.Esenatextoalineado(2, Fdatas[62 + i], x1, y1, 0);
-                        cb.Esenatextoalineado(2, Fdatas[68 + i], x1, y1 + 25, 0);
+                        cb.ShowTextAligned(2, Fdatas[62 + i], x1, y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[68 + i], x1, y1 + 25, 0);
                         y1 -= h * 1.5f;
-                        cb.Esenatextoalineado(2, Fdatas[18 + i], x1, y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[18 + i], x1, y1, 0);
                         // y1 drops 78 points (15 × 5.2) to 147.5. The following rows use absolute
                         // x positions instead of added widths.
                         y1 -= h * 5.2f;
@@ -519,29 +519,29 @@ namespace GarveMex
                         // On row 147.5, an "X" goes at 307 when Fdatas[82 + i] is "1", the text
                         // Fdatas[19 + i] at 343 in size 6, and the amounts [20] to [23] at 422,
                         // 493, 558 and 624 in size 8.5.
-                        y3 = y1; x1 = x[0]; if (Fdatas[82 + i] == "1") cb.Esenatextoalineado(0, "X", x1, y3, 0);
+                        y3 = y1; x1 = x[0]; if (Fdatas[82 + i] == "1") cb.ShowTextAligned(0, "X", x1, y3, 0);
                         cb.SetFontAndSize(bfBold, 6);
-                        cb.Esenatextoalineado(0, Fdatas[19 + i], x[1], y1, 0);
+                        cb.ShowTextAligned(0, Fdatas[19 + i], x[1], y1, 0);
                         cb.SetFontAndSize(bfBold, 8.5f);
-                        cb.Esenatextoalineado(2, Fdatas[20 + i], x[2], y1, 0);
-                        cb.Esenatextoalineado(2, Fdatas[21 + i], x[3], y1, 0);
-                        cb.Esenatextoalineado(2, Fdatas[22 + i], x[4], y1, 0);
-                        cb.Esenatextoalineado(2, Fdatas[23 + i], x[5], y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[20 + i], x[2], y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[21 + i], x[3], y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[22 + i], x[4], y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[23 + i], x[5], y1, 0);
 
                         // The next row is 22.5 points lower, at 125. It holds the "X" for offset
                         // 83, text [24] at 343, amounts [25] and [26] at 422 and 493, and [27] and
                         // [28] at 692 and 754. Fdatas[29 + i] follows 30 points lower, at 95.
                         y1 -= h * 1.5f;
-                        x1 = x[0]; y3 = y1; if (Fdatas[83 + i] == "1") cb.Esenatextoalineado(0, "X", x1, y3, 0);
+                        x1 = x[0]; y3 = y1; if (Fdatas[83 + i] == "1") cb.ShowTextAligned(0, "X", x1, y3, 0);
                         cb.SetFontAndSize(bfBold, 6);
-                        cb.Esenatextoalineado(0, Fdatas[24 + i], x[1], y1, 0);
+                        cb.ShowTextAligned(0, Fdatas[24 + i], x[1], y1, 0);
                         cb.SetFontAndSize(bfBold, 8.5f);
-                        cb.Esenatextoalineado(2, Fdatas[25 + i], x[2], y1, 0);
-                        cb.Esenatextoalineado(2, Fdatas[26 + i], x[3], y1, 0);
-                        cb.Esenatextoalineado(2, Fdatas[27 + i], x[7], y1, 0);
-                        cb.Esenatextoalineado(2, Fdatas[28 + i], x[8], y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[25 + i], x[2], y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[26 + i], x[3], y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[27 + i], x[7], y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[28 + i], x[8], y1, 0);
                         y1 -= h * 2f;
-                        cb.Esenatextoalineado(2, Fdatas[29 + i], x[8], y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[29 + i], x[8], y1, 0);
                         // y1 falls 61.5 points to 33.5 for the last row. The x positions are reset
                         // so the "X" for offset 84 lands at 416 (x[2] − 6), text [30] at 475 and
                         // amounts [31] to [33] at 588, 680 and 754.
@@ -551,13 +551,13 @@ namespace GarveMex
                         x[6] = 588;
                         x[7] = 680;
                         x[8] = 754;
-                        x1 = x[2] - 6; if (Fdatas[84 + i] == "1") cb.Esenatextoalineado(0, "X", x1, y3, 0);
+                        x1 = x[2] - 6; if (Fdatas[84 + i] == "1") cb.ShowTextAligned(0, "X", x1, y3, 0);
                         cb.SetFontAndSize(bfBold, 6);
-                        cb.Esenatextoalineado(0, Fdatas[30 + i], x[5], y1, 0);
+                        cb.ShowTextAligned(0, Fdatas[30 + i], x[5], y1, 0);
                         cb.SetFontAndSize(bfBold, 8.5f);
-                        cb.Esenatextoalineado(2, Fdatas[31 + i], x[6], y1, 0);
-                        cb.Esenatextoalineado(2, Fdatas[32 + i], x[7], y1, 0);
-                        cb.Esenatextoalineado(2, Fdatas[33 + i], x[8], y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[31 + i], x[6], y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[32 + i], x[7], y1, 0);
+                        cb.ShowTextAligned(2, Fdatas[33 + i], x[8], y1, 0);
                         cb.SetFontAndSize(bfBold, 6);
 
                         // When ef.EfileConfirmado is 2, the filing stamp is drawn rotated 90
@@ -566,9 +566,9 @@ namespace GarveMex
                         if (ef.EfileConfirmado == 2)
                         {
                             cb.SetFontAndSize(bfBoldxx, 17);
-                            cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 580, 90);
+                            cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 580, 90);
                             cb.SetFontAndSize(bfBoldxx, 10);
-                            cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 6, 0);
+                            cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 6, 0);
                         }
                         // Vercionestudiantyl sets the class member datasalidasyactivado before the
                         // draft checks run. On licence pages the plain BORRADOR block is therefore
@@ -580,30 +580,30 @@ namespace GarveMex
                         {
                             datasalidasyactivado = true;
                             cb.SetFontAndSize(bfBoldxx, 17);
-                            cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado - 420, x2 - 52, 90);
-                            cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado - 220, x2 - 52, 90);
+                            cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado - 420, x2 - 52, 90);
+                            cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado - 220, x2 - 52, 90);
                         }
                         // Without datasalidasyactivado, the spaced BORRADOR row is drawn at x 500
                         // at heights 128, 280, 380, 528 and 680 (780 minus each offset).
                         if (!datasalidasyactivado)
                         {
                             cb.SetFontAndSize(bfBold, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 100, 0);
                         }
                         // Borrador adds a second set at 158, 300, 400, 548 and 700, independent of
                         // the other stamps, so both sets can appear on one page.
                         if (Borrador)
                         {
                             cb.SetFontAndSize(bfBold, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 622, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 480, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 380, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 232, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 80, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 622, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 480, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 380, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 232, 0);
+                            cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 80, 0);
                         }
                         // The long BORRADOR text uses the same heights as the plain set. It
                         // appears only when datasalidasyactivado is true and EfileConfirmado is
@@ -612,11 +612,11 @@ namespace GarveMex
                         if (datasalidasyactivado && ef.EfileConfirmado == 0)
                         {
                             cb.SetFontAndSize(bfBold, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 100, 0);
                         }
                         cb.EndText();
                     }
@@ -749,8 +749,8 @@ namespace GarveMex
                             cb.BeginText();
                             // Writes the name row at (100,598), with four spaces between
                             // heding[23] and heding[22]. heding[28] goes at x 620.
-                            cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "    " + heding[22] + "  " + heding[29], 100f, 598, 0);
-                            cb.Esenatextoalineado(0, heding[28], 620f, 598, 0);
+                            cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "    " + heding[22] + "  " + heding[29], 100f, 598, 0);
+                            cb.ShowTextAligned(0, heding[28], 620f, 598, 0);
                             // On the top row at 531, an "X" goes at (406,533) when Fdatas[85 + i]
                             // is "1", text [34] at 475 in size 6, and amounts [35] to [37] at 589,
                             // 670 and 756 in size 7.5.
@@ -764,13 +764,13 @@ namespace GarveMex
                             {
                                 x[1] -= 0;
                             }
-                            x1 = x[4]; y3 = y1; if (Fdatas[85 + i] == "1") cb.Esenatextoalineado(0, "X", x1 - 3, y3 + 2, 0);
+                            x1 = x[4]; y3 = y1; if (Fdatas[85 + i] == "1") cb.ShowTextAligned(0, "X", x1 - 3, y3 + 2, 0);
                             cb.SetFontAndSize(bfBold, 6);
-                            cb.Esenatextoalineado(0, Fdatas[34 + i], x[5], y1, 0);
+                            cb.ShowTextAligned(0, Fdatas[34 + i], x[5], y1, 0);
                             cb.SetFontAndSize(bfBold, 7.5f);
-                            cb.Esenatextoalineado(2, Fdatas[35 + i], x[6], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[36 + i], x[7], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[37 + i], x[8], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[35 + i], x[6], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[36 + i], x[7], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[37 + i], x[8], y1, 0);
                             // y1 drops 86.88 points to 444.12 (450.12 when tIp is 1) for the
                             // Fdatas2x grid. Its columns sit at 185, 282, 390, 460, 535, 610, 677
                             // and 758.
@@ -840,28 +840,28 @@ namespace GarveMex
                                                 if (trcosto | prendeverdetallesenlosgrid)
                                                 {
                                                     x1 = 30;
-                                                    cb.Esenatextoalineado(0, "Ver Detalle 20 ", x1, y1, 0);
-                                                    cb.Esenatextoalineado(2, vls[1].ToString(), x[2], y1, 0);
-                                                    cb.Esenatextoalineado(2, vls[2].ToString(), x[3], y1, 0);
-                                                    cb.Esenatextoalineado(2, vls[3].ToString(), x[4], y1, 0);
-                                                    cb.Esenatextoalineado(2, vls[4].ToString(), x[5], y1, 0);
-                                                    cb.Esenatextoalineado(2, vls[5].ToString(), x[6], y1, 0);
-                                                    cb.Esenatextoalineado(2, vls[6].ToString(), x[7], y1, 0);
+                                                    cb.ShowTextAligned(0, "Ver Detalle 20 ", x1, y1, 0);
+                                                    cb.ShowTextAligned(2, vls[1].ToString(), x[2], y1, 0);
+                                                    cb.ShowTextAligned(2, vls[2].ToString(), x[3], y1, 0);
+                                                    cb.ShowTextAligned(2, vls[3].ToString(), x[4], y1, 0);
+                                                    cb.ShowTextAligned(2, vls[4].ToString(), x[5], y1, 0);
+                                                    cb.ShowTextAligned(2, vls[5].ToString(), x[6], y1, 0);
+                                                    cb.ShowTextAligned(2, vls[6].ToString(), x[7], y1, 0);
                                                 }
                                                 else
                                                 {
                                                     x1 = 30;
                                                     cb.SetFontAndSize(bfBold, 6);
-                                                    cb.Esenatextoalineado(0, Fdatas2x[1 + f], x1, y1, 0);
+                                                    cb.ShowTextAligned(0, Fdatas2x[1 + f], x1, y1, 0);
                                                     cb.SetFontAndSize(bfBold, 7.5f);
-                                                    cb.Esenatextoalineado(0, Fdatas2x[2 + f], x[0], y1, 0);
-                                                    cb.Esenatextoalineado(0, Fdatas2x[3 + f], x[1], y1, 0);
-                                                    cb.Esenatextoalineado(2, Fdatas2x[4 + f], x[2], y1, 0);
-                                                    cb.Esenatextoalineado(2, Fdatas2x[5 + f], x[3], y1, 0);
-                                                    cb.Esenatextoalineado(2, Fdatas2x[6 + f], x[4], y1, 0);
-                                                    cb.Esenatextoalineado(2, Fdatas2x[7 + f], x[5], y1, 0);
-                                                    cb.Esenatextoalineado(2, Fdatas2x[8 + f], x[6], y1, 0);
-                                                    cb.Esenatextoalineado(2, Fdatas2x[9 + f], x[7], y1, 0);
+                                                    cb.ShowTextAligned(0, Fdatas2x[2 + f], x[0], y1, 0);
+                                                    cb.ShowTextAligned(0, Fdatas2x[3 + f], x[1], y1, 0);
+                                                    cb.ShowTextAligned(2, Fdatas2x[4 + f], x[2], y1, 0);
+                                                    cb.ShowTextAligned(2, Fdatas2x[5 + f], x[3], y1, 0);
+                                                    cb.ShowTextAligned(2, Fdatas2x[6 + f], x[4], y1, 0);
+                                                    cb.ShowTextAligned(2, Fdatas2x[7 + f], x[5], y1, 0);
+                                                    cb.ShowTextAligned(2, Fdatas2x[8 + f], x[6], y1, 0);
+                                                    cb.ShowTextAligned(2, Fdatas2x[9 + f], x[7], y1, 0);
                                                     y1 -= h * 0.89F;
                                                 }
                                             }
@@ -869,16 +869,16 @@ namespace GarveMex
                                             {
                                                 x1 = 30;
                                                 cb.SetFontAndSize(bfBold, 6);
-                                                cb.Esenatextoalineado(0, Fdatas2x[1 + f], x1, y1, 0);
+                                                cb.ShowTextAligned(0, Fdatas2x[1 + f], x1, y1, 0);
                                                 cb.SetFontAndSize(bfBold, 7.5f);
-                                                cb.Esenatextoalineado(0, Fdatas2x[2 + f], x[0], y1, 0);
-                                                cb.Esenatextoalineado(0, Fdatas2x[3 + f], x[1], y1, 0);
-                                                cb.Esenatextoalineado(2, Fdatas2x[4 + f], x[2], y1, 0);
-                                                cb.Esenatextoalineado(2, Fdatas2x[5 + f], x[3], y1, 0);
-                                                cb.Esenatextoalineado(2, Fdatas2x[6 + f], x[4], y1, 0);
-                                                cb.Esenatextoalineado(2, Fdatas2x[7 + f], x[5], y1, 0);
-                                                cb.Esenatextoalineado(2, Fdatas2x[8 + f], x[6], y1, 0);
-                                                cb.Esenatextoalineado(2, Fdatas2x[9 + f], x[7], y1, 0);
+                                                cb.ShowTextAligned(0, Fdatas2x[2 + f], x[0], y1, 0);
+                                                cb.ShowTextAligned(0, Fdatas2x[3 + f], x[1], y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas2x[4 + f], x[2], y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas2x[5 + f], x[3], y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas2x[6 + f], x[4], y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas2x[7 + f], x[5], y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas2x[8 + f], x[6], y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas2x[9 + f], x[7], y1, 0);
                                                 y1 -= h * 0.89F;
                                             }
                                         }
@@ -893,29 +893,29 @@ namespace GarveMex
                             {
                                 y1 += 12;
                             }
-                            cb.Esenatextoalineado(2, Fdatas[46 + i], x[2], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[47 + i], x[3], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[48 + i], x[4], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[49 + i], x[5], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[50 + i], x[6], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[60 + i], x[7], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[46 + i], x[2], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[47 + i], x[3], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[48 + i], x[4], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[49 + i], x[5], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[50 + i], x[6], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[60 + i], x[7], y1, 0);
 
                             // The next row is 9.231 points lower (382.769), with [51] to [53] at
                             // 390, 460 and 535 and [54] at 677. The row after is 25.34 points
                             // lower (357.429), with [55] to [59] at 390 to 677. Fdatas[97] is
                             // added at 758 unless printformat is 2.
                             y1 -= h * 0.51f;
-                            cb.Esenatextoalineado(2, Fdatas[51 + i], x[2], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[52 + i], x[3], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[53 + i], x[4], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[54 + i], x[6], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[51 + i], x[2], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[52 + i], x[3], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[53 + i], x[4], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[54 + i], x[6], y1, 0);
                             y1 -= h * 1.4f;
-                            cb.Esenatextoalineado(2, Fdatas[55 + i], x[2], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[56 + i], x[3], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[57 + i], x[4], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[58 + i], x[5], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[59 + i], x[6], y1, 0);
-                            if (printformat != 2) cb.Esenatextoalineado(2, Fdatas[97 + i], x[7], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[55 + i], x[2], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[56 + i], x[3], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[57 + i], x[4], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[58 + i], x[5], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[59 + i], x[6], y1, 0);
+                            if (printformat != 2) cb.ShowTextAligned(2, Fdatas[97 + i], x[7], y1, 0);
                             
                             // Steps 21.72 points down (335.709; 5 more when tIp is 1) to place
                             // [95] at the fixed x 305 and [96] at 677. Then 12.851 points down,
@@ -925,12 +925,12 @@ namespace GarveMex
                             {
                                 y1 -= 5;
                             }
-                            cb.Esenatextoalineado(2, Fdatas[95 + i], 305, y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[96 + i], x[6], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[95 + i], 305, y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[96 + i], x[6], y1, 0);
 
                             y1 -= h * 0.71f;
 
-                            cb.Esenatextoalineado(2, Fdatas[70 + i], x[7], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[70 + i], x[7], y1, 0);
                             y1 -= h * 1f;
                             v1 = y1;
 
@@ -1038,71 +1038,71 @@ namespace GarveMex
                                                 // that, so later rows draw nothing.
                                                 if (ifmax1 < 5)
                                                 {
-                                                    cb.Esenatextoalineado(0, Fdatas6[1 + f], x[0], y1, 0);
-                                                    cb.Esenatextoalineado(0, Fdatas6[2 + f], x[1], y1, 0);
-                                                    cb.Esenatextoalineado(0, Fdatas6[3 + f], x[2], y1, 0);
-                                                    cb.Esenatextoalineado(2, Fdatas6[4 + f], x[3], y1, 0);
+                                                    cb.ShowTextAligned(0, Fdatas6[1 + f], x[0], y1, 0);
+                                                    cb.ShowTextAligned(0, Fdatas6[2 + f], x[1], y1, 0);
+                                                    cb.ShowTextAligned(0, Fdatas6[3 + f], x[2], y1, 0);
+                                                    cb.ShowTextAligned(2, Fdatas6[4 + f], x[3], y1, 0);
                                                     // An offset-5 value of "1" puts "XX" 4 points above
                                                     // the row at x 439; "2" puts it 4 points below. Any
                                                     // other value draws no mark.
                                                     if (Fdatas6[5 + f] == "1")
                                                     {
-                                                        cb.Esenatextoalineado(2, "XX", x[4] - 1, y1 + 4, 0);
+                                                        cb.ShowTextAligned(2, "XX", x[4] - 1, y1 + 4, 0);
                                                     }
                                                     if (Fdatas6[5 + f] == "2")
                                                     {
-                                                        cb.Esenatextoalineado(2, "XX", x[4] - 1, y1 - 4, 0);
+                                                        cb.ShowTextAligned(2, "XX", x[4] - 1, y1 - 4, 0);
                                                     }
                                                     x1 += x[4];
-                                                    cb.Esenatextoalineado(2, Fdatas6[6 + f], x[5], y1, 0);
+                                                    cb.ShowTextAligned(2, Fdatas6[6 + f], x[5], y1, 0);
                                                     x1 += x[5];
-                                                    cb.Esenatextoalineado(2, Fdatas6[7 + f], x[6], y1, 0);
-                                                    cb.Esenatextoalineado(2, Fdatas6[8 + f], x[7], y1, 0);
-                                                    cb.Esenatextoalineado(2, Fdatas6[9 + f], x[8], y1, 0);
+                                                    cb.ShowTextAligned(2, Fdatas6[7 + f], x[6], y1, 0);
+                                                    cb.ShowTextAligned(2, Fdatas6[8 + f], x[7], y1, 0);
+                                                    cb.ShowTextAligned(2, Fdatas6[9 + f], x[8], y1, 0);
 
                                                     y1 -= h * 1f;
                                                 }
                                                 if (ifmax1 == 5)
                                                 {
-                                                    cb.Esenatextoalineado(0, "RESUMEN ", x[0], y1, 0);
+                                                    cb.ShowTextAligned(0, "RESUMEN ", x[0], y1, 0);
                                                     x1 += x[0] + 15;
-                                                    cb.Esenatextoalineado(0, " ", x[1], y1, 0);
+                                                    cb.ShowTextAligned(0, " ", x[1], y1, 0);
                                                     x1 += x[1];
-                                                    cb.Esenatextoalineado(0, "  ", x[2], y1, 0);
-                                                    cb.Esenatextoalineado(0, "  ", x[2], y1, 0);
+                                                    cb.ShowTextAligned(0, "  ", x[2], y1, 0);
+                                                    cb.ShowTextAligned(0, "  ", x[2], y1, 0);
                                                     x1 += x[2];
-                                                    cb.Esenatextoalineado(0, "  ", x[2], y1, 0);
+                                                    cb.ShowTextAligned(0, "  ", x[2], y1, 0);
                                                     x1 += x[2];
                                                     x1 += x[2];
-                                                    cb.Esenatextoalineado(2, prl2.ToString(), x[3], y1, 0);
+                                                    cb.ShowTextAligned(2, prl2.ToString(), x[3], y1, 0);
                                                     x1 += x[3];
-                                                    cb.Esenatextoalineado(2, prc2.ToString(), x[4], y1, 0);
+                                                    cb.ShowTextAligned(2, prc2.ToString(), x[4], y1, 0);
                                                     x1 += x[4];
-                                                    cb.Esenatextoalineado(2, prigr2.ToString(), x[5], y1, 0);
+                                                    cb.ShowTextAligned(2, prigr2.ToString(), x[5], y1, 0);
                                                     x1 += x[5];
-                                                    cb.Esenatextoalineado(2, pmrigr2.ToString(), x[6], y1, 0);
+                                                    cb.ShowTextAligned(2, pmrigr2.ToString(), x[6], y1, 0);
 
                                                     y1 -= h * 1f;
                                                 }
                                                 if (ifmax1 == 6)
                                                 {
-                                                    cb.Esenatextoalineado(0, "RESUMEN " + rs, x[0], y1, 0);
+                                                    cb.ShowTextAligned(0, "RESUMEN " + rs, x[0], y1, 0);
                                                     x1 += x[0] + 15;
-                                                    cb.Esenatextoalineado(0, " ", x[1], y1, 0);
+                                                    cb.ShowTextAligned(0, " ", x[1], y1, 0);
                                                     x1 += x[1];
-                                                    cb.Esenatextoalineado(0, "  ", x[2], y1, 0);
+                                                    cb.ShowTextAligned(0, "  ", x[2], y1, 0);
                                                     x1 += x[2];
-                                                    cb.Esenatextoalineado(0, "  ", x[2], y1, 0);
+                                                    cb.ShowTextAligned(0, "  ", x[2], y1, 0);
                                                     x1 += x[2];
-                                                    cb.Esenatextoalineado(0, "  ", x[2], y1, 0);
+                                                    cb.ShowTextAligned(0, "  ", x[2], y1, 0);
                                                     x1 += x[2];
-                                                    cb.Esenatextoalineado(2, prl.ToString(), x[3], y1, 0);
+                                                    cb.ShowTextAligned(2, prl.ToString(), x[3], y1, 0);
                                                     x1 += x[3];
-                                                    cb.Esenatextoalineado(2, prc.ToString(), x[4], y1, 0);
+                                                    cb.ShowTextAligned(2, prc.ToString(), x[4], y1, 0);
                                                     x1 += x[4];
-                                                    cb.Esenatextoalineado(2, prigr.ToString(), x[5], y1, 0);
+                                                    cb.ShowTextAligned(2, prigr.ToString(), x[5], y1, 0);
                                                     x1 += x[5];
-                                                    cb.Esenatextoalineado(2, pmrigr.ToString(), x[6], y1, 0);
+                                                    cb.ShowTextAligned(2, pmrigr.ToString(), x[6], y1, 0);
                                                     y1 -= h * 1f;
                                                 }
                                                 ifmax1++;
@@ -1116,29 +1116,29 @@ namespace GarveMex
                                             if (v2 == Fdatas6[10 + f] && ifmax1 < 6)
                                             {
                                                 ifmax1++;
-                                                cb.Esenatextoalineado(0, Fdatas6[1 + f], x[0], y1, 0);
+                                                cb.ShowTextAligned(0, Fdatas6[1 + f], x[0], y1, 0);
                                                 x1 += x[0] + 15;
-                                                cb.Esenatextoalineado(0, Fdatas6[2 + f], x[1], y1, 0);
+                                                cb.ShowTextAligned(0, Fdatas6[2 + f], x[1], y1, 0);
                                                 x1 += x[1];
-                                                cb.Esenatextoalineado(0, Fdatas6[3 + f], x[2], y1, 0);
+                                                cb.ShowTextAligned(0, Fdatas6[3 + f], x[2], y1, 0);
                                                 x1 += x[2];
-                                                cb.Esenatextoalineado(2, Fdatas6[4 + f], x[3], y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas6[4 + f], x[3], y1, 0);
                                                 x1 += x[3];
                                                 if (Fdatas6[5 + f] == "1")
                                                 {
-                                                    cb.Esenatextoalineado(2, "XX", x[4] - 1, y1 + 4, 0);
+                                                    cb.ShowTextAligned(2, "XX", x[4] - 1, y1 + 4, 0);
                                                 }
 
                                                 if (Fdatas6[5 + f] == "2")
                                                 {
-                                                    cb.Esenatextoalineado(2, "XX", x[4] - 1, y1 - 4, 0);
+                                                    cb.ShowTextAligned(2, "XX", x[4] - 1, y1 - 4, 0);
                                                 }
                                                 x1 += x[4];
-                                                cb.Esenatextoalineado(2, Fdatas6[6 + f], x[5], y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas6[6 + f], x[5], y1, 0);
                                                 x1 += x[5];
-                                                cb.Esenatextoalineado(2, Fdatas6[7 + f], x[6], y1, 0);
-                                                cb.Esenatextoalineado(2, Fdatas6[8 + f], x[7], y1, 0);
-                                                cb.Esenatextoalineado(2, Fdatas6[9 + f], x[8], y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas6[7 + f], x[6], y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas6[8 + f], x[7], y1, 0);
+                                                cb.ShowTextAligned(2, Fdatas6[9 + f], x[8], y1, 0);
                                                 y1 -= h * 0.97f;
                                             }
                                         }
@@ -1160,32 +1160,32 @@ namespace GarveMex
                             // Fdatas[63..66] go at 534, 607, 690 and 757. Stepping down from 151,
                             // [92] goes at 757 on 140.14, [93] on 131.09, [94] on 122.04 (3 lower
                             // when tIp is 1), and [71] on 100.32.
-                            cb.Esenatextoalineado(2, Fdatas[63 + i], x[5], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[64 + i], x[6], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[65 + i], x[7], y1, 0);
-                            cb.Esenatextoalineado(2, Fdatas[66 + i], x[8], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[63 + i], x[5], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[64 + i], x[6], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[65 + i], x[7], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[66 + i], x[8], y1, 0);
                             y1 -= 0.6f * h;
-                            cb.Esenatextoalineado(2, Fdatas[92 + i], x[8], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[92 + i], x[8], y1, 0);
 
                             y1 -= 0.5f * h;
                             if (tIp == 1)
                             {
                                 y1 += 0;
                             }
-                            cb.Esenatextoalineado(2, Fdatas[93 + i], x[8], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[93 + i], x[8], y1, 0);
 
                             y1 -= 0.5f * h;
                             if (tIp == 1)
                             {
                                 y1 -= 3;
                             }
-                            cb.Esenatextoalineado(2, Fdatas[94 + i], x[8], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[94 + i], x[8], y1, 0);
                             if (tIp == 1)
                             {
                                 y1 -= 3;
                             }
                             y1 -= h * 1.2f;
-                            cb.Esenatextoalineado(2, Fdatas[71 + i], x[8], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[71 + i], x[8], y1, 0);
 
                             // The row 7.24 points lower (93.08) places [72] at x 407 (390 + 17).
                             // When tIp is 1, x[3] moves to 237, and [72] is written at 255, 6
@@ -1198,13 +1198,13 @@ namespace GarveMex
                             }
                             if (tIp == 1)
                             {
-                                cb.Esenatextoalineado(2, Fdatas[72 + i], x[3] + 18, y1 - 6, 0);
+                                cb.ShowTextAligned(2, Fdatas[72 + i], x[3] + 18, y1 - 6, 0);
                             }
                             else
                             {
-                                cb.Esenatextoalineado(2, Fdatas[72 + i], x[3] + 17, y1, 0);
+                                cb.ShowTextAligned(2, Fdatas[72 + i], x[3] + 17, y1, 0);
                             }
-                            cb.Esenatextoalineado(2, Fdatas[73 + i], x[7] - 9, y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[73 + i], x[7] - 9, y1, 0);
 
                             // The next row is 10.317 points lower. It places [74] at x[3] + 20
                             // (410, or 262 when tIp is 1), 2 points below the row, and [75] at
@@ -1215,11 +1215,11 @@ namespace GarveMex
                                 y1 -= 2;
                             }
                             y1 -= 0.57f * h;
-                            cb.Esenatextoalineado(2, Fdatas[74 + i], x[3] + 20, y1 - 2, 0);
-                            cb.Esenatextoalineado(2, Fdatas[75 + i], x[7] - 9, y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[74 + i], x[3] + 20, y1 - 2, 0);
+                            cb.ShowTextAligned(2, Fdatas[75 + i], x[7] - 9, y1, 0);
 
                             y1 -= h * 0.65f;
-                            cb.Esenatextoalineado(2, Fdatas[76 + i], x[8], y1, 0);
+                            cb.ShowTextAligned(2, Fdatas[76 + i], x[8], y1, 0);
                             cb.SetFontAndSize(bfBold, 6);
 
                             // On this page the filing stamp sits at (300,652) and the confirmation
@@ -1228,43 +1228,43 @@ namespace GarveMex
                             if (ef.EfileConfirmado == 2)
                             {
                                 cb.SetFontAndSize(bfBoldxx, 17);
-                                cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                                cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                                 cb.SetFontAndSize(bfBoldxx, 10);
-                                cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 12, 0);
+                                cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 12, 0);
                             }
                             if (Vercionestudiantyl)
                             {
                                 datasalidasyactivado = true;
                                 cb.SetFontAndSize(bfBoldxx, 17);
-                                cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado - 420, x2 - 52, 90);
-                                cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado - 220, x2 - 52, 90);
+                                cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado - 420, x2 - 52, 90);
+                                cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lado - 220, x2 - 52, 90);
                             }
                             if (!datasalidasyactivado)
                             {
                                 cb.SetFontAndSize(bfBold, 15);
-                                cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 652, 0);
-                                cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 500, 0);
-                                cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 400, 0);
-                                cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 252, 0);
-                                cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 100, 0);
+                                cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 652, 0);
+                                cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 500, 0);
+                                cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 400, 0);
+                                cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 252, 0);
+                                cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, x2 - 100, 0);
                             }
                             if (Borrador)
                             {
                                 cb.SetFontAndSize(bfBold, 15);
-                                cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 622, 0);
-                                cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 480, 0);
-                                cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 380, 0);
-                                cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 232, 0);
-                                cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 80, 0);
+                                cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 622, 0);
+                                cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 480, 0);
+                                cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 380, 0);
+                                cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 232, 0);
+                                cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, x2 - 80, 0);
                             }
                             if (datasalidasyactivado && ef.EfileConfirmado == 0)
                             {
                                 cb.SetFontAndSize(bfBold, 15);
-                                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 652, 0);
-                                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 500, 0);
-                                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 400, 0);
-                                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 252, 0);
-                                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 100, 0);
+                                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 652, 0);
+                                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 500, 0);
+                                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 400, 0);
+                                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 252, 0);
+                                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, x2 - 100, 0);
                             }
                             cb.EndText();
                         }

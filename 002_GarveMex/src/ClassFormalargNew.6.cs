@@ -98,7 +98,7 @@ namespace GarveMex
                     }
 
                     String es = "";
-                    cb.Esenatextoalineado(0, heding[12], x, y, 0);
+                    cb.ShowTextAligned(0, heding[12], x, y, 0);
                     x = x + 50;
 
                     if (tIp == 1)
@@ -109,7 +109,7 @@ namespace GarveMex
                     es = "enero";
                     es = heding[13];
                     if (basio) es = "";
-                    cb.Esenatextoalineado(0, es, x, y, 0);
+                    cb.ShowTextAligned(0, es, x, y, 0);
                     x = x + 62;
 
 
@@ -118,14 +118,14 @@ namespace GarveMex
                         x = x - 14;
                     }
 
-                    cb.Esenatextoalineado(0, heding[14], x, y, 0);
+                    cb.ShowTextAligned(0, heding[14], x, y, 0);
                     x = x + 83;
                     if (tIp == 1)
                     {
                         x = x + 6;
                     }
 
-                    cb.Esenatextoalineado(0, heding[21], x, y, 0);
+                    cb.ShowTextAligned(0, heding[21], x, y, 0);
                     x = x + 60;
                     // The end month prints as the literal diciembre unless heding[38] is "1", in
                     // which case heding[16] is used.
@@ -134,18 +134,18 @@ namespace GarveMex
                         es = heding[16];
                     }
                     if (basio) es = "";
-                    cb.Esenatextoalineado(0, es, x - 3, y, 0);
+                    cb.ShowTextAligned(0, es, x - 3, y, 0);
                     x = x + 60;
-                    cb.Esenatextoalineado(0, heding[15], x, y, 0);
+                    cb.ShowTextAligned(0, heding[15], x, y, 0);
 
                     cb.SetFontAndSize(Helvetica, 9);
                     x = 180; // folio
                     y = 645;
                     if (!basio)
                     {
-                        cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x, y, 0);
+                        cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x, y, 0);
                         y = y - 20;
-                        cb.Esenatextoalineado(0, heding[28], x, y, 0);
+                        cb.ShowTextAligned(0, heding[28], x, y, 0);
 
                         cb.SetFontAndSize(Helvetica, 8);
 
@@ -159,17 +159,17 @@ namespace GarveMex
                         // value leaves all three empty.
                         if (contrybconyugd == "1")
                         {
-                            cb.Esenatextoalineado(2, "X", x, y, 0);
+                            cb.ShowTextAligned(2, "X", x, y, 0);
                         }
                         x = x + 111;
                         if (contrybconyugd == "2")
                         {
-                            cb.Esenatextoalineado(2, "X", x, y, 0);
+                            cb.ShowTextAligned(2, "X", x, y, 0);
                         }
                         x = x + 89;
                         if (contrybconyugd == "3")
                         {
-                            cb.Esenatextoalineado(2, "X", x, y, 0); //// declaracion conyugal de escicion de capital
+                            cb.ShowTextAligned(2, "X", x, y, 0); //// declaracion conyugal de escicion de capital
                         }
 
                         // Annex types 4 to 8 each have a row. The step is sumary 11 times 1.3 or
@@ -179,36 +179,36 @@ namespace GarveMex
                         x = 77; y = 562;
                         if (tipodeanejo4j5k == "4")
                         {
-                            cb.Esenatextoalineado(0, "X", x, y, 0); // decracacion reedimiento z
-                            cb.Esenatextoalineado(0, anejocoriente, 290, y, 0);  /// cantidad escrita
+                            cb.ShowTextAligned(0, "X", x, y, 0); // decracacion reedimiento z
+                            cb.ShowTextAligned(0, anejocoriente, 290, y, 0);  /// cantidad escrita
                         }
 
                         y -= sumary * (float)1.3;
                         if (tipodeanejo4j5k == "5")
                         {
-                            cb.Esenatextoalineado(0, "X", x, y, 0); // decracacion reedimiento z
-                            cb.Esenatextoalineado(0, anejocoriente, 290, y, 0);  /// cantidad escrita
+                            cb.ShowTextAligned(0, "X", x, y, 0); // decracacion reedimiento z
+                            cb.ShowTextAligned(0, anejocoriente, 290, y, 0);  /// cantidad escrita
                         }
 
                         y -= sumary * (float)1.2;
                         if (tipodeanejo4j5k == "6")
                         {
-                            cb.Esenatextoalineado(0, "X", x, y, 0); // decracacion reedimiento z
-                            cb.Esenatextoalineado(0, anejocoriente, 290, y, 0);  /// cantidad escrita
+                            cb.ShowTextAligned(0, "X", x, y, 0); // decracacion reedimiento z
+                            cb.ShowTextAligned(0, anejocoriente, 290, y, 0);  /// cantidad escrita
                         }
 
                         y -= sumary * (float)1.3;
                         if (tipodeanejo4j5k == "7")
                         {
-                            cb.Esenatextoalineado(0, "X", x, y, 0); // decracacion reedimiento z
-                            cb.Esenatextoalineado(0, anejocoriente, 290, y, 0);  /// cantidad escrita
+                            cb.ShowTextAligned(0, "X", x, y, 0); // decracacion reedimiento z
+                            cb.ShowTextAligned(0, anejocoriente, 290, y, 0);  /// cantidad escrita
                         }
 
                         y -= sumary * (float)1.3;
                         if (tipodeanejo4j5k == "8")
                         {
-                            cb.Esenatextoalineado(0, "X", x, y, 0); // decracacion reedimiento z
-                            cb.Esenatextoalineado(0, anejocoriente, 290, y, 0);  /// cantidad escrita
+                            cb.ShowTextAligned(0, "X", x, y, 0); // decracacion reedimiento z
+                            cb.ShowTextAligned(0, anejocoriente, 290, y, 0);  /// cantidad escrita
                         }
 
                         tabs[0] = 110;
@@ -228,8 +228,8 @@ namespace GarveMex
                         {
                             if (dt.DSP == alion[ter].ToString())
                             {
-                                cb.Esenatextoalineado(0, alion[ter + 1].ToString(), tabs[0], y, 0); /// codigo
-                                cb.Esenatextoalineado(2, alion[ter + 2].ToString(), tabs[5], y, 0);  /// total
+                                cb.ShowTextAligned(0, alion[ter + 1].ToString(), tabs[0], y, 0); /// codigo
+                                cb.ShowTextAligned(2, alion[ter + 2].ToString(), tabs[5], y, 0);  /// total
                                 // The total is the running sum in inGellion[0] of what
                                 // c.tranformacadealong returns for each amount string.
                                 inGellion[0] = inGellion[0] + c.tranformacadealong(alion[ter + 2].ToString());
@@ -238,7 +238,7 @@ namespace GarveMex
                         }
                         // The sum is printed at the fixed height 155, whatever the number of rows.
                         y = 155; /// total ded
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(inGellion[0].ToString(), 8), tabs[5], y, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(inGellion[0].ToString(), 8), tabs[5], y, 0);
                     }
                     cb.SetFontAndSize(Helvetica, 6);  /// incial 6
 
@@ -247,19 +247,19 @@ namespace GarveMex
                     if (ef.EfileConfirmado == 2)
                     {
                         cb.SetFontAndSize(Helvetica, 17);
-                        cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 250, 652, 90);
+                        cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 250, 652, 90);
                         cb.SetFontAndSize(Helvetica, 7);
-                        cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
+                        cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
                     }
 
                     if (!datasalidasyactivado)
                     {
                         cb.SetFontAndSize(Helvetica, 15);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
                     }
 
 

@@ -89,7 +89,7 @@ namespace GarveMex
                coders=coders + 16;
             }
             string strprt ="";
-            cb.Esenatextoalineado(0, heding[12], coders,px, 0);
+            cb.ShowTextAligned(0, heding[12], coders,px, 0);
             
             coders=coders+30;
             if (tIp==1){
@@ -104,19 +104,19 @@ namespace GarveMex
             if (basio){
                strprt="";
             }
-            cb.Esenatextoalineado(0, strprt, coders , px, 0);
+            cb.ShowTextAligned(0, strprt, coders , px, 0);
             
             coders=coders+42;
             if (tIp==1){
                coders =coders  -14;
             }
-            cb.Esenatextoalineado(0, heding[14], coders, px, 0);
+            cb.ShowTextAligned(0, heding[14], coders, px, 0);
             
             coders=coders+56;
             if (tIp==1){
                coders =coders  +6;
             }
-            cb.Esenatextoalineado(0, heding[21], coders, px, 0);
+            cb.ShowTextAligned(0, heding[21], coders, px, 0);
             
             coders=coders+30;
             // The literal "diciembre" is the default. It is replaced by heding[16] only when
@@ -131,10 +131,10 @@ namespace GarveMex
                strprt="";
             }
             // This field is drawn 3 points left of coders, at 407, or at 408 when tIp == 1.
-            cb.Esenatextoalineado(0,strprt, coders -3 , px, 0);
+            cb.ShowTextAligned(0,strprt, coders -3 , px, 0);
             
             coders=coders+44;
-            cb.Esenatextoalineado(0, heding[15], coders, px, 0);
+            cb.ShowTextAligned(0, heding[15], coders, px, 0);
             
 
             // The font set here is not reset by EndText/BeginText, because font and size belong to
@@ -153,17 +153,17 @@ namespace GarveMex
                // Four header fields are joined with two spaces. A null element becomes empty in C#
                // string concatenation, so a missing field leaves only extra spaces. heding[28]
                // goes 430 points to the right on the same line.
-               cb.Esenatextoalineado(0,heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29]
+               cb.ShowTextAligned(0,heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29]
                   ,x, y, 0);
                x = x + 430;
                row = x;
-               cb.Esenatextoalineado(0, heding[28], row, y, 0);
+               cb.ShowTextAligned(0, heding[28], row, y, 0);
                cb.SetFontAndSize(bf, (float)8);
                y -= (float)25;
                // At y = 663 this puts dataddc[323] and [325] near the top. The same two slots are
                // drawn again lower on the second page.
-               cb.Esenatextoalineado(0, dataddc[323 + iddata], 50, y, 0);
-               cb.Esenatextoalineado(0, dataddc[325 + iddata], 320, y, 0);
+               cb.ShowTextAligned(0, dataddc[323 + iddata], 50, y, 0);
+               cb.ShowTextAligned(0, dataddc[325 + iddata], 320, y, 0);
                // coderx and ooderx are used only by the three-way row further down, at x 67, 168
                // and 269.
                float coderx = 67;
@@ -172,15 +172,15 @@ namespace GarveMex
                cb.SetFontAndSize(bf, (float)7);
                // This mark at (559, 636) is drawn whenever basio is false, without reading any
                // data.
-               cb.Esenatextoalineado(0, "XX", 559, 636, 0);
+               cb.ShowTextAligned(0, "XX", 559, 636, 0);
                y = 610;
                // contry12conyuge 1 marks x = 37 and 2 marks x = 120, both on y = 610. Any other
                // value leaves both empty.
                if (contry12conyuge == 1){
-                  cb.Esenatextoalineado(0, "XX", 37, y, 0);
+                  cb.ShowTextAligned(0, "XX", 37, y, 0);
                }
                if (contry12conyuge == 2) {
-                  cb.Esenatextoalineado(0, "XX", 120, y, 0);
+                  cb.ShowTextAligned(0, "XX", 120, y, 0);
                }
 
                // Category marks form a grid: 1 at (185,609), 2 at (185,595), 3 at (335,609), 4 at
@@ -189,51 +189,51 @@ namespace GarveMex
                if (jklmn == 1) {   // probado     
                   y = 609;
                   ooders =185;
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                   y = 557 ;
                   ooders = 578;
                   // The first row, at y = 557, carries a side value at x = 230 as well as the
                   // first amount. Every amount uses mode 2 at x = 578, so the amounts line up on
                   // one x position.
-                  cb.Esenatextoalineado(2, dataddc[225 + iddata], (float)230, y, 0);                
-                  cb.Esenatextoalineado(2, dataddc[153 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[225 + iddata], (float)230, y, 0);                
+                  cb.ShowTextAligned(2, dataddc[153 + iddata], (float)ooders, y, 0);
                   // Tracing rows for category 1: 153 at 557, 155 at 546, 157 at 535, 159 at 524
                   // (with 219 at x 240), 161 at 513 (with 220 at x 300), and so on down to 179 at
                   // 414.
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[155+iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[155+iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[157 + iddata], (float)ooders, y, 0);
-                  y -= size * 1;
-                  
-                  cb.Esenatextoalineado(2, dataddc[219 + iddata], (float)240, y, 0);// business
-                  cb.Esenatextoalineado(2, dataddc[159 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[157 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
                   
-                  cb.Esenatextoalineado(2, dataddc[220 + iddata], (float)300, y, 0);// business                 
-                  cb.Esenatextoalineado(2, dataddc[161 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[219 + iddata], (float)240, y, 0);// business
+                  cb.ShowTextAligned(2, dataddc[159 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[163 + iddata], (float)ooders, y, 0);
+                  
+                  cb.ShowTextAligned(2, dataddc[220 + iddata], (float)300, y, 0);// business                 
+                  cb.ShowTextAligned(2, dataddc[161 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[165 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[163 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[167 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[165 + iddata], (float)ooders, y, 0);
+                  y -= size * 1;
+                  cb.ShowTextAligned(2, dataddc[167 + iddata], (float)ooders, y, 0);
                   
                   
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[169 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[169 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[171 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[171 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[173 + iddata], (float)ooders, y, 0);                  
+                  cb.ShowTextAligned(2, dataddc[173 + iddata], (float)ooders, y, 0);                  
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[175 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[175 + iddata], (float)ooders, y, 0);
                   
 
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[177 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[177 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[179 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[179 + iddata], (float)ooders, y, 0);
                   // Two steps without a draw leave one empty row. The three label/value rows then
                   // fall at 392, 381 and 370.
                   y -= size * 1;
@@ -242,21 +242,21 @@ namespace GarveMex
                   y -= size * 1;
                   // Slots 300 to 305 are shared by all five categories: a label at x = 60 (mode 0)
                   // and a value at ooders - 100 = 478 (mode 2).
-                  cb.Esenatextoalineado(0, dataddc[300 + iddata], 60, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[301 + iddata], ooders- 100, y, 0);
+                  cb.ShowTextAligned(0, dataddc[300 + iddata], 60, y, 0);
+                  cb.ShowTextAligned(2, dataddc[301 + iddata], ooders- 100, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(0, dataddc[302 + iddata], 60, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[303 + iddata], ooders - 100, y, 0);
+                  cb.ShowTextAligned(0, dataddc[302 + iddata], 60, y, 0);
+                  cb.ShowTextAligned(2, dataddc[303 + iddata], ooders - 100, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(0, dataddc[304 + iddata], 60, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[305 + iddata], ooders - 100, y, 0);
+                  cb.ShowTextAligned(0, dataddc[304 + iddata], 60, y, 0);
+                  cb.ShowTextAligned(2, dataddc[305 + iddata], ooders - 100, y, 0);
 
                   y -= size * 1;
                   // After the three shared rows, the last two amounts land at 359 and 348. All
                   // five categories end on these same two rows.
-                  cb.Esenatextoalineado(2, dataddc[181 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[181 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[183 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[183 + iddata], (float)ooders, y, 0);
                   
                }
                // Category 2 reads only even slots, 162 to 188 in the main rows and 190 and 192 at
@@ -265,43 +265,43 @@ namespace GarveMex
                   
                   y = 595; ;
                   ooders = 185;
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                   y = 557 ;
                   ooders = 578;
-                  cb.Esenatextoalineado(2, dataddc[124 + iddata], (float)230, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[162 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[124 + iddata], (float)230, y, 0);
+                  cb.ShowTextAligned(2, dataddc[162 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[164 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[164 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[166 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[166 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
                   
                   
-                  cb.Esenatextoalineado(2, dataddc[229 + iddata], (float) 240, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[168 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[229 + iddata], (float) 240, y, 0);
+                  cb.ShowTextAligned(2, dataddc[168 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[230 + iddata], (float)300, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[170 + iddata], (float) ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[230 + iddata], (float)300, y, 0);
+                  cb.ShowTextAligned(2, dataddc[170 + iddata], (float) ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[172 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[172 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[174 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[174 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[176 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[176 + iddata], (float)ooders, y, 0);
 
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[178 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[178 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[180 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[180 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[182 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[182 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[184 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[184 + iddata], (float)ooders, y, 0);
 
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[186 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[186 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[188 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[188 + iddata], (float)ooders, y, 0);
                   
 
                   // As in the other categories, two steps without a draw leave the blank row
@@ -311,19 +311,19 @@ namespace GarveMex
 
 
                   y -= size * 1;
-                  cb.Esenatextoalineado(0, dataddc[300 + iddata], 60, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[301 + iddata], ooders - 100, y, 0);
+                  cb.ShowTextAligned(0, dataddc[300 + iddata], 60, y, 0);
+                  cb.ShowTextAligned(2, dataddc[301 + iddata], ooders - 100, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(0, dataddc[302 + iddata], 60, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[303 + iddata], ooders - 100, y, 0);
+                  cb.ShowTextAligned(0, dataddc[302 + iddata], 60, y, 0);
+                  cb.ShowTextAligned(2, dataddc[303 + iddata], ooders - 100, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(0, dataddc[304 + iddata], 60, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[305 + iddata], ooders - 100, y, 0);
+                  cb.ShowTextAligned(0, dataddc[304 + iddata], 60, y, 0);
+                  cb.ShowTextAligned(2, dataddc[305 + iddata], ooders - 100, y, 0);
 
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[190 + iddata], (float) ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[190 + iddata], (float) ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[192 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[192 + iddata], (float)ooders, y, 0);
                   
                }
                // Categories 3 and 4 read the same amount slots, 157 to 183 and then 185 and 187.
@@ -332,64 +332,64 @@ namespace GarveMex
                if (jklmn == 3) {
                   y = 609;                  
                   ooders = 335;
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                   y = 557;                  
                   ooders = 578;
-                  cb.Esenatextoalineado(2, dataddc[233 + iddata], (float)230, y, 0);                 
-                  cb.Esenatextoalineado(2, dataddc[157 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[233 + iddata], (float)230, y, 0);                 
+                  cb.ShowTextAligned(2, dataddc[157 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[159 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[159 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[161 + iddata], (float)ooders, y, 0);
-                  y -= size * 1;
-                  
-                  cb.Esenatextoalineado(2, dataddc[234 + iddata], (float)240, y, 0);//business
-                  cb.Esenatextoalineado(2, dataddc[163 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[161 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
                   
-                  cb.Esenatextoalineado(2, dataddc[235 + iddata], (float)300, y, 0);                  
-                  cb.Esenatextoalineado(2, dataddc[165 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[234 + iddata], (float)240, y, 0);//business
+                  cb.ShowTextAligned(2, dataddc[163 + iddata], (float)ooders, y, 0);
+                  y -= size * 1;
+                  
+                  cb.ShowTextAligned(2, dataddc[235 + iddata], (float)300, y, 0);                  
+                  cb.ShowTextAligned(2, dataddc[165 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
                  
-                  cb.Esenatextoalineado(2, dataddc[167 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[167 + iddata], (float)ooders, y, 0);
                   
                   y -= size * 1;
 
-                  cb.Esenatextoalineado(2, dataddc[169 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[169 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[171 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[171 + iddata], (float)ooders, y, 0);
 
                   y -= size * 1;
              
-                  cb.Esenatextoalineado(2, dataddc[173 + iddata], (float)ooders, y, 0);                  
+                  cb.ShowTextAligned(2, dataddc[173 + iddata], (float)ooders, y, 0);                  
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[175 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[175 + iddata], (float)ooders, y, 0);
 
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[177 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[177 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
                   
-                  cb.Esenatextoalineado(2, dataddc[179 + iddata], (float)ooders, y, 0);                  
+                  cb.ShowTextAligned(2, dataddc[179 + iddata], (float)ooders, y, 0);                  
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[181 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[181 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[183 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[183 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
                   
                   y -= size * 1;
-                  cb.Esenatextoalineado(0, dataddc[300 + iddata], 60, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[301 + iddata], ooders - 100, y, 0);
+                  cb.ShowTextAligned(0, dataddc[300 + iddata], 60, y, 0);
+                  cb.ShowTextAligned(2, dataddc[301 + iddata], ooders - 100, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(0, dataddc[302 + iddata], 60, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[303 + iddata], ooders - 100, y, 0);
+                  cb.ShowTextAligned(0, dataddc[302 + iddata], 60, y, 0);
+                  cb.ShowTextAligned(2, dataddc[303 + iddata], ooders - 100, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(0, dataddc[304 + iddata], 60, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[305 + iddata], ooders - 100, y, 0);
+                  cb.ShowTextAligned(0, dataddc[304 + iddata], 60, y, 0);
+                  cb.ShowTextAligned(2, dataddc[305 + iddata], ooders - 100, y, 0);
                   
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[185 + iddata], (float)ooders, y, 0);                  
+                  cb.ShowTextAligned(2, dataddc[185 + iddata], (float)ooders, y, 0);                  
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[187 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[187 + iddata], (float)ooders, y, 0);
                   
                   
                   
@@ -399,63 +399,63 @@ namespace GarveMex
                if (jklmn == 4) {
                   y = 595; ;
                   ooders =335;
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                   y = 557;
                   ooders = 578;
-                  cb.Esenatextoalineado(2, dataddc[114 + iddata], (float)230, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[157 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[114 + iddata], (float)230, y, 0);
+                  cb.ShowTextAligned(2, dataddc[157 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[159 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[159 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[161 + iddata], (float)ooders, y, 0);
-                  y -= size * 1;
-                  
-
-                  cb.Esenatextoalineado(2, dataddc[223 + iddata], (float)240, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[163 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[161 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
                   
-                  cb.Esenatextoalineado(2, dataddc[224 + iddata], (float)300, y, 0);
-                  
-                  cb.Esenatextoalineado(2, dataddc[165 + iddata], (float) ooders, y, 0);
-                  y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[167 + iddata], (float)ooders, y, 0);
 
-                  y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[169 + iddata], (float)ooders, y, 0);
-                  y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[171 + iddata], (float)ooders, y, 0);
-
-                  y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[173 + iddata], (float)ooders, y, 0);
-                  y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[175 + iddata], (float)ooders, y, 0);
-
-                  y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[177 + iddata], (float)ooders, y, 0);
-                  y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[179 + iddata], (float)ooders, y, 0);
-
-                  y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[181 + iddata], (float)ooders, y, 0);
-                  y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[183 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[223 + iddata], (float)240, y, 0);
+                  cb.ShowTextAligned(2, dataddc[163 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
                   
+                  cb.ShowTextAligned(2, dataddc[224 + iddata], (float)300, y, 0);
+                  
+                  cb.ShowTextAligned(2, dataddc[165 + iddata], (float) ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(0, dataddc[300 + iddata], 60, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[301 + iddata], ooders - 100, y, 0);
-                  y -= size * 1;
-                  cb.Esenatextoalineado(0, dataddc[302 + iddata], 60, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[303 + iddata], ooders - 100, y, 0);
-                  y -= size * 1;
-                  cb.Esenatextoalineado(0, dataddc[304 + iddata], 60, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[305 + iddata], ooders - 100, y, 0);
+                  cb.ShowTextAligned(2, dataddc[167 + iddata], (float)ooders, y, 0);
 
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[185 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[169 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[187 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[171 + iddata], (float)ooders, y, 0);
+
+                  y -= size * 1;
+                  cb.ShowTextAligned(2, dataddc[173 + iddata], (float)ooders, y, 0);
+                  y -= size * 1;
+                  cb.ShowTextAligned(2, dataddc[175 + iddata], (float)ooders, y, 0);
+
+                  y -= size * 1;
+                  cb.ShowTextAligned(2, dataddc[177 + iddata], (float)ooders, y, 0);
+                  y -= size * 1;
+                  cb.ShowTextAligned(2, dataddc[179 + iddata], (float)ooders, y, 0);
+
+                  y -= size * 1;
+                  cb.ShowTextAligned(2, dataddc[181 + iddata], (float)ooders, y, 0);
+                  y -= size * 1;
+                  cb.ShowTextAligned(2, dataddc[183 + iddata], (float)ooders, y, 0);
+                  y -= size * 1;
+                  
+                  y -= size * 1;
+                  cb.ShowTextAligned(0, dataddc[300 + iddata], 60, y, 0);
+                  cb.ShowTextAligned(2, dataddc[301 + iddata], ooders - 100, y, 0);
+                  y -= size * 1;
+                  cb.ShowTextAligned(0, dataddc[302 + iddata], 60, y, 0);
+                  cb.ShowTextAligned(2, dataddc[303 + iddata], ooders - 100, y, 0);
+                  y -= size * 1;
+                  cb.ShowTextAligned(0, dataddc[304 + iddata], 60, y, 0);
+                  cb.ShowTextAligned(2, dataddc[305 + iddata], ooders - 100, y, 0);
+
+                  y -= size * 1;
+                  cb.ShowTextAligned(2, dataddc[185 + iddata], (float)ooders, y, 0);
+                  y -= size * 1;
+                  cb.ShowTextAligned(2, dataddc[187 + iddata], (float)ooders, y, 0);
                  
                }//probado p=5
                // Category 5 reads odd slots 145, 147 and 149, then switches to even slots 152 to
@@ -464,62 +464,62 @@ namespace GarveMex
                if (jklmn == 5) {
                   y = 609;; ;
                   ooders = 477;
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                   y = 557 ;
                   ooders = 578;
-                  cb.Esenatextoalineado(2, dataddc[123 + iddata], (float)230, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[145 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[123 + iddata], (float)230, y, 0);
+                  cb.ShowTextAligned(2, dataddc[145 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[147 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[147 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[149 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[149 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
                   
-                  cb.Esenatextoalineado(2, dataddc[223 + iddata], (float)240, y, 0);
+                  cb.ShowTextAligned(2, dataddc[223 + iddata], (float)240, y, 0);
                   
-                  cb.Esenatextoalineado(2, dataddc[152 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[152 + iddata], (float)ooders, y, 0);
                   y -= size * 1;                 
-                  cb.Esenatextoalineado(2, dataddc[224 + iddata], (float)300, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[154 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[224 + iddata], (float)300, y, 0);
+                  cb.ShowTextAligned(2, dataddc[154 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[156 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[156 + iddata], (float)ooders, y, 0);
 
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[158 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[158 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[160 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[160 + iddata], (float)ooders, y, 0);
 
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[162 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[162 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[164 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[164 + iddata], (float)ooders, y, 0);
 
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[166 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[166 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[168 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[168 + iddata], (float)ooders, y, 0);
                   
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[170 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[170 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[172 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[172 + iddata], (float)ooders, y, 0);
                   
                   y -= size * 1;
 
                   
                   y -= size * 1;
-                  cb.Esenatextoalineado(0, dataddc[300 + iddata], 60, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[301 + iddata], ooders - 100, y, 0);
+                  cb.ShowTextAligned(0, dataddc[300 + iddata], 60, y, 0);
+                  cb.ShowTextAligned(2, dataddc[301 + iddata], ooders - 100, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(0, dataddc[302 + iddata], 60, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[303 + iddata], ooders - 100, y, 0);
+                  cb.ShowTextAligned(0, dataddc[302 + iddata], 60, y, 0);
+                  cb.ShowTextAligned(2, dataddc[303 + iddata], ooders - 100, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(0, dataddc[304 + iddata], 60, y, 0);
-                  cb.Esenatextoalineado(2, dataddc[305 + iddata], ooders - 100, y, 0);
+                  cb.ShowTextAligned(0, dataddc[304 + iddata], 60, y, 0);
+                  cb.ShowTextAligned(2, dataddc[305 + iddata], ooders - 100, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[174 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[174 + iddata], (float)ooders, y, 0);
                   y -= size * 1;
-                  cb.Esenatextoalineado(2, dataddc[176 + iddata], (float)ooders, y, 0);
+                  cb.ShowTextAligned(2, dataddc[176 + iddata], (float)ooders, y, 0);
                   
                }
                
@@ -538,14 +538,14 @@ namespace GarveMex
                if (dataddc[290 + iddata] == "1") {
                   // The first pair is drawn 10 points below y, at 289. Its second column is 42
                   // points right (563), while every later pair uses 44.
-                  cb.Esenatextoalineado(0, "XX", ooders, y - 10, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y - 10, 0);
                }
                ooders = ooders + 42;
                if (tIp == 1) {
                   ooders =ooders - 0;
                   y =y+0;
                }if (dataddc[291 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", ooders, y - 10, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y - 10, 0);
                }
                // 11 × 2.9 = 31.9, so the second pair (292/293) sits at y = 267.1, at x 521 and
                // 565.
@@ -554,7 +554,7 @@ namespace GarveMex
 
 
                if (dataddc[292 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                }
                ooders =ooders+44;
                if (tIp == 1) {
@@ -562,7 +562,7 @@ namespace GarveMex
                   y =y+0;
                }
                if (dataddc[293 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                }
                
                					
@@ -571,22 +571,22 @@ namespace GarveMex
                // x 67, 168 and 269, and slot 297 is free text at x 310.
                y =y - (size * (float)2.8);         
 							if (dataddc[294 + iddata] == "1") {
-									cb.Esenatextoalineado(0, "XX", coderx, y, 0);
+									cb.ShowTextAligned(0, "XX", coderx, y, 0);
 							}
 							if (dataddc[295 + iddata] == "1") {
-									cb.Esenatextoalineado(0, "XX", ooderx, y, 0);
+									cb.ShowTextAligned(0, "XX", ooderx, y, 0);
 							}
 							if (dataddc[296 + iddata] == "1") {
-									cb.Esenatextoalineado(0, "XX", ooderx + 101, y, 0);
+									cb.ShowTextAligned(0, "XX", ooderx + 101, y, 0);
 							}                     
-							cb.Esenatextoalineado(0, dataddc[297 + iddata], 310, y, 0);            
+							cb.ShowTextAligned(0, dataddc[297 + iddata], 310, y, 0);            
 
                ooders = ooderp;
                // This step is only 8.91 points, so the 298/299 pair sits close under the three-way
                // row, at y = 227.39.
                y =y - (size * (float) 0.81);
                if (dataddc[298 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                }
                ooders =ooders+44;
                if (tIp == 1) {
@@ -594,7 +594,7 @@ namespace GarveMex
                   y =y+0;
                }
                if (dataddc[299 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                }
 
                ooders = ooderp;
@@ -602,7 +602,7 @@ namespace GarveMex
                // The slot numbers jump from 299 to 306 because 300 to 305 are the shared
                // label/value rows used in the amount section. This pair is at y = 216.39.
                if (dataddc[306 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                }
                ooders =ooders+44;
                if (tIp == 1) {
@@ -610,7 +610,7 @@ namespace GarveMex
                   y =y+0;
                }
                if (dataddc[307 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                }
 
 
@@ -619,7 +619,7 @@ namespace GarveMex
                // 133.89 (310/311) and 111.89 (312/313).
                y = y - (size * (float) 6.0);
                if (dataddc[308+ iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                }
                ooders =ooders+44;
                if (tIp == 1) {
@@ -627,12 +627,12 @@ namespace GarveMex
                   y =y+0;
                }
                if (dataddc[309 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                }
                ooders = ooderp;
                y = y - (size * (float)1.5);
                if (dataddc[310 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                }
                ooders =ooders+44;
                if (tIp == 1) {
@@ -640,14 +640,14 @@ namespace GarveMex
                   y =y+0;
                }
                if (dataddc[311 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                }
 
                
                ooders = ooderp;
                y = y - (size * (float)2.0);
                if (dataddc[312 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                }
                ooders =ooders+44;
                if (tIp == 1) {
@@ -655,13 +655,13 @@ namespace GarveMex
                   y =y+0;
                }
                if (dataddc[313 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                }
                ooders = ooderp;
                // 11 × 3.7 = 40.7 puts the last pair, 314/315, at y = 71.19.
                y = y - (size * (float)3.7);
                if (dataddc[314 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                }
                ooders =ooders+44;
                if (tIp == 1) {
@@ -669,7 +669,7 @@ namespace GarveMex
                   y =y+0;
                }
                if (dataddc[315 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", ooders, y, 0);
+                  cb.ShowTextAligned(0, "XX", ooders, y, 0);
                }
             }
 
@@ -679,9 +679,9 @@ namespace GarveMex
             // confirmation number at (40, 20). The second page places the number at (40, 40).
             if (ef.EfileConfirmado == 2){
                cb.SetFontAndSize(bf, 17);
-               cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+               cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                cb.SetFontAndSize(bf, 7);
-               cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
+               cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
             }
 
             // This set and the one guarded by datasalidasyactivado && EfileConfirmado == 0 never
@@ -690,29 +690,29 @@ namespace GarveMex
             // appear alongside either one without overlapping.
             if (!datasalidasyactivado){
                cb.SetFontAndSize(bf, 15);
-               cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
-               cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-               cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
-               cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-               cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+               cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+               cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+               cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+               cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+               cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
             }
             if (Borrador)
             {
                cb.SetFontAndSize(bf, 15);
-               cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
-               cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
-               cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
-               cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
-               cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
+               cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
+               cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
+               cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
+               cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
+               cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
             }
             // With EfileConfirmado == 1, neither the confirmation stamp nor this set is drawn.
             if (datasalidasyactivado && (ef.EfileConfirmado == 0)){
                cb.SetFontAndSize(bf, 15);
-               cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
-               cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
-               cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
-               cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
-               cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
+               cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
+               cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
+               cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
+               cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
+               cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
             }
             // The text block is closed before the next NewPage, so the page ends outside a
             // BeginText/EndText pair.
@@ -730,17 +730,17 @@ namespace GarveMex
             cb.BeginText();
             if (!basio){
                cb.SetFontAndSize(bf, 6);
-               cb.Esenatextoalineado(0,heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29]
+               cb.ShowTextAligned(0,heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29]
                   ,x, y, 0);
                cb.SetFontAndSize(bf, 7);
                y = 730;
                x = 510;
                // Slots 316, 317 and 318 are stacked at x = 50, at y = 730, 719 and 708.
-               cb.Esenatextoalineado(0, dataddc[316 + iddata], 50, y, 0);
+               cb.ShowTextAligned(0, dataddc[316 + iddata], 50, y, 0);
                y -= size * (float)1;
-               cb.Esenatextoalineado(0, dataddc[317 + iddata], 50, y, 0);
+               cb.ShowTextAligned(0, dataddc[317 + iddata], 50, y, 0);
                y -= size * (float)1;
-               cb.Esenatextoalineado(0, dataddc[318 + iddata], 50, y, 0);
+               cb.ShowTextAligned(0, dataddc[318 + iddata], 50, y, 0);
 
                // The yes/no columns reuse x = 521 and 565 from the first page. Tracing the rows:
                // 708 - 12.1 = 695.9, so the marks for 319 and 320 sit 3 points lower, at 692.9.
@@ -748,7 +748,7 @@ namespace GarveMex
                x = xOfsett;
                y -= size * (float)1.1;
                if (dataddc[319 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", x, y - 3, 0);
+                  cb.ShowTextAligned(0, "XX", x, y - 3, 0);
                }
                x =x+44;
                if (tIp == 1) {
@@ -756,14 +756,14 @@ namespace GarveMex
                   y =y+0;
                }
                if (dataddc[320 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", x, y - 3, 0);
+                  cb.ShowTextAligned(0, "XX", x, y - 3, 0);
                }
                x = xOfsett;
                // 11 × 2.4 = 26.4 moves the second pair (321/322) to y = 669.5, with its marks
                // drawn at 666.5.
                y = y - (size * (float)2.4);
                if (dataddc[321 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", x, y - 3, 0);
+                  cb.ShowTextAligned(0, "XX", x, y - 3, 0);
                }
 
                x =x+44;
@@ -772,24 +772,24 @@ namespace GarveMex
                   y =y+0;
                }
                if (dataddc[322 + iddata] == "1") {
-                  cb.Esenatextoalineado(0, "XX", x, y - 3, 0);
+                  cb.ShowTextAligned(0, "XX", x, y - 3, 0);
                }
 
                // dataddc[323] goes at (50, 225). Slots 324 and 325 share y = 176, at x 120 and x
                // 370.
                x = 50;
                y = 225;
-               cb.Esenatextoalineado(0, dataddc[323 + iddata], x, y, 0);
+               cb.ShowTextAligned(0, dataddc[323 + iddata], x, y, 0);
 
                y = y - 49;
                x = x + 70;
-               cb.Esenatextoalineado(0, dataddc[324 + iddata], x, y, 0);
+               cb.ShowTextAligned(0, dataddc[324 + iddata], x, y, 0);
                x = x + 250;
                if (tIp == 1) {
                   x =x - 0;
                   y =y+0;
                }
-               cb.Esenatextoalineado(0, dataddc[325 + iddata], x, y, 0);
+               cb.ShowTextAligned(0, dataddc[325 + iddata], x, y, 0);
             }
 
             // The stamps repeat the first page's logic, so the same flags produce the same marks
@@ -797,34 +797,34 @@ namespace GarveMex
             cb.SetFontAndSize(bf, 6);
             if (ef.EfileConfirmado == 2){
                cb.SetFontAndSize(bf, 17);
-               cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+               cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                cb.SetFontAndSize(bf, 7);
-               cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 40, 0);
+               cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 40, 0);
             }
             if (!datasalidasyactivado){
                cb.SetFontAndSize(bf, 15);
-               cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
-               cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-               cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
-               cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-               cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+               cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+               cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+               cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+               cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+               cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
             }
             if (Borrador)
             {
                cb.SetFontAndSize(bf, 15);
-               cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
-               cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
-               cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
-               cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
-               cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
+               cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 622, 0);
+               cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 480, 0);
+               cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 380, 0);
+               cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 232, 0);
+               cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, 80, 0);
             }
             if (datasalidasyactivado && (ef.EfileConfirmado == 0)){
                cb.SetFontAndSize(bf, 15);
-               cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
-               cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
-               cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
-               cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
-               cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
+               cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
+               cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
+               cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
+               cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
+               cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
             }
             cb.EndText();
 		}//try

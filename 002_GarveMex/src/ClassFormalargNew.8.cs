@@ -244,7 +244,7 @@ namespace GarveMex
                     { datas[132] = ""; }
                     String dato10 = "";
 
-                    cb.Esenatextoalineado(0, heding[12], xpp, y, 0);
+                    cb.ShowTextAligned(0, heding[12], xpp, y, 0);
                     xpp = xpp + 30;
                     if (tIp == 1)
                     { xpp = xpp - 0; }
@@ -261,15 +261,15 @@ namespace GarveMex
                     { dato10 = ""; }
 
 
-                    cb.Esenatextoalineado(0, dato10, xpp, y, 0);
+                    cb.ShowTextAligned(0, dato10, xpp, y, 0);
                     xpp = xpp + 34;
                     if (tIp == 1)
                     { xpp = xpp - 0; }
-                    cb.Esenatextoalineado(0, heding[14], xpp, y, 0);
+                    cb.ShowTextAligned(0, heding[14], xpp, y, 0);
                     xpp = xpp + 54;
                     if (tIp == 1)
                     { xpp = xpp + 0; }
-                    cb.Esenatextoalineado(0, heding[21], xpp, y, 0);
+                    cb.ShowTextAligned(0, heding[21], xpp, y, 0);
                     xpp = xpp + 24;
                     // The end date defaults to the text diciembre and becomes heding[16] when
                     // heding[38] or heding[200] is "1"; basio then empties it in every case.
@@ -280,9 +280,9 @@ namespace GarveMex
                     { dato10 = heding[16]; }
                     if (basio)
                     { dato10 = ""; }
-                    cb.Esenatextoalineado(0, dato10, xpp, y, 0);
+                    cb.ShowTextAligned(0, dato10, xpp, y, 0);
                     xpp = xpp + 40;
-                    cb.Esenatextoalineado(0, heding[15], xpp, y, 0);
+                    cb.ShowTextAligned(0, heding[15], xpp, y, 0);
                     // This size 9 stays in effect for the page numbers and name line drawn in the
                     // next text block.
                     cb.SetFontAndSize(Helvetica_Bold, 9);
@@ -353,11 +353,11 @@ namespace GarveMex
                     if (!basio)
                     {
                         // For example, the second of three pages shows 2 at x 326 and 3 at x 364.
-                        cb.Esenatextoalineado(0, page.ToString(), x2 + 294, y2 + 4, 0);
+                        cb.ShowTextAligned(0, page.ToString(), x2 + 294, y2 + 4, 0);
                     }
                     if (!basio)
                     {
-                        cb.Esenatextoalineado(0, realp.ToString(), x2 + 332, y2 + 4, 0);
+                        cb.ShowTextAligned(0, realp.ToString(), x2 + 332, y2 + 4, 0);
                     }
 
                     // Advanced after printing, so the next pass of the loop prints the following
@@ -368,12 +368,12 @@ namespace GarveMex
                         // The name line joins heding[24], heding[23], heding[22] and heding[29]
                         // with two spaces at x 32, and heding[28] stands alone 600 points to the
                         // right at x 632.
-                        cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x2, y2, 0);
+                        cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], x2, y2, 0);
                     }
                     x2 = x2 + 600;
                     if (!basio)
                     {
-                        cb.Esenatextoalineado(0, heding[28], x2, y2, 0);
+                        cb.ShowTextAligned(0, heding[28], x2, y2, 0);
                     }
                    
                     // Entry rows use size 7, smaller than the 9 used for the name line.
@@ -435,11 +435,11 @@ namespace GarveMex
                                 // layout flag.
                                 if (entidad == true)
                                 {
-                                    cb.Esenatextoalineado(0, "X", x2 - 40, y2, 0);
+                                    cb.ShowTextAligned(0, "X", x2 - 40, y2, 0);
                                 }
                                 else
                                 {
-                                    cb.Esenatextoalineado(0, "X", x2 + 16, y2, 0); ;
+                                    cb.ShowTextAligned(0, "X", x2 + 16, y2, 0); ;
                                 }
 
                                 y2 = y2 - 11;
@@ -462,11 +462,11 @@ namespace GarveMex
                                 // otherwise. Either way each of these rows always gets one mark.
                                 if (mandames == "1")
                                 {
-                                    cb.Esenatextoalineado(0, "X", x2 + 2, y2, 0);
+                                    cb.ShowTextAligned(0, "X", x2 + 2, y2, 0);
                                 }
                                 else
                                 {
-                                    cb.Esenatextoalineado(0, "X", x2 - 40, y2, 0);
+                                    cb.ShowTextAligned(0, "X", x2 - 40, y2, 0);
                                 }
                                 y2 = y2 - 10;
                                 if (tIp == 1)
@@ -485,11 +485,11 @@ namespace GarveMex
                           
                                 if (mandames == "1")
                                 {
-                                    cb.Esenatextoalineado(0, "X", x2 - 40, y2, 0);
+                                    cb.ShowTextAligned(0, "X", x2 - 40, y2, 0);
                                 }
                                 else
                                 {
-                                    cb.Esenatextoalineado(0, "X", x2 +  20, y2, 0);
+                                    cb.ShowTextAligned(0, "X", x2 +  20, y2, 0);
                                 }
 
                                 y2 = y2 - 9;
@@ -509,7 +509,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 201];
                                 }
                            
-                                cb.Esenatextoalineado(0, mandames, x2 - 40, y2, 0);
+                                cb.ShowTextAligned(0, mandames, x2 - 40, y2, 0);
                                 y2 = y2 - dife;
                                 if (entidad == true)
                                 {
@@ -520,7 +520,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 202];
                                 }
                            
-                                cb.Esenatextoalineado(0, mandames, x2 - 40, y2, 0);
+                                cb.ShowTextAligned(0, mandames, x2 - 40, y2, 0);
                                 y2 = y2 - (dife * 0.91f);
                                 if (entidad == true)
                                 {
@@ -531,7 +531,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 203];
                                 }
                            
-                                cb.Esenatextoalineado(0, mandames, x2 - 40, y2, 0);
+                                cb.ShowTextAligned(0, mandames, x2 - 40, y2, 0);
                                 y2 = y2 - (dife * 1);
                                 if (entidad == true)
                                 {
@@ -542,7 +542,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 204];
                                 }
                            
-                                cb.Esenatextoalineado(0, mandames, x2 - 40, y2, 0);
+                                cb.ShowTextAligned(0, mandames, x2 - 40, y2, 0);
                                 // From here on the column's values are drawn with first argument 2
                                 // at x2 + 30, which gives x 558, 656 and 754 for the three
                                 // columns.
@@ -557,7 +557,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 281];
                                 }
                          
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 // dife * 1.8 is 19.8 points, a wider gap than the roughly 10 to 11
                                 // point rows around it, and it separates one group of rows from
                                 // the next.
@@ -571,7 +571,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 282];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 1);
                                 if (entidad == true)
                                 {
@@ -582,7 +582,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 283];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 1);
                                 if (entidad == true)
                                 {
@@ -593,7 +593,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 284];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 1);
                                 if (entidad == true)
                                 {
@@ -604,7 +604,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 205];
                                 }
                        
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 1.8f);
                                 if (entidad == true)
                                 {
@@ -615,7 +615,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 206];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.91f);
                                 if (entidad == true)
                                 {
@@ -626,7 +626,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 207];
                                 }
                        
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.91f);
                                 if (entidad == true)
                                 {
@@ -637,7 +637,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 208];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.91f);
                                 if (entidad == true)
                                 {
@@ -648,7 +648,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 209];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.91f);
                                 if (entidad == true)
                                 {
@@ -659,7 +659,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 210];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.91f);
                                 if (entidad == true)
                                 {
@@ -670,7 +670,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 211];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 if (tIp == 1)
                                 {
                                     y2 = y2 + 0;
@@ -687,7 +687,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 213];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.9f);
                                 if (entidad == true)
                                 {
@@ -698,7 +698,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 214];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.9f);
                                 if (entidad == true)
                                 {
@@ -709,7 +709,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 215];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.9f);
                                 if (entidad == true)
                                 {
@@ -720,7 +720,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 216];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.9f);
                                 if (entidad == true)
                                 {
@@ -731,7 +731,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 217];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 1);
                                 if (entidad == true)
                                 {
@@ -742,7 +742,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 218];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 1);
                                 if (entidad == true)
                                 {
@@ -753,7 +753,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 219];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 1);
                                 if (entidad == true)
                                 {
@@ -764,7 +764,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 220];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.91f);
                                 if (entidad == true)
                                 {
@@ -775,7 +775,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 221];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.91f);
                                 if (entidad == true)
                                 {
@@ -786,7 +786,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 222];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.81f);
                                 if (entidad == true)
                                 {
@@ -797,7 +797,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 223];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 if (tIp == 1)
                                 {
                                     y2 = y2 - 0;
@@ -815,7 +815,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 224];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.9f);
                                 if (entidad == true)
                                 {
@@ -826,7 +826,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 225];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.9f);
                                 if (entidad == true)
                                 {
@@ -837,7 +837,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 226];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.9f);
                                 if (entidad == true)
                                 {
@@ -848,7 +848,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 212];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.9f);
                                 if (entidad == true)
                                 {
@@ -859,7 +859,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 227];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.9f);
                                 if (entidad == true)
                                 {
@@ -870,7 +870,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 228];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.9f);
                                 if (entidad == true)
                                 {
@@ -881,7 +881,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 229];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.9f);
                                 if (entidad == true)
                                 {
@@ -892,7 +892,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 230];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.8f);
                                 if (entidad == true)
                                 {
@@ -903,7 +903,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 231];
                                 }
                             
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 if (tIp == 1)
                                 {
                                     y2 = y2 - 0;
@@ -920,7 +920,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 268];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 y2 = y2 - (dife * 0.9f);
                                 if (entidad == true)
                                 {
@@ -931,7 +931,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 269];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 // Only the last two rows feed the page totals: offset 269 into
                                 // totaldif and offset 232 into totaldif2. Each value passes
                                 // through c.tranformacadealong before the Decimal sum.
@@ -946,7 +946,7 @@ namespace GarveMex
                                     mandames = R1datas[i + 232];
                                 }
                            
-                                cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                 totaldif2 = totaldif2 + c.tranformacadealong(mandames);
                             
 
@@ -972,18 +972,18 @@ namespace GarveMex
                     // x2 to 757 for the second total. Both are drawn inside the text block opened
                     // for the name line.
                     y2 = 50.51f;
-                    cb.Esenatextoalineado(2, totaldif.ToString(), x2 = 757, y2, 0);
+                    cb.ShowTextAligned(2, totaldif.ToString(), x2 = 757, y2, 0);
                     y2 = y2 - (dife * 1.1f);
-                    cb.Esenatextoalineado(2, totaldif2.ToString(), x2, y2, 0);
+                    cb.ShowTextAligned(2, totaldif2.ToString(), x2, y2, 0);
                     // An EfileConfirmado of 2 adds the e-filed banner, drawn with a last argument
                     // of 90 where every other text passes 0. It also prints the confirmation
                     // number near the bottom-left at size 10.
                     if (ef.EfileConfirmado == 2)
                     {
                         cb.SetFontAndSize(Helvetica_Bold, 17);
-                        cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 500, 90);
+                        cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 500, 90);
                         cb.SetFontAndSize(Helvetica_Bold, 10);
-                        cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 15, 0);
+                        cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 15, 0);
 
                     }
                     // Closes the text block opened for the name line; every entry text and total
@@ -1041,7 +1041,7 @@ namespace GarveMex
                         if (!basio)
                         {
 
-                            cb.Esenatextoalineado(0, dato10 + " " + heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[28], x, y, 0);
+                            cb.ShowTextAligned(0, dato10 + " " + heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[28], x, y, 0);
                         }
                         // Entry columns start at x 560 here and advance 98 per entry, giving 560,
                         // 658 and 756.
@@ -1062,7 +1062,7 @@ namespace GarveMex
 
                         if (contry12conyugex == 1)
                         {
-                            cb.Esenatextoalineado(0, "XX", xpp, y, 0);
+                            cb.ShowTextAligned(0, "XX", xpp, y, 0);
                         }
 
                         if (tIp == 1)
@@ -1073,7 +1073,7 @@ namespace GarveMex
                         xpp = xpp + 71;
                         if (contry12conyugex == 2)
                         {
-                            cb.Esenatextoalineado(0, "XX", xpp, y, 0);
+                            cb.ShowTextAligned(0, "XX", xpp, y, 0);
                         }
                         xpp = xpp + 64;
                         if (tIp == 1)
@@ -1082,7 +1082,7 @@ namespace GarveMex
                         }
                         if (contry12conyugex == 3)
                         {
-                            cb.Esenatextoalineado(0, "XX", xpp, y, 0);
+                            cb.ShowTextAligned(0, "XX", xpp, y, 0);
                         }
 
 
@@ -1141,7 +1141,7 @@ namespace GarveMex
                                     // Both, one or neither may appear.
                                     if (mandames == "1")
                                     {
-                                        cb.Esenatextoalineado(0, "X", x2 - 69, y2, 0);
+                                        cb.ShowTextAligned(0, "X", x2 - 69, y2, 0);
                                     }
                                     if (entidad == true)
                                     {
@@ -1158,7 +1158,7 @@ namespace GarveMex
                                         {
                                             x2 = x2 + 0;
                                         }
-                                        cb.Esenatextoalineado(0, "X", x2 - 27, y2, 0);
+                                        cb.ShowTextAligned(0, "X", x2 - 27, y2, 0);
                                         if (tIp == 1)
                                         {
                                             x2 = x2 - 0;
@@ -1191,7 +1191,7 @@ namespace GarveMex
                                     {
                                         mandames = R1datas[i + 235];
                                     }
-                                    cb.Esenatextoalineado(0, mandames, x2 - 65, y2, 0);
+                                    cb.ShowTextAligned(0, mandames, x2 - 65, y2, 0);
                                     y2 = y2 - (12);
                                     if (entidad == true)
                                     {
@@ -1202,7 +1202,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 236];
                                     }
                                
-                                    cb.Esenatextoalineado(0, mandames, x2 - 65, y2, 0);
+                                    cb.ShowTextAligned(0, mandames, x2 - 65, y2, 0);
                                     y2 = y2 - (posiciony * 1);
                                     if (entidad == true)
                                     {
@@ -1213,7 +1213,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 237];
                                     }
                                 
-                                    cb.Esenatextoalineado(0, mandames, x2 - 65, y2, 0);
+                                    cb.ShowTextAligned(0, mandames, x2 - 65, y2, 0);
                                     y2 = y2 - (posiciony * 1.1f);
                                     if (entidad == true)
                                     {
@@ -1228,7 +1228,7 @@ namespace GarveMex
                                     // x2 - 65. From offset 270 on, values use first argument 2 at
                                     // x2, and the first of them sits 26.62 points lower (12.1 *
                                     // 2.2).
-                                    cb.Esenatextoalineado(0, mandames, x2 - 65, y2, 0);
+                                    cb.ShowTextAligned(0, mandames, x2 - 65, y2, 0);
                                     y2 = y2 - (posiciony * 2.2f);
                                     if (entidad == true)
                                     {
@@ -1241,7 +1241,7 @@ namespace GarveMex
                            
                                     // Rows here read offsets 270 and 271 first and only then 239
                                     // onward, so with entidad 370 and 371 come before 339.
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 2.2f);
                                     if (entidad == true)
                                     {
@@ -1252,7 +1252,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 271];
                                     }
                                 
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 1);
                                     if (entidad == true)
                                     {
@@ -1263,7 +1263,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 239];
                                     }
                                 
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     // posiciony * 1.8 is 21.78 points, a group gap before offset
                                     // 240.
                                     y2 = y2 - (posiciony * 1.8f);
@@ -1280,7 +1280,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 240];
                                     }
                                 
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 1);
                                     if (entidad == true)
                                     {
@@ -1291,7 +1291,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 241];
                                     }
                                 
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 1);
                                     if (entidad == true)
                                     {
@@ -1302,7 +1302,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 242];
                                     }
                               
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                   
                                     y2 = y2 - (posiciony * 0.91f);
                                     if (entidad == true)
@@ -1314,7 +1314,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 244];
                                     }
                                
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 1);
                                     if (entidad == true)
                                     {
@@ -1328,7 +1328,7 @@ namespace GarveMex
                                     // Offset 245 printed here is one of the four amounts whose
                                     // non-zero value set Esd3; 256, 264 and 265 follow further
                                     // down.
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 1);
                                     if (entidad == true)
                                     {
@@ -1339,7 +1339,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 246];
                                     }
                                 
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 2f);
                                     if (entidad == true)
                                     {
@@ -1350,7 +1350,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 247];
                                     }
                                 
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     if (tIp == 1)
                                     {
                                         y2 = y2 - 0;
@@ -1367,7 +1367,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 248];
                                     }
                              
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 1);
                                     if (entidad == true)
                                     {
@@ -1378,7 +1378,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 249];
                                     }
                                 
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 1);
                                     if (entidad == true)
                                     {
@@ -1389,7 +1389,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 250];
                                     }
                               
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 1);
                                     if (tIp == 1)
                                     {
@@ -1404,7 +1404,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 251];
                                     }
                                 
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 1);
                                     if (entidad == true)
                                     {
@@ -1415,7 +1415,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 252];
                                     }
                                 
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     if (tIp == 1)
                                     {
                                         y2 = y2 + 0;
@@ -1430,7 +1430,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 253];
                                     }
                               
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 0.9f);
                                     if (entidad == true)
                                     {
@@ -1441,7 +1441,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 254];
                                     }
                               
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 0.91f);
                                     if (entidad == true)
                                     {
@@ -1452,7 +1452,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 255];
                                     }
                                
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 0.91f);
                                     if (entidad == true)
                                     {
@@ -1463,7 +1463,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 256];
                                     }
                                
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     if (tIp == 1)
                                     {
                                         y2 = y2 + 0; posiciony = posiciony - 0;
@@ -1480,7 +1480,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 257];
                                     }
                                
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 0.9f);
                                     if (entidad == true)
                                     {
@@ -1491,7 +1491,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 258];
                                     }
                                
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 0.9f);
                                     if (entidad == true)
                                     {
@@ -1502,7 +1502,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 259];
                                     }
                                 
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 1);
                                     if (entidad == true)
                                     {
@@ -1513,7 +1513,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 260];
                                     }
                                    
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 1);
                                     if (entidad == true)
                                     {
@@ -1524,7 +1524,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 261];
                                     }
                                  
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 1);
                                     if (entidad == true)
                                     {
@@ -1535,7 +1535,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 262];
                                     }
                                 
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 0.9f);
                                     if (entidad == true)
                                     {
@@ -1546,7 +1546,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 263];
                                     }
                                 
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     y2 = y2 - (posiciony * 0.9f);
                                     if (entidad == true)
                                     {
@@ -1557,7 +1557,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 264];
                                     }
                                 
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     // The last two rows feed the page totals: offset 264 into
                                     // totaldif and 265 into totaldif2. This is the same pair that,
                                     // together with 245 and 256, decided whether this schedule is
@@ -1573,7 +1573,7 @@ namespace GarveMex
                                         mandames = R1datas[i + 265];
                                     }
                                
-                                    cb.Esenatextoalineado(2, mandames, x2, y2, 0);
+                                    cb.ShowTextAligned(2, mandames, x2, y2, 0);
                                     totaldif2 = totaldif2 + c.tranformacadealong(mandames);
                                     // Moves to the next column; pp starts again at 560 on every
                                     // page.
@@ -1595,17 +1595,17 @@ namespace GarveMex
                         // Totals sit at baseline 89.51 and at 89.51 - 13.31 = 76.2, both at x 757,
                         // which the assignment inside the call sets.
                         y2 = 89.51f;
-                        cb.Esenatextoalineado(2, totaldif.ToString(), x2 = 757, y2, 0);
+                        cb.ShowTextAligned(2, totaldif.ToString(), x2 = 757, y2, 0);
                         y2 = y2 - (posiciony * 1.1f);
-                        cb.Esenatextoalineado(2, totaldif2.ToString(), x2, y2, 0);
+                        cb.ShowTextAligned(2, totaldif2.ToString(), x2, y2, 0);
                         // The same e-filed banner and confirmation number as on the first
                         // schedule, at the same positions and sizes.
                         if (ef.EfileConfirmado == 2)
                         {
                             cb.SetFontAndSize(Helvetica_Bold, 17);
-                            cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 500, 90);
+                            cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 500, 90);
                             cb.SetFontAndSize(Helvetica_Bold, 10);
-                            cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 15, 0);
+                            cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 15, 0);
                         
                         }
 
@@ -1617,37 +1617,37 @@ namespace GarveMex
                         if (!datasalidasyactivado)
                         {
                             cb.SetFontAndSize(Helvetica_Bold, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
 
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
 
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
                         }
                         if (Borrador)
                         {
                             cb.SetFontAndSize(Helvetica_Bold, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
 
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
 
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
                         }
                         // With datasalidasyactivado set and EfileConfirmado still 0, the wording
                         // says electronic filing is required, on the same five baselines.
                         if (datasalidasyactivado && ef.EfileConfirmado == 0)
                         {
                             cb.SetFontAndSize(Helvetica_Bold, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
 
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
 
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
                         }
                         // Ends the text block opened after the template image; the next pass
                         // starts a new page and a new block.

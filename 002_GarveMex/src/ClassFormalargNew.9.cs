@@ -90,7 +90,7 @@ namespace GarveMex
                     hauto = hauto - 0;
                     dauto = dauto + 6;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[12], dauto, hauto, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, heding[12], dauto, hauto, 0);
                 // The next field is 30 points to the right. With tIp 1 it is then pulled back 7,
                 // giving x 274 normally and 280 - 7 = 273 with tIp 1.
                 dauto = dauto + 30;
@@ -117,7 +117,7 @@ namespace GarveMex
                 }
                 // After the assignments above the value written is heding[13], at x 274, or 273
                 // with tIp 1.
-                cb.Esenatextoalineado(Element.ALIGN_LEFT,mexico, dauto, hauto, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT,mexico, dauto, hauto, 0);
 
                 // 40 more points and, with tIp 1, 7 back: heding[14] lands at x 314 normally or
                 // 306 with tIp 1.
@@ -128,11 +128,11 @@ namespace GarveMex
                     hauto = hauto - 0;
                     dauto = dauto -7;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[14], dauto, hauto, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, heding[14], dauto, hauto, 0);
                 // heding[21] sits 60 points further right (374 or 366), and the month field 25
                 // points beyond that (399 or 391).
                 dauto = dauto + 60;
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[21], dauto, hauto, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, heding[21], dauto, hauto, 0);
                 dauto = dauto + 25;
                 // The month defaults to the literal "diciembre" and is replaced by heding[16] when
                 // heding[38] or heding[200] is "1". basio blanks it in every case.
@@ -150,10 +150,10 @@ namespace GarveMex
                 {
                     mexico = "";
                 }
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, mexico, dauto, hauto, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, mexico, dauto, hauto, 0);
                 // heding[15] closes the row 40 points on, at x 439 normally or 431 with tIp 1.
                 dauto = dauto + 40;
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[15], dauto, hauto, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, heding[15], dauto, hauto, 0);
 
 
                 // The name line uses size 9: heding 24, 23, 22 and 29 joined by two spaces at x
@@ -166,9 +166,9 @@ namespace GarveMex
                     valtura = valtura - 0;
                     dauto = dauto - 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], alturasiguiente, valtura, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], alturasiguiente, valtura, 0);
                 alturasiguiente = alturasiguiente + 430;
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[28], alturasiguiente, valtura, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, heding[28], alturasiguiente, valtura, 0);
 
 
                 // The text object is closed before the ellipse because path drawing is not allowed
@@ -217,30 +217,30 @@ namespace GarveMex
                     dauto = dauto - 0;
                 }
                 // First grid row: Bdatas 1, 2 and 3, left-aligned.
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, Bdatas[1], alturasiguiente1, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, Bdatas[1], alturasiguiente1, valtura1, 0);
                 alturasiguiente1 = alturasiguiente1 + 155;
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, Bdatas[2], alturasiguiente1, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, Bdatas[2], alturasiguiente1, valtura1, 0);
                 alturasiguiente1 = alturasiguiente1 + 130;
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, Bdatas[3], alturasiguiente1, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, Bdatas[3], alturasiguiente1, valtura1, 0);
                 valtura1 = valtura1 - 15;
 
                 alturasiguiente1 = 165;
                 // Second grid row, 15 points lower: Bdatas 4, 5 and 6.
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, Bdatas[4], alturasiguiente1, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, Bdatas[4], alturasiguiente1, valtura1, 0);
                 alturasiguiente1 = alturasiguiente1 + 155;
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, Bdatas[5], alturasiguiente1, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, Bdatas[5], alturasiguiente1, valtura1, 0);
                 alturasiguiente1 = alturasiguiente1 + 130;
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, Bdatas[6], alturasiguiente1, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, Bdatas[6], alturasiguiente1, valtura1, 0);
                 valtura1 = valtura1 - 15;
 
                 alturasiguiente1 = 165;
                 // Third grid row: Bdatas 7, 34 and 35, so the index sequence does not decide the
                 // column order.
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, Bdatas[7], alturasiguiente1, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, Bdatas[7], alturasiguiente1, valtura1, 0);
                 alturasiguiente1 = alturasiguiente1 + 155;
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, Bdatas[34], alturasiguiente1, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, Bdatas[34], alturasiguiente1, valtura1, 0);
                 alturasiguiente1 = alturasiguiente1 + 130;
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, Bdatas[35], alturasiguiente1, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, Bdatas[35], alturasiguiente1, valtura1, 0);
 
                 // Amount rows now step by 9.5 points. The first starts 9.5 × 2.1 = 19.95 below the
                 // last grid row: y 600 - 19.95 = 580.05, or 598 - 19.95 - 6 = 572.05 with tIp 1.
@@ -257,23 +257,23 @@ namespace GarveMex
 
                 // Each amount is passed through c.FormatNumeroComayCent with 8 before drawing.
                 // Bdatas 8 to 11 take four consecutive rows one step apart.
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[8], 8), alturasiguiente1, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[8], 8), alturasiguiente1, valtura1, 0);
                 valtura1 = valtura1 - interlinea;
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[9], 8), alturasiguiente1, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[9], 8), alturasiguiente1, valtura1, 0);
                 valtura1 = valtura1 - (interlinea * 1);
                 if (tIp == 1)
                 {
                     valtura1 = valtura1 + (interlinea * 0);
                     interlinea = interlinea + 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[10], 8), alturasiguiente1, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[10], 8), alturasiguiente1, valtura1, 0);
                 valtura1 = valtura1 - interlinea;
                 if (tIp == 1)
                 {
                     valtura1 = valtura1 + 0;
                     interlinea = interlinea + 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[11], 8), alturasiguiente1, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[11], 8), alturasiguiente1, valtura1, 0);
                 // The step grows to 9.5 + 0.91 = 10.41, and the cursor drops 10.41 × 6.7 ≈ 69.75
                 // points to the next group.
                 interlinea = interlinea + .91f;
@@ -299,20 +299,20 @@ namespace GarveMex
 
                 // Bdatas[12] opens the right-column run. Bdatas[13] is two steps lower normally
                 // but only one with tIp 1, because that branch adds one step back.
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[12], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[12], 8), alturasiguiente, valtura1, 0);
                 valtura1 = valtura1 - (interlinea * 2);
                 if (tIp == 1)
                 {
                     valtura1 = valtura1 + (interlinea * 1);
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[13], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[13], 8), alturasiguiente, valtura1, 0);
                 valtura1 = valtura1 - (interlinea * 1);
                 if (tIp == 1)
                 {
                     // With tIp 1 Bdatas[14] is raised 14 points above its computed row.
                     valtura1 = valtura1 + 14;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[14], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[14], 8), alturasiguiente, valtura1, 0);
 
                 // The step grows again, to 10.41 + 0.51 = 10.92, for every row from Bdatas[15]
                 // down on this page.
@@ -322,7 +322,7 @@ namespace GarveMex
                 {
                     valtura1 = valtura1 + (interlinea * 1);
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[15], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[15], 8), alturasiguiente, valtura1, 0);
 
                 valtura1 = valtura1 - (interlinea * 1);
                 if (tIp == 1)
@@ -331,30 +331,30 @@ namespace GarveMex
                 }
                 // Bdatas 106 and 107 are drawn between Bdatas 15 and 16; the drawing order, not
                 // the index, decides the row.
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[106], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[106], 8), alturasiguiente, valtura1, 0);
                 valtura1 = valtura1 - (interlinea * 1.1f);
                 if (tIp == 1)
                 {
                     valtura1 = valtura1 - 2;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[107], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[107], 8), alturasiguiente, valtura1, 0);
 
                 valtura1 = valtura1 - (interlinea * 1.1f);
                 if (tIp == 1)
                 {
                     valtura1 = valtura1 + 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[16], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[16], 8), alturasiguiente, valtura1, 0);
 
                 valtura1 = valtura1 - (interlinea * 1.1f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[17], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[17], 8), alturasiguiente, valtura1, 0);
 
                 valtura1 = valtura1 - (interlinea * 1.1f);
                 if (tIp == 1)
                 {
                     valtura1 = valtura1 + 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[18], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[18], 8), alturasiguiente, valtura1, 0);
 
 
                 valtura1 = valtura1 - (interlinea * 1.1f);
@@ -366,7 +366,7 @@ namespace GarveMex
                 // moves in every case, so the rows below keep their places.
                 if (temp > 0)
                 {
-                    cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[85], 8), alturasiguiente, valtura1, 0);
+                    cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[85], 8), alturasiguiente, valtura1, 0);
                 }
 
                 // With tIp 1 the row is raised 10 points before the 1.9-step drop, so Bdatas[21]
@@ -378,7 +378,7 @@ namespace GarveMex
                 valtura1 = valtura1 - (interlinea * 1.9f);
                 if (temp > 0)
                 {
-                    cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[21], 8), alturasiguiente, valtura1, 0);
+                    cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[21], 8), alturasiguiente, valtura1, 0);
                 }
 
                 valtura1 = valtura1 - (interlinea * 1.01f);
@@ -390,13 +390,13 @@ namespace GarveMex
                 // and at x 220 when Bdatas1[32] is "1"; both can appear together.
                 if (Bdatas1[31] == "1")
                 {
-                    cb.Esenatextoalineado(Element.ALIGN_RIGHT, "XX", 99, valtura1, 0);
+                    cb.ShowTextAligned(Element.ALIGN_RIGHT, "XX", 99, valtura1, 0);
                 }
                 if (Bdatas1[32] == "1")
                 {
-                    cb.Esenatextoalineado(Element.ALIGN_RIGHT, "XX", 220, valtura1, 0);
+                    cb.ShowTextAligned(Element.ALIGN_RIGHT, "XX", 220, valtura1, 0);
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[22], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[22], 8), alturasiguiente, valtura1, 0);
                 // With tIp 1 the step shrinks by 1 point (10.92 to 9.92) for the rows that follow,
                 // until 1 is added back further down.
                 if (tIp == 1)
@@ -407,7 +407,7 @@ namespace GarveMex
                 valtura1 = valtura1 - (interlinea * 1);
                 if (temp > 0)
                 {
-                    cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[23], 8), alturasiguiente, valtura1, 0);
+                    cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[23], 8), alturasiguiente, valtura1, 0);
                 }
                 // With tIp 1 the cursor is lifted 1.2 steps before the usual 1.01-step drop, so
                 // Bdatas[24] lands slightly above the row before it rather than below it.
@@ -417,23 +417,23 @@ namespace GarveMex
                 }
                 valtura1 = valtura1 - (interlinea * 1.01f);
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[24], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[24], 8), alturasiguiente, valtura1, 0);
                 valtura1 = valtura1 - (interlinea * 1);
                 // With tIp 1 Bdatas[25] sits an extra half step lower.
                 if (tIp == 1)
                 {
                     valtura1 = valtura1 - (interlinea * .5f);
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[25], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[25], 8), alturasiguiente, valtura1, 0);
                 valtura1 = valtura1 - (interlinea * 1.01f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[26], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[26], 8), alturasiguiente, valtura1, 0);
 
                 valtura1 = valtura1 - (interlinea * 2);
                 if (tIp == 1)
                 {
                     valtura1 = valtura1 + 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[27], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[27], 8), alturasiguiente, valtura1, 0);
                 valtura1 = valtura1 - (interlinea * 1.01f);
                 // With tIp 1 these two branches nearly cancel: up 0.9 × step, step + 1, then down
                 // 0.9 × the new step, a net 0.9 points down. They also restore the 1 point taken
@@ -447,39 +447,39 @@ namespace GarveMex
                 {
                     valtura1 = valtura1 - (interlinea * .9f);
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[28], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[28], 8), alturasiguiente, valtura1, 0);
                 valtura1 = valtura1 - (interlinea * 1.01f);
                 if (tIp == 1)
                 {
                     valtura1 = valtura1 + 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[29], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[29], 8), alturasiguiente, valtura1, 0);
                 valtura1 = valtura1 - (interlinea * 1);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[30], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[30], 8), alturasiguiente, valtura1, 0);
                 valtura1 = valtura1 - (interlinea * 1.01f);
                 if (tIp == 1)
                 {
                     valtura1 = valtura1 + 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[31], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[31], 8), alturasiguiente, valtura1, 0);
                 valtura1 = valtura1 - (interlinea * 1.01f);
                 if (tIp == 1)
                 {
                     valtura1 = valtura1 + 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[83], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[83], 8), alturasiguiente, valtura1, 0);
                 valtura1 = valtura1 - (interlinea * 1.01f);
                 if (tIp == 1)
                 {
                     valtura1 = valtura1 + 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[84], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[84], 8), alturasiguiente, valtura1, 0);
                 valtura1 = valtura1 - (interlinea * 1);
                 if (tIp == 1)
                 {
                     valtura1 = valtura1 + 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[108], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[108], 8), alturasiguiente, valtura1, 0);
 
                 if (tIp == 1)
                 {
@@ -490,8 +490,8 @@ namespace GarveMex
                 // the right column on the same row.
                 valtura1 = valtura1 - (interlinea * 3.01f);
                 alturasiguiente1 = alturasiguiente1 - 5;
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[32], 8), alturasiguiente1, valtura1, 0);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[135], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[32], 8), alturasiguiente1, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[135], 8), alturasiguiente, valtura1, 0);
                 if (tIp == 1)
                 {
                     valtura1 = valtura1 + 0;
@@ -501,23 +501,23 @@ namespace GarveMex
                 // read through c.tranformacadeadouble, is above zero.
                 if ((c.tranformacadeadouble(Bdatas[32]) > 0) || (c.tranformacadeadouble(Bdatas[135]) > 0))
                 {
-                    cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[36], 8), 110, valtura1, 0);
+                    cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[36], 8), 110, valtura1, 0);
                 }
                 // In the next two rows the left-column values Bdatas[110] and [137] depend on
                 // temp, while the right-column values Bdatas[136] and [138] are always written.
                 if (temp > 0)
                 {
-                    cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[110], 8), alturasiguiente1, valtura1, 0);
+                    cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[110], 8), alturasiguiente1, valtura1, 0);
                 }
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[136], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[136], 8), alturasiguiente, valtura1, 0);
                 valtura1 = valtura1 - (interlinea * 1.5f);
                 if (temp > 0)
                 {
-                    cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[137], 8), alturasiguiente1, valtura1, 0);
+                    cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[137], 8), alturasiguiente1, valtura1, 0);
                 }
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[138], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[138], 8), alturasiguiente, valtura1, 0);
 
                 // With tIp 1 Bdatas[37] is drawn 5 points higher. The 5 points are taken back
                 // before Bdatas[38], so that row lands where it does in the normal layout.
@@ -527,7 +527,7 @@ namespace GarveMex
                 }
                 valtura1 = valtura1 - (interlinea * 2);
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[37], 8), alturasiguiente, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[37], 8), alturasiguiente, valtura1, 0);
 
                 if (tIp == 1)
                 {
@@ -535,7 +535,7 @@ namespace GarveMex
                 }
                 valtura1 = valtura1 - (interlinea * 1.5f);
                 // Bdatas[38], the last amount on this page, goes in the left column.
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[38], 8), alturasiguiente1, valtura1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[38], 8), alturasiguiente1, valtura1, 0);
                
                 cb.SetFontAndSize(bf2, 6);
                 // When ef.EfileConfirmado is 2, a line rotated by 90 is written at (280, 652), and
@@ -544,9 +544,9 @@ namespace GarveMex
                 if (ef.EfileConfirmado == 2)
                 {
                     cb.SetFontAndSize(bf3, 17);
-                    cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 280, 652, 90);
+                    cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 280, 652, 90);
                     cb.SetFontAndSize(bf3, 7);
-                    cb.Esenatextoalineado(Element.ALIGN_LEFT, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 20, 13, 0);
+                    cb.ShowTextAligned(Element.ALIGN_LEFT, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 20, 13, 0);
                 }
                 // Vercionestudiantyl sets the instance field datasalidasyactivado to true, and
                 // nothing here resets it. So the plain draft text is skipped and the
@@ -557,8 +557,8 @@ namespace GarveMex
                     cb.SetFontAndSize(bf3, 17);
                     // The two rotated student lines sit at x 192 and 392 (612 - 420 and 612 -
                     // 220), both at y 740 (792 - 52).
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", left - 420, right - 52, 90);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", left - 220, right - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", left - 420, right - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", left - 220, right - 52, 90);
                 }
                 // With datasalidasyactivado false, five rows of widely spaced draft text are
                 // anchored at x 500, at y 140, 292, 392, 540 and 692.
@@ -566,11 +566,11 @@ namespace GarveMex
                 {
 
                     cb.SetFontAndSize(bf2, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 652, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 500, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 400, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 252, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 100, 0);
                 }
                 // Borrador adds a tighter draft set 20 points above each of those rows (170, 312,
                 // 412, 560, 712). It does not depend on datasalidasyactivado, so both sets can
@@ -578,11 +578,11 @@ namespace GarveMex
                 if (Borrador)
                 {
                     cb.SetFontAndSize(bf2, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 622, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 480, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 380, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 232, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 80, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 622, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 480, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 380, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 232, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 80, 0);
                 }
                 // The draft-requires-filing banner needs datasalidasyactivado true and
                 // ef.EfileConfirmado 0, and uses the plain draft rows. With datasalidasyactivado
@@ -591,11 +591,11 @@ namespace GarveMex
                 if ((datasalidasyactivado) && (ef.EfileConfirmado == 0))
                 {
                     cb.SetFontAndSize(bf2, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 652, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 500, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 400, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 252, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 100, 0);
                 }
                 cb.EndText();
 
@@ -625,7 +625,7 @@ namespace GarveMex
 
                 // The name line here joins heding 24, 23, 22, 29 and 28 into one string at (62,
                 // 781).
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + "  " + heding[28], left - 550, right - 11, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + "  " + heding[28], left - 550, right - 11, 0);
 
                 // With tIp 1 both columns move 4 points left, to 575 and 485.
                 if (tIp == 1)
@@ -633,14 +633,14 @@ namespace GarveMex
                     alturasiguiente = alturasiguiente - 4;
                     alturasiguiente1 = alturasiguiente1 + 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[39], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[39], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - interlinea;
                 // Bdatas[40] and [41] are lifted 2 and 3 points above their rows: with the 12.5
                 // step they land at 739.5 and 728 instead of 737.5 and 725.
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[40], 8), alturasiguiente, alturasiguiente1 + 2, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[40], 8), alturasiguiente, alturasiguiente1 + 2, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea);
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[41], 8), alturasiguiente, alturasiguiente1 + 3, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[41], 8), alturasiguiente, alturasiguiente1 + 3, 0);
                 alturasiguiente1 = alturasiguiente1 - interlinea;
                 // The cursor switches column by subtracting or adding distancias. The current x
                 // therefore decides which column the next value goes in, and each switch must be
@@ -652,7 +652,7 @@ namespace GarveMex
                     alturasiguiente = alturasiguiente - 0;
                     interlinea = interlinea + 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[42], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[42], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - interlinea;
 
                 if (tIp == 1)
@@ -661,9 +661,9 @@ namespace GarveMex
                     alturasiguiente = alturasiguiente - 0;
                     interlinea = interlinea + 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[43], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[43], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - interlinea;
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[44], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[44], 8), alturasiguiente, alturasiguiente1, 0);
                 // Fractional steps (0.80, 0.71, 0.81) pair left and right values on shared rows;
                 // for example, Bdatas[45] at x 489 and Bdatas[46] at x 579 are drawn at the same
                 // y.
@@ -674,16 +674,16 @@ namespace GarveMex
                     alturasiguiente = alturasiguiente - 0;
                     interlinea = interlinea + 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[45], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[45], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente = alturasiguiente + distancias;
                 if (tIp == 1)
                 {
                     alturasiguiente = alturasiguiente + 0;
                     interlinea = interlinea + 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[46], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[46], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .80f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[47], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[47], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1.6f);
                 alturasiguiente = alturasiguiente - distancias;
                 if (tIp == 1)
@@ -691,23 +691,23 @@ namespace GarveMex
                     alturasiguiente1 = alturasiguiente1 + 0;
                     alturasiguiente = alturasiguiente - 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[48], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[48], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - interlinea;
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[49], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[49], 8), alturasiguiente, alturasiguiente1, 0);
                 if (tIp == 1)
                 {
                     alturasiguiente1 = alturasiguiente1 + 0;
                     alturasiguiente = alturasiguiente - 0;
                 }
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .71f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[50], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[50], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente = alturasiguiente + distancias;
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[51], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[51], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .80f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[52], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[52], 8), alturasiguiente, alturasiguiente1, 0);
 
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .81f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[53], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[53], 8), alturasiguiente, alturasiguiente1, 0);
 
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .81f);
                 // Bdatas[20] is placed relative to the right column. Normally it goes at x 579 -
@@ -715,15 +715,15 @@ namespace GarveMex
                 // below.
                 if (tIp != 1)
                 {
-                    cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[20], 8), alturasiguiente - 173, alturasiguiente1 - 1, 0);
+                    cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[20], 8), alturasiguiente - 173, alturasiguiente1 - 1, 0);
                 }
                 if (tIp == 1)
                 {
-                    cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[20], 8), alturasiguiente - 246, alturasiguiente1 - 6, 0);
+                    cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[20], 8), alturasiguiente - 246, alturasiguiente1 - 6, 0);
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[54], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[54], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .81f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[55], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[55], 8), alturasiguiente, alturasiguiente1, 0);
                 // Bdatas 56 to 61 run down the left column. Bdatas[62] then goes alone on the
                 // right, on the same row as [61], before the cursor returns left.
                 alturasiguiente = alturasiguiente - distancias;
@@ -733,25 +733,25 @@ namespace GarveMex
                     alturasiguiente1 = alturasiguiente1 + 5;
                     alturasiguiente = alturasiguiente - 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[56], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[56], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .71f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[57], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[57], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .91f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[58], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[58], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea);
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[59], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[59], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .81f);
                 if (tIp == 1)
                 {
                     alturasiguiente1 = alturasiguiente1 + 0;
                     alturasiguiente = alturasiguiente - 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[60], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[60], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .81f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[61], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[61], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente = alturasiguiente + distancias;
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[62], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[62], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente = alturasiguiente - distancias;
                 if (tIp == 1)
                 {
@@ -762,29 +762,29 @@ namespace GarveMex
                 // right of 87's row. Then 89 and 90 go on the left, with 91 on the right of 90's
                 // row.
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 2.3f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[63], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[63], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1);
                 if (tIp == 1)
                 {
                     alturasiguiente1 = alturasiguiente1 + 0;
                     alturasiguiente = alturasiguiente - 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[64], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[64], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - interlinea;
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[86], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[86], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .80f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[87], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[87], 8), alturasiguiente, alturasiguiente1, 0);
 
                 alturasiguiente = alturasiguiente + distancias;
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[88], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[88], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente = alturasiguiente - distancias;
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 2.2f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[89], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[89], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[90], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[90], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente = alturasiguiente + distancias;
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[91], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[91], 8), alturasiguiente, alturasiguiente1, 0);
                 // From here the cursor stays in the right column. With tIp 1 it drops 2 more
                 // points and the step widens by 1, to 13.5, for the rest of the page.
                 if (tIp == 1)
@@ -794,17 +794,17 @@ namespace GarveMex
                     interlinea = interlinea + 1;
                 }
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1.6f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[92], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[92], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .80f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[93], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[93], 8), alturasiguiente, alturasiguiente1, 0);
 
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .80f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[94], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[94], 8), alturasiguiente, alturasiguiente1, 0);
 
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .80f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[95], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[95], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .80f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[96], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[96], 8), alturasiguiente, alturasiguiente1, 0);
 
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1.5f);
                 // With tIp 1 Bdatas[97] is lifted 0.8 of a step, so this gap becomes 0.7 step
@@ -814,20 +814,20 @@ namespace GarveMex
                     alturasiguiente1 = alturasiguiente1 + (interlinea * .8f);
                     alturasiguiente = alturasiguiente - 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[97], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[97], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .80f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[98], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[98], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .80f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[99], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[99], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1.6f);
                 if (tIp == 1)
                 {
                     alturasiguiente1 = alturasiguiente1 + 5;
                     alturasiguiente = alturasiguiente - 0;
                 }
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[100], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[100], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[101], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[101], 8), alturasiguiente, alturasiguiente1, 0);
                 if (tIp == 1)
                 {
                     alturasiguiente1 = alturasiguiente1 + 2;
@@ -836,13 +836,13 @@ namespace GarveMex
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1.8f);
                 // The page ends with Bdatas 105, 159, 160 and 102 in that order, each a fraction
                 // of a step below the last.
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[105], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[105], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .81f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[159], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[159], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .81f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[160], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[160], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[102], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[102], 8), alturasiguiente, alturasiguiente1, 0);
 
                 // Page 11 repeats the stamps of page 10, with the filed line at x 300 and the
                 // confirmation number at (20, 6) in size 8. It has no student branch, so
@@ -851,37 +851,37 @@ namespace GarveMex
                 if (ef.EfileConfirmado == 2)
                 {
                     cb.SetFontAndSize(bf3, 17);
-                    cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                    cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                     cb.SetFontAndSize(bf3, 8);
-                    cb.Esenatextoalineado(Element.ALIGN_LEFT, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 20, 6, 0);
+                    cb.ShowTextAligned(Element.ALIGN_LEFT, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 20, 6, 0);
                 }
                 if (datasalidasyactivado == false)
                 {
 
                     cb.SetFontAndSize(bf2, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 652, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 500, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 400, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 252, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 100, 0);
                 }
                 if (Borrador)
                 {
                     cb.SetFontAndSize(bf2, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 622, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 480, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 380, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 232, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 80, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 622, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 480, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 380, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 232, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 80, 0);
                 }
                 if ((datasalidasyactivado) && (ef.EfileConfirmado == 0))
                 {
                     cb.SetFontAndSize(bf2, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 652, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 500, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 400, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 252, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 100, 0);
                 }
                 cb.EndText();
 
@@ -905,7 +905,7 @@ namespace GarveMex
 
                 cb.BeginText();
                 cb.SetColorFill(iTextSharp.text.Color.BLUE);
-                cb.Esenatextoalineado(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + "  " + heding[28], left - 550, right - 11, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + "  " + heding[28], left - 550, right - 11, 0);
 
                 // The step ends as 12.5 - 0.5 = 12 normally, or 12.5 + 0.2 - 0.5 - 0.7 = 11.5 with
                 // tIp 1.
@@ -929,7 +929,7 @@ namespace GarveMex
                 // the amount column is set to 579 for both.
                 alturasiguiente1 = alturasiguiente1 - 67;
                 alturasiguiente = 579;
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[65], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[65], 8), alturasiguiente, alturasiguiente1, 0);
                 // Each amount on this page gets its own BeginText/EndText pair, because the oval
                 // drawn after it is a path and cannot be built inside a text object.
                 cb.EndText();
@@ -950,7 +950,7 @@ namespace GarveMex
                 // amount is one step below the last.
                 alturasiguiente1 = alturasiguiente1 - interlinea;
                 cb.BeginText();
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[66], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[66], 8), alturasiguiente, alturasiguiente1, 0);
                 cb.EndText();
                 anotiempo = alturasiguiente1;
                 anotiempo = anotiempo - 2;
@@ -962,7 +962,7 @@ namespace GarveMex
                 }
                 alturasiguiente1 = alturasiguiente1 - interlinea;
                 cb.BeginText();
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[68], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[68], 8), alturasiguiente, alturasiguiente1, 0);
                 cb.EndText();
                 anotiempo = alturasiguiente1;
                 anotiempo = anotiempo - 2;
@@ -974,7 +974,7 @@ namespace GarveMex
                 }
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1);
                 cb.BeginText();
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[69], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[69], 8), alturasiguiente, alturasiguiente1, 0);
                 cb.EndText();
                 anotiempo = alturasiguiente1;
                 anotiempo = anotiempo - 2;
@@ -986,7 +986,7 @@ namespace GarveMex
                 }
                 alturasiguiente1 = alturasiguiente1 - interlinea;
                 cb.BeginText();
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[70], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[70], 8), alturasiguiente, alturasiguiente1, 0);
                 cb.EndText();
                 anotiempo = alturasiguiente1;
                 anotiempo = anotiempo - 2;
@@ -1002,7 +1002,7 @@ namespace GarveMex
                 // tIp 1), for the rows that follow.
                 interlinea = interlinea - .81f;
                 cb.BeginText();
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[71], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[71], 8), alturasiguiente, alturasiguiente1, 0);
                 cb.EndText();
                 anotiempo = alturasiguiente1;
                 anotiempo = anotiempo - 2;
@@ -1015,11 +1015,11 @@ namespace GarveMex
            
                 // Bdatas[103] is written as plain text, not through c.FormatNumeroComayCent. It is
                 // left-aligned at x 100, two points above the Bdatas[71] row.
-                cb.Esenatextoalineado(Element.ALIGN_LEFT,Bdatas[103], 100, alturasiguiente1+2, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT,Bdatas[103], 100, alturasiguiente1+2, 0);
 
                 alturasiguiente1 = alturasiguiente1 - interlinea;
                 cb.BeginText();
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[104], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[104], 8), alturasiguiente, alturasiguiente1, 0);
                 cb.EndText();
                 anotiempo = alturasiguiente1;
                 anotiempo = anotiempo - 2;
@@ -1034,7 +1034,7 @@ namespace GarveMex
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 2.2f);
                 cb.BeginText();
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[72], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[72], 8), alturasiguiente, alturasiguiente1, 0);
                 cb.EndText();
                 anotiempo = alturasiguiente1;
                 anotiempo = anotiempo - 2;
@@ -1047,7 +1047,7 @@ namespace GarveMex
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1.1f);
                 cb.BeginText();
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[73], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[73], 8), alturasiguiente, alturasiguiente1, 0);
                 cb.EndText();
                 anotiempo = alturasiguiente1;
                 anotiempo = anotiempo - 2;
@@ -1059,7 +1059,7 @@ namespace GarveMex
                 }
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1.1f);
                 cb.BeginText();
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[74], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[74], 8), alturasiguiente, alturasiguiente1, 0);
                 cb.EndText();
                 anotiempo = alturasiguiente1;
                 anotiempo = anotiempo - 2;
@@ -1076,7 +1076,7 @@ namespace GarveMex
                 interlinea = interlinea + 1;
                 alturasiguiente1 = alturasiguiente1 - (interlinea *2.2f);
                 cb.BeginText();
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[75], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[75], 8), alturasiguiente, alturasiguiente1, 0);
                 cb.EndText();
                 anotiempo = alturasiguiente1;
                 anotiempo = anotiempo - 2;
@@ -1088,7 +1088,7 @@ namespace GarveMex
                 }
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1);
                 cb.BeginText();
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[76], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[76], 8), alturasiguiente, alturasiguiente1, 0);
                 cb.EndText();
                 anotiempo = alturasiguiente1;
                 anotiempo = anotiempo - 2;
@@ -1100,7 +1100,7 @@ namespace GarveMex
                 }
                 alturasiguiente1 = alturasiguiente1 - (interlinea * .91f);
                 cb.BeginText();
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[77], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[77], 8), alturasiguiente, alturasiguiente1, 0);
                 cb.EndText();
                 anotiempo = alturasiguiente1;
                 anotiempo = anotiempo - 2;
@@ -1114,7 +1114,7 @@ namespace GarveMex
                
 
                 cb.BeginText();
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[78], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[78], 8), alturasiguiente, alturasiguiente1, 0);
                 cb.EndText();
                 anotiempo = alturasiguiente1;
                 anotiempo = anotiempo - 2;
@@ -1126,12 +1126,12 @@ namespace GarveMex
                 }
                 // Bdatas[80] is plain text, left-aligned at x 100, two points above the Bdatas[78]
                 // row.
-                cb.Esenatextoalineado(Element.ALIGN_LEFT,Bdatas[80], 100, alturasiguiente1+2, 0);
+                cb.ShowTextAligned(Element.ALIGN_LEFT,Bdatas[80], 100, alturasiguiente1+2, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 2);
       
 
                 cb.BeginText();
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[79], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[79], 8), alturasiguiente, alturasiguiente1, 0);
                 cb.EndText();
                 anotiempo = alturasiguiente1;
                 anotiempo = anotiempo - 2;
@@ -1148,75 +1148,75 @@ namespace GarveMex
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 5.2f);
                 interlinea = interlinea + .85f;
                 alturasiguiente = 579;
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[111], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[111], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[112], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[112], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1.7f);
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[113], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[113], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1.7f);
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[114], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[114], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1.7f);
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[115], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[115], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1.7f);
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[116], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[116], 8), alturasiguiente, alturasiguiente1, 0);
 
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1.7f);
                 // From Bdatas[117] on, the step shrinks by 2.05 (13.04 to 10.99 normally), packing
                 // the following rows closer together.
                 interlinea = interlinea - 2.05f;
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[117], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[117], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1f);
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[118], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[118], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1f);
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[119], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[119], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - interlinea;
 
                 // Bdatas[120] uses the same temp rule as on page 10: written only when Bdatas[18]
                 // plus Bdatas[32] is positive, with its row kept either way.
                 if (temp > 0)
                 {
-                    cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[120], 8), alturasiguiente, alturasiguiente1, 0);
+                    cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[120], 8), alturasiguiente, alturasiguiente1, 0);
                 }
                 alturasiguiente1 = alturasiguiente1 - interlinea;
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[121], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[121], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1f);
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[122], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[122], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1f);
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[123], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[123], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1f);
 
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[124], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[124], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[125], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[125], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[126], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[126], 8), alturasiguiente, alturasiguiente1, 0);
 
                 // Bdatas 127 to 132 use mixed gaps of 1.5, 1.7, 1 and 2 steps.
                 alturasiguiente1 = alturasiguiente1 - interlinea * 1.5f;
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[127], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[127], 8), alturasiguiente, alturasiguiente1, 0);
 
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1.7f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[128], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[128], 8), alturasiguiente, alturasiguiente1, 0);
 
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1.7f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[129], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[129], 8), alturasiguiente, alturasiguiente1, 0);
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 1f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[130], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[130], 8), alturasiguiente, alturasiguiente1, 0);
 
                 alturasiguiente1 = alturasiguiente1 - interlinea;
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[131], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[131], 8), alturasiguiente, alturasiguiente1, 0);
 
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 2f);
-                cb.Esenatextoalineado(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[132], 8), alturasiguiente, alturasiguiente1, 0);
+                cb.ShowTextAligned(Element.ALIGN_RIGHT, c.FormatNumeroComayCent(Bdatas[132], 8), alturasiguiente, alturasiguiente1, 0);
 
                 // Page 12 ends with the same stamps as page 11: filed line at x 300, confirmation
                 // number at (20, 6), and draft text chosen by datasalidasyactivado, Borrador and
@@ -1225,37 +1225,37 @@ namespace GarveMex
                 if (ef.EfileConfirmado == 2)
                 {
                     cb.SetFontAndSize(bf3, 17);
-                    cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                    cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                     cb.SetFontAndSize(bf3, 8);
-                    cb.Esenatextoalineado(Element.ALIGN_LEFT, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 20, 6, 0);
+                    cb.ShowTextAligned(Element.ALIGN_LEFT, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 20, 6, 0);
                 }
                 if (datasalidasyactivado == false)
                 {
 
                     cb.SetFontAndSize(bf2, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 652, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 500, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 400, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 252, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, right - 100, 0);
                 }
                 if (Borrador)
                 {
                     cb.SetFontAndSize(bf2, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 622, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 480, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 380, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 232, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 80, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 622, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 480, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 380, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 232, 0);
+                    cb.ShowTextAligned(2, "BORRADOR   BORRADOR   BORRADOR", 500, right - 80, 0);
                 }
                 if ((datasalidasyactivado) && (ef.EfileConfirmado == 0))
                 {
                     cb.SetFontAndSize(bf2, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 652, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 500, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 400, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 252, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, right - 100, 0);
                 }
                 cb.EndText();
             }

@@ -161,7 +161,7 @@ namespace GarveMex {
                     altu = 665;
                     linea = 35;
 
-                    content.Esenatextoalineado(1, heding[12] + "-" + heding[13] + 
+                    content.ShowTextAligned(1, heding[12] + "-" + heding[13] + 
                         "-" + heding[14] + " - " + heding[21] + "-" + heding[16] + "-" + 
                         heding[15], 306,
                         altu - 9, 0);
@@ -171,24 +171,24 @@ namespace GarveMex {
                     if (heding[37].Length > 20) {
                         if (heding[37].Length > 39) {
                             content.SetFontAndSize(bf, 7);
-                            content.Esenatextoalineado(0, heding[37].Substring(0, 39), linea + 290, altu + 6, 0);
-                            content.Esenatextoalineado(0, heding[37].Substring(39), linea + 290, altu - 2, 0);
+                            content.ShowTextAligned(0, heding[37].Substring(0, 39), linea + 290, altu + 6, 0);
+                            content.ShowTextAligned(0, heding[37].Substring(39), linea + 290, altu - 2, 0);
                             content.SetFontAndSize(bf, 9);
                         } else {
                             content.SetFontAndSize(bf, 7);
-                            content.Esenatextoalineado(0, heding[37], linea + 290, altu, 0);
+                            content.ShowTextAligned(0, heding[37], linea + 290, altu, 0);
                             content.SetFontAndSize(bf, 9);
                         }
                     } else {
-                        content.Esenatextoalineado(0, heding[37], linea + 290, altu, 0);
+                        content.ShowTextAligned(0, heding[37], linea + 290, altu, 0);
                     }
 
                     altu -= sum * 1.5f;
-                    content.Esenatextoalineado(0, heding[10], linea + 308, altu, 0);
+                    content.ShowTextAligned(0, heding[10], linea + 308, altu, 0);
                     altu -= sum * 1.5f;
-                    content.Esenatextoalineado(0, zw.Eileconfirmacionnum, linea + 308, altu, 0);
+                    content.ShowTextAligned(0, zw.Eileconfirmacionnum, linea + 308, altu, 0);
                     altu -= sum * 1.7f;
-                    content.Esenatextoalineado(0, c.prosesadorfechaefile(zw.EFFechaHoradeRadicacion), linea + 308, altu, 0);
+                    content.ShowTextAligned(0, c.prosesadorfechaefile(zw.EFFechaHoradeRadicacion), linea + 308, altu, 0);
                     altu -= sum * 1.7f;
                     string aqapsd = "";
                     aqapsd = fc.fechaEntraYYYY_MM_DDsaled_m_YYYY(zw.fechapagoarealisar);
@@ -198,7 +198,7 @@ namespace GarveMex {
                         aqapsd = "";
                     }
                     aqapsd = aqapsd.Replace("-", "/");
-                    content.Esenatextoalineado(0, aqapsd, linea + 308, altu, 0);
+                    content.ShowTextAligned(0, aqapsd, linea + 308, altu, 0);
                     altu -= sum * 1.7f;
 
                     numerodelong = c.tranformacadealong(zw.pagoaefectuarElectr);
@@ -210,13 +210,13 @@ namespace GarveMex {
                         aqapsd = "0";
                     }
 
-                    content.Esenatextoalineado(0, aqapsd, linea + 308, altu, 0);
+                    content.ShowTextAligned(0, aqapsd, linea + 308, altu, 0);
                     altu -= sum * 1.7f;
-                    content.Esenatextoalineado(0, zw.Numeroderuta, linea + 308, altu, 0);
+                    content.ShowTextAligned(0, zw.Numeroderuta, linea + 308, altu, 0);
                     aqapsd = "";
 
                     altu -= sum * 1.6f;
-                    content.Esenatextoalineado(0, zw.Numerodesucuenta, linea + 308, altu, 0);
+                    content.ShowTextAligned(0, zw.Numerodesucuenta, linea + 308, altu, 0);
                     altu -= sum * 1.6f;
                     // Remaining debt is the tax debt minus the electronic payment, floored at
                     // zero. A debt of 1500 with a payment of 2000 prints 0, not -500.
@@ -232,7 +232,7 @@ namespace GarveMex {
                         aqapsd = "0";
                     }
 
-                    content.Esenatextoalineado(0, aqapsd, linea + 308, altu, 0);
+                    content.ShowTextAligned(0, aqapsd, linea + 308, altu, 0);
                     altu -= sum * 1.6f;
                     numerodelong = c.tranformacadealong(zw.CantidadaReintBruto);
 
@@ -241,7 +241,7 @@ namespace GarveMex {
                         aqapsd = "0";
                     }
 
-                    content.Esenatextoalineado(0, aqapsd, linea + 308, altu, 0);
+                    content.ShowTextAligned(0, aqapsd, linea + 308, altu, 0);
                     altu -= sum * 1.7f;
                     // ContribucionEstimada goes to the formatter as the raw string, without the
                     // tranformacadealong conversion used for the other amounts.
@@ -252,7 +252,7 @@ namespace GarveMex {
 
                     // This column uses alignment code 2 at x = 535, unlike the left-hand fields at
                     // x = 343 with code 0.
-                    content.Esenatextoalineado(2, aqapsd, linea + 500, altu, 0);
+                    content.ShowTextAligned(2, aqapsd, linea + 500, altu, 0);
                     altu -= sum * 1.5f;
                     numerodelong = c.tranformacadealong(zw.EstuarioPutoBalance);
 
@@ -261,7 +261,7 @@ namespace GarveMex {
                         aqapsd = "0";
                     }
 
-                    content.Esenatextoalineado(2, aqapsd, linea + 500, altu, 0);
+                    content.ShowTextAligned(2, aqapsd, linea + 500, altu, 0);
 
                     altu -= sum * 1.6f;
                     numerodelong = c.tranformacadealong(zw.UPRaportacion);
@@ -270,7 +270,7 @@ namespace GarveMex {
                         aqapsd = "0";
                     }
 
-                    content.Esenatextoalineado(2, aqapsd, linea + 500, altu, 0);
+                    content.ShowTextAligned(2, aqapsd, linea + 500, altu, 0);
 
                     altu -= sum * 1.7f;
                     numerodelong = c.tranformacadealong(zw.CantidadaReintNeto);
@@ -280,7 +280,7 @@ namespace GarveMex {
                         aqapsd = "0";
                     }
 
-                    content.Esenatextoalineado(2, aqapsd, linea + 500, altu, 0);
+                    content.ShowTextAligned(2, aqapsd, linea + 500, altu, 0);
                     altu -= sum * 2.0f;
 
                     string[] arreglo_temporal2;
@@ -299,16 +299,16 @@ namespace GarveMex {
                     // The first box is marked at the current height. The second box sits 0.51 × 20
                     // = 10.2 points lower and one point to the left.
                     if (zw.Requiereevidencias == "1") {
-                        content.Esenatextoalineado(0, "X", linea + 325, altu, 0);
+                        content.ShowTextAligned(0, "X", linea + 325, altu, 0);
                     } else {
                         altu -= sum * 0.51f;
-                        content.Esenatextoalineado(0, "X", linea + 324, altu, 0);
+                        content.ShowTextAligned(0, "X", linea + 324, altu, 0);
                     }
 
                 }
 
                 // linea is 35 on both paths, so the company name always sits at x = 306, y = 57.
-                content.Esenatextoalineado(1, c.Company, linea + 271, 57, 0);
+                content.ShowTextAligned(1, c.Company, linea + 271, 57, 0);
 
                 content.EndText();
                 doc1.Close();

@@ -189,24 +189,24 @@ namespace GarveMex
                 // row at 621 - 30 = 591.
                 my = 665;
                 mx = 35;
-                pdfc.Esenatextoalineado(1, "Año 2023- Tax Year 2023", 306, my - 4, 0);
+                pdfc.ShowTextAligned(1, "Año 2023- Tax Year 2023", 306, my - 4, 0);
                 my = my - lineoffset * 2.2f;
                 // Name parts are joined from heding 24, 23, 22 and 29 in that order, with two
                 // spaces between them. All values in this column share x = 343 (35 + 308).
-                pdfc.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], mx + 308, my, 0);
+                pdfc.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], mx + 308, my, 0);
                 my = my - lineoffset * 1.5f;
                 string ar = heding[28];
-                pdfc.Esenatextoalineado(0, ar, mx + 308, my, 0);
+                pdfc.ShowTextAligned(0, ar, mx + 308, my, 0);
                 my = my - lineoffset * 1.7f;
-                pdfc.Esenatextoalineado(0, heding[43] + " " + heding[59] + " " + heding[44] + " " + heding[45], mx + 308, my, 0);
+                pdfc.ShowTextAligned(0, heding[43] + " " + heding[59] + " " + heding[44] + " " + heding[45], mx + 308, my, 0);
                 my = my - lineoffset * 1.7f;
-                pdfc.Esenatextoalineado(0, heding[46], mx + 308, my, 0);
+                pdfc.ShowTextAligned(0, heding[46], mx + 308, my, 0);
                 my = my - lineoffset * 1.7f;
-                pdfc.Esenatextoalineado(0, ef.Eileconfirmacionnum, mx + 308, my, 0);
+                pdfc.ShowTextAligned(0, ef.Eileconfirmacionnum, mx + 308, my, 0);
                 my = my - lineoffset * 1.7f;
                 string str = "";
                 str = ef.EFFechaHoradeRadicacion;
-                pdfc.Esenatextoalineado(0, str, mx + 308, my, 0);
+                pdfc.ShowTextAligned(0, str, mx + 308, my, 0);
                 my = my - lineoffset * 1.7f;
                 str = "";
                 // If the helper returns "00-00-" the field stays blank. Otherwise every dash
@@ -214,7 +214,7 @@ namespace GarveMex
                 str = fc.fechaEntraYYYY_MM_DDsaled_m_YYYY(ef.fechapagoarealisar);
                 if (str == "00-00-") { str = ""; }
                 str = str.Replace("-", "/");
-                pdfc.Esenatextoalineado(0, str, mx + 308, my, 0);
+                pdfc.ShowTextAligned(0, str, mx + 308, my, 0);
                 my = my - lineoffset * 1.6f;
 
                 str = "";
@@ -222,14 +222,14 @@ namespace GarveMex
                 // prints "0" when nothing is paid, unlike the rows below, which blank a zero.
                 tlon = cu.tranformacadealong(ef.pagoaefectuarElectr);
                 str = tlon.ToString();
-                pdfc.Esenatextoalineado(0, str, mx + 308, my, 0);
+                pdfc.ShowTextAligned(0, str, mx + 308, my, 0);
                 str = ""; // margen pagina de confirmacion pago a debitar
                 my = my - lineoffset * 1.6f;
                 // Route and account number appear only when there is no gross refund. The row
                 // position still advances either way, so later rows stay on their template lines.
-                if (cu.tranformacadealong(ef.CantidadaReintBruto) <= 0) { pdfc.Esenatextoalineado(0, ef.Numeroderuta, mx + 308, my, 0); }
+                if (cu.tranformacadealong(ef.CantidadaReintBruto) <= 0) { pdfc.ShowTextAligned(0, ef.Numeroderuta, mx + 308, my, 0); }
                 my = my - lineoffset * 1.6f;
-                if (cu.tranformacadealong(ef.CantidadaReintBruto) <= 0) { pdfc.Esenatextoalineado(0, ef.Numerodesucuenta, mx + 308, my, 0); }
+                if (cu.tranformacadealong(ef.CantidadaReintBruto) <= 0) { pdfc.ShowTextAligned(0, ef.Numerodesucuenta, mx + 308, my, 0); }
                 my = my - lineoffset * 1.6f;
                 // Balance left after the electronic payment. A debt of 1500 with a payment of 1000
                 // prints 500; a payment of 2000 gives -500, which is clamped to 0 and then printed
@@ -242,36 +242,36 @@ namespace GarveMex
                 }
                 str = tlon.ToString();
                 if (str == "0") { str = ""; }
-                pdfc.Esenatextoalineado(0, str, mx + 308, my, 0);
+                pdfc.ShowTextAligned(0, str, mx + 308, my, 0);
                 my = my - lineoffset * 1.6f;
                 tlon = cu.tranformacadealong(ef.CantidadaReintBruto);
                 str = tlon.ToString();
                 if (str == "0") { str = ""; }
 
-                pdfc.Esenatextoalineado(0, str, mx + 308, my, 0);		// total
+                pdfc.ShowTextAligned(0, str, mx + 308, my, 0);		// total
                 my = my - lineoffset * 1.5f;
                 // The estimated contribution is printed exactly as stored, without conversion.
                 // This group of values sits at x = 535 (35 + 500) and uses mode 2 instead of 0.
                 str =  ef.ContribucionEstimada;
-                pdfc.Esenatextoalineado(2, str, mx + 500, my, 0);	// estimada
+                pdfc.ShowTextAligned(2, str, mx + 500, my, 0);	// estimada
                 my = my - lineoffset * 1.3f;
                 tlon = cu.tranformacadealong(ef.EstuarioPutoBalance);
                 str = tlon.ToString();
                 if (str == "0") { str = ""; }
-                pdfc.Esenatextoalineado(2, str, mx + 500, my, 0);
+                pdfc.ShowTextAligned(2, str, mx + 500, my, 0);
 
                 my = my - lineoffset * 1.3f;
                 tlon = cu.tranformacadealong(ef.UPRaportacion);
                 str = tlon.ToString();
                 if (str == "0") { str = ""; }
-                pdfc.Esenatextoalineado(2, str, mx + 500, my, 0);	// upr reintegra
+                pdfc.ShowTextAligned(2, str, mx + 500, my, 0);	// upr reintegra
 
 
                 my = my - lineoffset * 1.3f;
                 tlon = cu.tranformacadealong(ef.CantidadaReintNeto);
                 str = tlon.ToString();
                 if (str == "0") { str = ""; }
-                pdfc.Esenatextoalineado(2, str, mx + 500, my, 0);	// Isef reintegra
+                pdfc.ShowTextAligned(2, str, mx + 500, my, 0);	// Isef reintegra
                 my = my - lineoffset * 0.8f;
 
                 // tlon still holds the net refund here, so the refund-method box is marked only
@@ -281,11 +281,11 @@ namespace GarveMex
                 {//isef reintegra
                     if (ef.ComoReintegra == 2)
                     {
-                        pdfc.Esenatextoalineado(0, "X", mx + 68, my, 0);
+                        pdfc.ShowTextAligned(0, "X", mx + 68, my, 0);
                     }
                     else if (ef.ComoReintegra == 1)
                     {
-                        pdfc.Esenatextoalineado(0, "X", mx + 68, my - 9, 0);
+                        pdfc.ShowTextAligned(0, "X", mx + 68, my - 9, 0);
                     }
                 }
                 my = my - lineoffset * 1.8f;
@@ -312,15 +312,15 @@ namespace GarveMex
                 }
                 if (marcaestevillon == true)
                 {
-                    pdfc.Esenatextoalineado(0, "X", mx + 327, my, 0);
+                    pdfc.ShowTextAligned(0, "X", mx + 327, my, 0);
                 }
                 else
                 {
-                    pdfc.Esenatextoalineado(0, "X", mx + 327, my-9, 0);
+                    pdfc.ShowTextAligned(0, "X", mx + 327, my-9, 0);
                 }
 
 				//*************************margen abajo*************
-				pdfc.Esenatextoalineado(1, cu.Company, mx + 271, 30, 0);
+				pdfc.ShowTextAligned(1, cu.Company, mx + 271, 30, 0);
 				pdfc.EndText();
 				// Closing the document flushes the page and finishes the file at pdf_generado.
 				document.Close();
@@ -450,15 +450,15 @@ namespace GarveMex
                 // This leaves my at 630 for the top of the message column.
                 my = 730;
                 mx = 35;
-                pdfc.Esenatextoalineado(0, "TRIBUTA INDIVIDUOS 2016", mx, my, 0);
+                pdfc.ShowTextAligned(0, "TRIBUTA INDIVIDUOS 2016", mx, my, 0);
                 my = my - lineoffset * 1;
-                pdfc.Esenatextoalineado(0, "NOMBRE CONTRIBUYENTE: " + heding[24] + " " + heding[23] + " " + heding[22] + " " + heding[29], mx, my, 0);
+                pdfc.ShowTextAligned(0, "NOMBRE CONTRIBUYENTE: " + heding[24] + " " + heding[23] + " " + heding[22] + " " + heding[29], mx, my, 0);
                 my = my - lineoffset * 1;
-                pdfc.Esenatextoalineado(0, "NUMERO SEGURO SOCIAL: " + heding[28], mx, my, 0);
+                pdfc.ShowTextAligned(0, "NUMERO SEGURO SOCIAL: " + heding[28], mx, my, 0);
                 my = my - lineoffset * 1;
-                pdfc.Esenatextoalineado(0, "HORA: " + fc.horahuy(), mx, my, 0);
+                pdfc.ShowTextAligned(0, "HORA: " + fc.horahuy(), mx, my, 0);
                 my = my - lineoffset * 1;
-                pdfc.Esenatextoalineado(0, "DIA: " + ef.EileFechaadicional, mx, my, 0);
+                pdfc.ShowTextAligned(0, "DIA: " + ef.EileFechaadicional, mx, my, 0);
                 string str2 = mensag + " " +mensag2;
 
                 

@@ -102,7 +102,7 @@ namespace GarveMex
             Rectangle tam = p.document.PageSize;
             p.cb.BeginText();
             p.cb.SetFontAndSize(BaseFont.CreateFont(BaseFont.HELVETICA_BOLD, BaseFont.CP1252, BaseFont.NOT_EMBEDDED), 9);
-            p.cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, texto, 40, tam.Height - 86, 0);
+            p.cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, texto, 40, tam.Height - 86, 0);
             p.cb.EndText();
         }
     }

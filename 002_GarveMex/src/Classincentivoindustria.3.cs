@@ -104,19 +104,19 @@ namespace GarveMex
                     cb.BeginText();
                     cb.SetFontAndSize(TextFinaly, 14);
                     // heding[140] is printed at 14 pt. The header row below it is printed at 6 pt.
-                    cb.Esenatextoalineado(2, heding[140], 733, 560, 0);
+                    cb.ShowTextAligned(2, heding[140], 733, 560, 0);
                     cb.SetFontAndSize(TextFinaly, 6);
                     // The header row starts at x 330 and steps right by 30, 38, 65, 40 and 40.
                     // This puts heding[12] at 330, [13] at 360, [14] at 398, [21] at 463, [16] at
                     // 503 and [15] at 543. The print order 12, 13, 14, 21, 16, 15 is not index
                     // order.
                     expresonSalto = 560;  widtcheck = 330;
-                    cb.Esenatextoalineado(0, heding[12], widtcheck, expresonSalto, 0); widtcheck += 30;
-                    cb.Esenatextoalineado(0, heding[13], widtcheck, expresonSalto, 0); widtcheck += 38;
-                    cb.Esenatextoalineado(0, heding[14], widtcheck, expresonSalto, 0); widtcheck += 65;
-                    cb.Esenatextoalineado(0, heding[21], widtcheck, expresonSalto, 0); widtcheck += 40;
-                    cb.Esenatextoalineado(0, heding[16], widtcheck, expresonSalto, 0); widtcheck += 40;
-                    cb.Esenatextoalineado(0, heding[15], widtcheck, expresonSalto, 0);
+                    cb.ShowTextAligned(0, heding[12], widtcheck, expresonSalto, 0); widtcheck += 30;
+                    cb.ShowTextAligned(0, heding[13], widtcheck, expresonSalto, 0); widtcheck += 38;
+                    cb.ShowTextAligned(0, heding[14], widtcheck, expresonSalto, 0); widtcheck += 65;
+                    cb.ShowTextAligned(0, heding[21], widtcheck, expresonSalto, 0); widtcheck += 40;
+                    cb.ShowTextAligned(0, heding[16], widtcheck, expresonSalto, 0); widtcheck += 40;
+                    cb.ShowTextAligned(0, heding[15], widtcheck, expresonSalto, 0);
 
                     cb.SetFontAndSize(TextFinaly, 8.5f);
 
@@ -127,35 +127,35 @@ namespace GarveMex
                     widtcheck = numwi;
 
                     // After += 630, numwi is 680, so heding[10] goes at 680 - 150 = 530.
-                    cb.Esenatextoalineado(0, heding[37], numwi, numhi, 0); numwi += 630;
-                    cb.Esenatextoalineado(0, heding[10], numwi - 150, numhi, 0);
-                    cb.Esenatextoalineado(0, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(0, heding[37], numwi, numhi, 0); numwi += 630;
+                    cb.ShowTextAligned(0, heding[10], numwi - 150, numhi, 0);
+                    cb.ShowTextAligned(0, datas[1], numwi, numhi, 0);
 
                     // The next row sits 2 pitches lower: 535 - 24.2 = 510.8.
                     numhi -= (numerosotraspocisiones) * 2;
 
                     numwi = 50;
-                    cb.Esenatextoalineado(0, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(0, datas[1], numwi + 145, numhi, 0);
-                    cb.Esenatextoalineado(0, datas[1], numwi + 230, numhi, 0);
+                    cb.ShowTextAligned(0, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(0, datas[1], numwi + 145, numhi, 0);
+                    cb.ShowTextAligned(0, datas[1], numwi + 230, numhi, 0);
                     // The assignment inside the argument moves numwi to 610, so the following line
                     // prints at 610 + 120 = 730.
-                    cb.Esenatextoalineado(0, datas[1], numwi = 610, numhi, 0);
-                    cb.Esenatextoalineado(0, datas[1], numwi + 120, numhi, 0);
+                    cb.ShowTextAligned(0, datas[1], numwi = 610, numhi, 0);
+                    cb.ShowTextAligned(0, datas[1], numwi + 120, numhi, 0);
 
                     // The check-box rows sit between the name line and this row. Going up 1.5
                     // pitches gives 510.8 + 18.15 = 528.95.
                     numhi += (numerosotraspocisiones) * 1.5f;
                     // The upper pair of boxes sits at x 370 and 422. numwi keeps 370 for the lower
                     // pair.
-                    cb.Esenatextoalineado(2, "X", numwi = 370, numhi, 0);
-                    cb.Esenatextoalineado(2, "X", numwi + 52, numhi, 0);
+                    cb.ShowTextAligned(2, "X", numwi = 370, numhi, 0);
+                    cb.ShowTextAligned(2, "X", numwi + 52, numhi, 0);
 
                     // The lower row is 1.6 pitches down, at 509.59. Its second box sits 68 points
                     // right, not 52 like the upper box.
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, "X", numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, "X", numwi + 68, numhi, 0);
+                    cb.ShowTextAligned(2, "X", numwi, numhi, 0);
+                    cb.ShowTextAligned(2, "X", numwi + 68, numhi, 0);
 
                     // These are the figure columns for page 16. Page 8 and page 12 use their own
                     // sets, so one page's values cannot be copied to another.
@@ -170,95 +170,95 @@ namespace GarveMex
                     // The first figure row is at 470. Every later row is relative to the one
                     // before it.
                     numhi = 470;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     // The steps are cumulative. Changing one multiplier shifts every row below it.
                     // Summed, the steps on this page come to 34.9 pitches, so the last row lands
                     // at 470 - 422.29 = 47.71.
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 4;
-                    cb.Esenatextoalineado(2, datas[1], dast, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazones, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazones, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazones, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazones, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], dast, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], dast, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazones, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazones, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.2f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 4.8f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.2f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
 
                     numhi -= (numerosotraspocisiones) * 1.2f;
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1;
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 0.8f;
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.2f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .9f;
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .9f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 3.8f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 3.4f;
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
 
                     // The student check must come before the VOID check, because it sets the flag
@@ -273,8 +273,8 @@ namespace GarveMex
                         // The two strings are offset from the page size taken from page 12: x at
                         // width - 420 and width - 220, y at height - 52. The last argument is 90
                         // here, unlike 0 everywhere else.
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
 
                     }
                     // VOID is drawn only when the copy is neither a student licence nor already
@@ -284,7 +284,7 @@ namespace GarveMex
                         // At 170 pt the mark is placed from the right and top of the page: x at
                         // width - 20, y at height - 352.
                         cb.SetFontAndSize(TextFinaly, 170);
-                        cb.Esenatextoalineado(2, "VOID", width - 20, height - 352, 0);
+                        cb.ShowTextAligned(2, "VOID", width - 20, height - 352, 0);
                     }
 
                     // This closes the text object opened by BeginText. Each page's text must sit
@@ -311,7 +311,7 @@ namespace GarveMex
 
                     // On this page the two header values are joined into one string at (150, 590),
                     // not printed at separate x positions.
-                    cb.Esenatextoalineado(0, heding[37] + " " + heding[10], numwi, numhi, 0);
+                    cb.ShowTextAligned(0, heding[37] + " " + heding[10], numwi, numhi, 0);
 
                     // There are four figure columns on this page: 537, 610, 685 and 755.
                     float widdat1 = 537;
@@ -320,91 +320,91 @@ namespace GarveMex
                     widtcheck = 755;
 
                     numhi = 538;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     // The first step down is 2.4 pitches: 538 - 29.04 = 508.96.
                     numhi -= (numerosotraspocisiones) * 2.4f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .91f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .9f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.3f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, datas[1], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], dast, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.8f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], dast, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.7f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .91f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .91f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, datas[1], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], dast, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.6f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .91f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .91f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, datas[1], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], dast, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.9f;
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
 
 
                     if (Vercionestudiantyl)
                     {
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(TextFinaluno, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
 
                     }
                     if (datasalidasyactivado == false)
                     {
                         cb.SetFontAndSize(TextFinaly, 170);
-                        cb.Esenatextoalineado(2, "VOID", width - 20, height - 352, 0);
+                        cb.ShowTextAligned(2, "VOID", width - 20, height - 352, 0);
                     }
                     cb.EndText();
                 }
@@ -423,17 +423,17 @@ namespace GarveMex
 
                     cb.BeginText();
                     cb.SetFontAndSize(TextFinaly, 14);
-                    cb.Esenatextoalineado(2, heding[140], 733, 560, 0);
+                    cb.ShowTextAligned(2, heding[140], 733, 560, 0);
                     cb.SetFontAndSize(TextFinaly, 6);
                     // The header row here is at y 550, 10 points below heding[140], unlike 560 on
                     // page 16.
                     expresonSalto = 550; widtcheck = 330;
-                    cb.Esenatextoalineado(0, heding[12], widtcheck, expresonSalto, 0); widtcheck += 30;
-                    cb.Esenatextoalineado(0, heding[13], widtcheck, expresonSalto, 0); widtcheck += 38;
-                    cb.Esenatextoalineado(0, heding[14], widtcheck, expresonSalto, 0); widtcheck += 65;
-                    cb.Esenatextoalineado(0, heding[21], widtcheck, expresonSalto, 0); widtcheck += 40;
-                    cb.Esenatextoalineado(0, heding[16], widtcheck, expresonSalto, 0); widtcheck += 40;
-                    cb.Esenatextoalineado(0, heding[15], widtcheck, expresonSalto, 0);
+                    cb.ShowTextAligned(0, heding[12], widtcheck, expresonSalto, 0); widtcheck += 30;
+                    cb.ShowTextAligned(0, heding[13], widtcheck, expresonSalto, 0); widtcheck += 38;
+                    cb.ShowTextAligned(0, heding[14], widtcheck, expresonSalto, 0); widtcheck += 65;
+                    cb.ShowTextAligned(0, heding[21], widtcheck, expresonSalto, 0); widtcheck += 40;
+                    cb.ShowTextAligned(0, heding[16], widtcheck, expresonSalto, 0); widtcheck += 40;
+                    cb.ShowTextAligned(0, heding[15], widtcheck, expresonSalto, 0);
 
                     cb.SetFontAndSize(TextFinaly, 8.5f);
 
@@ -441,9 +441,9 @@ namespace GarveMex
                     expresonSalto = numhi;
                     widtcheck = numwi; 
 
-                    cb.Esenatextoalineado(0, heding[37], numwi, numhi, 0); numwi += 630;
-                    cb.Esenatextoalineado(0, heding[10], numwi - 150, numhi, 0);
-                    cb.Esenatextoalineado(0, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(0, heding[37], numwi, numhi, 0); numwi += 630;
+                    cb.ShowTextAligned(0, heding[10], numwi - 150, numhi, 0);
+                    cb.ShowTextAligned(0, datas[1], numwi, numhi, 0);
 
                     // The net drop is 3 - 26.62, putting the row at 535 - 26.62 = 508.38.
                     numhi += 3;
@@ -451,20 +451,20 @@ namespace GarveMex
 
                     numwi = 50;
                     
-                    cb.Esenatextoalineado(0, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(0, datas[1], numwi + 145, numhi, 0);
-                    cb.Esenatextoalineado(0, datas[1], numwi + 230, numhi, 0);
-                    cb.Esenatextoalineado(0, datas[1], numwi = 610, numhi, 0);
-                    cb.Esenatextoalineado(0, datas[1], numwi + 120, numhi, 0);
+                    cb.ShowTextAligned(0, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(0, datas[1], numwi + 145, numhi, 0);
+                    cb.ShowTextAligned(0, datas[1], numwi + 230, numhi, 0);
+                    cb.ShowTextAligned(0, datas[1], numwi = 610, numhi, 0);
+                    cb.ShowTextAligned(0, datas[1], numwi + 120, numhi, 0);
 
                     numhi += (numerosotraspocisiones) * 1.5f;
-                    cb.Esenatextoalineado(2, "X", numwi = 370, numhi, 0);
-                    cb.Esenatextoalineado(2, "X", numwi + 52, numhi, 0);
+                    cb.ShowTextAligned(2, "X", numwi = 370, numhi, 0);
+                    cb.ShowTextAligned(2, "X", numwi + 52, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, "X", numwi, numhi, 0);
+                    cb.ShowTextAligned(2, "X", numwi, numhi, 0);
                     // The second lower box on this page is 66 points right of 370.
-                    cb.Esenatextoalineado(2, "X", numwi + 66, numhi, 0);
+                    cb.ShowTextAligned(2, "X", numwi + 66, numhi, 0);
 
 
                     // These are the columns for page 8. They sit 18 to 19 points right of page
@@ -478,108 +478,108 @@ namespace GarveMex
                     float widrazonese = 760;
 
                     numhi = 468;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.4f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 3.6f;
-                    cb.Esenatextoalineado(2, datas[1], dast, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazones, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazones, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazones, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazones, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], dast, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], dast, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazones, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazones, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.2f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 4.4f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 3;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .9f;
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .6f;
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.9f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .9f;
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .9f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 3;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 3;
-                    cb.Esenatextoalineado(2, datas[1], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datas[1], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widrazonese, numhi, 0);
 
 
                     if (Vercionestudiantyl)
                     {
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(TextFinaluno, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
 
                     }
                     if (datasalidasyactivado == false)
                     {
                         cb.SetFontAndSize(TextFinaly, 170);
-                        cb.Esenatextoalineado(2, "VOID", width - 20, height - 352, 0);
+                        cb.ShowTextAligned(2, "VOID", width - 20, height - 352, 0);
                     }
                     cb.EndText();
                 }
@@ -597,7 +597,7 @@ namespace GarveMex
 
                     cb.BeginText();
                      
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     // These are the same columns as page 17. The row steps differ, though (1.81
                     // and 1.8 where page 17 has 0.91 and 0.9), so the two ladders are not
@@ -608,93 +608,93 @@ namespace GarveMex
                     widtcheck = 755;
 
                     numhi = 538;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.4f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.81f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.8f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.4f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.8f;
-                    cb.Esenatextoalineado(2, datas[1], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], dast, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], dast, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.4f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .91f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .9f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], dast, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.7f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .91f;
-                    cb.Esenatextoalineado(2, datas[1], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, datas[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datas[1], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], dast, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.9f;
-                    cb.Esenatextoalineado(2, datas[1], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datas[1], widtcheck, numhi, 0);
 
 
                     if (Vercionestudiantyl)
                     {
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(TextFinaluno, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
 
                     }
                     if (datasalidasyactivado == false)
                     {
                         cb.SetFontAndSize(TextFinaly, 170);
-                        cb.Esenatextoalineado(2, "VOID", width - 20, height - 352, 0);
+                        cb.ShowTextAligned(2, "VOID", width - 20, height - 352, 0);
                     }
                     cb.EndText();
                 }
@@ -714,17 +714,17 @@ namespace GarveMex
 
                     cb.BeginText();
                     cb.SetFontAndSize(TextFinaly, 14);
-                    cb.Esenatextoalineado(2, heding[140], 733, 560, 0);
+                    cb.ShowTextAligned(2, heding[140], 733, 560, 0);
                     cb.SetFontAndSize(TextFinaly, 6);
                     // Here the third header step is 35, not 38. Positions run 330, 360, 395, 460,
                     // 500, 540.
                     expresonSalto = 550; widtcheck = 330;
-                    cb.Esenatextoalineado(0, heding[12], widtcheck, expresonSalto, 0); widtcheck += 30;
-                    cb.Esenatextoalineado(0, heding[13], widtcheck, expresonSalto, 0); widtcheck += 35;
-                    cb.Esenatextoalineado(0, heding[14], widtcheck, expresonSalto, 0); widtcheck += 65;
-                    cb.Esenatextoalineado(0, heding[21], widtcheck, expresonSalto, 0); widtcheck += 40;
-                    cb.Esenatextoalineado(0, heding[16], widtcheck, expresonSalto, 0); widtcheck += 40;
-                    cb.Esenatextoalineado(0, heding[15], widtcheck, expresonSalto, 0);
+                    cb.ShowTextAligned(0, heding[12], widtcheck, expresonSalto, 0); widtcheck += 30;
+                    cb.ShowTextAligned(0, heding[13], widtcheck, expresonSalto, 0); widtcheck += 35;
+                    cb.ShowTextAligned(0, heding[14], widtcheck, expresonSalto, 0); widtcheck += 65;
+                    cb.ShowTextAligned(0, heding[21], widtcheck, expresonSalto, 0); widtcheck += 40;
+                    cb.ShowTextAligned(0, heding[16], widtcheck, expresonSalto, 0); widtcheck += 40;
+                    cb.ShowTextAligned(0, heding[15], widtcheck, expresonSalto, 0);
 
                     cb.SetFontAndSize(TextFinaly, 8.5f);
 
@@ -732,20 +732,20 @@ namespace GarveMex
                     expresonSalto = numhi;
                     widtcheck = numwi;
 
-                    cb.Esenatextoalineado(0, heding[37], numwi, numhi, 0); numwi += 630;
-                    cb.Esenatextoalineado(0, heding[10], numwi - 150, numhi, 0);
+                    cb.ShowTextAligned(0, heding[37], numwi, numhi, 0); numwi += 630;
+                    cb.ShowTextAligned(0, heding[10], numwi - 150, numhi, 0);
                     // datasV[4] goes at x 680, on the same line as the name.
-                    cb.Esenatextoalineado(0, datasV[4], numwi, numhi, 0);
+                    cb.ShowTextAligned(0, datasV[4], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2;
 
                     numwi = 50;
-                    cb.Esenatextoalineado(0, datasV[1], numwi, numhi, 0);
-                    cb.Esenatextoalineado(0, datasV[2], numwi + 145, numhi, 0);
-                    cb.Esenatextoalineado(0, datasV[3], numwi + 230, numhi, 0);
+                    cb.ShowTextAligned(0, datasV[1], numwi, numhi, 0);
+                    cb.ShowTextAligned(0, datasV[2], numwi + 145, numhi, 0);
+                    cb.ShowTextAligned(0, datasV[3], numwi + 230, numhi, 0);
                     // numwi becomes 635 inside the call, so datasV[6] lands at 635 + 105 = 740.
-                    cb.Esenatextoalineado(0, datasV[5], numwi = 635, numhi, 0);
-                    cb.Esenatextoalineado(0, datasV[6], numwi + 105, numhi, 0);
+                    cb.ShowTextAligned(0, datasV[5], numwi = 635, numhi, 0);
+                    cb.ShowTextAligned(0, datasV[6], numwi + 105, numhi, 0);
 
                     // The boxes here are at x 368 and 368 + 59 = 427 on both rows.
                     numwi = 368;
@@ -757,16 +757,16 @@ namespace GarveMex
                     // "0" or " 1" leave it blank. Entries 221 and 223 fill the upper row; 222 and
                     // 224 fill the lower row.
                     if (datasV[221] == "1")
-                        cb.Esenatextoalineado(2, "X", numwi, numhi, 0);
+                        cb.ShowTextAligned(2, "X", numwi, numhi, 0);
                     if (datasV[223] == "1")
-                        cb.Esenatextoalineado(2, "X", numwi + 59, numhi, 0);
+                        cb.ShowTextAligned(2, "X", numwi + 59, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
 
                     if (datasV[222] == "1")
-                        cb.Esenatextoalineado(2, "X", numwi, numhi, 0);
+                        cb.ShowTextAligned(2, "X", numwi, numhi, 0);
                     if (datasV[224] == "1")
-                        cb.Esenatextoalineado(2, "X", numwi + 59, numhi, 0);
+                        cb.ShowTextAligned(2, "X", numwi + 59, numhi, 0);
 
                     // These are the columns for page 12, about 2 points left of page 16's columns.
                     float widdat1 = 320;
@@ -780,107 +780,107 @@ namespace GarveMex
                     // The first figure row is at 461. Summed, the steps on this page come to 32.9
                     // pitches, so the last row ends near 461 - 398.09 = 62.91.
                     numhi = 461;
-                    cb.Esenatextoalineado(2, datasV[8], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[9], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[10], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[11], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[8], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[9], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[10], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[11], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datasV[12], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[12], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, datasV[13], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[14], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[15], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[16], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[13], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[14], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[15], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[16], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 3.8f;
-                    cb.Esenatextoalineado(2, datasV[17], dast, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[18], widrazones, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[17], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[18], widrazones, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datasV[19], widdat1, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[20], widrazones, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[19], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[20], widrazones, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datasV[21], widdat1, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[22], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[21], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[22], dast, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datasV[23], widdat1, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[24], dast, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[25], widrazones, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[23], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[24], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[25], widrazones, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datasV[26], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[27], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[28], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[26], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[27], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[28], widrazonesc, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.2f;
-                    cb.Esenatextoalineado(2, datasV[29], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[30], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[31], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[32], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[29], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[30], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[31], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[32], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 3.8f;
-                    cb.Esenatextoalineado(2, datasV[33], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[33], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datasV[34], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[34], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1f;
-                    cb.Esenatextoalineado(2, datasV[35], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[35], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.2f;
                     // datasV[36] and datasV[37] are not printed on this page. The sequence jumps
                     // from 35 to 38.
-                    cb.Esenatextoalineado(2, datasV[38], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[38], widtcheck, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1f;
-                    cb.Esenatextoalineado(2, datasV[39], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[39], widrazonesc, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .8f;
-                    cb.Esenatextoalineado(2, datasV[40], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[40], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2f;
-                    cb.Esenatextoalineado(2, datasV[41], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[42], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[43], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[44], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[41], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[42], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[43], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[44], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .9f;
-                    cb.Esenatextoalineado(2, datasV[45], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[46], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[45], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[46], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .9f;
-                    cb.Esenatextoalineado(2, datasV[47], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[48], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[49], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[50], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[47], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[48], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[49], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[50], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 3.8f;
-                    cb.Esenatextoalineado(2, datasV[51], numwi, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[52], widtcheck, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[53], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[54], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[51], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[52], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[53], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[54], widrazonese, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 3.3f;
-                    cb.Esenatextoalineado(2, datasV[55], widrazonesc, numhi, 0);
-                    cb.Esenatextoalineado(2, datasV[56], widrazonese, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[55], widrazonesc, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[56], widrazonese, numhi, 0);
 
 
                     if (Vercionestudiantyl)
                     {
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(TextFinaluno, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
 
                     }
                     if (datasalidasyactivado == false)
                     {
                         cb.SetFontAndSize(TextFinaly, 170);
-                        cb.Esenatextoalineado(2, "VOID", width - 20, height - 352, 0);
+                        cb.ShowTextAligned(2, "VOID", width - 20, height - 352, 0);
                     }
                     cb.EndText();
                 }
@@ -902,7 +902,7 @@ namespace GarveMex
                     numwi = 150; numhi = 590; Widw = numwi; numerosotraspocisiones = 12.1f;
                     expresonSalto = numhi;  widtcheck = numwi;
 
-                    cb.Esenatextoalineado(0, heding[37] + " " + heding[10], numwi, numhi, 0);
+                    cb.ShowTextAligned(0, heding[37] + " " + heding[10], numwi, numhi, 0);
 
                     float widdat1 = 537;
                     numwi = 610;
@@ -912,91 +912,91 @@ namespace GarveMex
                     numhi = 538;
                     // Page 13 prints datasV[57] to datasV[80], one entry per row. Adding or
                     // removing a row shifts every index after it.
-                    cb.Esenatextoalineado(2, datasV[57], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[57], numwi, numhi, 0);
 
                     // The first step is 3.3 pitches: 538 - 39.93 = 498.07. The steps sum to 39.24
                     // pitches, so the last row lands near 63.2.
                     numhi -= (numerosotraspocisiones) * 3.3f;
-                    cb.Esenatextoalineado(2, datasV[58], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[58], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2f;
-                    cb.Esenatextoalineado(2, datasV[59], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[59], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .9f;
-                    cb.Esenatextoalineado(2, datasV[60], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[60], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.3f;
-                    cb.Esenatextoalineado(2, datasV[61], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[61], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, datasV[62], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[62], dast, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.8f;
-                    cb.Esenatextoalineado(2, datasV[63], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[63], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datasV[64], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[64], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datasV[65], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[65], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datasV[66], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[66], dast, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datasV[67], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[67], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.5f;
-                    cb.Esenatextoalineado(2, datasV[68], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[68], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .91f;
-                    cb.Esenatextoalineado(2, datasV[69], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[69], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .91f;
-                    cb.Esenatextoalineado(2, datasV[70], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[70], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.5f;
-                    cb.Esenatextoalineado(2, datasV[71], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[71], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, datasV[72], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[72], dast, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datasV[73], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[73], widtcheck, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.7f;
-                    cb.Esenatextoalineado(2, datasV[74], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[74], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.6f;
-                    cb.Esenatextoalineado(2, datasV[75], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[75], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .91f;
-                    cb.Esenatextoalineado(2, datasV[76], widdat1, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[76], widdat1, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * .91f;
-                    cb.Esenatextoalineado(2, datasV[77], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[77], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, datasV[78], numwi, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[78], numwi, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 1.6f;
-                    cb.Esenatextoalineado(2, datasV[79], dast, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[79], dast, numhi, 0);
 
                     numhi -= (numerosotraspocisiones) * 2.1f;
-                    cb.Esenatextoalineado(2, datasV[80], widtcheck, numhi, 0);
+                    cb.ShowTextAligned(2, datasV[80], widtcheck, numhi, 0);
 
                     if (Vercionestudiantyl)
                     {
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(TextFinaluno, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
 
                     }
                     if (datasalidasyactivado == false)
                     {
                         cb.SetFontAndSize(TextFinaly, 170);
-                        cb.Esenatextoalineado(2, "VOID", width - 20, height - 352, 0);
+                        cb.ShowTextAligned(2, "VOID", width - 20, height - 352, 0);
                     }
                     cb.EndText();
                 }

@@ -102,17 +102,17 @@ namespace GarveMex
                 tapapunto = iCoordYImpresora6;
                 cb.BeginText();
                 cb.SetFontAndSize(fuente, 6);
-                cb.Esenatextoalineado(0, datas[27], iCoordYImpresora6, iCoordYImpresora5, 0);/// derecho
+                cb.ShowTextAligned(0, datas[27], iCoordYImpresora6, iCoordYImpresora5, 0);/// derecho
                 iCoordYImpresora6 += 30;
-                cb.Esenatextoalineado(0, datas[28], iCoordYImpresora6, iCoordYImpresora5, 0);/// derecho
+                cb.ShowTextAligned(0, datas[28], iCoordYImpresora6, iCoordYImpresora5, 0);/// derecho
                 iCoordYImpresora6 += 40;
-                cb.Esenatextoalineado(0, datas[29], iCoordYImpresora6, iCoordYImpresora5, 0);/// derecho
+                cb.ShowTextAligned(0, datas[29], iCoordYImpresora6, iCoordYImpresora5, 0);/// derecho
                 iCoordYImpresora6 += 50;
-                cb.Esenatextoalineado(0, datas[30], iCoordYImpresora6, iCoordYImpresora5, 0);/// derecho
+                cb.ShowTextAligned(0, datas[30], iCoordYImpresora6, iCoordYImpresora5, 0);/// derecho
                 iCoordYImpresora6 += 33;
-                cb.Esenatextoalineado(0, datas[31], iCoordYImpresora6, iCoordYImpresora5, 0);/// derecho
+                cb.ShowTextAligned(0, datas[31], iCoordYImpresora6, iCoordYImpresora5, 0);/// derecho
                 iCoordYImpresora6 += 40;
-                cb.Esenatextoalineado(0, datas[32], iCoordYImpresora6, iCoordYImpresora5, 0);/// derecho
+                cb.ShowTextAligned(0, datas[32], iCoordYImpresora6, iCoordYImpresora5, 0);/// derecho
                 cb.SetFontAndSize(fuente, 9);////
                 iCoordYImpresora5 -= 10;
                 iCoordYImpresora6 = tapapunto;
@@ -127,10 +127,10 @@ namespace GarveMex
                 // heding[78] sits 150 points to its right on the same baseline.
                 iCoordXImpresora -= 460;
                 iCoordYImpresora -= 120;
-                cb.Esenatextoalineado(0, datas[13], iCoordXImpresora, iCoordYImpresora, 0);/// derecho
+                cb.ShowTextAligned(0, datas[13], iCoordXImpresora, iCoordYImpresora, 0);/// derecho
                 float uPuntoX = iCoordXImpresora + 170;
                 float uPuntoY = iCoordYImpresora;
-                cb.Esenatextoalineado(0, heding[78], uPuntoX - 20, uPuntoY, 0);/// derecho
+                cb.ShowTextAligned(0, heding[78], uPuntoX - 20, uPuntoY, 0);/// derecho
                 // Ellipses and fills are path operations and must sit outside the text object, so
                 // the text is closed before the checkbox marks are drawn.
                 cb.EndText();
@@ -190,52 +190,52 @@ namespace GarveMex
                 // 80, 45 and 30 points higher.
                 iCoordXImpresora = X1 - 208;
                 float iCoordYImpresora1 = Y1 - 248;
-                cb.Esenatextoalineado(0, datas[1], iCoordXImpresora - 380, iCoordYImpresora1 + 80, 0);/// derecho
+                cb.ShowTextAligned(0, datas[1], iCoordXImpresora - 380, iCoordYImpresora1 + 80, 0);/// derecho
 
                 cb.SetFontAndSize(fuente, 7);
-                cb.Esenatextoalineado(0, "  ", iCoordXImpresora - 380, iCoordYImpresora1 + 65, 0);/// derecho
-                cb.Esenatextoalineado(0, datas[24], iCoordXImpresora - 380, iCoordYImpresora1 + 45, 0);/// derecho
-                cb.Esenatextoalineado(0, datas[25], iCoordXImpresora - 380, iCoordYImpresora1 + 30, 0);/// derecho
+                cb.ShowTextAligned(0, "  ", iCoordXImpresora - 380, iCoordYImpresora1 + 65, 0);/// derecho
+                cb.ShowTextAligned(0, datas[24], iCoordXImpresora - 380, iCoordYImpresora1 + 45, 0);/// derecho
+                cb.ShowTextAligned(0, datas[25], iCoordXImpresora - 380, iCoordYImpresora1 + 30, 0);/// derecho
 
                 cb.SetFontAndSize(fuente, 8.5f);
 
                 // The right column, datas[2] to datas[12], runs downward in three steps of 2.5
                 // lines, six of 2.2 and a last one of 2. For example, datas[5] is 90.75 points
                 // below datas[2].
-                cb.Esenatextoalineado(2, datas[2], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
+                cb.ShowTextAligned(2, datas[2], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
 
                 iCoordYImpresora1 -= interlineado * 2.5f;
-                cb.Esenatextoalineado(2, datas[3], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
+                cb.ShowTextAligned(2, datas[3], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
 
                 iCoordYImpresora1 -= interlineado * 2.5f;
-                cb.Esenatextoalineado(2, datas[4], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
+                cb.ShowTextAligned(2, datas[4], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
 
                 iCoordYImpresora1 -= interlineado * 2.5f;
-                cb.Esenatextoalineado(2, datas[5], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
+                cb.ShowTextAligned(2, datas[5], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
 
 
                 iCoordYImpresora1 -= interlineado * 2.2f;
-                cb.Esenatextoalineado(2, datas[6], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
+                cb.ShowTextAligned(2, datas[6], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
                 iCoordYImpresora1 -= interlineado * 2.2f;
                 // datas[7] and datas[8] are moved 170 points to the right. The column returns to
                 // its original X before datas[9].
                 iCoordXImpresora += 170;
-                cb.Esenatextoalineado(2, datas[7], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
+                cb.ShowTextAligned(2, datas[7], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
                 iCoordYImpresora1 -= interlineado * 2.2f;
-                cb.Esenatextoalineado(2, datas[8], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
+                cb.ShowTextAligned(2, datas[8], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
 
                 iCoordXImpresora -= 170;
                 iCoordYImpresora1 -= interlineado * 2.2f;
-                cb.Esenatextoalineado(2, datas[9], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
+                cb.ShowTextAligned(2, datas[9], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
 
                 iCoordYImpresora1 -= interlineado * 2.2f;
-                cb.Esenatextoalineado(2, datas[10], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
+                cb.ShowTextAligned(2, datas[10], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
 
                 iCoordYImpresora1 -= interlineado * 2.2f;
-                cb.Esenatextoalineado(2, datas[11], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
+                cb.ShowTextAligned(2, datas[11], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
 
                 iCoordYImpresora1 -= interlineado * 2;
-                cb.Esenatextoalineado(2, datas[12], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
+                cb.ShowTextAligned(2, datas[12], iCoordXImpresora, iCoordYImpresora1, 0);/// izquierdo
 
                 cb.EndText();
                 // FIN DATOS
@@ -259,7 +259,7 @@ namespace GarveMex
                 cb.SetFontAndSize(fuente, 6);
                 // Y1 - Y1 + 17 is 17 points above the bottom edge whatever the page height. X is
                 // 20 points from the right edge.
-                cb.Esenatextoalineado(2, cau.Company, X1 - 20, Y1 - Y1 + 17, 0);/// izquierdo 
+                cb.ShowTextAligned(2, cau.Company, X1 - 20, Y1 - Y1 + 17, 0);/// izquierdo 
 
                 // The number line sits at the fixed coordinates 40, 6, independent of the page
                 // size. A null Eileconfirmacionnum concatenates as an empty string, which leaves
@@ -267,9 +267,9 @@ namespace GarveMex
                 if (EfileConfirmado)
                 {
                     cb.SetFontAndSize(fuente1, 17);
-                    cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", X1 - 300, Y1 - 352, 90);/// derecho
+                    cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", X1 - 300, Y1 - 352, 90);/// derecho
                     cb.SetFontAndSize(fuente1, 10);
-                    cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + Eileconfirmacionnum, 40, 6, 0);/// estremos
+                    cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + Eileconfirmacionnum, 40, 6, 0);/// estremos
                 }
 
                 cb.EndText();
@@ -283,8 +283,8 @@ namespace GarveMex
 
                     cb.SetFontAndSize(fuente1, 17);
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", X1 - 420, Y1 - 52, 90);/// derecho
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", X1 - 220, Y1 - 52, 90);/// derecho
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", X1 - 420, Y1 - 52, 90);/// derecho
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", X1 - 220, Y1 - 52, 90);/// derecho
                     cb.EndText();
 
 
@@ -298,7 +298,7 @@ namespace GarveMex
                     //VOID
                     cb.SetFontAndSize(fuente, 170);
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "VOID", X1 - 20, Y1 - 352, 0);/// estremos
+                    cb.ShowTextAligned(2, "VOID", X1 - 20, Y1 - 352, 0);/// estremos
                     cb.EndText();
                 }
 
@@ -437,24 +437,24 @@ namespace GarveMex
                 iCoordYImpresora += interlineado * 0.6f;
                 iCoordXImpresora -= 570;
                 float iCoordYImpresora1 = iCoordYImpresora;
-                cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " SS=" + heding[28], iCoordXImpresora, iCoordYImpresora1, 0);/// derecho
+                cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] + " SS=" + heding[28], iCoordXImpresora, iCoordYImpresora1, 0);/// derecho
 
                 iCoordYImpresora -= interlineado * 2.5f;//
-                cb.Esenatextoalineado(0, "PARA EL AÑO NATURAL 2008 U OTRO AÑO CONTRIBUTIVO DESDE __________HASTA__________      ", iCoordYImpresora6 + 3, iCoordYImpresora, 0);/// derecho
+                cb.ShowTextAligned(0, "PARA EL AÑO NATURAL 2008 U OTRO AÑO CONTRIBUTIVO DESDE __________HASTA__________      ", iCoordYImpresora6 + 3, iCoordYImpresora, 0);/// derecho
                 float uPuntoY = iCoordYImpresora + 2;
                 // heding[12], [13], [21], [16] and [15] go at 290, 276, 214, 199 and 184 points
                 // from the right edge, 2 points above the line just written.
                 anchopuntoX -= 290;
                 cb.SetFontAndSize(fuente, 9);
-                cb.Esenatextoalineado(0, heding[12], anchopuntoX, uPuntoY, 0);/// derecho
+                cb.ShowTextAligned(0, heding[12], anchopuntoX, uPuntoY, 0);/// derecho
                 anchopuntoX += 14;//un poco el carga significado
-                cb.Esenatextoalineado(0, heding[13], anchopuntoX, uPuntoY, 0);/// derecho
+                cb.ShowTextAligned(0, heding[13], anchopuntoX, uPuntoY, 0);/// derecho
                 anchopuntoX += 62;
-                cb.Esenatextoalineado(0, heding[21], anchopuntoX, uPuntoY, 0);/// derecho
+                cb.ShowTextAligned(0, heding[21], anchopuntoX, uPuntoY, 0);/// derecho
                 anchopuntoX += 15;
-                cb.Esenatextoalineado(0, heding[16], anchopuntoX, uPuntoY, 0);/// derecho
+                cb.ShowTextAligned(0, heding[16], anchopuntoX, uPuntoY, 0);/// derecho
                 anchopuntoX += 15;
-                cb.Esenatextoalineado(0, heding[15], anchopuntoX, uPuntoY, 0);/// derecho
+                cb.ShowTextAligned(0, heding[15], anchopuntoX, uPuntoY, 0);/// derecho
                 iCoordYImpresora -= 15;
                 ///
                 float[] itaio = new float[] { 150, 200, 250, 300, 350, 400, 450, 500, 550 };
@@ -479,23 +479,23 @@ namespace GarveMex
                 {
                     // The decrement inside the argument puts the heading row of tipos 0 and 1 15
                     // points lower than the headings of the other tipos, which use the current Y.
-                    cb.Esenatextoalineado(0, "PROPIEDAD ", iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
-                    cb.Esenatextoalineado(0, " A", iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
-                    cb.Esenatextoalineado(0, " B", iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " C ", iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " D", iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " E", iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " F", iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, "PROPIEDAD ", iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
+                    cb.ShowTextAligned(0, " A", iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
+                    cb.ShowTextAligned(0, " B", iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " C ", iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " D", iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " E", iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " F", iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
                 }
                 if (tipo == 1)
                 {
-                    cb.Esenatextoalineado(0, "PROPIEDAD ", iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
-                    cb.Esenatextoalineado(0, " A", iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
-                    cb.Esenatextoalineado(0, " B", iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " C ", iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " D", iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " E", iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " F", iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, "PROPIEDAD ", iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
+                    cb.ShowTextAligned(0, " A", iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
+                    cb.ShowTextAligned(0, " B", iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " C ", iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " D", iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " E", iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " F", iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
                 }
                 /// anejo f parte 1
                 if (tipo == 2)
@@ -503,59 +503,59 @@ namespace GarveMex
                     // tipo 2 writes its nine headings at 7.5 points and returns to 8.5 for the
                     // rows.
                     cb.SetFontAndSize(fuente, 7.5f);
-                    cb.Esenatextoalineado(0, "PERSONA ", iCoordYImpresora6 + 2, iCoordYImpresora, 0);/// derecho 
-                    cb.Esenatextoalineado(0, "#Patronal ", iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
-                    cb.Esenatextoalineado(0, "Cuenta ", iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " A", iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " B", iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " C ", iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " D", iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " E", iCoordYImpresora6 + itaio[6], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " F", iCoordYImpresora6 + itaio[7], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " G", iCoordYImpresora6 + itaio[8], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, "PERSONA ", iCoordYImpresora6 + 2, iCoordYImpresora, 0);/// derecho 
+                    cb.ShowTextAligned(0, "#Patronal ", iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
+                    cb.ShowTextAligned(0, "Cuenta ", iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " A", iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " B", iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " C ", iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " D", iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " E", iCoordYImpresora6 + itaio[6], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " F", iCoordYImpresora6 + itaio[7], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " G", iCoordYImpresora6 + itaio[8], iCoordYImpresora, 0);/// derecho
                     cb.SetFontAndSize(fuente, 8.5f);//y se pone a cambiar el estilo
                 }
                 if (tipo == 3)
                 {
-                    cb.Esenatextoalineado(0, "PERSONA ", iCoordYImpresora6 + 2, iCoordYImpresora, 0);/// derecho 
-                    cb.Esenatextoalineado(0, "#Patronal ", iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
-                    cb.Esenatextoalineado(0, "Cuenta ", iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " A", iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " B", iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " C ", iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " D", iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, "PERSONA ", iCoordYImpresora6 + 2, iCoordYImpresora, 0);/// derecho 
+                    cb.ShowTextAligned(0, "#Patronal ", iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
+                    cb.ShowTextAligned(0, "Cuenta ", iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " A", iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " B", iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " C ", iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " D", iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
 
                 }
                 // anejo f parte 4
                 if (tipo == 4)
                 {
-                    cb.Esenatextoalineado(0, "NOMBRE", iCoordYImpresora6 + 2, iCoordYImpresora, 0);/// derecho 
-                    cb.Esenatextoalineado(0, "#Patronal ", iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
-                    cb.Esenatextoalineado(0, "BENEFICIOS O PERDIDAS ", iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, "NOMBRE", iCoordYImpresora6 + 2, iCoordYImpresora, 0);/// derecho 
+                    cb.ShowTextAligned(0, "#Patronal ", iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
+                    cb.ShowTextAligned(0, "BENEFICIOS O PERDIDAS ", iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
                 }
                 // anejo f parte 6
                 if (tipo == 5)
                 {
-                    cb.Esenatextoalineado(0, "NOMBRE ", iCoordYImpresora6 + 2, iCoordYImpresora, 0);/// derecho 
-                    cb.Esenatextoalineado(0, "#Patronal ", iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
-                    cb.Esenatextoalineado(0, "Cuenta ", iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " A", iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " B", iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " C ", iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " D", iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, "NOMBRE ", iCoordYImpresora6 + 2, iCoordYImpresora, 0);/// derecho 
+                    cb.ShowTextAligned(0, "#Patronal ", iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
+                    cb.ShowTextAligned(0, "Cuenta ", iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " A", iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " B", iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " C ", iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " D", iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
 
                 }
                 if (tipo == 6)
                 {
-                    cb.Esenatextoalineado(0, "NOMBRE ", iCoordYImpresora6 + 2, iCoordYImpresora, 0);/// derecho 
-                    cb.Esenatextoalineado(0, "#Patronal ", iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
-                    cb.Esenatextoalineado(0, "Cuenta ", iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " A", iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " B", iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " C ", iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " D", iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " E", iCoordYImpresora6 + itaio[6], iCoordYImpresora, 0);/// derecho
-                    cb.Esenatextoalineado(0, " F", iCoordYImpresora6 + itaio[7], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, "NOMBRE ", iCoordYImpresora6 + 2, iCoordYImpresora, 0);/// derecho 
+                    cb.ShowTextAligned(0, "#Patronal ", iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
+                    cb.ShowTextAligned(0, "Cuenta ", iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " A", iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " B", iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " C ", iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " D", iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " E", iCoordYImpresora6 + itaio[6], iCoordYImpresora, 0);/// derecho
+                    cb.ShowTextAligned(0, " F", iCoordYImpresora6 + itaio[7], iCoordYImpresora, 0);/// derecho
                 }
                 // Data rows begin 2.5 lines (30.25 points) below the headings. Each row then moves
                 // down another 15 points as its first field is written.
@@ -574,79 +574,79 @@ namespace GarveMex
 
                         if (tipo == 0)
                         {
-                            cb.Esenatextoalineado(0, datas[x + 1], iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
-                            cb.Esenatextoalineado(0, datas[x + 2], iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
-                            cb.Esenatextoalineado(0, datas[x + 3], iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 4], iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 5], iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 6], iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 7], iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 1], iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
+                            cb.ShowTextAligned(0, datas[x + 2], iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
+                            cb.ShowTextAligned(0, datas[x + 3], iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 4], iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 5], iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 6], iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 7], iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
                         }
                         if (tipo == 1)
                         {
-                            cb.Esenatextoalineado(0, datas[x + 1], iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
-                            cb.Esenatextoalineado(0, datas[x + 2], iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
-                            cb.Esenatextoalineado(0, datas[x + 3], iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 4], iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 5], iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 6], iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 1], iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
+                            cb.ShowTextAligned(0, datas[x + 2], iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
+                            cb.ShowTextAligned(0, datas[x + 3], iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 4], iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 5], iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 6], iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
                         }
                         //anejo f parte 1
                         if (tipo == 2)
                         {
-                            cb.Esenatextoalineado(0, datas[x + 1], iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
-                            cb.Esenatextoalineado(0, datas[x + 2], iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
-                            cb.Esenatextoalineado(0, datas[x + 3], iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 4], iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 5], iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 6], iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 7], iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 8], iCoordYImpresora6 + itaio[6], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 9], iCoordYImpresora6 + itaio[7], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 10], iCoordYImpresora6 + itaio[8], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 1], iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
+                            cb.ShowTextAligned(0, datas[x + 2], iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
+                            cb.ShowTextAligned(0, datas[x + 3], iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 4], iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 5], iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 6], iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 7], iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 8], iCoordYImpresora6 + itaio[6], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 9], iCoordYImpresora6 + itaio[7], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 10], iCoordYImpresora6 + itaio[8], iCoordYImpresora, 0);/// derecho
                         }
                         if (tipo == 3)
                         {
-                            cb.Esenatextoalineado(0, datas[x + 1], iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
-                            cb.Esenatextoalineado(0, datas[x + 2], iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
-                            cb.Esenatextoalineado(0, datas[x + 3], iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 4], iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 5], iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 6], iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 7], iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 1], iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
+                            cb.ShowTextAligned(0, datas[x + 2], iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
+                            cb.ShowTextAligned(0, datas[x + 3], iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 4], iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 5], iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 6], iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 7], iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
                         }
                         // anejo f parte 4
                         if (tipo == 4)
                         {
-                            cb.Esenatextoalineado(0, datas[x + 1], iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
-                            cb.Esenatextoalineado(0, datas[x + 2], iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
-                            cb.Esenatextoalineado(0, datas[x + 3], iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 1], iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
+                            cb.ShowTextAligned(0, datas[x + 2], iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
+                            cb.ShowTextAligned(0, datas[x + 3], iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
 
                         }
                         // anejo f parte 6
                         if (tipo == 5)
                         {
-                            cb.Esenatextoalineado(0, datas[x + 1], iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
-                            cb.Esenatextoalineado(0, datas[x + 2], iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
-                            cb.Esenatextoalineado(0, datas[x + 3], iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 4], iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 5], iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 6], iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 7], iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 1], iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
+                            cb.ShowTextAligned(0, datas[x + 2], iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
+                            cb.ShowTextAligned(0, datas[x + 3], iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 4], iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 5], iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 6], iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 7], iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
 
 
                         }
                         if (tipo == 6)
                         {
-                            cb.Esenatextoalineado(0, datas[x + 1], iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
-                            cb.Esenatextoalineado(0, datas[x + 2], iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
-                            cb.Esenatextoalineado(0, datas[x + 3], iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 4], iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 5], iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 6], iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 7], iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 8], iCoordYImpresora6 + itaio[6], iCoordYImpresora, 0);/// derecho
-                            cb.Esenatextoalineado(0, datas[x + 9], iCoordYImpresora6 + itaio[7], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 1], iCoordYImpresora6 + 2, iCoordYImpresora -= 15, 0);/// derecho 
+                            cb.ShowTextAligned(0, datas[x + 2], iCoordYImpresora6 + itaio[0], iCoordYImpresora, 0);/// derecho 
+                            cb.ShowTextAligned(0, datas[x + 3], iCoordYImpresora6 + itaio[1], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 4], iCoordYImpresora6 + itaio[2], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 5], iCoordYImpresora6 + itaio[3], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 6], iCoordYImpresora6 + itaio[4], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 7], iCoordYImpresora6 + itaio[5], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 8], iCoordYImpresora6 + itaio[6], iCoordYImpresora, 0);/// derecho
+                            cb.ShowTextAligned(0, datas[x + 9], iCoordYImpresora6 + itaio[7], iCoordYImpresora, 0);/// derecho
 
                         }
                         // Path drawing is not allowed inside a PDF text object. The text is closed
@@ -670,11 +670,11 @@ namespace GarveMex
                 cb.SetFontAndSize(fuente, 12);
                 // The title goes 390 points left of the right edge (570 minus 180) and 18 points
                 // below the header line.
-                cb.Esenatextoalineado(0, datacollect, iCoordXImpresora + 180, iCoordYImpresora1 - 18, 0);///
+                cb.ShowTextAligned(0, datacollect, iCoordXImpresora + 180, iCoordYImpresora1 - 18, 0);///
                 cb.SetFontAndSize(fuente, 6.5f);
                 // Y1 - Y1 + 2 puts this 2 points above the bottom edge, at the right edge of the
                 // page.
-                cb.Esenatextoalineado(2, cau.Company, X1, Y1 - Y1+ 2, 0);///
+                cb.ShowTextAligned(2, cau.Company, X1, Y1 - Y1+ 2, 0);///
                 cb.EndText();
 
                 if (datasalidasyactivado == false)
@@ -682,7 +682,7 @@ namespace GarveMex
                     //VOID
                     cb.SetFontAndSize(fuente, 170);
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "VOID", X1 - 20, Y1 - 352, 0);/// estremos
+                    cb.ShowTextAligned(2, "VOID", X1 - 20, Y1 - 352, 0);/// estremos
                     cb.EndText();
                 }
 

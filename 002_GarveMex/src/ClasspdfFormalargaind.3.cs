@@ -172,10 +172,10 @@ namespace GarveMex
                                                                                          cb.BeginText();
                                                           cb.SetFontAndSize(bf, 9);
 
-                                      cb.Esenatextoalineado(0,heding[12],nenf,rrr,0);
+                                      cb.ShowTextAligned(0,heding[12],nenf,rrr,0);
 
                                                                             nenf+=30;
-                                                          cb.Esenatextoalineado(0,heding[13],nenf,rrr,0);
+                                                          cb.ShowTextAligned(0,heding[13],nenf,rrr,0);
                                                                                   nenf+=40;
                                                                // With tIp 1, the 10-point shift left here is undone
                                                                // by the 10-point shift right after heding[14]. Only
@@ -188,7 +188,7 @@ namespace GarveMex
 
 
 
-                                                          cb.Esenatextoalineado(0,heding[14],nenf,rrr,0);
+                                                          cb.ShowTextAligned(0,heding[14],nenf,rrr,0);
                                                                             nenf+=55;
                                                                if(tIp==1)
                                                                                             {
@@ -197,11 +197,11 @@ namespace GarveMex
 
 
 
-                                                          cb.Esenatextoalineado(0,heding[21],nenf,rrr,0);
+                                                          cb.ShowTextAligned(0,heding[21],nenf,rrr,0);
                                                                             nenf+=30;
-                                                          cb.Esenatextoalineado(0,heding[16],nenf,rrr,0);
+                                                          cb.ShowTextAligned(0,heding[16],nenf,rrr,0);
                                                                             nenf+=40;
-                                                          cb.Esenatextoalineado(0,heding[15],nenf,rrr,0);
+                                                          cb.ShowTextAligned(0,heding[15],nenf,rrr,0);
 
 
                                                           cb.EndText();
@@ -301,9 +301,9 @@ namespace GarveMex
                                             auxesy=Fy-110;
 
                                             cb.BeginText();
-                                            cb.Esenatextoalineado(0,heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] ,auxesx,auxesy,0);
+                                            cb.ShowTextAligned(0,heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] ,auxesx,auxesy,0);
                                             auxesx+=610;
-                                            cb.Esenatextoalineado(0,heding[28] ,auxesx,auxesy,0);
+                                            cb.ShowTextAligned(0,heding[28] ,auxesx,auxesy,0);
 
                                               cb.SetFontAndSize(bf, 7.5f);
 
@@ -333,168 +333,168 @@ namespace GarveMex
                                               // -593, -513, -368, -301, -234, -167, -100 and -33.
                                               // The first three cells use mode 0 and the six
                                               // amounts use mode 2.
-                                              cb.Esenatextoalineado(0,datas[1 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[1 + numtt],nx,na,0);
                                               nx+=calculoseditar[0];
-                                              cb.Esenatextoalineado(0,datas[2 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[2 + numtt],nx,na,0);
                                               nx+=calculoseditar[1];
-                                              cb.Esenatextoalineado(0,datas[3 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[3 + numtt],nx,na,0);
                                               nx+=calculoseditar[2];
-                                              cb.Esenatextoalineado(2,datas[4 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[4 + numtt],nx,na,0);
                                               nx+=calculoseditar[3];
-                                              cb.Esenatextoalineado(2,datas[5 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[5 + numtt],nx,na,0);
                                               nx+=calculoseditar[4];
-                                              cb.Esenatextoalineado(2,datas[6 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[6 + numtt],nx,na,0);
                                               nx+=calculoseditar[5];
-                                              cb.Esenatextoalineado(2,datas[7 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[7 + numtt],nx,na,0);
                                               nx+=calculoseditar[6];
-                                              cb.Esenatextoalineado(2,datas[8 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[8 + numtt],nx,na,0);
                                               nx+=calculoseditar[7];
-                                              cb.Esenatextoalineado(2,datas[9 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[9 + numtt],nx,na,0);
 
                                               na=na-ilacon;
 
                                               nx=xmedia;
-                                              cb.Esenatextoalineado(0,datas[11 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[11 + numtt],nx,na,0);
                                               nx+=calculoseditar[0];
-                                              cb.Esenatextoalineado(0,datas[12 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[12 + numtt],nx,na,0);
                                               nx+=calculoseditar[1];
-                                              cb.Esenatextoalineado(0,datas[13 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[13 + numtt],nx,na,0);
                                               nx+=calculoseditar[2];
-                                              cb.Esenatextoalineado(2,datas[14 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[14 + numtt],nx,na,0);
                                               nx+=calculoseditar[3];
-                                              cb.Esenatextoalineado(2,datas[15 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[15 + numtt],nx,na,0);
                                               nx+=calculoseditar[4];
-                                              cb.Esenatextoalineado(2,datas[16 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[16 + numtt],nx,na,0);
                                               nx+=calculoseditar[5];
-                                              cb.Esenatextoalineado(2,datas[17 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[17 + numtt],nx,na,0);
                                               nx+=calculoseditar[6];
-                                              cb.Esenatextoalineado(2,datas[18 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[18 + numtt],nx,na,0);
                                               nx+=calculoseditar[7];
-                                              cb.Esenatextoalineado(2,datas[19 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[19 + numtt],nx,na,0);
 
                                               na=na-ilacon;
 
                                               nx=xmedia;
-                                              cb.Esenatextoalineado(0,datas[21 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[21 + numtt],nx,na,0);
                                               nx+=calculoseditar[0];
-                                              cb.Esenatextoalineado(0,datas[22 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[22 + numtt],nx,na,0);
                                               nx+=calculoseditar[1];
-                                              cb.Esenatextoalineado(0,datas[23 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[23 + numtt],nx,na,0);
                                               nx+=calculoseditar[2];
-                                              cb.Esenatextoalineado(2,datas[24 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[24 + numtt],nx,na,0);
                                               nx+=calculoseditar[3];
-                                              cb.Esenatextoalineado(2,datas[25 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[25 + numtt],nx,na,0);
                                               nx+=calculoseditar[4];
-                                              cb.Esenatextoalineado(2,datas[26 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[26 + numtt],nx,na,0);
                                               nx+=calculoseditar[5];
-                                              cb.Esenatextoalineado(2,datas[27 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[27 + numtt],nx,na,0);
                                               nx+=calculoseditar[6];
-                                              cb.Esenatextoalineado(2,datas[28 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[28 + numtt],nx,na,0);
                                               nx+=calculoseditar[7];
-                                              cb.Esenatextoalineado(2,datas[29 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[29 + numtt],nx,na,0);
 
                                               na=na-ilacon;
 
                                               nx=xmedia;
-                                              cb.Esenatextoalineado(0,datas[31 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[31 + numtt],nx,na,0);
                                               nx+=calculoseditar[0];
-                                              cb.Esenatextoalineado(0,datas[32 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[32 + numtt],nx,na,0);
                                               nx+=calculoseditar[1];
-                                              cb.Esenatextoalineado(0,datas[33 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[33 + numtt],nx,na,0);
                                               nx+=calculoseditar[2];
-                                              cb.Esenatextoalineado(2,datas[34 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[34 + numtt],nx,na,0);
                                               nx+=calculoseditar[3];
-                                              cb.Esenatextoalineado(2,datas[35 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[35 + numtt],nx,na,0);
                                               nx+=calculoseditar[4];
-                                              cb.Esenatextoalineado(2,datas[36 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[36 + numtt],nx,na,0);
                                               nx+=calculoseditar[5];
-                                              cb.Esenatextoalineado(2,datas[37 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[37 + numtt],nx,na,0);
                                               nx+=calculoseditar[6];
-                                              cb.Esenatextoalineado(2,datas[38 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[38 + numtt],nx,na,0);
                                               nx+=calculoseditar[7];
-                                              cb.Esenatextoalineado(2,datas[39 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[39 + numtt],nx,na,0);
 
                                               na=na-ilacon;
 
                                               nx=xmedia;
-                                              cb.Esenatextoalineado(0,datas[41 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[41 + numtt],nx,na,0);
                                               nx+=calculoseditar[0];
-                                              cb.Esenatextoalineado(0,datas[42 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[42 + numtt],nx,na,0);
                                               nx+=calculoseditar[1];
-                                              cb.Esenatextoalineado(0,datas[43 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[43 + numtt],nx,na,0);
                                               nx+=calculoseditar[2];
-                                              cb.Esenatextoalineado(2,datas[44 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[44 + numtt],nx,na,0);
                                               nx+=calculoseditar[3];
-                                              cb.Esenatextoalineado(2,datas[45 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[45 + numtt],nx,na,0);
                                               nx+=calculoseditar[4];
-                                              cb.Esenatextoalineado(2,datas[46 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[46 + numtt],nx,na,0);
                                               nx+=calculoseditar[5];
-                                              cb.Esenatextoalineado(2,datas[47 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[47 + numtt],nx,na,0);
                                               nx+=calculoseditar[6];
-                                              cb.Esenatextoalineado(2,datas[48 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[48 + numtt],nx,na,0);
                                               nx+=calculoseditar[7];
-                                              cb.Esenatextoalineado(2,datas[49 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[49 + numtt],nx,na,0);
 
                                               na=na-ilacon;
 
                                               nx=xmedia;
-                                              cb.Esenatextoalineado(0,datas[51 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[51 + numtt],nx,na,0);
                                               nx+=calculoseditar[0];
-                                              cb.Esenatextoalineado(0,datas[52 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[52 + numtt],nx,na,0);
                                               nx+=calculoseditar[1];
-                                              cb.Esenatextoalineado(0,datas[53 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[53 + numtt],nx,na,0);
                                               nx+=calculoseditar[2];
-                                              cb.Esenatextoalineado(2,datas[54 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[54 + numtt],nx,na,0);
                                               nx+=calculoseditar[3];
-                                              cb.Esenatextoalineado(2,datas[55 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[55 + numtt],nx,na,0);
                                               nx+=calculoseditar[4];
-                                              cb.Esenatextoalineado(2,datas[56 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[56 + numtt],nx,na,0);
                                               nx+=calculoseditar[5];
-                                              cb.Esenatextoalineado(2,datas[57 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[57 + numtt],nx,na,0);
                                               nx+=calculoseditar[6];
-                                              cb.Esenatextoalineado(2,datas[58 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[58 + numtt],nx,na,0);
                                               nx+=calculoseditar[7];
-                                              cb.Esenatextoalineado(2,datas[59 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[59 + numtt],nx,na,0);
                                               na=na-ilacon;
 
                                               nx=xmedia;
-                                              cb.Esenatextoalineado(0,datas[61 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[61 + numtt],nx,na,0);
                                               nx+=calculoseditar[0];
-                                              cb.Esenatextoalineado(0,datas[62 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[62 + numtt],nx,na,0);
                                               nx+=calculoseditar[1];
-                                              cb.Esenatextoalineado(0,datas[63 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[63 + numtt],nx,na,0);
                                               nx+=calculoseditar[2];
-                                              cb.Esenatextoalineado(2,datas[64 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[64 + numtt],nx,na,0);
                                               nx+=calculoseditar[3];
-                                              cb.Esenatextoalineado(2,datas[65 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[65 + numtt],nx,na,0);
                                               nx+=calculoseditar[4];
-                                              cb.Esenatextoalineado(2,datas[66 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[66 + numtt],nx,na,0);
                                               nx+=calculoseditar[5];
-                                              cb.Esenatextoalineado(2,datas[67 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[67 + numtt],nx,na,0);
                                               nx+=calculoseditar[6];
-                                              cb.Esenatextoalineado(2,datas[68 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[68 + numtt],nx,na,0);
                                               nx+=calculoseditar[7];
-                                              cb.Esenatextoalineado(2,datas[69 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[69 + numtt],nx,na,0);
                                               na=na-ilacon;
 
                                               nx=xmedia;
-                                              cb.Esenatextoalineado(0,datas[71 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[71 + numtt],nx,na,0);
                                               nx+=calculoseditar[0];
-                                              cb.Esenatextoalineado(0,datas[72 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[72 + numtt],nx,na,0);
                                               nx+=calculoseditar[1];
-                                              cb.Esenatextoalineado(0,datas[73 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(0,datas[73 + numtt],nx,na,0);
                                               nx+=calculoseditar[2];
-                                              cb.Esenatextoalineado(2,datas[74 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[74 + numtt],nx,na,0);
                                               nx+=calculoseditar[3];
-                                              cb.Esenatextoalineado(2,datas[75 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[75 + numtt],nx,na,0);
                                               nx+=calculoseditar[4];
-                                              cb.Esenatextoalineado(2,datas[76 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[76 + numtt],nx,na,0);
                                               nx+=calculoseditar[5];
-                                              cb.Esenatextoalineado(2,datas[77 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[77 + numtt],nx,na,0);
                                               nx+=calculoseditar[6];
-                                              cb.Esenatextoalineado(2,datas[78 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[78 + numtt],nx,na,0);
                                               nx+=calculoseditar[7];
-                                              cb.Esenatextoalineado(2,datas[79 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[79 + numtt],nx,na,0);
 
                                               // From here the pitch is 26.6 - 12.5 = 14.1 points.
                                               // The next row sits 19.1 points lower because of the
@@ -513,17 +513,17 @@ namespace GarveMex
                                               nx+=calculoseditar[1];
 
                                               nx+=calculoseditar[2];
-                                              cb.Esenatextoalineado(2,datas[81 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[81 + numtt],nx,na,0);
                                               nx+=calculoseditar[3];
-                                              cb.Esenatextoalineado(2,datas[82 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[82 + numtt],nx,na,0);
                                               nx+=calculoseditar[4];
-                                              cb.Esenatextoalineado(2,datas[83 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[83 + numtt],nx,na,0);
                                               nx+=calculoseditar[5];
-                                              cb.Esenatextoalineado(2,datas[84 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[84 + numtt],nx,na,0);
                                               nx+=calculoseditar[6];
-                                              cb.Esenatextoalineado(2,datas[85 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[85 + numtt],nx,na,0);
                                               nx+=calculoseditar[7];
-                                              cb.Esenatextoalineado(2,datas[86 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[86 + numtt],nx,na,0);
 
                                               na=na-ilacon;
 
@@ -536,15 +536,15 @@ namespace GarveMex
                                               nx+=calculoseditar[2];
 
                                               nx+=calculoseditar[3];
-                                              cb.Esenatextoalineado(2,datas[88 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[88 + numtt],nx,na,0);
                                               nx+=calculoseditar[4];
-                                              cb.Esenatextoalineado(2,datas[89 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[89 + numtt],nx,na,0);
                                               nx+=calculoseditar[5];
-                                              cb.Esenatextoalineado(2,datas[90 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[90 + numtt],nx,na,0);
                                               nx+=calculoseditar[6];
-                                              cb.Esenatextoalineado(2,datas[91 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[91 + numtt],nx,na,0);
                                               nx+=calculoseditar[7];
-                                              cb.Esenatextoalineado(2,datas[92 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[92 + numtt],nx,na,0);
 
                                               na=na-ilacon;
 
@@ -555,22 +555,22 @@ namespace GarveMex
                                               nx+=calculoseditar[1];
 
                                               nx+=calculoseditar[2];
-                                              cb.Esenatextoalineado(2,datas[93 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[93 + numtt],nx,na,0);
                                               nx+=calculoseditar[3];
-                                              cb.Esenatextoalineado(2,datas[94 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[94 + numtt],nx,na,0);
                                               nx+=calculoseditar[4];
-                                              cb.Esenatextoalineado(2,datas[95 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[95 + numtt],nx,na,0);
                                               nx+=calculoseditar[5];
-                                              cb.Esenatextoalineado(2,datas[96 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[96 + numtt],nx,na,0);
                                               nx+=calculoseditar[6];
-                                              cb.Esenatextoalineado(2,datas[97 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[97 + numtt],nx,na,0);
                                               nx+=calculoseditar[7];
-                                              cb.Esenatextoalineado(2,datas[99 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[99 + numtt],nx,na,0);
 
                                               na=na-ilacon;
                                               // This value is drawn one row lower with nx
                                               // unchanged, so it stays under the last column.
-                                              cb.Esenatextoalineado(2,datas[100 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[100 + numtt],nx,na,0);
 
                                               na=na-ilacon;
 
@@ -581,16 +581,16 @@ namespace GarveMex
                                               nx+=calculoseditar[1];
 
                                               nx+=calculoseditar[2];
-                                              cb.Esenatextoalineado(2,datas[101 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[101 + numtt],nx,na,0);
                                               nx+=calculoseditar[3];
-                                              cb.Esenatextoalineado(2,datas[102 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[102 + numtt],nx,na,0);
                                               nx+=calculoseditar[4];
-                                              cb.Esenatextoalineado(2,datas[103 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[103 + numtt],nx,na,0);
                                               // Column 6 is stepped over, so the last value of
                                               // this row lands in column 7 at Fx-100 by default.
                                               nx+=calculoseditar[5];
                                               nx+=calculoseditar[6];
-                                              cb.Esenatextoalineado(2,datas[104 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[104 + numtt],nx,na,0);
 
                                               // Here the row is lowered by 2.15 × 14.1, about 30.3
                                               // points. x then moves by calculoseditar[8], not
@@ -599,7 +599,7 @@ namespace GarveMex
                                               na=na-(ilacon * 2.15f);
                                               nx+=calculoseditar[8];
 
-                                              cb.Esenatextoalineado(2,datas[105 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[105 + numtt],nx,na,0);
 
                                               na=na-ilacon;
 
@@ -610,30 +610,30 @@ namespace GarveMex
                                               nx+=calculoseditar[1];
 
                                               nx+=calculoseditar[2];
-                                              cb.Esenatextoalineado(2,datas[107 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[107 + numtt],nx,na,0);
                                               nx+=calculoseditar[3];
-                                              cb.Esenatextoalineado(2,datas[108 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[108 + numtt],nx,na,0);
                                               nx+=calculoseditar[4];
-                                              cb.Esenatextoalineado(2,datas[109 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[109 + numtt],nx,na,0);
                                               nx+=calculoseditar[5];
                                               nx+=calculoseditar[6];
-                                              cb.Esenatextoalineado(2,datas[110 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[110 + numtt],nx,na,0);
 
                                               na=na-(ilacon * 1.1f);
                                               nx+=calculoseditar[8];
-                                              cb.Esenatextoalineado(2,datas[112 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[112 + numtt],nx,na,0);
 
                                               na=na-ilacon;
-                                              cb.Esenatextoalineado(2,datas[113 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[113 + numtt],nx,na,0);
 
                                               na=na-ilacon;
-                                              cb.Esenatextoalineado(2,datas[114 + numtt],nx,na,0);
+                                              cb.ShowTextAligned(2,datas[114 + numtt],nx,na,0);
 
                                               // The company name is drawn in 6 points at Fx-24.
                                               // "Fy-Fy+51" is simply 51 points above the bottom
                                               // edge.
                                               cb.SetFontAndSize(bf, 6);
-                                              cb.Esenatextoalineado(2,cuser.Company,Fx-24,Fy-Fy+51,0);
+                                              cb.ShowTextAligned(2,cuser.Company,Fx-24,Fy-Fy+51,0);
 
                                               // The e-file stamp is drawn only when
                                               // EfileConfirmado was true when this method started.
@@ -642,12 +642,12 @@ namespace GarveMex
                                                   cb.SetFontAndSize(bf2, 17);
                                                   // The stamp is drawn rotated 90 degrees at Fx-300,
                                                   // Fy-352.
-                                                  cb.Esenatextoalineado(2,"RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE",Fx-300,Fy-352,90);
+                                                  cb.ShowTextAligned(2,"RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE",Fx-300,Fy-352,90);
                                                   cb.SetFontAndSize(bf2, 10);
                                                   // The confirmation number uses absolute coordinates,
                                                   // 40 points from the left and 6 from the bottom,
                                                   // whatever the page size.
-                                                  cb.Esenatextoalineado(0,"NUMERO DE CONFIRMACION: " + Eileconfirmacionnum,40,6,0);
+                                                  cb.ShowTextAligned(0,"NUMERO DE CONFIRMACION: " + Eileconfirmacionnum,40,6,0);
 
                                               }
                                               // This single EndText closes the text object opened
@@ -669,8 +669,8 @@ namespace GarveMex
                                                 cb.SetFontAndSize(bf2, 17);
 
                                                 cb.BeginText();
-                                                                cb.Esenatextoalineado(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-420,Fy-52,90);
-                                                cb.Esenatextoalineado(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-220,Fy-52,90);
+                                                                cb.ShowTextAligned(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-420,Fy-52,90);
+                                                cb.ShowTextAligned(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-220,Fy-52,90);
 
                                                                 cb.EndText();
 
@@ -689,7 +689,7 @@ namespace GarveMex
                                                 cb.SetFontAndSize(bf, 170);
 
                                                 cb.BeginText();
-                                                                cb.Esenatextoalineado(2,"VOID",Fx-20,Fy-352,0);
+                                                                cb.ShowTextAligned(2,"VOID",Fx-20,Fy-352,0);
                                                                 cb.EndText();
                                               }
                                 }
@@ -774,7 +774,7 @@ namespace GarveMex
                                                               cb.BeginText();
                                                               // The header line is drawn at Fx-550, Fy-15,
                                                               // separate from the nx and na just set for the grid.
-                                                              cb.Esenatextoalineado(0,nun1,Fx-550,Fy-15,0);
+                                                              cb.ShowTextAligned(0,nun1,Fx-550,Fy-15,0);
 
                                                                       // With tIp 1, ilacon drops to 16.6, which shortens
                                                                       // every later row step on this page.
@@ -790,15 +790,15 @@ namespace GarveMex
 
                                                               // Five-column rows. With the default widths x is
                                                               // Fx-733, -373, -268, -114 and -34.
-                                                              cb.Esenatextoalineado(0,datas2[1 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[1 + numtt],nx,na,0);
                                                                nx+=calculoseditar[0];
-                                                              cb.Esenatextoalineado(0,datas2[2 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[2 + numtt],nx,na,0);
                                                                nx+=calculoseditar[1];
-                                                              cb.Esenatextoalineado(0,datas2[3 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[3 + numtt],nx,na,0);
                                                                nx+=calculoseditar[2];
-                                                              cb.Esenatextoalineado(2,datas2[4 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[4 + numtt],nx,na,0);
                                                                nx+=calculoseditar[3];
-                                                              cb.Esenatextoalineado(2,datas2[5 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[5 + numtt],nx,na,0);
 
 
 
@@ -806,15 +806,15 @@ namespace GarveMex
                                                               na=na-ilacon;
 
                                                               nx=xmedia;
-                                                              cb.Esenatextoalineado(0,datas2[6 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[6 + numtt],nx,na,0);
                                                                nx+=calculoseditar[0];
-                                                              cb.Esenatextoalineado(0,datas2[7 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[7 + numtt],nx,na,0);
                                                                nx+=calculoseditar[1];
-                                                              cb.Esenatextoalineado(0,datas2[8 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[8 + numtt],nx,na,0);
                                                                nx+=calculoseditar[2];
-                                                              cb.Esenatextoalineado(2,datas2[9 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[9 + numtt],nx,na,0);
                                                                nx+=calculoseditar[3];
-                                                              cb.Esenatextoalineado(2,datas2[10 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[10 + numtt],nx,na,0);
 
 
 
@@ -823,40 +823,40 @@ namespace GarveMex
                                                               na=na-(ilacon*0.9f);
 
                                                               nx=xmedia;
-                                                              cb.Esenatextoalineado(0,datas2[11 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[11 + numtt],nx,na,0);
                                                                nx+=calculoseditar[0];
-                                                              cb.Esenatextoalineado(0,datas2[12 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[12 + numtt],nx,na,0);
                                                                nx+=calculoseditar[1];
-                                                              cb.Esenatextoalineado(0,datas2[13 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[13 + numtt],nx,na,0);
                                                                nx+=calculoseditar[2];
-                                                              cb.Esenatextoalineado(2,datas2[14 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[14 + numtt],nx,na,0);
                                                                nx+=calculoseditar[3];
-                                                              cb.Esenatextoalineado(2,datas2[15 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[15 + numtt],nx,na,0);
 
                                                               na=na-(ilacon*0.8f);
 
                                                               nx=xmedia;
-                                                              cb.Esenatextoalineado(0,datas2[16 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[16 + numtt],nx,na,0);
                                                                nx+=calculoseditar[0];
-                                                              cb.Esenatextoalineado(0,datas2[17 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[17 + numtt],nx,na,0);
                                                                nx+=calculoseditar[1];
-                                                              cb.Esenatextoalineado(0,datas2[18 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[18 + numtt],nx,na,0);
                                                                nx+=calculoseditar[2];
-                                                              cb.Esenatextoalineado(2,datas2[19 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[19 + numtt],nx,na,0);
                                                                nx+=calculoseditar[3];
-                                                              cb.Esenatextoalineado(2,datas2[20 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[20 + numtt],nx,na,0);
 
                                                               na=na-(ilacon*0.8f);
                                                               nx=xmedia;
-                                                              cb.Esenatextoalineado(0,datas2[21 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[21 + numtt],nx,na,0);
                                                                nx+=calculoseditar[0];
-                                                              cb.Esenatextoalineado(0,datas2[22 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[22 + numtt],nx,na,0);
                                                                nx+=calculoseditar[1];
-                                                              cb.Esenatextoalineado(0,datas2[23 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[23 + numtt],nx,na,0);
                                                                nx+=calculoseditar[2];
-                                                              cb.Esenatextoalineado(2,datas2[24 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[24 + numtt],nx,na,0);
                                                                nx+=calculoseditar[3];
-                                                              cb.Esenatextoalineado(2,datas2[25 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[25 + numtt],nx,na,0);
 
                                                                 if(tIp==1)
                                                                 {
@@ -870,16 +870,16 @@ namespace GarveMex
                                                               nx+=calculoseditar[0];
                                                               nx+=calculoseditar[1];
                                                               nx+=calculoseditar[2];
-                                                              cb.Esenatextoalineado(2,datas2[36 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[36 + numtt],nx,na,0);
                                                                nx+=calculoseditar[3];
-                                                              cb.Esenatextoalineado(2,datas2[37 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[37 + numtt],nx,na,0);
 
                                                               // Slots 40 and 41 stay under column 4 at Fx-34, each
                                                               // 0.7 × 18.1, about 12.67 points lower.
                                                               na=na-(ilacon*0.7f);
-                                                              cb.Esenatextoalineado(2,datas2[40 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[40 + numtt],nx,na,0);
                                                               na=na-(ilacon*0.7f);
-                                                              cb.Esenatextoalineado(2,datas2[41 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[41 + numtt],nx,na,0);
                                                               na=na-(ilacon*0.7f);
 
                                                               // Slots 42 and 43 go back to column 3, Fx-114.
@@ -887,9 +887,9 @@ namespace GarveMex
                                                               nx+=calculoseditar[0];
                                                               nx+=calculoseditar[1];
                                                               nx+=calculoseditar[2];
-                                                              cb.Esenatextoalineado(2,datas2[42 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[42 + numtt],nx,na,0);
                                                               na=na-(ilacon*0.7f);
-                                                              cb.Esenatextoalineado(2,datas2[43 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[43 + numtt],nx,na,0);
                                                               // This leaves a gap of 3 × ilacon, 54.3 points by
                                                               // default.
                                                               na=na-(ilacon*3.0f);
@@ -904,33 +904,33 @@ namespace GarveMex
                                                               // and 165 instead of calculoseditar, so x is Fx-733,
                                                               // Fx-198 and Fx-33.
                                                               nx=xmedia;
-                                                              cb.Esenatextoalineado(0,datas2[48 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[48 + numtt],nx,na,0);
                                                               nx+=535;
-                                                              cb.Esenatextoalineado(0,datas2[49 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[49 + numtt],nx,na,0);
                                                               nx+=165;
-                                                              cb.Esenatextoalineado(2,datas2[50 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[50 + numtt],nx,na,0);
                                                               na=na-(ilacon*0.8f);
 
                                                               nx=xmedia;
-                                                              cb.Esenatextoalineado(0,datas2[51 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[51 + numtt],nx,na,0);
                                                               nx+=535;
-                                                              cb.Esenatextoalineado(0,datas2[52 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[52 + numtt],nx,na,0);
                                                               nx+=165;
-                                                              cb.Esenatextoalineado(2,datas2[53 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[53 + numtt],nx,na,0);
                                                               na=na-(ilacon*0.8f);
 
                                                               nx=xmedia;
-                                                              cb.Esenatextoalineado(0,datas2[54 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[54 + numtt],nx,na,0);
                                                               nx+=535;
-                                                              cb.Esenatextoalineado(0,datas2[55 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[55 + numtt],nx,na,0);
                                                               nx+=165;
-                                                              cb.Esenatextoalineado(2,datas2[56 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[56 + numtt],nx,na,0);
                                                               na=na-(ilacon*0.8f);
 
                                                               nx=xmedia;
                                                               nx+=535;
                                                               nx+=165;
-                                                              cb.Esenatextoalineado(2,datas2[57 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[57 + numtt],nx,na,0);
                                                               // A gap of 2 × ilacon separates the two three-column
                                                               // groups.
                                                               na=na-(ilacon*2.0f);
@@ -942,45 +942,45 @@ namespace GarveMex
 
 
                                                               nx=xmedia;
-                                                              cb.Esenatextoalineado(0,datas2[58 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[58 + numtt],nx,na,0);
                                                               nx+=535;
-                                                              cb.Esenatextoalineado(0,datas2[59 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[59 + numtt],nx,na,0);
                                                               nx+=165;
-                                                              cb.Esenatextoalineado(2,datas2[60 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[60 + numtt],nx,na,0);
                                                               na=na-(ilacon*0.8f);
 
                                                               nx=xmedia;
-                                                              cb.Esenatextoalineado(0,datas2[61 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[61 + numtt],nx,na,0);
                                                               nx+=535;
-                                                              cb.Esenatextoalineado(0,datas2[62 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[62 + numtt],nx,na,0);
                                                               nx+=165;
-                                                              cb.Esenatextoalineado(2,datas2[63 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[63 + numtt],nx,na,0);
                                                               na=na-(ilacon*0.8f);
 
                                                               nx=xmedia;
-                                                              cb.Esenatextoalineado(0,datas2[64 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[64 + numtt],nx,na,0);
                                                               nx+=535;
-                                                              cb.Esenatextoalineado(0,datas2[65 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[65 + numtt],nx,na,0);
                                                               nx+=165;
-                                                              cb.Esenatextoalineado(2,datas2[66 + numtt],nx,na,0);
-                                                              na=na-(ilacon*0.8f);
-
-                                                              nx=xmedia;
-                                                              nx+=535;
-                                                              nx+=165;
-                                                              cb.Esenatextoalineado(2,datas2[67 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[66 + numtt],nx,na,0);
                                                               na=na-(ilacon*0.8f);
 
                                                               nx=xmedia;
                                                               nx+=535;
                                                               nx+=165;
-                                                              cb.Esenatextoalineado(2,datas2[68 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[67 + numtt],nx,na,0);
                                                               na=na-(ilacon*0.8f);
 
                                                               nx=xmedia;
                                                               nx+=535;
                                                               nx+=165;
-                                                              cb.Esenatextoalineado(2,datas2[69 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[68 + numtt],nx,na,0);
+                                                              na=na-(ilacon*0.8f);
+
+                                                              nx=xmedia;
+                                                              nx+=535;
+                                                              nx+=165;
+                                                              cb.ShowTextAligned(2,datas2[69 + numtt],nx,na,0);
                                                               // A gap of 4.4 × ilacon, about 79.6 points, comes
                                                               // before the bottom block.
                                                               na=na-(ilacon*4.4f);
@@ -1042,18 +1042,18 @@ namespace GarveMex
                                                                 // The row label is drawn in 6 points, and the
                                                                 // amounts go back to 8.5 points.
                                                                 cb.SetFontAndSize(bf, 6);
-                                                              cb.Esenatextoalineado(0,datas2[70 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(0,datas2[70 + numtt],nx,na,0);
                                                                 cb.SetFontAndSize(bf, 8.5f);
 
                                                                // x positions are Fx-460, -365, -298, -233 and -165.
                                                                nx+=calculoseditar[1];
-                                                            cb.Esenatextoalineado(2,datas2[71 + numtt],nx,na,0);
+                                                            cb.ShowTextAligned(2,datas2[71 + numtt],nx,na,0);
                                                                nx+=calculoseditar[2];
-                                                            cb.Esenatextoalineado(2,datas2[72 + numtt],nx,na,0);
+                                                            cb.ShowTextAligned(2,datas2[72 + numtt],nx,na,0);
                                                                nx+=calculoseditar[3];
-                                                            cb.Esenatextoalineado(2,datas2[73 + numtt],nx,na,0);
+                                                            cb.ShowTextAligned(2,datas2[73 + numtt],nx,na,0);
                                                                nx+=calculoseditar[4];
-                                                            cb.Esenatextoalineado(2,datas2[74 + numtt],nx,na,0);
+                                                            cb.ShowTextAligned(2,datas2[74 + numtt],nx,na,0);
 
                                                           na=na-(ilacon*0.9f);
 
@@ -1072,13 +1072,13 @@ namespace GarveMex
 
                                                                                                         cb.BeginText();
                                                                         cb.SetFontAndSize(bf, 6);
-                                                          cb.Esenatextoalineado(0,datas2[75 + numtt],nx,na,0);
+                                                          cb.ShowTextAligned(0,datas2[75 + numtt],nx,na,0);
                                                                 cb.SetFontAndSize(bf, 8.5f);
 
                                                                nx+=calculoseditar[1];
-                                                            cb.Esenatextoalineado(2,datas2[76 + numtt],nx,na,0);
+                                                            cb.ShowTextAligned(2,datas2[76 + numtt],nx,na,0);
                                                                nx+=calculoseditar[2];
-                                                            cb.Esenatextoalineado(2,datas2[77 + numtt],nx,na,0);
+                                                            cb.ShowTextAligned(2,datas2[77 + numtt],nx,na,0);
                                                                // This row skips columns 3 and 4 and steps 1.1 ×
                                                                // calculoseditar[5] twice, 66 points each by
                                                                // default. Slot 78 lands at Fx-99 and slot 79 at
@@ -1086,29 +1086,29 @@ namespace GarveMex
                                                                nx+=calculoseditar[3];
                                                                nx+=calculoseditar[4];
                                                                nx+=(calculoseditar[5]*1.1f);
-                                                            cb.Esenatextoalineado(2,datas2[78 + numtt],nx,na,0);
+                                                            cb.ShowTextAligned(2,datas2[78 + numtt],nx,na,0);
                                                             nx+=(calculoseditar[5]*1.1f);
-                                                            cb.Esenatextoalineado(2,datas2[79 + numtt],nx,na,0);
+                                                            cb.ShowTextAligned(2,datas2[79 + numtt],nx,na,0);
 
                                                               na=na-(ilacon*0.8f);
 
-                                                              cb.Esenatextoalineado(2,datas2[80 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[80 + numtt],nx,na,0);
                                                               na=na-(ilacon*0.8f);
-                                                              cb.Esenatextoalineado(2,datas2[80 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[80 + numtt],nx,na,0);
 
 
                                                               cb.SetFontAndSize(bf, 6);
 
                                               // The company name is 52 points above the bottom
                                               // edge here.
-                                              cb.Esenatextoalineado(2,cuser.Company,Fx-24,Fy-Fy+52,0);
+                                              cb.ShowTextAligned(2,cuser.Company,Fx-24,Fy-Fy+52,0);
 
                                               if(EfileConfirmado){
 
                                                   cb.SetFontAndSize(bf2, 17);
-                                                  cb.Esenatextoalineado(2,"RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE",Fx-300,Fy-352,90);
+                                                  cb.ShowTextAligned(2,"RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE",Fx-300,Fy-352,90);
                                                   cb.SetFontAndSize(bf2, 10);
-                                                  cb.Esenatextoalineado(0,"NUMERO DE CONFIRMACION: " + Eileconfirmacionnum,40,6,0);
+                                                  cb.ShowTextAligned(0,"NUMERO DE CONFIRMACION: " + Eileconfirmacionnum,40,6,0);
 
                                               }
                                               cb.EndText();
@@ -1119,8 +1119,8 @@ namespace GarveMex
                                                 cb.SetFontAndSize(bf2, 17);
 
                                                 cb.BeginText();
-                                                                cb.Esenatextoalineado(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-420,Fy-52,90);
-                                                cb.Esenatextoalineado(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-220,Fy-52,90);
+                                                                cb.ShowTextAligned(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-420,Fy-52,90);
+                                                cb.ShowTextAligned(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-220,Fy-52,90);
 
                                                                 cb.EndText();
 
@@ -1134,7 +1134,7 @@ namespace GarveMex
                                                 cb.SetFontAndSize(bf, 170);
 
                                                 cb.BeginText();
-                                                                cb.Esenatextoalineado(2,"VOID",Fx-20,Fy-352,0);
+                                                                cb.ShowTextAligned(2,"VOID",Fx-20,Fy-352,0);
                                                                 cb.EndText();
                                               }
 
@@ -1207,15 +1207,15 @@ namespace GarveMex
 
                                                                           }
 
-                                                                          cb.Esenatextoalineado(0,nun1,auxesx,auxesy+17,0);
+                                                                          cb.ShowTextAligned(0,nun1,auxesx,auxesy+17,0);
 
 
 
 
-                                                                          cb.Esenatextoalineado(0,heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] ,auxesx,auxesy,0);
+                                                                          cb.ShowTextAligned(0,heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29] ,auxesx,auxesy,0);
                                                                           // heding[28] goes at Fx-90.
                                                                           auxesx+=590;
-                                                                          cb.Esenatextoalineado(0,heding[28] ,auxesx,auxesy,0);
+                                                                          cb.ShowTextAligned(0,heding[28] ,auxesx,auxesy,0);
                                                                           // On this page ilacon becomes 18.1 and the first row
                                                                           // is at Fy-112.
                                                                           ilacon+=6;
@@ -1243,54 +1243,54 @@ namespace GarveMex
 
                                                                           // Seven-column rows. With the default widths x is
                                                                           // Fx-765, -566, -488, -328, -227, -123 and -33.
-                                                                          cb.Esenatextoalineado(0,datas3[1 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[1 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[0];
-                                                                          cb.Esenatextoalineado(0,datas3[2 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[2 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[1];
-                                                                          cb.Esenatextoalineado(0,datas3[3 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[3 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[2];
-                                                                          cb.Esenatextoalineado(2,datas3[4 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[4 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[3];
-                                                                          cb.Esenatextoalineado(2,datas3[5 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[5 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[4];
-                                                                          cb.Esenatextoalineado(2,datas3[6 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[6 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[5];
-                                                                          cb.Esenatextoalineado(2,datas3[7 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[7 + numtt],nx,na,0);
 
 
 
 
                                                                           na=na-ilacon;
                                                                           nx=auxesx;
-                                                                          cb.Esenatextoalineado(0,datas3[8 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[8 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[0];
-                                                                          cb.Esenatextoalineado(0,datas3[9 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[9 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[1];
-                                                                          cb.Esenatextoalineado(0,datas3[10 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[10 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[2];
-                                                                          cb.Esenatextoalineado(2,datas3[11 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[11 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[3];
-                                                                          cb.Esenatextoalineado(2,datas3[12 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[12 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[4];
-                                                                          cb.Esenatextoalineado(2,datas3[13 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[13 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[5];
-                                                                          cb.Esenatextoalineado(2,datas3[14 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[14 + numtt],nx,na,0);
 
                                                                           na=na-ilacon;
                                                                           nx=auxesx;
-                                                                          cb.Esenatextoalineado(0,datas3[15 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[15 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[0];
-                                                                          cb.Esenatextoalineado(0,datas3[16 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[16 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[1];
-                                                                          cb.Esenatextoalineado(0,datas3[17 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[17 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[2];
-                                                                          cb.Esenatextoalineado(2,datas3[18 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[18 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[3];
-                                                                          cb.Esenatextoalineado(2,datas3[19 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[19 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[4];
-                                                                          cb.Esenatextoalineado(2,datas3[20 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[20 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[5];
-                                                                          cb.Esenatextoalineado(2,datas3[21 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[21 + numtt],nx,na,0);
 
                                                                           na=na-(ilacon*0.9f);
                                                                           nx=auxesx;
@@ -1298,25 +1298,25 @@ namespace GarveMex
                                                                           nx+=calculoseditar[1];
                                                                           nx+=calculoseditar[2];
                                                                           // Slots 22 to 25 start at column 3, Fx-328.
-                                                                          cb.Esenatextoalineado(2,datas3[22 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[22 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[3];
-                                                                          cb.Esenatextoalineado(2,datas3[23 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[23 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[4];
-                                                                          cb.Esenatextoalineado(2,datas3[24 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[24 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[5];
-                                                                          cb.Esenatextoalineado(2,datas3[25 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[25 + numtt],nx,na,0);
 
 
                                                                           // Slots 26 and 27 stack under the last column. With
                                                                           // tIp 1, 27 is raised by 3 points.
                                                                           na=na-(ilacon*1.0f);
-                                                                          cb.Esenatextoalineado(2,datas3[26 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[26 + numtt],nx,na,0);
                                                                           na=na-(ilacon*1.0f);
                                                                           if(tIp==1)
                                                                             {
                                                                               na+=3.0f;
                                                                             }
-                                                                          cb.Esenatextoalineado(2,datas3[27 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[27 + numtt],nx,na,0);
 
                                                                           // A gap of 5.3 × 18.1, about 95.9 points, comes
                                                                           // before the checkbox block. tIp 1 takes 4 points
@@ -1346,11 +1346,11 @@ namespace GarveMex
                                                                           // prints 28 to 30, marks 112, then amounts 79, 80,
                                                                           // 31, 32 and 33. Moving one slot means checking
                                                                           // every row that reads it.
-                                                                          cb.Esenatextoalineado(0,datas3[28 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[28 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[0];
-                                                                          cb.Esenatextoalineado(0,datas3[29 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[29 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[1];
-                                                                          cb.Esenatextoalineado(0,datas3[30 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[30 + numtt],nx,na,0);
 
                                                                           // All six checkbox rows share this x, Fx-430. The
                                                                           // tIp adjustment that follows is applied once,
@@ -1382,15 +1382,15 @@ namespace GarveMex
                                                                           // amounts then land at Fx-343, -266, -186, -110 and
                                                                           // -34.
                                                                           nx+=calculoseditar[2];
-                                                                          cb.Esenatextoalineado(2,datas3[79 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[79 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[3];
-                                                                          cb.Esenatextoalineado(2,datas3[80 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[80 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[4];
-                                                                          cb.Esenatextoalineado(2,datas3[31 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[31 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[5];
-                                                                          cb.Esenatextoalineado(2,datas3[32 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[32 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[6];
-                                                                          cb.Esenatextoalineado(2,datas3[33 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[33 + numtt],nx,na,0);
 
 
 
@@ -1405,11 +1405,11 @@ namespace GarveMex
                                                                           // checkbox column.
                                                                           nx=xmedia;
 
-                                                                          cb.Esenatextoalineado(0,datas3[35 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[35 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[0];
-                                                                          cb.Esenatextoalineado(0,datas3[36 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[36 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[1];
-                                                                          cb.Esenatextoalineado(0,datas3[37 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[37 + numtt],nx,na,0);
 
                                                                           auxes=na;
                                                                           cb.EndText();
@@ -1425,15 +1425,15 @@ namespace GarveMex
                                                                           cb.BeginText();
 
                                                                             nx+=calculoseditar[2];
-                                                                          cb.Esenatextoalineado(2,datas3[81 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[81 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[3];
-                                                                          cb.Esenatextoalineado(2,datas3[82 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[82 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[4];
-                                                                          cb.Esenatextoalineado(2,datas3[38 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[38 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[5];
-                                                                          cb.Esenatextoalineado(2,datas3[39 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[39 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[6];
-                                                                          cb.Esenatextoalineado(2,datas3[40 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[40 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[7];
 
 
@@ -1443,11 +1443,11 @@ namespace GarveMex
 
                                                                           nx=xmedia;
 
-                                                                          cb.Esenatextoalineado(0,datas3[42 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[42 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[0];
-                                                                          cb.Esenatextoalineado(0,datas3[43 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[43 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[1];
-                                                                          cb.Esenatextoalineado(0,datas3[44 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[44 + numtt],nx,na,0);
 
                                                                           auxes=na;
 
@@ -1464,15 +1464,15 @@ namespace GarveMex
                                                                           cb.BeginText();
 
                                                                             nx+=calculoseditar[2];
-                                                                          cb.Esenatextoalineado(2,datas3[83 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[83 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[3];
-                                                                          cb.Esenatextoalineado(2,datas3[84 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[84 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[4];
-                                                                          cb.Esenatextoalineado(2,datas3[45 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[45 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[5];
-                                                                          cb.Esenatextoalineado(2,datas3[46 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[46 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[6];
-                                                                          cb.Esenatextoalineado(2,datas3[47 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[47 + numtt],nx,na,0);
 
 
 
@@ -1480,11 +1480,11 @@ namespace GarveMex
 
                                                                           nx=xmedia;
 
-                                                                          cb.Esenatextoalineado(0,datas3[49 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[49 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[0];
-                                                                          cb.Esenatextoalineado(0,datas3[50 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[50 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[1];
-                                                                          cb.Esenatextoalineado(0,datas3[51 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[51 + numtt],nx,na,0);
 
                                                                           auxes=na;
 
@@ -1501,15 +1501,15 @@ namespace GarveMex
                                                                           cb.BeginText();
 
                                                                             nx+=calculoseditar[2];
-                                                                          cb.Esenatextoalineado(2,datas3[84 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[84 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[3];
-                                                                          cb.Esenatextoalineado(2,datas3[85 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[85 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[4];
-                                                                          cb.Esenatextoalineado(2,datas3[52 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[52 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[5];
-                                                                          cb.Esenatextoalineado(2,datas3[53 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[53 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[6];
-                                                                          cb.Esenatextoalineado(2,datas3[54 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[54 + numtt],nx,na,0);
 
 
 
@@ -1520,11 +1520,11 @@ namespace GarveMex
 
                                                                           nx=xmedia;
 
-                                                                          cb.Esenatextoalineado(0,datas3[56 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[56 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[0];
-                                                                          cb.Esenatextoalineado(0,datas3[57 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[57 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[1];
-                                                                          cb.Esenatextoalineado(0,datas3[58 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[58 + numtt],nx,na,0);
 
                                                                           auxes=na;
 
@@ -1542,15 +1542,15 @@ namespace GarveMex
                                                                               cb.BeginText();
 
                                                                             nx+=calculoseditar[2];
-                                                                          cb.Esenatextoalineado(2,datas3[86 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[86 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[3];
-                                                                          cb.Esenatextoalineado(2,datas3[87 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[87 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[4];
-                                                                          cb.Esenatextoalineado(2,datas3[59 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[59 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[5];
-                                                                          cb.Esenatextoalineado(2,datas3[60 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[60 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[6];
-                                                                          cb.Esenatextoalineado(2,datas3[61 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[61 + numtt],nx,na,0);
 
 
 
@@ -1563,11 +1563,11 @@ namespace GarveMex
 
                                                                           // The three text slots of this row are printed in
                                                                           // the order 70, 69, 68.
-                                                                          cb.Esenatextoalineado(0,datas3[70 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[70 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[0];
-                                                                          cb.Esenatextoalineado(0,datas3[69 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[69 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[1];
-                                                                          cb.Esenatextoalineado(0,datas3[68 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[68 + numtt],nx,na,0);
 
                                                                           auxes=na;
 
@@ -1584,17 +1584,17 @@ namespace GarveMex
                                                                           cb.BeginText();
 
                                                                             nx+=calculoseditar[2];
-                                                                          cb.Esenatextoalineado(2,datas3[88 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[88 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[3];
-                                                                          cb.Esenatextoalineado(2,datas3[89 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[89 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[4];
-                                                                          cb.Esenatextoalineado(2,datas3[64 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[64 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[5];
-                                                                          cb.Esenatextoalineado(2,datas3[65 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[65 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[6];
-                                                                          cb.Esenatextoalineado(2,datas3[66 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[66 + numtt],nx,na,0);
                                                                           nx+=calculoseditar[7];
-                                                                          cb.Esenatextoalineado(2,datas3[67 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[67 + numtt],nx,na,0);
 
                                                                           na=na-ilacon;
 
@@ -1605,24 +1605,24 @@ namespace GarveMex
                                                                           nx+=calculoseditar[0];
                                                                           nx+=calculoseditar[1];
                                                                           nx+=calculoseditar[2];
-                                                                          cb.Esenatextoalineado(2,datas3[101 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[101 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[3];
-                                                                          cb.Esenatextoalineado(2,datas3[102 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[102 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[4];
-                                                                          cb.Esenatextoalineado(2,datas3[63 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[63 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[5];
-                                                                          cb.Esenatextoalineado(2,datas3[71 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[71 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[6];
-                                                                          cb.Esenatextoalineado(2,datas3[72 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[72 + numtt],nx,na,0);
 
                                                                           na=na-(ilacon*1.0f);
-                                                                          cb.Esenatextoalineado(2,datas3[74 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[74 + numtt],nx,na,0);
                                                                           na=na-(ilacon*0.81f);
-                                                                          cb.Esenatextoalineado(2,datas3[75 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[75 + numtt],nx,na,0);
                                                                           na=na-(ilacon*1.0f);
-                                                                          cb.Esenatextoalineado(2,datas3[77 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[77 + numtt],nx,na,0);
                                                                           na=na-(ilacon*1.0f);
-                                                                          cb.Esenatextoalineado(2,datas3[78 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[78 + numtt],nx,na,0);
                                                                                 // A gap of 3.1 × 18.1, about 56.1 points, comes
                                                                                 // before the last block. tIp 1 takes 2.5 points
                                                                                 // back.
@@ -1673,14 +1673,14 @@ namespace GarveMex
 
                                                                             nx+=calculoseditar[2];
                                                                           nx+=calculoseditar[3];
-                                                                          cb.Esenatextoalineado(0,datas3[91 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[91 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[4];
 
-                                                                             cb.Esenatextoalineado(2,datas3[92 + numtt],nx,na,0);
+                                                                             cb.ShowTextAligned(2,datas3[92 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[5];
-                                                                          cb.Esenatextoalineado(2,datas3[93 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[93 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[6];
-                                                                          cb.Esenatextoalineado(2,datas3[94 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[94 + numtt],nx,na,0);
 
                                                                           na=na-(ilacon*3);
 
@@ -1718,18 +1718,18 @@ namespace GarveMex
                                                                           // checkbox rows above step over. They are printed
                                                                           // together on this line, 55 with mode 0 and the
                                                                           // others with mode 2.
-                                                                          cb.Esenatextoalineado(0,datas3[55 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(0,datas3[55 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[4];
-                                                                          cb.Esenatextoalineado(2,datas3[34 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[34 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[5];
-                                                                          cb.Esenatextoalineado(2,datas3[41 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[41 + numtt],nx,na,0);
                                                                            nx+=calculoseditar[6];
-                                                                          cb.Esenatextoalineado(2,datas3[48 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[48 + numtt],nx,na,0);
 
                                                                           na=na-(ilacon*0.75f);
 
                                                                           // Slot 76 sits 0.75 × ilacon below, at the same x.
-                                                                          cb.Esenatextoalineado(2,datas3[76 + numtt],nx,na,0);
+                                                                          cb.ShowTextAligned(2,datas3[76 + numtt],nx,na,0);
 
                                                                           cb.SetFontAndSize(bf, 6);
                                                                           // auxesx is reused as the y of the company name: 12
@@ -1739,14 +1739,14 @@ namespace GarveMex
                                                                           {
                                                                             auxesx+=11;
                                                                           }
-                                              cb.Esenatextoalineado(2,cuser.Company,Fx-24,Fy-Fy+auxesx,0);
+                                              cb.ShowTextAligned(2,cuser.Company,Fx-24,Fy-Fy+auxesx,0);
 
                                               if(EfileConfirmado){
 
                                                   cb.SetFontAndSize(bf2, 17);
-                                                  cb.Esenatextoalineado(2,"RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE",Fx-300,Fy-352,90);
+                                                  cb.ShowTextAligned(2,"RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE",Fx-300,Fy-352,90);
                                                   cb.SetFontAndSize(bf2, 10);
-                                                  cb.Esenatextoalineado(0,"NUMERO DE CONFIRMACION: " + Eileconfirmacionnum,40,6,0);
+                                                  cb.ShowTextAligned(0,"NUMERO DE CONFIRMACION: " + Eileconfirmacionnum,40,6,0);
 
                                               }
                                               cb.EndText();
@@ -1759,8 +1759,8 @@ namespace GarveMex
                                                 cb.SetFontAndSize(bf2, 17);
 
                                                 cb.BeginText();
-                                                                cb.Esenatextoalineado(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-420,Fy-52,90);
-                                                cb.Esenatextoalineado(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-220,Fy-52,90);
+                                                                cb.ShowTextAligned(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-420,Fy-52,90);
+                                                cb.ShowTextAligned(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-220,Fy-52,90);
 
                                                                 cb.EndText();
 
@@ -1774,7 +1774,7 @@ namespace GarveMex
                                                 cb.SetFontAndSize(bf, 170);
 
                                                 cb.BeginText();
-                                                                cb.Esenatextoalineado(2,"VOID",Fx-20,Fy-352,0);
+                                                                cb.ShowTextAligned(2,"VOID",Fx-20,Fy-352,0);
                                                                 cb.EndText();
                                               }
 
@@ -1818,18 +1818,18 @@ namespace GarveMex
                                                                                          nenf=340;
                                                                                                         cb.BeginText();
                                                                                          cb.SetFontAndSize(bf, 6);
-                                                                          cb.Esenatextoalineado(0,heding[12],nenf,rrr,0);
+                                                                          cb.ShowTextAligned(0,heding[12],nenf,rrr,0);
 
                                                                                                                 nenf+=30;
-                                                                                         cb.Esenatextoalineado(0,heding[13],nenf,rrr,0);
+                                                                                         cb.ShowTextAligned(0,heding[13],nenf,rrr,0);
                                                                                                                     nenf+=34;
-                                                                              cb.Esenatextoalineado(0,heding[14],nenf,rrr,0);
+                                                                              cb.ShowTextAligned(0,heding[14],nenf,rrr,0);
                                                                                                                 nenf+=57;
-                                                                              cb.Esenatextoalineado(0,heding[21],nenf,rrr,0);
+                                                                              cb.ShowTextAligned(0,heding[21],nenf,rrr,0);
                                                                                                                 nenf+=30;
-                                                                              cb.Esenatextoalineado(0,heding[16],nenf,rrr,0);
+                                                                              cb.ShowTextAligned(0,heding[16],nenf,rrr,0);
                                                                                                                 nenf+=40;
-                                                                              cb.Esenatextoalineado(0,heding[15],nenf,rrr,0);
+                                                                              cb.ShowTextAligned(0,heding[15],nenf,rrr,0);
 
                                                // The 9-point font set here carries over to the name
                                                // line, which sets no font of its own.
@@ -1889,9 +1889,9 @@ namespace GarveMex
 
 
 
-                                                                cb.Esenatextoalineado(0,heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29],auxesx-25,auxesy,0);
+                                                                cb.ShowTextAligned(0,heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29],auxesx-25,auxesy,0);
                                                                 auxesx+=430;
-                                                                cb.Esenatextoalineado(0,heding[28] ,auxesx,auxesy,0);
+                                                                cb.ShowTextAligned(0,heding[28] ,auxesx,auxesy,0);
                                                                 cb.SetFontAndSize(bf, 8.5f);
 
                                                               // Column x values are absolute from the left edge:
@@ -1923,60 +1923,60 @@ namespace GarveMex
                                                             // about 27.8 points, lower.
                                                             auxes=490;
                                                                 auxes-=(ilacon*5.1f);
-                                            cb.Esenatextoalineado(0,BNdatas[1],bnwe1,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[2],bnwe1+bnwe2,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[3],bnwe1+bnwe2+bnwe3,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[4],bnwe1+bnwe2+bnwe3+bnwe4,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[5],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[6],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[7],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[8],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
+                                            cb.ShowTextAligned(0,BNdatas[1],bnwe1,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[2],bnwe1+bnwe2,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[3],bnwe1+bnwe2+bnwe3,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[4],bnwe1+bnwe2+bnwe3+bnwe4,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[5],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[6],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[7],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[8],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
 
                                             auxes-=(ilacon*2.3f);
 
-                                            cb.Esenatextoalineado(0,BNdatas[9],bnwe1,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[10],bnwe1+bnwe2,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[11],bnwe1+bnwe2+bnwe3,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[12],bnwe1+bnwe2+bnwe3+bnwe4,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[13],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[14],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[15],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[16],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
+                                            cb.ShowTextAligned(0,BNdatas[9],bnwe1,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[10],bnwe1+bnwe2,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[11],bnwe1+bnwe2+bnwe3,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[12],bnwe1+bnwe2+bnwe3+bnwe4,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[13],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[14],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[15],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[16],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
 
                                             auxes-=(ilacon*2.3f);
 
-                                            cb.Esenatextoalineado(0,BNdatas[17],bnwe1,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[18],bnwe1+bnwe2,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[19],bnwe1+bnwe2+bnwe3,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[20],bnwe1+bnwe2+bnwe3+bnwe4,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[21],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[22],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[23],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[24],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
+                                            cb.ShowTextAligned(0,BNdatas[17],bnwe1,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[18],bnwe1+bnwe2,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[19],bnwe1+bnwe2+bnwe3,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[20],bnwe1+bnwe2+bnwe3+bnwe4,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[21],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[22],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[23],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[24],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
 
                                             auxes-=(ilacon*2.3f);
-                                            cb.Esenatextoalineado(0,BNdatas[25],bnwe1,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[26],bnwe1+bnwe2,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[27],bnwe1+bnwe2+bnwe3,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[28],bnwe1+bnwe2+bnwe3+bnwe4,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[29],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[30],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[31],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[32],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
+                                            cb.ShowTextAligned(0,BNdatas[25],bnwe1,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[26],bnwe1+bnwe2,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[27],bnwe1+bnwe2+bnwe3,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[28],bnwe1+bnwe2+bnwe3+bnwe4,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[29],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[30],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[31],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[32],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
 
                                             auxes-=(ilacon*2.3f);
-                                            cb.Esenatextoalineado(0,BNdatas[33],bnwe1,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[34],bnwe1+bnwe2,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[35],bnwe1+bnwe2+bnwe3,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[36],bnwe1+bnwe2+bnwe3+bnwe4,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[37],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[38],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[39],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7,auxes,0);
-                                            cb.Esenatextoalineado(2,BNdatas[40],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
+                                            cb.ShowTextAligned(0,BNdatas[33],bnwe1,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[34],bnwe1+bnwe2,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[35],bnwe1+bnwe2+bnwe3,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[36],bnwe1+bnwe2+bnwe3+bnwe4,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[37],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[38],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[39],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[40],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
 
                                             auxes-=(ilacon*2.3f);
                                             // Slot 41 uses only the last column, x 760.
-                                            cb.Esenatextoalineado(2,BNdatas[41],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
+                                            cb.ShowTextAligned(2,BNdatas[41],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
 
                                             // A gap of 3.2 × 12.1, about 38.7 points, comes before
                                             // the single-column list.
@@ -1989,33 +1989,33 @@ namespace GarveMex
                                             // paired, or every later column shifts by 85 points.
                                             bnwe1-=bnwe8;
 
-                                          cb.Esenatextoalineado(2,BNdatas[42],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
+                                          cb.ShowTextAligned(2,BNdatas[42],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
 
                                             auxes-=(ilacon*2.3f);
 
-                                          cb.Esenatextoalineado(2,BNdatas[43],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
+                                          cb.ShowTextAligned(2,BNdatas[43],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
 
                                             auxes-=(ilacon*2.3f);
 
-                                          cb.Esenatextoalineado(2,BNdatas[44],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
+                                          cb.ShowTextAligned(2,BNdatas[44],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
 
                                             auxes-=(ilacon*2.3f);
 
-                                          cb.Esenatextoalineado(2,BNdatas[45],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
+                                          cb.ShowTextAligned(2,BNdatas[45],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
 
                                             auxes-=(ilacon*2.3f);
 
-                                          cb.Esenatextoalineado(2,BNdatas[46],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
+                                          cb.ShowTextAligned(2,BNdatas[46],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
 
                                             auxes-=(ilacon*2.3f);
 
                                             bnwe1+=bnwe8;
 
-                                          cb.Esenatextoalineado(2,BNdatas[47],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
+                                          cb.ShowTextAligned(2,BNdatas[47],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
 
                                             auxes-=(ilacon*2.3f);
 
-                                          cb.Esenatextoalineado(2,BNdatas[48],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
+                                          cb.ShowTextAligned(2,BNdatas[48],bnwe1+bnwe2+bnwe3+bnwe4+bnwe5+bnwe6+bnwe7+bnwe8,auxes,0);
 
 
 
@@ -2045,21 +2045,21 @@ namespace GarveMex
                                                               cb.BeginText();
                                                               cb.SetFontAndSize(bf, 6);
 
-                                                              cb.Esenatextoalineado(2,cuser.Company,Fx-25,Fy-Fy+45,0);
+                                                              cb.ShowTextAligned(2,cuser.Company,Fx-25,Fy-Fy+45,0);
                                                               if(EfileConfirmado){
 
                                                                   cb.SetFontAndSize(bf2, 17);
-                                                                  cb.Esenatextoalineado(2,"RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE",Fx-300,Fy-352,90);
+                                                                  cb.ShowTextAligned(2,"RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE",Fx-300,Fy-352,90);
                                                                   cb.SetFontAndSize(bf2, 10);
-                                                                  cb.Esenatextoalineado(0,"NUMERO DE CONFIRMACION: " + Eileconfirmacionnum,40,6,0);
+                                                                  cb.ShowTextAligned(0,"NUMERO DE CONFIRMACION: " + Eileconfirmacionnum,40,6,0);
 
                                                               }
                                                               if(Vercionestudiantyl)
                                                               {
                                                                 datasalidasyactivado=true;
                                                                 cb.SetFontAndSize(bf2, 17);
-                                                                cb.Esenatextoalineado(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-420,Fy-52,90);
-                                                                cb.Esenatextoalineado(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-220,Fy-52,90);
+                                                                cb.ShowTextAligned(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-420,Fy-52,90);
+                                                                cb.ShowTextAligned(2,"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",Fx-220,Fy-52,90);
                                               }
 
 
@@ -2069,7 +2069,7 @@ namespace GarveMex
                                                                   {
                                                                       cb.SetFontAndSize(bf, 170);
 
-                                                                      cb.Esenatextoalineado(2,"VOID",Fx-20,Fy-352,0);
+                                                                      cb.ShowTextAligned(2,"VOID",Fx-20,Fy-352,0);
                                                                   }
                                                               cb.EndText();
 

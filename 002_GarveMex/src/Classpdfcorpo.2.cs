@@ -85,25 +85,25 @@ namespace GarveMex
                 // lands at 321 in both layouts. Other layouts give 267, 287, 321, 366, 391, 426,
                 // and tIp 1 gives 277, 297, 321, 366, 384, 404.
                 if (tIp == 1) c1 = c1 + 10;
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, heding[12], c1, cy, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, heding[12], c1, cy, 0);
 
                 c1 = c1 + 20;
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, heding[13], c1, cy, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, heding[13], c1, cy, 0);
 
                 if (tIp == 1) c1 = c1 - 10;
                 c1 = c1 + 34;
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, heding[14], c1, cy, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, heding[14], c1, cy, 0);
 
                 c1 = c1 + 45;
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, heding[21], c1, cy, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, heding[21], c1, cy, 0);
 
                 c1 = c1 + 25;
                 if (tIp == 1) c1 = c1 - 7;
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, heding[16], c1, cy, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, heding[16], c1, cy, 0);
 
                 c1 = c1 + 35;
                 if (tIp == 1) c1 = c1 - 15;
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, heding[15], c1, cy, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, heding[15], c1, cy, 0);
 
 
                 // The name starts at (42, 689) and heding[10] starts at x 472 on the same line.
@@ -115,10 +115,10 @@ namespace GarveMex
 
 
                 
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[37], x, y, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[37], x, y, 0);
                 ;
                 x = x + 430;
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[10], x, y, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[10], x, y, 0);
 
                 cb.SetFontAndSize(boldFont, 8);
                 w = 572;
@@ -134,16 +134,16 @@ namespace GarveMex
                 // ph is cumulative from 660. Each step is yinc (12.1) times a factor, e.g. 660 -
                 // 12.1*1.8 = 638.22 for the next row. Changing any one step moves every row after
                 // it.
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[1 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[1 + kIndex], 8), w, ph, 0);
                 ph = ph - (yinc * (float)(1.8));
 
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[2 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[2 + kIndex], 8), w, ph, 0);
                 ph = ph - (yinc * 2);
 
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[3 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[3 + kIndex], 8), w, ph, 0);
                 ph = ph - (yinc * (float)(2));
 
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[42 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[42 + kIndex], 8), w, ph, 0);
                 // Only DataA[4] uses the outer column in this stretch. w returns to the inner
                 // column right after it.
                 w = w + subx;
@@ -151,89 +151,89 @@ namespace GarveMex
                 ph = ph - (yinc * (float)(2.8));
 
 
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[4 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[4 + kIndex], 8), w, ph, 0);
                 w = w - subx;
 
                 if (tIp == 1) ph = ph + (float)(9);
 
                 ph = ph - (yinc * (float)(1.9));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[5 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[5 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[6 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[6 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[7 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[7 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[8 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[8 + kIndex], 8), w, ph, 0);
 
                 if (tIp == 1) ph = ph - (float)(0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[9 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[9 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
                 w = w + subx;
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[10 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[10 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[11 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[11 + kIndex], 8), w, ph, 0);
 
                 if (tIp == 1) ph = ph + (float)(2);
                 ph = ph - (yinc * (float)(1.9));
 
                 w = w - subx;
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[12 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[12 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(0.91));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[13 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[13 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(0.91));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[14 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[14 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(0.91));
                 if (tIp == 1) ph = ph - (float)(0);
 
                 w = w + subx;
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[15 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[15 + kIndex], 8), w, ph, 0);
                 w = w - subx;
 
                 ph = ph - (yinc * (float)(0.91));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[16 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[16 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1.5));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[17 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[17 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1.5));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[18 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[18 + kIndex], 8), w, ph, 0);
 
                 if (tIp == 1) ph = ph - (float)(0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[19 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[19 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[20 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[20 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1.8));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[21 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[21 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(0.9));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[43 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[43 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(0.9));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[44 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[44 + kIndex], 8), w, ph, 0);
 
                 w = w + subx;
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[22 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[22 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(0.91));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[23 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[23 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(0.91));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[24 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[24 + kIndex], 8), w, ph, 0);
 
                 // For tIp 1 the row is 2 points lower and then 12.1*0.92 higher, a net rise of
                 // about 9.1 points.
@@ -244,23 +244,23 @@ namespace GarveMex
                     ph = ph + (float)((yinc * (float)0.92));
                 }
 
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[25 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[25 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(2));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[26 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[26 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1.81));
 
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[27 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[27 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(0.91));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[28 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[28 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(0.91));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[29 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[29 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[30 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[30 + kIndex], 8), w, ph, 0);
 
                 // DataA[31] to [35] use the inner column, and [36] to [38] go back to the outer
                 // one.
@@ -272,26 +272,26 @@ namespace GarveMex
                 // nothing. The X sits 2 points below the amount row that follows.
                 if (DataA[157 + kIndex] == "1")
                 {
-                    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "X", 322, (float)(ph - 2.0), 0);
+                    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "X", 322, (float)(ph - 2.0), 0);
                 }
 
                 if (DataA[158 + kIndex] == "1")
                 {
-                    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "X", 370, (float)(ph - 2.0), 0);
+                    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "X", 370, (float)(ph - 2.0), 0);
                 }
 
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[31 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[31 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(0.91));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[32 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[32 + kIndex], 8), w, ph, 0);
                 ph = ph - (yinc * (float)(0.91));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[33 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[33 + kIndex], 8), w, ph, 0);
 
                 if (tIp == 1)
                     ph = ph - (float)(0);
 
                 ph = ph - (yinc * (float)(0.91));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[34 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[34 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
 
@@ -301,36 +301,36 @@ namespace GarveMex
                 {
 
                     if (DataA[159 + kIndex] == "1") 
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "X", 335, (float)(ph), 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "X", 335, (float)(ph), 0);
                     
                     if (DataA[160 + kIndex] == "1") 
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "X", 378, (float)(ph), 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "X", 378, (float)(ph), 0);
                     
                 }
                 else
                 {
                     if (DataA[159 + kIndex] == "1") 
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "X", 346, (float)(ph), 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "X", 346, (float)(ph), 0);
 
                     if (DataA[160 + kIndex] == "1") 
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "X", 384, (float)(ph), 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "X", 384, (float)(ph), 0);
                 }
 
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[35 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[35 + kIndex], 8), w, ph, 0);
 
                 w = w + subx;
                 ph = ph - (yinc * (float)(0.8));
 
                 if (tIp == 1) ph = ph + (float)(0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[36 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[36 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[37 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[37 + kIndex], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1.7));
 
                 if (tIp == 1) ph = ph + (float)(10);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[38 + kIndex], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[38 + kIndex], 8), w, ph, 0);
 
 
                 cb.SetFontAndSize(boldFont, 6);
@@ -345,9 +345,9 @@ namespace GarveMex
                     if (ef.EfileConfirmado == 2 || ef.EfileConfirmado == 4)
                     {
                         cb.SetFontAndSize(miniFont, 17);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                         cb.SetFontAndSize(miniFont, 10);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 15, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 15, 0);
                     }
 
                     // The required-filing notice needs a non-empty return, EFILEREQUERIDO set and
@@ -355,9 +355,9 @@ namespace GarveMex
                     if (basio == false && EFILEREQUERIDO == true && ef.EfileConfirmado == 0)
                     {
                         cb.SetFontAndSize(boldFont, 15);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, " REQUIERE RADICACION ELECTRONICA", 500, py - 600, 0);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, " REQUIERE RADICACION ELECTRONICA", 500, py - 450, 0);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, " REQUIERE RADICACION ELECTRONICA", 500, py - 200, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, " REQUIERE RADICACION ELECTRONICA", 500, py - 600, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, " REQUIERE RADICACION ELECTRONICA", 500, py - 450, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, " REQUIERE RADICACION ELECTRONICA", 500, py - 200, 0);
 
                     }
                 }
@@ -415,11 +415,11 @@ namespace GarveMex
                     cb.SetFontAndSize(miniFont, 17);
 
                     
-                    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT,
+                    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT,
                     "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", vsep - 420, py - 52, 90);
                
 
-                    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT,
+                    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT,
                     "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", vsep - 220, py - 52, 90);
 
                 }
@@ -429,15 +429,15 @@ namespace GarveMex
                 if (!datasalidasyactivado)
                 {
                     cb.SetFontAndSize(boldFont, 15);
-                    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT,
+                    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT,
                     "BORRADOR        BORRADOR        BORRADOR", 500, py - 652, 0);
-                    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT,
+                    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT,
                     "BORRADOR        BORRADOR        BORRADOR", 500, py - 500, 0);
-                    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT,
+                    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT,
                     "BORRADOR        BORRADOR        BORRADOR", 500, py - 400, 0);
-                    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT,
+                    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT,
                     "BORRADOR        BORRADOR        BORRADOR", 500, py - 252, 0);
-                    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT,
+                    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT,
                     "BORRADOR        BORRADOR        BORRADOR", 500, py - 100, 0);
                 }
 
@@ -469,7 +469,7 @@ namespace GarveMex
            
 
                 // x - vsep is zero here, so the name and heding[10] print at (200, 765).
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[37] + " " + heding[10], 200 + x - vsep, yd - 15, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[37] + " " + heding[10], 200 + x - vsep, yd - 15, 0);
 
                 w = 571;
                 ph = 733;
@@ -477,30 +477,30 @@ namespace GarveMex
                 // The page-8 amounts use a single right edge of 571. The starting row is 733, or
                 // 743 for tIp 1.
                 if (tIp == 1) ph = ph + 10;
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[39], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[39], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(2));
 
                 if (tIp == 1) ph = ph + (float)(0);
 
 
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[40], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[40], 8), w, ph, 0);
                 ph = ph - (yinc * (float)(2));
 
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[41], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[41], 8), w, ph, 0);
                 ph = ph - (yinc * (float)(4));
 
                 // The +2 raises only this value. ph itself is not changed.
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[51], 8), w, ph + 2, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[51], 8), w, ph + 2, 0);
 
                 ph = ph - (yinc * (float)(1.1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[52], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[52], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1.1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[53], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[53], 8), w, ph, 0);
 
                 ph = ph - (yinc * (float)(1.2));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[54], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[54], 8), w, ph, 0);
 
                 // These are the itemized table columns: the description is left-aligned at 40, and
                 // the three amounts are right-aligned at 280, 423 and 570.
@@ -517,69 +517,69 @@ namespace GarveMex
                 // Each row takes four consecutive entries starting at 55, which are a description
                 // and three amounts. The ten rows cover DataA[55] to [94], and the descriptions
                 // are printed as given.
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, DataA[55], x, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[56], 8), w, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[57], 8), wb, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[58], 8), wc, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, DataA[55], x, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[56], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[57], 8), wb, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[58], 8), wc, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, DataA[59], x, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[60], 8), w, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[61], 8), wb, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[62], 8), wc, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, DataA[59], x, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[60], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[61], 8), wb, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[62], 8), wc, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, DataA[63], x, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[64], 8), w, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[65], 8), wb, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[66], 8), wc, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, DataA[63], x, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[64], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[65], 8), wb, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[66], 8), wc, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, DataA[67], x, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[68], 8), w, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[69], 8), wb, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[70], 8), wc, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, DataA[67], x, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[68], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[69], 8), wb, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[70], 8), wc, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, DataA[71], x, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[72], 8), w, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[73], 8), wb, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[74], 8), wc, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, DataA[71], x, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[72], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[73], 8), wb, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[74], 8), wc, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, DataA[75], x, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[76], 8), w, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[77], 8), wb, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[78], 8), wc, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, DataA[75], x, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[76], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[77], 8), wb, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[78], 8), wc, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, DataA[79], x, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[80], 8), w, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[81], 8), wb, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[82], 8), wc, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, DataA[79], x, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[80], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[81], 8), wb, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[82], 8), wc, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, DataA[83], x, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[84], 8), w, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[85], 8), wb, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[86], 8), wc, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, DataA[83], x, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[84], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[85], 8), wb, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[86], 8), wc, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, DataA[87], x, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[88], 8), w, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[89], 8), wb, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[90], 8), wc, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, DataA[87], x, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[88], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[89], 8), wb, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[90], 8), wc, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, DataA[91], x, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[92], 8), w, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[93], 8), wb, ph, 0);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[94], 8), wc, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, DataA[91], x, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[92], 8), w, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[93], 8), wb, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[94], 8), wc, ph, 0);
 
                 ph = ph - (yinc * (float)(1));
                 // The closing value DataA[95] appears only in the last column, one row below the
                 // table.
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[95], 8), wc, ph, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, c.FormatNumeroComayCent(DataA[95], 8), wc, ph, 0);
 
 
 
@@ -588,9 +588,9 @@ namespace GarveMex
                 if (ef.EfileConfirmado == 2 || ef.EfileConfirmado == 4)
                 {
                     cb.SetFontAndSize(miniFont, 17);
-                    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                     cb.SetFontAndSize(miniFont, 10);
-                    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 220, 0);
+                    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 220, 0);
                 }
 
                 cb.EndText();

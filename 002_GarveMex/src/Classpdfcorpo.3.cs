@@ -73,7 +73,7 @@ namespace GarveMex
                     l += 0;
                 }
                 string mistringe = "";
-                cb.Esenatextoalineado(0, heding[12], l, k, 0);
+                cb.ShowTextAligned(0, heding[12], l, k, 0);
                 l += 30;
                 if (tIp == 1)
                 {
@@ -83,25 +83,25 @@ namespace GarveMex
                 // When basio is set, the fields at 13 and 16 are blanked while the other header
                 // fields are still printed.
                 if (basio) mistringe = "";
-                cb.Esenatextoalineado(0, mistringe, l, k, 0);
+                cb.ShowTextAligned(0, mistringe, l, k, 0);
                 l += 34;
                 if (tIp == 1)
                 {
                     l -= 0;
                 }
-                cb.Esenatextoalineado(0, heding[14], l, k, 0);
+                cb.ShowTextAligned(0, heding[14], l, k, 0);
                 l += 60;
                 if (tIp == 1)
                 {
                     l += 0;
                 }
-                cb.Esenatextoalineado(0, heding[21], l, k, 0);
+                cb.ShowTextAligned(0, heding[21], l, k, 0);
                 l += 24;
                 mistringe = heding[16];
                 if (basio) mistringe = "";
-                cb.Esenatextoalineado(0, mistringe, l, k, 0);
+                cb.ShowTextAligned(0, mistringe, l, k, 0);
                 l += 45;
-                cb.Esenatextoalineado(0, heding[15], l, k, 0);
+                cb.ShowTextAligned(0, heding[15], l, k, 0);
                 cb.SetFontAndSize(bf, 9);
                 cb.EndText();
                 k = 544;// y de la primera linerita
@@ -115,11 +115,11 @@ namespace GarveMex
                 }
                 // numeroder1s is always printed, at x 32 + 537 = 569, even on a blank (basio)
                 // page.
-                cb.Esenatextoalineado(0, numeroder1s.ToString(), h + 537, i + 6, 0);
-                if (!basio) cb.Esenatextoalineado(0, heding[37], h, i, 0);
+                cb.ShowTextAligned(0, numeroder1s.ToString(), h + 537, i + 6, 0);
+                if (!basio) cb.ShowTextAligned(0, heding[37], h, i, 0);
 
                 h += 600;
-                if (!basio) cb.Esenatextoalineado(0, heding[10], h, i, 0);
+                if (!basio) cb.ShowTextAligned(0, heding[10], h, i, 0);
                 cb.SetFontAndSize(bf, 7);
                 float xpos = 0528f;
 
@@ -158,7 +158,7 @@ namespace GarveMex
                         }
                         if (entidad)
                         {
-                            cb.Esenatextoalineado(0, "X", e - 41, g, 0);
+                            cb.ShowTextAligned(0, "X", e - 41, g, 0);
                         }
 
 
@@ -172,13 +172,13 @@ namespace GarveMex
                         }
                         if (m == "1")
                         {
-                            cb.Esenatextoalineado(0, "X", e + 18, g, 0);
+                            cb.ShowTextAligned(0, "X", e + 18, g, 0);
                         }
 
                         g -= 8;
                         if (!entidad && R1datas[iddata + 44] == "1")
                         {
-                            cb.Esenatextoalineado(0, "X", e - 41, g, 0);
+                            cb.ShowTextAligned(0, "X", e - 41, g, 0);
                         }
 
 
@@ -197,7 +197,7 @@ namespace GarveMex
                         }
                         if (m == "1")
                         {
-                            cb.Esenatextoalineado(0, "X", e - 40, g, 0);
+                            cb.ShowTextAligned(0, "X", e - 40, g, 0);
                         }
                         if (entidad)
                         {
@@ -209,7 +209,7 @@ namespace GarveMex
                         }
                         if (m == "1")
                         {
-                            cb.Esenatextoalineado(0, "X", e + 2, g, 0);
+                            cb.ShowTextAligned(0, "X", e + 2, g, 0);
                         }
 
                         g -= 10;
@@ -229,11 +229,11 @@ namespace GarveMex
                         // other value, including an empty string, marks the right box.
                         if (m == "1")
                         {
-                            cb.Esenatextoalineado(0, "X", e - 40, g, 0);
+                            cb.ShowTextAligned(0, "X", e - 40, g, 0);
                         }
                         else
                         {
-                            cb.Esenatextoalineado(0, "X", e + 2, g, 0);
+                            cb.ShowTextAligned(0, "X", e + 2, g, 0);
                         }
                         g -= 9;
                         if (tIp == 1)
@@ -247,7 +247,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 1];
                         }
-                        cb.Esenatextoalineado(0, m, e - 40, g, 0);
+                        cb.ShowTextAligned(0, m, e - 40, g, 0);
                         g -= s * 0.81f;
                         if (entidad)
                         {
@@ -256,7 +256,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 2];
                         }
-                        cb.Esenatextoalineado(0, m, e - 40, g, 0);
+                        cb.ShowTextAligned(0, m, e - 40, g, 0);
                         g -= s * 0.81f;
                         if (entidad)
                         {
@@ -270,7 +270,7 @@ namespace GarveMex
                         if (m != "")
                         {
                             if (!m.Contains("%")) m += "%";
-                            cb.Esenatextoalineado(0, m, e - 40, g, 0);
+                            cb.ShowTextAligned(0, m, e - 40, g, 0);
                         }
                         g -= s * 0.81f;
                         if (entidad)
@@ -280,7 +280,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 3];
                         }
-                        cb.Esenatextoalineado(0, m, e - 40, g, 0);
+                        cb.ShowTextAligned(0, m, e - 40, g, 0);
                         g -= s * 0.81f;
                         if (entidad)
                         {
@@ -289,7 +289,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 4];
                         }
-                        cb.Esenatextoalineado(0, m, e - 40, g, 0);
+                        cb.ShowTextAligned(0, m, e - 40, g, 0);
                         if (tIp == 1)
                         {
                             g += 2;
@@ -304,7 +304,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 81];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 1.7f;
                         if (tIp == 1)
                         {
@@ -317,7 +317,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 82];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s;
                         if (entidad)
                         {
@@ -326,7 +326,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 83];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 1.5f;
                         if (tIp == 1)
                         {
@@ -339,7 +339,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 84];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         if (tIp == 1)
                         {
                             g += 2;
@@ -352,7 +352,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 5];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 1.8f;
                         if (tIp == 1)
                         {
@@ -365,7 +365,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 6];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.91f;
                         if (entidad)
                         {
@@ -374,7 +374,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 7];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.81f;
                         if (entidad)
                         {
@@ -383,7 +383,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 8];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.8f;
                         if (entidad)
                         {
@@ -392,7 +392,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 9];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.8f;
                         if (entidad)
                         {
@@ -401,7 +401,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 10];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.81f;
                         if (entidad)
                         {
@@ -410,7 +410,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 36];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.81f;
                         if (entidad)
                         {
@@ -419,7 +419,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 11];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         if (tIp == 1)
                         {
                             g += 0;
@@ -432,7 +432,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 13];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.9f;
                         if (entidad)
                         {
@@ -441,7 +441,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 14];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.9f;
                         if (entidad)
                         {
@@ -450,7 +450,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 15];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.9f;
                         if (entidad)
                         {
@@ -459,7 +459,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 16];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.9f;
                         if (entidad)
                         {
@@ -468,7 +468,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 17];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.81f;
                         if (entidad)
                         {
@@ -477,7 +477,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 18];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.81f;
                         if (entidad)
                         {
@@ -486,7 +486,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 19];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.91f;
                         if (entidad)
                         {
@@ -495,7 +495,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 20];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.81f;
                         if (entidad)
                         {
@@ -504,7 +504,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 21];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.81f;
                         if (entidad)
                         {
@@ -513,7 +513,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 37];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 1.1f;
                         if (entidad)
                         {
@@ -524,7 +524,7 @@ namespace GarveMex
                         }
                         // This amount is nudged 3 points up without moving g, so the following
                         // lines keep their spacing.
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g + 3, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g + 3, 0);
 
                         g -= s * 0.81f;
                         if (entidad)
@@ -534,7 +534,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 23];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
 
                         // For tIp 1 the step size returns to 11 here after the earlier s++, and
                         // the next gap is s * 2 = 22 points.
@@ -551,7 +551,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 24];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.9f;
                         if (entidad)
                         {
@@ -560,7 +560,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 25];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.9f;
                         if (entidad)
                         {
@@ -569,7 +569,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 26];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         if (tIp == 1)
                         {
                             g -= 1;
@@ -583,7 +583,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 12];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.9f;
                         if (entidad)
                         {
@@ -592,7 +592,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 27];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.9f;
                         if (entidad)
                         {
@@ -601,7 +601,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 28];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         if (tIp == 1)
                         {
                             g -= 1;
@@ -615,7 +615,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 29];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.9f;
                         if (entidad)
                         {
@@ -624,7 +624,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 30];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.8f;
                         if (entidad)
                         {
@@ -633,7 +633,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 31];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
 
                         if (tIp == 1)
                         {
@@ -649,7 +649,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 68];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         g -= s * 0.9f;
                         if (entidad)
                         {
@@ -658,7 +658,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 67];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
 
                         // Only the second of the two values just printed (offset 67, or 369 for
                         // entidad) goes into totalcobrado. The one at 68/368 is printed but not
@@ -677,7 +677,7 @@ namespace GarveMex
                         else
                         {m = R1datas[iddata + 32];
                         }
-                        cb.Esenatextoalineado(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
+                        cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
                         // totalrete sums the last amount of each column, so the page total covers
                         // at most the three records drawn here.
                         totalrete += c.tranformacadealong(m);
@@ -692,11 +692,11 @@ namespace GarveMex
                 g = 37;
                 // The assignment e = 757 inside the call also fixes the x used for totalrete on
                 // the next line. With s at 11 the second total sits at 37 - 12.1 = 24.9.
-                cb.Esenatextoalineado(2, c.FormatNumeroComayCent(totalcobrado.ToString(), 8), e = 757, g, 0);
+                cb.ShowTextAligned(2, c.FormatNumeroComayCent(totalcobrado.ToString(), 8), e = 757, g, 0);
 
                 g -= s * 1.1f;
 
-                cb.Esenatextoalineado(2, c.FormatNumeroComayCent(totalrete.ToString(), 8), e, g, 0);
+                cb.ShowTextAligned(2, c.FormatNumeroComayCent(totalrete.ToString(), 8), e, g, 0);
                 float x = 612;
                 float y = 762;
                 // Only state 2 counts as confirmed. The banner is drawn rotated 90 degrees, and
@@ -704,9 +704,9 @@ namespace GarveMex
                 if (ef.EfileConfirmado == 2)
                 {
                     cb.SetFontAndSize(bf, 17);
-                    cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 315, 652, 90);
+                    cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 315, 652, 90);
                     cb.SetFontAndSize(bf, 7);
-                    cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 30, y - 750, 0);
+                    cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 30, y - 750, 0);
                 }
                 // A student licence sets datasalidasyactivado, which is a member rather than a
                 // local. From then on, this page and every later page drawn by this instance skip
@@ -715,8 +715,8 @@ namespace GarveMex
                 {
                     datasalidasyactivado = true;
                     cb.SetFontAndSize(bf, 17);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 420, y - 52, 90);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 220, y - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 420, y - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 220, y - 52, 90);
                 }
 
                 // The draft stamp is right-aligned at x 500 on five lines. With y = 762 these are
@@ -724,11 +724,11 @@ namespace GarveMex
                 if (!datasalidasyactivado)
                 {
                     cb.SetFontAndSize(bf, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, y - 652, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, y - 500, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, y - 400, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, y - 252, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, y - 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, y - 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, y - 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, y - 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, y - 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, y - 100, 0);
                 
                 }
                 // The pending-filing notice needs all three conditions: a filled page, filing
@@ -737,9 +737,9 @@ namespace GarveMex
                 if (!basio && EFILEREQUERIDO && ef.EfileConfirmado == 0)
                 {
                     cb.SetFontAndSize(bf, 15);
-                    cb.Esenatextoalineado(2, " REQUIERE RADICACION ELECTRONICA", 500, y - 600, 0);
-                    cb.Esenatextoalineado(2, " REQUIERE RADICACION ELECTRONICA", 500, y - 450, 0);
-                    cb.Esenatextoalineado(2, " REQUIERE RADICACION ELECTRONICA", 500, y - 200, 0);
+                    cb.ShowTextAligned(2, " REQUIERE RADICACION ELECTRONICA", 500, y - 600, 0);
+                    cb.ShowTextAligned(2, " REQUIERE RADICACION ELECTRONICA", 500, y - 450, 0);
+                    cb.ShowTextAligned(2, " REQUIERE RADICACION ELECTRONICA", 500, y - 200, 0);
                 }
                 cb.EndText();
             }
@@ -822,7 +822,7 @@ namespace GarveMex
                         k += 0;
                     }
 
-                    cb.Esenatextoalineado(0, heding[12], k, j, 0);
+                    cb.ShowTextAligned(0, heding[12], k, j, 0);
                     k += 28;
                     if (tIp == 1)
                     {
@@ -831,29 +831,29 @@ namespace GarveMex
                     string mistringe = "enero";
                     mistringe = heding[13];
                     if (basio) mistringe = "";
-                    cb.Esenatextoalineado(0, mistringe, k, j, 0);
+                    cb.ShowTextAligned(0, mistringe, k, j, 0);
                     k += 46;
                     if (tIp == 1)
                     {
                         k -= 10;
                     }
-                    cb.Esenatextoalineado(0, heding[14], k, j, 0);
+                    cb.ShowTextAligned(0, heding[14], k, j, 0);
                     if (tIp == 1)
                     {
                         k += 10;
                     }
                     k += 70;
-                    cb.Esenatextoalineado(0, heding[21], k, j, 0);
+                    cb.ShowTextAligned(0, heding[21], k, j, 0);
                     k += 32;
                     mistringe = heding[16];
                     if (basio) mistringe = "";
-                    cb.Esenatextoalineado(0, mistringe, k, j, 0);
+                    cb.ShowTextAligned(0, mistringe, k, j, 0);
                     k += 42;
                     if (tIp == 1)
                     {
                         k -= 0;
                     }
-                    cb.Esenatextoalineado(0, heding[15], k, j, 0);
+                    cb.ShowTextAligned(0, heding[15], k, j, 0);
                     cb.SetFontAndSize(bf, 8);
                     k = 78;// x de la segunda linerita
                     j = 424;// y de la segunda linerita
@@ -861,11 +861,11 @@ namespace GarveMex
                     // value leaves both empty.
                     if (laxqueletoca == 1)
                     {
-                        cb.Esenatextoalineado(0, "X", k, j, 0);
+                        cb.ShowTextAligned(0, "X", k, j, 0);
                     }
                     if (laxqueletoca == 2)
                     {
-                        cb.Esenatextoalineado(0, "X", k, j - 15, 0);
+                        cb.ShowTextAligned(0, "X", k, j - 15, 0);
                     }
 
                     h = 210;// x de la tercera linerita
@@ -875,9 +875,9 @@ namespace GarveMex
                         i += 0;
                     }
 
-                    cb.Esenatextoalineado(0, heding[37], h, i, 0);
+                    cb.ShowTextAligned(0, heding[37], h, i, 0);
                     i -= 16;
-                    cb.Esenatextoalineado(0, heding[10], h + 20, i, 0);
+                    cb.ShowTextAligned(0, heding[10], h + 20, i, 0);
 
                     // These are the x positions of the row columns, indexed by field. Entries 4 to
                     // 8 also hold the right edges of the totals.
@@ -907,20 +907,20 @@ namespace GarveMex
                         if (dt.DSP == datas[s])
                         {
 
-                            cb.Esenatextoalineado(0, datas[s + 1], parameters[0], g, 0);
+                            cb.ShowTextAligned(0, datas[s + 1], parameters[0], g, 0);
                             if (datas[s + 2] == "si")
                             {
-                                cb.Esenatextoalineado(2, "X", parameters[1], g, 0);
+                                cb.ShowTextAligned(2, "X", parameters[1], g, 0);
                             }
-                            cb.Esenatextoalineado(0, datas[s + 3], parameters[2], g, 0);
-                            cb.Esenatextoalineado(0, datas[s + 4], parameters[3], g, 0);
+                            cb.ShowTextAligned(0, datas[s + 3], parameters[2], g, 0);
+                            cb.ShowTextAligned(0, datas[s + 4], parameters[3], g, 0);
                             // Fields 5 and 6 are formatted as amounts, while fields 7 to 9 are
                             // printed as given. All five are summed into totals.
-                            cb.Esenatextoalineado(2, c.FormatNumeroComayCent(datas[s + 5], 8), parameters[4], g, 0);
-                            cb.Esenatextoalineado(2, c.FormatNumeroComayCent(datas[s + 6], 8), parameters[5], g, 0);
-                            cb.Esenatextoalineado(2, datas[s + 7], parameters[6], g, 0);
-                            cb.Esenatextoalineado(2, datas[s + 8], parameters[7], g, 0);
-                            cb.Esenatextoalineado(2, datas[s + 9], parameters[8], g, 0);
+                            cb.ShowTextAligned(2, c.FormatNumeroComayCent(datas[s + 5], 8), parameters[4], g, 0);
+                            cb.ShowTextAligned(2, c.FormatNumeroComayCent(datas[s + 6], 8), parameters[5], g, 0);
+                            cb.ShowTextAligned(2, datas[s + 7], parameters[6], g, 0);
+                            cb.ShowTextAligned(2, datas[s + 8], parameters[7], g, 0);
+                            cb.ShowTextAligned(2, datas[s + 9], parameters[8], g, 0);
 
                             totals[0] += c.tranformacadealong(datas[s + 5]);
                             totals[1] += c.tranformacadealong(datas[s + 6]);
@@ -939,11 +939,11 @@ namespace GarveMex
                     {
                         g += 6;
                     }
-                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(totals[0].ToString(), 8), parameters[4], g, 0);
-                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(totals[1].ToString(), 8), parameters[5], g, 0);
-                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(totals[2].ToString(), 8), parameters[6], g, 0);
-                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(totals[3].ToString(), 8), parameters[7], g, 0);
-                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(totals[4].ToString(), 8), parameters[8], g, 0);
+                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(totals[0].ToString(), 8), parameters[4], g, 0);
+                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(totals[1].ToString(), 8), parameters[5], g, 0);
+                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(totals[2].ToString(), 8), parameters[6], g, 0);
+                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(totals[3].ToString(), 8), parameters[7], g, 0);
+                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(totals[4].ToString(), 8), parameters[8], g, 0);
 
                 }
                 if (tIp != 1)
@@ -955,9 +955,9 @@ namespace GarveMex
                 if (ef.EfileConfirmado == 2)
                 {
                     cb.SetFontAndSize(bf, 17);
-                    cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                    cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                     cb.SetFontAndSize(bf, 10);
-                    cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 780 - 760, 0);
+                    cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 780 - 760, 0);
                 }
                 // This page uses e = 780 as its base, so the stamps fall at y 128, 280, 380, 528
                 // and 680. datasalidasyactivado may already have been set by an earlier anejoR1
@@ -965,11 +965,11 @@ namespace GarveMex
                 if (!datasalidasyactivado)
                 {
                     cb.SetFontAndSize(bf, 15);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, e - 652, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, e - 500, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, e - 400, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, e - 252, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, e - 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, e - 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, e - 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, e - 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, e - 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, e - 100, 0);
                 }
                 cb.EndText();
 

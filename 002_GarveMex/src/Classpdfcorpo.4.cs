@@ -180,18 +180,18 @@ namespace GarveMex
                     // Header line at y 690. Without tIp 1, x runs 229, 259, 299, 351, 379 (minus
                     // 3), 419, then 528 for the record number. With tIp 1, the shifts give 238,
                     // 259, 290, 362, 381 (minus 3), 412, then 521.
-                    cb.Esenatextoalineado(0, heding[12], w23w, w23, 0);
+                    cb.ShowTextAligned(0, heding[12], w23w, w23, 0);
                     w23w += 30;
                     if (tIp == 1) w23w -= 9;
                     Aux = heding[13];
                     if (basio) Aux = "";
-                    cb.Esenatextoalineado(0, Aux, w23w, w23, 0);
+                    cb.ShowTextAligned(0, Aux, w23w, w23, 0);
                     w23w += 40;
                     if (tIp == 1) w23w -= 9;
-                    cb.Esenatextoalineado(0, heding[14], w23w, w23, 0);
+                    cb.ShowTextAligned(0, heding[14], w23w, w23, 0);
                     if (tIp == 1) w23w += 20;
                     w23w += 52;
-                    cb.Esenatextoalineado(0, heding[21], w23w, w23, 0);
+                    cb.ShowTextAligned(0, heding[21], w23w, w23, 0);
                     if (tIp == 1) w23w -= 9;
                     w23w += 28;
                     // The month defaults to "diciembre". It switches to heding[16] when either
@@ -200,11 +200,11 @@ namespace GarveMex
                     if (heding[38] == "1") Aux = heding[16];
                     if(heding[200] =="1") Aux = heding[16];
                     if (basio) Aux = "";
-                    cb.Esenatextoalineado(0, Aux, w23w -3 , w23, 0);
+                    cb.ShowTextAligned(0, Aux, w23w -3 , w23, 0);
                     w23w += 40;
                     if (tIp == 1) w23w -= 9;
-                    cb.Esenatextoalineado(0, heding[15], w23w, w23, 0);
-                    cb.Esenatextoalineado(0, numeroderecordenjklm, w23w + 109, w23, 0);
+                    cb.ShowTextAligned(0, heding[15], w23w, w23, 0);
+                    cb.ShowTextAligned(0, numeroderecordenjklm, w23w + 109, w23, 0);
                     // The text font is part of the graphics state and survives EndText. The
                     // 9-point size set here is therefore what heding[37] and heding[10] use after
                     // the next BeginText.
@@ -245,12 +245,12 @@ namespace GarveMex
                     if (tIp == 1) IY += 3;
                     if (consecuen == 0)
                     {
-                        cb.Esenatextoalineado(0, heding[37], IX, IY, 0);
+                        cb.ShowTextAligned(0, heding[37], IX, IY, 0);
                     }
                     IX += 430;
                     if (consecuen == 0)
                     {
-                        cb.Esenatextoalineado(0, heding[10], IX, IY, 0);
+                        cb.ShowTextAligned(0, heding[10], IX, IY, 0);
                     }
                     // Rows use 7.5-point type. Names and dates use mode 0 at their column, and
                     // amounts use mode 2 at theirs.
@@ -291,12 +291,12 @@ namespace GarveMex
                                     if (numeroderecordenjklm == (pppaux1[i + 11])) literadorr++;
                                     if (literadorr == 2)
                                     {
-                                        cb.Esenatextoalineado(0, pppaux1[i + 1], columna1anejo, Y, 0);
-                                        cb.Esenatextoalineado(0, pppaux1[i + 3], columna2anejo , Y, 0);
-                                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(pppaux1[i + 4]), columna3anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(pppaux1[i + 6]), columna4anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, pppaux1[i + 7], columna5anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(pppaux1[i + 8]), columna6anejo , Y, 0);
+                                        cb.ShowTextAligned(0, pppaux1[i + 1], columna1anejo, Y, 0);
+                                        cb.ShowTextAligned(0, pppaux1[i + 3], columna2anejo , Y, 0);
+                                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(pppaux1[i + 4]), columna3anejo, Y, 0);
+                                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(pppaux1[i + 6]), columna4anejo, Y, 0);
+                                        cb.ShowTextAligned(2, pppaux1[i + 7], columna5anejo, Y, 0);
+                                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(pppaux1[i + 8]), columna6anejo , Y, 0);
                                         Y -= it;
                                         DEBD += c.tranformacadealong(pppaux1[i + 6]);
                                         TOTALTOTL += c.tranformacadealong(pppaux1[i + 8]);
@@ -309,19 +309,19 @@ namespace GarveMex
                             // the printed totals stay the same either way.
                             DEBD = totalDebs[1];
                             TOTALTOTL = totalTotal[1];
-                            if(Organisacionexenta) cb.Esenatextoalineado(0, "VER DETALLE 16", columna1anejo, Y, 0);
-                            else cb.Esenatextoalineado(0, "VER DETALLE 17", columna1anejo, Y, 0);
+                            if(Organisacionexenta) cb.ShowTextAligned(0, "VER DETALLE 16", columna1anejo, Y, 0);
+                            else cb.ShowTextAligned(0, "VER DETALLE 17", columna1anejo, Y, 0);
                         }
                     }
                     // For an exempt organisation the totals also appear on the first row line
                     // (530), where the rows would otherwise be, as well as on the total line.
                     if (Organisacionexenta)
                     {
-                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(DEBD.ToString()), columna4anejo, 530, 0);
-                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(TOTALTOTL.ToString()), columna6anejo, 530, 0);
+                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(DEBD.ToString()), columna4anejo, 530, 0);
+                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(TOTALTOTL.ToString()), columna6anejo, 530, 0);
                     }
-                    cb.Esenatextoalineado(2, c.quitarcentabosSolamente(DEBD.ToString()), columna4anejo, 480, 0);
-                    cb.Esenatextoalineado(2, c.quitarcentabosSolamente(TOTALTOTL.ToString()), columna6anejo, 480, 0);
+                    cb.ShowTextAligned(2, c.quitarcentabosSolamente(DEBD.ToString()), columna4anejo, 480, 0);
+                    cb.ShowTextAligned(2, c.quitarcentabosSolamente(TOTALTOTL.ToString()), columna6anejo, 480, 0);
                     // rech1 keeps only the field-8 total of each section; DEBD and TOTALTOTL are
                     // reset for the next section. Section layout (rows start, total line):
                     // 530/480, 435/379, 340/285, 250/195, 155/91.
@@ -340,12 +340,12 @@ namespace GarveMex
                                     if (numeroderecordenjklm == (pppaux2[i + 11])) literadorr++;
                                     if (literadorr == 2)
                                     {
-                                        cb.Esenatextoalineado(0, pppaux2[i + 1],columna1anejo, Y, 0);
-                                        cb.Esenatextoalineado(0, pppaux2[i + 3], columna2anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(pppaux2[i + 4]), columna3anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(pppaux2[i + 6]), columna4anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, pppaux2[i + 7], columna5anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(pppaux2[i + 8]), columna6anejo, Y, 0);
+                                        cb.ShowTextAligned(0, pppaux2[i + 1],columna1anejo, Y, 0);
+                                        cb.ShowTextAligned(0, pppaux2[i + 3], columna2anejo, Y, 0);
+                                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(pppaux2[i + 4]), columna3anejo, Y, 0);
+                                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(pppaux2[i + 6]), columna4anejo, Y, 0);
+                                        cb.ShowTextAligned(2, pppaux2[i + 7], columna5anejo, Y, 0);
+                                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(pppaux2[i + 8]), columna6anejo, Y, 0);
                                         Y -= it;
                                         DEBD += c.tranformacadealong(pppaux2[i + 6]);
                                         TOTALTOTL += c.tranformacadealong(pppaux2[i + 8]);
@@ -356,11 +356,11 @@ namespace GarveMex
                         {
                             DEBD = totalDebs[2];
                             TOTALTOTL = totalTotal[2];
-                            cb.Esenatextoalineado(0, "VER DETALLE 17", columna1anejo, Y, 0);
+                            cb.ShowTextAligned(0, "VER DETALLE 17", columna1anejo, Y, 0);
                         }
                     }
-                    cb.Esenatextoalineado(2, c.quitarcentabosSolamente(DEBD.ToString()), columna4anejo , 379, 0);
-                    cb.Esenatextoalineado(2, c.quitarcentabosSolamente(TOTALTOTL.ToString()), columna6anejo, 379, 0);
+                    cb.ShowTextAligned(2, c.quitarcentabosSolamente(DEBD.ToString()), columna4anejo , 379, 0);
+                    cb.ShowTextAligned(2, c.quitarcentabosSolamente(TOTALTOTL.ToString()), columna6anejo, 379, 0);
                     rech1 += TOTALTOTL;
                     Y = 340;
                     TOTALTOTL = 0;
@@ -376,12 +376,12 @@ namespace GarveMex
                                     if (numeroderecordenjklm == (pppaux3[i + 11])) literadorr++;
                                     if (literadorr == 2)
                                     {
-                                        cb.Esenatextoalineado(0, pppaux3[i + 1], columna1anejo, Y, 0);
-                                        cb.Esenatextoalineado(0, pppaux3[i + 3], columna2anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(pppaux3[i + 4]), columna3anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(pppaux3[i + 6]), columna4anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, pppaux3[i + 7], columna5anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(pppaux3[i + 8]), columna6anejo, Y, 0);
+                                        cb.ShowTextAligned(0, pppaux3[i + 1], columna1anejo, Y, 0);
+                                        cb.ShowTextAligned(0, pppaux3[i + 3], columna2anejo, Y, 0);
+                                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(pppaux3[i + 4]), columna3anejo, Y, 0);
+                                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(pppaux3[i + 6]), columna4anejo, Y, 0);
+                                        cb.ShowTextAligned(2, pppaux3[i + 7], columna5anejo, Y, 0);
+                                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(pppaux3[i + 8]), columna6anejo, Y, 0);
                                         Y -= it;
                                         DEBD += c.tranformacadealong(pppaux3[i + 6]);
                                         TOTALTOTL += c.tranformacadealong(pppaux3[i + 8]);
@@ -392,11 +392,11 @@ namespace GarveMex
                         {
                             DEBD = totalDebs[3];
                             TOTALTOTL = totalTotal[3];
-                            cb.Esenatextoalineado(0, "VER DETALLE 17", columna1anejo, Y, 0);
+                            cb.ShowTextAligned(0, "VER DETALLE 17", columna1anejo, Y, 0);
                         }
                     }
-                    cb.Esenatextoalineado(2, c.quitarcentabosSolamente(DEBD.ToString()), columna4anejo , 285, 0);
-                    cb.Esenatextoalineado(2, c.quitarcentabosSolamente(TOTALTOTL.ToString()), columna6anejo, 285, 0);
+                    cb.ShowTextAligned(2, c.quitarcentabosSolamente(DEBD.ToString()), columna4anejo , 285, 0);
+                    cb.ShowTextAligned(2, c.quitarcentabosSolamente(TOTALTOTL.ToString()), columna6anejo, 285, 0);
                     rech1 += TOTALTOTL;
                     Y = 250;
                     TOTALTOTL = 0;
@@ -412,12 +412,12 @@ namespace GarveMex
                                     if (numeroderecordenjklm == (pppaux4[i + 11])) literadorr++;
                                     if (literadorr == 2)
                                     {
-                                        cb.Esenatextoalineado(0, pppaux4[i + 1], columna1anejo, Y, 0);
-                                        cb.Esenatextoalineado(0, pppaux4[i + 3], columna2anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(pppaux4[i + 4]), columna3anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(pppaux4[i + 6]), columna4anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, pppaux4[i + 7], columna5anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(pppaux4[i + 8]), columna6anejo, Y, 0);
+                                        cb.ShowTextAligned(0, pppaux4[i + 1], columna1anejo, Y, 0);
+                                        cb.ShowTextAligned(0, pppaux4[i + 3], columna2anejo, Y, 0);
+                                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(pppaux4[i + 4]), columna3anejo, Y, 0);
+                                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(pppaux4[i + 6]), columna4anejo, Y, 0);
+                                        cb.ShowTextAligned(2, pppaux4[i + 7], columna5anejo, Y, 0);
+                                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(pppaux4[i + 8]), columna6anejo, Y, 0);
                                         Y -= it;
                                         DEBD += c.tranformacadealong(pppaux4[i + 6]);
                                         TOTALTOTL += c.tranformacadealong(pppaux4[i + 8]);
@@ -428,11 +428,11 @@ namespace GarveMex
                         {
                             DEBD = totalDebs[4];
                             TOTALTOTL = totalTotal[4];
-                            cb.Esenatextoalineado(0, "VER DETALLE 17", columna1anejo, Y, 0);
+                            cb.ShowTextAligned(0, "VER DETALLE 17", columna1anejo, Y, 0);
                         }
                     }
-                    cb.Esenatextoalineado(2, c.quitarcentabosSolamente(DEBD.ToString()), columna4anejo , 195, 0);
-                    cb.Esenatextoalineado(2, c.quitarcentabosSolamente(TOTALTOTL.ToString()), columna6anejo, 195, 0);
+                    cb.ShowTextAligned(2, c.quitarcentabosSolamente(DEBD.ToString()), columna4anejo , 195, 0);
+                    cb.ShowTextAligned(2, c.quitarcentabosSolamente(TOTALTOTL.ToString()), columna6anejo, 195, 0);
                     rech1 += TOTALTOTL;
                     Y = 155;
                     TOTALTOTL = 0;
@@ -448,12 +448,12 @@ namespace GarveMex
                                     if (numeroderecordenjklm == (pppaux5[i + 11])) literadorr++;
                                     if (literadorr == 2)
                                     {
-                                        cb.Esenatextoalineado(0, pppaux5[i + 1], columna1anejo, Y, 0);
-                                        cb.Esenatextoalineado(0, pppaux5[i + 3], columna2anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(pppaux5[i + 4]), columna3anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(pppaux5[i + 6]), columna4anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, pppaux5[i + 7], columna5anejo, Y, 0);
-                                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(pppaux5[i + 8]), columna6anejo, Y, 0);
+                                        cb.ShowTextAligned(0, pppaux5[i + 1], columna1anejo, Y, 0);
+                                        cb.ShowTextAligned(0, pppaux5[i + 3], columna2anejo, Y, 0);
+                                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(pppaux5[i + 4]), columna3anejo, Y, 0);
+                                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(pppaux5[i + 6]), columna4anejo, Y, 0);
+                                        cb.ShowTextAligned(2, pppaux5[i + 7], columna5anejo, Y, 0);
+                                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(pppaux5[i + 8]), columna6anejo, Y, 0);
                                         Y -= it;
                                         DEBD += c.tranformacadealong(pppaux5[i + 6]);
                                         TOTALTOTL += c.tranformacadealong(pppaux5[i + 8]);
@@ -464,26 +464,26 @@ namespace GarveMex
                         {
                             DEBD = totalDebs[5];
                             TOTALTOTL = totalTotal[5];
-                            cb.Esenatextoalineado(0, "VER DETALLE 17", columna1anejo, Y, 0);
+                            cb.ShowTextAligned(0, "VER DETALLE 17", columna1anejo, Y, 0);
                         }
                     }
-                    cb.Esenatextoalineado(2, c.quitarcentabosSolamente(DEBD.ToString()), columna4anejo, 91, 0);
-                    cb.Esenatextoalineado(2, c.quitarcentabosSolamente(TOTALTOTL.ToString()), columna6anejo, 91, 0);
+                    cb.ShowTextAligned(2, c.quitarcentabosSolamente(DEBD.ToString()), columna4anejo, 91, 0);
+                    cb.ShowTextAligned(2, c.quitarcentabosSolamente(TOTALTOTL.ToString()), columna6anejo, 91, 0);
                     rech1 += TOTALTOTL;
                     if (tIp == 1) X += 95;
                     // Unlike the section totals, these two are printed straight from ToString
                     // without quitarcentabosSolamente.
-                    cb.Esenatextoalineado(2, totalTotal[6].ToString(), columna6anejo, 75, 0);
-                    cb.Esenatextoalineado(2, rech1.ToString(), columna6anejo, 45, 0);
+                    cb.ShowTextAligned(2, totalTotal[6].ToString(), columna6anejo, 75, 0);
+                    cb.ShowTextAligned(2, rech1.ToString(), columna6anejo, 45, 0);
                     cb.SetFontAndSize(helv, 6);
                     // States 2 and 4 get the rotated filing stamp and the confirmation number near
                     // the bottom edge. It uses the Cp1250 Courier font.
                     if (ef.EfileConfirmado == 2 || ef.EfileConfirmado == 4)
                     {
                         cb.SetFontAndSize(rues1, 17);
-                        cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                        cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                         cb.SetFontAndSize(rues1, 10);
-                        cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 6, 0);
+                        cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 6, 0);
                     }
                     // The two draft watermarks never both print: one needs datasalidasyactivado
                     // false, the other needs it true with no e-file flag and state 0. The y
@@ -492,20 +492,20 @@ namespace GarveMex
                     if (!datasalidasyactivado)
                     {
                         cb.SetFontAndSize(helv, 15);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, with - 652, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, with - 500, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, with - 400, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, with - 252, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, with - 100, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, with - 652, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, with - 500, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, with - 400, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, with - 252, 0);
+                        cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, with - 100, 0);
                     }
                     if (datasalidasyactivado && !CKNOEFILE && ef.EfileConfirmado == 0)
                     {
                         cb.SetFontAndSize(helv, 15);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, with - 652, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, with - 500, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, with - 400, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, with - 252, 0);
-                        cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, with - 100, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, with - 652, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, with - 500, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, with - 400, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, with - 252, 0);
+                        cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, with - 100, 0);
                     }
                     cb.EndText();
                     // These calls use the same boundary as the "< 4" tests above, so a section is

@@ -133,7 +133,7 @@ namespace GarveMex
                         // yd is used here as the x coordinate, so the header values run left to
                         // right along the row at yff = 492. With tIp 0 they land at x = 310, 350,
                         // 412, 509, 551 and 614; with tIp 1 at 326, 359, 407, 510, 552 and 615.
-                        cb.Esenatextoalineado(0, heding[12], yd, yff, 0);
+                        cb.ShowTextAligned(0, heding[12], yd, yff, 0);
                         yd = yd + 40;
                         if (tIp == 1)
                         {
@@ -145,21 +145,21 @@ namespace GarveMex
                             rrtr = "";
                         }
 
-                        cb.Esenatextoalineado(0, heding[13], yd, yff, 0);
+                        cb.ShowTextAligned(0, heding[13], yd, yff, 0);
                         yd = yd + 62;
                         if (tIp == 1)
                         {
                             yd = yd - 14;
                         }
 
-                        cb.Esenatextoalineado(0, heding[14], yd, yff, 0);
+                        cb.ShowTextAligned(0, heding[14], yd, yff, 0);
                         yd = yd + 97;
                         if (tIp == 1)
                         {
                             yd = yd + 6;
                         }
 
-                        cb.Esenatextoalineado(0, heding[21], yd, yff, 0);
+                        cb.ShowTextAligned(0, heding[21], yd, yff, 0);
                         yd = yd + 45;
                         rrtr = "diciembre";
                         rrtr = heding[16];
@@ -167,9 +167,9 @@ namespace GarveMex
                         {
                             rrtr = "";
                         }
-                        cb.Esenatextoalineado(0, rrtr, (yd - 3), yff, 0);
+                        cb.ShowTextAligned(0, rrtr, (yd - 3), yff, 0);
                         yd = yd + 60;
-                        cb.Esenatextoalineado(0, heding[15], yd, yff, 0);
+                        cb.ShowTextAligned(0, heding[15], yd, yff, 0);
                         cb.SetFontAndSize(bf_times, 9);
                         //--------------------------------------------------------------
                         // fin de configuracion var
@@ -185,9 +185,9 @@ namespace GarveMex
                         // its stamps, but gets no rows, checkboxes or totals.
                         if (!basio)
                         {
-                            cb.Esenatextoalineado(0, heding[37], x, y, 0); // OQ MAS
+                            cb.ShowTextAligned(0, heding[37], x, y, 0); // OQ MAS
                             y -= 20;
-                            cb.Esenatextoalineado(0, heding[10], (x + 35), y, 0); //cuantas mas1##
+                            cb.ShowTextAligned(0, heding[10], (x + 35), y, 0); //cuantas mas1##
 
                             cb.SetFontAndSize(bf_times, 8);
                             y = 412;
@@ -197,20 +197,20 @@ namespace GarveMex
                             // chosen box.
                             if (tipodep == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", x, y, 0);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 165, y - 2, 0);
+                                cb.ShowTextAligned(0, "X", x, y, 0);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 165, y - 2, 0);
                             }
                             y = y - 15;
                             if (tipodep == "2")
                             {
-                                cb.Esenatextoalineado(0, "X", x, y, 0);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 164, y - 2, 0);
+                                cb.ShowTextAligned(0, "X", x, y, 0);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 164, y - 2, 0);
                             }
                             y = y - 17;
                             if (tipodep == "3")
                             {
-                                cb.Esenatextoalineado(0, "X", x, y, 0);
-                                cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), 164, y + 1, 0);
+                                cb.ShowTextAligned(0, "X", x, y, 0);
+                                cb.ShowTextAligned(0, numerosecuenciaE.ToString(), 164, y + 1, 0);
                             }
 
                             cb.SetFontAndSize(bf_times, 7);
@@ -263,13 +263,13 @@ namespace GarveMex
                                         // Rows step down 14.5 points from y = 313, so the
                                         // fifteenth row sits at 313 - 14 * 14.5 = 110, above the
                                         // totals line at 81.
-                                        cb.Esenatextoalineado(0, cadenadinamica1[kk + 1], dimensioncabsa1[0], y, 0); // plu
-                                        cb.Esenatextoalineado(2, cadenadinamica1[kk + 3].ToString(), dimensioncabsa1[1], y, 0);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[kk + 4].ToString(), dimensioncabsa1[2], y, 0);
+                                        cb.ShowTextAligned(0, cadenadinamica1[kk + 1], dimensioncabsa1[0], y, 0); // plu
+                                        cb.ShowTextAligned(2, cadenadinamica1[kk + 3].ToString(), dimensioncabsa1[1], y, 0);
+                                        cb.ShowTextAligned(2, cadenadinamica1[kk + 4].ToString(), dimensioncabsa1[2], y, 0);
                                         nballa = nballa + ca.tranformacadealong(cadenadinamica1[kk + 6].ToString());
-                                        cb.Esenatextoalineado(2, cadenadinamica1[kk + 6].ToString(), dimensioncabsa1[3], y, 0);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[kk + 7], dimensioncabsa1[4], y, 0);
-                                        cb.Esenatextoalineado(2, cadenadinamica1[kk + 8], dimensioncabsa1[5], y, 0);
+                                        cb.ShowTextAligned(2, cadenadinamica1[kk + 6].ToString(), dimensioncabsa1[3], y, 0);
+                                        cb.ShowTextAligned(2, cadenadinamica1[kk + 7], dimensioncabsa1[4], y, 0);
+                                        cb.ShowTextAligned(2, cadenadinamica1[kk + 8], dimensioncabsa1[5], y, 0);
                                         ladobalo = ladobalo + ca.tranformacadealong(cadenadinamica1[kk + 8].ToString());
                                         y = y - ddlen;
                                     }
@@ -278,8 +278,8 @@ namespace GarveMex
                             }
 
                             y = 81;
-                            cb.Esenatextoalineado(2, nballa.ToString(), dimensioncabsa1[3], y, 0);
-                            cb.Esenatextoalineado(2, ladobalo.ToString(), dimensioncabsa1[5], y, 0);
+                            cb.ShowTextAligned(2, nballa.ToString(), dimensioncabsa1[3], y, 0);
+                            cb.ShowTextAligned(2, ladobalo.ToString(), dimensioncabsa1[5], y, 0);
                         }
 
                         // OTRO A2 CONSORCIO
@@ -291,10 +291,10 @@ namespace GarveMex
                         {
                             cb.SetColorFill(Color.GRAY);
                             cb.SetFontAndSize(heee, 12);
-                            cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 360, 652, 90);
+                            cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 360, 652, 90);
                             cb.SetColorFill(Color.BLACK);
                             cb.SetFontAndSize(bf_times, 7);
-                            cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
+                            cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
                         }
 
                         // The two draft stamps never appear together. The plain one needs
@@ -304,20 +304,20 @@ namespace GarveMex
                         if (datasalidasyactivado == false)
                         {
                             cb.SetFontAndSize(bf_times, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, 100, 0);
                         }
                         if (datasalidasyactivado == true && CKNOEFILE == false && ef.EfileConfirmado == 0)
                         {
                             cb.SetFontAndSize(bf_times, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
-                            cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 652, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 500, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 400, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 252, 0);
+                            cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
                         }
 
                         cb.EndText();
@@ -414,7 +414,7 @@ namespace GarveMex
                     // Header values run left to right at y = 507, at x = 334, 362, 408, 478, 510
                     // and 546. For tIp 1 only heding[14] moves, to 398, because the other tIp 1
                     // offsets in this block are zero.
-                    cb.Esenatextoalineado(0, heding[12], xff, yff, 0);
+                    cb.ShowTextAligned(0, heding[12], xff, yff, 0);
                     xff = xff + 28;
 
                     if (tIp == 1)
@@ -427,7 +427,7 @@ namespace GarveMex
                     {
                         rrtr = "";
                     }
-                    cb.Esenatextoalineado(0, rrtr, xff, yff, 0);
+                    cb.ShowTextAligned(0, rrtr, xff, yff, 0);
                     xff = xff + 46;
 
                     if (tIp == 1)
@@ -435,27 +435,27 @@ namespace GarveMex
                         xff = xff - 10;
                     }
 
-                    cb.Esenatextoalineado(0, heding[14], xff, yff, 0);
+                    cb.ShowTextAligned(0, heding[14], xff, yff, 0);
                     if (tIp == 1)
                     {
                         xff = xff + 10;
                     }
                     xff = xff + 70;
 
-                    cb.Esenatextoalineado(0, heding[21], xff, yff, 0);
+                    cb.ShowTextAligned(0, heding[21], xff, yff, 0);
                     xff = xff + 32;
                     rrtr = heding[16];
                     if (basio)
                     {
                         rrtr = "";
                     }
-                    cb.Esenatextoalineado(0, rrtr, xff, yff, 0);
+                    cb.ShowTextAligned(0, rrtr, xff, yff, 0);
                     xff = xff + 36;
                     if (tIp == 1)
                     {
                         xff = xff - 0;
                     }
-                    cb.Esenatextoalineado(0, heding[15], xff, yff, 0);
+                    cb.ShowTextAligned(0, heding[15], xff, yff, 0);
                     //--------------------------------------------------------------
                     // fin de configuracion var
                     //--------------------------------------------------------------
@@ -463,7 +463,7 @@ namespace GarveMex
                     xff = 79;
                     yff = 432;
 
-                    cb.Esenatextoalineado(0, "X", xff, yff, 0); // perpetual
+                    cb.ShowTextAligned(0, "X", xff, yff, 0); // perpetual
                     x = 210;
                     y = 483;
 
@@ -472,9 +472,9 @@ namespace GarveMex
                         y = y + 0;
                     }
 
-                    cb.Esenatextoalineado(0, heding[37], x, y + 2, 0); // OQ MAS
+                    cb.ShowTextAligned(0, heding[37], x, y + 2, 0); // OQ MAS
                     y = y - 16;
-                    cb.Esenatextoalineado(0, heding[10], x + 20, y, 0); //cuantas mas1##
+                    cb.ShowTextAligned(0, heding[10], x + 20, y, 0); //cuantas mas1##
 
                     // texto en ANEJO
                     dimensioncabsa[0] = 81;
@@ -507,18 +507,18 @@ namespace GarveMex
                     {
                         if (dt.DSP == datas[kk])
                         {
-                            cb.Esenatextoalineado(0, datas[kk + 9], dimensioncabsa[0], h, 0);  // FILL
-                            cb.Esenatextoalineado(0, datas[kk + 10], dimensioncabsa[1], h, 0); // code
-                            cb.Esenatextoalineado(0, datas[kk + 1], dimensioncabsa[2], h, 0);  // plu
-                            cb.Esenatextoalineado(2, "X", dimensioncabsa[3], h, 0);
-                            cb.Esenatextoalineado(0, datas[kk + 3], dimensioncabsa[4], h, 0); //year
-                            cb.Esenatextoalineado(0, datas[kk + 4], dimensioncabsa[5], h, 0); //costo
+                            cb.ShowTextAligned(0, datas[kk + 9], dimensioncabsa[0], h, 0);  // FILL
+                            cb.ShowTextAligned(0, datas[kk + 10], dimensioncabsa[1], h, 0); // code
+                            cb.ShowTextAligned(0, datas[kk + 1], dimensioncabsa[2], h, 0);  // plu
+                            cb.ShowTextAligned(2, "X", dimensioncabsa[3], h, 0);
+                            cb.ShowTextAligned(0, datas[kk + 3], dimensioncabsa[4], h, 0); //year
+                            cb.ShowTextAligned(0, datas[kk + 4], dimensioncabsa[5], h, 0); //costo
                             // Fields +5 and +6 go through FormatNumeroComayCent, while +7 and +8
                             // are printed as stored. The totals below format all four.
-                            cb.Esenatextoalineado(2, c.FormatNumeroComayCent(datas[kk + 5], 8), dimensioncabsa[6], h, 0);
-                            cb.Esenatextoalineado(2, c.FormatNumeroComayCent(datas[kk + 6], 8), dimensioncabsa[7], h, 0);
-                            cb.Esenatextoalineado(2, datas[kk + 7], dimensioncabsa[8], h, 0);
-                            cb.Esenatextoalineado(2, datas[kk + 8], dimensioncabsa[9], h, 0);
+                            cb.ShowTextAligned(2, c.FormatNumeroComayCent(datas[kk + 5], 8), dimensioncabsa[6], h, 0);
+                            cb.ShowTextAligned(2, c.FormatNumeroComayCent(datas[kk + 6], 8), dimensioncabsa[7], h, 0);
+                            cb.ShowTextAligned(2, datas[kk + 7], dimensioncabsa[8], h, 0);
+                            cb.ShowTextAligned(2, datas[kk + 8], dimensioncabsa[9], h, 0);
                             ccatotalslarev[0] = ccatotalslarev[0] + c.tranformacadealong(datas[kk + 5]);
                             ccatotalslarev[1] = ccatotalslarev[1] + c.tranformacadealong(datas[kk + 6]);
                             ccatotalslarev[2] = ccatotalslarev[2] + c.tranformacadealong(datas[kk + 7]);
@@ -532,10 +532,10 @@ namespace GarveMex
                     {
                         h += 6;
                     }
-                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(ccatotalslarev[0].ToString(), 8), dimensioncabsa[6], h, 0);
-                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(ccatotalslarev[1].ToString(), 8), dimensioncabsa[7], h, 0);
-                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(ccatotalslarev[2].ToString(), 8), dimensioncabsa[8], h, 0);
-                    cb.Esenatextoalineado(2, c.FormatNumeroComayCent(ccatotalslarev[3].ToString(), 8), dimensioncabsa[9], h, 0);
+                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(ccatotalslarev[0].ToString(), 8), dimensioncabsa[6], h, 0);
+                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(ccatotalslarev[1].ToString(), 8), dimensioncabsa[7], h, 0);
+                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(ccatotalslarev[2].ToString(), 8), dimensioncabsa[8], h, 0);
+                    cb.ShowTextAligned(2, c.FormatNumeroComayCent(ccatotalslarev[3].ToString(), 8), dimensioncabsa[9], h, 0);
 
                 }
 
@@ -549,20 +549,20 @@ namespace GarveMex
                 if (ef.EfileConfirmado == 2)
                 {
                     cb.SetFontAndSize(bf_times, 17);
-                    cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                    cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90);
                     cb.SetFontAndSize(bf_times, 10);
-                    cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
+                    cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0);
                 }
 
                 if (datasalidasyactivado == false)
                 {
                     cb.SetFontAndSize(bf_times, 15);
                     // ytope is 780, so the stamps land at y = 128, 280, 380, 528 and 680.
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, ytope - 652, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, ytope - 500, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, ytope - 400, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, ytope - 252, 0);
-                    cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR", 500, ytope - 100, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, ytope - 652, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, ytope - 500, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, ytope - 400, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, ytope - 252, 0);
+                    cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, ytope - 100, 0);
                 }
 
 
@@ -644,17 +644,17 @@ namespace GarveMex
                 cb.BeginText();
                 cb.SetFontAndSize(bf_times, 6);
                 // planilla año
-                cb.Esenatextoalineado(0, datas[27], xff, yff, 0); // year 2021
+                cb.ShowTextAligned(0, datas[27], xff, yff, 0); // year 2021
                 xff += 30;
-                cb.Esenatextoalineado(0, datas[28], xff, yff, 0);// plu
+                cb.ShowTextAligned(0, datas[28], xff, yff, 0);// plu
                 xff += 40;
-                cb.Esenatextoalineado(0, datas[29], xff, yff, 0); // fill
+                cb.ShowTextAligned(0, datas[29], xff, yff, 0); // fill
                 xff += 50;
-                cb.Esenatextoalineado(0, datas[30], xff, yff, 0); // contribuyente
+                cb.ShowTextAligned(0, datas[30], xff, yff, 0); // contribuyente
                 xff += 33;
-                cb.Esenatextoalineado(0, datas[31], xff, yff, 0); // planilla
+                cb.ShowTextAligned(0, datas[31], xff, yff, 0); // planilla
                 xff += 40;
-                cb.Esenatextoalineado(0, datas[32], xff, yff, 0); // planilla
+                cb.ShowTextAligned(0, datas[32], xff, yff, 0); // planilla
                 cb.SetFontAndSize(bf_times, 9);
                 // pag1
                 yff -= 10;
@@ -669,11 +669,11 @@ namespace GarveMex
                 myxbitmap -= 460;
                 myybitmap -= 120;
 
-                cb.Esenatextoalineado(0, datas[13], myxbitmap, myybitmap, 0); // oa
+                cb.ShowTextAligned(0, datas[13], myxbitmap, myybitmap, 0); // oa
 
                 float xxoffset = myxbitmap + 170;
                 float yyoffset = myybitmap;
-                cb.Esenatextoalineado(0, heding[78], xxoffset - 20, yyoffset, 0);
+                cb.ShowTextAligned(0, heding[78], xxoffset - 20, yyoffset, 0);
                 cb.EndText();
 
                 myxbitmap = x - (215.5f);
@@ -725,38 +725,38 @@ namespace GarveMex
                 myxbitmap = x - 208;
                 myybitmap = y - 248;
 
-                cb.Esenatextoalineado(0, datas[1], myx - 380, myybitmap + 80, 0);
+                cb.ShowTextAligned(0, datas[1], myx - 380, myybitmap + 80, 0);
                 cb.SetFontAndSize(bf_times, 7);
-                cb.Esenatextoalineado(0, "  ", myx - 380, myybitmap + 65, 0);
-                cb.Esenatextoalineado(0, datas[24], myx - 380, myybitmap + 45, 0);
-                cb.Esenatextoalineado(0, datas[25], myx - 380, myybitmap + 30, 0);
+                cb.ShowTextAligned(0, "  ", myx - 380, myybitmap + 65, 0);
+                cb.ShowTextAligned(0, datas[24], myx - 380, myybitmap + 45, 0);
+                cb.ShowTextAligned(0, datas[25], myx - 380, myybitmap + 30, 0);
                 cb.SetFontAndSize(bf_times, 8.5f);
                 // is bis
-                cb.Esenatextoalineado(2, datas[2], myx, myybitmap, 0);
+                cb.ShowTextAligned(2, datas[2], myx, myybitmap, 0);
                 myybitmap -= (ddlen) * 2.5f;
-                cb.Esenatextoalineado(2, datas[3], myx, myybitmap, 0);
+                cb.ShowTextAligned(2, datas[3], myx, myybitmap, 0);
                 myybitmap -= (ddlen) * 2.5f;
-                cb.Esenatextoalineado(2, datas[4], myx, myybitmap, 0);
+                cb.ShowTextAligned(2, datas[4], myx, myybitmap, 0);
                 myybitmap -= (ddlen) * 2.5f;
-                cb.Esenatextoalineado(2, datas[5], myx, myybitmap, 0);
+                cb.ShowTextAligned(2, datas[5], myx, myybitmap, 0);
                 myybitmap -= (ddlen) * 2.2f;
-                cb.Esenatextoalineado(2, datas[6], myx, myybitmap, 0);
+                cb.ShowTextAligned(2, datas[6], myx, myybitmap, 0);
                 myybitmap -= (ddlen) * 2.2f;
                 myx = myx + 170;
-                cb.Esenatextoalineado(2, datas[7], myx, myybitmap, 0);
+                cb.ShowTextAligned(2, datas[7], myx, myybitmap, 0);
                 myybitmap -= (ddlen) * 2.2f;
-                cb.Esenatextoalineado(2, datas[8], myx, myybitmap, 0);
+                cb.ShowTextAligned(2, datas[8], myx, myybitmap, 0);
                 myx = myx - 170;
                 myybitmap -= (ddlen) * 2.2f;
-                cb.Esenatextoalineado(2, datas[9], myx, myybitmap, 0);
+                cb.ShowTextAligned(2, datas[9], myx, myybitmap, 0);
 
 
                 myybitmap -= (ddlen) * 2.2f;
-                cb.Esenatextoalineado(2, datas[10], myx, myybitmap, 0);
+                cb.ShowTextAligned(2, datas[10], myx, myybitmap, 0);
                 myybitmap -= (ddlen) * 2.2f;
-                cb.Esenatextoalineado(2, datas[11], myx, myybitmap, 0);
+                cb.ShowTextAligned(2, datas[11], myx, myybitmap, 0);
                 myybitmap -= (ddlen) * 2;
-                cb.Esenatextoalineado(2, datas[12], myx, myybitmap, 0);
+                cb.ShowTextAligned(2, datas[12], myx, myybitmap, 0);
 
                 //------------------------------
                 cb.EndText();
@@ -775,7 +775,7 @@ namespace GarveMex
                 cb.BeginText();
                 cb.SetFontAndSize(bf_times, 6);
                 // The y value works out to 37 - 20 = 17 points above the bottom edge.
-                cb.Esenatextoalineado(2, pr.Company, width - 20, height - height + 37 - 20, 0);
+                cb.ShowTextAligned(2, pr.Company, width - 20, height - height + 37 - 20, 0);
                 cb.EndText();
 
 
@@ -785,8 +785,8 @@ namespace GarveMex
                     datasalidasyactivado = true;
                     cb.SetFontAndSize(fuenpage, 17);
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
                     cb.EndText();
                 }
 
@@ -795,7 +795,7 @@ namespace GarveMex
                 {
                     cb.SetFontAndSize(bf_times, 170);
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "VOID", width - 20, height - 352, 0); // dy
+                    cb.ShowTextAligned(2, "VOID", width - 20, height - 352, 0); // dy
                     cb.EndText();
                 }
 

@@ -207,7 +207,7 @@ namespace GarveMex
 
                         string compara = "";
 
-                        cb.Esenatextoalineado(0, heding[12], xpb, ypb, 0);
+                        cb.ShowTextAligned(0, heding[12], xpb, ypb, 0);
                         xpb = xpb + 30;
 
                         if (tIp == 1)
@@ -217,18 +217,18 @@ namespace GarveMex
                         compara = "enero";
                         compara = heding[13];
                         if (basio) compara = "";
-                        cb.Esenatextoalineado(0, compara, xpb, ypb, 0);
+                        cb.ShowTextAligned(0, compara, xpb, ypb, 0);
 
                         xpb = xpb + 44;
                         if (tIp == 1)
                             xpb = xpb - 9;
-                        cb.Esenatextoalineado(0, heding[14], xpb, ypb, 0);
+                        cb.ShowTextAligned(0, heding[14], xpb, ypb, 0);
 
                         if (tIp == 1)
                             xpb = xpb + 20;
 
                         xpb = xpb + 55;
-                        cb.Esenatextoalineado(0, heding[21], xpb, ypb, 0);
+                        cb.ShowTextAligned(0, heding[21], xpb, ypb, 0);
                         if (tIp == 1)
                             xpb = xpb - 9;
                         xpb = xpb + 28;
@@ -238,13 +238,13 @@ namespace GarveMex
                         if (heding[38] == "1") compara = heding[16];
                         if (heding[200] == "1") compara = heding[16];
                         if (basio) compara = "";
-                        cb.Esenatextoalineado(0, compara, xpb - 3, ypb, 0);
+                        cb.ShowTextAligned(0, compara, xpb - 3, ypb, 0);
                         xpb = xpb + 45;
                         if (tIp == 1)
                             xpb = xpb - 9;
-                        cb.Esenatextoalineado(0, heding[15], xpb, ypb, 0);
+                        cb.ShowTextAligned(0, heding[15], xpb, ypb, 0);
                         // The sequence number sits 100 points right of the last header field.
-                        cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), xpb + 100, ypb, 0.0f);
+                        cb.ShowTextAligned(0, numerosecuenciaE.ToString(), xpb + 100, ypb, 0.0f);
 
                         cb.SetFontAndSize(bf13, 9);
 
@@ -279,14 +279,14 @@ namespace GarveMex
                             comaprita = 2;
                         if (comaprita == 0)
                         {
-                            cb.Esenatextoalineado(0, heding[37],
+                            cb.ShowTextAligned(0, heding[37],
                                                   posixc, posiy, 0);
                         }
 
                         posixc = posixc + 430;
 
 
-                        cb.Esenatextoalineado(0, heding[10],
+                        cb.ShowTextAligned(0, heding[10],
                                               posixc, posiy, 0);
 
 
@@ -321,7 +321,7 @@ namespace GarveMex
                         // Amounts column: 32 + 175 + 125 + 95 + 15 + 130 = 572 points. It is the
                         // same for both languages, since the tIp offsets added above are zero.
                         p0 = ffffe;
-                        cb.Esenatextoalineado(0, "Ver Detalle 18",
+                        cb.ShowTextAligned(0, "Ver Detalle 18",
                                               p0, xpb, 0);
                         p0 = p0 + ffffe1;
                         p0 = p0 + ffffe2;
@@ -338,37 +338,37 @@ namespace GarveMex
                         // Each schedule total is printed twice, on its line and 95.5 points lower.
                         // Starting at y 605 (610 in English), the first pair lands at 605 and
                         // 509.5.
-                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(acum.ToString()),
+                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(acum.ToString()),
                         posixc, xpb, 0);
                         xpb = xpb - sube * 5;
 
-                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(acum.ToString()),
+                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(acum.ToString()),
                         posixc, xpb, 0);
 
 
                         // The gaps between schedule blocks are 2.2 and then 2.5 row steps, about
                         // 42 and 47.75 points.
                         xpb = xpb - sube * 2.2f;
-                        cb.Esenatextoalineado(0, "Ver Detalle 18",
+                        cb.ShowTextAligned(0, "Ver Detalle 18",
                                              p0, xpb, 0);
 
                         acum = totalanejo18[2];
-                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(acum.ToString()),
+                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(acum.ToString()),
                         posixc, xpb, 0);
 
                         xpb = xpb - sube * 5;
-                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(acum.ToString()),
+                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(acum.ToString()),
                         posixc, xpb, 0);
 
                         xpb = xpb - sube * 2.5f;
-                        cb.Esenatextoalineado(0, "Ver Detalle 18",
+                        cb.ShowTextAligned(0, "Ver Detalle 18",
                                             p0, xpb, 0);
                         acum = totalanejo18[3];
-                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(acum.ToString()),
+                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(acum.ToString()),
                         posixc, xpb, 0);
 
                         xpb = xpb - sube * 5;
-                        cb.Esenatextoalineado(2, c.quitarcentabosSolamente(acum.ToString()),
+                        cb.ShowTextAligned(2, c.quitarcentabosSolamente(acum.ToString()),
                         posixc, xpb, 0);
 
                         // The grand total is the sum of the three slots, printed 1.2 steps (about
@@ -378,7 +378,7 @@ namespace GarveMex
                         acum = totalanejo18[1];
                         acum = acum + totalanejo18[2];
                         acum = acum + totalanejo18[3];
-                        cb.Esenatextoalineado(2, acum.ToString(),
+                        cb.ShowTextAligned(2, acum.ToString(),
                         posixc, xpb, 0);
 
                         cb.SetFontAndSize(bf13, 6);
@@ -389,25 +389,25 @@ namespace GarveMex
                         if (ef.EfileConfirmado == 2 || ef.EfileConfirmado == 4)
                         {
                             cb.SetFontAndSize(bfun1, 17);
-                            cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90f);
+                            cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 300, 652, 90f);
                             //CONFIRMATION NUMBER
                             cb.SetFontAndSize(bfun1, 10);
-                            cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 6, 0f);
+                            cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 6, 0f);
                         }
                         // When datasalidasyactivado is false, the plain draft watermark goes at y
                         // 110, 262, 362, 510 and 662.
                         if (datasalidasyactivado == false)
                         {
                             cb.SetFontAndSize(bf13, 15);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR"
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR"
                           , 500, cachalos - 652, 00);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR"
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR"
                           , 500, cachalos - 500, 00);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR"
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR"
                           , 500, cachalos - 400, 00);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR"
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR"
                           , 500, cachalos - 252, 00);
-                            cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR"
+                            cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR"
                           , 500, cachalos - 100, 00);
 
 
@@ -419,15 +419,15 @@ namespace GarveMex
                             if (ef.EfileConfirmado == 0 || ef.EfileConfirmado == 4)
                             {
                                 cb.SetFontAndSize(bf13, 15);
-                                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA"
+                                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA"
                               , 500, cachalos - 652, 00);
-                                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA"
+                                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA"
                               , 500, cachalos - 500, 00);
-                                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA"
+                                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA"
                               , 500, cachalos - 400, 00);
-                                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA"
+                                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA"
                               , 500, cachalos - 252, 00);
-                                cb.Esenatextoalineado(2, "BORRADOR REQUIERE RADICACION ELECTRONICA"
+                                cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA"
                               , 500, cachalos - 100, 00);
 
                             }
@@ -677,18 +677,18 @@ namespace GarveMex
 
 
 
-                         cb.Esenatextoalineado(0, heding[12], valortem, ympo, 0);
+                         cb.ShowTextAligned(0, heding[12], valortem, ympo, 0);
                          valortem = valortem + 34;
                          if (tIp == 1)
                              valortem = valortem - 7;
 
                          compara = heding[13];
-                         cb.Esenatextoalineado(0, compara, valortem, ympo, 0);
+                         cb.ShowTextAligned(0, compara, valortem, ympo, 0);
 
                          valortem = valortem + 62;
                          if (tIp == 1)
                              valortem = valortem - 14;
-                         cb.Esenatextoalineado(0, heding[14], valortem, ympo, 0);
+                         cb.ShowTextAligned(0, heding[14], valortem, ympo, 0);
 
 
 
@@ -697,16 +697,16 @@ namespace GarveMex
                          if (tIp == 1)
                              valortem = valortem + 6;
 
-                         cb.Esenatextoalineado(0, heding[21], valortem, ympo, 0);
+                         cb.ShowTextAligned(0, heding[21], valortem, ympo, 0);
                          valortem = valortem + 55;
                          compara = "diciembre";
                          // The end period here is always heding[16], blanked by basio; heding[38]
                          // and heding[200] are not consulted, unlike on the summary page.
                          compara = heding[16];
                          if (basio) compara = "";
-                         cb.Esenatextoalineado(0, compara, valortem - 3, ympo, 0);
+                         cb.ShowTextAligned(0, compara, valortem - 3, ympo, 0);
                          valortem = valortem + 45;
-                         cb.Esenatextoalineado(0, heding[15], valortem, ympo, 0);
+                         cb.ShowTextAligned(0, heding[15], valortem, ympo, 0);
 
                          cb.SetFontAndSize(bf8, 9);
 
@@ -728,12 +728,12 @@ namespace GarveMex
                          // skipped. renglondocum then stays 0, so the page count rests on p alone.
                          if (!basio)
                          {
-                             cb.Esenatextoalineado(0, heding[37],
+                             cb.ShowTextAligned(0, heding[37],
                                                   posiy, ympo, 0);
                              ympo = ympo - 20;
 
 
-                             cb.Esenatextoalineado(0, heding[10],
+                             cb.ShowTextAligned(0, heding[10],
                              posiy +30, ympo, 0);
 
 
@@ -756,32 +756,32 @@ namespace GarveMex
                              // the sequence number.
                              if (tipodep == "1")
                              {
-                                 cb.Esenatextoalineado(0, "X", posiy, ympo, 0);
-                                 cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), valx, ympo, 0.0f);
+                                 cb.ShowTextAligned(0, "X", posiy, ympo, 0);
+                                 cb.ShowTextAligned(0, numerosecuenciaE.ToString(), valx, ympo, 0.0f);
                              }
                              ympo = ympo - 16;
                              if (tipodep == "2")
                              {
-                                 cb.Esenatextoalineado(0, "X", posiy, ympo, 0);
-                                 cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), valx, ympo, 0.0f);
+                                 cb.ShowTextAligned(0, "X", posiy, ympo, 0);
+                                 cb.ShowTextAligned(0, numerosecuenciaE.ToString(), valx, ympo, 0.0f);
                              }
                              ympo = ympo - 16;
                              if (tipodep == "3")
                              {
-                                 cb.Esenatextoalineado(0, "X", posiy, ympo, 0);
-                                 cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), valx, ympo, 0.0f);
+                                 cb.ShowTextAligned(0, "X", posiy, ympo, 0);
+                                 cb.ShowTextAligned(0, numerosecuenciaE.ToString(), valx, ympo, 0.0f);
                              }
                              ympo = ympo - 16;
                              if (tipodep == "4")
                              {
-                                 cb.Esenatextoalineado(0, "X", posiy, ympo, 0);
-                                 cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), valx, ympo, 0.0f);
+                                 cb.ShowTextAligned(0, "X", posiy, ympo, 0);
+                                 cb.ShowTextAligned(0, numerosecuenciaE.ToString(), valx, ympo, 0.0f);
                              }
                              ympo = ympo - 17;
                              if (tipodep == "5")
                              {
-                                 cb.Esenatextoalineado(0, "X", posiy, ympo, 0);
-                                 cb.Esenatextoalineado(0, numerosecuenciaE.ToString(), valx, ympo, 0.0f);
+                                 cb.ShowTextAligned(0, "X", posiy, ympo, 0);
+                                 cb.ShowTextAligned(0, numerosecuenciaE.ToString(), valx, ympo, 0.0f);
                              }
 
 
@@ -853,18 +853,18 @@ namespace GarveMex
                                      if (forocontribuyente == 2)
                                      {
                                          total++;
-                                         cb.Esenatextoalineado(0, cadenadinamica1[f + 1],
+                                         cb.ShowTextAligned(0, cadenadinamica1[f + 1],
                                                              etapoderoso[0], ympo, 0);
-                                         cb.Esenatextoalineado(2, cadenadinamica1[f + 3].ToString(),
+                                         cb.ShowTextAligned(2, cadenadinamica1[f + 3].ToString(),
                                                              etapoderoso[1], ympo, 0);
-                                         cb.Esenatextoalineado(2, cadenadinamica1[f + 4].ToString(),
+                                         cb.ShowTextAligned(2, cadenadinamica1[f + 4].ToString(),
                                                              etapoderoso[2], ympo, 0);
                                          sum1 = sum1 + c.tranformacadealong(cadenadinamica1[f + 6].ToString());
-                                         cb.Esenatextoalineado(2, cadenadinamica1[f + 6].ToString(),
+                                         cb.ShowTextAligned(2, cadenadinamica1[f + 6].ToString(),
                                                              etapoderoso[3], ympo, 0);
-                                         cb.Esenatextoalineado(2, cadenadinamica1[f + 7],
+                                         cb.ShowTextAligned(2, cadenadinamica1[f + 7],
                                                              etapoderoso[4], ympo, 0);
-                                         cb.Esenatextoalineado(2, cadenadinamica1[f + 8],
+                                         cb.ShowTextAligned(2, cadenadinamica1[f + 8],
                                                              etapoderoso[5], ympo, 0);
                                          sum2 = sum2 + c.tranformacadealong(cadenadinamica1[f + 8].ToString());
                                          ympo = ympo - interliner17;
@@ -883,10 +883,10 @@ namespace GarveMex
 
                              
 
-                             cb.Esenatextoalineado(2, sum1.ToString(),
+                             cb.ShowTextAligned(2, sum1.ToString(),
                                      etapoderoso[3], ympo, 0);
 
-                             cb.Esenatextoalineado(2, sum2.ToString(),
+                             cb.ShowTextAligned(2, sum2.ToString(),
                                     etapoderoso[5], ympo, 0);
 
 
@@ -901,12 +901,12 @@ namespace GarveMex
                              cb.SetColorFill(Color.GRAY);
 
                              cb.SetFontAndSize(bfun1, 12);
-                             cb.Esenatextoalineado(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 360, 652, 90f);
+                             cb.ShowTextAligned(2, "RADICADO ELECTRONICAMENTE   RADICADO ELECTRONICAMENTE", 360, 652, 90f);
 
                              cb.SetColorFill(Color.BLACK);
                              cb.SetFontAndSize(bf8, 7);
                              //CONFIRMATION NUMBER
-                             cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0f);
+                             cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + ef.Eileconfirmacionnum, 40, 20, 0f);
                          }
 
                          // These draft watermarks use absolute y values, not offsets from a base
@@ -914,15 +914,15 @@ namespace GarveMex
                          if (datasalidasyactivado == false)
                          {
                              cb.SetFontAndSize(bf8, 15);
-                             cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR"
+                             cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR"
                            , 500, 652, 00);
-                             cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR"
+                             cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR"
                            , 500, 500, 00);
-                             cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR"
+                             cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR"
                            , 500, 400, 00);
-                             cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR"
+                             cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR"
                            , 500, 252, 00);
-                             cb.Esenatextoalineado(2, "BORRADOR        BORRADOR        BORRADOR"
+                             cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR"
                            , 500, 100, 00);
 
 
@@ -934,24 +934,24 @@ namespace GarveMex
                              if (ef.EfileConfirmado == 0)
                              {
                                  cb.SetFontAndSize(bf8, 15);
-                                 cb.Esenatextoalineado(2,
+                                 cb.ShowTextAligned(2,
 
                                      "BORRADOR REQUIERE RADICACION ELECTRONICA"
 
                                , 500, 652, 00);
-                                 cb.Esenatextoalineado(2,
+                                 cb.ShowTextAligned(2,
 
                            "BORRADOR REQUIERE RADICACION ELECTRONICA"
                                , 500, 500, 00);
-                                 cb.Esenatextoalineado(2,
+                                 cb.ShowTextAligned(2,
 
                            "BORRADOR REQUIERE RADICACION ELECTRONICA"
                                , 500, 400, 00);
-                                 cb.Esenatextoalineado(2,
+                                 cb.ShowTextAligned(2,
 
                            "BORRADOR REQUIERE RADICACION ELECTRONICA"
                                , 500, 252, 00);
-                                 cb.Esenatextoalineado(2,
+                                 cb.ShowTextAligned(2,
 
                         "BORRADOR REQUIERE RADICACION ELECTRONICA"
                                , 500, 100, 00);

@@ -247,11 +247,11 @@ namespace GarveMex
                         // Each of these three flags adds its own X. They are not exclusive, so
                         // more than one box can be marked.
                         if (Data[155] == "1")
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", x - 23, y + 0, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", x - 23, y + 0, 0);
                         if (Data[156] == "1")
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", x + 25, y + 0, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", x + 25, y + 0, 0);
                         if (Data[157] == "1")
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", x + 80, y + 0, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", x + 80, y + 0, 0);
 
                         // tIp == 1 places the first row relative to the page size (H - 114, W -
                         // 440). Every other value uses fixed coordinates.
@@ -259,33 +259,33 @@ namespace GarveMex
                         {
                             y = H - 114;
                             x = W - 440;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[12], x, y, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[12], x, y, 0);
                             x += 30;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[13], x, y, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[13], x, y, 0);
                             x += 20;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[14], x, y, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[14], x, y, 0);
                             x += 95;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[21], x, y, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[21], x, y, 0);
                             x += 28;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[16], x, y, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[16], x, y, 0);
                             x += 40;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[15], x, y, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[15], x, y, 0);
                         }
                         else
                         {
                             y = 684 + 2;
                             x = 180;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[12], x, y, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[12], x, y, 0);
                             x += 20;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[13], x + 5, y, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[13], x + 5, y, 0);
                             x += 42;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[14], x + 2, y, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[14], x + 2, y, 0);
                             x += 76;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[21], x, y, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[21], x, y, 0);
                             x += 28;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[16], x, y, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[16], x, y, 0);
                             x += 40;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[15], x, y, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[15], x, y, 0);
                         }
                         cb.SetFontAndSize(bnlib, 8);
                         x = 42;
@@ -298,12 +298,12 @@ namespace GarveMex
                             if (heding[37].Length > 25)
                             {
                                 cb.SetFontAndSize(bnlib, 7);
-                                cb.Esenatextoalineado(0, heding[37], x, y - 5, 0);
+                                cb.ShowTextAligned(0, heding[37], x, y - 5, 0);
                                 cb.SetFontAndSize(bnlib, 9);
                             }
                             else
                             {
-                                cb.Esenatextoalineado(0, heding[37], x, y - 5, 0);
+                                cb.ShowTextAligned(0, heding[37], x, y - 5, 0);
                                 cb.SetFontAndSize(bnlib, 9);
                             }
                         }
@@ -312,13 +312,13 @@ namespace GarveMex
                             if (heding[37].Length > 25)
                             {
                                 cb.SetFontAndSize(bnlib, 7);
-                                cb.Esenatextoalineado(0, heding[37], x, y - 2, 0);
+                                cb.ShowTextAligned(0, heding[37], x, y - 2, 0);
                                 cb.SetFontAndSize(bnlib, 9);
                             }
                             else
                             {
 
-                                cb.Esenatextoalineado(0, heding[37], x, y - 2, 0);
+                                cb.ShowTextAligned(0, heding[37], x, y - 2, 0);
                                 cb.SetFontAndSize(bnlib, 9);
                             }
                         }
@@ -345,55 +345,55 @@ namespace GarveMex
                             // boxes and land at x = 358, 371.5, 385, 398.5 and 412. Anything to
                             // the left of the last nine characters is dropped, and an empty value
                             // prints nothing.
-                            cb.Esenatextoalineado(0, (trim1200x.Substring(trim1200x.Length - 9)).Substring(0, 1), xxx4, yyyy, 0);
+                            cb.ShowTextAligned(0, (trim1200x.Substring(trim1200x.Length - 9)).Substring(0, 1), xxx4, yyyy, 0);
                         }
                         xxx4 = xxx4 + saltoalinxn;
 
                         if (trim1200x.Length > 7)
                         {
-                            cb.Esenatextoalineado(0, (trim1200x.Substring(trim1200x.Length - 8)).Substring(0, 1), xxx4, yyyy, 0);
+                            cb.ShowTextAligned(0, (trim1200x.Substring(trim1200x.Length - 8)).Substring(0, 1), xxx4, yyyy, 0);
                         }
                         xxx4 = xxx4 + saltoalinxn;
 
                         if (trim1200x.Length > 6)
                         {
-                            cb.Esenatextoalineado(0, (trim1200x.Substring(trim1200x.Length - 7)).Substring(0, 1), xxx4, yyyy, 0);
+                            cb.ShowTextAligned(0, (trim1200x.Substring(trim1200x.Length - 7)).Substring(0, 1), xxx4, yyyy, 0);
                         }
                         xxx4 = xxx4 + saltoalinxn;
 
                         if (trim1200x.Length > 5)
                         {
-                            cb.Esenatextoalineado(0, (trim1200x.Substring(trim1200x.Length - 6)).Substring(0, 1), xxx4, yyyy, 0);
+                            cb.ShowTextAligned(0, (trim1200x.Substring(trim1200x.Length - 6)).Substring(0, 1), xxx4, yyyy, 0);
                         }
                         xxx4 = xxx4 + saltoalinxn;
 
                         if (trim1200x.Length > 4)
                         {
-                            cb.Esenatextoalineado(0, (trim1200x.Substring(trim1200x.Length - 5)).Substring(0, 1), xxx4, yyyy, 0);
+                            cb.ShowTextAligned(0, (trim1200x.Substring(trim1200x.Length - 5)).Substring(0, 1), xxx4, yyyy, 0);
                         }
                         xxx4 = xxx4 + saltoalinxn;
 
                         if (trim1200x.Length > 3)
                         {
-                            cb.Esenatextoalineado(0, (trim1200x.Substring(trim1200x.Length - 4)).Substring(0, 1), xxx4, yyyy, 0);
+                            cb.ShowTextAligned(0, (trim1200x.Substring(trim1200x.Length - 4)).Substring(0, 1), xxx4, yyyy, 0);
                         }
                         xxx4 = xxx4 + saltoalinxn;
 
                         if (trim1200x.Length > 2)
                         {
-                            cb.Esenatextoalineado(0, (trim1200x.Substring(trim1200x.Length - 3)).Substring(0, 1), xxx4, yyyy, 0);
+                            cb.ShowTextAligned(0, (trim1200x.Substring(trim1200x.Length - 3)).Substring(0, 1), xxx4, yyyy, 0);
                         }
                         xxx4 = xxx4 + saltoalinxn;
 
                         if (trim1200x.Length > 1)
                         {
-                            cb.Esenatextoalineado(0, (trim1200x.Substring(trim1200x.Length - 2)).Substring(0, 1), xxx4, yyyy, 0);
+                            cb.ShowTextAligned(0, (trim1200x.Substring(trim1200x.Length - 2)).Substring(0, 1), xxx4, yyyy, 0);
                         }
                         xxx4 = xxx4 + saltoalinxn;
 
                         if (trim1200x.Length >= 1)
                         {
-                            cb.Esenatextoalineado(0, (trim1200x.Substring(trim1200x.Length - 1)).Substring(0, 1), xxx4, yyyy, 0);
+                            cb.ShowTextAligned(0, (trim1200x.Substring(trim1200x.Length - 1)).Substring(0, 1), xxx4, yyyy, 0);
                         }
 
                         y = y - (tamanoletra * 2);
@@ -402,9 +402,9 @@ namespace GarveMex
                             y = 620;
                             x = 40;
 
-                            cb.Esenatextoalineado(0, heding[4], x, y, 0);
-                            cb.Esenatextoalineado(0, heding[5], x, y - 9, 0);
-                            cb.Esenatextoalineado(0, heding[76] + " " + heding[74], x, y - 18, 0);
+                            cb.ShowTextAligned(0, heding[4], x, y, 0);
+                            cb.ShowTextAligned(0, heding[5], x, y - 9, 0);
+                            cb.ShowTextAligned(0, heding[76] + " " + heding[74], x, y - 18, 0);
                         }
                         else
                         {
@@ -412,15 +412,15 @@ namespace GarveMex
                             y = 628 + 9 - 2;
                             x = 40;
 
-                            cb.Esenatextoalineado(0, heding[4], x, y, 0);
-                            cb.Esenatextoalineado(0, heding[5], x, y - 9, 0);
-                            cb.Esenatextoalineado(0, heding[76] + " " + heding[74], x, y - 18, 0);
+                            cb.ShowTextAligned(0, heding[4], x, y, 0);
+                            cb.ShowTextAligned(0, heding[5], x, y - 9, 0);
+                            cb.ShowTextAligned(0, heding[76] + " " + heding[74], x, y - 18, 0);
                         }
 
                         x = x + 205;
                         y = 610 + 0;
 
-                        cb.Esenatextoalineado(0, heding[6] + "-" + heding[83], x, y + 3, 0);
+                        cb.ShowTextAligned(0, heding[6] + "-" + heding[83], x, y + 3, 0);
                         x = 40;
                         y = y - 12;
 
@@ -429,16 +429,16 @@ namespace GarveMex
                             y = y - 7;
                             cb.SetFontAndSize(bnlib, 6.5f);
 
-                            cb.Esenatextoalineado(0, heding[7] + " " + heding[8], x, y - 6.5f, 0);
-                            cb.Esenatextoalineado(0, heding[75] + "  " + heding[77], x, y - 17, 0);
+                            cb.ShowTextAligned(0, heding[7] + " " + heding[8], x, y - 6.5f, 0);
+                            cb.ShowTextAligned(0, heding[75] + "  " + heding[77], x, y - 17, 0);
 
                             cb.SetFontAndSize(bnlib, 8.5f);
                         }
                         else
                         {
                             cb.SetFontAndSize(bnlib, 6.5f);
-                            cb.Esenatextoalineado(0, heding[7] + " " + heding[8], x, y - 6.5f, 0);
-                            cb.Esenatextoalineado(0, heding[75] + "  " + heding[77], x, y - 15, 0);
+                            cb.ShowTextAligned(0, heding[7] + " " + heding[8], x, y - 6.5f, 0);
+                            cb.ShowTextAligned(0, heding[75] + "  " + heding[77], x, y - 15, 0);
                             cb.SetFontAndSize(bnlib, 8.5f);
                         }
                         cb.SetFontAndSize(bnlib, 8);
@@ -450,7 +450,7 @@ namespace GarveMex
                             y = y - 8;
                             x = x + 4;
                         }
-                        cb.Esenatextoalineado(0, heding[2], x, y, 0);
+                        cb.ShowTextAligned(0, heding[2], x, y, 0);
                         x += 12;
 
 
@@ -461,8 +461,8 @@ namespace GarveMex
                         if (heding[26].Length >= 7)
                         {
                             ss1 = heding[26].Split('-');
-                            cb.Esenatextoalineado(0, ss1[0], x + 17, y, 0);
-                            cb.Esenatextoalineado(0, ss1[1], x + 42, y, 0);
+                            cb.ShowTextAligned(0, ss1[0], x + 17, y, 0);
+                            cb.ShowTextAligned(0, ss1[1], x + 42, y, 0);
                         }
 
                         y = y - (tamanoletra * 1.8f);
@@ -471,27 +471,27 @@ namespace GarveMex
                         {
                             y = y - 1;
                             x = x + 3;
-                            cb.Esenatextoalineado(0, heding[17], x, y, 0);
+                            cb.ShowTextAligned(0, heding[17], x, y, 0);
                             x = x + 32;
-                            cb.Esenatextoalineado(0, heding[18], x, y, 0);
+                            cb.ShowTextAligned(0, heding[18], x, y, 0);
                             x = x + 34;
-                            cb.Esenatextoalineado(0, heding[19], x, y, 0);
+                            cb.ShowTextAligned(0, heding[19], x, y, 0);
                         }
                         else
                         {
-                            cb.Esenatextoalineado(0, heding[17], x, y, 0);
+                            cb.ShowTextAligned(0, heding[17], x, y, 0);
                             x = x + 31;
 
-                            cb.Esenatextoalineado(0, heding[18], x, y, 0);
+                            cb.ShowTextAligned(0, heding[18], x, y, 0);
                             x = x + 32;
 
-                            cb.Esenatextoalineado(0, heding[19], x, y, 0);
+                            cb.ShowTextAligned(0, heding[19], x, y, 0);
                         }
 
                         y = 565;
                         x -= 60;
 
-                        cb.Esenatextoalineado(0, heding[20], x, y, 0);
+                        cb.ShowTextAligned(0, heding[20], x, y, 0);
 
                         float x4 = 210;
                         float yy = 555;
@@ -500,7 +500,7 @@ namespace GarveMex
                             yy = yy - 0;
                         }
 
-                        cb.Esenatextoalineado(0, heding[78], x4, yy, 0);
+                        cb.ShowTextAligned(0, heding[78], x4, yy, 0);
 
                         //exentas
                         x = 116;
@@ -512,11 +512,11 @@ namespace GarveMex
                         }
 
                         if (Data[158] == "1")
-                            cb.Esenatextoalineado(0, "X", x, y, 0);
+                            cb.ShowTextAligned(0, "X", x, y, 0);
                         x = x + 27;
 
                         if (Data[159] == "1")
-                            cb.Esenatextoalineado(0, "X", x, y, 0);
+                            cb.ShowTextAligned(0, "X", x, y, 0);
 
                         //excenas adelanto
                         x = 32;
@@ -528,37 +528,37 @@ namespace GarveMex
                             x = x - 1;
                         }
                         if (Data[151] == "1")
-                            cb.Esenatextoalineado(0, "X", x, y, 0);
+                            cb.ShowTextAligned(0, "X", x, y, 0);
 
                         x = x + 87;
 
                         if (Data[152] == "1")
-                            cb.Esenatextoalineado(0, "X", x, y, 0);
+                            cb.ShowTextAligned(0, "X", x, y, 0);
                         //decentraliazacion
                         x = x + 214;
                         y = y - 11;
                         // Only "1" marks the first box and only "0" marks the second, 41 points to
                         // the right. Any other value leaves both boxes empty.
                         if (heding[30] == "1")
-                            cb.Esenatextoalineado(0, "X", x, y - 2, 0);
+                            cb.ShowTextAligned(0, "X", x, y - 2, 0);
 
                         x = x + 41;
                         if (heding[30] == "0")
-                            cb.Esenatextoalineado(0, "X", x, y - 2, 0);
+                            cb.ShowTextAligned(0, "X", x, y - 2, 0);
 
                         cb.SetFontAndSize(bnlib, 7);
 
-                        cb.Esenatextoalineado(0, heding[27], x + 55, y - 2, 0);
+                        cb.ShowTextAligned(0, heding[27], x + 55, y - 2, 0);
                         //fin adelanto
                         //pagoanferior a la liabilidad
                         y = y - 20.1f;
                         x = 116;
 
                         if (Data[153] == "1")
-                            cb.Esenatextoalineado(0, "X", x, y - 5, 0);
+                            cb.ShowTextAligned(0, "X", x, y - 5, 0);
                         x = x + 55;
                         if (Data[154] == "1")
-                            cb.Esenatextoalineado(0, "X", x, y - 5, 0);
+                            cb.ShowTextAligned(0, "X", x, y - 5, 0);
 
 
                         //arriba lado derecho seriales y codigos
@@ -570,16 +570,16 @@ namespace GarveMex
                         }
 
                         x = 305;
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data[1], x, y, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data[1], x, y, 0);
                         y = y - 20;
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data[2], x - 220, y + 1, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data[2], x - 220, y + 1, 0);
                         y = 519;
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data[3], x + 260, y, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data[3], x + 260, y, 0);
                         y = y - 11;
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data[4], x + 270, y, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data[4], x + 270, y, 0);
                         y = y - 17;
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data[5], x + 129, y, 0);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data[6], x + 260, y, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data[5], x + 129, y, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data[6], x + 260, y, 0);
 
 
                         if (tIp == 1)
@@ -590,79 +590,79 @@ namespace GarveMex
                         x = 570;
 
                         y = y - 20;
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[7], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[7], 8), x, y + 0, 0);
                         // Row spacing is a multiple of tamanoletra; for example, 0.75 × 12.1 =
                         // 9.075 points between rows.
                         y = y - (tamanoletra * 1);
                         // The x = x - 100 inside the argument list moves the column for the rows
                         // after it. This row and the next three print at x = 470 until the x = x +
                         // 100 further down restores 570.
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[8], 8), x = x - 100, y = y - 5, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[8], 8), x = x - 100, y = y - 5, 0);
 
                         y = y - (tamanoletra * 0.85f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[9], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[9], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.85f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[10], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[10], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.75f);
                         // This assignment restores the right-hand column at x = 570 for the rows
                         // that follow.
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[11], 8), x = x + 100, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[11], 8), x = x + 100, y + 0, 0);
 
 
                         y = y - (tamanoletra * 0.75f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[12], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[12], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.75f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[13], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[13], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.75f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[14], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[14], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.9f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[15], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[15], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.9f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[16], 8), x - 100, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[16], 8), x - 100, y + 0, 0);
                         y = y - (tamanoletra * 0.75f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[17], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[17], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.75f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[116], 8), x - 100, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[116], 8), x - 100, y + 0, 0);
                         y = y - (tamanoletra * 0.75f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[117], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[117], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.75f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data[18], x - 430, y + 2, 0);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[19], 8), x - 100, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data[18], x - 430, y + 2, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[19], 8), x - 100, y + 0, 0);
                         y = y - (tamanoletra * 0.75f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data[20], x - 430, y + 2, 0);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[21], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data[20], x - 430, y + 2, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[21], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.9f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data[22], x - 430, y + 2, 0);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[23], 8), x - 100, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data[22], x - 430, y + 2, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[23], 8), x - 100, y + 0, 0);
 
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data[24], x - 430, y + 2, 0);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[25], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data[24], x - 430, y + 2, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[25], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.6f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[26], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[26], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 1);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[27], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[27], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 1.1f);
                         if (tIp == 1)
                         {
                             y = y - (tamanoletra * 0.5f);
                         }
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[28], 8), x - 100, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[28], 8), x - 100, y + 0, 0);
                         y = y - (tamanoletra * 1);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[29], 8), x - 100, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[29], 8), x - 100, y + 0, 0);
 
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[30], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[30], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.81f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[31], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[31], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[32], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[32], 8), x, y + 0, 0);
 
                         // This block prints fields from the record returned by BinRecordLector,
                         // not from heding or Data.
@@ -690,20 +690,20 @@ namespace GarveMex
                         }
 
 
-                        cb.Esenatextoalineado(0, serrr1[1] + " " + serrr1[2] + " " + serrr1[6] + " " + serrr1[7], 50, y, 0);
+                        cb.ShowTextAligned(0, serrr1[1] + " " + serrr1[2] + " " + serrr1[6] + " " + serrr1[7], 50, y, 0);
 
 
-                        cb.Esenatextoalineado(0, serrr1[3], x + 270, y, 0);
+                        cb.ShowTextAligned(0, serrr1[3], x + 270, y, 0);
 
                         y = y - 22;
-                        cb.Esenatextoalineado(0, serrr1[12], x, y, 0);
+                        cb.ShowTextAligned(0, serrr1[12], x, y, 0);
 
 
                         // The X for this flag is drawn at 10 points, then the font returns to 8.5.
                         if (serrr1[16] == "1")
                         {
                             cb.SetFontAndSize(bnlib, 10);
-                            cb.Esenatextoalineado(0, "X", x + 189, y, 0);
+                            cb.ShowTextAligned(0, "X", x + 189, y, 0);
                             cb.SetFontAndSize(bnlib, 8.5f);
                         }
 
@@ -744,14 +744,14 @@ namespace GarveMex
                         {
                             if (isArhivo)
                             {
-                                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.Company, height1 - 22, 5, 0);
+                                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.Company, height1 - 22, 5, 0);
                             }
                         }
                         else
                         {
                             if (isArhivo)
                             {
-                                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.Company, height1 - 22, 15, 0);
+                                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.Company, height1 - 22, 15, 0);
                             }
                         }
 
@@ -764,12 +764,12 @@ namespace GarveMex
                             // height1 holds the page width, so this rotated stamp is placed 300
                             // points in from the right edge. The 90-degree angle makes it read
                             // bottom to top.
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "RADICADO ELECTRONICAMENTE " + "", height1 - 300, height - 342, 90);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "RADICADO ELECTRONICAMENTE " + "", height1 - 300, height - 342, 90);
                             cb.SetFontAndSize(bf, 7);
-                            cb.Esenatextoalineado(0, "NUMERO CONFIRMACION:" + dtDatacon.Eileconfirmacionnum, 30, 28, 0);
+                            cb.ShowTextAligned(0, "NUMERO CONFIRMACION:" + dtDatacon.Eileconfirmacionnum, 30, 28, 0);
 
                             cb.SetFontAndSize(bf, 8);
-                            cb.Esenatextoalineado(0, dtDatacon.EFFechaHoradeRadicacion, 460, 630, 0);
+                            cb.ShowTextAligned(0, dtDatacon.EFFechaHoradeRadicacion, 460, 630, 0);
                         }
 
                         if (Vercionestudiantyl)
@@ -779,8 +779,8 @@ namespace GarveMex
                             // skips the draft marks.
                             datasalidasyactivado = true;
                             cb.SetFontAndSize(bf, 17);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height1 - 420, height - 52, 90);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height1 - 220, height - 52, 90);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height1 - 420, height - 52, 90);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height1 - 220, height - 52, 90);
                         }
 
                         // The draft stamp is drawn whenever datasalidasyactivado is false. Setting
@@ -789,11 +789,11 @@ namespace GarveMex
                         if (!datasalidasyactivado)
                         {
                             cb.SetFontAndSize(bnlib, 15);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 652, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 500, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 400, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 252, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 100, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 652, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 500, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 400, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 252, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 100, 0);
                         }
 
                         cb.EndText();
@@ -823,62 +823,62 @@ namespace GarveMex
                         cb.BeginText();
                         // Because height1 equals width1, the x coordinate works out to 200. The
                         // header sits 15 points below the top edge.
-                        cb.Esenatextoalineado(0, heding[37] + " " + heding[10], 200 + height1 - width1, height2 - 15, 0);
+                        cb.ShowTextAligned(0, heding[37] + " " + heding[10], 200 + height1 - width1, height2 - 15, 0);
                         x = 572;
                         y = 740;
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[33], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[33], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.7f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[34], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[34], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[88], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[88], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 1.5f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[89], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[89], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.9f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[35], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[35], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.9f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[103], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[103], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.9f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[36], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[36], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 2.3f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[37], 8), x - 100, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[37], 8), x - 100, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[38], 8), x - 100, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[38], 8), x - 100, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[39], 8), x - 100, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[39], 8), x - 100, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[40], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[40], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 1.3f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[41], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[41], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.9f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[42], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[42], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[43], 8), x - 100, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[43], 8), x - 100, y + 0, 0);
 
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[44], 8), x - 435, y + 0, 0);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[45], 8), x - 320, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[44], 8), x - 435, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[45], 8), x - 320, y + 0, 0);
 
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[46], 8), x - 100, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[46], 8), x - 100, y + 0, 0);
 
                         y = y - (tamanoletra * 0.6f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[47], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[47], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.75f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[48], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[48], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.75f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[49], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[49], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.75f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[50], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[50], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.75f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[51], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[51], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.75f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[52], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[52], 8), x, y + 0, 0);
 
                         x = 573;
                         y = y - (tamanoletra * 2.5f);
@@ -889,104 +889,104 @@ namespace GarveMex
                             x = x + 8;
                         }
 
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[53], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[53], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.81f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[54], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[54], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[55], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[55], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[56], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[56], 8), x, y + 0, 0);
 
 
                         y = y - (tamanoletra * 1.3f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[57], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[57], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[58], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[58], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[59], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[59], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.82f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[60], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[60], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.815f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[61], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[61], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 2.3f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[62], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[62], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[63], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[63], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[64], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[64], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.7f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[65], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[65], 8), x, y + 0, 0);
 
 
                         y = y - (tamanoletra * 0.7f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[69], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[69], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.7f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[70], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[70], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[71], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[71], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.81f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[72], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[72], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 1.4f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[108], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[108], 8), x, y + 0, 0);
 
 
 
                         y = y - (tamanoletra * 0.81f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[109], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[109], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.81f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[110], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[110], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 1.4f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[111], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[111], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.81f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[112], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[112], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.81f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[113], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[113], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.81f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[114], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[114], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.81f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[115], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[115], 8), x, y + 0, 0);
 
 
                         y = y - (tamanoletra * 0.9f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data[73], x - 333, y + 2, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data[73], x - 333, y + 2, 0);
                         y = y - (tamanoletra * 1.2f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[74], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[74], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[75], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[75], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[76], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[76], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.7f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[77], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[77], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data[78], x - 413, y + 0, 0);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[79], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data[78], x - 413, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[79], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.7f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data[80], x - 334, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data[80], x - 334, y + 0, 0);
 
                         y = y - (tamanoletra * 1.4f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[81], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[81], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[82], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[82], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[83], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[83], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.7f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[84], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[84], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data[85], x - 410, y + 0, 0);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[86], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data[85], x - 410, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[86], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.91f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[87], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[87], 8), x, y + 0, 0);
 
 
                         cb.SetFontAndSize(bnlib, 6);
@@ -995,34 +995,34 @@ namespace GarveMex
                         {
                             if (isArhivo)
                             {
-                                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.Company, (width1 - 24), height - height + 12, 0);
+                                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.Company, (width1 - 24), height - height + 12, 0);
                             }
                         }
 
                         if (dtDatacon.EfileConfirmado == 20)
                         {
                             cb.SetFontAndSize(bf, 17);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "RADICADO ELECTRONICAMENTE " + "  RADICADO ELECTRONICAMENTE", 300, 652, 90);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "RADICADO ELECTRONICAMENTE " + "  RADICADO ELECTRONICAMENTE", 300, 652, 90);
                             cb.SetFontAndSize(bf, 7);
-                            cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + dtDatacon.Eileconfirmacionnum, 30, 30, 0);
+                            cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + dtDatacon.Eileconfirmacionnum, 30, 30, 0);
                         }
 
                         if (Vercionestudiantyl)
                         {
                             datasalidasyactivado = true;
                             cb.SetFontAndSize(bf, 17);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height1 - 420, height - 52, 90);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height1 - 220, height - 52, 90);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height1 - 420, height - 52, 90);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height1 - 220, height - 52, 90);
                         }
 
                         if (!datasalidasyactivado)
                         {
                             cb.SetFontAndSize(bnlib, 15);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 652, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 500, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 400, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 252, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 100, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 652, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 500, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 400, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 252, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 100, 0);
                         }
                         cb.EndText();
 
@@ -1052,32 +1052,32 @@ namespace GarveMex
                         cb.SetFontAndSize(bnlib, 7);
 
                         cb.BeginText();
-                        cb.Esenatextoalineado(0, heding[37] + " " + heding[10], 200, height2 - 15, 0);
+                        cb.ShowTextAligned(0, heding[37] + " " + heding[10], 200, height2 - 15, 0);
 
                         x = 573;
                         y = 770;
 
                         y = y - (tamanoletra * 1.7f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[90], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[90], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.81f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[91], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[91], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 0.81f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[92], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[92], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 1.75f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[93], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[93], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 5f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[94], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[94], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 3f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[97], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[97], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[100], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[100], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 0.8f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[101], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[101], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 1.7f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[102], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[102], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 3.8f);
                         // Page 3 tightens the row pitch from 12.1 to 11.3 points for its lower
@@ -1090,51 +1090,51 @@ namespace GarveMex
                             x = x + 8;
                         }
 
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[66], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[66], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[67], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[67], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[68], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[68], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[95], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[95], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[96], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[96], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[98], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[98], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[99], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[99], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 1f);
                         // Data[116] and Data[117] also appear on page 1, so a change to those
                         // slots shows on both pages.
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[116], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[116], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[117], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[117], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 1.5f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[118], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[118], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[119], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[119], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[120], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[120], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[121], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[121], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[122], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[122], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[105], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[105], 8), x, y + 0, 0);
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[124], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[124], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data[123], x - 400, y + 0, 0);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[126], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data[123], x - 400, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[126], 8), x, y + 0, 0);
 
                         y = y - (tamanoletra * 1f);
-                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[125], 8), x, y + 0, 0);
+                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.FormatNumeroComayCent(Data[125], 8), x, y + 0, 0);
 
                         cb.EndText();
 
@@ -1178,15 +1178,15 @@ namespace GarveMex
                                     // The assignments inside the call set x = 50 and y = 670, and
                                     // the identifier on the next line is placed at x = 500 on the
                                     // same row.
-                                    cb.Esenatextoalineado(0, heding[37], x = 50, y = 670, 0);
-                                    cb.Esenatextoalineado(0, heding[10], x + 450, y, 0);
+                                    cb.ShowTextAligned(0, heding[37], x = 50, y = 670, 0);
+                                    cb.ShowTextAligned(0, heding[10], x + 450, y, 0);
 
                                     y = 628 + 9 - 2;
                                     x = 40;
 
-                                    cb.Esenatextoalineado(0, heding[4], x, y, 0);
-                                    cb.Esenatextoalineado(0, heding[5], x, y - 9, 0);
-                                    cb.Esenatextoalineado(0, heding[76] + " " + heding[74], x, y - 18, 0);
+                                    cb.ShowTextAligned(0, heding[4], x, y, 0);
+                                    cb.ShowTextAligned(0, heding[5], x, y - 9, 0);
+                                    cb.ShowTextAligned(0, heding[76] + " " + heding[74], x, y - 18, 0);
 
                                     x = 538;
                                     y = 628 + 2;
@@ -1194,26 +1194,26 @@ namespace GarveMex
                                     // Data2[21] and Data2[22] are read at fixed positions, not
                                     // relative to ui.
                                     if (Data2[21] == "1")
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "X", x, y, 0);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "X", x, y, 0);
                                     x = x + 30;
                                     if (Data2[22] == "1")
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "X", x, y, 0);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "X", x, y, 0);
 
                                     y = y - (tamanoletra * 2.1f);
                                     // The assignment inside the call moves x to 580 (538 + 30 +
                                     // 12), so the next field lands at 580 - 81 = 499.
-                                    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data2[ui + 1], x = x + 12, y, 0);
+                                    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data2[ui + 1], x = x + 12, y, 0);
                                     y = y - (tamanoletra * 1);
-                                    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data2[ui + 2], x - 81, y, 0);
+                                    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data2[ui + 2], x - 81, y, 0);
 
                                     y = y - 122;
-                                    cb.Esenatextoalineado(0, Data2[ui + 3], x = 145, y, 0);
+                                    cb.ShowTextAligned(0, Data2[ui + 3], x = 145, y, 0);
                                     y = y - (tamanoletra * 1.9f);
-                                    cb.Esenatextoalineado(0, Data2[ui + 4], x + 85, y, 0);
+                                    cb.ShowTextAligned(0, Data2[ui + 4], x + 85, y, 0);
                                     y = y - (tamanoletra * 1.9f);
-                                    cb.Esenatextoalineado(0, Data2[ui + 5], x - 0, y, 0);
+                                    cb.ShowTextAligned(0, Data2[ui + 5], x - 0, y, 0);
                                     y = y - (tamanoletra * 2f);
-                                    cb.Esenatextoalineado(0, Data2[ui + 6], x - 0, y, 0);
+                                    cb.ShowTextAligned(0, Data2[ui + 6], x - 0, y, 0);
 
                                     y = y - (tamanoletra * 2f);
                                     x = 130;
@@ -1221,53 +1221,53 @@ namespace GarveMex
                                     // have at least 26 entries after it in Data2. Otherwise the
                                     // index throws and the whole method returns false.
                                     if (Data2[ui + 23] == "1")
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "X", x, y, 0);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "X", x, y, 0);
                                     y = y - (tamanoletra * 1.2f);
                                     if (Data2[ui + 24] == "1")
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "X", x, y, 0);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "X", x, y, 0);
 
                                     y = y - (tamanoletra * 1.8f);
-                                    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Data2[ui + 7], x + 299, y, 0);
+                                    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Data2[ui + 7], x + 299, y, 0);
 
                                     y = y - (tamanoletra * 4f);
                                     x = 70;
                                     if (Data2[ui + 25] == "1")
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "X", x, y, 0);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "X", x, y, 0);
                                     y = y - (tamanoletra * 2);
                                     if (Data2[ui + 26] == "1")
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "X", x, y, 0);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "X", x, y, 0);
 
                                     cb.SetFontAndSize(bnlib, 6);
 
                                     if (isArhivo)
                                     {
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, autom.Company, width1 - 25, height - height + 008, 0);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, autom.Company, width1 - 25, height - height + 008, 0);
                                     }
 
                                     if (dtDatacon.EfileConfirmado == 20)
                                     {
                                         cb.SetFontAndSize(bf, 17);
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "RADICADO ELECTRONICAMENTE " + "  RADICADO ELECTRONICAMENTE", 315, 652, 90);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "RADICADO ELECTRONICAMENTE " + "  RADICADO ELECTRONICAMENTE", 315, 652, 90);
                                         cb.SetFontAndSize(bf, 7);
-                                        cb.Esenatextoalineado(0, "NUMERO DE CONFIRMACION: " + dtDatacon.Eileconfirmacionnum, 30, 10, 0);
+                                        cb.ShowTextAligned(0, "NUMERO DE CONFIRMACION: " + dtDatacon.Eileconfirmacionnum, 30, 10, 0);
                                     }
 
                                     if (Vercionestudiantyl)
                                     {
                                         datasalidasyactivado = true;
                                         cb.SetFontAndSize(bf, 17);
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height1 - 420, height - 52, 90);
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height1 - 220, height - 52, 90);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height1 - 420, height - 52, 90);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", height1 - 220, height - 52, 90);
                                     }
 
                                     if (!datasalidasyactivado)
                                     {
                                         cb.SetFontAndSize(bnlib, 15);
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 652, 0);
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 500, 0);
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 400, 0);
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 252, 0);
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 100, 0);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 652, 0);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 500, 0);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 400, 0);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 252, 0);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, height - 100, 0);
                                     }
 
                                     cb.EndText();

@@ -198,11 +198,11 @@ namespace GarveMex
 
               if (ed.Length > 0)
               {
-                  cb.Esenatextoalineado(0, ed[0], porx, pory, 0);
+                  cb.ShowTextAligned(0, ed[0], porx, pory, 0);
 
                   if (ed.Length > 1)
                   {
-                      cb.Esenatextoalineado(0, ed[1], porx + 110, pory, 0);
+                      cb.ShowTextAligned(0, ed[1], porx + 110, pory, 0);
                   }
               }
            
@@ -215,18 +215,18 @@ namespace GarveMex
               porx = 41;
               if (TipoPlanilla == 2)
                   {
-                      cb.Esenatextoalineado(0, heding[10], porx, pory, 0);
+                      cb.ShowTextAligned(0, heding[10], porx, pory, 0);
 
                   }
               if (TipoPlanilla == 1)
                   {
 
-                      cb.Esenatextoalineado(0, heding[28], porx, pory, 0);
+                      cb.ShowTextAligned(0, heding[28], porx, pory, 0);
 
                   }
               
                 // datas[41] is printed here and again in the signer block further down.
-                cb.Esenatextoalineado(0, datas[41], porx+210, pory, 0);
+                cb.ShowTextAligned(0, datas[41], porx+210, pory, 0);
                 #endregion tipoplanilla
                 
                 #region firman y ocupacion
@@ -243,13 +243,13 @@ namespace GarveMex
                       cb.SetFontAndSize(bf, 7);
                   }
 
-                  cb.Esenatextoalineado(0, heding[37], porx, pory, 0);
+                  cb.ShowTextAligned(0, heding[37], porx, pory, 0);
 
               }
               if (TipoPlanilla == 1)
               {
                   
-                  cb.Esenatextoalineado(0, heding[24] +"  "+heding[23] + "  "+heding[22]+"  "+
+                  cb.ShowTextAligned(0, heding[24] +"  "+heding[23] + "  "+heding[22]+"  "+
                   heding[29],porx, pory, 0);
               }
 
@@ -262,8 +262,8 @@ namespace GarveMex
               pory = 747;
               porx = 312;
 
-              cb.Esenatextoalineado(0, datas[56], porx, pory, 0);
-              cb.Esenatextoalineado(0, datas[55], porx + 35, pory, 0);
+              cb.ShowTextAligned(0, datas[56], porx, pory, 0);
+              cb.ShowTextAligned(0, datas[55], porx + 35, pory, 0);
 
 
               porx = 428;
@@ -273,12 +273,12 @@ namespace GarveMex
               // null, leaves the box empty.
               if (datas[60]=="1")
               {
-                 cb.Esenatextoalineado(2,"X", porx, pory+5, 0);
+                 cb.ShowTextAligned(2,"X", porx, pory+5, 0);
               }
 
               if (datas[61] == "1")
               {
-                  cb.Esenatextoalineado(2, "X", porx + 82, pory + 13, 0);
+                  cb.ShowTextAligned(2, "X", porx + 82, pory + 13, 0);
               }
 
 
@@ -290,7 +290,7 @@ namespace GarveMex
                 porx = 90;
 
 
-                cb.Esenatextoalineado(0,datas[4], porx, pory, 0);
+                cb.ShowTextAligned(0,datas[4], porx, pory, 0);
 
                 porx = porx + 200;
                 // Rows step down in multiples of diereal. For example, 633 - 3*12.1 = 596.7 for
@@ -298,48 +298,48 @@ namespace GarveMex
                 pory = pory - (diereal * 3);
 
 
-                cb.Esenatextoalineado(2, datas[5], porx, pory, 0);
+                cb.ShowTextAligned(2, datas[5], porx, pory, 0);
 
                 pory = pory - (diereal * 3);
-                cb.Esenatextoalineado(2,datas[6], porx, pory, 0);
+                cb.ShowTextAligned(2,datas[6], porx, pory, 0);
 
                 pory = pory - (diereal * 1.5F);
-                cb.Esenatextoalineado(2, datas[7] , porx, pory, 0);
+                cb.ShowTextAligned(2, datas[7] , porx, pory, 0);
 
                 pory = pory - (diereal * 1.7F);
-                cb.Esenatextoalineado(2, datas[8] , porx, pory, 0);
+                cb.ShowTextAligned(2, datas[8] , porx, pory, 0);
 
                 pory = pory - (diereal * 2.9F);
-                cb.Esenatextoalineado(2,datas[9] , porx, pory, 0);
+                cb.ShowTextAligned(2,datas[9] , porx, pory, 0);
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[10], porx, pory, 0);
+                cb.ShowTextAligned(2, datas[10], porx, pory, 0);
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[11], porx, pory, 0);
+                cb.ShowTextAligned(2, datas[11], porx, pory, 0);
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[12], porx, pory, 0);
+                cb.ShowTextAligned(2, datas[12], porx, pory, 0);
                 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[13] , porx, pory, 0);
+                cb.ShowTextAligned(2, datas[13] , porx, pory, 0);
 
                 pory = pory - (diereal * 3);
                 // From here the fields go in descending index order, from datas[18] down to
                 // datas[14].
-                cb.Esenatextoalineado(2, datas[18] , porx, pory, 0);
+                cb.ShowTextAligned(2, datas[18] , porx, pory, 0);
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[17], porx, pory, 0);
+                cb.ShowTextAligned(2, datas[17], porx, pory, 0);
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[16], porx, pory, 0);
+                cb.ShowTextAligned(2, datas[16], porx, pory, 0);
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[15], porx, pory, 0);
+                cb.ShowTextAligned(2, datas[15], porx, pory, 0);
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[14], porx, pory, 0);
+                cb.ShowTextAligned(2, datas[14], porx, pory, 0);
 
                 // Widens the row step from 12.1 to 13.3 for the right-hand column and for every
                 // later offset on the page, so each 1.8 step becomes 23.94 points.
@@ -349,41 +349,41 @@ namespace GarveMex
                 porx =570;
 
 
-                cb.Esenatextoalineado(2, datas[19], porx, pory, 0);
+                cb.ShowTextAligned(2, datas[19], porx, pory, 0);
                 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[20], porx, pory, 0);
+                cb.ShowTextAligned(2, datas[20], porx, pory, 0);
 
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[21] , porx, pory, 0);
+                cb.ShowTextAligned(2, datas[21] , porx, pory, 0);
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[22] , porx, pory, 0);
+                cb.ShowTextAligned(2, datas[22] , porx, pory, 0);
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[23], porx, pory, 0);
+                cb.ShowTextAligned(2, datas[23], porx, pory, 0);
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[24] , porx, pory, 0);
+                cb.ShowTextAligned(2, datas[24] , porx, pory, 0);
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[25] , porx, pory, 0);
+                cb.ShowTextAligned(2, datas[25] , porx, pory, 0);
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[26] , porx, pory, 0);
+                cb.ShowTextAligned(2, datas[26] , porx, pory, 0);
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[27] , porx, pory, 0);
+                cb.ShowTextAligned(2, datas[27] , porx, pory, 0);
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[28] , porx, pory, 0);
+                cb.ShowTextAligned(2, datas[28] , porx, pory, 0);
 
                 pory = pory - (diereal * 1.8F);
-                cb.Esenatextoalineado(2, datas[29] , porx, pory, 0);
+                cb.ShowTextAligned(2, datas[29] , porx, pory, 0);
 
                 pory = pory - (diereal * 1.7F);
-                cb.Esenatextoalineado(2,datas[30] , porx, pory, 0);
+                cb.ShowTextAligned(2,datas[30] , porx, pory, 0);
 
 
 
@@ -395,9 +395,9 @@ namespace GarveMex
 
                 porx = 315;
                 pory = 380;
-                cb.Esenatextoalineado(0,datas[31] , porx, pory, 0);
+                cb.ShowTextAligned(0,datas[31] , porx, pory, 0);
 
-                cb.Esenatextoalineado(0,datas[32] , porx + 131, pory, 0);
+                cb.ShowTextAligned(0,datas[32] , porx + 131, pory, 0);
                 // With diereal now at 13.3, this gives 380 - 2.2*13.3 = 350.74.
                 pory = pory - (diereal * 2.2F);
                 porx = porx + 131;
@@ -408,17 +408,17 @@ namespace GarveMex
 
                 if (ed.Length > 0)
                 {
-                    cb.Esenatextoalineado(0, ed[0], porx, pory, 0);
+                    cb.ShowTextAligned(0, ed[0], porx, pory, 0);
 
                     if (ed.Length > 1)
                     {
-                        cb.Esenatextoalineado(0, ed[1], porx + 32, pory, 0);
+                        cb.ShowTextAligned(0, ed[1], porx + 32, pory, 0);
                     }
 
 
                     if (ed.Length > 2)
                     {
-                        cb.Esenatextoalineado(0, ed[2], porx + 60, pory, 0);
+                        cb.ShowTextAligned(0, ed[2], porx + 60, pory, 0);
                     }
                 
                 }
@@ -429,26 +429,26 @@ namespace GarveMex
 
                 if (datas[64]=="1")
                 {
-                    cb.Esenatextoalineado(2, "X", porx, pory, 0);
+                    cb.ShowTextAligned(2, "X", porx, pory, 0);
                 }
 
 
                 if (datas[65] == "1")
                 {
-                    cb.Esenatextoalineado(2, "X", porx + 53, pory, 0);
+                    cb.ShowTextAligned(2, "X", porx + 53, pory, 0);
                 }
                 if (datas[66] == "1")
                 {
-                    cb.Esenatextoalineado(2, "X", porx + 131, pory, 0);
+                    cb.ShowTextAligned(2, "X", porx + 131, pory, 0);
                 }
-                cb.Esenatextoalineado(0, datas[34], porx+220, pory+4, 0);
-                cb.Esenatextoalineado(0, datas[35], porx + 360, pory + 4, 0);
+                cb.ShowTextAligned(0, datas[34], porx+220, pory+4, 0);
+                cb.ShowTextAligned(0, datas[35], porx + 360, pory + 4, 0);
 
                 pory = pory - (diereal * 2.6F);
 
 
-                cb.Esenatextoalineado(0, datas[38], porx, pory, 0);
-                cb.Esenatextoalineado(0, datas[37], porx + 301, pory, 0);
+                cb.ShowTextAligned(0, datas[38], porx, pory, 0);
+                cb.ShowTextAligned(0, datas[37], porx + 301, pory, 0);
 
 
                 porx = porx + 400;
@@ -457,18 +457,18 @@ namespace GarveMex
                 if (ed.Length > 0)
                 {
 
-                    cb.Esenatextoalineado(0, ed[0], porx, pory, 0);
+                    cb.ShowTextAligned(0, ed[0], porx, pory, 0);
 
                     if (ed.Length > 1)
                     {
 
-                        cb.Esenatextoalineado(0, ed[1], porx + 32, pory, 0);
+                        cb.ShowTextAligned(0, ed[1], porx + 32, pory, 0);
                     }
 
 
                     if (ed.Length > 2)
                     {
-                        cb.Esenatextoalineado(0, ed[2], porx + 60, pory, 0);
+                        cb.ShowTextAligned(0, ed[2], porx + 60, pory, 0);
                     }
                 }
 
@@ -477,25 +477,25 @@ namespace GarveMex
 
 
 
-                cb.Esenatextoalineado(0,datas[39] , porx, pory, 0);
+                cb.ShowTextAligned(0,datas[39] , porx, pory, 0);
                 pory = pory - (diereal * 1.9F);
-                cb.Esenatextoalineado(0, datas[40], porx, pory, 0);
+                cb.ShowTextAligned(0, datas[40], porx, pory, 0);
 
                 pory = pory - (diereal * 2);
-                cb.Esenatextoalineado(0, datas[41] , porx, pory, 0);
-                cb.Esenatextoalineado(0, datas[42] , porx + 224, pory, 0);
-                cb.Esenatextoalineado(0, datas[43] , porx + 270, pory, 0);
+                cb.ShowTextAligned(0, datas[41] , porx, pory, 0);
+                cb.ShowTextAligned(0, datas[42] , porx + 224, pory, 0);
+                cb.ShowTextAligned(0, datas[43] , porx + 270, pory, 0);
 
                 pory = pory - (diereal * 2.1F);
-                cb.Esenatextoalineado(0,datas[46] , porx, pory, 0);
+                cb.ShowTextAligned(0,datas[46] , porx, pory, 0);
 
-                cb.Esenatextoalineado(0, datas[45] , porx + 160, pory, 0);
-                cb.Esenatextoalineado(0, datas[44] , porx + 245, pory, 0);
+                cb.ShowTextAligned(0, datas[45] , porx + 160, pory, 0);
+                cb.ShowTextAligned(0, datas[44] , porx + 245, pory, 0);
 
 
                 pory = pory - (diereal * 1.7F);
                 porx = porx + 15;
-                cb.Esenatextoalineado(0, datas[47], porx, pory,0);
+                cb.ShowTextAligned(0, datas[47], porx, pory,0);
 
 #endregion complementarios
 
@@ -509,8 +509,8 @@ namespace GarveMex
               {
                   datasalidasyactivado = true;
                   cb.SetFontAndSize(bf, 17);
-                  cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchu-420, alto-52,90);
-                  cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchu-220, alto-52,90);
+                  cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchu-420, alto-52,90);
+                  cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", anchu-220, alto-52,90);
               }
 
 

@@ -166,22 +166,22 @@ namespace GarveMex
                     // x = 195. With no dash only the whole value prints, and any third part is
                     // dropped.
                     string[] tstr = datas[1].Split('-');
-                    pdfc.Esenatextoalineado(0, tstr[0], mx, my, 0);
-                    if (tstr.Length > 1) { pdfc.Esenatextoalineado(0, tstr[1], mx + 110, my, 0); }
+                    pdfc.ShowTextAligned(0, tstr[0], mx, my, 0);
+                    if (tstr.Length > 1) { pdfc.ShowTextAligned(0, tstr[1], mx + 110, my, 0); }
                 }
                 my = 690;
                 mx = 41;
                 if (tipoplanilla == 2)
                 {	//'empresa 
-                    pdfc.Esenatextoalineado(0, heding[10], mx, my, 0);
+                    pdfc.ShowTextAligned(0, heding[10], mx, my, 0);
                 }
                 if (tipoplanilla == 1)
                 {
-                    pdfc.Esenatextoalineado(0, heding[28], mx, my, 0);
+                    pdfc.ShowTextAligned(0, heding[28], mx, my, 0);
                 }
                 // datas[41] is printed here beside the identifier and again lower on the page at x
                 // = 43, together with datas[42] and datas[43].
-                pdfc.Esenatextoalineado(0, datas[41], mx + 210, my, 0);
+                pdfc.ShowTextAligned(0, datas[41], mx + 210, my, 0);
 
                 my = 659;
                 mx = 34;
@@ -190,25 +190,25 @@ namespace GarveMex
                     // Names longer than 25 characters drop to 7 points to fit the box. The size is
                     // reset to 9 right after the name so the rest of the page is not shrunk.
                     if (heding[37].Length > 25) { pdfc.SetFontAndSize(bf, 7); }
-                    pdfc.Esenatextoalineado(0, heding[37], mx, my, 0);
+                    pdfc.ShowTextAligned(0, heding[37], mx, my, 0);
                 }
                 if (tipoplanilla == 1)
                 {
-                    pdfc.Esenatextoalineado(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], mx, my, 0);
+                    pdfc.ShowTextAligned(0, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], mx, my, 0);
                 }
                 pdfc.SetFontAndSize(bf, 9);
 
 
                 my = 747;
                 mx = 312;
-                pdfc.Esenatextoalineado(0, datas[56], mx, my, 0);
-                pdfc.Esenatextoalineado(0, datas[55], mx + 35, my, 0);
+                pdfc.ShowTextAligned(0, datas[56], mx, my, 0);
+                pdfc.ShowTextAligned(0, datas[55], mx + 35, my, 0);
 
                 mx = 428;
                 // Only the exact text "1" marks these boxes; the two X marks sit 5 and 13 points
                 // above the row to meet their boxes.
-                if (datas[60] == "1") { pdfc.Esenatextoalineado(2, "X", mx, my + 5, 0); }
-                if (datas[61] == "1") { pdfc.Esenatextoalineado(2, "X", mx + 82, my + 13, 0); }
+                if (datas[60] == "1") { pdfc.ShowTextAligned(2, "X", mx, my + 5, 0); }
+                if (datas[61] == "1") { pdfc.ShowTextAligned(2, "X", mx + 82, my + 13, 0); }
 
 
                 //PARTE 2
@@ -216,41 +216,41 @@ namespace GarveMex
                 // Part 2 values run down a column at x = 290, with spacing in 12.1-point units.
                 // For example, datas[5] lands at 633 - 12.1 * 3 = 596.7 and datas[6] at 560.4.
                 mx = 90;
-                pdfc.Esenatextoalineado(0, datas[4], mx, my, 0);	//amount
+                pdfc.ShowTextAligned(0, datas[4], mx, my, 0);	//amount
                 mx = mx + 200;
 
                 my = my - lineoffset * 3;
-                pdfc.Esenatextoalineado(2, datas[5], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[5], mx, my, 0);
                 my = my - lineoffset * 3;
-                pdfc.Esenatextoalineado(2, datas[6], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[6], mx, my, 0);
                 my = my - lineoffset * 1.5f;
-                pdfc.Esenatextoalineado(2, datas[7], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[7], mx, my, 0);
                 my = my - lineoffset * 1.7f;
-                pdfc.Esenatextoalineado(2, datas[8], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[8], mx, my, 0);
                 my = my - lineoffset * 2.9f;
-                pdfc.Esenatextoalineado(2, datas[9], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[9], mx, my, 0);
                 my = my - lineoffset * 1.8f;
-                pdfc.Esenatextoalineado(2, datas[10], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[10], mx, my, 0);
                 my = my - lineoffset * 1.8f;
-                pdfc.Esenatextoalineado(2, datas[11], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[11], mx, my, 0);
                 my = my - lineoffset * 1.8f;
-                pdfc.Esenatextoalineado(2, datas[12], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[12], mx, my, 0);
                 my = my - lineoffset * 1.8f;
-                pdfc.Esenatextoalineado(2, datas[13], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[13], mx, my, 0);
                 my = my - lineoffset * 3f;
                 // These rows take datas[18] down to datas[14] in reverse index order, so the
                 // indexes map to template lines from bottom to top.
-                pdfc.Esenatextoalineado(2, datas[18], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[18], mx, my, 0);
                 my = my - lineoffset * 1.8f;
-                pdfc.Esenatextoalineado(2, datas[17], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[17], mx, my, 0);
                 my = my - lineoffset * 1.8f;
-                pdfc.Esenatextoalineado(2, datas[16], mx, my, 0);
-                my = my - lineoffset * 1.8f;
-
-                pdfc.Esenatextoalineado(2, datas[15], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[16], mx, my, 0);
                 my = my - lineoffset * 1.8f;
 
-                pdfc.Esenatextoalineado(2, datas[14], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[15], mx, my, 0);
+                my = my - lineoffset * 1.8f;
+
+                pdfc.ShowTextAligned(2, datas[14], mx, my, 0);
 
 
                 // The right-hand column uses 13.3-point units, so each 1.8 step moves 23.94
@@ -259,51 +259,51 @@ namespace GarveMex
                 my = 725;
                 mx = 570;
 
-                pdfc.Esenatextoalineado(2, datas[19], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[19], mx, my, 0);
 
                 my = my - lineoffset * 1.8f;
 
-                pdfc.Esenatextoalineado(2, datas[20], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[20], mx, my, 0);
                 my = my - lineoffset * 1.8f;
 
-                pdfc.Esenatextoalineado(2, datas[21], mx, my, 0);
-                my = my - lineoffset * 1.8f;
-
-
-                pdfc.Esenatextoalineado(2, datas[22], mx, my, 0);
-                my = my - lineoffset * 1.8f;
-
-                pdfc.Esenatextoalineado(2, datas[23], mx, my, 0);
-                my = my - lineoffset * 1.8f;
-
-                pdfc.Esenatextoalineado(2, datas[24], mx, my, 0);
-                my = my - lineoffset * 1.8f;
-
-                pdfc.Esenatextoalineado(2, datas[25], mx, my, 0);
-                my = my - lineoffset * 1.8f;
-
-                pdfc.Esenatextoalineado(2, datas[26], mx, my, 0);
-                my = my - lineoffset * 1.8f;
-
-                pdfc.Esenatextoalineado(2, datas[27], mx, my, 0);
-                my = my - lineoffset * 1.8f;
-
-                pdfc.Esenatextoalineado(2, datas[28], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[21], mx, my, 0);
                 my = my - lineoffset * 1.8f;
 
 
-                pdfc.Esenatextoalineado(2, datas[29], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[22], mx, my, 0);
+                my = my - lineoffset * 1.8f;
+
+                pdfc.ShowTextAligned(2, datas[23], mx, my, 0);
+                my = my - lineoffset * 1.8f;
+
+                pdfc.ShowTextAligned(2, datas[24], mx, my, 0);
+                my = my - lineoffset * 1.8f;
+
+                pdfc.ShowTextAligned(2, datas[25], mx, my, 0);
+                my = my - lineoffset * 1.8f;
+
+                pdfc.ShowTextAligned(2, datas[26], mx, my, 0);
+                my = my - lineoffset * 1.8f;
+
+                pdfc.ShowTextAligned(2, datas[27], mx, my, 0);
+                my = my - lineoffset * 1.8f;
+
+                pdfc.ShowTextAligned(2, datas[28], mx, my, 0);
+                my = my - lineoffset * 1.8f;
+
+
+                pdfc.ShowTextAligned(2, datas[29], mx, my, 0);
                 my = my - lineoffset * 1.7f;
 
-                pdfc.Esenatextoalineado(2, datas[30], mx, my, 0);
+                pdfc.ShowTextAligned(2, datas[30], mx, my, 0);
 
 
                 mx = 315;
                 my = 380;
                 // The account number and its confirmation sit 131 points apart on one row at y =
                 // 380.
-                pdfc.Esenatextoalineado(0, datas[31], mx, my, 0);			//'Account No
-                pdfc.Esenatextoalineado(0, datas[32], mx + 131, my, 0);		//'Account No confirmta
+                pdfc.ShowTextAligned(0, datas[31], mx, my, 0);			//'Account No
+                pdfc.ShowTextAligned(0, datas[32], mx + 131, my, 0);		//'Account No confirmta
                 my = my - lineoffset * 2.2f;
                 mx = mx + 131;
 
@@ -311,51 +311,51 @@ namespace GarveMex
                     // A value of the form a/b/c is split on '/' and its three parts drawn at x =
                     // 446, 478 and 506. Missing parts are skipped and extra ones dropped.
                     string[] tstr = datas[33].Split('/');
-                    pdfc.Esenatextoalineado(0, tstr[0], mx, my, 0);
+                    pdfc.ShowTextAligned(0, tstr[0], mx, my, 0);
 
-                    if (tstr.Length > 1) { pdfc.Esenatextoalineado(0, tstr[1], mx + 32, my, 0); }
+                    if (tstr.Length > 1) { pdfc.ShowTextAligned(0, tstr[1], mx + 32, my, 0); }
 
-                    if (tstr.Length > 2) { pdfc.Esenatextoalineado(0, tstr[2], mx + 60, my, 0); }
+                    if (tstr.Length > 2) { pdfc.ShowTextAligned(0, tstr[2], mx + 60, my, 0); }
                 }
                 mx = 43;
                 my = 235;
                 // Three boxes at x = 43, 96 and 174 are each marked only when their datas entry is
                 // exactly "1", and several can be marked at once.
-                if (datas[64] == "1") { pdfc.Esenatextoalineado(2, "X", mx, my, 0); }
-                if (datas[65] == "1") { pdfc.Esenatextoalineado(2, "X", mx + 53, my, 0); }
-                if (datas[66] == "1") { pdfc.Esenatextoalineado(2, "X", mx + 131, my, 0); }
-                pdfc.Esenatextoalineado(0, datas[34], mx + 220, my + 4, 0);
-                pdfc.Esenatextoalineado(0, datas[35], mx + 360, my + 4, 0);
+                if (datas[64] == "1") { pdfc.ShowTextAligned(2, "X", mx, my, 0); }
+                if (datas[65] == "1") { pdfc.ShowTextAligned(2, "X", mx + 53, my, 0); }
+                if (datas[66] == "1") { pdfc.ShowTextAligned(2, "X", mx + 131, my, 0); }
+                pdfc.ShowTextAligned(0, datas[34], mx + 220, my + 4, 0);
+                pdfc.ShowTextAligned(0, datas[35], mx + 360, my + 4, 0);
                 // The next row is 235 - 13.3 * 2.6 = 200.42.
                 my = my - lineoffset * 2.6f;
-                pdfc.Esenatextoalineado(0, datas[38], mx, my, 0);
-                pdfc.Esenatextoalineado(0, datas[37], mx + 301, my, 0);
+                pdfc.ShowTextAligned(0, datas[38], mx, my, 0);
+                pdfc.ShowTextAligned(0, datas[37], mx + 301, my, 0);
                 mx = mx + 400;
                 {
                     // Same three-part split as above, drawn here at x = 443, 475 and 503.
                     string[] tstr = datas[36].Split('/');
-                    pdfc.Esenatextoalineado(0, tstr[0], mx, my, 0);
-                    if (tstr.Length > 1) { pdfc.Esenatextoalineado(0, tstr[1], mx + 32, my, 0); }
-                    if (tstr.Length > 2) { pdfc.Esenatextoalineado(0, tstr[2], mx + 60, my, 0); }
+                    pdfc.ShowTextAligned(0, tstr[0], mx, my, 0);
+                    if (tstr.Length > 1) { pdfc.ShowTextAligned(0, tstr[1], mx + 32, my, 0); }
+                    if (tstr.Length > 2) { pdfc.ShowTextAligned(0, tstr[2], mx + 60, my, 0); }
                 }
                 mx = 43;
                 my = 158;
-                pdfc.Esenatextoalineado(0, datas[39], mx, my, 0);
+                pdfc.ShowTextAligned(0, datas[39], mx, my, 0);
                 my = my - lineoffset * 1.9f;
-                pdfc.Esenatextoalineado(0, datas[40], mx, my, 0);
+                pdfc.ShowTextAligned(0, datas[40], mx, my, 0);
                 my = my - lineoffset * 2f;
-                pdfc.Esenatextoalineado(0, datas[41], mx, my, 0);
-                pdfc.Esenatextoalineado(0, datas[42], mx + 224, my, 0);
-                pdfc.Esenatextoalineado(0, datas[43], mx + 270, my, 0);
+                pdfc.ShowTextAligned(0, datas[41], mx, my, 0);
+                pdfc.ShowTextAligned(0, datas[42], mx + 224, my, 0);
+                pdfc.ShowTextAligned(0, datas[43], mx + 270, my, 0);
 
                 my = my - lineoffset * 2.1f;
-                pdfc.Esenatextoalineado(0, datas[46], mx, my, 0);
-                pdfc.Esenatextoalineado(0, datas[45], mx + 160, my, 0);
-                pdfc.Esenatextoalineado(0, datas[44], mx + 245, my, 0);
+                pdfc.ShowTextAligned(0, datas[46], mx, my, 0);
+                pdfc.ShowTextAligned(0, datas[45], mx + 160, my, 0);
+                pdfc.ShowTextAligned(0, datas[44], mx + 245, my, 0);
                 my = my - lineoffset * 1.7f;
                 // The += moves mx to 58 before the call, so datas[47] prints 15 points right of
                 // the rows above it.
-                pdfc.Esenatextoalineado(0, datas[47], mx += 15, my, 0);
+                pdfc.ShowTextAligned(0, datas[47], mx += 15, my, 0);
 
                 //'marca licente estudiantil
                 if (Vercionestudiantyl == true)
@@ -365,9 +365,9 @@ namespace GarveMex
                     // and 52 below the top.
                     datasalidasyactivado = true;
                     pdfc.SetFontAndSize(bf, 17);
-                    pdfc.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL" +
+                    pdfc.ShowTextAligned(2, "LICENCIA ESTUDIANTIL" +
                                              "                      LICENCIA ESTUDIANTIL", newFileWidth - 420, newFileHeight - 52, 90);
-                    pdfc.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL" +
+                    pdfc.ShowTextAligned(2, "LICENCIA ESTUDIANTIL" +
                                                 "                      LICENCIA ESTUDIANTIL", newFileWidth - 220, newFileHeight - 52, 90);
                 }
                 if (!datasalidasyactivado)

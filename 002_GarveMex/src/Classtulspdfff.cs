@@ -152,9 +152,9 @@ namespace GarveMex
                     posleft = 31;
                     cb.BeginText();
                     cb.SetFontAndSize(bf_b, 9.0f);
-                    cb.Esenatextoalineado(0, datas[1], posleft, postoption, 0);
+                    cb.ShowTextAligned(0, datas[1], posleft, postoption, 0);
                     postoption -= linefhead * 2.4f;
-                    cb.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posleft, postoption, 0);//--- name 
+                    cb.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posleft, postoption, 0);//--- name 
                     //LINECANTIDAD#
                     dsaoc = 283; //-angular
                     towordlen = postoption;
@@ -165,39 +165,39 @@ namespace GarveMex
                     datas[ds] = datas[ds].Replace(".", "");
                     datas[ds] = datas[ds].Replace(",", "");
                     cb.SetFontAndSize(bf_b, 10.0f);
-                    if (datas[ds].Length > 8) cb.Esenatextoalineado(0, datas[ds].Substring(datas[ds].Length - 9, 1), dsaoc, towordlen, 0);
+                    if (datas[ds].Length > 8) cb.ShowTextAligned(0, datas[ds].Substring(datas[ds].Length - 9, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth;
-                    if (datas[ds].Length > 7) cb.Esenatextoalineado(0, datas[ds].Substring(datas[ds].Length - 8, 1), dsaoc, towordlen, 0);
+                    if (datas[ds].Length > 7) cb.ShowTextAligned(0, datas[ds].Substring(datas[ds].Length - 8, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth;
-                    if (datas[ds].Length > 6) cb.Esenatextoalineado(0, datas[ds].Substring(datas[ds].Length - 7, 1), dsaoc, towordlen, 0);
+                    if (datas[ds].Length > 6) cb.ShowTextAligned(0, datas[ds].Substring(datas[ds].Length - 7, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth;
-                    if (datas[ds].Length > 5) cb.Esenatextoalineado(0, datas[ds].Substring(datas[ds].Length - 6, 1), dsaoc, towordlen, 0);
+                    if (datas[ds].Length > 5) cb.ShowTextAligned(0, datas[ds].Substring(datas[ds].Length - 6, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth;
-                    if (datas[ds].Length > 4) cb.Esenatextoalineado(0, datas[ds].Substring(datas[ds].Length - 5, 1), dsaoc, towordlen, 0);
+                    if (datas[ds].Length > 4) cb.ShowTextAligned(0, datas[ds].Substring(datas[ds].Length - 5, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth;
-                    if (datas[ds].Length > 3) cb.Esenatextoalineado(0, datas[ds].Substring(datas[ds].Length - 4, 1), dsaoc, towordlen, 0);
+                    if (datas[ds].Length > 3) cb.ShowTextAligned(0, datas[ds].Substring(datas[ds].Length - 4, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth;
-                    if (datas[ds].Length > 2) cb.Esenatextoalineado(0, datas[ds].Substring(datas[ds].Length - 3, 1), dsaoc, towordlen, 0);
+                    if (datas[ds].Length > 2) cb.ShowTextAligned(0, datas[ds].Substring(datas[ds].Length - 3, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth;
-                    if (datas[ds].Length > 1) cb.Esenatextoalineado(0, datas[ds].Substring(datas[ds].Length - 2, 1), dsaoc, towordlen, 0);
+                    if (datas[ds].Length > 1) cb.ShowTextAligned(0, datas[ds].Substring(datas[ds].Length - 2, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth;
-                    if (datas[ds].Length > 0) cb.Esenatextoalineado(0, datas[ds].Substring(datas[ds].Length - 1, 1), dsaoc, towordlen, 0);
+                    if (datas[ds].Length > 0) cb.ShowTextAligned(0, datas[ds].Substring(datas[ds].Length - 1, 1), dsaoc, towordlen, 0);
 
                     cb.SetFontAndSize(bf_b, 8.0f);
                     postoption -= linefhead * 2.4f;
-                    cb.Esenatextoalineado(0, datas[25] + " " + datas[6], posleft, postoption, 0);//ADRESS
+                    cb.ShowTextAligned(0, datas[25] + " " + datas[6], posleft, postoption, 0);//ADRESS
                     postoption -= linefhead * 2.4f;
-                    cb.Esenatextoalineado(0, datas[26] + "/" + datas[27] + "/" + datas[28] + " " + datas[7], posleft, postoption, 0);//CITY FHCALENDAR
+                    cb.ShowTextAligned(0, datas[26] + "/" + datas[27] + "/" + datas[28] + " " + datas[7], posleft, postoption, 0);//CITY FHCALENDAR
                     postoption -= linefhead * 2.4f;
-                    cb.Esenatextoalineado(0, datas[8], posleft, postoption, 0);
+                    cb.ShowTextAligned(0, datas[8], posleft, postoption, 0);
                     postoption -= linefhead * 2.4f;
-                    cb.Esenatextoalineado(0, datas[9], posleft, postoption, 0);
+                    cb.ShowTextAligned(0, datas[9], posleft, postoption, 0);
                     postoption -= linefhead * 2.4f;
-                    cb.Esenatextoalineado(0, datas[10], posleft, postoption, 0);
+                    cb.ShowTextAligned(0, datas[10], posleft, postoption, 0);
                     postoption -= linefhead * 2.4f;
-                    cb.Esenatextoalineado(0, datas[11], posleft, postoption, 0);
+                    cb.ShowTextAligned(0, datas[11], posleft, postoption, 0);
                     postoption -= linefhead * 2.3f;
-                    cb.Esenatextoalineado(0, datas[12], posleft, postoption, 0);
+                    cb.ShowTextAligned(0, datas[12], posleft, postoption, 0);
                     //LINECANTIDAD#2
                     dsaoc = 283; //-angular
                     towordlen = postoption;
@@ -208,38 +208,38 @@ namespace GarveMex
                     datas[d_s] = datas[d_s].Replace(".", "");
                     datas[d_s] = datas[d_s].Replace(",", "");
                     cb.SetFontAndSize(bf_b, 10.0f);
-                    if (datas[d_s].Length > 8) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 9, 1), dsaoc, towordlen, 0);
+                    if (datas[d_s].Length > 8) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 9, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth;
-                    if (datas[d_s].Length > 7) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 8, 1), dsaoc, towordlen, 0);
+                    if (datas[d_s].Length > 7) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 8, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth;
-                    if (datas[d_s].Length > 6) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 7, 1), dsaoc, towordlen, 0);
+                    if (datas[d_s].Length > 6) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 7, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth;
-                    if (datas[d_s].Length > 5) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 6, 1), dsaoc, towordlen, 0);
+                    if (datas[d_s].Length > 5) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 6, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth - 3;
-                    if (datas[d_s].Length > 4) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 5, 1), dsaoc, towordlen, 0);
+                    if (datas[d_s].Length > 4) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 5, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth;
-                    if (datas[d_s].Length > 3) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 4, 1), dsaoc, towordlen, 0);
+                    if (datas[d_s].Length > 3) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 4, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth;
-                    if (datas[d_s].Length > 2) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 3, 1), dsaoc, towordlen, 0);
+                    if (datas[d_s].Length > 2) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 3, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth;
-                    if (datas[d_s].Length > 1) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 2, 1), dsaoc, towordlen, 0);
+                    if (datas[d_s].Length > 1) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 2, 1), dsaoc, towordlen, 0);
                     dsaoc += posfrigth;
-                    if (datas[d_s].Length > 0) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 1, 1), dsaoc, towordlen, 0);
+                    if (datas[d_s].Length > 0) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 1, 1), dsaoc, towordlen, 0);
                     cb.SetFontAndSize(bf_b, 7.0f);
                     postoption -= linefhead * 1.0f;
-                    cb.Esenatextoalineado(0, datas[14], posleft+30, postoption, 0);
+                    cb.ShowTextAligned(0, datas[14], posleft+30, postoption, 0);
                     postoption -= linefhead * 0.9f;
-                    cb.Esenatextoalineado(0, datas[24], posleft, postoption, 0);
+                    cb.ShowTextAligned(0, datas[24], posleft, postoption, 0);
                     cb.SetFontAndSize(bf_b, 8.0f);
-                    cb.Esenatextoalineado(0, datas[15], posleft + 240, postoption, 0);
-                    cb.Esenatextoalineado(0, datas[16], posleft + 320, postoption, 0);
+                    cb.ShowTextAligned(0, datas[15], posleft + 240, postoption, 0);
+                    cb.ShowTextAligned(0, datas[16], posleft + 320, postoption, 0);
                     postoption -= linefhead * 1.9f;
 
                     if (datas[50] == "1")
                     {
                         float posy = 694f;
                         float posx = 480f;
-                        cb.Esenatextoalineado(0, "X", posx, posy, 0);
+                        cb.ShowTextAligned(0, "X", posx, posy, 0);
                     }
 
 
@@ -248,85 +248,85 @@ namespace GarveMex
                         float zx2 = posleft + 541;
                     if (datas[41] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", zx1, postoption, 0);
+                        cb.ShowTextAligned(0, "X", zx1, postoption, 0);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", zx2, postoption, 0);
+                        cb.ShowTextAligned(0, "X", zx2, postoption, 0);
                     } }
                     postoption -= linefhead * 1.7f;
                     {   float zx1 = posleft + 514;
                         float zx2 = posleft + 541;
                     if (datas[42] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", zx1, postoption, 0);
+                        cb.ShowTextAligned(0, "X", zx1, postoption, 0);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", zx2, postoption, 0);
+                        cb.ShowTextAligned(0, "X", zx2, postoption, 0);
                     } }
                     postoption -= linefhead * 3.4f;
                     {   float zx1 = posleft + 514;
                         float zx2 = posleft + 541;
                     if (datas[43] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", zx1, postoption, 0);
+                        cb.ShowTextAligned(0, "X", zx1, postoption, 0);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", zx2, postoption, 0);
+                        cb.ShowTextAligned(0, "X", zx2, postoption, 0);
                     } }
                     postoption -= linefhead * 1.7f;
                     {   float zx1 = posleft + 514;
                         float zx2 = posleft + 541;
                     if (datas[44] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", zx1, postoption, 0);
+                        cb.ShowTextAligned(0, "X", zx1, postoption, 0);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", zx2, postoption, 0);
+                        cb.ShowTextAligned(0, "X", zx2, postoption, 0);
                     } }
-                    cb.Esenatextoalineado(0, datas[17], posleft + 43, postoption - 12, 0);
-                    cb.Esenatextoalineado(0, datas[18], posleft + 230, postoption - 12, 0);
+                    cb.ShowTextAligned(0, datas[17], posleft + 43, postoption - 12, 0);
+                    cb.ShowTextAligned(0, datas[18], posleft + 230, postoption - 12, 0);
                     postoption -= linefhead * 2.95f;
                     {   float zx1 = posleft + 514;
                         float zx2 = posleft + 541;
                     if (datas[45] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", zx1, postoption, 0);
+                        cb.ShowTextAligned(0, "X", zx1, postoption, 0);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", zx2, postoption, 0);
+                        cb.ShowTextAligned(0, "X", zx2, postoption, 0);
                     } }
                     postoption -= linefhead * 2.2f;
                     {   float zx1 = posleft + 514;
                         float zx2 = posleft + 541;
                     if (datas[46] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", zx1, postoption, 0);
+                        cb.ShowTextAligned(0, "X", zx1, postoption, 0);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", zx2, postoption, 0);
+                        cb.ShowTextAligned(0, "X", zx2, postoption, 0);
                     } }
                     postoption -= linefhead * 1.2f;
-                    cb.Esenatextoalineado(0, datas[19], posleft + 280, postoption, 0);
+                    cb.ShowTextAligned(0, datas[19], posleft + 280, postoption, 0);
                     postoption -= linefhead * 1.5f;
-                    if (datas[47] == "1") cb.Esenatextoalineado(0, "X", posleft + 234, postoption, 0);
-                    if (datas[48] == "1") cb.Esenatextoalineado(0, "X", posleft + 334, postoption, 0);
-                    if (datas[49] == "1") cb.Esenatextoalineado(0, "X", posleft + 434, postoption, 0);
-                    cb.Esenatextoalineado(0, datas[20], posleft + 215, postoption - 18, 0);
-                    cb.Esenatextoalineado(0, datas[21], posleft + 382, postoption - 18, 0);
+                    if (datas[47] == "1") cb.ShowTextAligned(0, "X", posleft + 234, postoption, 0);
+                    if (datas[48] == "1") cb.ShowTextAligned(0, "X", posleft + 334, postoption, 0);
+                    if (datas[49] == "1") cb.ShowTextAligned(0, "X", posleft + 434, postoption, 0);
+                    cb.ShowTextAligned(0, datas[20], posleft + 215, postoption - 18, 0);
+                    cb.ShowTextAligned(0, datas[21], posleft + 382, postoption - 18, 0);
                     postoption -= linefhead * 3.5f;
                     cb.SetFontAndSize(bf_b, 9.0f);
-                    cb.Esenatextoalineado(0, datas[22], posleft + 5, postoption, 0);
-                    cb.Esenatextoalineado(0, datas[23], posleft + 5, postoption - 9, 0);
+                    cb.ShowTextAligned(0, datas[22], posleft + 5, postoption, 0);
+                    cb.ShowTextAligned(0, datas[23], posleft + 5, postoption - 9, 0);
                     postoption -= linefhead * 7.8f;
-                    cb.Esenatextoalineado(0, datas[29], posleft + 125, postoption, 0);
-                    cb.Esenatextoalineado(0, datas[30], posleft + 5, postoption - 11, 0);
-                    cb.Esenatextoalineado(0, datas[31], posleft + 435, postoption - 8, 0);
+                    cb.ShowTextAligned(0, datas[29], posleft + 125, postoption, 0);
+                    cb.ShowTextAligned(0, datas[30], posleft + 5, postoption - 11, 0);
+                    cb.ShowTextAligned(0, datas[31], posleft + 435, postoption - 8, 0);
 
                     
 
@@ -345,23 +345,23 @@ namespace GarveMex
                     daasa[d_aa] = daasa[d_aa].Replace("-", "");
                     daasa[d_aa] = daasa[d_aa].Replace(".", "");
                     daasa[d_aa] = daasa[d_aa].Replace(",", "");
-                    if (daasa[d_aa].Length > 6) cb.Esenatextoalineado(0, daasa[d_aa].Substring(daasa[d_aa].Length - 7, 1), posleft, postoption, 0);
+                    if (daasa[d_aa].Length > 6) cb.ShowTextAligned(0, daasa[d_aa].Substring(daasa[d_aa].Length - 7, 1), posleft, postoption, 0);
                     posleft += posfrigth;
-                    if (daasa[d_aa].Length > 5) cb.Esenatextoalineado(0, daasa[d_aa].Substring(daasa[d_aa].Length - 6, 1), posleft, postoption, 0);
+                    if (daasa[d_aa].Length > 5) cb.ShowTextAligned(0, daasa[d_aa].Substring(daasa[d_aa].Length - 6, 1), posleft, postoption, 0);
                     posleft += posfrigth;
-                    if (daasa[d_aa].Length > 4) cb.Esenatextoalineado(0, daasa[d_aa].Substring(daasa[d_aa].Length - 5, 1), posleft, postoption, 0);
+                    if (daasa[d_aa].Length > 4) cb.ShowTextAligned(0, daasa[d_aa].Substring(daasa[d_aa].Length - 5, 1), posleft, postoption, 0);
                     posleft += posfrigth;
-                    if (daasa[d_aa].Length > 3) cb.Esenatextoalineado(0, daasa[d_aa].Substring(daasa[d_aa].Length - 4, 1), posleft, postoption, 0);
+                    if (daasa[d_aa].Length > 3) cb.ShowTextAligned(0, daasa[d_aa].Substring(daasa[d_aa].Length - 4, 1), posleft, postoption, 0);
                     posleft += posfrigth;
-                    if (daasa[d_aa].Length > 2) cb.Esenatextoalineado(0, daasa[d_aa].Substring(daasa[d_aa].Length - 3, 1), posleft, postoption, 0);
+                    if (daasa[d_aa].Length > 2) cb.ShowTextAligned(0, daasa[d_aa].Substring(daasa[d_aa].Length - 3, 1), posleft, postoption, 0);
                     posleft += posfrigth;
-                    if (daasa[d_aa].Length > 1) cb.Esenatextoalineado(0, daasa[d_aa].Substring(daasa[d_aa].Length - 2, 1), posleft, postoption, 0);
+                    if (daasa[d_aa].Length > 1) cb.ShowTextAligned(0, daasa[d_aa].Substring(daasa[d_aa].Length - 2, 1), posleft, postoption, 0);
                     posleft += posfrigth;
-                    if (daasa[d_aa].Length > 0) cb.Esenatextoalineado(0, daasa[d_aa].Substring(daasa[d_aa].Length - 1, 1), posleft, postoption, 0);
+                    if (daasa[d_aa].Length > 0) cb.ShowTextAligned(0, daasa[d_aa].Substring(daasa[d_aa].Length - 1, 1), posleft, postoption, 0);
                     posleft += 130;
 
                     if (daasa[16] == "1") //operador sra= 16
-                        cb.Esenatextoalineado(0, "XX", posleft, postoption, 0);
+                        cb.ShowTextAligned(0, "XX", posleft, postoption, 0);
 
                     posleft += 50;
                     posfrigth += 2.3f;
@@ -371,38 +371,38 @@ namespace GarveMex
                     daasa[d_aas] = daasa[d_aas].Replace("-", "");
                     daasa[d_aas] = daasa[d_aas].Replace(".", "");
                     daasa[d_aas] = daasa[d_aas].Replace(",", "");
-                    if (daasa[d_aas].Length > 8) cb.Esenatextoalineado(0, daasa[d_aas].Substring(daasa[d_aas].Length - 9, 1), posleft, postoption, 0);
+                    if (daasa[d_aas].Length > 8) cb.ShowTextAligned(0, daasa[d_aas].Substring(daasa[d_aas].Length - 9, 1), posleft, postoption, 0);
                     posleft += posfrigth;
-                    if (daasa[d_aas].Length > 7) cb.Esenatextoalineado(0, daasa[d_aas].Substring(daasa[d_aas].Length - 8, 1), posleft, postoption, 0);
+                    if (daasa[d_aas].Length > 7) cb.ShowTextAligned(0, daasa[d_aas].Substring(daasa[d_aas].Length - 8, 1), posleft, postoption, 0);
                     posleft += posfrigth;
-                    if (daasa[d_aas].Length > 6) cb.Esenatextoalineado(0, daasa[d_aas].Substring(daasa[d_aas].Length - 7, 1), posleft, postoption, 0);
+                    if (daasa[d_aas].Length > 6) cb.ShowTextAligned(0, daasa[d_aas].Substring(daasa[d_aas].Length - 7, 1), posleft, postoption, 0);
                     posleft += posfrigth;
-                    if (daasa[d_aas].Length > 5) cb.Esenatextoalineado(0, daasa[d_aas].Substring(daasa[d_aas].Length - 6, 1), posleft, postoption, 0);
+                    if (daasa[d_aas].Length > 5) cb.ShowTextAligned(0, daasa[d_aas].Substring(daasa[d_aas].Length - 6, 1), posleft, postoption, 0);
                     posleft += posfrigth;
-                    if (daasa[d_aas].Length > 4) cb.Esenatextoalineado(0, daasa[d_aas].Substring(daasa[d_aas].Length - 5, 1), posleft, postoption, 0);
+                    if (daasa[d_aas].Length > 4) cb.ShowTextAligned(0, daasa[d_aas].Substring(daasa[d_aas].Length - 5, 1), posleft, postoption, 0);
                     posleft += posfrigth;
-                    if (daasa[d_aas].Length > 3) cb.Esenatextoalineado(0, daasa[d_aas].Substring(daasa[d_aas].Length - 4, 1), posleft, postoption, 0);
+                    if (daasa[d_aas].Length > 3) cb.ShowTextAligned(0, daasa[d_aas].Substring(daasa[d_aas].Length - 4, 1), posleft, postoption, 0);
                     posleft += posfrigth;
-                    if (daasa[d_aas].Length > 2) cb.Esenatextoalineado(0, daasa[d_aas].Substring(daasa[d_aas].Length - 3, 1), posleft, postoption, 0);
+                    if (daasa[d_aas].Length > 2) cb.ShowTextAligned(0, daasa[d_aas].Substring(daasa[d_aas].Length - 3, 1), posleft, postoption, 0);
                     posleft += posfrigth;
-                    if (daasa[d_aas].Length > 1) cb.Esenatextoalineado(0, daasa[d_aas].Substring(daasa[d_aas].Length - 2, 1), posleft, postoption, 0);
+                    if (daasa[d_aas].Length > 1) cb.ShowTextAligned(0, daasa[d_aas].Substring(daasa[d_aas].Length - 2, 1), posleft, postoption, 0);
                     posleft += posfrigth;
-                    if (daasa[d_aas].Length > 0) cb.Esenatextoalineado(0, daasa[d_aas].Substring(daasa[d_aas].Length - 1, 1), posleft, postoption, 0);
+                    if (daasa[d_aas].Length > 0) cb.ShowTextAligned(0, daasa[d_aas].Substring(daasa[d_aas].Length - 1, 1), posleft, postoption, 0);
                     postoption -= linefhead * 1.9f;
-                    cb.Esenatextoalineado(0, daasa[1] + " " + daasa[2] + " " + daasa[6] + " " + daasa[7], 50, postoption, 0);//nombre de quien recibe
-                    cb.Esenatextoalineado(0, daasa[3], posleft - 250, postoption, 0);
+                    cb.ShowTextAligned(0, daasa[1] + " " + daasa[2] + " " + daasa[6] + " " + daasa[7], 50, postoption, 0);//nombre de quien recibe
+                    cb.ShowTextAligned(0, daasa[3], posleft - 250, postoption, 0);
                     postoption -= linefhead * 1.2f;
                     posleft = 40;
                     string campo4 = daasa[4];
-                    cb.Esenatextoalineado(0, campo4 + "  " + daasa[10] + "  " + daasa[11] + "  " + daasa[13], posleft + 25, postoption, 0);
-                    cb.Esenatextoalineado(0, daasa[14] + "  " + daasa[21], posleft + 470, postoption, 0);
+                    cb.ShowTextAligned(0, campo4 + "  " + daasa[10] + "  " + daasa[11] + "  " + daasa[13], posleft + 25, postoption, 0);
+                    cb.ShowTextAligned(0, daasa[14] + "  " + daasa[21], posleft + 470, postoption, 0);
 
                     if (Vercionestudiantyl)
                     {
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(bf_c, 17f);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (newWidth - 420), (newHeight - 52), 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (newWidth - 220), (newHeight - 52), 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (newWidth - 420), (newHeight - 52), 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (newWidth - 220), (newHeight - 52), 90);
                     }
                     if (!datasalidasyactivado)
                         cb.SetFontAndSize(bf_b, 170);
@@ -433,7 +433,7 @@ namespace GarveMex
                         cb.BeginText();
                         postoption -= linefhead * 7.8f;
                         posleft = 50;
-                        cb.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posleft, postoption, 0);//--- name 
+                        cb.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posleft, postoption, 0);//--- name 
                         //LINECANTIDAD#2
                         dsaoc = 425; //-angular
                         towordlen = postoption;
@@ -444,23 +444,23 @@ namespace GarveMex
                         datas[d_s] = datas[d_s].Replace(".", "");
                         datas[d_s] = datas[d_s].Replace(",", "");
                         cb.SetFontAndSize(bf_b, 10.0f);
-                        if (datas[d_s].Length > 8) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 9, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 8) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 9, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 7) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 8, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 7) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 8, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 6) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 7, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 6) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 7, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 5) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 6, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 5) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 6, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 4) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 5, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 4) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 5, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 3) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 4, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 3) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 4, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 2) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 3, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 2) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 3, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 1) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 2, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 1) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 2, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 0) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 1, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 0) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 1, 1), dsaoc, towordlen, 0);
                         cb.SetFontAndSize(bf_b, 8.0f);
                         postoption -= linefhead * 1.2f;
          
@@ -485,15 +485,15 @@ namespace GarveMex
                             {
                                 
                                 posleft = acm;
-                                if (datas2[newq] != null) cb.Esenatextoalineado(0, datas2[newq], posleft, postoption, 0);
+                                if (datas2[newq] != null) cb.ShowTextAligned(0, datas2[newq], posleft, postoption, 0);
                                 posleft += pos[0];
-                                if (datas2[newq + 1] != null) cb.Esenatextoalineado(0, datas2[newq + 1], posleft, postoption, 0);
+                                if (datas2[newq + 1] != null) cb.ShowTextAligned(0, datas2[newq + 1], posleft, postoption, 0);
                                 posleft += pos[1];
-                                if (datas2[newq + 2] != null) cb.Esenatextoalineado(0, datas2[newq + 2], posleft, postoption, 0);
+                                if (datas2[newq + 2] != null) cb.ShowTextAligned(0, datas2[newq + 2], posleft, postoption, 0);
                                 posleft += pos[2];
-                                if (datas2[newq + 3] != null) { cb.Esenatextoalineado(2, datas2[newq + 3], posleft, postoption, 0); ad += aut.tranformacadeadouble(datas2[newq + 3]); }
+                                if (datas2[newq + 3] != null) { cb.ShowTextAligned(2, datas2[newq + 3], posleft, postoption, 0); ad += aut.tranformacadeadouble(datas2[newq + 3]); }
                                 posleft += pos[3];
-                                if (datas2[newq + 4] != null) { cb.Esenatextoalineado(2, datas2[newq + 4], posleft, postoption, 0); pll += aut.tranformacadeadouble(datas2[newq + 4]); }
+                                if (datas2[newq + 4] != null) { cb.ShowTextAligned(2, datas2[newq + 4], posleft, postoption, 0); pll += aut.tranformacadeadouble(datas2[newq + 4]); }
                                 if (newposx > 37) break;
                                 postoption -= linefhead * 1.2f;
                             }
@@ -501,8 +501,8 @@ namespace GarveMex
 
                         }
                         postoption = 40;
-                        cb.Esenatextoalineado(2, aut.FormatNumeroComayCent( ad.ToString(),5), ((587) - pos[3]), postoption, 0);
-                        cb.Esenatextoalineado(2, aut.FormatNumeroComayCent( pll.ToString(),5), (587), postoption, 0);
+                        cb.ShowTextAligned(2, aut.FormatNumeroComayCent( ad.ToString(),5), ((587) - pos[3]), postoption, 0);
+                        cb.ShowTextAligned(2, aut.FormatNumeroComayCent( pll.ToString(),5), (587), postoption, 0);
                         if (newposy < (datas2.Length / canitdad1)) jandry = true;
                         cb.EndText();
            
@@ -512,15 +512,15 @@ namespace GarveMex
                           datasalidasyactivado=true;
                           cb.SetFontAndSize(bf_c, 17f);
                           cb.BeginText();
-                          cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (newWidth - 420), (newHeight - 52), 90);
-                          cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (newWidth - 220), (newHeight - 52), 90);
+                          cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (newWidth - 420), (newHeight - 52), 90);
+                          cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (newWidth - 220), (newHeight - 52), 90);
                           cb.EndText();
                       }
                       if (!datasalidasyactivado)
                       {
                           cb.SetFontAndSize(bf_b, 170.0f);
                           cb.BeginText();
-                          cb.Esenatextoalineado(2, "VOID", (newWidth - 20), (newHeight - 352), 0);
+                          cb.ShowTextAligned(2, "VOID", (newWidth - 20), (newHeight - 352), 0);
                           cb.EndText();
                       }
 
@@ -562,7 +562,7 @@ namespace GarveMex
                         cb.BeginText();
                         postoption -= linefhead * 7.8f;
                         posleft = 50;
-                        cb.Esenatextoalineado(0, datas[2] + " " + datas[4] + " " + datas[3], posleft, postoption, 0);//--- name 
+                        cb.ShowTextAligned(0, datas[2] + " " + datas[4] + " " + datas[3], posleft, postoption, 0);//--- name 
                         //LINECANTIDAD#2
                         posfrigth -= 0.28f;
                         dsaoc = 429; //-angular
@@ -574,23 +574,23 @@ namespace GarveMex
                         datas[d_s] = datas[d_s].Replace(".", "");
                         datas[d_s] = datas[d_s].Replace(",", "");
                         cb.SetFontAndSize(bf_b, 10.0f);
-                        if (datas[d_s].Length > 8) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 9, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 8) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 9, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 7) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 8, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 7) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 8, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 6) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 7, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 6) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 7, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 5) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 6, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 5) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 6, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 4) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 5, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 4) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 5, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 3) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 4, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 3) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 4, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 2) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 3, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 2) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 3, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 1) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 2, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 1) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 2, 1), dsaoc, towordlen, 0);
                         dsaoc += posfrigth;
-                        if (datas[d_s].Length > 0) cb.Esenatextoalineado(0, datas[d_s].Substring(datas[d_s].Length - 1, 1), dsaoc, towordlen, 0);
+                        if (datas[d_s].Length > 0) cb.ShowTextAligned(0, datas[d_s].Substring(datas[d_s].Length - 1, 1), dsaoc, towordlen, 0);
                         cb.SetFontAndSize(bf_b, 8.0f);
                         postoption -= linefhead * 1.2f;
                         postoption -= 67;
@@ -611,19 +611,19 @@ namespace GarveMex
                             if (datas3[f] == dt.DSP)
                             {
                                 posleft = acm;
-                                cb.Esenatextoalineado(0, datas3[f + 1], posleft, postoption, 0);
+                                cb.ShowTextAligned(0, datas3[f + 1], posleft, postoption, 0);
                                 posleft += pos[0];
-                                cb.Esenatextoalineado(0, datas3[f + 2], posleft, postoption, 0);
+                                cb.ShowTextAligned(0, datas3[f + 2], posleft, postoption, 0);
                                 posleft += pos[1];
-                                cb.Esenatextoalineado(0, datas3[f + 3], posleft, postoption, 0);
+                                cb.ShowTextAligned(0, datas3[f + 3], posleft, postoption, 0);
                                 posleft += pos[2] + 3;
                                 {
-                                    cb.Esenatextoalineado(2, datas3[f + 4], posleft, postoption, 0);
+                                    cb.ShowTextAligned(2, datas3[f + 4], posleft, postoption, 0);
                                     ad += aut.tranformacadeadouble(datas3[f + 4]);
                                 }
                                 posleft += pos[3] + 3;
                                 {
-                                    cb.Esenatextoalineado(2, datas3[f + 5], posleft, postoption, 0);
+                                    cb.ShowTextAligned(2, datas3[f + 5], posleft, postoption, 0);
                                     pll += aut.tranformacadeadouble(datas3[f + 5]);
                                 }
                                 newposx++;
@@ -634,8 +634,8 @@ namespace GarveMex
                             }
                         }
                         postoption = 60;
-                        cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(ad.ToString(),5), ((586) - pos[3]), postoption, 0);
-                        cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(pll.ToString(), 5), (587), postoption, 0);
+                        cb.ShowTextAligned(2, aut.FormatNumeroComayCent(ad.ToString(),5), ((586) - pos[3]), postoption, 0);
+                        cb.ShowTextAligned(2, aut.FormatNumeroComayCent(pll.ToString(), 5), (587), postoption, 0);
                         newposyx += 1;
                         if (newposz < aks) jandry = true;
                         cb.EndText();
@@ -645,8 +645,8 @@ namespace GarveMex
                             datasalidasyactivado = true;
                             cb.SetFontAndSize(bf_c, 17.0f);
                             cb.BeginText();
-                            cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (newWidth - 420), (newHeight - 52), 90);
-                            cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (newWidth - 220), (newHeight - 52), 90);
+                            cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (newWidth - 420), (newHeight - 52), 90);
+                            cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", (newWidth - 220), (newHeight - 52), 90);
                             cb.EndText();
                         }
                         if (!datasalidasyactivado)

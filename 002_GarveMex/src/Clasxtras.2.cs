@@ -76,42 +76,42 @@ startX -= 440;
 
 cb.BeginText();
 cb.SetFontAndSize(fb, 9);
-  cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[12], startX, startY, 0);
+  cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[12], startX, startY, 0);
 cb.EndText();
 startX += 30;
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[13], startX, startY, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[13], startX, startY, 0);
 cb.EndText();
 startX += 40;
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[14], startX + 10, startY, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[14], startX + 10, startY, 0);
 cb.EndText();
 startX += 74;
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[21], startX - 5, startY, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[21], startX - 5, startY, 0);
 cb.EndText();
 startX += 30;
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[16], startX, startY, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[16], startX, startY, 0);
 cb.EndText();
 startX += 40;
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[15], startX, startY, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[15], startX, startY, 0);
 cb.EndText();
 yb -= 490;
 xb -= 115;
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[24] + "  " + heding[23] + "  " + heding[22] + "  " + heding[29], yb, xb, 0);
 cb.EndText();
 yb += 199;
 xb -= 2;
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[10], yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[10], yb, xb, 0);
 cb.EndText();
 // 12.1 * 1.65 ≈ 19.97 points, one line of the template's address block.
 xb -= fontsUp * 1.65f;
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[11], yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[11], yb, xb, 0);
 cb.EndText();
 
 // The name is wrapped into 30-character lines, each 9 points below the last. A 75-character value
@@ -121,25 +121,25 @@ string sCompletes = heding[4] + " " + heding[5];
 yb = 40;
 cb.BeginText();
 if (sCompletes.Length <= 30)
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, sCompletes, yb, xb, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, sCompletes, yb, xb, 0);
 if (sCompletes.Length > 30)
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(0, 30), yb, xb, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(0, 30), yb, xb, 0);
 if (sCompletes.Length <= 60 && sCompletes.Length > 30)
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(30), yb, xb - 9, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(30), yb, xb - 9, 0);
 if (sCompletes.Length > 60)
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(30, 30), yb, xb - 9, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(30, 30), yb, xb - 9, 0);
 if (sCompletes.Length <= 90 && sCompletes.Length > 60)
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(60), yb, xb - 18, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(60), yb, xb - 18, 0);
 if (sCompletes.Length > 90)
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(60, 30), yb, xb - 18, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(60, 30), yb, xb - 18, 0);
 if (sCompletes.Length > 90 && sCompletes.Length < 120)
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(90), yb, xb - 27, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(90), yb, xb - 27, 0);
 if (sCompletes.Length > 130)
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(90, 35), yb, xb - 27, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(90, 35), yb, xb - 27, 0);
 cb.EndText();
 xb -= 27;
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[6] + "-" + heding[83], yb + 203, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[6] + "-" + heding[83], yb + 203, xb, 0);
 cb.EndText();
  xb -= 22;
 // This block wraps at 40 characters with the same 9-point step. Up to 100 characters, the second
@@ -147,23 +147,23 @@ cb.EndText();
 sCompletes = heding[7] + "  " + heding[8];
 cb.BeginText();
 if (sCompletes.Length <= 40)
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, sCompletes, yb, xb, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, sCompletes, yb, xb, 0);
 if (sCompletes.Length > 40)
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(0, 40), yb, xb, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(0, 40), yb, xb, 0);
 if (sCompletes.Length <= 100 && sCompletes.Length > 40)
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(40), yb, xb - 9, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(40), yb, xb - 9, 0);
 if (sCompletes.Length > 100)
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(40, 40), yb, xb - 9, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, sCompletes.Substring(40, 40), yb, xb - 9, 0);
 cb.EndText();
 cb.BeginText();
 yb = 45;
 xb -= 38;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[9], yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[9], yb, xb, 0);
 cb.EndText();
 yb = 315;
 xb += 40;
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[2], yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[2], yb, xb, 0);
 cb.EndText();
 yb += 4;
 cb.BeginText();
@@ -171,36 +171,36 @@ cb.BeginText();
 // 4-7, so "12345678" prints "1234" here, and Remove(0, 3) below prints "45678". A shorter value
 // leaves both spots empty.
 if (heding[26].Length >= 8)
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[26].Remove(4, 4), yb + 20, xb, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[26].Remove(4, 4), yb + 20, xb, 0);
 cb.EndText();
 yb += 25;
 cb.BeginText();
 if (heding[26].Length >= 8)
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[26].Remove(0, 3), yb + 20, xb, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[26].Remove(0, 3), yb + 20, xb, 0);
 cb.EndText();
 
 xb -= fontsUp * 2;
 yb -= 15;
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[17], yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[17], yb, xb, 0);
 cb.EndText();
 yb += 30;
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[18], yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[18], yb, xb, 0);
 cb.EndText();
 yb += 30;
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[19], yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[19], yb, xb, 0);
 cb.EndText();
 xb -= fontsUp * 1.6f;
 yb -= 75;
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[20], yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[20], yb, xb, 0);
 cb.EndText();
 
 xb -= fontsUp * 1.6f;
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, heding[27], yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[27], yb, xb, 0);
 cb.EndText();
 yb -= 88;
 xb += fontsUp * 1.9f;
@@ -213,7 +213,7 @@ if (datas[30] == "1")
         // none was.
         cb.SetFontAndSize(fb, 10);
         cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", yb, xb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", yb, xb, 0);
         cb.EndText();
         cb.SetFontAndSize(fb, 8.5f);
     }
@@ -222,7 +222,7 @@ if (datas[30] == "0")
     {
         cb.SetFontAndSize(fb, 10);
         cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", yb, xb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", yb, xb, 0);
         cb.EndText();
         cb.SetFontAndSize(fb, 8.5f);
     }
@@ -235,7 +235,7 @@ if (datas[36] == "1")
     {
         cb.SetFontAndSize(fb, 10);
         cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", yb, xb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", yb, xb, 0);
         cb.EndText();
         cb.SetFontAndSize(fb, 8.5f);
     }
@@ -245,7 +245,7 @@ if (datas[31] == "1")
     {
         cb.SetFontAndSize(fb, 10);
         cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", yb, xb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", yb, xb, 0);
         cb.EndText();
         cb.SetFontAndSize(fb, 8.5f);
     }
@@ -254,7 +254,7 @@ if (datas[31] == "0")
     {
         cb.SetFontAndSize(fb, 10);
         cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", yb, xb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", yb, xb, 0);
         cb.EndText();
         cb.SetFontAndSize(fb, 8.5f);
     }
@@ -263,7 +263,7 @@ if (datas[32] == "1")
     {
         cb.SetFontAndSize(fb, 10);
         cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", yb, xb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", yb, xb, 0);
         cb.EndText();
         cb.SetFontAndSize(fb, 8.5f);
     }
@@ -272,7 +272,7 @@ if (datas[32] == "0")
     {
         cb.SetFontAndSize(fb, 10);
         cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", yb, xb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", yb, xb, 0);
         cb.EndText();
         cb.SetFontAndSize(fb, 8.5f);
     }
@@ -285,48 +285,48 @@ yb = lx - 136;
  xb -= fontsUp * 1f;
 
 cb.BeginText();
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1] + "456", 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1] + "456", 8), yb, xb, 0);
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 yb += 92 + 1;
 
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 yb -= 92 + 1;
 xb += 2;
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 yb += 92 + 1;
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 yb -= 92 + 1;
 xb -= 2;
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * 0.95f;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 yb += 92 +1;
 // One-point nudges like this one, and the 2-point ones above, keep the amounts on the template's
 // printed lines. They accumulate, so changing one shifts every row that follows.
@@ -335,78 +335,78 @@ xb++;
 // 10.285.
 float dxx = 0.9f; // con  ese valor se cambia tamaño de  rreglon
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 yb -= 92 + 1;
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 yb += 92 + 1;
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 yb -= 92 + 1;
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 yb += 92 + 1;
 dxx = 0.85f; // con  ese valor se cambia tamaño de  rreglon
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 yb -= 92 + 1;
 
 
 dxx = 0.9f;
 xb--;
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 yb += 92 + 1;
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 yb -= 92 + 1;
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 yb += 92 + 1;
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * dxx;
-cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 cb.EndText();
  cb.BeginText();
 if (empreessav)
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.Company, lx - 50, height - height + 2, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.Company, lx - 50, height - height + 2, 0);
 cb.EndText();
 // A student licence sets the activation flag, which keeps the VOID stamp below off. The flag is
 // not a local, so it stays true after this call returns.
@@ -415,8 +415,8 @@ if (Vercionestudiantyl)
     datasalidasyactivado = true;
     cb.SetFontAndSize(fb2, 17);
     cb.BeginText();
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lx - 420, height - 52, 90);
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lx - 220, height - 52, 90);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lx - 420, height - 52, 90);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lx - 220, height - 52, 90);
     cb.EndText();
 
 }
@@ -426,7 +426,7 @@ if (!datasalidasyactivado)
 {
     cb.SetFontAndSize(fb, 170);
     cb.BeginText();
-    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "VOID", lx - 20, height - 352, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "VOID", lx - 20, height - 352, 0);
     cb.EndText();
 }
 document.Close();
@@ -504,11 +504,11 @@ cb.SetFontAndSize(fb, 8.5f);
       // The X is drawn at size 10, then the size goes back to 8.5 for the value printed on the
       // same row.
       cb.SetFontAndSize(fb, 10f); cb.BeginText();
-      cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+      cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
   }
   xb = lx - 260;
   cb.BeginText();
-       cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0); cb.EndText();
+       cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0); cb.EndText();
 
        // The list below uses a row pitch of 12.85 points (12.1 + 0.75). Each row marks the left
        // box at PP = lx - 557 when datas[1] is "1" and prints the value at lx - 260.
@@ -518,90 +518,90 @@ cb.SetFontAndSize(fb, 8.5f);
   if (datas[1] == "1") // posicion recepcion a
   {
       cb.SetFontAndSize(fb, 10f); cb.BeginText();
-      cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+      cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
   }
   cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0); cb.EndText();
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0); cb.EndText();
 
         yb -= fontsUp;
 
         if (datas[1] == "1") // posicion recepcion b
         {
             cb.SetFontAndSize(fb, 10f); cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         } cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0); cb.EndText();
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0); cb.EndText();
 
         yb -= fontsUp;
         if (datas[1] == "1") // posicion recepcion c
         {
             cb.SetFontAndSize(fb, 10f); cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         } cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0); cb.EndText();
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0); cb.EndText();
         yb -= fontsUp;
         if (datas[1] == "1") 
         {
             cb.SetFontAndSize(fb, 10f); cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         } cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0); cb.EndText();
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0); cb.EndText();
         yb -= fontsUp;
 
         if (datas[1] == "1")// posicion recepcion f 
         {
             cb.SetFontAndSize(fb, 10f); cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         } cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0);
        cb.EndText();
         yb -= fontsUp;
         if (datas[1] == "1") // posicion recepcion g
         {
             cb.SetFontAndSize(fb, 10f); cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         }  cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0);
        cb.EndText();
         yb -= fontsUp;
         if (datas[1] == "1") // posicion recepcion h
         {
             cb.SetFontAndSize(fb, 10f); cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         }  cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0);
        cb.EndText();
         yb -= fontsUp;
         if (datas[1] == "1") // posicion recepcion i
         {
             cb.SetFontAndSize(fb, 10f); cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         } cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0);
        cb.EndText();
         yb -= fontsUp;
         if (datas[1] == "1") // posicion recepcion j
         {
             cb.SetFontAndSize(fb, 10f); cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         } cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0);
        cb.EndText();
         yb -= fontsUp;
         if (datas[1] == "1") // posicion recepcion k
         {
             cb.SetFontAndSize(fb, 10f); cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         } cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0);
        cb.EndText();
         yb -= fontsUp;
         if (datas[1] == "1") // posicion recepcion l
         {
             cb.SetFontAndSize(fb, 10f); cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", PP, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         } cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, datas[1], xb, yb, 0);
         cb.EndText();
         // destino consignatario
         yb -= fontsUp + 49 ;
@@ -610,13 +610,13 @@ cb.SetFontAndSize(fb, 8.5f);
         {
             cb.SetFontAndSize(fb, 10f);
             cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         } xb += 39;
         if (datas[1] == "1") // posicion destino cons  c, d
         {
             cb.SetFontAndSize(fb, 10f);
             cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         }
 // alineando los siguiente textos
          xb = lx - 557;
@@ -628,37 +628,37 @@ cb.SetFontAndSize(fb, 8.5f);
         {
             cb.SetFontAndSize(fb, 10f);
             cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         }       yb -= fontsUp;
          if (datas[1] == "1") // posicion destino cons f
         {
             cb.SetFontAndSize(fb, 10f);
             cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         }  yb -= fontsUp;
         if (datas[1] == "1") // posicion destino cons g
         {
             cb.SetFontAndSize(fb, 10f);
             cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         }  yb -= fontsUp;
         if (datas[1] == "1") // posicion destino cons h
         {
             cb.SetFontAndSize(fb, 10f);
             cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         }  yb -= fontsUp;
         if (datas[1] == "1") // posicion destino cons i
         {
             cb.SetFontAndSize(fb, 10f);
             cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         }  yb -= fontsUp;
         if (datas[1] == "1") // posicion destino cons j
         {
             cb.SetFontAndSize(fb, 10f);
             cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, "X", xb, yb, 0); cb.EndText(); cb.SetFontAndSize(fb, 8.5f);
         } yb -= fontsUp;
          fontsUp -= 4.9f;
 //----------------------------------------------
@@ -667,116 +667,116 @@ cb.SetFontAndSize(fb, 8.5f);
          yb -= 51;
          //-------------
          cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
         yb -= fontsUp;
        cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
         xb += 94;
         yb -= fontsUp;
        cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
         xb -= 94;
        // Gaps between groups of rows are multiples of the row pitch: 1.69 * 12.85 ≈ 21.7 points
        // here, with 0.89 ≈ 11.4 and 1.6 ≈ 20.6 further down.
        yb -= fontsUp * 1.69f;
        cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
         yb -= fontsUp;
        cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
         xb += 94;
        yb -= fontsUp * 0.89f;
         cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
        yb -= fontsUp * 1.6f;
        cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
         xb -= 94;
        yb -= fontsUp * 2f;
        // From here on, rows step by 11.95 points (12.85 - 0.9).
        fontsUp -= 0.9f;
         cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
        yb -= fontsUp;
        cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
        yb -= fontsUp;
        cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
         xb += 94;
         yb -= fontsUp;
         cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
         yb -= fontsUp;
        cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
         yb -= fontsUp;
        cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
         cb.BeginText();
         // This amount goes on the same row, 296 points to the left and 2 points lower, for a field
         // outside the two amount columns. The later one uses 176 points.
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb - 296, yb -2, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb - 296, yb -2, 0);
        cb.EndText();
         xb -= 94;
         yb -= fontsUp;
         cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
         xb += 94;
                yb -= fontsUp;
         cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
         cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb - 176, yb -2, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb - 176, yb -2, 0);
        cb.EndText();
         yb -= fontsUp;
         cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
        yb -= fontsUp * 2;
        xb -= 94;
        cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
        yb -= fontsUp;
        cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
         xb += 94;
                yb -= fontsUp;
        cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb, yb, 0);
        cb.EndText();
         yb -= fontsUp;
        cb.BeginText();
-        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb , yb, 0);
+        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), xb , yb, 0);
        cb.EndText();
         cb.BeginText();
         if (empreessav)
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ca.Company, lx - 50, height - height + 2, 0);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.Company, lx - 50, height - height + 2, 0);
         cb.EndText();
         if (Vercionestudiantyl)
         {
             datasalidasyactivado = true;
             cb.SetFontAndSize(fb2, 17);
             cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lx - 420, height - 52, 90);
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lx - 220, height - 52, 90);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lx - 420, height - 52, 90);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lx - 220, height - 52, 90);
             cb.EndText();
 
         }
@@ -785,8 +785,8 @@ cb.SetFontAndSize(fb, 8.5f);
             datasalidasyactivado = true;
             cb.SetFontAndSize(fb2, 17);
             cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lx - 420, height - 52, 90);
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lx - 220, height - 52, 90);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lx - 420, height - 52, 90);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", lx - 220, height - 52, 90);
             cb.EndText();
 
         }
@@ -795,7 +795,7 @@ cb.SetFontAndSize(fb, 8.5f);
         {
             cb.SetFontAndSize(fb, 170);
             cb.BeginText();
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "VOID", lx - 20, height - 352, 0);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "VOID", lx - 20, height - 352, 0);
             cb.EndText();
         }
         document.Close();

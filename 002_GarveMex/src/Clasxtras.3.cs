@@ -84,157 +84,157 @@ namespace GarveMex
                 alemY -= 82;
                 // Every amount is read from datas[1]. A null array, or one with fewer than two
                 // entries, throws, and the method returns false.
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 alemY -= espalinea * 0.95f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 alemY -= espalinea * 2.8f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0); //#3
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0); //#3
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 alemY -= espalinea * 2.8f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem7, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 alemY -= espalinea * 1.2f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0); //#4
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wemx, alemY, 0); //#4
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 alemY -= espalinea * 2.4f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0); //#4.1 derecha
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0); //#4.1 derecha
 
                 // Saved so the right-hand column further down can restart from this row after the
                 // left column has moved on.
                 float balemy = alemY;
                 alemY -= espalinea * 0.95f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0); //#4.2 derecha
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0); //#4.2 derecha
                 alemY -= espalinea * 2f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0); //5
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0); //5
                 alemY -= espalinea * 3f;
 
                 //Decoracion
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); //#5.1 derecha
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); //#5.1 derecha
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); //#5.2 derecha
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); //#5.2 derecha
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); //#5.3 derecha
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); //#5.3 derecha
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); //#5.4 derecha a
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); //#5.4 derecha a
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0); //#5.4 derecha b
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0); //#5.4 derecha b
                 alemY -= espalinea * 5f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); ; //#6.1 derecha
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); ; //#6.1 derecha
                 alemY -= espalinea * 0.92f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); //#6.2 derecha
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); //#6.2 derecha
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); //#6.3 derecha
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); //#6.3 derecha
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); //#6.4 derecha
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0); //#6.4 derecha
                 alemY -= espalinea * 0.95f;
                 // Raised one point for this field only. The running alemY is not changed.
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY + 1, 0); //#7 derecha //total
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY + 1, 0); //#7 derecha //total
                 alemY -= espalinea * 0.95f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0); //#7 derecha2
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0); //#7 derecha2
                 // Jump back to the row saved after item 4.1 so this second column lines up with
                 // the left one. Three rows down puts it at balemy - 36.3.
                 alemY = balemy;
                 alemY -= espalinea * 3f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0);
                 alemY -= espalinea * 0.95f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 alemY -= espalinea * 4f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0); ;
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0); ;
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0); ;
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0); ;
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0); ;
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0); ;
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0); ;
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8 - 100f, alemY, 0); ;
                 alemY -= espalinea * 0.88f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0); ;
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0); ;
                 alemY -= espalinea * 0.88f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 alemY -= espalinea * 1.5f; //proxima seccion
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 alemY -= espalinea * 4.7f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
                 alemY -= espalinea * 2f;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0);
                 alemY -= espalinea;
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0);
                 alemY -= espalinea;
                 //#9.1 beginning
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX - 100f, alemY, 0);
                 cb.EndText();
                 cb.BeginText();
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
                 cb.EndText();
                 alemY -= espalinea;
                 //#10.2 beginning
                 cb.BeginText();
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), alemX, alemY, 0);
                 cb.EndText();
 
                 // Climb back 5.9 rows (71.39 points) to start the right-hand column of this
@@ -242,34 +242,34 @@ namespace GarveMex
                 // it.
                 alemY += espalinea * 5.9f;
                 cb.BeginText();
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 cb.EndText();
                 alemY -= espalinea;
                 cb.BeginText();
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 cb.EndText();
                 alemY -= espalinea;
                 cb.BeginText();
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 cb.EndText();
                 alemY -= espalinea;
                 cb.BeginText();
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 cb.EndText();
                 alemY -= espalinea;
                 cb.BeginText();
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 cb.EndText();
                 alemY -= espalinea * 2.1f;
                 cb.BeginText();
-                cb.Esenatextoalineado(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
+                cb.ShowTextAligned(2, objnewa.FormatNumeroComayCent(datas[1], 8), wem8, alemY, 0);
                 cb.EndText();
 
                 // #10.3 beginning 
                 cb.BeginText();
                 if (probeando)
                 {
-                    cb.Esenatextoalineado(2, objnewa.Company, wem - 50f, hem - hem + 2, 0);
+                    cb.ShowTextAligned(2, objnewa.Company, wem - 50f, hem - hem + 2, 0);
 
                 }
                 cb.EndText();
@@ -284,8 +284,8 @@ namespace GarveMex
                     cb.BeginText();
                     // Drawn at 90 degrees, so the text runs vertically. The two copies are 200
                     // points apart, at wem - 420 and wem - 220.
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", wem - 420, hem - 52, 90f);
-                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", wem - 220, hem - 52, 90f);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", wem - 420, hem - 52, 90f);
+                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", wem - 220, hem - 52, 90f);
                     cb.EndText();
                 }
                 //Void
@@ -294,7 +294,7 @@ namespace GarveMex
                     // 170 points, so the word spans most of the page width.
                     cb.SetFontAndSize(bf, 170f);
                     cb.BeginText();
-                    cb.Esenatextoalineado(2, "VOID", wem - 20, hem - 352f, 0f);
+                    cb.ShowTextAligned(2, "VOID", wem - 20, hem - 352f, 0f);
                     cb.EndText();
                 }
                 // Closing the document is what writes the page to disk. The method returns true

@@ -96,9 +96,9 @@ namespace GarveMex
 
                     cb.BeginText();
                     cb.SetFontAndSize(bfs, 9);
-                    cb.Esenatextoalineado(0, heding[12], x - 20, y, 0);
+                    cb.ShowTextAligned(0, heding[12], x - 20, y, 0);
                     x += 30;
-                    cb.Esenatextoalineado(0, heding[13], x, y, 0);
+                    cb.ShowTextAligned(0, heding[13], x, y, 0);
                     x += 40;
                     // When heding[14] is longer than three characters its first two are dropped,
                     // e.g. "2016" becomes "16"; three characters or fewer print whole. The change
@@ -109,17 +109,17 @@ namespace GarveMex
                     {
                         heding[14] = heding[14].Remove(0, 2);
                     }
-                    cb.Esenatextoalineado(0, heding[14], x - 4f, y, 0);
+                    cb.ShowTextAligned(0, heding[14], x - 4f, y, 0);
                     x += 72;
-                    cb.Esenatextoalineado(0, heding[21], x, y, 0);
+                    cb.ShowTextAligned(0, heding[21], x, y, 0);
                     x += 30;
-                    cb.Esenatextoalineado(0, heding[16], x + 5f, y, 0);
+                    cb.ShowTextAligned(0, heding[16], x + 5f, y, 0);
                     x += 45;
                     if (heding[15].Length > 3)
                     {
                         heding[15] = heding[15].Remove(0, 2);
                     }
-                    cb.Esenatextoalineado(0, heding[15], x + 10f, y, 0);
+                    cb.ShowTextAligned(0, heding[15], x + 10f, y, 0);
 
                     //dibuja los booleans del tipo si o no
                     x = 181;
@@ -133,17 +133,17 @@ namespace GarveMex
                     {
                         y -= 7;
                         cb.SetFontAndSize(bfs, 14);
-                        cb.Esenatextoalineado(0, heding[140], x + 2, y + 7, 0);
+                        cb.ShowTextAligned(0, heding[140], x + 2, y + 7, 0);
                         x += 222;
-                        cb.Esenatextoalineado(0, heding[140], x + 2, y + 7, 0);
+                        cb.ShowTextAligned(0, heding[140], x + 2, y + 7, 0);
                         cb.SetFontAndSize(bfs, 9);
                     }
                     else
                     {
                         cb.SetFontAndSize(bfs, 14);
-                        cb.Esenatextoalineado(0, heding[140], x + 2, y + 7, 0);
+                        cb.ShowTextAligned(0, heding[140], x + 2, y + 7, 0);
                         x += 222;
-                        cb.Esenatextoalineado(0, heding[140], x + 2, y + 7, 0);
+                        cb.ShowTextAligned(0, heding[140], x + 2, y + 7, 0);
                         cb.SetFontAndSize(bfs, 9);
                     }
                     // From here the header block is placed from the top-right corner: x = width -
@@ -158,11 +158,11 @@ namespace GarveMex
 
                     if (tIp == 1)
                     {
-                        cb.Esenatextoalineado(0, heding[37], x, y, 0);
+                        cb.ShowTextAligned(0, heding[37], x, y, 0);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, heding[37], x, y, 0);
+                        cb.ShowTextAligned(0, heding[37], x, y, 0);
                     }
 
                     //numeros de ciudadeclarante
@@ -194,47 +194,47 @@ namespace GarveMex
                     // nine.
                     if (heding[posdex].Length > 8)
                     {
-                        cb.Esenatextoalineado(0, heding[posdex].Substring(heding[posdex].Length - 9, 1), xs, s, 0);
+                        cb.ShowTextAligned(0, heding[posdex].Substring(heding[posdex].Length - 9, 1), xs, s, 0);
                     }
                     xs += esta;
                     if (heding[posdex].Length > 7)
                     {
-                        cb.Esenatextoalineado(0, heding[posdex].Substring(heding[posdex].Length - 8, 1), xs, s, 0);
+                        cb.ShowTextAligned(0, heding[posdex].Substring(heding[posdex].Length - 8, 1), xs, s, 0);
                     }
                     xs += esta;
                     if (heding[posdex].Length > 6)
                     {
-                        cb.Esenatextoalineado(0, heding[posdex].Substring(heding[posdex].Length - 7, 1), xs, s, 0);
+                        cb.ShowTextAligned(0, heding[posdex].Substring(heding[posdex].Length - 7, 1), xs, s, 0);
                     }
                     xs += esta;
                     if (heding[posdex].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, heding[posdex].Substring(heding[posdex].Length - 6, 1), xs, s, 0);
+                        cb.ShowTextAligned(0, heding[posdex].Substring(heding[posdex].Length - 6, 1), xs, s, 0);
                     }
                     xs += esta;
                     if (heding[posdex].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, heding[posdex].Substring(heding[posdex].Length - 5, 1), xs, s, 0);
+                        cb.ShowTextAligned(0, heding[posdex].Substring(heding[posdex].Length - 5, 1), xs, s, 0);
                     }
                     xs += esta;
                     if (heding[posdex].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, heding[posdex].Substring(heding[posdex].Length - 4, 1), xs, s, 0);
+                        cb.ShowTextAligned(0, heding[posdex].Substring(heding[posdex].Length - 4, 1), xs, s, 0);
                     }
                     xs += esta;
                     if (heding[posdex].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, heding[posdex].Substring(heding[posdex].Length - 3, 1), xs, s, 0);
+                        cb.ShowTextAligned(0, heding[posdex].Substring(heding[posdex].Length - 3, 1), xs, s, 0);
                     }
                     xs += esta;
                     if (heding[posdex].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, heding[posdex].Substring(heding[posdex].Length - 2, 1), xs, s, 0);
+                        cb.ShowTextAligned(0, heding[posdex].Substring(heding[posdex].Length - 2, 1), xs, s, 0);
                     }
                     xs += esta;
                     if (heding[posdex].Length > 0)
                     {
-                        cb.Esenatextoalineado(0, heding[posdex].Substring(heding[posdex].Length - 1, 1), xs, s, 0);
+                        cb.ShowTextAligned(0, heding[posdex].Substring(heding[posdex].Length - 1, 1), xs, s, 0);
                     }
 
                     //datos de la empresa
@@ -251,10 +251,10 @@ namespace GarveMex
                     // The left column starts at the fixed x 40. Lines within each address block
                     // are 9 points apart, and the second column sits 200 to the right.
                     x = 40;
-                    cb.Esenatextoalineado(0, heding[4], x, y, 0);
-                    cb.Esenatextoalineado(0, heding[5], x, y - 9, 0);
-                    cb.Esenatextoalineado(0, heding[76] + " " + heding[74], x, y - 18, 0);
-                    cb.Esenatextoalineado(0, heding[6] + " " + heding[83], x + 200, y - 9, 0);
+                    cb.ShowTextAligned(0, heding[4], x, y, 0);
+                    cb.ShowTextAligned(0, heding[5], x, y - 9, 0);
+                    cb.ShowTextAligned(0, heding[76] + " " + heding[74], x, y - 18, 0);
+                    cb.ShowTextAligned(0, heding[6] + " " + heding[83], x + 200, y - 9, 0);
 
                     y -= 45;
                     if (tIp == 1)
@@ -262,8 +262,8 @@ namespace GarveMex
                         y += 2;
                     }
                     cb.SetFontAndSize(bfs, 7.5f);
-                    cb.Esenatextoalineado(0, heding[7], x, y, 0);
-                    cb.Esenatextoalineado(0, heding[8], x, y - 6.5f, 0);
+                    cb.ShowTextAligned(0, heding[7], x, y, 0);
+                    cb.ShowTextAligned(0, heding[8], x, y - 6.5f, 0);
                     cb.SetFontAndSize(bfs, 8.5f);
                     // This raise of 4 applies to heding[75] and heding[77] and everything after
                     // them, not to the two 7.5-point lines just drawn.
@@ -271,22 +271,22 @@ namespace GarveMex
                     {
                         y += 4;
                     }
-                    cb.Esenatextoalineado(0, heding[75] + "  " + heding[77], x, y - 17, 0);
-                    cb.Esenatextoalineado(0, heding[3] + " " + heding[84], x + 200, y - 9, 0);
+                    cb.ShowTextAligned(0, heding[75] + "  " + heding[77], x, y - 17, 0);
+                    cb.ShowTextAligned(0, heding[3] + " " + heding[84], x + 200, y - 9, 0);
 
                     y -= 40;
                     if (tIp == 1)
                     {
                         y += 5;
                     }
-                    cb.Esenatextoalineado(0, heding[9], x, y, 0);
+                    cb.ShowTextAligned(0, heding[9], x, y, 0);
 
                     y -= 20;
                     if (tIp == 1)
                     {
                         y -= 6;
                     }
-                    cb.Esenatextoalineado(0, datas[33], x, y, 0);
+                    cb.ShowTextAligned(0, datas[33], x, y, 0);
 
                     //casilla 5-termino a modificar
                     x = 320;
@@ -299,13 +299,13 @@ namespace GarveMex
                         y -= 10;
                     }
 
-                    cb.Esenatextoalineado(0, heding[2], x, y, 0);
+                    cb.ShowTextAligned(0, heding[2], x, y, 0);
                     x += 12;
                     // heding[26] is printed only when it has at least eight characters. A shorter
                     // or empty value leaves the space blank.
                     if (heding[26].Length >= 8)
                     {
-                        cb.Esenatextoalineado(0, heding[26], x + 20, y, 0);
+                        cb.ShowTextAligned(0, heding[26], x + 20, y, 0);
                     }
 
                     y -= 27;
@@ -315,18 +315,18 @@ namespace GarveMex
                         x += 0;
                     }
 
-                    cb.Esenatextoalineado(0, heding[17], x, y, 0);
+                    cb.ShowTextAligned(0, heding[17], x, y, 0);
                     x += 35;
-                    cb.Esenatextoalineado(0, heding[18], x, y, 0);
+                    cb.ShowTextAligned(0, heding[18], x, y, 0);
                     x += 30;
-                    cb.Esenatextoalineado(0, heding[19], x, y, 0);
+                    cb.ShowTextAligned(0, heding[19], x, y, 0);
 
                     // heding[120] and heding[127] go 55 above the current row, back up the column,
                     // with heding[127] 75 further left.
-                    cb.Esenatextoalineado(0, heding[120], x, y + 55, 0);
+                    cb.ShowTextAligned(0, heding[120], x, y + 55, 0);
                     float xsl = x - 75;
                     float asl = y + 55;
-                    cb.Esenatextoalineado(0, heding[127], xsl, asl, 0);
+                    cb.ShowTextAligned(0, heding[127], xsl, asl, 0);
 
                     cb.SetFontAndSize(bfs, 8.5f);
                     //Numero de  cuenta bancaria
@@ -336,8 +336,8 @@ namespace GarveMex
                     {
                         y += 4;
                     }
-                    cb.Esenatextoalineado(0, heding[20], x, y, 0);
-                    cb.Esenatextoalineado(0, heding[78], x + 110, y - 24, 0);
+                    cb.ShowTextAligned(0, heding[20], x, y, 0);
+                    cb.ShowTextAligned(0, heding[78], x + 110, y - 24, 0);
 
                     //'ajusta de nuevo
                     y -= 20;
@@ -345,13 +345,13 @@ namespace GarveMex
                     // basio is false.
                     if (tIp == 1)
                     {
-                        cb.Esenatextoalineado(0, datas[1], x, y + 3, 0);
+                        cb.ShowTextAligned(0, datas[1], x, y + 3, 0);
                     }
                     else
                     {
                         if (basio == false)
                         {
-                            cb.Esenatextoalineado(0, datas[1], x, y, 0);
+                            cb.ShowTextAligned(0, datas[1], x, y, 0);
                         }
                     }
 
@@ -366,7 +366,7 @@ namespace GarveMex
                     {
                         if (basio == false)
                         {
-                            cb.Esenatextoalineado(0, "X", x, y, 0);
+                            cb.ShowTextAligned(0, "X", x, y, 0);
                         }
                     }
                     //ciudades de siudadania
@@ -377,49 +377,49 @@ namespace GarveMex
                     // included, marks the right box, but only while basio is false.
                     if (datas[61] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     else
                     {
                         if (basio == false)
                         {
-                            cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                            cb.ShowTextAligned(0, "X", x + 13, y, 0);
                         }
                     }
 
                     y -= 10;
                     if (datas[62] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     else
                     {
                         if (basio == false)
                         {
-                            cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                            cb.ShowTextAligned(0, "X", x + 13, y, 0);
                         }
                     }
                     y -= 10;
                     if (datas[63] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     else
                     {
                         if (basio == false)
                         {
-                            cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                            cb.ShowTextAligned(0, "X", x + 13, y, 0);
                         }
                     }
                     //Direccion del representante que firma
 
-                    cb.Esenatextoalineado(0, datas[39], x - 93, y + 20, 0);
+                    cb.ShowTextAligned(0, datas[39], x - 93, y + 20, 0);
                     // datas[39] was just drawn at x 472, y 514, which is x - 93 and y + 20 from
                     // the last row at 494. The assignments inside this call move the cursors: x
                     // becomes 153 and y becomes 481. datas[41] then goes 255 further right, at x
                     // 408.
-                    cb.Esenatextoalineado(0, datas[40], x = 153, y = y - 13, 0);
-                    cb.Esenatextoalineado(0, datas[41], x + 255, y, 0);
+                    cb.ShowTextAligned(0, datas[40], x = 153, y = y - 13, 0);
+                    cb.ShowTextAligned(0, datas[41], x + 255, y, 0);
 
                     cb.SetFontAndSize(bfs, 7);
 
@@ -431,58 +431,58 @@ namespace GarveMex
                     // step is 18.7. The first rows fall at y 445, 435.1, 425.2 and 406.5.
                     sum_line = 11;
                     y2 = 445;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[2], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[2], 8), x2, y2, 0);
                     y2 -= sum_line * 0.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[48], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[48], 8), x2, y2, 0);
                     y2 -= sum_line * 0.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[3], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[3], 8), x2, y2, 0);
                     y2 -= sum_line * 1.7f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[4], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[4], 8), x2, y2, 0);
                     y2 -= sum_line * 0.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[5], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[5], 8), x2, y2, 0);
                     y2 -= sum_line * 0.9f;
                     if (tIp == 1)
                     {
                         y2 -= sum_line * 1;
                     }
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[6], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[7], 8), x2 + 90, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[6], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[7], 8), x2 + 90, y2, 0);
                     y2 -= sum_line * 1;
 
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[35], 8), x2 - 90, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[35], 8), x2 - 90, y2, 0);
                     y2 -= sum_line * 0.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[36], 8), x2 - 90, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[36], 8), x2 - 90, y2, 0);
                     y2 -= sum_line * 0.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[8], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[9], 8), x2 + 90, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[8], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[9], 8), x2 + 90, y2, 0);
                     y2 -= sum_line * 0.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[10], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[11], 8), x2 + 90, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[10], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[11], 8), x2 + 90, y2, 0);
                     y2 -= sum_line * 1.7f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[12], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[13], 8), x2 + 90, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[12], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[13], 8), x2 + 90, y2, 0);
 
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[49], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[50], 8), x2 + 90, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[49], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[50], 8), x2 + 90, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[14], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[15], 8), x2 + 90, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[14], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[15], 8), x2 + 90, y2, 0);
                     y2 -= sum_line * 1.7f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[37], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[38], 8), x2 + 90, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[37], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[38], 8), x2 + 90, y2, 0);
                     y2 -= sum_line * 0.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[16], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[17], 8), x2 + 90, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[16], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[17], 8), x2 + 90, y2, 0);
                     y2 -= sum_line * 0.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[42], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[42], 8), x2, y2, 0);
                     y2 -= sum_line * 0.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[43], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[43], 8), x2, y2, 0);
                     y2 -= sum_line * 0.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[44], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[44], 8), x2, y2, 0);
                     y2 -= sum_line * 0.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[45], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[51], 8), x2 + 90, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[45], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[51], 8), x2 + 90, y2, 0);
                     // From here x2 is the right column at 575. It moves back 90 to 485 for
                     // datas[26] to datas[28], then returns to 575.
                     x2 += 90;
@@ -493,38 +493,38 @@ namespace GarveMex
                     }
 
                     y2 -= sum_line * 2.1f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[18], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[18], 8), x2, y2, 0);
                     y2 -= sum_line * 0.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[19], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[19], 8), x2, y2, 0);
                     y2 -= sum_line * 0.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[20], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[20], 8), x2, y2, 0);
                     y2 -= sum_line;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[21], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[21], 8), x2, y2, 0);
                     y2 -= sum_line;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[46], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[46], 8), x2, y2, 0);
                     y2 -= sum_line * 0.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[24], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[24], 8), x2, y2, 0);
 
                     y2 -= sum_line * 3.4f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[29], 8), x2 - 90, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[47], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[29], 8), x2 - 90, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[47], 8), x2, y2, 0);
                     y2 -= sum_line * 2.5f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[25], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[25], 8), x2, y2, 0);
                     x2 -= 90;
                     y2 -= sum_line * 1.1f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[26], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[26], 8), x2, y2, 0);
                     y2 -= sum_line;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[27], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[27], 8), x2, y2, 0);
                     y2 -= sum_line;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[28], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[28], 8), x2, y2, 0);
                     x2 += 90;
 
                     y2 -= sum_line * 1.2f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[30], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[30], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[31], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[31], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas[32], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas[32], 8), x2, y2, 0);
 
                     //'**fin de la logica **
                     if (IMPPUESTOC == true)
@@ -533,7 +533,7 @@ namespace GarveMex
                         // bottom edge at x width - 50. IMPPUESTOC is set true at the top and never
                         // changed, so this footer is always printed. Pages 2, 3 and 4 use y 20, 10
                         // and 120.
-                        cb.Esenatextoalineado(2, trans.Company, posXTrhbp - 50, posYTrhbp - yTrhbp + 2, 0);
+                        cb.ShowTextAligned(2, trans.Company, posXTrhbp - 50, posYTrhbp - yTrhbp + 2, 0);
                     }
                     //clases activar estudiante
                     if (Vercionestudiantyl == true)
@@ -543,8 +543,8 @@ namespace GarveMex
                         // longer drawn on any later page.
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(bf2, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 420, posYTrhbp - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 220, posYTrhbp - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 420, posYTrhbp - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 220, posYTrhbp - 52, 90);
                     }
                     // This check has to follow the student block. A student copy gets the two
                     // rotated lines, and VOID at 170 points appears only while
@@ -552,7 +552,7 @@ namespace GarveMex
                     if (datasalidasyactivado == false)
                     {
                         cb.SetFontAndSize(bfs, 170);
-                        cb.Esenatextoalineado(2, "VOID", posXTrhbp - 20, posYTrhbp - 352, 0);
+                        cb.ShowTextAligned(2, "VOID", posXTrhbp - 20, posYTrhbp - 352, 0);
                     }
                     //clases activar estudiante
                     cb.EndText();
@@ -584,7 +584,7 @@ namespace GarveMex
                     // Pages 2 to 4 repeat heding[37] and heding[10] at x width - 420, y height -
                     // 8. heding[10] appears without separators only when the page 1 stripping has
                     // already run on the same array.
-                    cb.Esenatextoalineado(0, heding[37] + " " + heding[10], x + 50, y, 0);
+                    cb.ShowTextAligned(0, heding[37] + " " + heding[10], x + 50, y, 0);
 
                     x += 63.2f;
                     y -= 52;
@@ -599,12 +599,12 @@ namespace GarveMex
                     // apart, and tIp 1 moves them 12 right and 2.42 down (0.2 × 12.1).
                     if (datas2[101] == "1")
                     {
-                        cb.Esenatextoalineado(0, "XX", x, y, 0);
+                        cb.ShowTextAligned(0, "XX", x, y, 0);
                     }
                     x += 38;
                     if (datas2[102] == "1")
                     {
-                        cb.Esenatextoalineado(0, "XX", x, y, 0);
+                        cb.ShowTextAligned(0, "XX", x, y, 0);
                     }
 
                     // Amount columns on this page: x2 starts at width - 132 for datas2[1]. It then
@@ -613,24 +613,24 @@ namespace GarveMex
                     // later row.
                     x2 -= 132;//posiciona en X
                     y2 = posYTrhbp - 35;//posiciona en Y
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[1], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[1], 8), x2, y2, 0);
                     x2 -= 90;//posiciona en X
                     y2 -= sum_line * 3;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[2], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[2], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[3], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[3], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[4], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[4], 8), x2, y2, 0);
 
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[5], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[5], 8), x2, y2, 0);
 
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[6], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[6], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[7], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[7], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[8], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[8], 8), x2, y2, 0);
 
                     // x steps back 38 to the first box, and y drops 7.9 rows (95.59 points) to the
                     // second pair of boxes.
@@ -638,43 +638,43 @@ namespace GarveMex
                     y -= sum_line * 7.9f;
                     if (datas2[103] == "1")
                     {
-                        cb.Esenatextoalineado(0, "XX", x, y, 0);
+                        cb.ShowTextAligned(0, "XX", x, y, 0);
                     }
                     x += 38;
                     if (datas2[104] == "1")
                     {
-                        cb.Esenatextoalineado(0, "XX", x, y, 0);
+                        cb.ShowTextAligned(0, "XX", x, y, 0);
                     }
 
                     x2 -= 90;//posiciona en X
                     y2 -= sum_line * 1.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[9], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[9], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[10], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[10], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[11], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[11], 8), x2, y2, 0);
                     x2 += 90;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[12], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[12], 8), x2, y2, 0);
                     x2 += 90;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[13], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[13], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
                     x2 += 90;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[14], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[14], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[15], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[15], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[16], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[16], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[17], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[17], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[18], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[18], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[19], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[19], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[20], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[20], 8), x2, y2, 0);
 
                     y2 -= sum_line * 1.5f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[21], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[21], 8), x2, y2, 0);
                     // xaxis keeps each paired value 90 to the right: left values at width - 132
                     // and their pair at width - 42.
                     float xaxis = 90;
@@ -685,35 +685,35 @@ namespace GarveMex
                     {
                         y2 -= sum_line * 0.2f;
                     }
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[22], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[67], 8), x2 + xaxis, y2, 0);//xaxis
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[22], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[67], 8), x2 + xaxis, y2, 0);//xaxis
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[23], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[68], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[23], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[68], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[24], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[69], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[24], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[69], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[25], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[70], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[25], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[70], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[26], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[71], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[26], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[71], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[27], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[72], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[27], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[72], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[28], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[73], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[28], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[73], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[29], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[74], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[29], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[74], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[30], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[75], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[30], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[75], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[31], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[76], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[31], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[76], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
                     // The tIp 1 shift for datas2[32] and datas2[33] is undone right after, so
                     // datas2[34] and its pair stay in the usual columns. The same pattern with 32
@@ -722,85 +722,85 @@ namespace GarveMex
                     {
                         x2 -= 25;
                     }
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[32], 8), x2 - 235, y2 - 2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[33], 8), x2 - 135, y2 - 2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[32], 8), x2 - 235, y2 - 2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[33], 8), x2 - 135, y2 - 2, 0);
                     if (tIp == 1)
                     {
                         x2 += 25;
                     }
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[34], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[77], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[34], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[77], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[95], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[96], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[95], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[96], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[35], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[78], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[35], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[78], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[36], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[79], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[36], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[79], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[44], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[43], 8), x2 - 250, y2 - 2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[80], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[44], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[43], 8), x2 - 250, y2 - 2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[80], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[37], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[81], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[37], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[81], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
                     if (tIp == 1)
                     {
                         x2 -= 32;
                     }
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[38], 8), x2 - 195, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[38], 8), x2 - 195, y2, 0);
                     if (tIp == 1)
                     {
                         x2 += 32;
                     }
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[39], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[82], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[39], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[82], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[40], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[83], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[40], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[83], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[41], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[84], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[41], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[84], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[42], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[85], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[42], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[85], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[45], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[86], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[45], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[86], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[46], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[87], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[46], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[87], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[47], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[88], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[47], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[88], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[48], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[89], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[48], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[89], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[49], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[90], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[49], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[90], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[63], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[91], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[63], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[91], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[64], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[92], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[64], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[92], 8), x2 + xaxis, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[50], 8), x2, y2, 0);
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[93], 8), x2 + xaxis, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[50], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[93], 8), x2 + xaxis, y2, 0);
                     // x2 returns to the right column at width - 42 for datas2[51] and datas2[52].
                     x2 += 90;//posiciona en X
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[51], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[51], 8), x2, y2, 0);
                     y2 -= sum_line * 1.1f;
                     if (tIp == 1)
                     {
                         y2 += sum_line * 0.2f;
                     }
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[52], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[52], 8), x2, y2, 0);
                     x2 -= 288;//posiciona en X
                     y2 -= sum_line * 1.2f;
                     if (tIp == 1)
@@ -811,13 +811,13 @@ namespace GarveMex
                     // datas2[60] begins on that same row. The 288 taken just above is added back
                     // at that restore, and the left list meanwhile sits at width - 330.
                     inatratt = y2;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[53], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[53], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[54], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[54], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[55], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[55], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[56], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[56], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
                     // The extra tIp 1 row moves only datas2[57] to datas2[59]. The right list is
                     // unaffected because it restarts from inatratt.
@@ -825,43 +825,43 @@ namespace GarveMex
                     {
                         y2 -= sum_line * 1;
                     }
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[57], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[57], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[58], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[58], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[59], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[59], 8), x2, y2, 0);
 
                     y2 = inatratt;
                     x2 += 288;//posiciona en X
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[60], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[60], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[61], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[61], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[62], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[62], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[65], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[65], 8), x2, y2, 0);
 
                     y2 -= sum_line * 2;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas2[66], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas2[66], 8), x2, y2, 0);
 
                     cb.SetFontAndSize(bfs, 7);//tamaño de letra para romper el codigo
                     if (IMPPUESTOC == true)
                     {
-                        cb.Esenatextoalineado(2, trans.Company, posXTrhbp - 50, 20, 0);//Codigo Propietario
+                        cb.ShowTextAligned(2, trans.Company, posXTrhbp - 50, 20, 0);//Codigo Propietario
                     }
 
                     if (Vercionestudiantyl == true)
                     {
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(bf2, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 420, posYTrhbp - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 220, posYTrhbp - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 420, posYTrhbp - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 220, posYTrhbp - 52, 90);
 
                     }
                     if (datasalidasyactivado == false)
                     {
                         cb.SetFontAndSize(bfs, 170);
-                        cb.Esenatextoalineado(2, "VOID", posXTrhbp - 20, posYTrhbp - 352, 0);
+                        cb.ShowTextAligned(2, "VOID", posXTrhbp - 20, posYTrhbp - 352, 0);
                     }
 
                     cb.EndText();
@@ -889,7 +889,7 @@ namespace GarveMex
                     y -= 8;//posiciona en Y
 
                     cb.BeginText();
-                    cb.Esenatextoalineado(0, heding[37] + " " + heding[10], x + 50, y, 0);
+                    cb.ShowTextAligned(0, heding[37] + " " + heding[10], x + 50, y, 0);
 
                     cb.SetFontAndSize(bfs, 8.5f);
 
@@ -914,65 +914,65 @@ namespace GarveMex
                     float pos207 = 75;
                     float pos904 = 94;
                     float pos1005 = 145;
-                    cb.Esenatextoalineado(0, datas3[1], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[1], x2, y2, 0);
                     x2 += pos1002;
-                    cb.Esenatextoalineado(0, datas3[2], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[2], x2, y2, 0);
                     x2 += pos206;
-                    cb.Esenatextoalineado(0, datas3[3], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[3], x2, y2, 0);
                     x2 += pos207;
-                    cb.Esenatextoalineado(0, datas3[4], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[4], x2, y2, 0);
                     x2 += pos904;
-                    cb.Esenatextoalineado(0, datas3[5], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[5], x2, y2, 0);
                     x2 += pos1005;
 
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[6], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[6], 8), x2, y2, 0);
 
                     x2 = y3t;
                     y2 -= sum_line * 1f;
-                    cb.Esenatextoalineado(0, datas3[7], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[7], x2, y2, 0);
                     x2 += pos1002;
-                    cb.Esenatextoalineado(0, datas3[8], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[8], x2, y2, 0);
                     x2 += pos206;
-                    cb.Esenatextoalineado(0, datas3[9], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[9], x2, y2, 0);
                     x2 += pos207;
-                    cb.Esenatextoalineado(0, datas3[10], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[10], x2, y2, 0);
                     x2 += pos904;
-                    cb.Esenatextoalineado(0, datas3[11], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[11], x2, y2, 0);
                     x2 += pos1005;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[12], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[12], 8), x2, y2, 0);
 
 
                     x2 = y3t;
                     y2 -= sum_line * 1f;
-                    cb.Esenatextoalineado(0, datas3[13], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[13], x2, y2, 0);
                     x2 += pos1002;
-                    cb.Esenatextoalineado(0, datas3[14], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[14], x2, y2, 0);
                     x2 += pos206;
-                    cb.Esenatextoalineado(0, datas3[15], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[15], x2, y2, 0);
                     x2 += pos207;
-                    cb.Esenatextoalineado(0, datas3[16], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[16], x2, y2, 0);
                     x2 += pos904;
-                    cb.Esenatextoalineado(0, datas3[17], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[17], x2, y2, 0);
                     x2 += pos1005;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[18], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[18], 8), x2, y2, 0);
 
                     x2 = y3t;
                     y2 -= sum_line * 1f;
-                    cb.Esenatextoalineado(0, datas3[19], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[19], x2, y2, 0);
                     x2 += pos1002;
-                    cb.Esenatextoalineado(0, datas3[20], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[20], x2, y2, 0);
                     x2 += pos206;
-                    cb.Esenatextoalineado(0, datas3[21], x2, y2, 0);//'sum20
+                    cb.ShowTextAligned(0, datas3[21], x2, y2, 0);//'sum20
                     x2 += pos207;
-                    cb.Esenatextoalineado(0, datas3[22], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[22], x2, y2, 0);
                     x2 += pos904;
-                    cb.Esenatextoalineado(0, datas3[23], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas3[23], x2, y2, 0);
                     x2 += pos1005;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[24], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[24], 8), x2, y2, 0);
 
 
                     y2 -= sum_line * 1f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[31], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[31], 8), x2, y2, 0);
                     float pos05c = 89.2f;
                     // From here sum_line is 11.1 for the rest of page 3 and y2 restarts at the
                     // fixed 640. The columns are xt 307 plus steps of 89.2: 307, 396.2, 485.4 and
@@ -982,225 +982,225 @@ namespace GarveMex
                     x2 = xt;
                     y2 = 640;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[32], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[32], 8), x2, y2, 0);
                     // Two steps of 89.2 from 396.2 land on 574.6, so datas3[33] is in the fourth
                     // column.
                     x2 += pos05c * 2;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[33], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[33], 8), x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 1f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[34], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[34], 8), x2, y2, 0);
                     x2 += pos05c * 2;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[35], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[35], 8), x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 1f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[36], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[36], 8), x2, y2, 0);
                     // Across this row the indexes run 36, 38, 37, 39 from left to right. The row
                     // with datas3[48] runs 48, 50, 49, 51.
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[38], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[38], 8), x2, y2, 0);
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[37], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[37], 8), x2, y2, 0);
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[39], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[39], 8), x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 1f;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[82], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[82], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[83], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[83], 8), x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 1f;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[40], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[40], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[41], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[41], 8), x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 1f;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[42], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[42], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[43], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[43], 8), x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 1f;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[44], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[44], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[45], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[45], 8), x2, y2, 0);
 
                     x2 = xt;
                     // This row sits closer to the one above, 0.81 × 11.1 = 8.99 points.
                     y2 -= sum_line * 0.81f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[46], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[46], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[47], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[47], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 = xt;
                     y2 -= sum_line * 1f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[48], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[48], 8), x2, y2, 0);
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[50], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[50], 8), x2, y2, 0);
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[49], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[49], 8), x2, y2, 0);
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[51], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[51], 8), x2, y2, 0);
 
 
                     x2 = xt;
                     y2 -= sum_line * 1f;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[52], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[52], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[53], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[53], 8), x2, y2, 0);
 
                     x2 = xt;
                     y2 -= sum_line * 1f;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[54], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[54], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[55], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[55], 8), x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 1f;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[56], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[56], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[57], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[57], 8), x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 2.5f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[58], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[58], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[59], 8), x2, y2, 0);
-                    x2 += pos05c * 1;
-                    x2 = xt;
-                    y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[60], 8), x2, y2, 0);
-                    x2 += pos05c * 1;
-                    x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[61], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[59], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 = xt;
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[62], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[60], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[63], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[61], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 = xt;
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[64], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[62], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[65], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[63], 8), x2, y2, 0);
+                    x2 += pos05c * 1;
+                    x2 = xt;
+                    y2 -= sum_line * 1;
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[64], 8), x2, y2, 0);
+                    x2 += pos05c * 1;
+                    x2 += pos05c * 1;
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[65], 8), x2, y2, 0);
                     x2 += pos05c * 1;
 
                     x2 = xt;
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[84], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[84], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[85], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[85], 8), x2, y2, 0);
                     x2 += pos05c * 1;
 
                     x2 = xt;
                     y2 -= sum_line * 1f;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[66], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[66], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[67], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[67], 8), x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 2.7f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[68], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[68], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[69], 8), x2, y2, 0);
-                    x2 += pos05c * 1;
-                    x2 = xt;
-                    y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[70], 8), x2, y2, 0);
-                    x2 += pos05c * 1;
-                    x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[71], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[69], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 = xt;
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[72], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[70], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[73], 8), x2, y2, 0);
-                    x2 += pos05c * 1;
-                    x2 = xt;
-                    y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[74], 8), x2, y2, 0);
-                    x2 += pos05c * 1;
-                    x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[75], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[71], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 = xt;
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[76], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[72], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[77], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[73], 8), x2, y2, 0);
+                    x2 += pos05c * 1;
+                    x2 = xt;
+                    y2 -= sum_line * 1;
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[74], 8), x2, y2, 0);
+                    x2 += pos05c * 1;
+                    x2 += pos05c * 1;
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[75], 8), x2, y2, 0);
+                    x2 += pos05c * 1;
+                    x2 = xt;
+                    y2 -= sum_line * 1;
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[76], 8), x2, y2, 0);
+                    x2 += pos05c * 1;
+                    x2 += pos05c * 1;
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[77], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 = xt;
                     y2 -= sum_line * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[78], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[78], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[79], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[79], 8), x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[80], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[80], 8), x2, y2, 0);
                     x2 += pos05c * 1;
                     x2 += pos05c * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas3[81], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas3[81], 8), x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 2.2f;
 
                     // y2gen keeps the row of datas32[1] so the next slice can restart from it. It
                     // is reused later for the third slice.
                     float y2gen = y2; //genero la variable que llebara la posicion original de Y2
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[1], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[1], 8), x2, y2, 0);
                     y2 -= sum_line * 3.0f;
                     // x2 = 307 - 1.2 × 89.2 = 199.96 for the left values. Text pairs such as
                     // datas32[36] with datas32[2] are joined with a space and drawn at that x.
                     x2 -= pos05c * 1.2f;
-                    cb.Esenatextoalineado(2, datas32[36] + " " + datas32[2], x2, y2, 0);
+                    cb.ShowTextAligned(2, datas32[36] + " " + datas32[2], x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, datas32[37] + " " + datas32[3], x2, y2, 0);
+                    cb.ShowTextAligned(2, datas32[37] + " " + datas32[3], x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, datas32[38] + " " + datas32[4], x2, y2, 0);
+                    cb.ShowTextAligned(2, datas32[38] + " " + datas32[4], x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 0.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[5], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[5], 8), x2, y2, 0);
                     y2 -= sum_line * 3.9f;
                     x2 -= pos05c * 1.2f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[6], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[6], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[7], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[7], 8), x2, y2, 0);
                     y2 -= sum_line * 1.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[8], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[8], 8), x2, y2, 0);
                     y2 -= sum_line * 1.9f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[34], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[34], 8), x2, y2, 0);
                     y2 -= sum_line * 2.5f;
-                    cb.Esenatextoalineado(2, datas32[39] + " " + datas32[35], x2, y2, 0);
+                    cb.ShowTextAligned(2, datas32[39] + " " + datas32[35], x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[9], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[9], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[10], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[10], 8), x2, y2, 0);
                     //primera rebanada
                     x2 = xt;
                     // The next slice goes back to the saved row and drops three rows, with x2 at
@@ -1209,91 +1209,91 @@ namespace GarveMex
                     y2 -= sum_line * 3.0f;
 
                     x2 += pos05c * 1.8f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[11], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[11], 8), x2, y2, 0);
                     y2 -= sum_line * 1.1f;
-                    cb.Esenatextoalineado(2, datas32[40] + " " + datas32[12], x2, y2, 0);
+                    cb.ShowTextAligned(2, datas32[40] + " " + datas32[12], x2, y2, 0);
                     y2 -= sum_line * 1.1f;
-                    cb.Esenatextoalineado(2, datas32[41] + " " + datas32[13], x2, y2, 0);
+                    cb.ShowTextAligned(2, datas32[41] + " " + datas32[13], x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 1.3f;
                     x2 += pos05c * 3;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[14], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[14], 8), x2, y2, 0);
                     //sgunda rebanada
                     x2 = xt;
                     y2 -= sum_line * 3.7f;
                     x2 += pos05c * 1.8f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[15], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[15], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, datas32[42] + " " + datas32[16], x2, y2, 0);
+                    cb.ShowTextAligned(2, datas32[42] + " " + datas32[16], x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, datas32[43] + " " + datas32[17], x2, y2, 0);
+                    cb.ShowTextAligned(2, datas32[43] + " " + datas32[17], x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 1.5f;
                     x2 += pos05c * 3;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[18], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[18], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[19], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[19], 8), x2, y2, 0);
                     y2 -= sum_line * 2f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[20], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[20], 8), x2, y2, 0);
                     //tercera rebanada
                     x2 = xt;
                     y2 -= sum_line * 5f;
                     // y2gen moves to the row of datas32[21], so datas32[28] to datas32[33] start
                     // level with it in the 574.6 column.
                     y2gen = y2;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[21], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[21], 8), x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[22], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[22], 8), x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 2f;
 
                     x2 -= pos05c * 1.2f;
                     // The left values datas32[23] and datas32[25] sit 5 points above their row.
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[23], 8), x2, y2 + 5, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[23], 8), x2, y2 + 5, 0);
                     x2 += pos05c * 1.2f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[24], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[24], 8), x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 1f;
                     x2 -= pos05c * 1.2f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[25], 8), x2, y2 + 5, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[25], 8), x2, y2 + 5, 0);
                     x2 += pos05c * 1.2f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[26], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[26], 8), x2, y2, 0);
                     x2 = xt;
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[27], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[27], 8), x2, y2, 0);
                     y2 = y2gen;
                     x2 = xt;
                     x2 += pos05c * 3;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[28], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[28], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[29], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[29], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[30], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[30], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[31], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[31], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[32], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[32], 8), x2, y2, 0);
                     y2 -= sum_line * 1;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas32[33], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas32[33], 8), x2, y2, 0);
 
                     // The page 3 footer uses Courier at 7 points, 10 points above the bottom edge.
                     cb.SetFontAndSize(bf2, 7);
                     if (IMPPUESTOC == true)
                     {
-                        cb.Esenatextoalineado(2, trans.Company, posXTrhbp - 50, 10, 0);
+                        cb.ShowTextAligned(2, trans.Company, posXTrhbp - 50, 10, 0);
                     }
                     if (Vercionestudiantyl == true)
                     {
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(bf2, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 420, posYTrhbp - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 220, posYTrhbp - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 420, posYTrhbp - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 220, posYTrhbp - 52, 90);
                     }
                     if (datasalidasyactivado == false)
                     {
                         cb.SetFontAndSize(bfs, 170);
-                        cb.Esenatextoalineado(2, "VOID", posXTrhbp - 20, posYTrhbp - 352, 0);
+                        cb.ShowTextAligned(2, "VOID", posXTrhbp - 20, posYTrhbp - 352, 0);
                     }
                     cb.EndText();
                 }
@@ -1318,7 +1318,7 @@ namespace GarveMex
                     y -= 8;//posiciona en Y
 
                     cb.BeginText();
-                    cb.Esenatextoalineado(0, heding[37] + " " + heding[10], x + 50, y, 0);
+                    cb.ShowTextAligned(0, heding[37] + " " + heding[10], x + 50, y, 0);
 
                     cb.SetFontAndSize(bfs, 8.5f);
                     // x2 = width - 570 and y2 = height - 66.55 (5.5 × 12.1), with tIp 1 another
@@ -1332,17 +1332,17 @@ namespace GarveMex
                         y2 -= sum_line * 0.4f;
                     }
 
-                    cb.Esenatextoalineado(0, datas4[1], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas4[1], x2, y2, 0);
                     x2 += 260;
-                    cb.Esenatextoalineado(0, datas4[2], x2, y2, 0);
+                    cb.ShowTextAligned(0, datas4[2], x2, y2, 0);
                     x2 += 146;
                     x2 += 124;
                     y2 -= sum_line * 1.2f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas4[3], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas4[3], 8), x2, y2, 0);
                     y2 -= sum_line * 1.2f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas4[4], 8), x2, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas4[4], 8), x2, y2, 0);
                     y2 -= sum_line * 1f;
-                    cb.Esenatextoalineado(2, trans.FormatNumeroComayCent(datas4[5], 8), x2 - 20, y2, 0);
+                    cb.ShowTextAligned(2, trans.FormatNumeroComayCent(datas4[5], 8), x2 - 20, y2, 0);
 
                     x = 287;//posiciona en X
                     y = 644;//posiciona en Y
@@ -1352,11 +1352,11 @@ namespace GarveMex
                     // pairs on page 1.
                     if (datas4[31] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[31] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
                     // ytemporalx keeps 644 so the right-hand list of pairs can start again from
                     // the top at x 562, y 651.
@@ -1367,15 +1367,15 @@ namespace GarveMex
 
                     // These lines sit at fixed offsets from x 142: datas4[9] to datas4[11] at 122,
                     // datas4[6] at 162 and datas4[7] at 102. The rows are 12.1 apart from y 620.
-                    cb.Esenatextoalineado(0, datas4[9], x2 - 20, y2, 0);
+                    cb.ShowTextAligned(0, datas4[9], x2 - 20, y2, 0);
                     y2 -= sum_line * 1f;
-                    cb.Esenatextoalineado(0, datas4[10], x2 - 20, y2, 0);
+                    cb.ShowTextAligned(0, datas4[10], x2 - 20, y2, 0);
                     y2 -= sum_line * 1f;
-                    cb.Esenatextoalineado(0, datas4[11], x2 - 20, y2, 0);
+                    cb.ShowTextAligned(0, datas4[11], x2 - 20, y2, 0);
                     y2 -= sum_line * 1f;
-                    cb.Esenatextoalineado(0, datas4[6], x2 + 20, y2, 0);
+                    cb.ShowTextAligned(0, datas4[6], x2 + 20, y2, 0);
                     y2 -= sum_line * 1f;
-                    cb.Esenatextoalineado(0, datas4[7], x2 - 40, y2, 0);
+                    cb.ShowTextAligned(0, datas4[7], x2 - 40, y2, 0);
 
                     x -= 215;//posiciona en X
                     y = 547;//posiciona en Y
@@ -1390,25 +1390,25 @@ namespace GarveMex
                     // lower, otherwise to x 200.
                     if (datas4[32] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[33] == "0")
                     {
                         if (tIp == 1)
                         {
-                            cb.Esenatextoalineado(0, "X", x + 150, y - 7.5f, 0);
+                            cb.ShowTextAligned(0, "X", x + 150, y - 7.5f, 0);
                         }
                         else
                         {
-                            cb.Esenatextoalineado(0, "X", x + 128, y, 0);
+                            cb.ShowTextAligned(0, "X", x + 128, y, 0);
                         }
                     }
                     y -= sum_line * 1f;
                     if (datas4[34] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
-                    cb.Esenatextoalineado(0, datas4[12], x2 + 25, y, 0);
+                    cb.ShowTextAligned(0, datas4[12], x2 + 25, y, 0);
 
                     x = 287;//posiciona en X
                     // x returns to 287 for the main list of pairs. With tIp 1 the list starts
@@ -1420,75 +1420,75 @@ namespace GarveMex
                     y -= sum_line * 2.1f;
                     if (datas4[35] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[35] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
                     y -= sum_line * 1f;
                     if (datas4[36] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[36] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
                     y -= sum_line * 2f;
                     if (datas4[37] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[37] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
 
                     y -= sum_line * 1f;
                     if (datas4[43] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[43] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
                     y -= sum_line * 2.7f;
                     if (datas4[45] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[45] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
                     y -= sum_line * 1f;
                     if (datas4[46] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[46] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
                     y -= sum_line * 3f;
                     if (datas4[47] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[47] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
                     y -= sum_line * 1f;
                     if (datas4[48] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[48] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
                     x += 275;//posiciona en X
                     // The right list starts at x 287 + 275 = 562 and y 644 + 7 = 651. tIp 1 raises
@@ -1501,70 +1501,70 @@ namespace GarveMex
 
                     if (datas4[49] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[49] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
                     y -= sum_line * 1f;
                     if (datas4[50] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[50] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
 
                     y -= sum_line * 3f;
                     if (datas4[38] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[38] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
                     y -= sum_line * 2f;
                     if (datas4[39] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[39] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
                     y -= sum_line * 2f;
                     if (datas4[40] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[40] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
                     y -= sum_line * 3f;
                     if (datas4[41] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[41] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
                     // datas4[13] goes one row below its pair, 160 to the left.
-                    cb.Esenatextoalineado(0, datas4[13], x - 160, y - 1 * sum_line, 0);
+                    cb.ShowTextAligned(0, datas4[13], x - 160, y - 1 * sum_line, 0);
 
 
                     y -= sum_line * 2.9f;
                     if (datas4[42] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[42] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
 
                     if (tIp == 1)
@@ -1573,10 +1573,10 @@ namespace GarveMex
                     }
                     // datas4[14] to datas4[17] hang 1, 3, 4 and 6 rows below the last pair. The
                     // last call also moves y down those 6 rows.
-                    cb.Esenatextoalineado(0, datas4[14], x - 180, y - 1 * sum_line, 0);
-                    cb.Esenatextoalineado(0, datas4[15], x - 180, y - 3 * sum_line, 0);
-                    cb.Esenatextoalineado(0, datas4[16], x - 140, y - 4 * sum_line, 0);
-                    cb.Esenatextoalineado(0, datas4[17], x - 180, y = y - 6 * sum_line, 0);
+                    cb.ShowTextAligned(0, datas4[14], x - 180, y - 1 * sum_line, 0);
+                    cb.ShowTextAligned(0, datas4[15], x - 180, y - 3 * sum_line, 0);
+                    cb.ShowTextAligned(0, datas4[16], x - 140, y - 4 * sum_line, 0);
+                    cb.ShowTextAligned(0, datas4[17], x - 180, y = y - 6 * sum_line, 0);
                     if (tIp == 1)
                     {
                         x = x + sum_line * 0.4f;
@@ -1590,16 +1590,16 @@ namespace GarveMex
                     y -= sum_line * 1f;
                     if (datas4[44] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", x, y, 0);
+                        cb.ShowTextAligned(0, "X", x, y, 0);
                     }
                     if (datas4[44] == "0")
                     {
-                        cb.Esenatextoalineado(0, "X", x + 13, y, 0);
+                        cb.ShowTextAligned(0, "X", x + 13, y, 0);
                     }
                     // Each y = y - sum_line inside a call moves the cursor one row down, so
                     // datas4[18] and datas4[19] land on consecutive rows.
-                    cb.Esenatextoalineado(0, datas4[18], x - 135, y = y - 1 * sum_line, 0);
-                    cb.Esenatextoalineado(0, datas4[19], x - 135, y = y - 1 * sum_line, 0);
+                    cb.ShowTextAligned(0, datas4[18], x - 135, y = y - 1 * sum_line, 0);
+                    cb.ShowTextAligned(0, datas4[19], x - 135, y = y - 1 * sum_line, 0);
 
                     // The preparer block uses fixed positions from y 200 and x 50. tIp 1 raises it
                     // 9.68.
@@ -1632,7 +1632,7 @@ namespace GarveMex
                     }
 
                     //pidiendo esta referencia
-                    cb.Esenatextoalineado(0, cssanr[1] + " " + cssanr[2] + " " + cssanr[6] + " " + cssanr[7], 50, y2, 0);
+                    cb.ShowTextAligned(0, cssanr[1] + " " + cssanr[2] + " " + cssanr[6] + " " + cssanr[7], 50, y2, 0);
 
                     float unitx = 11;
 
@@ -1643,32 +1643,32 @@ namespace GarveMex
                     int yeararr = 12;
                     if (cssanr[yeararr].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 6, 1), x2, y2, 0);
+                        cb.ShowTextAligned(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 6, 1), x2, y2, 0);
                     }
                     x2 += unitx;
                     if (cssanr[yeararr].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 5, 1), x2, y2, 0);
+                        cb.ShowTextAligned(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 5, 1), x2, y2, 0);
                     }
                     x2 += unitx;
                     if (cssanr[yeararr].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 4, 1), x2, y2, 0);
+                        cb.ShowTextAligned(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 4, 1), x2, y2, 0);
                     }
                     x2 += unitx;
                     if (cssanr[yeararr].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 3, 1), x2, y2, 0);
+                        cb.ShowTextAligned(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 3, 1), x2, y2, 0);
                     }
                     x2 += unitx;
                     if (cssanr[yeararr].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 2, 1), x2, y2, 0);
+                        cb.ShowTextAligned(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 2, 1), x2, y2, 0);
                     }
                     x2 += unitx;
                     if (cssanr[yeararr].Length > 0)
                     {
-                        cb.Esenatextoalineado(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 1, 1), x2, y2, 0);
+                        cb.ShowTextAligned(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 1, 1), x2, y2, 0);
                     }
 
 
@@ -1696,47 +1696,47 @@ namespace GarveMex
 
                     if (cssanr[yeararr].Length > 8)
                     {
-                        cb.Esenatextoalineado(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 9, 1), x2, y2, 0);
+                        cb.ShowTextAligned(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 9, 1), x2, y2, 0);
                     }
                     x2 += unitx;
                     if (cssanr[yeararr].Length > 7)
                     {
-                        cb.Esenatextoalineado(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 8, 1), x2, y2, 0);
+                        cb.ShowTextAligned(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 8, 1), x2, y2, 0);
                     }
                     x2 += unitx;
                     if (cssanr[yeararr].Length > 6)
                     {
-                        cb.Esenatextoalineado(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 7, 1), x2, y2, 0);
+                        cb.ShowTextAligned(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 7, 1), x2, y2, 0);
                     }
                     x2 += unitx;
                     if (cssanr[yeararr].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 6, 1), x2, y2, 0);
+                        cb.ShowTextAligned(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 6, 1), x2, y2, 0);
                     }
                     x2 += unitx;
                     if (cssanr[yeararr].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 5, 1), x2, y2, 0);
+                        cb.ShowTextAligned(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 5, 1), x2, y2, 0);
                     }
                     x2 += unitx;
                     if (cssanr[yeararr].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 4, 1), x2, y2, 0);
+                        cb.ShowTextAligned(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 4, 1), x2, y2, 0);
                     }
                     x2 += unitx;
                     if (cssanr[yeararr].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 3, 1), x2, y2, 0);
+                        cb.ShowTextAligned(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 3, 1), x2, y2, 0);
                     }
                     x2 += unitx;
                     if (cssanr[yeararr].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 2, 1), x2, y2, 0);
+                        cb.ShowTextAligned(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 2, 1), x2, y2, 0);
                     }
                     x2 += unitx;
                     if (cssanr[yeararr].Length > 0)
                     {
-                        cb.Esenatextoalineado(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 1, 1), x2, y2, 0);
+                        cb.ShowTextAligned(0, cssanr[yeararr].Substring(cssanr[yeararr].Length - 1, 1), x2, y2, 0);
                     }
 
 
@@ -1748,8 +1748,8 @@ namespace GarveMex
                     if (cssanr[16] == "1")
                     {
                         cb.SetFontAndSize(bfs, 10);
-                        cb.Esenatextoalineado(0, "X", x - 8, y2 + 5, 0);
-                        cb.Esenatextoalineado(0, "X", x - 8, y2 + 5, 0);
+                        cb.ShowTextAligned(0, "X", x - 8, y2 + 5, 0);
+                        cb.ShowTextAligned(0, "X", x - 8, y2 + 5, 0);
                         cb.SetFontAndSize(bfs, 8.5f);
                     }
 
@@ -1758,15 +1758,15 @@ namespace GarveMex
                     // next call moves it to 53.8, and cssanr[3] is drawn one row above the new y2.
                     y2 -= sum_line * 3f;
                     //move x4
-                    cb.Esenatextoalineado(0, cssanr[3], x2 -= 520, y2 + sum_line * 1f, 0);
+                    cb.ShowTextAligned(0, cssanr[3], x2 -= 520, y2 + sum_line * 1f, 0);
 
                     y2 -= sum_line * 1f;
                     //move x3
                     x2 += 200;
                     // x2 is 253.8 here for the address line. cssanr[14] and cssanr[21] go 477
                     // further right.
-                    cb.Esenatextoalineado(0, cssanr[4] + " " + cssanr[10] + "  " + cssanr[11] + "  " + cssanr[13], x2, y2, 0);
-                    cb.Esenatextoalineado(0, cssanr[14] + "  " + cssanr[21], x2 + 477, y2, 0);
+                    cb.ShowTextAligned(0, cssanr[4] + " " + cssanr[10] + "  " + cssanr[11] + "  " + cssanr[13], x2, y2, 0);
+                    cb.ShowTextAligned(0, cssanr[14] + "  " + cssanr[21], x2 + 477, y2, 0);
 
                     // The text object is closed first, because PDF does not allow path drawing
                     // such as the ellipse between BeginText and EndText.
@@ -1805,7 +1805,7 @@ namespace GarveMex
                     cb.BeginText();
                     if (IMPPUESTOC == true)
                     {
-                        cb.Esenatextoalineado(2, trans.Company, posXTrhbp - 50, posYTrhbp - yTrhbp + 120, 0);
+                        cb.ShowTextAligned(2, trans.Company, posXTrhbp - 50, posYTrhbp - yTrhbp + 120, 0);
                     }
                     cb.EndText();
                     // Each watermark here has its own BeginText and EndText, since the earlier
@@ -1815,15 +1815,15 @@ namespace GarveMex
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(bf2, 17);
                         cb.BeginText();
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 420, posYTrhbp - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 220, posYTrhbp - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 420, posYTrhbp - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", posXTrhbp - 220, posYTrhbp - 52, 90);
                         cb.EndText();
                     }
                     if (datasalidasyactivado == false)
                     {
                         cb.SetFontAndSize(bfs, 170);
                         cb.BeginText();
-                        cb.Esenatextoalineado(2, "VOID", posXTrhbp - 20, posYTrhbp - 352, 0);
+                        cb.ShowTextAligned(2, "VOID", posXTrhbp - 20, posYTrhbp - 352, 0);
                         cb.EndText();
                     }
                 }

@@ -91,24 +91,24 @@ namespace GarveMex
 					if (tIp != 1)
 					{
 						directContent.SetFontAndSize(boldFont, 14f);
-						directContent.Esenatextoalineado(0, heding[140], titleX + 2f, titleY + 7f, 0f);
+						directContent.ShowTextAligned(0, heding[140], titleX + 2f, titleY + 7f, 0f);
 						titleX += 222f;
-						directContent.Esenatextoalineado(0, heding[140], titleX + 1f, titleY + 7f, 0f);
+						directContent.ShowTextAligned(0, heding[140], titleX + 1f, titleY + 7f, 0f);
 					}
 					if (tIp == 1)
 					{
 						titleY -= 6.5f;
 						directContent.SetFontAndSize(boldFont, 14f);
-						directContent.Esenatextoalineado(0, heding[140], titleX + 2f, titleY + 7f, 0f);
+						directContent.ShowTextAligned(0, heding[140], titleX + 2f, titleY + 7f, 0f);
 						titleX += 220f;
-						directContent.Esenatextoalineado(0, heding[140], titleX + 1f, titleY + 7f, 0f);
+						directContent.ShowTextAligned(0, heding[140], titleX + 1f, titleY + 7f, 0f);
 					}
 					directContent.SetFontAndSize(boldFont, 6f);
 					if (tIp == 1)
 					{
-						directContent.Esenatextoalineado(0, heding[12], headerX, headerY, 0f);
+						directContent.ShowTextAligned(0, heding[12], headerX, headerY, 0f);
 						headerX += 30f;
-						directContent.Esenatextoalineado(0, heding[13], headerX, headerY, 0f);
+						directContent.ShowTextAligned(0, heding[13], headerX, headerY, 0f);
 						headerX += 50f;
 						// Values longer than 3 characters lose their first two characters, so
 						// "ABCD" prints as "CD". The array entry is overwritten, so a second call
@@ -117,11 +117,11 @@ namespace GarveMex
 						{
 							heding[14] = heding[14].Remove(0, 2);
 						}
-						directContent.Esenatextoalineado(0, heding[14], headerX - 4f, headerY, 0f);
+						directContent.ShowTextAligned(0, heding[14], headerX - 4f, headerY, 0f);
 						headerX += 72f;
-						directContent.Esenatextoalineado(0, heding[21], headerX, headerY, 0f);
+						directContent.ShowTextAligned(0, heding[21], headerX, headerY, 0f);
 						headerX += 30f;
-						directContent.Esenatextoalineado(0, heding[16], headerX, headerY, 0f);
+						directContent.ShowTextAligned(0, heding[16], headerX, headerY, 0f);
 						headerX += 55f;
 						// Same in-place trim as heding[14], with the same effect on repeated
 						// calls.
@@ -129,31 +129,31 @@ namespace GarveMex
 						{
 							heding[15] = heding[15].Remove(0, 2);
 						}
-						directContent.Esenatextoalineado(0, heding[15], headerX - 4f, headerY, 0f);
+						directContent.ShowTextAligned(0, heding[15], headerX - 4f, headerY, 0f);
 					}
 					else
 					{
 						headerX = 185f;
 						headerY = 701f;
-						directContent.Esenatextoalineado(0, heding[12], headerX, headerY, 0f);
+						directContent.ShowTextAligned(0, heding[12], headerX, headerY, 0f);
 						headerX += 30f;
-						directContent.Esenatextoalineado(0, heding[13], headerX, headerY, 0f);
+						directContent.ShowTextAligned(0, heding[13], headerX, headerY, 0f);
 						headerX += 50f;
 						if (heding[14].Length > 3)
 						{
 							heding[14] = heding[14].Remove(0, 2);
 						}
-						directContent.Esenatextoalineado(0, heding[14], headerX, headerY, 0f);
+						directContent.ShowTextAligned(0, heding[14], headerX, headerY, 0f);
 						headerX += 62f;
-						directContent.Esenatextoalineado(0, heding[21], headerX, headerY, 0f);
+						directContent.ShowTextAligned(0, heding[21], headerX, headerY, 0f);
 						headerX += 30f;
-						directContent.Esenatextoalineado(0, heding[16], headerX, headerY, 0f);
+						directContent.ShowTextAligned(0, heding[16], headerX, headerY, 0f);
 						headerX += 45f;
 						if (heding[15].Length > 3)
 						{
 							heding[15] = heding[15].Remove(0, 2);
 						}
-						directContent.Esenatextoalineado(0, heding[15], headerX, headerY, 0f);
+						directContent.ShowTextAligned(0, heding[15], headerX, headerY, 0f);
 					}
 					directContent.SetFontAndSize(boldFont, 9f);
 					markX = 545f;
@@ -161,17 +161,17 @@ namespace GarveMex
 					// This box is marked only when datas[48] is "1" and basio is false.
 					if (datas[48] == "1" && !basio)
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					markX = 42f;
 					markY = 676f;
 					if (tIp == 1)
 					{
-						directContent.Esenatextoalineado(0, heding[37], markX, markY, 0f);
+						directContent.ShowTextAligned(0, heding[37], markX, markY, 0f);
 					}
 					else
 					{
-						directContent.Esenatextoalineado(0, heding[37], markX, markY, 0f);
+						directContent.ShowTextAligned(0, heding[37], markX, markY, 0f);
 					}
 					markY -= 5f;
 					float digitStep = 13.8f;
@@ -201,139 +201,139 @@ namespace GarveMex
 					// x 364.2 to 419.4 (362.2 to 417.4 for tIp 1).
 					if (heding[idIndex].Length > 8)
 					{
-						directContent.Esenatextoalineado(0, heding[idIndex].Substring(heding[idIndex].Length - 9, 1), digitX, digitY, 0f);
+						directContent.ShowTextAligned(0, heding[idIndex].Substring(heding[idIndex].Length - 9, 1), digitX, digitY, 0f);
 					}
 					digitX += digitStep;
 					if (heding[idIndex].Length > 7)
 					{
-						directContent.Esenatextoalineado(0, heding[idIndex].Substring(heding[idIndex].Length - 8, 1), digitX, digitY, 0f);
+						directContent.ShowTextAligned(0, heding[idIndex].Substring(heding[idIndex].Length - 8, 1), digitX, digitY, 0f);
 					}
 					digitX += digitStep;
 					if (heding[idIndex].Length > 6)
 					{
-						directContent.Esenatextoalineado(0, heding[idIndex].Substring(heding[idIndex].Length - 7, 1), digitX, digitY, 0f);
+						directContent.ShowTextAligned(0, heding[idIndex].Substring(heding[idIndex].Length - 7, 1), digitX, digitY, 0f);
 					}
 					digitX += digitStep;
 					if (heding[idIndex].Length > 5)
 					{
-						directContent.Esenatextoalineado(0, heding[idIndex].Substring(heding[idIndex].Length - 6, 1), digitX, digitY, 0f);
+						directContent.ShowTextAligned(0, heding[idIndex].Substring(heding[idIndex].Length - 6, 1), digitX, digitY, 0f);
 					}
 					digitX += digitStep;
 					if (heding[idIndex].Length > 4)
 					{
-						directContent.Esenatextoalineado(0, heding[idIndex].Substring(heding[idIndex].Length - 5, 1), digitX, digitY, 0f);
+						directContent.ShowTextAligned(0, heding[idIndex].Substring(heding[idIndex].Length - 5, 1), digitX, digitY, 0f);
 					}
 					digitX += digitStep;
 					if (heding[idIndex].Length > 3)
 					{
-						directContent.Esenatextoalineado(0, heding[idIndex].Substring(heding[idIndex].Length - 4, 1), digitX, digitY, 0f);
+						directContent.ShowTextAligned(0, heding[idIndex].Substring(heding[idIndex].Length - 4, 1), digitX, digitY, 0f);
 					}
 					digitX += digitStep;
 					if (heding[idIndex].Length > 2)
 					{
-						directContent.Esenatextoalineado(0, heding[idIndex].Substring(heding[idIndex].Length - 3, 1), digitX, digitY, 0f);
+						directContent.ShowTextAligned(0, heding[idIndex].Substring(heding[idIndex].Length - 3, 1), digitX, digitY, 0f);
 					}
 					digitX += digitStep;
 					if (heding[idIndex].Length > 1)
 					{
-						directContent.Esenatextoalineado(0, heding[idIndex].Substring(heding[idIndex].Length - 2, 1), digitX, digitY, 0f);
+						directContent.ShowTextAligned(0, heding[idIndex].Substring(heding[idIndex].Length - 2, 1), digitX, digitY, 0f);
 					}
 					digitX += digitStep;
 					if (heding[idIndex].Length != 0)
 					{
-						directContent.Esenatextoalineado(0, heding[idIndex].Substring(heding[idIndex].Length - 1, 1), digitX, digitY, 0f);
+						directContent.ShowTextAligned(0, heding[idIndex].Substring(heding[idIndex].Length - 1, 1), digitX, digitY, 0f);
 					}
 					markY -= 20f;
 					markX = 40f;
 					if (tIp == 1)
 					{
-						directContent.Esenatextoalineado(0, heding[4], markX, markY, 0f);
-						directContent.Esenatextoalineado(0, heding[5], markX, markY - 9f, 0f);
-						directContent.Esenatextoalineado(0, heding[76] + " " + heding[74], markX, markY - 18f, 0f);
-						directContent.Esenatextoalineado(0, heding[6] + " " + heding[83], markX + 200f, markY - 9f, 0f);
+						directContent.ShowTextAligned(0, heding[4], markX, markY, 0f);
+						directContent.ShowTextAligned(0, heding[5], markX, markY - 9f, 0f);
+						directContent.ShowTextAligned(0, heding[76] + " " + heding[74], markX, markY - 18f, 0f);
+						directContent.ShowTextAligned(0, heding[6] + " " + heding[83], markX + 200f, markY - 9f, 0f);
 					}
 					else
 					{
-						directContent.Esenatextoalineado(0, heding[4], markX, markY, 0f);
-						directContent.Esenatextoalineado(0, heding[5], markX, markY - 9f, 0f);
-						directContent.Esenatextoalineado(0, heding[76] + " " + heding[74], markX, markY - 18f, 0f);
-						directContent.Esenatextoalineado(0, heding[6] + " " + heding[83], markX + 200f, markY - 9f, 0f);
+						directContent.ShowTextAligned(0, heding[4], markX, markY, 0f);
+						directContent.ShowTextAligned(0, heding[5], markX, markY - 9f, 0f);
+						directContent.ShowTextAligned(0, heding[76] + " " + heding[74], markX, markY - 18f, 0f);
+						directContent.ShowTextAligned(0, heding[6] + " " + heding[83], markX + 200f, markY - 9f, 0f);
 					}
 					markY -= 45f;
 					if (tIp == 1)
 					{
 						directContent.SetFontAndSize(boldFont, 7.5f);
-						directContent.Esenatextoalineado(0, heding[7], markX, markY, 0f);
-						directContent.Esenatextoalineado(0, heding[8], markX, markY - 6.5f, 0f);
-						directContent.Esenatextoalineado(0, heding[75] + "  " + heding[77], markX, markY - 17f, 0f);
-						directContent.Esenatextoalineado(0, heding[3] + " " + heding[84], markX + 200f, markY - 9f, 0f);
+						directContent.ShowTextAligned(0, heding[7], markX, markY, 0f);
+						directContent.ShowTextAligned(0, heding[8], markX, markY - 6.5f, 0f);
+						directContent.ShowTextAligned(0, heding[75] + "  " + heding[77], markX, markY - 17f, 0f);
+						directContent.ShowTextAligned(0, heding[3] + " " + heding[84], markX + 200f, markY - 9f, 0f);
 						directContent.SetFontAndSize(boldFont, 8.5f);
 					}
 					else
 					{
 						directContent.SetFontAndSize(boldFont, 7.5f);
-						directContent.Esenatextoalineado(0, heding[7], markX, markY, 0f);
-						directContent.Esenatextoalineado(0, heding[8], markX, markY - 6.5f, 0f);
+						directContent.ShowTextAligned(0, heding[7], markX, markY, 0f);
+						directContent.ShowTextAligned(0, heding[8], markX, markY - 6.5f, 0f);
 						directContent.SetFontAndSize(boldFont, 8.5f);
-						directContent.Esenatextoalineado(0, heding[75] + "  " + heding[77], markX, markY - 17f, 0f);
-						directContent.Esenatextoalineado(0, heding[3] + " " + heding[84], markX + 200f, markY - 9f, 0f);
+						directContent.ShowTextAligned(0, heding[75] + "  " + heding[77], markX, markY - 17f, 0f);
+						directContent.ShowTextAligned(0, heding[3] + " " + heding[84], markX + 200f, markY - 9f, 0f);
 					}
 					float extraX = markX + 275f;
 					float extraY = markY + 40f;
-					directContent.Esenatextoalineado(0, heding[127], extraX, extraY, 0f);
+					directContent.ShowTextAligned(0, heding[127], extraX, extraY, 0f);
 					markY -= 40f;
 					if (tIp == 1)
 					{
 						markY += 3f;
 					}
-					directContent.Esenatextoalineado(0, heding[9], markX, markY, 0f);
+					directContent.ShowTextAligned(0, heding[9], markX, markY, 0f);
 					markY -= 20f;
 					if (tIp == 1)
 					{
 						markY += 5f;
 					}
-					directContent.Esenatextoalineado(0, datas[33], markX, markY - 2f, 0f);
-					directContent.Esenatextoalineado(0, datas[34], 370f, 645f, 0f);
+					directContent.ShowTextAligned(0, datas[33], markX, markY - 2f, 0f);
+					directContent.ShowTextAligned(0, datas[34], 370f, 645f, 0f);
 					markX = 320f;
 					markY += 73f;
 					if (tIp == 1)
 					{
 						markY += 2f;
 					}
-					directContent.Esenatextoalineado(0, heding[2], markX, markY, 0f);
+					directContent.ShowTextAligned(0, heding[2], markX, markY, 0f);
 					markX += 12f;
 					// This guard needs at least 8 characters because Remove(4, 4) throws on
 					// shorter strings. With "ABCDEFGH" the first piece prints "ABCD". Shorter
 					// values print nothing in either slot.
 					if (heding[26].Length >= 8)
 					{
-						directContent.Esenatextoalineado(0, heding[26].Remove(4, 4), markX + 20f, markY, 0f);
+						directContent.ShowTextAligned(0, heding[26].Remove(4, 4), markX + 20f, markY, 0f);
 					}
 					markX += 25f;
 					if (heding[26].Length >= 8)
 					{
-						directContent.Esenatextoalineado(0, heding[26].Remove(0, 3), markX + 20f, markY, 0f);
+						directContent.ShowTextAligned(0, heding[26].Remove(0, 3), markX + 20f, markY, 0f);
 					}
 					markY -= 27f;
 					markX -= 20f;
-					directContent.Esenatextoalineado(0, heding[17], markX, markY, 0f);
+					directContent.ShowTextAligned(0, heding[17], markX, markY, 0f);
 					markX += 30f;
-					directContent.Esenatextoalineado(0, heding[18], markX, markY, 0f);
+					directContent.ShowTextAligned(0, heding[18], markX, markY, 0f);
 					markX += 37f;
-					directContent.Esenatextoalineado(0, heding[19], markX, markY, 0f);
+					directContent.ShowTextAligned(0, heding[19], markX, markY, 0f);
 					directContent.SetFontAndSize(boldFont, 8f);
 					markY -= 25f;
 					markX -= 72f;
-					directContent.Esenatextoalineado(0, heding[20], markX, markY, 0f);
+					directContent.ShowTextAligned(0, heding[20], markX, markY, 0f);
 					markY -= 18f;
-					directContent.Esenatextoalineado(0, datas[1], markX, markY - 5f, 0f);
+					directContent.ShowTextAligned(0, datas[1], markX, markY - 5f, 0f);
 					float noteX = markX + 105f;
 					float noteY = markY;
 					if (tIp == 1)
 					{
 						noteY -= 0f;
 					}
-					directContent.Esenatextoalineado(0, heding[78], noteX, noteY, 0f);
+					directContent.ShowTextAligned(0, heding[78], noteX, noteY, 0f);
 					if (tIp == 1)
 					{
 						markY -= 0f;
@@ -348,92 +348,92 @@ namespace GarveMex
 					markY = 522f;
 					if (datas[41] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas[42] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 15f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 15f, markY, 0f);
 					}
-					directContent.Esenatextoalineado(0, datas[39], markX - 200f, markY, 0f);
+					directContent.ShowTextAligned(0, datas[39], markX - 200f, markY, 0f);
 					markY -= 10f;
 					if (datas[43] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas[44] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 15f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 15f, markY, 0f);
 					}
 					markY -= 10f;
 					if (datas[45] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas[46] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 15f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 15f, markY, 0f);
 					}
-					directContent.Esenatextoalineado(0, datas[40], markX - 400f, markY - 10f, 0f);
-					directContent.Esenatextoalineado(0, datas[61], markX - 120f, markY - 10f, 0f);
+					directContent.ShowTextAligned(0, datas[40], markX - 400f, markY - 10f, 0f);
+					directContent.ShowTextAligned(0, datas[61], markX - 120f, markY - 10f, 0f);
 					valueX = 487f;
 					// 12.1 - 0.7 = 11.4 spacing for the main amount column at x 487. Side columns
 					// sit 90 to the left or right.
 					lineStep -= 0.7f;
 					valueY = 456f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[2], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[2], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[28], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[28], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[3], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[3], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1.7f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[4], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[4], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[5], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[5], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[6], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[7], 8), valueX + 90f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[6], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[7], 8), valueX + 90f, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[37], 8), valueX - 90f, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[72], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[73], 8), valueX + 90f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[37], 8), valueX - 90f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[72], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[73], 8), valueX + 90f, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[38], 8), valueX - 90f, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[74], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[75], 8), valueX + 90f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[38], 8), valueX - 90f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[74], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[75], 8), valueX + 90f, valueY, 0f);
 					valueY -= lineStep * 0.71f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[8], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[9], 8), valueX + 90f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[8], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[9], 8), valueX + 90f, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[62], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[63], 8), valueX + 90f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[62], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[63], 8), valueX + 90f, valueY, 0f);
 					valueY -= lineStep * 1.6f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[10], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[11], 8), valueX + 90f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[10], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[11], 8), valueX + 90f, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[76], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[77], 8), valueX + 90f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[76], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[77], 8), valueX + 90f, valueY, 0f);
 					valueY -= lineStep;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[12], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[13], 8), valueX + 90f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[12], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[13], 8), valueX + 90f, valueY, 0f);
 					// Spacing tightens to 10.7 for the middle block.
 					lineStep -= 0.7f;
 					valueY -= lineStep * 1.8f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[14], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[15], 8), valueX + 90f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[14], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[15], 8), valueX + 90f, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[16], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[17], 8), valueX + 90f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[16], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[17], 8), valueX + 90f, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[35], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[35], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[64], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[64], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[65], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[65], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[66], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[66], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[67], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[78], 8), valueX + 90f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[67], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[78], 8), valueX + 90f, valueY, 0f);
 					// Spacing goes back to 11.4, and the lower block moves to the right-hand
 					// column at x 577.
 					lineStep += 0.7f;
@@ -443,42 +443,42 @@ namespace GarveMex
 						valueY += 0f;
 					}
 					valueY -= lineStep * 2.2f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[18], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[18], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 0.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[19], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[19], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 0.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[20], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[20], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 0.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[21], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[21], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 0.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[71], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[71], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 0.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[24], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[24], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 3f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[68], 8), valueX - 90f, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[69], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[68], 8), valueX - 90f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[69], 8), valueX, valueY, 0f);
 					if (tIp == 1)
 					{
 						valueY -= 0f;
 					}
 					valueY -= lineStep * 2.5f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[25], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[25], 8), valueX, valueY, 0f);
 					// This entry returns to x 487. The later "+= 90f" puts the last entries back
 					// at 577.
 					valueX -= 90f;
 					valueY -= lineStep * 1.6f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[26], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[26], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 0.8f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[27], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[27], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 0.8f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[29], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[29], 8), valueX, valueY, 0f);
 					valueX += 90f;
 					valueY -= lineStep * 0.8f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[29], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[29], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 0.8f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[30], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[30], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas[31], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas[31], 8), valueX, valueY, 0f);
 					directContent.SetFontAndSize(boldFont, 6f);
 					// showCompany is set true at the top and never changed, so the company line
 					// prints on every page that is produced.
@@ -486,7 +486,7 @@ namespace GarveMex
 					{
 						// On page 1 the company line sits at a fixed (550, 9). Pages 2 to 4 place
 						// it relative to the page size instead.
-						directContent.Esenatextoalineado(2, cautom.Company, 550f, 9f, 0f);
+						directContent.ShowTextAligned(2, cautom.Company, 550f, 9f, 0f);
 					}
 					// The licence check must come before the VOID check. Setting
 					// datasalidasyactivado here suppresses VOID on this page. Because it is a
@@ -496,8 +496,8 @@ namespace GarveMex
 					{
 						datasalidasyactivado = true;
 						directContent.SetFontAndSize(courierFont, 17f);
-						directContent.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 420f, pageHeight - 52f, 90f);
-						directContent.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 220f, pageHeight - 52f, 90f);
+						directContent.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 420f, pageHeight - 52f, 90f);
+						directContent.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 220f, pageHeight - 52f, 90f);
 					}
 					// VOID prints only while datasalidasyactivado is still false. Nothing in this
 					// method sets it back to false, so once any page has set it, no later page
@@ -505,7 +505,7 @@ namespace GarveMex
 					if (!datasalidasyactivado)
 					{
 						directContent.SetFontAndSize(boldFont, 170f);
-						directContent.Esenatextoalineado(2, "VOID", pageWidth - 20f, pageHeight - 352f, 0f);
+						directContent.ShowTextAligned(2, "VOID", pageWidth - 20f, pageHeight - 352f, 0f);
 					}
 					// Each page's BeginText must be matched before the next page starts.
 					directContent.EndText();
@@ -536,7 +536,7 @@ namespace GarveMex
 					// Pages 2 to 4 repeat heding[37] and heding[10] as a running header at
 					// (pageWidth - 420, pageHeight - 8). This uses whatever heding[10] holds at
 					// this point; see the page 1 cleanup.
-					directContent.Esenatextoalineado(0, heding[37] + " " + heding[10], markX + 50f, markY, 0f);
+					directContent.ShowTextAligned(0, heding[37] + " " + heding[10], markX + 50f, markY, 0f);
 					markX += 73.2f;
 					markY -= 55f;
 					if (tIp == 1)
@@ -545,12 +545,12 @@ namespace GarveMex
 					}
 					if (datas[101] == "1")
 					{
-						directContent.Esenatextoalineado(0, "XX", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "XX", markX, markY, 0f);
 					}
 					markX += 40f;
 					if (datas[102] == "1")
 					{
-						directContent.Esenatextoalineado(0, "XX", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "XX", markX, markY, 0f);
 					}
 					// The amount column starts at x 480, y 754, or x 484, y 752 for tIp 1. Entries
 					// from datas2[2] onward sit one 90-point column to the left.
@@ -564,63 +564,63 @@ namespace GarveMex
 					{
 						valueX += 4f;
 					}
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[1], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[1], 8), valueX, valueY, 0f);
 					valueX -= 90f;
 					valueY -= lineStep * 3f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[2], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[2], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[3], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[3], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[4], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[4], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[5], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[5], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[6], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[6], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[7], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[7], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[8], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[8], 8), valueX, valueY, 0f);
 					// The second "XX" pair moves down 12.1 x 7.9 = 95.59 from the first and starts
 					// 38 to the left.
 					markX -= 38f;
 					markY -= lineStep * 7.9f;
 					if (datas2[103] == "1")
 					{
-						directContent.Esenatextoalineado(0, "XX", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "XX", markX, markY, 0f);
 					}
 					markX += 38f;
 					if (datas2[104] == "1")
 					{
-						directContent.Esenatextoalineado(0, "XX", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "XX", markX, markY, 0f);
 					}
 					valueX -= 90f;
 					valueY -= lineStep * 1.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[9], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[9], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[10], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[10], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[11], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[11], 8), valueX, valueY, 0f);
 					valueX += 90f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[12], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[12], 8), valueX, valueY, 0f);
 					valueX += 90f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[13], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[13], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
 					valueX += 89f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[14], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[14], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[15], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[15], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[16], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[16], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[17], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[17], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[18], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[18], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[19], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[19], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[20], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[20], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1.35f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[21], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[21], 8), valueX, valueY, 0f);
 					if (tIp == 1)
 					{
 						valueY += 4f;
@@ -631,35 +631,35 @@ namespace GarveMex
 					float columnOffset = 110f;
 					valueX -= columnOffset;
 					valueY -= lineStep * 1.8f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[22], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[67], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[22], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[67], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[23], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[68], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[23], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[68], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[24], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[69], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[24], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[69], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[25], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[70], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[25], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[70], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[26], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[71], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[26], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[71], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[27], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[72], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[27], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[72], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[28], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[73], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[28], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[73], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[29], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[74], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[29], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[74], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[30], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[75], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[30], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[75], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[31], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[76], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[31], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[76], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
 					// For tIp 1 only the two leftmost entries on this row move 38 left. The shift
 					// is undone before the next entry so the main columns stay aligned.
@@ -667,117 +667,117 @@ namespace GarveMex
 					{
 						valueX -= 38f;
 					}
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[32], 8), valueX - 227f, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[33], 8), valueX - 115f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[32], 8), valueX - 227f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[33], 8), valueX - 115f, valueY, 0f);
 					if (tIp == 1)
 					{
 						valueX += 38f;
 					}
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[34], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[77], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[34], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[77], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[62], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[96], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[62], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[96], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[35], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[78], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[35], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[78], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[36], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[79], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[36], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[79], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[37], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[43], 8), valueX - 275f, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[80], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[37], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[43], 8), valueX - 275f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[80], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[44], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[81], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[44], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[81], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[38], 8), valueX - 202f, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[39], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[82], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[38], 8), valueX - 202f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[39], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[82], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 0.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[40], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[83], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[40], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[83], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 0.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[41], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[84], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[41], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[84], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 0.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[42], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[85], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[42], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[85], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 0.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[45], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[86], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[45], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[86], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[46], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[87], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[46], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[87], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[94], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[95], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[94], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[95], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[47], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[88], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[47], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[88], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[48], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[89], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[48], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[89], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[49], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[90], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[49], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[90], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[63], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[91], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[63], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[91], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[50], 8), valueX, valueY, 0f);
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[92], 8), valueX + columnOffset, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[50], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[92], 8), valueX + columnOffset, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[51], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[51], 8), valueX, valueY, 0f);
 					valueX += columnOffset;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[93], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[93], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[52], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[52], 8), valueX, valueY, 0f);
 					// The left block is 288 points left of the last column. blockTopY is saved so
 					// the right block starts on the same row as the left one.
 					valueX -= 288f;
 					valueY -= lineStep * 1.7f;
 					float blockTopY = valueY;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[53], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[53], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[54], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[54], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[55], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[55], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[56], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[56], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[57], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[57], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[58], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[58], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[59], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[59], 8), valueX, valueY, 0f);
 					valueY = blockTopY;
 					valueX += 288f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[60], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[60], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[61], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[61], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[64], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[64], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[65], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[65], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1.5f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas2[66], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas2[66], 8), valueX, valueY, 0f);
 					if (showCompany)
 					{
-						directContent.Esenatextoalineado(2, cautom.Company, pageWidth - 50f, pageHeight - pageHeight + 40f, 0f);
+						directContent.ShowTextAligned(2, cautom.Company, pageWidth - 50f, pageHeight - pageHeight + 40f, 0f);
 					}
 					if (Vercionestudiantyl)
 					{
 						datasalidasyactivado = true;
 						directContent.SetFontAndSize(courierFont, 17f);
-						directContent.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 420f, pageHeight - 52f, 90f);
-						directContent.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 220f, pageHeight - 52f, 90f);
+						directContent.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 420f, pageHeight - 52f, 90f);
+						directContent.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 220f, pageHeight - 52f, 90f);
 					}
 					if (!datasalidasyactivado)
 					{
 						directContent.SetFontAndSize(boldFont, 170f);
-						directContent.Esenatextoalineado(2, "VOID", pageWidth - 20f, pageHeight - 352f, 0f);
+						directContent.ShowTextAligned(2, "VOID", pageWidth - 20f, pageHeight - 352f, 0f);
 					}
 					directContent.EndText();
 				}
@@ -799,7 +799,7 @@ namespace GarveMex
 					markX -= 470f;
 					markY -= 8f;
 					directContent.BeginText();
-					directContent.Esenatextoalineado(0, heding[37] + " " + heding[10], markX + 50f, markY, 0f);
+					directContent.ShowTextAligned(0, heding[37] + " " + heding[10], markX + 50f, markY, 0f);
 					directContent.SetFontAndSize(boldFont, 8.5f);
 					markX = pageWidth - 333f;
 					markY = pageHeight - 512f;
@@ -819,71 +819,71 @@ namespace GarveMex
 					float col3Width = 75f;
 					float col4Width = 94f;
 					float col5Width = 130f;
-					directContent.Esenatextoalineado(0, datas3[1], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[1], valueX, valueY, 0f);
 					valueX += col1Width;
-					directContent.Esenatextoalineado(0, datas3[2], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[2], valueX, valueY, 0f);
 					valueX += col2Width;
-					directContent.Esenatextoalineado(0, datas3[3], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[3], valueX, valueY, 0f);
 					valueX += col3Width;
-					directContent.Esenatextoalineado(0, datas3[4], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[4], valueX, valueY, 0f);
 					valueX += col4Width;
-					directContent.Esenatextoalineado(0, datas3[5], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[5], valueX, valueY, 0f);
 					valueX += col5Width;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[6], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[6], 8), valueX, valueY, 0f);
 					valueX = rowStartX;
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(0, datas3[7], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[7], valueX, valueY, 0f);
 					valueX += col1Width;
-					directContent.Esenatextoalineado(0, datas3[8], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[8], valueX, valueY, 0f);
 					valueX += col2Width;
-					directContent.Esenatextoalineado(0, datas3[9], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[9], valueX, valueY, 0f);
 					valueX += col3Width;
-					directContent.Esenatextoalineado(0, datas3[10], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[10], valueX, valueY, 0f);
 					valueX += col4Width;
-					directContent.Esenatextoalineado(0, datas3[11], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[11], valueX, valueY, 0f);
 					valueX += col5Width;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[12], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[12], 8), valueX, valueY, 0f);
 					valueX = rowStartX;
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(0, datas3[13], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[13], valueX, valueY, 0f);
 					valueX += col1Width;
-					directContent.Esenatextoalineado(0, datas3[14], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[14], valueX, valueY, 0f);
 					valueX += col2Width;
-					directContent.Esenatextoalineado(0, datas3[15], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[15], valueX, valueY, 0f);
 					valueX += col3Width;
-					directContent.Esenatextoalineado(0, datas3[16], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[16], valueX, valueY, 0f);
 					valueX += col4Width;
-					directContent.Esenatextoalineado(0, datas3[17], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[17], valueX, valueY, 0f);
 					valueX += col5Width;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[18], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[18], 8), valueX, valueY, 0f);
 					valueX = rowStartX;
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(0, datas3[19], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[19], valueX, valueY, 0f);
 					valueX += col1Width;
-					directContent.Esenatextoalineado(0, datas3[20], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[20], valueX, valueY, 0f);
 					valueX += col2Width;
-					directContent.Esenatextoalineado(0, datas3[21], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[21], valueX, valueY, 0f);
 					valueX += col3Width;
-					directContent.Esenatextoalineado(0, datas3[22], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[22], valueX, valueY, 0f);
 					valueX += col4Width;
-					directContent.Esenatextoalineado(0, datas3[23], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[23], valueX, valueY, 0f);
 					valueX += col5Width;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[24], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[24], 8), valueX, valueY, 0f);
 					valueX = rowStartX;
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(0, datas3[25], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[25], valueX, valueY, 0f);
 					valueX += col1Width;
-					directContent.Esenatextoalineado(0, datas3[26], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[26], valueX, valueY, 0f);
 					valueX += col2Width;
-					directContent.Esenatextoalineado(0, datas3[27], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[27], valueX, valueY, 0f);
 					valueX += col3Width;
-					directContent.Esenatextoalineado(0, datas3[28], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[28], valueX, valueY, 0f);
 					valueX += col4Width;
-					directContent.Esenatextoalineado(0, datas3[29], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas3[29], valueX, valueY, 0f);
 					valueX += col5Width;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[30], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[30], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[43], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[43], 8), valueX, valueY, 0f);
 					// The amount grid uses columns columnStep apart from columnBaseX: 89.2 from
 					// 313, or 85.2 from 309 for tIp 1. Columns past the second shift 4 left, and
 					// for tIp 1 also 16 right.
@@ -900,42 +900,42 @@ namespace GarveMex
 					valueX = columnBaseX;
 					valueY -= lineStep * 4f;
 					valueX += columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[44], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[44], 8), valueX, valueY, 0f);
 					if (tIp == 1)
 					{
 						valueX += 17f;
 					}
 					valueX += columnStep * 2f;
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[45], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[45], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[46], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[46], 8), valueX, valueY, 0f);
 					if (tIp == 1)
 					{
 						valueX += 16f;
 					}
 					valueX += columnStep * 2f;
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[47], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[47], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[48], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[48], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[49], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[49], 8), valueX, valueY, 0f);
 					if (tIp == 1)
 					{
 						valueX += 16f;
 					}
 					valueX += columnStep * 1f;
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[50], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[50], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[51], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[51], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[52], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[52], 8), valueX, valueY, 0f);
 					if (tIp == 1)
 					{
 						valueX += 16f;
@@ -943,23 +943,11 @@ namespace GarveMex
 					valueX += columnStep * 1f;
 					valueX += columnStep * 1f;
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[53], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[53], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[54], 8), valueX, valueY, 0f);
-					valueX += columnStep * 1f;
-					if (tIp == 1)
-					{
-						valueX += 16f;
-					}
-					valueX += columnStep * 1f;
-					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[55], 8), valueX, valueY, 0f);
-					valueX = columnBaseX;
-					valueY -= lineStep * 1f;
-					valueX += columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[56], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[54], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					if (tIp == 1)
 					{
@@ -967,11 +955,11 @@ namespace GarveMex
 					}
 					valueX += columnStep * 1f;
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[57], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[55], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[58], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[56], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					if (tIp == 1)
 					{
@@ -979,10 +967,22 @@ namespace GarveMex
 					}
 					valueX += columnStep * 1f;
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[59], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[57], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[60], 8), valueX, valueY, 0f);
+					valueX += columnStep * 1f;
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[58], 8), valueX, valueY, 0f);
+					valueX += columnStep * 1f;
+					if (tIp == 1)
+					{
+						valueX += 16f;
+					}
+					valueX += columnStep * 1f;
+					valueX -= 4f;
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[59], 8), valueX, valueY, 0f);
+					valueX = columnBaseX;
+					valueY -= lineStep * 1f;
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[60], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX += columnStep * 1f;
 					if (tIp == 1)
@@ -990,26 +990,26 @@ namespace GarveMex
 						valueX += 16f;
 					}
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[62], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[62], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX = columnBaseX;
 					valueY -= lineStep * 0.91f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[61], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[61], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[64], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[64], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					if (tIp == 1)
 					{
 						valueX += 16f;
 					}
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[63], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[63], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[65], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[65], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 0.9f;
 					valueX += columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[66], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[66], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					if (tIp == 1)
 					{
@@ -1017,11 +1017,11 @@ namespace GarveMex
 					}
 					valueX += columnStep * 1f;
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[67], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[67], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 0.9f;
 					valueX += columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[88], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[88], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					if (tIp == 1)
 					{
@@ -1029,11 +1029,11 @@ namespace GarveMex
 					}
 					valueX += columnStep * 1f;
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[89], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[89], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[68], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[68], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					if (tIp == 1)
 					{
@@ -1041,10 +1041,10 @@ namespace GarveMex
 					}
 					valueX += columnStep * 1f;
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[69], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[69], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[70], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[70], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX += columnStep * 1f;
 					if (tIp == 1)
@@ -1052,11 +1052,11 @@ namespace GarveMex
 						valueX += 16f;
 					}
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[71], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[71], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[72], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[72], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX += columnStep * 1f;
 					if (tIp == 1)
@@ -1064,11 +1064,11 @@ namespace GarveMex
 						valueX += 16f;
 					}
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[73], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[73], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[74], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[74], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX += columnStep * 1f;
 					if (tIp == 1)
@@ -1076,11 +1076,11 @@ namespace GarveMex
 						valueX += 16f;
 					}
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[75], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[75], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX = columnBaseX;
 					valueY -= lineStep * 0.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[76], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[76], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX += columnStep * 1f;
 					if (tIp == 1)
@@ -1088,11 +1088,11 @@ namespace GarveMex
 						valueX += 16f;
 					}
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[77], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[77], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX = columnBaseX;
 					valueY -= lineStep * 0.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[90], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[90], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX += columnStep * 1f;
 					if (tIp == 1)
@@ -1100,12 +1100,12 @@ namespace GarveMex
 						valueX += 16f;
 					}
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[91], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[91], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[78], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[78], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					if (tIp == 1)
 					{
@@ -1113,10 +1113,10 @@ namespace GarveMex
 					}
 					valueX += columnStep * 1f;
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[79], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[79], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[80], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[80], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX += columnStep * 1f;
 					if (tIp == 1)
@@ -1124,11 +1124,11 @@ namespace GarveMex
 						valueX += 16f;
 					}
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[81], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[81], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[82], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[82], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX += columnStep * 1f;
 					if (tIp == 1)
@@ -1136,12 +1136,12 @@ namespace GarveMex
 						valueX += 16f;
 					}
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[83], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[83], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[84], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[84], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					if (tIp == 1)
 					{
@@ -1149,11 +1149,11 @@ namespace GarveMex
 					}
 					valueX += columnStep * 1f;
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[85], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[85], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[86], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[86], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1f;
 					if (tIp == 1)
 					{
@@ -1161,7 +1161,7 @@ namespace GarveMex
 					}
 					valueX += columnStep * 1f;
 					valueX -= 4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas3[87], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas3[87], 8), valueX, valueY, 0f);
 					// The lower section moves 10 right for tIp 1 only. The right-hand group below
 					// adds another 6.
 					if (tIp == 1)
@@ -1176,22 +1176,22 @@ namespace GarveMex
 					// The "+= 5f" inside the argument changes valueY itself, not just this one
 					// value's position. sectionTopY was saved before the bump, so the right-hand
 					// column restarts 5 points lower than the row printed here.
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[1], 8), valueX, valueY += 5f, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[1], 8), valueX, valueY += 5f, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1.7f;
 					valueX -= columnStep * 1.2f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[2], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[2], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 0.81f;
 					valueX -= columnStep * 1.2f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[3], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[3], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 0.81f;
 					valueX -= columnStep * 1.2f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[4], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[4], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 0.5f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[5], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[5], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					if (tIp == 1)
 					{
@@ -1199,11 +1199,11 @@ namespace GarveMex
 					}
 					valueY -= lineStep * 3.5f;
 					valueX -= columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[6], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[6], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX -= columnStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[7], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[7], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1.3f;
 					valueX -= columnStep * 1f;
@@ -1211,7 +1211,7 @@ namespace GarveMex
 					{
 						valueY -= 3f;
 					}
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[8], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[8], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1.8f;
 					valueX -= columnStep * 1f;
@@ -1219,7 +1219,7 @@ namespace GarveMex
 					{
 						valueY -= 3f;
 					}
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[34], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[34], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 2.5f;
 					valueX -= columnStep * 1f;
@@ -1227,13 +1227,13 @@ namespace GarveMex
 					{
 						valueY -= 3f;
 					}
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[35], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[35], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 0.5f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[9], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[9], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[10], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[10], 8), valueX, valueY, 0f);
 					if (tIp == 1)
 					{
 						columnBaseX += 6f;
@@ -1242,43 +1242,43 @@ namespace GarveMex
 					valueY = sectionTopY;
 					valueY -= lineStep * 2.1f;
 					valueX += columnStep * 1.8f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[11], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[11], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 1.8f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[12], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[12], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 1.8f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[13], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[13], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 0.9f;
 					valueX += columnStep * 2.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[14], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[14], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 3f;
 					valueX += columnStep * 1.8f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[15], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[15], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 1.8f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[16], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[16], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 1.8f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[17], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[17], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 0.9f;
 					valueX += columnStep * 2.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[18], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[18], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 2.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[19], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[19], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 2f;
 					valueX += columnStep * 2.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[20], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[20], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 3.4f;
 					// lowerBlockY is saved for the same reason. The right column's rows start
@@ -1288,71 +1288,71 @@ namespace GarveMex
 					{
 						valueX -= 5.5f;
 					}
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[21], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[21], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					if (tIp == 1)
 					{
 						valueX -= 5.5f;
 					}
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[22], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[22], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 2f;
 					valueX -= columnStep * 1.2f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[23], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[23], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1.2f;
 					if (tIp == 1)
 					{
 						valueX -= 5.5f;
 					}
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[24], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[24], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX -= columnStep * 1.2f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[25], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[25], 8), valueX, valueY, 0f);
 					valueX += columnStep * 1.2f;
 					if (tIp == 1)
 					{
 						valueX -= 5.5f;
 					}
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[26], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[26], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					if (tIp == 1)
 					{
 						valueX -= 5.5f;
 					}
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[27], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[27], 8), valueX, valueY, 0f);
 					valueY = lowerBlockY;
 					// From here on the right column sits 2 points further left, and the change
 					// lasts for the rest of the page.
 					columnBaseX -= 2f;
 					valueX = columnBaseX;
 					valueX += columnStep * 2.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[28], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[28], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 2.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[29], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[29], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 2.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[30], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[30], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 2.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[31], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[31], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 1f;
 					valueX += columnStep * 2.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[32], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[32], 8), valueX, valueY, 0f);
 					valueX = columnBaseX;
 					valueY -= lineStep * 2f;
 					valueX += columnStep * 2.9f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas32[33], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas32[33], 8), valueX, valueY, 0f);
 					if (showCompany)
 					{
-						directContent.Esenatextoalineado(2, cautom.Company, pageWidth - 50f, pageHeight - pageHeight + 15f, 0f);
+						directContent.ShowTextAligned(2, cautom.Company, pageWidth - 50f, pageHeight - pageHeight + 15f, 0f);
 					}
 					// This page closes its text object before the watermark and VOID blocks, so
 					// each of those opens its own.
@@ -1362,15 +1362,15 @@ namespace GarveMex
 						datasalidasyactivado = true;
 						directContent.SetFontAndSize(courierFont, 17f);
 						directContent.BeginText();
-						directContent.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 420f, pageHeight - 52f, 90f);
-						directContent.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 220f, pageHeight - 52f, 90f);
+						directContent.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 420f, pageHeight - 52f, 90f);
+						directContent.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 220f, pageHeight - 52f, 90f);
 						directContent.EndText();
 					}
 					if (!datasalidasyactivado)
 					{
 						directContent.SetFontAndSize(boldFont, 170f);
 						directContent.BeginText();
-						directContent.Esenatextoalineado(2, "VOID", pageWidth - 20f, pageHeight - 352f, 0f);
+						directContent.ShowTextAligned(2, "VOID", pageWidth - 20f, pageHeight - 352f, 0f);
 						directContent.EndText();
 					}
 				}
@@ -1390,7 +1390,7 @@ namespace GarveMex
 					markX -= 470f;
 					markY -= 8f;
 					directContent.BeginText();
-					directContent.Esenatextoalineado(0, heding[37] + " " + heding[10], markX + 50f, markY, 0f);
+					directContent.ShowTextAligned(0, heding[37] + " " + heding[10], markX + 50f, markY, 0f);
 					directContent.SetFontAndSize(boldFont, 8.5f);
 					// Page 4 values start at (pageWidth - 570, pageHeight - 78.65), or 8 left and
 					// 2 up for tIp 1.
@@ -1404,13 +1404,13 @@ namespace GarveMex
 					{
 						valueX -= 8f;
 					}
-					directContent.Esenatextoalineado(0, datas4[1], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas4[1], valueX, valueY, 0f);
 					valueX += 285f;
 					if (tIp == 1)
 					{
 						valueX += 7f;
 					}
-					directContent.Esenatextoalineado(0, datas4[2], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas4[2], valueX, valueY, 0f);
 					// This undoes the 7-point tIp 1 shift used for datas4[2], so datas4[3] keeps
 					// the same x in both templates.
 					if (tIp == 1)
@@ -1418,22 +1418,22 @@ namespace GarveMex
 						valueX -= 7f;
 					}
 					valueX += 146f;
-					directContent.Esenatextoalineado(0, datas4[3], valueX, valueY, 0f);
+					directContent.ShowTextAligned(0, datas4[3], valueX, valueY, 0f);
 					valueX += 106f;
 					valueY -= lineStep * 1.4f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas4[4], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas4[4], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas4[5], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas4[5], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas4[6], 8), valueX - 20f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas4[6], 8), valueX - 20f, valueY, 0f);
 					if (tIp == 1)
 					{
 						valueY += 4f;
 					}
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas4[7], 8), valueX, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas4[7], 8), valueX, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(2, cautom.FormatNumeroComayCent(datas4[8], 8), valueX - 20f, valueY, 0f);
+					directContent.ShowTextAligned(2, cautom.FormatNumeroComayCent(datas4[8], 8), valueX - 20f, valueY, 0f);
 					markX = 285f;
 					markY = 610f;
 					// This yes/no pair reads "1" as the left box and "0" as the box 13 points to
@@ -1441,11 +1441,11 @@ namespace GarveMex
 					// same rule holds for every pair below.
 					if (datas4[31] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[31] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
 					if (tIp == 1)
 					{
@@ -1453,15 +1453,15 @@ namespace GarveMex
 					}
 					valueX = 149f;
 					valueY -= lineStep * 5f;
-					directContent.Esenatextoalineado(0, datas4[9], valueX - 59f, valueY, 0f);
+					directContent.ShowTextAligned(0, datas4[9], valueX - 59f, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(0, datas4[10], valueX - 59f, valueY, 0f);
+					directContent.ShowTextAligned(0, datas4[10], valueX - 59f, valueY, 0f);
 					valueY -= lineStep * 1f;
-					directContent.Esenatextoalineado(0, datas4[11], valueX - 93f, valueY, 0f);
+					directContent.ShowTextAligned(0, datas4[11], valueX - 93f, valueY, 0f);
 					valueY -= lineStep * 0.9f;
-					directContent.Esenatextoalineado(0, datas4[21], valueX - 10f, valueY, 0f);
+					directContent.ShowTextAligned(0, datas4[21], valueX - 10f, valueY, 0f);
 					valueY -= lineStep * 0.9f;
-					directContent.Esenatextoalineado(0, datas4[22], valueX - 55f, valueY, 0f);
+					directContent.ShowTextAligned(0, datas4[22], valueX - 55f, valueY, 0f);
 					markX = 60f;
 					if (tIp == 1)
 					{
@@ -1474,11 +1474,11 @@ namespace GarveMex
 					markY = 520f;
 					if (datas4[32] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[33] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 89f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 89f, markY, 0f);
 					}
 					if (tIp == 1)
 					{
@@ -1487,13 +1487,13 @@ namespace GarveMex
 					markY -= lineStep * 1f;
 					if (datas4[34] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (tIp == 1)
 					{
 						markY += 2f;
 					}
-					directContent.Esenatextoalineado(0, datas4[12], markX + 75f, markY + 2f, 0f);
+					directContent.ShowTextAligned(0, datas4[12], markX + 75f, markY + 2f, 0f);
 					markX = 285f;
 					if (tIp == 1)
 					{
@@ -1502,11 +1502,11 @@ namespace GarveMex
 					markY -= lineStep * 1.5f;
 					if (datas4[35] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[35] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
 					if (tIp == 1)
 					{
@@ -1515,20 +1515,20 @@ namespace GarveMex
 					markY -= lineStep * 1f;
 					if (datas4[36] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[36] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
 					markY -= lineStep * 2f;
 					if (datas4[37] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[37] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
 					if (tIp == 1)
 					{
@@ -1537,113 +1537,113 @@ namespace GarveMex
 					markY -= lineStep * 2.5f;
 					if (datas4[38] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[38] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
 					markY -= lineStep * 0.9f;
 					if (datas4[39] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[39] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
 					markY -= lineStep * 2.9f;
 					if (datas4[40] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[40] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
 					markY -= lineStep * 0.8f;
 					if (datas4[41] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[41] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
 					markY -= lineStep * 3f;
 					if (datas4[42] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[42] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
 					markX = 571f;
 					markY = 610f;
 					if (datas4[43] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[43] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
 					markY -= lineStep * 2.8f;
 					if (datas4[44] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[44] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
 					markY -= lineStep * 1.7f;
 					if (datas4[45] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[45] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
 					markY -= lineStep * 1.9f;
 					if (datas4[46] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[46] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
 					markY -= lineStep * 1.7f;
 					if (datas4[47] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[47] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
-					directContent.Esenatextoalineado(0, datas4[13], markX - 80f, markY - lineStep * 1f, 0f);
+					directContent.ShowTextAligned(0, datas4[13], markX - 80f, markY - lineStep * 1f, 0f);
 					markY -= lineStep * 3f;
 					if (datas4[48] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[48] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
-					directContent.Esenatextoalineado(0, datas4[14], markX - 180f, markY - lineStep * 0.8f, 0f);
+					directContent.ShowTextAligned(0, datas4[14], markX - 180f, markY - lineStep * 0.8f, 0f);
 					markY -= lineStep * 2.7f;
 					if (datas4[49] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[49] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
 					if (tIp == 1)
 					{
@@ -1652,28 +1652,28 @@ namespace GarveMex
 					// The "-=" inside each call moves markY for good, so every following line here
 					// steps down from the previous one. With lineStep 12.1 and no tIp 1 nudge,
 					// this line drops 9.68 and the next one drops 21.78 more.
-					directContent.Esenatextoalineado(0, datas4[15], markX - 200f, markY -= lineStep * 0.8f, 0f);
+					directContent.ShowTextAligned(0, datas4[15], markX - 200f, markY -= lineStep * 0.8f, 0f);
 					if (tIp == 1)
 					{
 						markY += lineStep * 0.3f;
 					}
-					directContent.Esenatextoalineado(0, datas4[16], markX - 200f, markY -= lineStep * 1.8f, 0f);
+					directContent.ShowTextAligned(0, datas4[16], markX - 200f, markY -= lineStep * 1.8f, 0f);
 					if (tIp == 1)
 					{
 						markY += lineStep * 0.3f;
 					}
-					directContent.Esenatextoalineado(0, datas4[17], markX - 180f, markY -= lineStep * 0.8f, 0f);
-					directContent.Esenatextoalineado(0, datas4[18], markX - 210f, markY -= lineStep * 1.8f, 0f);
+					directContent.ShowTextAligned(0, datas4[17], markX - 180f, markY -= lineStep * 0.8f, 0f);
+					directContent.ShowTextAligned(0, datas4[18], markX - 210f, markY -= lineStep * 1.8f, 0f);
 					markY -= lineStep * 2f;
 					if (datas4[50] == "1")
 					{
-						directContent.Esenatextoalineado(0, "X", markX, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX, markY, 0f);
 					}
 					if (datas4[50] == "0")
 					{
-						directContent.Esenatextoalineado(0, "X", markX + 13f, markY, 0f);
+						directContent.ShowTextAligned(0, "X", markX + 13f, markY, 0f);
 					}
-					directContent.Esenatextoalineado(0, datas4[19], markX - 160f, markY -= lineStep * 1f, 0f);
+					directContent.ShowTextAligned(0, datas4[19], markX - 160f, markY -= lineStep * 1f, 0f);
 					// This shift applies to the last text line and carries on to the "X" for
 					// setupRecord[16]. There markX is 571 - 30 = 541, or 571 + 66 - 12 - 30 = 595
 					// for tIp 1.
@@ -1681,7 +1681,7 @@ namespace GarveMex
 					{
 						markX += 66f;
 					}
-					directContent.Esenatextoalineado(0, datas4[20], markX - 160f, markY -= lineStep * 1f, 0f);
+					directContent.ShowTextAligned(0, datas4[20], markX - 160f, markY -= lineStep * 1f, 0f);
 					valueY = 195f;
 					valueX = 50f;
 					// This is the fallback when BinRecordLector returns null. It has 100 entries
@@ -1699,7 +1699,7 @@ namespace GarveMex
 					{
 						setupRecord = emptyRecord;
 					}
-					directContent.Esenatextoalineado(0, setupRecord[1] + " " + setupRecord[2] + " " + setupRecord[6] + " " + setupRecord[7], 50f, valueY, 0f);
+					directContent.ShowTextAligned(0, setupRecord[1] + " " + setupRecord[2] + " " + setupRecord[6] + " " + setupRecord[7], 50f, valueY, 0f);
 					float boxStep = 11f;
 					valueX += 208f;
 					// setupRecord[12] fills six boxes 11 apart starting at x 258, right-aligned,
@@ -1708,32 +1708,32 @@ namespace GarveMex
 					int fieldIndex = 12;
 					if (setupRecord[fieldIndex].Length > 5)
 					{
-						directContent.Esenatextoalineado(0, setupRecord[fieldIndex].Substring(setupRecord[fieldIndex].Length - 6, 1), valueX, valueY, 0f);
+						directContent.ShowTextAligned(0, setupRecord[fieldIndex].Substring(setupRecord[fieldIndex].Length - 6, 1), valueX, valueY, 0f);
 					}
 					valueX += boxStep;
 					if (setupRecord[fieldIndex].Length > 4)
 					{
-						directContent.Esenatextoalineado(0, setupRecord[fieldIndex].Substring(setupRecord[fieldIndex].Length - 5, 1), valueX, valueY, 0f);
+						directContent.ShowTextAligned(0, setupRecord[fieldIndex].Substring(setupRecord[fieldIndex].Length - 5, 1), valueX, valueY, 0f);
 					}
 					valueX += boxStep;
 					if (setupRecord[fieldIndex].Length > 3)
 					{
-						directContent.Esenatextoalineado(0, setupRecord[fieldIndex].Substring(setupRecord[fieldIndex].Length - 4, 1), valueX, valueY, 0f);
+						directContent.ShowTextAligned(0, setupRecord[fieldIndex].Substring(setupRecord[fieldIndex].Length - 4, 1), valueX, valueY, 0f);
 					}
 					valueX += boxStep;
 					if (setupRecord[fieldIndex].Length > 2)
 					{
-						directContent.Esenatextoalineado(0, setupRecord[fieldIndex].Substring(setupRecord[fieldIndex].Length - 3, 1), valueX, valueY, 0f);
+						directContent.ShowTextAligned(0, setupRecord[fieldIndex].Substring(setupRecord[fieldIndex].Length - 3, 1), valueX, valueY, 0f);
 					}
 					valueX += boxStep;
 					if (setupRecord[fieldIndex].Length > 1)
 					{
-						directContent.Esenatextoalineado(0, setupRecord[fieldIndex].Substring(setupRecord[fieldIndex].Length - 2, 1), valueX, valueY, 0f);
+						directContent.ShowTextAligned(0, setupRecord[fieldIndex].Substring(setupRecord[fieldIndex].Length - 2, 1), valueX, valueY, 0f);
 					}
 					valueX += boxStep;
 					if (setupRecord[fieldIndex].Length != 0)
 					{
-						directContent.Esenatextoalineado(0, setupRecord[fieldIndex].Substring(setupRecord[fieldIndex].Length - 1, 1), valueX, valueY, 0f);
+						directContent.ShowTextAligned(0, setupRecord[fieldIndex].Substring(setupRecord[fieldIndex].Length - 1, 1), valueX, valueY, 0f);
 					}
 					// After the six boxes valueX is 313, so the nine-box row starts at 485.
 					// boxStep becomes 12.4, or 10.8 for tIp 1, so the ninth box lands at 584.2, or
@@ -1759,47 +1759,47 @@ namespace GarveMex
 					setupRecord[taxIdIndex] = setupRecord[taxIdIndex].Replace(",", "");
 					if (setupRecord[taxIdIndex].Length > 8)
 					{
-						directContent.Esenatextoalineado(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 9, 1), valueX, valueY, 0f);
+						directContent.ShowTextAligned(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 9, 1), valueX, valueY, 0f);
 					}
 					valueX += boxStep;
 					if (setupRecord[taxIdIndex].Length > 7)
 					{
-						directContent.Esenatextoalineado(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 8, 1), valueX, valueY, 0f);
+						directContent.ShowTextAligned(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 8, 1), valueX, valueY, 0f);
 					}
 					valueX += boxStep;
 					if (setupRecord[taxIdIndex].Length > 6)
 					{
-						directContent.Esenatextoalineado(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 7, 1), valueX, valueY, 0f);
+						directContent.ShowTextAligned(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 7, 1), valueX, valueY, 0f);
 					}
 					valueX += boxStep;
 					if (setupRecord[taxIdIndex].Length > 5)
 					{
-						directContent.Esenatextoalineado(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 6, 1), valueX, valueY, 0f);
+						directContent.ShowTextAligned(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 6, 1), valueX, valueY, 0f);
 					}
 					valueX += boxStep;
 					if (setupRecord[taxIdIndex].Length > 4)
 					{
-						directContent.Esenatextoalineado(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 5, 1), valueX, valueY, 0f);
+						directContent.ShowTextAligned(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 5, 1), valueX, valueY, 0f);
 					}
 					valueX += boxStep;
 					if (setupRecord[taxIdIndex].Length > 3)
 					{
-						directContent.Esenatextoalineado(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 4, 1), valueX, valueY, 0f);
+						directContent.ShowTextAligned(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 4, 1), valueX, valueY, 0f);
 					}
 					valueX += boxStep;
 					if (setupRecord[taxIdIndex].Length > 2)
 					{
-						directContent.Esenatextoalineado(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 3, 1), valueX, valueY, 0f);
+						directContent.ShowTextAligned(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 3, 1), valueX, valueY, 0f);
 					}
 					valueX += boxStep;
 					if (setupRecord[taxIdIndex].Length > 1)
 					{
-						directContent.Esenatextoalineado(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 2, 1), valueX, valueY, 0f);
+						directContent.ShowTextAligned(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 2, 1), valueX, valueY, 0f);
 					}
 					valueX += boxStep;
 					if (setupRecord[taxIdIndex].Length != 0)
 					{
-						directContent.Esenatextoalineado(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 1, 1), valueX, valueY, 0f);
+						directContent.ShowTextAligned(0, setupRecord[taxIdIndex].Substring(setupRecord[taxIdIndex].Length - 1, 1), valueX, valueY, 0f);
 					}
 					valueY += 31f;
 					if (tIp == 1)
@@ -1815,7 +1815,7 @@ namespace GarveMex
 					if (setupRecord[16] == "1")
 					{
 						directContent.SetFontAndSize(boldFont, 10f);
-						directContent.Esenatextoalineado(0, "X", markX - 30f, valueY, 0f);
+						directContent.ShowTextAligned(0, "X", markX - 30f, valueY, 0f);
 						directContent.SetFontAndSize(boldFont, 8.5f);
 					}
 					valueY -= lineStep * 3f;
@@ -1825,14 +1825,14 @@ namespace GarveMex
 					}
 					// The "-= 520" inside the call moves valueX for good, from 584.2 to 64.2
 					// (571.4 to 51.4 for tIp 1). It is set to 230 again before the next line.
-					directContent.Esenatextoalineado(0, setupRecord[3], valueX -= 520f, valueY + lineStep * 0.7f, 0f);
+					directContent.ShowTextAligned(0, setupRecord[3], valueX -= 520f, valueY + lineStep * 0.7f, 0f);
 					valueY -= lineStep * 1.3f;
 					valueX = 230f;
 					if (tIp == 1)
 					{
 						valueY += 3f;
 					}
-					directContent.Esenatextoalineado(0, string.Concat(new string[]
+					directContent.ShowTextAligned(0, string.Concat(new string[]
 					{
 						setupRecord[4],
 						" ",
@@ -1878,7 +1878,7 @@ namespace GarveMex
 					directContent.SetFontAndSize(boldFont, 6f);
 					if (showCompany)
 					{
-						directContent.Esenatextoalineado(2, cautom.Company, pageWidth - 40f, pageHeight - pageHeight + 115f, 0f);
+						directContent.ShowTextAligned(2, cautom.Company, pageWidth - 40f, pageHeight - pageHeight + 115f, 0f);
 					}
 					directContent.EndText();
 					if (Vercionestudiantyl)
@@ -1886,15 +1886,15 @@ namespace GarveMex
 						datasalidasyactivado = true;
 						directContent.SetFontAndSize(courierFont, 17f);
 						directContent.BeginText();
-						directContent.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 420f, pageHeight - 52f, 90f);
-						directContent.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 220f, pageHeight - 52f, 90f);
+						directContent.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 420f, pageHeight - 52f, 90f);
+						directContent.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", pageWidth - 220f, pageHeight - 52f, 90f);
 						directContent.EndText();
 					}
 					if (!datasalidasyactivado)
 					{
 						directContent.SetFontAndSize(boldFont, 170f);
 						directContent.BeginText();
-						directContent.Esenatextoalineado(2, "VOID", pageWidth - 20f, pageHeight - 352f, 0f);
+						directContent.ShowTextAligned(2, "VOID", pageWidth - 20f, pageHeight - 352f, 0f);
 						directContent.EndText();
 					}
 				}

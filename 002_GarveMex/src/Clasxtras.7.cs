@@ -106,8 +106,8 @@ namespace GarveMex
                             dY = 687f;
                             X = 234f;
 
-                            cb.Esenatextoalineado(0,heding[12],X,dY, 0); X += 30;
-                            cb.Esenatextoalineado(0, heding[13], X, dY, 0); X += 40;
+                            cb.ShowTextAligned(0,heding[12],X,dY, 0); X += 30;
+                            cb.ShowTextAligned(0, heding[13], X, dY, 0); X += 40;
                             // Remove writes back into the caller's heding array, so each further
                             // matching record trims two more characters while the value is still
                             // longer than 3.
@@ -115,16 +115,16 @@ namespace GarveMex
                             {
                                 heding[14] = heding[14].Remove(0, 2);
                             }
-                            cb.Esenatextoalineado(0, heding[14], X, dY, 0); X += 52;
+                            cb.ShowTextAligned(0, heding[14], X, dY, 0); X += 52;
 
-                            cb.Esenatextoalineado(0, heding[21], X, dY, 0); X += 27;
+                            cb.ShowTextAligned(0, heding[21], X, dY, 0); X += 27;
 
-                            cb.Esenatextoalineado(0, heding[16], X, dY, 0); X += 47;
+                            cb.ShowTextAligned(0, heding[16], X, dY, 0); X += 47;
                             if (heding[15].Length > 3)
                             {
                                 heding[15] = heding[15].Remove(0, 2);
                             }
-                            cb.Esenatextoalineado(0, heding[15], X, dY, 0);
+                            cb.ShowTextAligned(0, heding[15], X, dY, 0);
                             
 
 
@@ -175,7 +175,7 @@ namespace GarveMex
                             cb.SetFontAndSize(bf1, 14);
                             // The year is printed as "20" followed by heding[140], at 14 pt, at x
                             // = 516, y = 704.
-                            cb.Esenatextoalineado(0, "20" + heding[140], dX - 10, dY, 0);
+                            cb.ShowTextAligned(0, "20" + heding[140], dX - 10, dY, 0);
                             cb.SetFontAndSize(bf1, 6);
 
                             // This evaluates to 666.
@@ -185,7 +185,7 @@ namespace GarveMex
                             // The "XX" mark for datas[89 + i] sits at 544,666.
                             if (datas[89 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "XX", dX, dY, 0);
+                                cb.ShowTextAligned(0, "XX", dX, dY, 0);
                             }
 
                             dY = 665f;
@@ -194,25 +194,25 @@ namespace GarveMex
                             dX = 482 - 442;
                             Xy = dY;
                             Xy -= 2;
-                            cb.Esenatextoalineado(0, datas[1 + i], dX, Xy, 0);
+                            cb.ShowTextAligned(0, datas[1 + i], dX, Xy, 0);
                             cb.SetFontAndSize(bf1, 9);
-                            cb.Esenatextoalineado(0, datas[2 + i], dX = 380, Xy, 0);
+                            cb.ShowTextAligned(0, datas[2 + i], dX = 380, Xy, 0);
                             cb.SetFontAndSize(bf1, 6);
                             // 665 - 31.46 + 3 puts the name and address line at y = 636.54.
                             dY -= (iX * 2.6f);
                             dX = 40;
                             dY +=3;
 
-                            cb.Esenatextoalineado(0, heding[37] + " " + heding[4] +
+                            cb.ShowTextAligned(0, heding[37] + " " + heding[4] +
                                 " " + heding[5] + " " + heding[76] + " "
                                 + heding[74], dX, dY, 0);
 
                             Xy = dY;
 
                             cb.SetFontAndSize(bf1, 9);
-                            cb.Esenatextoalineado(0, heding[10], Xx= 340, Xy, 0);
+                            cb.ShowTextAligned(0, heding[10], Xx= 340, Xy, 0);
                             
-                            cb.Esenatextoalineado(0, datas[3 + i], Xx+120, Xy, 0);
+                            cb.ShowTextAligned(0, datas[3 + i], Xx+120, Xy, 0);
                             cb.SetFontAndSize(bf1, 7);
 
                             // The first check mark column is at x = 120 and starts at y = 605.08,
@@ -230,49 +230,49 @@ namespace GarveMex
                             // template.
                             if (datas[71 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             dY -= (iX * 0.95f);
                             if (datas[72 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             dY -= (iX * 0.95f);
                             if (datas[73 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             dY -= (iX * 1.9f);
                             if (datas[74 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             dY -= (iX * 0.95f);
                             if (datas[75 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             dY -= (iX * 1f);
                             if (datas[76 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             dY -= (iX * 2.3f);
                             if (datas[77 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             dY -= (iX * 1f);
                             if (datas[78 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             // The second check column is at x = 482, with rows at y = 577, 567.32,
@@ -283,25 +283,25 @@ namespace GarveMex
                             dX -= 25;
                             if (datas[79 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             dY -= (iX * 0.8f);
                             if (datas[80 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
                             
                             dY -= (iX * 0.8f);
                             if (datas[81 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             dY -= (iX * 0.8f);
                             if (datas[82 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             // This moves back up to 584.96 and over to x = 562, so the first mark
@@ -312,31 +312,31 @@ namespace GarveMex
                             dY -= (iX * 0.7f);
                             if (datas[84 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             dY -= (iX * 0.7f);
                             if (datas[85 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             dY -= (iX * 0.7f);
                             if (datas[86 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             dY -= (iX * 0.7f);
                             if (datas[87 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             dY -= (iX * 0.8f);
                             if (datas[90 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX, dY, 0);
+                                cb.ShowTextAligned(0, "X", dX, dY, 0);
                             }
 
                             dY = 466f;
@@ -345,13 +345,13 @@ namespace GarveMex
                             // and x = 542, apart from the columns above.
                             if (datas[83 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX + 398,
+                                cb.ShowTextAligned(0, "X", dX + 398,
                                     dY + 20, 0);
                             }
 
                             if (datas[88 + i] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", dX + 432,
+                                cb.ShowTextAligned(0, "X", dX + 432,
                                     dY + 20, 0);
                             }
 
@@ -361,20 +361,20 @@ namespace GarveMex
 
                             Xx= 233;
                             Xy += 2;
-                            cb.Esenatextoalineado(0, datas[4 + i], Xx, Xy, 0);
-                            Xy -= (iX * 0.81f); cb.Esenatextoalineado(0, datas[5 + i], Xx, Xy, 0);
+                            cb.ShowTextAligned(0, datas[4 + i], Xx, Xy, 0);
+                            Xy -= (iX * 0.81f); cb.ShowTextAligned(0, datas[5 + i], Xx, Xy, 0);
 
                             Xx += 35;
                             Xy -= (iX * 2.8f);
-                            cb.Esenatextoalineado(0, datas[6 + i], Xx, Xy, 0);
+                            cb.ShowTextAligned(0, datas[6 + i], Xx, Xy, 0);
 
-                            Xy -= (iX * 0.81f); cb.Esenatextoalineado(0, datas[7 + i], Xx, Xy, 0); Xy -= (iX * 3.4f);
+                            Xy -= (iX * 0.81f); cb.ShowTextAligned(0, datas[7 + i], Xx, Xy, 0); Xy -= (iX * 3.4f);
 
 
-                            cb.Esenatextoalineado(0, datas[8 + i], Xx, Xy, 0);
+                            cb.ShowTextAligned(0, datas[8 + i], Xx, Xy, 0);
 
                             Xx += 217; Xy += 10;
-                            cb.Esenatextoalineado(0, datas[9 + i], Xx, Xy, 0);
+                            cb.ShowTextAligned(0, datas[9 + i], Xx, Xy, 0);
 
 
 
@@ -391,13 +391,13 @@ namespace GarveMex
                             
 
                             Xx = 40; 
-                            cb.Esenatextoalineado(0, datas[11 + i], Xx, Xy, 0);
-                            Xx += 80; cb.Esenatextoalineado(0, datas[12 + i], Xx, Xy, 0);
+                            cb.ShowTextAligned(0, datas[11 + i], Xx, Xy, 0);
+                            Xx += 80; cb.ShowTextAligned(0, datas[12 + i], Xx, Xy, 0);
                             Xx += 70;
-                            Xx += 15; cb.Esenatextoalineado(0, datas[13 + i], Xx, Xy, 0);
-                            Xx += 127; cb.Esenatextoalineado(0, datas[14 + i], Xx, Xy, 0);
-                            Xx += 130; cb.Esenatextoalineado(0, datas[63 + i], Xx, Xy, 0);
-                            Xx += 80; cb.Esenatextoalineado(0, datas[65 + i], Xx, Xy, 0);
+                            Xx += 15; cb.ShowTextAligned(0, datas[13 + i], Xx, Xy, 0);
+                            Xx += 127; cb.ShowTextAligned(0, datas[14 + i], Xx, Xy, 0);
+                            Xx += 130; cb.ShowTextAligned(0, datas[63 + i], Xx, Xy, 0);
+                            Xx += 80; cb.ShowTextAligned(0, datas[65 + i], Xx, Xy, 0);
 
 
 
@@ -412,47 +412,47 @@ namespace GarveMex
                             // Every amount passes through FormatNumeroComayCent with 8. The datas
                             // indexes are not in sequence because each one matches a fixed line of
                             // the form.
-                            cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(15 + i)], 8), Xx, Xy, 0);
-                            Xy -= (iX * 1f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(51 + i)], 8), Xx, Xy, 0);
-                            Xy -= (iX * 0.81f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(16 + i)], 8), Xx, Xy, 0);
-                            Xy -= (iX * 1.5f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(17 + i)], 8), Xx, Xy, 0);
-                            Xy -= (iX * 1f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(18 + i)], 8), Xx, Xy, 0);
-                            cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(19 + i)], 8), Xx + 85, Xy, 0);
-                            Xy -= (iX * 1f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(20 + i)], 8), Xx, Xy, 0);
-                            cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(21 + i)], 8), Xx + 85, Xy, 0);
-                            Xy -= (iX * 0.71f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(42 + i)], 8), Xx - 86, Xy, 0);
-                            Xy -= (iX * 0.71f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(43 + i)], 8), Xx - 86, Xy, 0);
-                            Xy -= (iX * 0.91f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(22 + i)], 8), Xx, Xy, 0);
-                            cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(23 + i)], 8), Xx + 85, Xy, 0);
-                            Xy -= (iX * 0.91f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(24 + i)], 8), Xx, Xy, 0);
-                            cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(25 + i)], 8), Xx + 85, Xy, 0);
+                            cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(15 + i)], 8), Xx, Xy, 0);
+                            Xy -= (iX * 1f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(51 + i)], 8), Xx, Xy, 0);
+                            Xy -= (iX * 0.81f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(16 + i)], 8), Xx, Xy, 0);
+                            Xy -= (iX * 1.5f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(17 + i)], 8), Xx, Xy, 0);
+                            Xy -= (iX * 1f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(18 + i)], 8), Xx, Xy, 0);
+                            cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(19 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 1f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(20 + i)], 8), Xx, Xy, 0);
+                            cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(21 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 0.71f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(42 + i)], 8), Xx - 86, Xy, 0);
+                            Xy -= (iX * 0.71f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(43 + i)], 8), Xx - 86, Xy, 0);
+                            Xy -= (iX * 0.91f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(22 + i)], 8), Xx, Xy, 0);
+                            cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(23 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 0.91f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(24 + i)], 8), Xx, Xy, 0);
+                            cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(25 + i)], 8), Xx + 85, Xy, 0);
 
-                            Xy -= (iX * 1.61f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(26 + i)], 8), Xx, Xy, 0);
-                            cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(27 + i)], 8), Xx + 85, Xy, 0);
-                            Xy -= (iX * 0.91f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(52 + i)], 8), Xx, Xy, 0);
-                            cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(53 + i)], 8), Xx + 85, Xy, 0);
-                            Xy -= (iX * 0.81f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(28 + i)], 8), Xx, Xy, 0);
-                            cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(29 + i)], 8), Xx + 85, Xy, 0);
-                            Xy -= (iX * 1.7f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(30 + i)], 8), Xx, Xy, 0);
-                            cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(31 + i)], 8), Xx + 85, Xy, 0);
-                            Xy -= (iX * 0.91f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(39 + i)], 8), Xx, Xy, 0);
-                            cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(40 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 1.61f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(26 + i)], 8), Xx, Xy, 0);
+                            cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(27 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 0.91f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(52 + i)], 8), Xx, Xy, 0);
+                            cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(53 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 0.81f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(28 + i)], 8), Xx, Xy, 0);
+                            cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(29 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 1.7f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(30 + i)], 8), Xx, Xy, 0);
+                            cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(31 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 0.91f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(39 + i)], 8), Xx, Xy, 0);
+                            cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(40 + i)], 8), Xx + 85, Xy, 0);
 
-                            Xy -= (iX * 0.81f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(44 + i)], 8), Xx, Xy, 0);
-                            Xy -= (iX * 0.81f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(45 + i)], 8), Xx, Xy, 0);
-                            Xy -= (iX * 0.81f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(46 + i)], 8), Xx, Xy, 0);
-                            Xy -= (iX * 0.81f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(47 + i)], 8), Xx, Xy, 0);
-                            Xy -= (iX * 0.81f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(48 + i)], 8), Xx, Xy, 0);
-                            Xy -= (iX * 1f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(49 + i)], 8), Xx, Xy, 0);
-                            cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(10 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 0.81f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(44 + i)], 8), Xx, Xy, 0);
+                            Xy -= (iX * 0.81f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(45 + i)], 8), Xx, Xy, 0);
+                            Xy -= (iX * 0.81f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(46 + i)], 8), Xx, Xy, 0);
+                            Xy -= (iX * 0.81f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(47 + i)], 8), Xx, Xy, 0);
+                            Xy -= (iX * 0.81f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(48 + i)], 8), Xx, Xy, 0);
+                            Xy -= (iX * 1f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(49 + i)], 8), Xx, Xy, 0);
+                            cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(10 + i)], 8), Xx + 85, Xy, 0);
 
-                            Xy -= (iX * 2.1f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(32 + i)], 8), Xx + 85, Xy, 0);
-                            Xy -= (iX * 0.85f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(33 + i)], 8), Xx + 85, Xy, 0);
-                            Xy -= (iX * 0.85f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(34 + i)], 8), Xx + 85, Xy, 0);
-                            Xy -= (iX * 0.85f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(35 + i)], 8), Xx + 85, Xy, 0);
-                            Xy -= (iX * 0.85f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(41 + i)], 8), Xx + 85, Xy, 0);
-                            Xy -= (iX * 0.85f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(50 + i)], 8), Xx + 85, Xy, 0);
-                            Xy -= (iX * 0.85f); cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(38 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 2.1f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(32 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 0.85f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(33 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 0.85f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(34 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 0.85f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(35 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 0.85f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(41 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 0.85f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(50 + i)], 8), Xx + 85, Xy, 0);
+                            Xy -= (iX * 0.85f); cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(38 + i)], 8), Xx + 85, Xy, 0);
 
                             // This check must come before the VOID check, because it marks the
                             // copy as activated so that VOID is not stamped over the student mark.
@@ -462,9 +462,9 @@ namespace GarveMex
                                 cb.SetFontAndSize(bf3, 17);
                                 // The student mark is printed twice, rotated 90 degrees, at x =
                                 // width - 420 and x = width - 220.
-                                cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",
+                                cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",
                                     width - 420f, height - 52, 90);
-                                cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",
+                                cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",
                                     width - 220f, height - 52, 90);   
                             }
                             // Without an activated copy, a 170 pt "VOID" is stamped across the
@@ -473,7 +473,7 @@ namespace GarveMex
                             {
 
                                 cb.SetFontAndSize(bf1, 170);
-                                cb.Esenatextoalineado(2, "VOID",width - 20f,height - 352,0);
+                                cb.ShowTextAligned(2, "VOID",width - 20f,height - 352,0);
                             }
 
                             cb.EndText();
@@ -500,9 +500,9 @@ namespace GarveMex
                             cb.SetFontAndSize(bf1, 7);
                             // Page 2 text row at y = 705, at x = 235, 310 and 380.
                             Xy = 705f;
-                            cb.Esenatextoalineado(0, datas[54 + i], Xx, Xy, 0);
-                            Xx += 75; cb.Esenatextoalineado(0, datas[55 + i], Xx, Xy, 0);
-                            Xx += 70; cb.Esenatextoalineado(0, datas[56 + i], Xx, Xy, 0);
+                            cb.ShowTextAligned(0, datas[54 + i], Xx, Xy, 0);
+                            Xx += 75; cb.ShowTextAligned(0, datas[55 + i], Xx, Xy, 0);
+                            Xx += 70; cb.ShowTextAligned(0, datas[56 + i], Xx, Xy, 0);
 
 
                             // The amount rows are at y = 688.06 and 673.54, with columns at x =
@@ -510,20 +510,20 @@ namespace GarveMex
                             Xy -= (iX * 1.4f);
 
                             Xx = 285f;
-                            cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(57 + i)], 8), Xx, Xy, 0);
-                            Xx += 75; cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(58 + i)], 8), Xx, Xy, 0);
-                            Xx += 70; cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(59 + i)], 8), Xx, Xy, 0);
-                            Xx += 73; cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(60 + i)], 8), Xx, Xy, 0);
-                            Xx += 70; cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(61 + i)], 8), Xx, Xy, 0);
+                            cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(57 + i)], 8), Xx, Xy, 0);
+                            Xx += 75; cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(58 + i)], 8), Xx, Xy, 0);
+                            Xx += 70; cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(59 + i)], 8), Xx, Xy, 0);
+                            Xx += 73; cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(60 + i)], 8), Xx, Xy, 0);
+                            Xx += 70; cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(61 + i)], 8), Xx, Xy, 0);
 
                             Xy -= (iX * 1.2f );
                             Xx= 285 ;
 
-                            cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(62 + i)], 8), Xx, Xy, 0);
-                            Xx += 75; cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(64 + i)], 8), Xx, Xy, 0);
-                            Xx += 70; cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(66 + i)], 8), Xx, Xy, 0);
-                            Xx += 73; cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(67 + i)], 8), Xx, Xy, 0);
-                            Xx += 70; cb.Esenatextoalineado(2, aut.FormatNumeroComayCent(datas[(68 + i)], 8), Xx, Xy, 0);
+                            cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(62 + i)], 8), Xx, Xy, 0);
+                            Xx += 75; cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(64 + i)], 8), Xx, Xy, 0);
+                            Xx += 70; cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(66 + i)], 8), Xx, Xy, 0);
+                            Xx += 73; cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(67 + i)], 8), Xx, Xy, 0);
+                            Xx += 70; cb.ShowTextAligned(2, aut.FormatNumeroComayCent(datas[(68 + i)], 8), Xx, Xy, 0);
 
 
 
@@ -533,9 +533,9 @@ namespace GarveMex
                             {
                                 datasalidasyactivado = true;
                                 cb.SetFontAndSize(bf3, 17);
-                                cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", 
+                                cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", 
                                     width - 420f, height - 52, 90);
-                                cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",
+                                cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL",
                                     width - 220f, height - 52, 90);
                                 
                                 
@@ -544,7 +544,7 @@ namespace GarveMex
                             {
 
                                 cb.SetFontAndSize(bf1, 170);
-                                cb.Esenatextoalineado(2, "VOID", width - 20f, height - 352, 0);
+                                cb.ShowTextAligned(2, "VOID", width - 20f, height - 352, 0);
                             }
 
 

@@ -109,11 +109,11 @@ namespace GarveMex
                             // 21, 16, 15.
                             yt = 687;
                             xt = 249;
-                            cb.Esenatextoalineado(0, heding[12], xt, yt, 0);
+                            cb.ShowTextAligned(0, heding[12], xt, yt, 0);
 
                             xt = xt + 30;
 
-                            cb.Esenatextoalineado(0, heding[13], xt, yt, 0);
+                            cb.ShowTextAligned(0, heding[13], xt, yt, 0);
 
                             xt = (xt + 28);
 
@@ -125,15 +125,15 @@ namespace GarveMex
                                 // caller's array.
                                 heding[14] = heding[14].Remove(0, 2);
                             }
-                            cb.Esenatextoalineado(0, heding[14], xt, yt, 0);
+                            cb.ShowTextAligned(0, heding[14], xt, yt, 0);
 
                             xt = (xt + 46);
 
-                            cb.Esenatextoalineado(0, heding[21], xt, yt, 0);
+                            cb.ShowTextAligned(0, heding[21], xt, yt, 0);
 
                             xt = (xt + 27);
 
-                            cb.Esenatextoalineado(0, heding[16], xt, yt, 0);
+                            cb.ShowTextAligned(0, heding[16], xt, yt, 0);
 
                             xt = (xt + 27);
 
@@ -141,7 +141,7 @@ namespace GarveMex
                             {
                                 heding[15] = heding[15].Remove(0, 2);
                             }
-                            cb.Esenatextoalineado(0, heding[15], xt, yt, 0);
+                            cb.ShowTextAligned(0, heding[15], xt, yt, 0);
 
                              
 
@@ -187,7 +187,7 @@ namespace GarveMex
                             cb.SetFontAndSize(bF, 14);
                             // Prints "20" followed by heding[140] exactly as given. "24" gives
                             // "2024", and nothing pads or checks its length.
-                            cb.Esenatextoalineado(0, "20" + heding[140], widthHeight - 10, heightwidth, 0);
+                            cb.ShowTextAligned(0, "20" + heding[140], widthHeight - 10, heightwidth, 0);
 
                             cb.SetFontAndSize(bF, 6);
                             heightwidth = (607 + 53);
@@ -198,18 +198,18 @@ namespace GarveMex
                             // lands at x = 544, y = 660.
                             if (datas[89+cont1 ] == "1")
                             {
-                                cb.Esenatextoalineado(0, "XX", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "XX", widthHeight, heightwidth, 0);
                             }
 
                             heightwidth = (607 + 58);
                             widthHeight = 40;
                             c1 = heightwidth;
-                            cb.Esenatextoalineado(0, datas[1 + cont1], widthHeight, c1, 0);
+                            cb.ShowTextAligned(0, datas[1 + cont1], widthHeight, c1, 0);
 
                             cb.SetFontAndSize(bF, 9);
                             // The assignment inside the argument moves the column to 380 for this
                             // value only. widthHeight is set back to 40 before the next row.
-                            cb.Esenatextoalineado(0, datas[2 + cont1], widthHeight = 380, c1, 0);
+                            cb.ShowTextAligned(0, datas[2 + cont1], widthHeight = 380, c1, 0);
 
                             cb.SetFontAndSize(bF, 6);
 
@@ -220,13 +220,13 @@ namespace GarveMex
 
                             // The five header fields are joined with single spaces. A null field
                             // adds nothing, which leaves two spaces together.
-                            cb.Esenatextoalineado(0, heding[37] + " " + heding[4] + " " + heding[5] + " " + heding[76] + " " + heding[74], widthHeight, heightwidth, 0);
+                            cb.ShowTextAligned(0, heding[37] + " " + heding[4] + " " + heding[5] + " " + heding[76] + " " + heding[74], widthHeight, heightwidth, 0);
                             c1 = heightwidth;
                             cb.SetFontAndSize(bF, 9);
                             // c2 becomes 340 inline, and the next value is placed 120 further on,
                             // at 460.
-                            cb.Esenatextoalineado(0, heding[10], c2 = 340, c1, 0);
-                            cb.Esenatextoalineado(0, datas[3 + cont1], c2 + 120, c1, 0);
+                            cb.ShowTextAligned(0, heding[10], c2 = 340, c1, 0);
+                            cb.ShowTextAligned(0, datas[3 + cont1], c2 + 120, c1, 0);
 
                             cb.SetFontAndSize(bF, 7);
                             // The check-box column sits at x = 40 + 80 = 120, starting at y =
@@ -237,49 +237,49 @@ namespace GarveMex
 
                             if (datas[71 + cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
                             heightwidth = heightwidth - (fontDsize * 0.95f);
 
                             if (datas[72 + cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
                             heightwidth = heightwidth - (fontDsize * 0.95f);
 
                             if (datas[73 + cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
                             heightwidth = heightwidth - (fontDsize * 1.9f);
 
                             if (datas[74 + cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
                             heightwidth = heightwidth - (fontDsize * 0.95f);
 
                             if (datas[75 + cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
                             heightwidth = heightwidth - (fontDsize * 1.0f);
 
                             if (datas[76 + cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
                             heightwidth = heightwidth - (fontDsize * 2.3f);
 
                             if (datas[77 + cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
                             heightwidth = heightwidth - (fontDsize * 1.0f);
 
                             if (datas[78 + cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
 
                             // The second check-box column is at x = 507, starting from y = 576. It
@@ -289,49 +289,49 @@ namespace GarveMex
 
                             if (datas[79+cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
 
                             heightwidth = heightwidth - (fontDsize * 0.8f);
 
                             if (datas[80 + cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
 
                             heightwidth = heightwidth - (fontDsize * 0.8f);
 
                             if (datas[81 + cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
 
                             heightwidth = heightwidth - (fontDsize * 0.8f);
 
                             if (datas[82 + cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
 
                             heightwidth = heightwidth - (fontDsize * 0.7f);
 
                             if (datas[84 + cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
 
                             heightwidth = heightwidth - (fontDsize * 0.7f);
 
                             if (datas[85 + cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
 
                             heightwidth = heightwidth - (fontDsize * 0.7f);
 
                             if (datas[86 + cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
 
                             heightwidth = heightwidth - (fontDsize * 0.7f);
@@ -343,7 +343,7 @@ namespace GarveMex
 
                             if (datas[83+cont1] == "1")
                             {
-                                cb.Esenatextoalineado(0, "X", widthHeight, heightwidth, 0);
+                                cb.ShowTextAligned(0, "X", widthHeight, heightwidth, 0);
                             }
 
                             cb.SetFontAndSize(bF, 7);
@@ -351,48 +351,48 @@ namespace GarveMex
                             c1 = 589;
                             c2 = 233;
 
-                            cb.Esenatextoalineado(0, datas[4 + cont1], c2, c1, 0);
+                            cb.ShowTextAligned(0, datas[4 + cont1], c2, c1, 0);
                             // 589 - 12.1 * 0.81 = 579.199, one line just under the first value.
                             c1 = c1 - (fontDsize * .81f);
-                            cb.Esenatextoalineado(0, datas[5 + cont1], c2, c1, 0);
+                            cb.ShowTextAligned(0, datas[5 + cont1], c2, c1, 0);
 
                             c2 = c2 + 35;
                             c1 = c1 - (fontDsize * 2.8f);
-                            cb.Esenatextoalineado(0, datas[6 + cont1], c2, c1, 0);
+                            cb.ShowTextAligned(0, datas[6 + cont1], c2, c1, 0);
 
                             c1 = c1 - (fontDsize * 0.81f);
-                            cb.Esenatextoalineado(0, datas[7 + cont1], c2, c1, 0);
+                            cb.ShowTextAligned(0, datas[7 + cont1], c2, c1, 0);
 
                             c1 = c1 - (fontDsize * 3.2f);
-                            cb.Esenatextoalineado(0, datas[8 + cont1], c2, c1, 0);
+                            cb.ShowTextAligned(0, datas[8 + cont1], c2, c1, 0);
 
                             c2 =  c2 + 217;
-                            cb.Esenatextoalineado(0, datas[9 + cont1], c2, c1, 0);
+                            cb.ShowTextAligned(0, datas[9 + cont1], c2, c1, 0);
 
                             c3 = 315;
                             c4 = 453;
 
-                            cb.Esenatextoalineado(0, datas[10 + cont1], c3, c4, 0);
+                            cb.ShowTextAligned(0, datas[10 + cont1], c3, c4, 0);
                             // This block drops 12.1 * 4.7 = 56.87 points to 396.13 and restarts at
                             // x = 40. The row then runs across at 40, 120, 190, 317, 447 and 527.
                             c4 = c4 - (fontDsize * 4.7f);
                             c3 = 40;
-                            cb.Esenatextoalineado(0, datas[11 + cont1], c3, c4, 0);
+                            cb.ShowTextAligned(0, datas[11 + cont1], c3, c4, 0);
                             c3 = c3 + 80;
-                            cb.Esenatextoalineado(0, datas[12 + cont1], c3, c4, 0);
+                            cb.ShowTextAligned(0, datas[12 + cont1], c3, c4, 0);
 
                             c3 = c3 + 70;
 
 
-                            cb.Esenatextoalineado(0, datas[13 + cont1], c3, c4, 0);
+                            cb.ShowTextAligned(0, datas[13 + cont1], c3, c4, 0);
 
                             c3 = c3 + 127;
-                            cb.Esenatextoalineado(0, datas[14 + cont1], c3, c4, 0);
+                            cb.ShowTextAligned(0, datas[14 + cont1], c3, c4, 0);
                             c3 = c3 + 130;
-                            cb.Esenatextoalineado(0, datas[63 + cont1], c3, c4, 0);
+                            cb.ShowTextAligned(0, datas[63 + cont1], c3, c4, 0);
 
                             c3 = c3 + 80;
-                            cb.Esenatextoalineado(0, datas[65 + cont1], c3, c4, 0);
+                            cb.ShowTextAligned(0, datas[65 + cont1], c3, c4, 0);
 
                             c3 = 492;
                             c4 = c4 - (fontDsize * 2.9f);
@@ -403,74 +403,74 @@ namespace GarveMex
                             // 492 for the first column, 492 + 85 = 577 for the second and 492 - 86
                             // = 406 for the inset entries. The first row is at 453 - 12.1 * 4.7 -
                             // 12.1 * 2.9 = 361.04.
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[15 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[15 + cont1], 8), c3, c4, 0);
                             c4 = c4 - (fontDsize * 1.0f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[66 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[66 + cont1], 8), c3, c4, 0);
                             c4 = c4 - (fontDsize * 1.0f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[16 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[16 + cont1], 8), c3, c4, 0);
                             c4 = c4 - (fontDsize * 1.5f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[17 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[17 + cont1], 8), c3, c4, 0);
                             c4 = c4 - (fontDsize * 1.0f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[18 + cont1], 8), c3, c4, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[19 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[18 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[19 + cont1], 8), c3 + 85, c4, 0);
                             c4 = c4 - (fontDsize * 1.0f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[20 + cont1], 8), c3, c4, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[21 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[20 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[21 + cont1], 8), c3 + 85, c4, 0);
                             c4 = c4 - (fontDsize * .71f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[42 + cont1], 8), c3 - 86, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[42 + cont1], 8), c3 - 86, c4, 0);
                             c4 = c4 - (fontDsize * .71f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[43 + cont1], 8), c3 - 86, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[43 + cont1], 8), c3 - 86, c4, 0);
                             c4 = c4 - (fontDsize * 0.91f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[22 + cont1], 8), c3, c4, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[23 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[22 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[23 + cont1], 8), c3 + 85, c4, 0);
                             c4 = c4 - (fontDsize * 0.91f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[24 + cont1], 8), c3, c4, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[25 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[24 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[25 + cont1], 8), c3 + 85, c4, 0);
                             c4 = c4 - (fontDsize * 1.6f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[26 + cont1], 8), c3, c4, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[27 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[26 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[27 + cont1], 8), c3 + 85, c4, 0);
                             c4 = c4 - (fontDsize * 0.91f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[67 + cont1], 8), c3, c4, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[68 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[67 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[68 + cont1], 8), c3 + 85, c4, 0);
                             c4 = c4 - (fontDsize * 0.81f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[28 + cont1], 8), c3, c4, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[29 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[28 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[29 + cont1], 8), c3 + 85, c4, 0);
                             c4 = c4 - (fontDsize * 1.7f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[30 + cont1], 8), c3, c4, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[31 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[30 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[31 + cont1], 8), c3 + 85, c4, 0);
                             c4 = c4 - (fontDsize * 0.91f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[39 + cont1], 8), c3, c4, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[40 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[39 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[40 + cont1], 8), c3 + 85, c4, 0);
                             c4 = c4 - (fontDsize * .81f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[44 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[44 + cont1], 8), c3, c4, 0);
                             c4 = c4 - (fontDsize * .81f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[45 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[45 + cont1], 8), c3, c4, 0);
                             c4 = c4 - (fontDsize * .81f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[46 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[46 + cont1], 8), c3, c4, 0);
                             c4 = c4 - (fontDsize * .81f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[47 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[47 + cont1], 8), c3, c4, 0);
                             c4 = c4 - (fontDsize * .81f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[64 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[64 + cont1], 8), c3, c4, 0);
 
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[69 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[69 + cont1], 8), c3 + 85, c4, 0);
                             c4 = 106;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[48 + cont1], 8), c3, c4, 0);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[49 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[48 + cont1], 8), c3, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[49 + cont1], 8), c3 + 85, c4, 0);
                             // From here to the end of page 1 the vertical steps use 11.1 instead
                             // of 12.1, so the next row sits at 106 - 11.1 * 2.0 = 83.8.
                             fontDsize--;
                             c4 = c4 - (fontDsize * 2.0f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[33 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[33 + cont1], 8), c3 + 85, c4, 0);
                             c4 = c4 - (fontDsize * .91f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[34 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[34 + cont1], 8), c3 + 85, c4, 0);
                             c4 = c4 - (fontDsize * .91f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[35 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[35 + cont1], 8), c3 + 85, c4, 0);
                             c4 = c4 - (fontDsize * .91f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[37 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[37 + cont1], 8), c3 + 85, c4, 0);
                             c4 = c4 - (fontDsize * .91f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[55 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[55 + cont1], 8), c3 + 85, c4, 0);
                             c4 = c4 - (fontDsize * .91f);
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[38 + cont1], 8), c3 + 85, c4, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[38 + cont1], 8), c3 + 85, c4, 0);
 
                            // Setting datasalidasyactivado here means a student-licence copy never
                            // gets the VOID mark below. Within this method nothing sets the flag
@@ -484,8 +484,8 @@ namespace GarveMex
                                         // Both stamp lines pass 90 as the last argument, where
                                         // every other call passes 0. They sit at x = width-420 and
                                         // width-220.
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
                             }
 
                            // Only copies where datasalidasyactivado is false get the 170-point
@@ -494,7 +494,7 @@ namespace GarveMex
                            if(datasalidasyactivado == false)
                             {
                                         cb.SetFontAndSize(bF, 170);
-                                        cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "VOID", width - 20, height - 352, 0);
+                                        cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "VOID", width - 20, height - 352, 0);
                                     
                             }
 
@@ -529,52 +529,52 @@ namespace GarveMex
 
                             // The text fields above the amounts start at x = 235, 310 and 380 on y
                             // = 705.
-                            cb.Esenatextoalineado(0, datas[50 + cont1], c2, c1, 0);
+                            cb.ShowTextAligned(0, datas[50 + cont1], c2, c1, 0);
                             c2 = c2 + 75;
-                            cb.Esenatextoalineado(0, datas[51 + cont1], c2, c1, 0);
+                            cb.ShowTextAligned(0, datas[51 + cont1], c2, c1, 0);
                             c2 = c2 + 70;
-                            cb.Esenatextoalineado(0, datas[52 + cont1], c2, c1, 0);
+                            cb.ShowTextAligned(0, datas[52 + cont1], c2, c1, 0);
                             // Page 2 amounts form two rows, the first at 705 - 12.1 * 1.4 = 688.06
                             // and the second at 688.06 - 14.52 = 673.54. Columns end at 290, 365,
                             // 435, 509 and 580.
                             c1 = c1 - (fontDsize * 1.40f);
                             c2 = 290;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[53 + cont1], 8), c2, c1, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[53 + cont1], 8), c2, c1, 0);
                             c2 = c2 + 75;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[54 + cont1], 8), c2, c1, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[54 + cont1], 8), c2, c1, 0);
                             c2 = c2 + 70;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[55 + cont1], 8), c2, c1, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[55 + cont1], 8), c2, c1, 0);
                             c2 = c2 + 74;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[56 + cont1], 8), c2, c1, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[56 + cont1], 8), c2, c1, 0);
                             c2 = c2 + 71;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[57 + cont1], 8), c2, c1, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[57 + cont1], 8), c2, c1, 0);
                             c1 = c1 - (fontDsize * 1.20f);
 
                             c2 = 290;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[58 + cont1], 8), c2, c1, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[58 + cont1], 8), c2, c1, 0);
                             c2 = c2 + 75;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[59 + cont1], 8), c2, c1, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[59 + cont1], 8), c2, c1, 0);
                             c2 = c2 + 70;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[60 + cont1], 8), c2, c1, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[60 + cont1], 8), c2, c1, 0);
                             c2 = c2 + 74;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[61 + cont1], 8), c2, c1, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[61 + cont1], 8), c2, c1, 0);
                             c2 = c2 + 71;
-                            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[62 + cont1], 8), c2, c1, 0);
+                            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ctaX.FormatNumeroComayCent(datas[62 + cont1], 8), c2, c1, 0);
 
                             if(Vercionestudiantyl == true)
                             {
 
                                 datasalidasyactivado = true;
                                 cb.SetFontAndSize(Courier, 17);
-                                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
-                                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
+                                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
+                                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
                             }
 
                             if(datasalidasyactivado == false)
                             {
 
                                 cb.SetFontAndSize(bF, 170);
-                                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "VOID", width - 20, height - 352, 0);
+                                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "VOID", width - 20, height - 352, 0);
                                 
                             }
 

@@ -113,11 +113,11 @@ namespace GarveMex
 
 
                                 #region webotro
-                                cb.Esenatextoalineado(0, heding[12], xr, yr, 0);
+                                cb.ShowTextAligned(0, heding[12], xr, yr, 0);
 
                                 xr += 30;
 
-                                cb.Esenatextoalineado(0, heding[13], xr, yr, 0);
+                                cb.ShowTextAligned(0, heding[13], xr, yr, 0);
 
                                 xr += 32;
 
@@ -132,16 +132,16 @@ namespace GarveMex
                                 }
 
 
-                                cb.Esenatextoalineado(0, heding[14], xr, yr, 0);
+                                cb.ShowTextAligned(0, heding[14], xr, yr, 0);
 
                                 xr += 50;
 
-                                cb.Esenatextoalineado(0, heding[21], xr, yr, 0);
+                                cb.ShowTextAligned(0, heding[21], xr, yr, 0);
 
 
 
                                 xr += 30;
-                                cb.Esenatextoalineado(0, heding[16], xr, yr, 0);
+                                cb.ShowTextAligned(0, heding[16], xr, yr, 0);
                                 xr += 31;
                                 // Same in-place trim as heding[14], with the same effect on the
                                 // caller and on later matches.
@@ -149,7 +149,7 @@ namespace GarveMex
                                 {
                                     heding[15] = heding[15].Remove(0, 2);
                                 }
-                                cb.Esenatextoalineado(0, heding[15], xr, yr, 0);
+                                cb.ShowTextAligned(0, heding[15], xr, yr, 0);
 
 
 
@@ -160,7 +160,7 @@ namespace GarveMex
 
                                 if (datas[71 + fg] == "1")
                                 {
-                                    cb.Esenatextoalineado(0, "XX", x, y, 0);
+                                    cb.ShowTextAligned(0, "XX", x, y, 0);
                                 }
 
 
@@ -169,7 +169,7 @@ namespace GarveMex
                                 cb.SetFontAndSize(bf, 14);
                                 y = 691;
                                 x = 525;
-                                cb.Esenatextoalineado(0, heding[140], x, y, 0);
+                                cb.ShowTextAligned(0, heding[140], x, y, 0);
                                 cb.SetFontAndSize(bf, 8);
 
 
@@ -181,22 +181,22 @@ namespace GarveMex
 
                                 if (asdf.Length <= 70)
                                 {
-                                    cb.Esenatextoalineado(0, asdf, x, y, 0);
+                                    cb.ShowTextAligned(0, asdf, x, y, 0);
                                 }
 
 
                                 if (asdf.Length > 70)
                                 {
-                                    cb.Esenatextoalineado(0, asdf.Substring(0, 70), x, y, 0);
+                                    cb.ShowTextAligned(0, asdf.Substring(0, 70), x, y, 0);
                                 }
                                 if (asdf.Length > 70 && asdf.Length <= 140)
                                 {
-                                    cb.Esenatextoalineado(0, asdf.Substring(70), x, y - 9, 0);
+                                    cb.ShowTextAligned(0, asdf.Substring(70), x, y - 9, 0);
                                 }
 
                                 if (asdf.Length > 140)
                                 {
-                                    cb.Esenatextoalineado(0, asdf.Substring(70, 70), x, y - 9, 0);
+                                    cb.ShowTextAligned(0, asdf.Substring(70, 70), x, y - 9, 0);
                                 }
 
 
@@ -207,7 +207,7 @@ namespace GarveMex
                                 // 612-point-wide page xz becomes 362, and the receipt fields below
                                 // rely on that value, so xz must not be reset between here and
                                 // there.
-                                cb.Esenatextoalineado(0, datas[2 + fg], xz -= 250, yz, 0);
+                                cb.ShowTextAligned(0, datas[2 + fg], xz -= 250, yz, 0);
 
 
                                 // With TSS at 12.1 this drops the cursor 26.62 points below the
@@ -218,25 +218,25 @@ namespace GarveMex
                                 // points apart and the other types 8 points apart.
                                 if (tIp == 1)
                                 {
-                                    cb.Esenatextoalineado(0, heding[37] + " " + heding[4], x, y, 0);
-                                    cb.Esenatextoalineado(0, heding[5], x, y - 9, 0);//informacion---rango de alternas sociales DELEGACIONES
-                                    cb.Esenatextoalineado(0, heding[76] + " " + heding[74], x, y - 9 * 2, 0);
+                                    cb.ShowTextAligned(0, heding[37] + " " + heding[4], x, y, 0);
+                                    cb.ShowTextAligned(0, heding[5], x, y - 9, 0);//informacion---rango de alternas sociales DELEGACIONES
+                                    cb.ShowTextAligned(0, heding[76] + " " + heding[74], x, y - 9 * 2, 0);
 
                                 }
                                 else
                                 {
-                                    cb.Esenatextoalineado(0, heding[37] + " " + heding[4], x, y, 0);
-                                    cb.Esenatextoalineado(0, heding[5], x, y - 8, 0);//informacion---rango de alternas sociales DELEGACIONES
-                                    cb.Esenatextoalineado(0, heding[76] + " " + heding[74], x, y - 8 * 2, 0);
+                                    cb.ShowTextAligned(0, heding[37] + " " + heding[4], x, y, 0);
+                                    cb.ShowTextAligned(0, heding[5], x, y - 8, 0);//informacion---rango de alternas sociales DELEGACIONES
+                                    cb.ShowTextAligned(0, heding[76] + " " + heding[74], x, y - 8 * 2, 0);
                                 }
 
                                 yz = y;
 
 
-                                cb.Esenatextoalineado(0, heding[10], xz, yz - 10, 0);//fecha recepcion
+                                cb.ShowTextAligned(0, heding[10], xz, yz - 10, 0);//fecha recepcion
                                 // Placed 180 points right of the shifted xz, for example 542 on a
                                 // 612-point page.
-                                cb.Esenatextoalineado(0, datas[3 + fg], xz + 180, yz - 10, 0);//fecha recepcion
+                                cb.ShowTextAligned(0, datas[3 + fg], xz + 180, yz - 10, 0);//fecha recepcion
 
 
                                 y = 570;
@@ -244,29 +244,29 @@ namespace GarveMex
 
                                 if (datas[74 + fg] == "1")
                                 {
-                                    cb.Esenatextoalineado(0, "X", x, y, 0);//periodo expresado en meses
+                                    cb.ShowTextAligned(0, "X", x, y, 0);//periodo expresado en meses
                                 }
                                 // Vertical gaps are multiples of TSS to follow the template's row
                                 // spacing. 0.95 × 12.1 moves the cursor 11.495 points.
                                 y -= TSS * (float)0.95;
                                 if (datas[75 + fg] == "1")
                                 {
-                                    cb.Esenatextoalineado(0, "X", x, y, 0);//periodo expresado en meses
+                                    cb.ShowTextAligned(0, "X", x, y, 0);//periodo expresado en meses
                                 }
                                 y -= TSS * (float)1;
                                 if (datas[76 + fg] == "1")
                                 {
-                                    cb.Esenatextoalineado(0, "X", x, y, 0);//periodo expresado en meses
+                                    cb.ShowTextAligned(0, "X", x, y, 0);//periodo expresado en meses
                                 }
                                 y -= TSS * (float)2.5;
                                 if (datas[77 + fg] == "1")
                                 {
-                                    cb.Esenatextoalineado(0, "X", x, y, 0);//periodo expresado en meses
+                                    cb.ShowTextAligned(0, "X", x, y, 0);//periodo expresado en meses
                                 }
                                 y -= TSS * (float)1;
                                 if (datas[78 + fg] == "1")
                                 {
-                                    cb.Esenatextoalineado(0, "X", x, y, 0);//periodo expresado en meses
+                                    cb.ShowTextAligned(0, "X", x, y, 0);//periodo expresado en meses
                                 }
                                 y -= TSS * (float)4.2;
 
@@ -275,16 +275,16 @@ namespace GarveMex
                                 yz = 570; ;
                                 xz = 215;
 
-                                cb.Esenatextoalineado(0, datas[4 + fg], xz, yz, 0);//fecha inicio periodo
+                                cb.ShowTextAligned(0, datas[4 + fg], xz, yz, 0);//fecha inicio periodo
                                 yz -= TSS * (float)0.81;
-                                cb.Esenatextoalineado(0, datas[5 + fg], xz, yz, 0);//fecha inicio periodo
+                                cb.ShowTextAligned(0, datas[5 + fg], xz, yz, 0);//fecha inicio periodo
                                 xz += 20;
                                 yz -= TSS * (float)2.8;
-                                cb.Esenatextoalineado(0, datas[6 + fg], xz, yz, 0);//fecha inicio periodo
+                                cb.ShowTextAligned(0, datas[6 + fg], xz, yz, 0);//fecha inicio periodo
                                 yz -= TSS * (float)0.81;
-                                cb.Esenatextoalineado(0, datas[7 + fg], xz, yz, 0);//fecha fin periodo
+                                cb.ShowTextAligned(0, datas[7 + fg], xz, yz, 0);//fecha fin periodo
                                 yz -= TSS * (float)2.1;
-                                cb.Esenatextoalineado(0, datas[8 + fg], xz + 280, yz, 0);//fecha fin periodo
+                                cb.ShowTextAligned(0, datas[8 + fg], xz + 280, yz, 0);//fecha fin periodo
                                 // x is still 123 from the period boxes, so this puts the
                                 // perception checkboxes at x 503.
                                 x += 380;
@@ -294,32 +294,32 @@ namespace GarveMex
                                 y = 561;
                                 if (datas[79 + fg] == "1")
                                 {
-                                    cb.Esenatextoalineado(0, "X", x, y, 0);//sueldo xquincena
+                                    cb.ShowTextAligned(0, "X", x, y, 0);//sueldo xquincena
                                 }
                                 y -= TSS * (float)0.7;
                                 if (datas[80 + fg] == "1")
                                 {
-                                    cb.Esenatextoalineado(0, "X", x, y, 0);//trienio
+                                    cb.ShowTextAligned(0, "X", x, y, 0);//trienio
                                 }
                                 y -= TSS * (float)0.7;
                                 if (datas[81 + fg] == "1")
                                 {
-                                    cb.Esenatextoalineado(0, "X", x, y, 0);//despensa
+                                    cb.ShowTextAligned(0, "X", x, y, 0);//despensa
                                 }
                                 y -= TSS * (float)0.7;
                                 if (datas[82 + fg] == "1")
                                 {
-                                    cb.Esenatextoalineado(0, "X", x, y, 0);//prima vacaciones
+                                    cb.ShowTextAligned(0, "X", x, y, 0);//prima vacaciones
                                 }
                                 y -= TSS * (float)0.7;
                                 if (datas[72 + fg] == "1")
                                 {
-                                    cb.Esenatextoalineado(0, "X", x, y, 0);//extras
+                                    cb.ShowTextAligned(0, "X", x, y, 0);//extras
                                 }
                                 y -= TSS * (float)0.7;
                                 if (datas[73 + fg] == "1")
                                 {
-                                    cb.Esenatextoalineado(0, "X", x, y, 0);//gratificacion
+                                    cb.ShowTextAligned(0, "X", x, y, 0);//gratificacion
                                 }
 
 
@@ -329,12 +329,12 @@ namespace GarveMex
                                 x = 96;
                                 if (datas[73 + fg] == "1")
                                 {
-                                    cb.Esenatextoalineado(0, "X", x, y, 0);
+                                    cb.ShowTextAligned(0, "X", x, y, 0);
                                 }
 
 
                                 y -= TSS * (float)1.0;
-                                cb.Esenatextoalineado(0, datas[9 + fg], x + 210, y, 0);//nom percepcion
+                                cb.ShowTextAligned(0, datas[9 + fg], x + 210, y, 0);//nom percepcion
 
 
 
@@ -342,17 +342,17 @@ namespace GarveMex
                                 x = 35;
                                 y -= 60;
 
-                                cb.Esenatextoalineado(0, datas[10 + fg], x, y, 0);//cp
+                                cb.ShowTextAligned(0, datas[10 + fg], x, y, 0);//cp
                                 x += 75;
-                                cb.Esenatextoalineado(0, datas[11 + fg], x, y, 0);//subcuenta idividual
+                                cb.ShowTextAligned(0, datas[11 + fg], x, y, 0);//subcuenta idividual
                                 x += 100;
-                                cb.Esenatextoalineado(0, datas[12 + fg], x, y, 0);
+                                cb.ShowTextAligned(0, datas[12 + fg], x, y, 0);
                                 x += 130;
-                                cb.Esenatextoalineado(0, datas[13 + fg], x, y, 0);//forminss
+                                cb.ShowTextAligned(0, datas[13 + fg], x, y, 0);//forminss
                                 x += 110;
-                                cb.Esenatextoalineado(0, datas[14 + fg], x, y, 0);
+                                cb.ShowTextAligned(0, datas[14 + fg], x, y, 0);
                                 x += 80;
-                                cb.Esenatextoalineado(0, datas[63 + fg], x, y, 0);
+                                cb.ShowTextAligned(0, datas[63 + fg], x, y, 0);
 
                                 //columna nueva de arriba
 
@@ -365,79 +365,79 @@ namespace GarveMex
 
                                 // Amounts go in two columns 80 points apart. The left column is at
                                 // x 494 and the right at 574, with a few entries at 408 (x − 86).
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[15 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[15 + fg], 8), x, y, 0);
                                 y -= TSS * (float)0.80;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[64 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[64 + fg], 8), x, y, 0);
                                 y -= TSS * (float)0.80;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[16 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[16 + fg], 8), x, y, 0);
                                 y -= TSS * (float)1.7;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[17 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[17 + fg], 8), x, y, 0);
                                 y -= TSS * (float)0.80;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[18 + fg], 8), x, y, 0);
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[19 + fg], 8), x + 80, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[18 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[19 + fg], 8), x + 80, y, 0);
                                 y -= TSS * (float)0.90;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[20 + fg], 8), x, y, 0);
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[21 + fg], 8), x + 80, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[20 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[21 + fg], 8), x + 80, y, 0);
 
                                 y -= TSS * (float)0.8;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[42 + fg], 8), x - 86, y, 0);//ART 58 CG
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[42 + fg], 8), x - 86, y, 0);//ART 58 CG
                                 y -= TSS * (float)0.80;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[43 + fg], 8), x - 86, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[43 + fg], 8), x - 86, y, 0);
 
                                 y -= TSS * (float)0.80;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[22 + fg], 8), x, y, 0);
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[23 + fg], 8), x + 80, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[22 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[23 + fg], 8), x + 80, y, 0);
                                 y -= TSS * (float)0.90;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[24 + fg], 8), x, y, 0);
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[25 + fg], 8), x + 80, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[24 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[25 + fg], 8), x + 80, y, 0);
                                 y -= TSS * (float)1.8;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[26 + fg], 8), x, y, 0);
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[27 + fg], 8), x + 80, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[26 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[27 + fg], 8), x + 80, y, 0);
                                 y -= TSS * (float)0.90;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[65 + fg], 8), x, y, 0);
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[66 + fg], 8), x + 80, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[65 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[66 + fg], 8), x + 80, y, 0);
                                 y -= TSS * (float)0.80;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[28 + fg], 8), x, y, 0);
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[29 + fg], 8), x + 80, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[28 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[29 + fg], 8), x + 80, y, 0);
                                 y -= TSS * (float)1.5;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[30 + fg], 8), x, y, 0);
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[31 + fg], 8), x + 80, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[30 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[31 + fg], 8), x + 80, y, 0);
                                 y -= TSS * (float)0.90;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[39 + fg], 8), x, y, 0);//ART 57 CC
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[40 + fg], 8), x + 80, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[39 + fg], 8), x, y, 0);//ART 57 CC
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[40 + fg], 8), x + 80, y, 0);
 
                                 y -= TSS * (float)0.80;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[44 + fg], 8), x, y, 0);//ART 59 CH
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[44 + fg], 8), x, y, 0);//ART 59 CH
                                 y -= TSS * (float)0.80;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[45 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[45 + fg], 8), x, y, 0);
 
                                 y -= TSS * (float)0.90;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[46 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[46 + fg], 8), x, y, 0);
                                 y -= TSS * (float)0.90;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[47 + fg], 8), x, y, 0);
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[67 + fg], 8), x + 80, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[47 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[67 + fg], 8), x + 80, y, 0);
 
 
 
                                 y -= TSS * (float)2.40;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[48 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[48 + fg], 8), x, y, 0);
                                 // The increment inside the call leaves x at 574, so every amount
                                 // from datas[32 + fg] down is placed in the right-hand column.
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[49 + fg], 8), x += 80, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[49 + fg], 8), x += 80, y, 0);
                                 y -= TSS * (float)2.00;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[32 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[32 + fg], 8), x, y, 0);
                                 y -= TSS * (float)0.80;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[33 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[33 + fg], 8), x, y, 0);
                                 y -= TSS * (float)0.80;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[34 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[34 + fg], 8), x, y, 0);
                                 y -= TSS * (float)0.90;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[35 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[35 + fg], 8), x, y, 0);
                                 y -= TSS * (float)0.90;
                                 // The one-point lift applies only to these last two rows and does
                                 // not change y for later rows.
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[41 + fg], 8), x, y + 1, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[41 + fg], 8), x, y + 1, 0);
                                 y -= TSS * (float)0.80;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[38 + fg], 8), x, y + 1, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[38 + fg], 8), x, y + 1, 0);
 
                                 // Drawn after all fields so the watermark overlays them on this
                                 // page. Setting datasalidasyactivado here also suppresses the VOID
@@ -449,9 +449,9 @@ namespace GarveMex
                                     // font is set again only if the VOID stamp follows.
                                     cb.SetFontAndSize(fontt1, 17);
 
-                                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
+                                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
 
-                                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
+                                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
 
 
                                 }
@@ -464,7 +464,7 @@ namespace GarveMex
                                 {
 
                                     cb.SetFontAndSize(bf, 170);
-                                    cb.Esenatextoalineado(2, "VOID", width - 20, height - 352, 0);
+                                    cb.ShowTextAligned(2, "VOID", width - 20, height - 352, 0);
 
 
                                 }
@@ -510,15 +510,15 @@ namespace GarveMex
 
                                 y = 700;
 
-                                cb.Esenatextoalineado(0, datas[50 + fg], x, y, 0);
+                                cb.ShowTextAligned(0, datas[50 + fg], x, y, 0);
 
                                 x += 75;
 
-                                cb.Esenatextoalineado(0, datas[51 + fg], x, y, 0);
+                                cb.ShowTextAligned(0, datas[51 + fg], x, y, 0);
 
                                 x += 70;
 
-                                cb.Esenatextoalineado(0, datas[52 + fg], x, y, 0);
+                                cb.ShowTextAligned(0, datas[52 + fg], x, y, 0);
 
 
                                 y -= TSS * (float)1.4;
@@ -527,20 +527,20 @@ namespace GarveMex
                                 // Both amount rows use the same x steps (75, 70, 74, 71 from 290),
                                 // so the columns line up across the two rows.
                                 x = 290;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[53 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[53 + fg], 8), x, y, 0);
 
                                 x += 75;
 
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[54 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[54 + fg], 8), x, y, 0);
 
                                 x += 70;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[55 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[55 + fg], 8), x, y, 0);
 
                                 x += 74;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[56 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[56 + fg], 8), x, y, 0);
 
                                 x += 71;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[57 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[57 + fg], 8), x, y, 0);
 
 
 
@@ -551,20 +551,20 @@ namespace GarveMex
                                 x = 290;
 
 
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[58 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[58 + fg], 8), x, y, 0);
 
 
                                 x += 75;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[59 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[59 + fg], 8), x, y, 0);
 
                                 x += 70;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[60 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[60 + fg], 8), x, y, 0);
 
                                 x += 74;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[61 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[61 + fg], 8), x, y, 0);
 
                                 x += 71;
-                                cb.Esenatextoalineado(2, ca.FormatNumeroComayCent(datas[62 + fg], 8), x, y, 0);
+                                cb.ShowTextAligned(2, ca.FormatNumeroComayCent(datas[62 + fg], 8), x, y, 0);
 
 
                                 // Repeats the page 1 stamp logic so the second page carries the
@@ -574,9 +574,9 @@ namespace GarveMex
                                     datasalidasyactivado = true;
                                     cb.SetFontAndSize(fontt1, 17);
 
-                                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
+                                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 420, height - 52, 90);
 
-                                    cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
+                                    cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", width - 220, height - 52, 90);
 
 
                                 }
@@ -587,7 +587,7 @@ namespace GarveMex
                                 {
 
                                     cb.SetFontAndSize(bf, 170);
-                                    cb.Esenatextoalineado(2, "VOID", width - 20, height - 352, 0);
+                                    cb.ShowTextAligned(2, "VOID", width - 20, height - 352, 0);
 
 
                                 }

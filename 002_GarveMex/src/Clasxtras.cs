@@ -443,9 +443,9 @@ namespace GarveMex
 				cb.BeginText();
 				cb.SetFontAndSize(bf, 9f);
 
-				cb.Esenatextoalineado(0, heding[12], w, h, 0);
+				cb.ShowTextAligned(0, heding[12], w, h, 0);
 				w += 30;
-				cb.Esenatextoalineado(0, heding[13], w, h, 0);
+				cb.ShowTextAligned(0, heding[13], w, h, 0);
 				w += 28.5f;
 				// Values longer than three characters lose their first two, so "1234" prints as
 				// "34". The shortened string is stored back into the caller's array, so a second
@@ -453,16 +453,16 @@ namespace GarveMex
 				if (heding[14].Length > 3) {
 					heding[14] = heding[14].Remove(0, 2);
 				}
-				cb.Esenatextoalineado(0, heding[14], w, h, 0);
+				cb.ShowTextAligned(0, heding[14], w, h, 0);
 				w += 48;
 
 				if (tIp == 1) {
 					w += 2;
 				}
 
-				cb.Esenatextoalineado(0, heding[21], w, h, 0);
+				cb.ShowTextAligned(0, heding[21], w, h, 0);
 				w += 29;
-				cb.Esenatextoalineado(0, heding[16], w, h, 0);
+				cb.ShowTextAligned(0, heding[16], w, h, 0);
 				w += 30;
 
 				if (tIp == 1) {
@@ -471,7 +471,7 @@ namespace GarveMex
 				if (heding[15].Length > 3) {
 					heding[15] = heding[15].Remove(0, 2);
 				}
-				cb.Esenatextoalineado(0, heding[15], w, h, 0);
+				cb.ShowTextAligned(0, heding[15], w, h, 0);
 
 				jkbikll -= 580;
 				kwla -= 105;
@@ -479,10 +479,10 @@ namespace GarveMex
 				if (tIp == 1) {
 					kwla -= 12;
 				}
-				    cb.Esenatextoalineado(0, heding[37], jkbikll, kwla, 0);
+				    cb.ShowTextAligned(0, heding[37], jkbikll, kwla, 0);
 				// The decrement happens inside the call. heding[10] prints 16 points below
 				// heding[37], and the lower kwla stays in effect for both checkmarks that follow.
-				cb.Esenatextoalineado(0, heding[10], jkbikll + 420, kwla -= 16, 0);
+				cb.ShowTextAligned(0, heding[10], jkbikll + 420, kwla -= 16, 0);
 				cb.SetFontAndSize(bf, 8.5f);
 
 				if (tIp == 1) {
@@ -494,7 +494,7 @@ namespace GarveMex
 				jkbikll += 118;
 				//SETEA SI ES  O NO ESTATAL
 				if (datas[191] == "1") {
-					cb.Esenatextoalineado(0, "X", jkbikll, kwla, 0);
+					cb.ShowTextAligned(0, "X", jkbikll, kwla, 0);
 				}
 				jkbikll += 163;
 
@@ -502,7 +502,7 @@ namespace GarveMex
 					jkbikll -= 21.5f;
 				}
 				if (datas[192] == "1") {
-					cb.Esenatextoalineado(0, "X", jkbikll, kwla, 0);
+					cb.ShowTextAligned(0, "X", jkbikll, kwla, 0);
 				}
 
 				ghk -= 58;
@@ -513,75 +513,75 @@ namespace GarveMex
 					ghk -= 4;
 				}
 				jaty = swPost - 560;
-				cb.Esenatextoalineado(0, datas[1], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[1], jaty, ghk, 0);
 				jaty += 195;
-				cb.Esenatextoalineado(0, datas[2], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[2], jaty, ghk, 0);
 
 				// 3.4 pitches is 41.14 points past the previous column.
 				jaty += jsldoh * 3.4f;
-				cb.Esenatextoalineado(0, datas[3], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[3], jaty, ghk, 0);
 
 				jaty += 110;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[4], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[4], 8), jaty, ghk, 0);
 
 				jaty += 90;
 				if (tIp == 1) {
 					jaty += 2.5f;
 				}
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[7], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[7], 8), jaty, ghk, 0);
 
 				jaty += 90;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[8], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[8], 8), jaty, ghk, 0);
 
 				ghk -= jsldoh * 2;
 				jaty = swPost - 560;
-				cb.Esenatextoalineado(0, datas[9], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[9], jaty, ghk, 0);
 				jaty += 195;
-				cb.Esenatextoalineado(0, datas[10], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[10], jaty, ghk, 0);
 
 				jaty += jsldoh * 3.4f;
-				cb.Esenatextoalineado(0, datas[11], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[11], jaty, ghk, 0);
 
 				jaty += 110;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[12], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[12], 8), jaty, ghk, 0);
 
 				jaty += 90;
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[15], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[15], 8), jaty, ghk, 0);
 
 				jaty += 90;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[16], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[16], 8), jaty, ghk, 0);
 
 				ghk -= jsldoh * 2;
 				jaty = swPost - 560;
-				cb.Esenatextoalineado(0, datas[17], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[17], jaty, ghk, 0);
 				jaty += 195;
-				cb.Esenatextoalineado(0, datas[18], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[18], jaty, ghk, 0);
 
 				jaty += jsldoh * 3.4f;
-				cb.Esenatextoalineado(0, datas[19], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[19], jaty, ghk, 0);
 
 				jaty += 110;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[20], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[20], 8), jaty, ghk, 0);
 
 				jaty += 90;
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[23], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[23], 8), jaty, ghk, 0);
 
 				jaty += 90;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[24], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[24], 8), jaty, ghk, 0);
 
 				// jaty is not reset, so these stacked amounts share the last column's x position.
 				ghk -= jsldoh * 1.3f;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[25], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[25], 8), jaty, ghk, 0);
 
 
 				ghk -= jsldoh * 1;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[26], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[26], 8), jaty, ghk, 0);
 
 				ghk -= jsldoh * 1;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[27], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[27], 8), jaty, ghk, 0);
 
 
 
@@ -593,117 +593,117 @@ namespace GarveMex
 					ghk += 6;
 				}
 				jaty = swPost - 560;
-				cb.Esenatextoalineado(0, datas[28], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[28], jaty, ghk, 0);
 				// Columns in this section are spaced in pitches: 9.5, 3.4, 7, 5.8 and then 5.9,
 				// which is 114.95, 41.14, 84.7, 70.18 and 71.39 points.
 				jaty += jsldoh * 9.5f;
-				cb.Esenatextoalineado(0, datas[29], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[29], jaty, ghk, 0);
 
 				jaty += jsldoh * 3.4f;
-				cb.Esenatextoalineado(0, datas[30], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[30], jaty, ghk, 0);
 				jaty += jsldoh * 7;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[31], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[31], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.8f;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[32], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[32], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[33], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[33], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
 				if (tIp == 1) {
 					jaty += 2.5f;
 				}
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[34], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[34], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[35], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[35], 8), jaty, ghk, 0);
 
 				ghk -= jsldoh * 2;
 				jaty = swPost - 560;
-				cb.Esenatextoalineado(0, datas[36], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[36], jaty, ghk, 0);
 				jaty += jsldoh * 9.5f;
-				cb.Esenatextoalineado(0, datas[37], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[37], jaty, ghk, 0);
 
 				jaty += jsldoh * 3.4f;
-				cb.Esenatextoalineado(0, datas[38], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[38], jaty, ghk, 0);
 				jaty += jsldoh * 7;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[39], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[39], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.8f;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[40], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[40], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[41], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[41], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
 				if (tIp == 1) {
 					jaty += 2.5f;
 				}
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[42], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[42], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[43], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[43], 8), jaty, ghk, 0);
 				ghk -= jsldoh * 2;
 				jaty = swPost - 560;
-				cb.Esenatextoalineado(0, datas[44], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[44], jaty, ghk, 0);
 				jaty += jsldoh * 9.5f;
-				cb.Esenatextoalineado(0, datas[45], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[45], jaty, ghk, 0);
 
 				jaty += jsldoh * 3.4f;
-				cb.Esenatextoalineado(0, datas[46], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[46], jaty, ghk, 0);
 				jaty += jsldoh * 7;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[47], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[47], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.8f;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[48], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[48], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[49], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[49], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
 				if (tIp == 1) {
 					jaty += 2.5f;
 				}
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[50], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[50], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[51], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[51], 8), jaty, ghk, 0);
 
 				ghk -= jsldoh * 1;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[52], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[52], 8), jaty, ghk, 0);
 
 				ghk -= jsldoh * 1;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[53], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[53], 8), jaty, ghk, 0);
 				ghk -= jsldoh * 1;
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[54], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[54], 8), jaty, ghk, 0);
 
 
 				ghk -= jsldoh * 5.2f;
 				jaty = swPost - 560;
-				cb.Esenatextoalineado(0, datas[55], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[55], jaty, ghk, 0);
 				jaty += jsldoh * 9.5f;
 				// tIp 1 shifts these columns a few points to follow that form's layout.
 				if (tIp == 1) {
 					jaty -= 7;
 				}
-				cb.Esenatextoalineado(0, datas[56], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[56], jaty, ghk, 0);
 
 				jaty += jsldoh * 3.4f;
-				cb.Esenatextoalineado(0, datas[57], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[57], jaty, ghk, 0);
 				jaty += jsldoh * 7;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[58], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[58], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.8f;
 				if (tIp == 1) {
 					jaty += 7;
 				}
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[59], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[59], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
 				if (tIp == 1) {
@@ -712,156 +712,156 @@ namespace GarveMex
 
 				// datas[90] and datas[91] sit between datas[59] and datas[60] on the form, so the
 				// indices here are not consecutive. The same holds for 92–95 in the next rows.
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[90], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[90], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
 				if (tIp == 1) {
 					jaty += 7;
 				}
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[91], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[91], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
 				if (tIp == 1) {
 					jaty += 5;
 				}
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[60], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[60], 8), jaty, ghk, 0);
 
 				ghk -= jsldoh * 2;
 				jaty = swPost - 560;
-				cb.Esenatextoalineado(0, datas[61], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[61], jaty, ghk, 0);
 				jaty += jsldoh * 9.5f;
 				if (tIp == 1) {
 					jaty -= 7;
 				}
-				cb.Esenatextoalineado(0, datas[62], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[62], jaty, ghk, 0);
 
 				jaty += jsldoh * 3.4f;
-				cb.Esenatextoalineado(0, datas[63], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[63], jaty, ghk, 0);
 				jaty += jsldoh * 7;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[64], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[64], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.8f;
 				if (tIp == 1) {
 					jaty += 7;
 				}
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[65], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[65], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
 				if (tIp == 1) {
 					jaty += 5;
 				}
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[92], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[92], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
 				if (tIp == 1) {
 					jaty += 5;
 				}
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[93], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[93], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
 				if (tIp == 1) {
 					jaty += 5;
 				}
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[66], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[66], 8), jaty, ghk, 0);
 
 				ghk -= jsldoh * 2;
 				jaty = swPost - 560;
-				cb.Esenatextoalineado(0, datas[67], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[67], jaty, ghk, 0);
 				jaty += jsldoh * 9.5f;
 				if (tIp == 1) {
 					jaty -= 7;
 				}
-				cb.Esenatextoalineado(0, datas[68], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[68], jaty, ghk, 0);
 
 				jaty += jsldoh * 3.4f;
-				cb.Esenatextoalineado(0, datas[69], jaty, ghk, 0);
+				cb.ShowTextAligned(0, datas[69], jaty, ghk, 0);
 				jaty += jsldoh * 7;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[70], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[70], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.8f;
 				if (tIp == 1) {
 					jaty += 7;
 				}
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[71], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[71], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
 				if (tIp == 1) {
 					jaty += 5;
 				}
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[94], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[94], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
 				if (tIp == 1) {
 					jaty += 5;
 				}
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[95], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[95], 8), jaty, ghk, 0);
 
 				jaty += jsldoh * 5.9f;
 				if (tIp == 1) {
 					jaty += 5;
 				}
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[72], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[72], 8), jaty, ghk, 0);
 				ghk -= jsldoh * 1;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[73], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[73], 8), jaty, ghk, 0);
 
 				ghk -= jsldoh * 1;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[74], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[74], 8), jaty, ghk, 0);
 				ghk -= jsldoh * 1;
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[75], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[75], 8), jaty, ghk, 0);
 
 
 				// 2.1 pitches (25.41 points) leaves a gap before the next stacked block.
 				ghk -= jsldoh * 2.1f;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[76], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[76], 8), jaty, ghk, 0);
 				ghk -= jsldoh * 1;
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[77], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[77], 8), jaty, ghk, 0);
 				ghk -= jsldoh * 1;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[78], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[78], 8), jaty, ghk, 0);
 				ghk -= jsldoh * 1;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[79], 8), jaty, ghk, 0);
-				ghk -= jsldoh * 1;
-
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[80], 8), jaty, ghk, 0);
-				ghk -= jsldoh * 1;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[81], 8), jaty, ghk, 0);
-				ghk -= jsldoh * 1;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[82], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[79], 8), jaty, ghk, 0);
 				ghk -= jsldoh * 1;
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[83], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[80], 8), jaty, ghk, 0);
 				ghk -= jsldoh * 1;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[84], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[81], 8), jaty, ghk, 0);
+				ghk -= jsldoh * 1;
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[82], 8), jaty, ghk, 0);
 				ghk -= jsldoh * 1;
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[85], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[83], 8), jaty, ghk, 0);
+				ghk -= jsldoh * 1;
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[84], 8), jaty, ghk, 0);
+				ghk -= jsldoh * 1;
+
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[85], 8), jaty, ghk, 0);
 
 
 				ghk -= jsldoh * 2;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[86], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[86], 8), jaty, ghk, 0);
 				ghk -= jsldoh * 1;
 
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[87], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[87], 8), jaty, ghk, 0);
 
 				ghk -= jsldoh * 1;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[88], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[88], 8), jaty, ghk, 0);
 				ghk -= jsldoh * 1;
-				cb.Esenatextoalineado(2, pldefio.FormatNumeroComayCent(datas[89], 8), jaty, ghk, 0);
+				cb.ShowTextAligned(2, pldefio.FormatNumeroComayCent(datas[89], 8), jaty, ghk, 0);
 
 				cb.SetFontAndSize(bf, 6f);
 				if (dewscr) {
-					cb.Esenatextoalineado(2, pldefio.Company, capital - 27, waiot - waiot + 10, 0);
+					cb.ShowTextAligned(2, pldefio.Company, capital - 27, waiot - waiot + 10, 0);
 				}
 				cb.EndText();
 
@@ -875,8 +875,8 @@ namespace GarveMex
 
 					// Written at 90 degrees, as two vertical bands 420 and 220 points left of the
 					// right edge, starting 52 points below the top.
-					cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL" + "                      " + "LICENCIA ESTUDIANTIL", capital - 370 - 50, waiot - 45 - 7, 90);
-					cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL" + "                      " + "LICENCIA ESTUDIANTIL", capital - 220 - 0, waiot - 45 - 7, 90);
+					cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL" + "                      " + "LICENCIA ESTUDIANTIL", capital - 370 - 50, waiot - 45 - 7, 90);
+					cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL" + "                      " + "LICENCIA ESTUDIANTIL", capital - 220 - 0, waiot - 45 - 7, 90);
 					cb.EndText();
 				}
 
@@ -885,7 +885,7 @@ namespace GarveMex
 					//especificar fildes de la fuente
 					cb.SetFontAndSize(bf, 170f);
 					cb.BeginText();
-					cb.Esenatextoalineado(2, "VOID", capital - 20, waiot - 352, 0);
+					cb.ShowTextAligned(2, "VOID", capital - 20, waiot - 352, 0);
 					cb.EndText();
 
 				}

@@ -75,8 +75,8 @@ namespace GarveMex
                         x = tam.Width / 2 + 10;
                         y = tam.Height - 110;
                     }
-                    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, lineas[k][0], x + 28, y, 0);
-                    cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, lineas[k][1], x + 34, y, 0);
+                    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, lineas[k][0], x + 28, y, 0);
+                    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, lineas[k][1], x + 34, y, 0);
                     y -= 10;
                 }
                 cb.EndText();
@@ -100,9 +100,9 @@ namespace GarveMex
             string nombre = entidad ? Campo(heding, 37) : string.Join(" ", new string[] { Campo(heding, 24), Campo(heding, 23), Campo(heding, 22), Campo(heding, 29) }.Where(n => n != ""));
             cb.BeginText();
             cb.SetFontAndSize(negrita, 9);
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_LEFT, nombre, 40, tam.Height - 72, 0);
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Campo(heding, entidad ? 10 : 28), tam.Width - 40, tam.Height - 72, 0);
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, Ano ?? "", tam.Width - 40, tam.Height - 86, 0);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, nombre, 40, tam.Height - 72, 0);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Campo(heding, entidad ? 10 : 28), tam.Width - 40, tam.Height - 72, 0);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Ano ?? "", tam.Width - 40, tam.Height - 86, 0);
             cb.EndText();
         }
 
@@ -112,24 +112,24 @@ namespace GarveMex
             float w = tam.Width, h = tam.Height;
             cb.BeginText();
             cb.SetFontAndSize(negrita, 6);
-            cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, new Cautom().Company, w - 20, 17, 0);
+            cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, new Cautom().Company, w - 20, 17, 0);
             if (estudiantil)
             {
                 activado = true;
                 cb.SetFontAndSize(courier, 17);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", w - 420, h - 52, 90);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", w - 220, h - 52, 90);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", w - 420, h - 52, 90);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", w - 220, h - 52, 90);
             }
             if (!activado && borrador)
             {
                 cb.SetFontAndSize(negrita, 15);
                 foreach (float y in new float[] { 652, 500, 400, 252, 100 })
-                    cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - y, 0);
+                    cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "BORRADOR        BORRADOR        BORRADOR", 500, h - y, 0);
             }
             if (!activado && !borrador)
             {
                 cb.SetFontAndSize(negrita, 170);
-                cb.Esenatextoalineado(PdfContentByte.ALIGN_RIGHT, "VOID", w - 20, h - 352, 0);
+                cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "VOID", w - 20, h - 352, 0);
             }
             cb.EndText();
         }

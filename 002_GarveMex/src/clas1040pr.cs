@@ -342,27 +342,27 @@ namespace GarveMex
                     {
                         a3 = a3 + 100;
                         a4 = a4 + 9f;
-                        cb.Esenatextoalineado(0, heding[12], a3, a4, 0f);
+                        cb.ShowTextAligned(0, heding[12], a3, a4, 0f);
                         a3 = a3 + 30;
                         string grem = heding[13];
 
-                        cb.Esenatextoalineado(0, grem, a3, a4, 0);
+                        cb.ShowTextAligned(0, grem, a3, a4, 0);
                         a3 = a3 + 68f;
-                        cb.Esenatextoalineado(0, heding[21], a3, a4, 0);
+                        cb.ShowTextAligned(0, heding[21], a3, a4, 0);
                         a3 = a3 + 12f;
                         grem = heding[16];
-                        cb.Esenatextoalineado(0, grem, a3 - 3f, a4, 0);
+                        cb.ShowTextAligned(0, grem, a3 - 3f, a4, 0);
                         a3 = a3 + 50;
                         // Substring(2) drops the first two characters. A heding[15] shorter than
                         // two characters throws, which sends the method to the catch and a false
                         // result.
-                        cb.Esenatextoalineado(0, heding[15].Substring(2), a3, a4, 0);
+                        cb.ShowTextAligned(0, heding[15].Substring(2), a3, a4, 0);
 
                     }
                     else
                     {
                         /*texto casildad de ss */
-                        cb.Esenatextoalineado(0, heding[12], a3, a4, 0);
+                        cb.ShowTextAligned(0, heding[12], a3, a4, 0);
 
                         // When tIp is 1, the rest of the row moves left. heding[13] goes from 324
                         // to 314 and heding[21] from 413 to 403. heding[16] moves 12 points, from
@@ -374,23 +374,23 @@ namespace GarveMex
                         a3 = a3 + 24;
                         string grem = heding[13];
 
-                        cb.Esenatextoalineado(0, grem, a3, a4, 0);
+                        cb.ShowTextAligned(0, grem, a3, a4, 0);
                         a3 = a3 + 12f;
                         /* texto numero seguro social*/
 
 
                         a3 = a3 + 77f;
-                        cb.Esenatextoalineado(0, heding[21], a3, a4, 0);
+                        cb.ShowTextAligned(0, heding[21], a3, a4, 0);
                         a3 = a3 + 15f;
                         grem = heding[16];
                         if (tIp == 1)
                         {
                             a3 = a3 - 2;
                         }
-                        cb.Esenatextoalineado(0, grem, a3 - 3f, a4, 0);
+                        cb.ShowTextAligned(0, grem, a3 - 3f, a4, 0);
                         a3 = a3 + 50f;
                         
-                        cb.Esenatextoalineado(0, heding[15].Substring(2), a3, a4, 0);
+                        cb.ShowTextAligned(0, heding[15].Substring(2), a3, a4, 0);
                     }
 
                     // The header text block ends here so that the square below is drawn as a path
@@ -442,8 +442,8 @@ namespace GarveMex
                     // taxpayer on the second. Any other value keeps the taxpayer first.
                     if (datas2[12] != "1")
                     {
-                        cb.Esenatextoalineado(0, heding[24] + "  " + heding[23], ff, ff1, 0f);
-                        cb.Esenatextoalineado(0, heding[22] + "  " + heding[29], ff + 220f, ff1, 0f);
+                        cb.ShowTextAligned(0, heding[24] + "  " + heding[23], ff, ff1, 0f);
+                        cb.ShowTextAligned(0, heding[22] + "  " + heding[29], ff + 220f, ff1, 0f);
                         
                         // Example with 123-45-6789: dashes become spaces, giving 123 45 6789. Two
                         // spaces inserted at index 3 give 123   45 6789, and four at index 9 give
@@ -460,10 +460,10 @@ namespace GarveMex
                     else
                     {
                         conyu = true;
-                        cb.Esenatextoalineado(0, heding[43] + "  " + heding[59], ff, ff1, 0f);
+                        cb.ShowTextAligned(0, heding[43] + "  " + heding[59], ff, ff1, 0f);
                         // On the spouse row, heding[43] and [59] fill the first column, heding[44]
                         // and [45] go 220 points to the right, and heding[46] supplies the SSN.
-                        cb.Esenatextoalineado(0, heding[44] + " " + heding[45], ff + 220f, ff1, 0f);
+                        cb.ShowTextAligned(0, heding[44] + " " + heding[45], ff + 220f, ff1, 0f);
 
                         if (heding[46].Length > 9)
                         {
@@ -479,7 +479,7 @@ namespace GarveMex
                     // The first row's SSN is drawn at x 482. The second row draws its own SSN
                     // inside the branches below, and only when that SSN is long enough to be
                     // regrouped.
-                    cb.Esenatextoalineado(0, w56, ff + 405, ff1, 0);
+                    cb.ShowTextAligned(0, w56, ff + 405, ff1, 0);
                     // The second name row is 24 points lower: 663, or 683 with ss.
                     ff1 = ff1 - 24f;
 
@@ -490,8 +490,8 @@ namespace GarveMex
                         // blank, even when the other person's fields are filled in.
                         if (datas2[2] == "1")
                         {
-                            cb.Esenatextoalineado(0, heding[43] + "  " + heding[59], ff, ff1, 0f);
-                            cb.Esenatextoalineado(0, heding[44] + " " + heding[45], ff + 220f, ff1, 0f);
+                            cb.ShowTextAligned(0, heding[43] + "  " + heding[59], ff, ff1, 0f);
+                            cb.ShowTextAligned(0, heding[44] + " " + heding[45], ff + 220f, ff1, 0f);
                         }
                         
                         if (datas2[2] == "1")
@@ -502,7 +502,7 @@ namespace GarveMex
                                 w56 = w56.Replace("-", " ");
                                 w56 = w56.Insert(3, "  ");
                                 w56 = w56.Insert(9, "    ");
-                                cb.Esenatextoalineado(0, w56, ff + 405, ff1, 0);
+                                cb.ShowTextAligned(0, w56, ff + 405, ff1, 0);
                             }
                         }
                     }
@@ -512,8 +512,8 @@ namespace GarveMex
                         // names and SSN fill the second row under the same datas2[2] condition.
                         if (datas2[2] == "1")
                         {
-                            cb.Esenatextoalineado(0, heding[24] + "  " + heding[23], ff, ff1, 0f);
-                            cb.Esenatextoalineado(0, heding[22] + "  " + heding[29], ff + 220f, ff1, 0f);
+                            cb.ShowTextAligned(0, heding[24] + "  " + heding[23], ff, ff1, 0f);
+                            cb.ShowTextAligned(0, heding[22] + "  " + heding[29], ff + 220f, ff1, 0f);
                         }
                         if (datas2[2] == "1" )
                         {
@@ -523,7 +523,7 @@ namespace GarveMex
                                 w56 = w56.Replace("-", " ");
                                 w56 = w56.Insert(3, "  ");
                                 w56 = w56.Insert(9, "    ");
-                                cb.Esenatextoalineado(0, w56, ff + 405, ff1, 0);
+                                cb.ShowTextAligned(0, w56, ff + 405, ff1, 0);
                             }
 
                         }
@@ -536,12 +536,12 @@ namespace GarveMex
 
                     /* dirrecion de la casa*/
 
-                    cb.Esenatextoalineado(0, heding[4] + " " + heding[5], ff, ff1, 0f);
+                    cb.ShowTextAligned(0, heding[4] + " " + heding[5], ff, ff1, 0f);
                     ff1 = ff1 - 25f;
 
                     /* ciudad estado */
 
-                    cb.Esenatextoalineado(0, heding[76] + "  " + heding[74] + "  " + heding[6] + "-" + heding[83], ff, ff1, 0f);
+                    cb.ShowTextAligned(0, heding[76] + "  " + heding[74] + "  " + heding[6] + "-" + heding[83], ff, ff1, 0f);
                     // ff3 is placed 45 points under the city line, at 571 in the standard
                     // template, with ff2 at 532. With ss the box is at (523, 588).
                     ff3 = ff1;
@@ -562,7 +562,7 @@ namespace GarveMex
                         // If datas2[35] equals "1", this box is marked; otherwise nothing is drawn
                         // here. The 8-point shift in the ss else branch is overwritten right
                         // after, when ff2 is reset.
-                        cb.Esenatextoalineado(0, "X", ff2, ff3, 0f);
+                        cb.ShowTextAligned(0, "X", ff2, ff3, 0f);
 
                     }
                     else
@@ -588,7 +588,7 @@ namespace GarveMex
 
                     if (datas2[1] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", ff2, ff3, 0f);
+                        cb.ShowTextAligned(0, "X", ff2, ff3, 0f);
                     }
                     // The second status box is 45 points to the right of the first, at 111, or at
                     // 119 with ss after the extra 8.
@@ -606,7 +606,7 @@ namespace GarveMex
                     {
                         // datas2[2] also controls the second name row above, so a single "1" both
                         // marks this box and prints the second person.
-                        cb.Esenatextoalineado(0, "X", ff2, ff3, 0f);
+                        cb.ShowTextAligned(0, "X", ff2, ff3, 0f);
 
                     }
                     float jojo = 0;
@@ -629,22 +629,22 @@ namespace GarveMex
                         // names followed by the SSN exactly as given, without regrouping.
                         if (conyu)
                         {
-                            cb.Esenatextoalineado(0, "X", ff2, ff3, 0f);
+                            cb.ShowTextAligned(0, "X", ff2, ff3, 0f);
                             if (ss)
                             {
                                 // Both branches draw the same text at the same place, ff2 + 197
                                 // and 10 points below the box: (410, 520) in the standard
                                 // template, (377, 521) with ss.
-                                cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + " " + heding[22] + " " + heding[29] + " " + heding[28], ff2 + 197, ff3 - 10, 0);
+                                cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + " " + heding[22] + " " + heding[29] + " " + heding[28], ff2 + 197, ff3 - 10, 0);
                             }
                             else
                             {
-                                cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + " " + heding[22] + " " + heding[29] + " " + heding[28], ff2 + 197, ff3 - 10, 0);
+                                cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + " " + heding[22] + " " + heding[29] + " " + heding[28], ff2 + 197, ff3 - 10, 0);
                             }
                         }
                         else
                         {
-                            cb.Esenatextoalineado(0, "X", ff2, ff3, 0f);
+                            cb.ShowTextAligned(0, "X", ff2, ff3, 0f);
 
                             if (ss)
                             {
@@ -654,7 +654,7 @@ namespace GarveMex
                                 ff2 = ff2 + 275f;
                                 ff3 = ff3 + 11f;
                             }
-                            cb.Esenatextoalineado(0, heding[43] + "  " + heding[59] + " " + heding[44] + " " + heding[45] + " " + heding[46], ff2 + 197, ff3 - 10, 0);
+                            cb.ShowTextAligned(0, heding[43] + "  " + heding[59] + " " + heding[44] + " " + heding[45] + " " + heding[46], ff2 + 197, ff3 - 10, 0);
                             if (ss)
                             {
                                 ff2 = ff2 - 275f;
@@ -677,7 +677,7 @@ namespace GarveMex
 
                     if (datas2[8] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", ff2, ff3, 0f);
+                        cb.ShowTextAligned(0, "X", ff2, ff3, 0f);
 
                     }
 
@@ -691,7 +691,7 @@ namespace GarveMex
 
                     if (datas2[9] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", ff2, ff3, 0f);
+                        cb.ShowTextAligned(0, "X", ff2, ff3, 0f);
 
                     }
 
@@ -729,9 +729,9 @@ namespace GarveMex
                                     // 7 at 447; offset 1 is not printed. With six records, rows
                                     // fall at 470, 457.3, 444.6 and 431.9, and the last two
                                     // records are only counted.
-                                    cb.Esenatextoalineado(0, dataslis[j + 2] + " " + dataslis[j + 3] + " " + dataslis[j + 4] + " " + dataslis[j + 5], ff, ff1, 0);
-                                    cb.Esenatextoalineado(0, dataslis[j + 6], ff + 227, ff1, 0);
-                                    cb.Esenatextoalineado(0, dataslis[j + 7], ff + 370f, ff1, 0);
+                                    cb.ShowTextAligned(0, dataslis[j + 2] + " " + dataslis[j + 3] + " " + dataslis[j + 4] + " " + dataslis[j + 5], ff, ff1, 0);
+                                    cb.ShowTextAligned(0, dataslis[j + 6], ff + 227, ff1, 0);
+                                    cb.ShowTextAligned(0, dataslis[j + 7], ff + 370f, ff1, 0);
 
                                     // The row moves only after a record is printed, so skipped
                                     // matches beyond the fourth leave the position unchanged.
@@ -756,7 +756,7 @@ namespace GarveMex
                         // with ss. The extra records are signalled only by this mark.
                         if (con > 4)
                         {
-                            cb.Esenatextoalineado(2, "X", ff, ff1, 0);
+                            cb.ShowTextAligned(2, "X", ff, ff1, 0);
 
                         }
 
@@ -789,13 +789,13 @@ namespace GarveMex
                     datas[ak] = datas[ak].Replace(".", "  ");
 
 
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     ak = 18;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 1);
@@ -804,7 +804,7 @@ namespace GarveMex
                     ak = 32;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
 
 
@@ -812,7 +812,7 @@ namespace GarveMex
                     ak = 19;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     // datas[20] to datas[22] move 110 points left, to x 457 (477 with ss), on rows
@@ -827,19 +827,19 @@ namespace GarveMex
                     ak = 20;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     ak = 21;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     ak = 22;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     // Three pitches, 36.3 points, separate datas[22] from datas[33], so datas[33]
@@ -856,7 +856,7 @@ namespace GarveMex
                     ak = 33;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
                     // datas[62] is 1.7 pitches, 20.57 points, below datas[33] in the same column,
                     // at 281.43 in the standard template.
@@ -871,7 +871,7 @@ namespace GarveMex
                     ak = 62;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
 
                     // The column returns to x 568 for datas[24], [25] and [26] in both templates:
@@ -888,7 +888,7 @@ namespace GarveMex
                     ak = 24;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
 
                     // datas[25] is 1.2 pitches, 14.52 points, under datas[24], and datas[26] is
@@ -897,13 +897,13 @@ namespace GarveMex
                     ak = 25;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     ak = 26;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
 
                     // The row of digit boxes is 12 points below datas[26].
@@ -931,7 +931,7 @@ namespace GarveMex
                     // characters.
                     if (datas[ak].Length > 8)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 9, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 9, 1), ff, ff1, 0);
 
                     }
                     // ff moves forward even when a box is left empty, so each character keeps the
@@ -940,7 +940,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 7)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 8, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 8, 1), ff, ff1, 0);
 
                     }
 
@@ -948,21 +948,21 @@ namespace GarveMex
 
                     if (datas[ak].Length > 6)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 7, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 7, 1), ff, ff1, 0);
 
                     }
                     ff = ff + nj;
 
                     if (datas[ak].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 6, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 6, 1), ff, ff1, 0);
 
                     }
                     ff = ff + nj;
 
                     if (datas[ak].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 5, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 5, 1), ff, ff1, 0);
 
                     }
 
@@ -970,7 +970,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 4, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 4, 1), ff, ff1, 0);
 
                     }
 
@@ -978,7 +978,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 3, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 3, 1), ff, ff1, 0);
 
                     }
 
@@ -986,7 +986,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 2, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 2, 1), ff, ff1, 0);
 
                     }
 
@@ -994,7 +994,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 0)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 1, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 1, 1), ff, ff1, 0);
 
                     }
 
@@ -1013,13 +1013,13 @@ namespace GarveMex
                     // box can be marked.
                     if (datas2[11] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", ff, ff1, 0f);
+                        cb.ShowTextAligned(0, "X", ff, ff1, 0f);
 
                     }
                     // datas2[13]'s box is 57 points to the right of datas2[11]'s, on the same row.
                     if (datas2[13] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", ff + 57, ff1, 0);
+                        cb.ShowTextAligned(0, "X", ff + 57, ff1, 0);
 
                     }
 
@@ -1045,7 +1045,7 @@ namespace GarveMex
                     // Characters beyond the last seventeen are not printed.
                     if (datas[ak].Length > 16)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 17, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 17, 1), ff, ff1, 0);
 
                     }
 
@@ -1053,7 +1053,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 15)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 16, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 16, 1), ff, ff1, 0);
 
                     }
 
@@ -1061,21 +1061,21 @@ namespace GarveMex
 
                     if (datas[ak].Length > 14)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 15, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 15, 1), ff, ff1, 0);
 
                     }
                     ff = ff + nj;
 
                     if (datas[ak].Length > 13)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 14, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 14, 1), ff, ff1, 0);
 
                     }
                     ff = ff + nj;
 
                     if (datas[ak].Length > 12)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 13, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 13, 1), ff, ff1, 0);
 
                     }
 
@@ -1083,7 +1083,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 11)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 12, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 12, 1), ff, ff1, 0);
 
                     }
 
@@ -1091,7 +1091,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 10)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 11, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 11, 1), ff, ff1, 0);
 
                     }
 
@@ -1099,7 +1099,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 9)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 10, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 10, 1), ff, ff1, 0);
 
                     }
 
@@ -1107,7 +1107,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 8)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 9, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 9, 1), ff, ff1, 0);
 
                     }
 
@@ -1115,7 +1115,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 7)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 8, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 8, 1), ff, ff1, 0);
 
                     }
 
@@ -1123,7 +1123,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 6)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 7, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 7, 1), ff, ff1, 0);
 
                     }
 
@@ -1131,7 +1131,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 6, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 6, 1), ff, ff1, 0);
 
                     }
 
@@ -1139,7 +1139,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 5, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 5, 1), ff, ff1, 0);
 
                     }
 
@@ -1147,7 +1147,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 4, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 4, 1), ff, ff1, 0);
 
                     }
 
@@ -1155,7 +1155,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 3, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 3, 1), ff, ff1, 0);
 
                     }
 
@@ -1163,7 +1163,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 2, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 2, 1), ff, ff1, 0);
 
                     }
 
@@ -1171,7 +1171,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 0)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 1, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 1, 1), ff, ff1, 0);
 
                     }
 
@@ -1205,7 +1205,7 @@ namespace GarveMex
                     ak = 27;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[27], ff + 20, ff1, 0);
+                    cb.ShowTextAligned(2, datas[27], ff + 20, ff1, 0);
 
 
                     ff = ff + 109f;
@@ -1223,7 +1223,7 @@ namespace GarveMex
                     datas[ak] = datas[ak].Replace(".", "  ");
 
 
-                    cb.Esenatextoalineado(2, datas[28], ff + 19, ff1, 0);
+                    cb.ShowTextAligned(2, datas[28], ff + 19, ff1, 0);
 
 
                     // ff3 ends 29.645 points below the datas[28] row (27.645 with ss) after drops
@@ -1263,10 +1263,10 @@ namespace GarveMex
                     // datas2[33] and datas2[34] are written as plain text at x 150 and x 340 on
                     // that row.
                     ff2 = 150;
-                    cb.Esenatextoalineado(0, datas2[33], ff2, ff3, 0);
+                    cb.ShowTextAligned(0, datas2[33], ff2, ff3, 0);
                     ff2 = ff2 + 190;
 
-                    cb.Esenatextoalineado(0, datas2[34], ff2, ff3, 0);
+                    cb.ShowTextAligned(0, datas2[34], ff2, ff3, 0);
                     // nj becomes 15.1 for the five datas2[31] boxes, which start at x 510, three
                     // points below the row.
                     nj = nj + 1;
@@ -1281,7 +1281,7 @@ namespace GarveMex
                     // For 42, the 4 lands at 555.3 and the 2 at 570.4.
                     if (datas2[ak].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 5, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 5, 1), ff, ff1, 0);
 
                     }
 
@@ -1289,7 +1289,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 4, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 4, 1), ff, ff1, 0);
 
                     }
 
@@ -1297,7 +1297,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 3, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 3, 1), ff, ff1, 0);
 
                     }
 
@@ -1305,7 +1305,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 2, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 2, 1), ff, ff1, 0);
 
                     }
 
@@ -1313,7 +1313,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 0)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 1, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 1, 1), ff, ff1, 0);
 
                     }
 
@@ -1356,7 +1356,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 6, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 6, 1), ff, ff1, 0);
 
                     }
 
@@ -1364,7 +1364,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 5, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 5, 1), ff, ff1, 0);
 
                     }
 
@@ -1372,7 +1372,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 4, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 4, 1), ff, ff1, 0);
 
                     }
 
@@ -1380,7 +1380,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 3, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 3, 1), ff, ff1, 0);
 
                     }
 
@@ -1388,7 +1388,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 2, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 2, 1), ff, ff1, 0);
 
                     }
 
@@ -1396,7 +1396,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 0)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 1, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 1, 1), ff, ff1, 0);
 
                     }
 
@@ -1407,7 +1407,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 6, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 6, 1), ff, ff1, 0);
 
                     }
 
@@ -1415,7 +1415,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 5, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 5, 1), ff, ff1, 0);
 
                     }
 
@@ -1423,7 +1423,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 4, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 4, 1), ff, ff1, 0);
 
                     }
 
@@ -1431,7 +1431,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 3, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 3, 1), ff, ff1, 0);
 
                     }
 
@@ -1439,7 +1439,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 2, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 2, 1), ff, ff1, 0);
 
                     }
 
@@ -1447,7 +1447,7 @@ namespace GarveMex
 
                     if (datas2[ak].Length > 0)
                     {
-                        cb.Esenatextoalineado(0, datas2[ak].Substring(datas2[ak].Length - 1, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas2[ak].Substring(datas2[ak].Length - 1, 1), ff, ff1, 0);
 
                     }
 
@@ -1465,8 +1465,8 @@ namespace GarveMex
                     }
                     // dd[1], dd[2], dd[6] and dd[7] form one line starting at x 100 (108 with ss),
                     // with dd[18] at x 530 on the same line.
-                    cb.Esenatextoalineado(0, dd[1] + " " + dd[2] + " " + dd[6] + " " + dd[7], ff2 - 10, ff3, 0);
-                    cb.Esenatextoalineado(0, dd[18], 530, ff3, 0);
+                    cb.ShowTextAligned(0, dd[1] + " " + dd[2] + " " + dd[6] + " " + dd[7], ff2 - 10, ff3, 0);
+                    cb.ShowTextAligned(0, dd[18], 530, ff3, 0);
 
 
                     ff2 = 476;
@@ -1480,8 +1480,8 @@ namespace GarveMex
                             ff3 = ff3 + 2f;
                             ff2 = ff2 + 3f;
                         }
-                        cb.Esenatextoalineado(0, "X", ff2 + 11, ff3 + 4, 0f);
-                        cb.Esenatextoalineado(0, "X", ff2 + 12, ff3 + 4, 0f);
+                        cb.ShowTextAligned(0, "X", ff2 + 11, ff3 + 4, 0f);
+                        cb.ShowTextAligned(0, "X", ff2 + 12, ff3 + 4, 0f);
                         if (ss)
                         {
                             ff3 = ff3 - 2f;
@@ -1499,8 +1499,8 @@ namespace GarveMex
                         ff3 = ff3 - 4f;
                         ff2 = ff2 + 5f;
                     }
-                    cb.Esenatextoalineado(0, dd[3], ff2, ff3, 0);
-                    cb.Esenatextoalineado(0, dd[8], 530, ff3, 0);
+                    cb.ShowTextAligned(0, dd[3], ff2, ff3, 0);
+                    cb.ShowTextAligned(0, dd[8], 530, ff3, 0);
 
                     ff3 = ff3 - (ff4 * 1);
                     // The line combining dd[4], dd[10], dd[11], dd[13], dd[14] and dd[21] is set
@@ -1508,12 +1508,12 @@ namespace GarveMex
                     cb.SetFontAndSize(fb2, 6);
 
 
-                    cb.Esenatextoalineado(0, dd[4] + " " + dd[10] + "  " + dd[11] + "  " + dd[13] + "  " + dd[14] + "  " + dd[21], ff2, ff3, 0);
+                    cb.ShowTextAligned(0, dd[4] + " " + dd[10] + "  " + dd[11] + "  " + dd[13] + "  " + dd[14] + "  " + dd[21], ff2, ff3, 0);
                     cb.SetFontAndSize(fb2, 7);
 
                     // dd[5] prints at x 525, five points left of the 530 used for dd[18] and dd[8]
                     // on the rows above.
-                    cb.Esenatextoalineado(0, dd[5], 525, ff3, 0);
+                    cb.ShowTextAligned(0, dd[5], 525, ff3, 0);
 
                     // Only the value 5 prints the stamp. It consists of a size-10 status line near
                     // the top left at (25, 765), a size-17 grey copy at (25, 275) with a last
@@ -1522,14 +1522,14 @@ namespace GarveMex
                     if (efin.IRSEfileConfirmado == 5)
                     {
                         cb.SetFontAndSize(fb2, 10);
-                        cb.Esenatextoalineado(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 765, 0f);
+                        cb.ShowTextAligned(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 765, 0f);
                         cb.SetFontAndSize(fb2, 17);
                         cb.SetColorFill(Color.GRAY);
-                        cb.Esenatextoalineado(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 275, 25f);
+                        cb.ShowTextAligned(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 275, 25f);
                         cb.SetColorFill(Color.BLACK);
                         cb.SetFontAndSize(fb2, 8);
-                        cb.Esenatextoalineado(0, "IRS Electronic Postmark: " + efin.IRStimestampIRS, 25, 10, 0f);
-                        cb.Esenatextoalineado(0, "IRS Receipt: " + efin.IRSNumerodeResivoIRS, 300, 10, 0f);
+                        cb.ShowTextAligned(0, "IRS Electronic Postmark: " + efin.IRStimestampIRS, 25, 10, 0f);
+                        cb.ShowTextAligned(0, "IRS Receipt: " + efin.IRSNumerodeResivoIRS, 300, 10, 0f);
                     }
                     // The page's main text block ends here. The watermarks that follow open their
                     // own text blocks.
@@ -1546,8 +1546,8 @@ namespace GarveMex
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(fb2, 17);
                         cb.BeginText();
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
 
 
                         cb.EndText();
@@ -1559,7 +1559,7 @@ namespace GarveMex
                     {
                         cb.SetFontAndSize(fuente, 170);
                         cb.BeginText();
-                        cb.Esenatextoalineado(2, "VOID", margena - 20, margena1 - 352, 0);
+                        cb.ShowTextAligned(2, "VOID", margena - 20, margena1 - 352, 0);
                         cb.EndText();
 
                     }
@@ -1651,7 +1651,7 @@ namespace GarveMex
 
                     // Page two's heading is the taxpayer's names and SSN in one string at (155,
                     // 750), size 7, whatever datas2[12] says.
-                    cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + " " + heding[22] + "   " + heding[29] + "  " + heding[28], ff, ff1, 0f);
+                    cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + " " + heding[22] + "   " + heding[29] + "  " + heding[28], ff, ff1, 0f);
 
                     ff = 472f;
                     ff1 = 675;
@@ -1670,13 +1670,13 @@ namespace GarveMex
 
                     if (co > 0)
                     {
-                        cb.Esenatextoalineado(2, "X", 71f, 700f, 0f);
+                        cb.ShowTextAligned(2, "X", 71f, 700f, 0f);
 
                     }
 
                     else
                     {
-                        cb.Esenatextoalineado(2, "X", 71f, 711f, 0f);
+                        cb.ShowTextAligned(2, "X", 71f, 711f, 0f);
 
                     }
 
@@ -1688,14 +1688,14 @@ namespace GarveMex
 
 
                     // datas22[1] and datas22[2] share the 675 row, in the left and right columns.
-                    cb.Esenatextoalineado(2, datas22[ak], ffrtg, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ffrtg, ff1, 0);
 
                     ak = 2;
 
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff6, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 1);
@@ -1706,14 +1706,14 @@ namespace GarveMex
 
                     // datas22[3] and datas22[4] go one pitch apart in the middle column, at 662.9
                     // and 650.8.
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     ak = 4;
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
                     // A gap of eight pitches, 96.8 points, separates datas22[4] from datas22[5].
                     // Within that gap, datas22[43] and datas22[44] are independent "1" flags for
                     // boxes at y 602 and 580.
@@ -1721,12 +1721,12 @@ namespace GarveMex
 
                     if (datas22[43] == "1")
                     {
-                        cb.Esenatextoalineado(2, "X", 71f, 602f, 0f);
+                        cb.ShowTextAligned(2, "X", 71f, 602f, 0f);
 
                     }
                     if (datas22[44] == "1")
                     {
-                        cb.Esenatextoalineado(2, "X", 71f, 580f, 0f);
+                        cb.ShowTextAligned(2, "X", 71f, 580f, 0f);
 
                     }
 
@@ -1735,7 +1735,7 @@ namespace GarveMex
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
                     ak = 6;
@@ -1745,7 +1745,7 @@ namespace GarveMex
 
                     // datas22[6] goes in the right column between datas22[5] and datas22[7], which
                     // both sit in the middle column.
-                    cb.Esenatextoalineado(2, datas22[ak], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
 
@@ -1753,7 +1753,7 @@ namespace GarveMex
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
 
 
 
@@ -1768,13 +1768,13 @@ namespace GarveMex
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ffrtg, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ffrtg, ff1, 0);
 
                     ak = 8;
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
 
@@ -1783,7 +1783,7 @@ namespace GarveMex
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
                     // Three pitches separate datas22[10] from datas22[11], which leaves room for
                     // the two flag boxes at y 470 and 460.
                     ff1 = ff1 - (ff4 * 3);
@@ -1796,11 +1796,11 @@ namespace GarveMex
                     {
                         // datas22[45] and datas22[46] are independent "1" flags, so either, both
                         // or neither box can be marked.
-                        cb.Esenatextoalineado(2, "X", 71f, 470f, 0f);
+                        cb.ShowTextAligned(2, "X", 71f, 470f, 0f);
                     }
                     if (datas22[46] == "1")
                     {
-                        cb.Esenatextoalineado(2, "X", 71f, 460f, 0f);
+                        cb.ShowTextAligned(2, "X", 71f, 460f, 0f);
                     }
 
 
@@ -1812,7 +1812,7 @@ namespace GarveMex
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
                     ak = 12;
@@ -1820,21 +1820,21 @@ namespace GarveMex
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     ak = 21;
 
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
                     ff1 = ff1 - (ff4 * 2);
                     ak = 22;
 
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
                     ak = 13;
@@ -1842,7 +1842,7 @@ namespace GarveMex
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
                     // Entries 13, 23, 24 and 25 are 2.9 pitches, 35.09 points, apart.
                     ff1 = ff1 - (ff4 * 2.9f);
 
@@ -1851,7 +1851,7 @@ namespace GarveMex
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
                     ff1 = ff1 - (ff4 * 2.9f);
 
                     ak = 24;
@@ -1859,7 +1859,7 @@ namespace GarveMex
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
                     ff1 = ff1 - (ff4 * 2.9f);
 
                     ak = 25;
@@ -1867,7 +1867,7 @@ namespace GarveMex
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
                     ff1 = ff1 - (ff4 * 3);
 
                     ak = 26;
@@ -1875,7 +1875,7 @@ namespace GarveMex
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
                     ff1 = ff1 - (ff4 * 2);
 
                     ak = 27;
@@ -1883,7 +1883,7 @@ namespace GarveMex
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
                     ak = 14;
@@ -1891,7 +1891,7 @@ namespace GarveMex
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
 
@@ -1900,7 +1900,7 @@ namespace GarveMex
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
                     ff1 = ff1 - (ff4 * 2);
 
                     ak = 16;
@@ -1908,21 +1908,21 @@ namespace GarveMex
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     ak = 17;
 
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     ak = 18;
 
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff, ff1, 0);
                     ff1 = ff1 - (ff4 * 3);
 
                     ak = 19;
@@ -1932,14 +1932,14 @@ namespace GarveMex
 
                     // Entries 19 and 20 return to the right column at x 576, one pitch apart, at
                     // the bottom of the amount block.
-                    cb.Esenatextoalineado(2, datas22[ak], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     ak = 20;
 
                     datas22[ak] = au.FormatNumeroComayCent(datas22[ak], 5);
 
 
-                    cb.Esenatextoalineado(2, datas22[ak], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[ak], ff6, ff1, 0);
 
 
                     /*check box sh representado o custodio de la casilla 19 ************************************/
@@ -1949,12 +1949,12 @@ namespace GarveMex
                         // If tranformacadealong returns 0 for datas22[20], the box at y 135 is
                         // marked; any other value marks the one at 122, so one of the two is
                         // always marked.
-                        cb.Esenatextoalineado(2, "X", 71f, 135f, 0f);
+                        cb.ShowTextAligned(2, "X", 71f, 135f, 0f);
 
                     }
                     else
                     {
-                        cb.Esenatextoalineado(2, "X", 71f, 122f, 0f);
+                        cb.ShowTextAligned(2, "X", 71f, 122f, 0f);
                     }
 
                     // Unlike page one, the student lines here are written inside the text block
@@ -1963,8 +1963,8 @@ namespace GarveMex
                     {
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(fb2, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
                     }
 
                     // VOID uses the same size and anchor as on page one, so both pages carry it in
@@ -1972,7 +1972,7 @@ namespace GarveMex
                     if (!datasalidasyactivado)
                     {
                         cb.SetFontAndSize(fuente, 170);
-                        cb.Esenatextoalineado(2, "VOID", margena - 20, margena1 - 352, 0);
+                        cb.ShowTextAligned(2, "VOID", margena - 20, margena1 - 352, 0);
 
                     }
 
@@ -1980,14 +1980,14 @@ namespace GarveMex
                     if (efin.IRSEfileConfirmado == 5)
                     {
                         cb.SetFontAndSize(fb2, 10);
-                        cb.Esenatextoalineado(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 765, 0f);
+                        cb.ShowTextAligned(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 765, 0f);
                         cb.SetFontAndSize(fb2, 17);
                         cb.SetColorFill(Color.GRAY);
-                        cb.Esenatextoalineado(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 275, 25f);
+                        cb.ShowTextAligned(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 275, 25f);
                         cb.SetColorFill(Color.BLACK);
                         cb.SetFontAndSize(fb2, 8);
-                        cb.Esenatextoalineado(0, "IRS Electronic Postmark: " + efin.IRStimestampIRS, 25, 10, 0f);
-                        cb.Esenatextoalineado(0, "IRS Receipt: " + efin.IRSNumerodeResivoIRS, 300, 10, 0f);
+                        cb.ShowTextAligned(0, "IRS Electronic Postmark: " + efin.IRStimestampIRS, 25, 10, 0f);
+                        cb.ShowTextAligned(0, "IRS Receipt: " + efin.IRSNumerodeResivoIRS, 300, 10, 0f);
                     }
                     cb.EndText();
                 }
@@ -2127,24 +2127,24 @@ namespace GarveMex
                     {
                         a3 = a3 + 100;
                         a4 = a4 + 9f;
-                        cb.Esenatextoalineado(0, heding[12], a3, a4, 0f);
+                        cb.ShowTextAligned(0, heding[12], a3, a4, 0f);
                         a3 = a3 + 30;
                         string grem = heding[13];
 
-                        cb.Esenatextoalineado(0, grem, a3, a4, 0);
+                        cb.ShowTextAligned(0, grem, a3, a4, 0);
                         a3 = a3 + 68f;
-                        cb.Esenatextoalineado(0, heding[21], a3, a4, 0);
+                        cb.ShowTextAligned(0, heding[21], a3, a4, 0);
                         a3 = a3 + 12f;
                         grem = heding[16];
-                        cb.Esenatextoalineado(0, grem, a3 - 3f, a4, 0);
+                        cb.ShowTextAligned(0, grem, a3 - 3f, a4, 0);
                         a3 = a3 + 50;
-                        cb.Esenatextoalineado(0, heding[15].Substring(2), a3, a4, 0);
+                        cb.ShowTextAligned(0, heding[15].Substring(2), a3, a4, 0);
 
                     }
                     else
                     {
                         /*texto casildad de ss */
-                        cb.Esenatextoalineado(0, heding[12], a3, a4, 0);
+                        cb.ShowTextAligned(0, heding[12], a3, a4, 0);
 
                         if (tIp == 1)
                         {
@@ -2153,23 +2153,23 @@ namespace GarveMex
                         a3 = a3 + 30;
                         string grem = heding[13];
 
-                        cb.Esenatextoalineado(0, grem, a3, a4, 0);
+                        cb.ShowTextAligned(0, grem, a3, a4, 0);
                         a3 = a3 + 42f;
                         /* texto numero seguro social*/
 
 
                         a3 = a3 + 77f;
-                        cb.Esenatextoalineado(0, heding[21], a3, a4, 0);
+                        cb.ShowTextAligned(0, heding[21], a3, a4, 0);
                         a3 = a3 + 30f;
                         grem = heding[16];
                         if (tIp == 1)
                         {
                             a3 = a3 - 2;
                         }
-                        cb.Esenatextoalineado(0, grem, a3 - 3f, a4, 0);
+                        cb.ShowTextAligned(0, grem, a3 - 3f, a4, 0);
                         a3 = a3 + 64f;
                         
-                        cb.Esenatextoalineado(0, heding[15].Substring(2), a3, a4, 0);
+                        cb.ShowTextAligned(0, heding[15].Substring(2), a3, a4, 0);
                     }
 
 
@@ -2188,8 +2188,8 @@ namespace GarveMex
 
                     if (datas2[12] != "1")
                     {
-                        cb.Esenatextoalineado(0, heding[24] + "  " + heding[23], ff, ff1, 0f);
-                        cb.Esenatextoalineado(0, heding[22] + "  " + heding[29], ff + 220f, ff1, 0f);
+                        cb.ShowTextAligned(0, heding[24] + "  " + heding[23], ff, ff1, 0f);
+                        cb.ShowTextAligned(0, heding[22] + "  " + heding[29], ff + 220f, ff1, 0f);
                         
                         if (heding[28].Length > 9)
                         {
@@ -2204,8 +2204,8 @@ namespace GarveMex
                         // conyu is set only in this branch and is read later beside the datas2[3]
                         // box, just as in Foma1040PR.
                         conyu = true;
-                        cb.Esenatextoalineado(0, heding[43] + "  " + heding[59], ff, ff1, 0f);
-                        cb.Esenatextoalineado(0, heding[44] + " " + heding[45], ff + 220f, ff1, 0f);
+                        cb.ShowTextAligned(0, heding[43] + "  " + heding[59], ff, ff1, 0f);
+                        cb.ShowTextAligned(0, heding[44] + " " + heding[45], ff + 220f, ff1, 0f);
 
                         if (heding[46].Length > 9)
                         {
@@ -2218,7 +2218,7 @@ namespace GarveMex
 
                     }
 
-                    cb.Esenatextoalineado(0, w56, ff + 405, ff1, 0);
+                    cb.ShowTextAligned(0, w56, ff + 405, ff1, 0);
                     ff1 = ff1 - 24f;
 
                     // dibuja casada pero el ciudad apta
@@ -2226,8 +2226,8 @@ namespace GarveMex
                     {
                         if (datas2[2] == "1")
                         {
-                            cb.Esenatextoalineado(0, heding[43] + "  " + heding[59], ff, ff1, 0f);
-                            cb.Esenatextoalineado(0, heding[44] + " " + heding[45], ff + 220f, ff1, 0f);
+                            cb.ShowTextAligned(0, heding[43] + "  " + heding[59], ff, ff1, 0f);
+                            cb.ShowTextAligned(0, heding[44] + " " + heding[45], ff + 220f, ff1, 0f);
                         }
                         
                         if (datas2[2] == "1")
@@ -2238,7 +2238,7 @@ namespace GarveMex
                                 w56 = w56.Replace("-", " ");
                                 w56 = w56.Insert(3, "  ");
                                 w56 = w56.Insert(9, "    ");
-                                cb.Esenatextoalineado(0, w56, ff + 405, ff1, 0);
+                                cb.ShowTextAligned(0, w56, ff + 405, ff1, 0);
                             }
                         }
                     }
@@ -2246,8 +2246,8 @@ namespace GarveMex
                     {
                         if (datas2[2] == "1")
                         {
-                            cb.Esenatextoalineado(0, heding[24] + "  " + heding[23], ff, ff1, 0f);
-                            cb.Esenatextoalineado(0, heding[22] + "  " + heding[29], ff + 220f, ff1, 0f);
+                            cb.ShowTextAligned(0, heding[24] + "  " + heding[23], ff, ff1, 0f);
+                            cb.ShowTextAligned(0, heding[22] + "  " + heding[29], ff + 220f, ff1, 0f);
                         }
                         if (datas2[2] == "1" )
                         {
@@ -2257,7 +2257,7 @@ namespace GarveMex
                                 w56 = w56.Replace("-", " ");
                                 w56 = w56.Insert(3, "  ");
                                 w56 = w56.Insert(9, "    ");
-                                cb.Esenatextoalineado(0, w56, ff + 405, ff1, 0);
+                                cb.ShowTextAligned(0, w56, ff + 405, ff1, 0);
                             }
 
                         }
@@ -2270,11 +2270,11 @@ namespace GarveMex
 
                     /* dirrecion de la casa*/
 
-                    cb.Esenatextoalineado(0, heding[4] + " " + heding[5], ff, ff1, 0f);
+                    cb.ShowTextAligned(0, heding[4] + " " + heding[5], ff, ff1, 0f);
                     ff1 = ff1 - 25f;
 
                     /* ciudad estado */
-                    cb.Esenatextoalineado(0, heding[76] + "  " + heding[74] + "  " + heding[6] + "-" + heding[83], ff, ff1, 0f);
+                    cb.ShowTextAligned(0, heding[76] + "  " + heding[74] + "  " + heding[6] + "-" + heding[83], ff, ff1, 0f);
                     ff3 = ff1;
                     ff3 = ff3 - 45f;
                     ff2 = 532;
@@ -2288,7 +2288,7 @@ namespace GarveMex
 
                     if (datas2[35] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", ff2, ff3, 0f);
+                        cb.ShowTextAligned(0, "X", ff2, ff3, 0f);
 
                     }
                     else
@@ -2302,7 +2302,7 @@ namespace GarveMex
                         // Here one of two boxes is always marked: datas2[35] equal to "1" marks x
                         // 532, and any other value marks the box 26 points to the right, at 558,
                         // or at 557 with ss after the extra 8.
-                        cb.Esenatextoalineado(0, "X", ff2 + 26f, ff3, 0f);
+                        cb.ShowTextAligned(0, "X", ff2 + 26f, ff3, 0f);
                     }
 
                     // The status row follows the address block, 38 points under ff3, which puts it
@@ -2320,7 +2320,7 @@ namespace GarveMex
 
                     if (datas2[1] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", ff2, ff3, 0f);
+                        cb.ShowTextAligned(0, "X", ff2, ff3, 0f);
                     }
                     // The second status box is at 103, or at 111 with ss.
                     ff2 = ff2 + 37;
@@ -2336,7 +2336,7 @@ namespace GarveMex
 
                     if (datas2[2] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", ff2, ff3, 0f);
+                        cb.ShowTextAligned(0, "X", ff2, ff3, 0f);
 
                     }
                     float jojo = 0;
@@ -2357,22 +2357,22 @@ namespace GarveMex
                         }
                         if (conyu)
                         {
-                            cb.Esenatextoalineado(0, "X", ff2, ff3, 0f);
+                            cb.ShowTextAligned(0, "X", ff2, ff3, 0f);
                             if (ss)
                             {
-                                cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + " " + heding[22] + " " + heding[29] + " " + heding[28], ff2, ff3 - 23, 0);
+                                cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + " " + heding[22] + " " + heding[29] + " " + heding[28], ff2, ff3 - 23, 0);
                             }
                             else
                             {
                                 // The name beside the box is placed relative to it: 90 points left
                                 // and 23 down without ss, which gives (151, 490). With ss it stays
                                 // at the box's x, at (216, 508).
-                                cb.Esenatextoalineado(0, heding[24] + "  " + heding[23] + " " + heding[22] + " " + heding[29] + " " + heding[28], ff2 - 90, ff3 - 23, 0);
+                                cb.ShowTextAligned(0, heding[24] + "  " + heding[23] + " " + heding[22] + " " + heding[29] + " " + heding[28], ff2 - 90, ff3 - 23, 0);
                             }
                         }
                         else
                         {
-                            cb.Esenatextoalineado(0, "X", ff2, ff3, 0f);
+                            cb.ShowTextAligned(0, "X", ff2, ff3, 0f);
 
                             if (ss)
                             {
@@ -2381,7 +2381,7 @@ namespace GarveMex
                             }
                             // The spouse line sits 85 points left of the box and 23 down, at (156,
                             // 490). With ss the temporary 275 and 11 shifts give (406, 519).
-                            cb.Esenatextoalineado(0, heding[43] + "  " + heding[59] + " " + heding[44] + " " + heding[45] + " " + heding[46], ff2 - 85, ff3 - 23, 0);
+                            cb.ShowTextAligned(0, heding[43] + "  " + heding[59] + " " + heding[44] + " " + heding[45] + " " + heding[46], ff2 - 85, ff3 - 23, 0);
                             if (ss)
                             {
                                 ff2 = ff2 - 275f;
@@ -2405,7 +2405,7 @@ namespace GarveMex
 
                     if (datas2[8] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", ff2, ff3, 0f);
+                        cb.ShowTextAligned(0, "X", ff2, ff3, 0f);
 
                     }
 
@@ -2420,7 +2420,7 @@ namespace GarveMex
 
                     if (datas2[9] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", ff2, ff3, 0f);
+                        cb.ShowTextAligned(0, "X", ff2, ff3, 0f);
 
                     }
 
@@ -2447,9 +2447,9 @@ namespace GarveMex
 
                                 if (con < 5)
                                 {
-                                    cb.Esenatextoalineado(0, dataslis[j + 2] + " " + dataslis[j + 3] + " " + dataslis[j + 4] + " " + dataslis[j + 5], ff, ff1, 0);
-                                    cb.Esenatextoalineado(0, dataslis[j + 6], ff + 227, ff1, 0);
-                                    cb.Esenatextoalineado(0, dataslis[j + 7], ff + 370f, ff1, 0);
+                                    cb.ShowTextAligned(0, dataslis[j + 2] + " " + dataslis[j + 3] + " " + dataslis[j + 4] + " " + dataslis[j + 5], ff, ff1, 0);
+                                    cb.ShowTextAligned(0, dataslis[j + 6], ff + 227, ff1, 0);
+                                    cb.ShowTextAligned(0, dataslis[j + 7], ff + 370f, ff1, 0);
 
                                     ff1 = ff1 - nj;
                                 }
@@ -2472,7 +2472,7 @@ namespace GarveMex
 
                         if (con > 4)
                         {
-                            cb.Esenatextoalineado(2, "X", ff, ff1, 0);
+                            cb.ShowTextAligned(2, "X", ff, ff1, 0);
 
                         }
 
@@ -2500,20 +2500,20 @@ namespace GarveMex
                     datas[ak] = datas[ak].Replace(".", "  ");
 
 
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     ak = 18;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 1);
                     ak = 32;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
 
 
@@ -2521,7 +2521,7 @@ namespace GarveMex
                     ak = 19;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     ff = ff - 110;
@@ -2534,19 +2534,19 @@ namespace GarveMex
                     ak = 20;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     ak = 21;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     ak = 22;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     ff1 = ff1 - (ff4 * 1.5f);
@@ -2561,7 +2561,7 @@ namespace GarveMex
                     ak = 33;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1.5f);
                     if (ss)
@@ -2574,7 +2574,7 @@ namespace GarveMex
                     ak = 62;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
 
                     ff = ff + 111;
@@ -2589,7 +2589,7 @@ namespace GarveMex
                     ak = 24;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
 
                     // datas[25] is one pitch under datas[24] here, not 1.2 pitches as in
@@ -2598,20 +2598,20 @@ namespace GarveMex
                     ak = 25;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     ak = 26;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[ak], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[ak], ff, ff1, 0);
 
 
                     if (datas[41] == "1")
                     {
                         // If datas[41] equals "1", a box is marked 104 points left of the amount
                         // column and 2 points above the datas[26] row, at x 464.
-                        cb.Esenatextoalineado(0, "X", ff-104, ff1+2, 0);
+                        cb.ShowTextAligned(0, "X", ff-104, ff1+2, 0);
                     }
 
 
@@ -2634,14 +2634,14 @@ namespace GarveMex
 
                     if (datas[ak].Length > 8)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 9, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 9, 1), ff, ff1, 0);
 
                     }
                     ff = ff + nj;
 
                     if (datas[ak].Length > 7)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 8, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 8, 1), ff, ff1, 0);
 
                     }
 
@@ -2649,21 +2649,21 @@ namespace GarveMex
 
                     if (datas[ak].Length > 6)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 7, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 7, 1), ff, ff1, 0);
 
                     }
                     ff = ff + nj;
 
                     if (datas[ak].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 6, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 6, 1), ff, ff1, 0);
 
                     }
                     ff = ff + nj;
 
                     if (datas[ak].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 5, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 5, 1), ff, ff1, 0);
 
                     }
 
@@ -2671,7 +2671,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 4, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 4, 1), ff, ff1, 0);
 
                     }
 
@@ -2679,7 +2679,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 3, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 3, 1), ff, ff1, 0);
 
                     }
 
@@ -2687,7 +2687,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 2, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 2, 1), ff, ff1, 0);
 
                     }
 
@@ -2695,7 +2695,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 0)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 1, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 1, 1), ff, ff1, 0);
 
                     }
 
@@ -2713,12 +2713,12 @@ namespace GarveMex
 
                     if (datas[42] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", ff, ff1, 0f);
+                        cb.ShowTextAligned(0, "X", ff, ff1, 0f);
 
                     }
                     if (datas[43] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", ff +56, ff1, 0);
+                        cb.ShowTextAligned(0, "X", ff +56, ff1, 0);
 
                     }
 
@@ -2742,7 +2742,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 16)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 17, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 17, 1), ff, ff1, 0);
 
                     }
 
@@ -2750,7 +2750,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 15)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 16, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 16, 1), ff, ff1, 0);
 
                     }
 
@@ -2758,21 +2758,21 @@ namespace GarveMex
 
                     if (datas[ak].Length > 14)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 15, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 15, 1), ff, ff1, 0);
 
                     }
                     ff = ff + nj;
 
                     if (datas[ak].Length > 13)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 14, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 14, 1), ff, ff1, 0);
 
                     }
                     ff = ff + nj;
 
                     if (datas[ak].Length > 12)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 13, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 13, 1), ff, ff1, 0);
 
                     }
 
@@ -2780,7 +2780,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 11)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 12, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 12, 1), ff, ff1, 0);
 
                     }
 
@@ -2788,7 +2788,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 10)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 11, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 11, 1), ff, ff1, 0);
 
                     }
 
@@ -2796,7 +2796,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 9)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 10, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 10, 1), ff, ff1, 0);
 
                     }
 
@@ -2804,7 +2804,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 8)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 9, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 9, 1), ff, ff1, 0);
 
                     }
 
@@ -2812,7 +2812,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 7)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 8, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 8, 1), ff, ff1, 0);
 
                     }
 
@@ -2820,7 +2820,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 6)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 7, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 7, 1), ff, ff1, 0);
 
                     }
 
@@ -2828,7 +2828,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 5)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 6, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 6, 1), ff, ff1, 0);
 
                     }
 
@@ -2836,7 +2836,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 4)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 5, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 5, 1), ff, ff1, 0);
 
                     }
 
@@ -2844,7 +2844,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 3)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 4, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 4, 1), ff, ff1, 0);
 
                     }
 
@@ -2852,7 +2852,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 2)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 3, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 3, 1), ff, ff1, 0);
 
                     }
 
@@ -2860,7 +2860,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 1)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 2, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 2, 1), ff, ff1, 0);
 
                     }
 
@@ -2868,7 +2868,7 @@ namespace GarveMex
 
                     if (datas[ak].Length > 0)
                     {
-                        cb.Esenatextoalineado(0, datas[ak].Substring(datas[ak].Length - 1, 1), ff, ff1, 0);
+                        cb.ShowTextAligned(0, datas[ak].Substring(datas[ak].Length - 1, 1), ff, ff1, 0);
 
                     }
 
@@ -2900,7 +2900,7 @@ namespace GarveMex
                     ak = 27;
                     datas[ak] = au.FormatNumeroComayCent(datas[ak], 5);
                     datas[ak] = datas[ak].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas[27], ff + 20, ff1, 0);
+                    cb.ShowTextAligned(2, datas[27], ff + 20, ff1, 0);
 
 
                     ff = ff + 109f;
@@ -2918,7 +2918,7 @@ namespace GarveMex
                     datas[ak] = datas[ak].Replace(".", "  ");
 
 
-                    cb.Esenatextoalineado(2, datas[28], ff + 19, ff1, 0);
+                    cb.ShowTextAligned(2, datas[28], ff + 19, ff1, 0);
 
 
                     ff2 = 435f;
@@ -2939,7 +2939,7 @@ namespace GarveMex
                     // 550.5 with ss.
                     if (datas2[4] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", ff2, ff3, 0f);
+                        cb.ShowTextAligned(0, "X", ff2, ff3, 0f);
 
                     }
                     else
@@ -2950,7 +2950,7 @@ namespace GarveMex
 
                         }
 
-                        cb.Esenatextoalineado(0, "X", ff2 + 114, ff3, 0);
+                        cb.ShowTextAligned(0, "X", ff2 + 114, ff3, 0);
                     }
                     if (ss)
                     {
@@ -2962,17 +2962,17 @@ namespace GarveMex
 
 
                     ff2 = 150;
-                    cb.Esenatextoalineado(0, datas2[33], ff2, ff3, 0);
+                    cb.ShowTextAligned(0, datas2[33], ff2, ff3, 0);
                     ff2 = ff2 + 190;
 
-                    cb.Esenatextoalineado(0, datas2[34], ff2, ff3, 0);
+                    cb.ShowTextAligned(0, datas2[34], ff2, ff3, 0);
 
 
 
                     // This layout writes datas2[31], [37] and [38] as whole strings rather than
                     // box by box: datas2[31] at x 510, and the other two at x 490 with y 114 and
                     // 91 (119 and 96 with ss).
-                    cb.Esenatextoalineado(0, datas2[31], ff2 + 170, ff3, 0);
+                    cb.ShowTextAligned(0, datas2[31], ff2 + 170, ff3, 0);
 
 
 
@@ -3003,8 +3003,8 @@ namespace GarveMex
 
 
 
-                    cb.Esenatextoalineado(0, datas2[37], ff2 + 150, ff3 + 34, 0);
-                    cb.Esenatextoalineado(0, datas2[38], ff2 + 150, ff3 + 11, 0);
+                    cb.ShowTextAligned(0, datas2[37], ff2 + 150, ff3 + 34, 0);
+                    cb.ShowTextAligned(0, datas2[38], ff2 + 150, ff3 + 11, 0);
 
 
 
@@ -3019,8 +3019,8 @@ namespace GarveMex
                     }
                     // The first setup line starts 10 points further left than in Foma1040PR, at x
                     // 90 (98 with ss).
-                    cb.Esenatextoalineado(0, dd[1] + " " + dd[2] + " " + dd[6] + " " + dd[7], ff2 - 20, ff3, 0);
-                    cb.Esenatextoalineado(0, dd[18], 530, ff3, 0);
+                    cb.ShowTextAligned(0, dd[1] + " " + dd[2] + " " + dd[6] + " " + dd[7], ff2 - 20, ff3, 0);
+                    cb.ShowTextAligned(0, dd[18], 530, ff3, 0);
 
 
                     // The remaining setup rows and the doubled dd[16] mark repeat Foma1040PR's
@@ -3033,8 +3033,8 @@ namespace GarveMex
                             ff3 = ff3 + 2f;
                             ff2 = ff2 + 3f;
                         }
-                        cb.Esenatextoalineado(0, "X", ff2 + 11, ff3 + 4, 0f);
-                        cb.Esenatextoalineado(0, "X", ff2 + 12, ff3 + 4, 0f);
+                        cb.ShowTextAligned(0, "X", ff2 + 11, ff3 + 4, 0f);
+                        cb.ShowTextAligned(0, "X", ff2 + 12, ff3 + 4, 0f);
                         if (ss)
                         {
                             ff3 = ff3 - 2f;
@@ -3050,30 +3050,30 @@ namespace GarveMex
                         ff3 = ff3 - 4f;
                         ff2 = ff2 + 5f;
                     }
-                    cb.Esenatextoalineado(0, dd[3], ff2, ff3, 0);
-                    cb.Esenatextoalineado(0, dd[8], 530, ff3, 0);
+                    cb.ShowTextAligned(0, dd[3], ff2, ff3, 0);
+                    cb.ShowTextAligned(0, dd[8], 530, ff3, 0);
 
                     ff3 = ff3 - (ff4 * 1);
                     cb.SetFontAndSize(fb2, 6);
 
 
-                    cb.Esenatextoalineado(0, dd[4] + " " + dd[10] + "  " + dd[11] + "  " + dd[13] + "  " + dd[14] + "  " + dd[21], ff2, ff3, 0);
+                    cb.ShowTextAligned(0, dd[4] + " " + dd[10] + "  " + dd[11] + "  " + dd[13] + "  " + dd[14] + "  " + dd[21], ff2, ff3, 0);
                     cb.SetFontAndSize(fb2, 7);
-                    cb.Esenatextoalineado(0, dd[5], 525, ff3, 0);
+                    cb.ShowTextAligned(0, dd[5], 525, ff3, 0);
 
                     // Page one of this layout gets the same e-file stamp as the other pages,
                     // inside the page's text block.
                     if (efin.IRSEfileConfirmado == 5)
                     {
                         cb.SetFontAndSize(fb2, 10);
-                        cb.Esenatextoalineado(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 765, 0f);
+                        cb.ShowTextAligned(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 765, 0f);
                         cb.SetFontAndSize(fb2, 17);
                         cb.SetColorFill(Color.GRAY);
-                        cb.Esenatextoalineado(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 275, 25f);
+                        cb.ShowTextAligned(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 275, 25f);
                         cb.SetColorFill(Color.BLACK);
                         cb.SetFontAndSize(fb2, 8);
-                        cb.Esenatextoalineado(0, "IRS Electronic Postmark: " + efin.IRStimestampIRS, 25, 10, 0f);
-                        cb.Esenatextoalineado(0, "IRS Receipt: " + efin.IRSNumerodeResivoIRS, 300, 10, 0f);
+                        cb.ShowTextAligned(0, "IRS Electronic Postmark: " + efin.IRStimestampIRS, 25, 10, 0f);
+                        cb.ShowTextAligned(0, "IRS Receipt: " + efin.IRSNumerodeResivoIRS, 300, 10, 0f);
                     }
                     cb.EndText();
                     
@@ -3085,8 +3085,8 @@ namespace GarveMex
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(fb2, 17);
                         cb.BeginText();
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
 
 
                         cb.EndText();
@@ -3098,7 +3098,7 @@ namespace GarveMex
                     {
                         cb.SetFontAndSize(fuente, 170);
                         cb.BeginText();
-                        cb.Esenatextoalineado(2, "VOID", margena - 20, margena1 - 352, 0);
+                        cb.ShowTextAligned(2, "VOID", margena - 20, margena1 - 352, 0);
                         cb.EndText();
 
                     }
@@ -3183,7 +3183,7 @@ namespace GarveMex
                     ff1 = ff1 - (ff4 * 7.8f);
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
 
 
                     // Entries 1, 2 and 3 are two pitches apart in the right column at x 567, at
@@ -3204,7 +3204,7 @@ namespace GarveMex
 
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 2);
@@ -3222,7 +3222,7 @@ namespace GarveMex
 
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
 
 
 
@@ -3250,7 +3250,7 @@ namespace GarveMex
                     // then 123  456789, then 123  45     6789.
                     if (conyugeSy)
                     {
-                        cb.Esenatextoalineado(0, heding[43] + " " + heding[59] + " " + heding[44], ff - 425, ff5, 0);
+                        cb.ShowTextAligned(0, heding[43] + " " + heding[59] + " " + heding[44], ff - 425, ff5, 0);
                         string gFff = heding[46];
                         if (heding[46].Length > 9)
                         {
@@ -3262,14 +3262,14 @@ namespace GarveMex
 
                         // An SSN of nine characters or fewer prints exactly as stored, because the
                         // regrouping above is skipped.
-                        cb.Esenatextoalineado(0, gFff, ff - 59, ff5, 0);
+                        cb.ShowTextAligned(0, gFff, ff - 59, ff5, 0);
 
 
 
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, heding[24] + " " + heding[23] + " " + heding[22], ff - 425, ff5, 0);
+                        cb.ShowTextAligned(0, heding[24] + " " + heding[23] + " " + heding[22], ff - 425, ff5, 0);
                         string gFff = heding[28];
                         if (heding[28].Length > 9)
                         {
@@ -3278,7 +3278,7 @@ namespace GarveMex
                             gFff = gFff.Insert(7, "     ");
 
                         }
-                        cb.Esenatextoalineado(0, gFff, ff - 59, ff5, 0);
+                        cb.ShowTextAligned(0, gFff, ff - 59, ff5, 0);
 
 
                     }
@@ -3311,7 +3311,7 @@ namespace GarveMex
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
                     // Entries 6 and 7 sit 109 points left of the right column, at x 458; entries 8
                     // and 9 return to 567.
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 109, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 109, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 1);
@@ -3327,7 +3327,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 109, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 109, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 8;
 
@@ -3342,7 +3342,7 @@ namespace GarveMex
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
                     // Entry 8 is 294.03 below the top and entry 9 one pitch lower, both in the
                     // right column.
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 9;
@@ -3356,7 +3356,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
                     if (ss)
@@ -3382,7 +3382,7 @@ namespace GarveMex
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
                     // Entry 10 goes 200 points left, at x 367, and entry 11 sits on the same row
                     // at 567 because ff1 does not move between them.
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 200, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 200, ff1, 0);
                     if (ss)
                     {
                         ff6 = ff6 + 0f;
@@ -3400,7 +3400,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 12;
 
@@ -3413,7 +3413,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 13;
@@ -3427,7 +3427,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 14;
@@ -3441,7 +3441,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 15;
 
@@ -3454,7 +3454,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 16;
@@ -3468,7 +3468,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 2);
 
                     if (ss)
@@ -3492,7 +3492,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     if (ss)
                     {
 
@@ -3520,7 +3520,7 @@ namespace GarveMex
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
                     // Entries 18, 19 and 20 are 468.27, 480.37 and 492.47 below the top in the
                     // standard template.
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 272, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 272, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 19;
 
@@ -3533,7 +3533,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 272, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 272, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 1);
@@ -3547,7 +3547,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 272, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 272, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     ff1 = ff1 - (ff4 * 1);
@@ -3571,7 +3571,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 272, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 272, ff1, 0);
                     ff1 = ff1 - (ff4 * 3.7f);
 
                     cdg3 = 22;
@@ -3585,7 +3585,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 272, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 272, ff1, 0);
                     // Entry 22 is 3.7 pitches under entry 21, and entry 23 another 3.1 pitches
                     // down.
                     ff1 = ff1 - (ff4 * 3.1f);
@@ -3606,7 +3606,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 272, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 272, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 24;
 
@@ -3619,7 +3619,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 272, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 272, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 25;
@@ -3633,7 +3633,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 272, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 272, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 26;
@@ -3647,7 +3647,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 272, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 272, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
 
@@ -3662,7 +3662,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 272, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 272, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 28;
@@ -3676,7 +3676,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 272, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 272, ff1, 0);
                     ff1 = ff1 - (ff4 * 2);
                     cdg3 = 29;
 
@@ -3689,7 +3689,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 272, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 272, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 30;
 
@@ -3702,7 +3702,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6 - 272, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6 - 272, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
 
@@ -3728,7 +3728,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1.7f);
 
                     if (ss)
@@ -3749,7 +3749,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 2);
                     if (ss)
                     {
@@ -3766,7 +3766,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 34;
                     if (datas22[cdg3] != "" && datas22[cdg3] != "0" && porciento != 0)
@@ -3778,7 +3778,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 35;
                     if (datas22[cdg3] != "" && datas22[cdg3] != "0" && porciento != 0)
@@ -3790,7 +3790,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 36;
                     if (datas22[cdg3] != "" && datas22[cdg3] != "0" && porciento != 0)
@@ -3802,7 +3802,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 37;
                     if (datas22[cdg3] != "" && datas22[cdg3] != "0" && porciento != 0)
@@ -3814,7 +3814,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 38;
                     if (datas22[cdg3] != "" && datas22[cdg3] != "0" && porciento != 0)
@@ -3826,7 +3826,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 39;
                     if (datas22[cdg3] != "" && datas22[cdg3] != "0" && porciento != 0)
@@ -3838,7 +3838,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 40;
                     if (datas22[cdg3] != "" && datas22[cdg3] != "0" && porciento != 0)
@@ -3850,7 +3850,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     // Entry 41 is 1.7 pitches under entry 40, or about one pitch with ss.
                     ff1 = ff1 - (ff4 * 1.7f);
 
@@ -3870,7 +3870,7 @@ namespace GarveMex
                     }
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 2.7f);
                     if (ss)
                     {
@@ -3894,13 +3894,13 @@ namespace GarveMex
                     cb.SetFontAndSize(fuente, 7);
                     // The label is printed exactly as given; only the amount beside it is scaled
                     // and formatted.
-                    cb.Esenatextoalineado(2, datas22[42], ff6 - 100, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[42], ff6 - 100, ff1, 0);
 
 
                     cb.SetFontAndSize(fuente, 9);
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 1);
@@ -3915,12 +3915,12 @@ namespace GarveMex
                         datas22[cdg3] = tott.ToString();
                     }
                     cb.SetFontAndSize(fuente, 7);
-                    cb.Esenatextoalineado(2, datas22[44], ff6 - 100, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[44], ff6 - 100, ff1, 0);
 
                     cb.SetFontAndSize(fuente, 9);
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 1);
@@ -3936,11 +3936,11 @@ namespace GarveMex
                     }
 
                     cb.SetFontAndSize(fuente, 7);
-                    cb.Esenatextoalineado(2, datas22[46], ff6 - 100, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[46], ff6 - 100, ff1, 0);
                     cb.SetFontAndSize(fuente, 9);
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 1);
@@ -3956,11 +3956,11 @@ namespace GarveMex
                     }
 
                     cb.SetFontAndSize(fuente, 7);
-                    cb.Esenatextoalineado(2, datas22[48], ff6 - 100, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[48], ff6 - 100, ff1, 0);
                     cb.SetFontAndSize(fuente, 9);
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 51;
@@ -3974,11 +3974,11 @@ namespace GarveMex
                     }
 
                     cb.SetFontAndSize(fuente, 7);
-                    cb.Esenatextoalineado(2, datas22[50], ff6 - 100, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[50], ff6 - 100, ff1, 0);
                     cb.SetFontAndSize(fuente, 9);
                     datas22[cdg3] = au.FormatNumeroComayCent(datas22[cdg3], 5);
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas22[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     // Entries 52 and 53 skip the scaling step and are only formatted, so porciento
@@ -3988,7 +3988,7 @@ namespace GarveMex
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
 
 
-                    cb.Esenatextoalineado(2, datas22[52], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[52], ff6, ff1, 0);
                     if (ss)
                     {
                         ff1 = ff1 + (ff4 * 0.7f);
@@ -4004,20 +4004,20 @@ namespace GarveMex
                     datas22[cdg3] = datas22[cdg3].Replace(".", "  ");
 
 
-                    cb.Esenatextoalineado(2, datas22[53], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas22[53], ff6, ff1, 0);
 
                     // Page two carries the same e-file stamp, inside its own text block.
                     if (efin.IRSEfileConfirmado == 5)
                     {
                         cb.SetFontAndSize(fb2, 10);
-                        cb.Esenatextoalineado(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 765, 0f);
+                        cb.ShowTextAligned(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 765, 0f);
                         cb.SetFontAndSize(fb2, 17);
                         cb.SetColorFill(Color.GRAY);
-                        cb.Esenatextoalineado(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 275, 25f);
+                        cb.ShowTextAligned(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 275, 25f);
                         cb.SetColorFill(Color.BLACK);
                         cb.SetFontAndSize(fb2, 8);
-                        cb.Esenatextoalineado(0, "IRS Electronic Postmark: " + efin.IRStimestampIRS, 25, 10, 0f);
-                        cb.Esenatextoalineado(0, "IRS Receipt: " + efin.IRSNumerodeResivoIRS, 300, 10, 0f);
+                        cb.ShowTextAligned(0, "IRS Electronic Postmark: " + efin.IRStimestampIRS, 25, 10, 0f);
+                        cb.ShowTextAligned(0, "IRS Receipt: " + efin.IRSNumerodeResivoIRS, 300, 10, 0f);
                     }
                     cb.EndText();
 
@@ -4028,8 +4028,8 @@ namespace GarveMex
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(fb2, 17);
                         cb.BeginText();
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
 
 
                         cb.EndText();
@@ -4040,7 +4040,7 @@ namespace GarveMex
                     {
                         cb.SetFontAndSize(fuente, 170);
                         cb.BeginText();
-                        cb.Esenatextoalineado(2, "VOID", margena - 20, margena1 - 352, 0);
+                        cb.ShowTextAligned(2, "VOID", margena - 20, margena1 - 352, 0);
                         cb.EndText();
 
                     }
@@ -4105,7 +4105,7 @@ namespace GarveMex
                     ff1 = ff1 - (ff4 * 6.8f);
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 1);
@@ -4132,7 +4132,7 @@ namespace GarveMex
 
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 200, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 200, ff1, 0);
 
                     if (ss)
                     {
@@ -4154,7 +4154,7 @@ namespace GarveMex
 
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
                     cdg3 = 4;
@@ -4171,7 +4171,7 @@ namespace GarveMex
 
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
                     cdg3 = 5;
@@ -4187,7 +4187,7 @@ namespace GarveMex
 
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
                     cdg3 = 6;
@@ -4203,7 +4203,7 @@ namespace GarveMex
 
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
                     // Entry 47 is drawn between entries 6 and 7, so the rows follow the form
@@ -4221,7 +4221,7 @@ namespace GarveMex
 
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 7;
 
@@ -4237,7 +4237,7 @@ namespace GarveMex
 
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 8;
 
@@ -4254,7 +4254,7 @@ namespace GarveMex
 
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     // With ss, entry 10 drops one extra pitch, which moves every following row of
                     // the page down by 12.1.
                     if (ss)
@@ -4279,7 +4279,7 @@ namespace GarveMex
 
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 110, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 110, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 9;
 
@@ -4295,7 +4295,7 @@ namespace GarveMex
 
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 110, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 110, ff1, 0);
 
 
 
@@ -4314,7 +4314,7 @@ namespace GarveMex
 
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 110, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 110, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
                     cdg3 = 12;
@@ -4330,7 +4330,7 @@ namespace GarveMex
 
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 110, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 110, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 13;
@@ -4347,7 +4347,7 @@ namespace GarveMex
 
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     // Entry 14 is only 0.9 pitch, 10.89 points, under entry 13.
                     ff1 = ff1 - (ff4 * .9f);
                     cdg3 = 14;
@@ -4364,7 +4364,7 @@ namespace GarveMex
 
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 5.4f);
                     if (ss)
@@ -4377,7 +4377,7 @@ namespace GarveMex
                     // with names at x 143 and the SSN at 509, because ff6 is 568 here.
                     if (conyugeSy)
                     {
-                        cb.Esenatextoalineado(0, heding[43] + " " + heding[59] + " " + heding[44], ff6 - 425, ff1, 0);
+                        cb.ShowTextAligned(0, heding[43] + " " + heding[59] + " " + heding[44], ff6 - 425, ff1, 0);
                         string gFff = heding[46];
                         if (heding[46].Length > 9)
                         {
@@ -4386,11 +4386,11 @@ namespace GarveMex
                             gFff = gFff.Insert(7, "     ");
                         }
                         // se pone ss del csonyuje
-                        cb.Esenatextoalineado(0, gFff, ff6 - 59, ff1, 0);
+                        cb.ShowTextAligned(0, gFff, ff6 - 59, ff1, 0);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, heding[24] + " " + heding[23] + " " + heding[22], ff6 - 425, ff1, 0);
+                        cb.ShowTextAligned(0, heding[24] + " " + heding[23] + " " + heding[22], ff6 - 425, ff1, 0);
                         string gFff = heding[28];
                         if (heding[28].Length > 9)
                         {
@@ -4399,7 +4399,7 @@ namespace GarveMex
                             gFff = gFff.Insert(7, "     ");
 
                         }
-                        cb.Esenatextoalineado(0, gFff, ff6 - 59, ff1, 0);
+                        cb.ShowTextAligned(0, gFff, ff6 - 59, ff1, 0);
 
 
                     }
@@ -4428,7 +4428,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     cdg3 = 16;
 
 
@@ -4444,7 +4444,7 @@ namespace GarveMex
 
                     // Because entry 16 is not formatted, a scaled value prints as the raw ToString
                     // of the product.
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 140, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 140, ff1, 0);
 
                     cdg3 = 15;
 
@@ -4458,7 +4458,7 @@ namespace GarveMex
                     }
 
 
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 365, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 365, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
 
@@ -4476,7 +4476,7 @@ namespace GarveMex
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
 
 
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 110, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 110, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 19;
@@ -4491,7 +4491,7 @@ namespace GarveMex
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
 
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 110, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 110, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 20;
                     if (datas33[cdg3] != "" && datas33[cdg3] != "0" && porciento != 0)
@@ -4503,7 +4503,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 110, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 110, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
                     cdg3 = 21;
@@ -4518,7 +4518,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 110, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 110, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
                     cdg3 = 22;
@@ -4532,7 +4532,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 110, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 110, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 1);
@@ -4546,7 +4546,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 110, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 110, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 24;
 
@@ -4559,7 +4559,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 110, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 110, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 25;
@@ -4575,7 +4575,7 @@ namespace GarveMex
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
                     // Entry 25 is 448.91 below the top in the standard template, and entries 26 to
                     // 28 follow one pitch apart.
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 26;
@@ -4589,7 +4589,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
                     cdg3 = 27;
@@ -4603,7 +4603,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 28;
 
@@ -4617,7 +4617,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 2);
 
 
@@ -4643,7 +4643,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 267, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 267, ff1, 0);
                     ff1 = ff1 - (ff4 * 1.8f);
                     // The order here is 29, 31, 32, 30, 33, matching the form rows.
                     cdg3 = 31;
@@ -4657,7 +4657,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 267, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 267, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 32;
 
@@ -4670,7 +4670,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 267, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 267, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 30;
@@ -4683,7 +4683,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 267, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 267, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
 
@@ -4698,7 +4698,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 267, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 267, ff1, 0);
                     // Gaps of 4 pitches before entry 34 and 2 pitches before entry 35 leave space
                     // for the form's text lines between those amounts.
                     ff1 = ff1 - (ff4 * 4);
@@ -4713,7 +4713,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 267, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 267, ff1, 0);
                     ff1 = ff1 - (ff4 * 2);
                     cdg3 = 35;
 
@@ -4726,7 +4726,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 267, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 267, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 36;
 
@@ -4739,7 +4739,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 267, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 267, ff1, 0);
                     // The ss adjustments here multiply by zero, so entries 37 to 40 sit at the
                     // same offsets in both templates.
                     ff1 = ff1 - (ff4 * 1.5f);
@@ -4761,7 +4761,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 267, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 267, ff1, 0);
                     ff1 = ff1 - (ff4 * 1.5f);
                     cdg3 = 38;
                     if (datas33[cdg3] != "" && datas33[cdg3] != "0" && porciento != 0)
@@ -4773,7 +4773,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 267, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 267, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 39;
@@ -4787,7 +4787,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 267, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 267, ff1, 0);
                     ff1 = ff1 - (ff4 * 2);
 
 
@@ -4808,7 +4808,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 267, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 267, ff1, 0);
                     // The cursor climbs 17 pitches, 205.7 points, so entries 41 onward fill the
                     // right column higher up. With ss it climbs one pitch less, and ff6 moves 10
                     // points right, to 570.
@@ -4831,7 +4831,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 42;
 
@@ -4844,7 +4844,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
 
@@ -4860,7 +4860,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 2);
 
                     if (ss)
@@ -4882,7 +4882,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 45;
@@ -4896,7 +4896,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 2);
 
@@ -4919,7 +4919,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 49;
 
@@ -4933,7 +4933,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 50;
 
@@ -4946,7 +4946,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 51;
                     if (datas33[cdg3] != "" && datas33[cdg3] != "0" && porciento != 0)
@@ -4958,7 +4958,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 3);
 
 
@@ -4975,11 +4975,11 @@ namespace GarveMex
                         datas33[cdg3] = tott.ToString();
                     }
                     // The label is printed before its amount is formatted, and it is never scaled.
-                    cb.Esenatextoalineado(0, datas33[53], ff6 - 220, ff1, 0);
+                    cb.ShowTextAligned(0, datas33[53], ff6 - 220, ff1, 0);
 
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 100, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 100, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
 
@@ -4994,10 +4994,10 @@ namespace GarveMex
                         tott = au.tranformacadeadouble(datas33[cdg3]) * tott;
                         datas33[cdg3] = tott.ToString();
                     }
-                    cb.Esenatextoalineado(0, datas33[54], ff6 - 220, ff1, 0);
+                    cb.ShowTextAligned(0, datas33[54], ff6 - 220, ff1, 0);
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 100, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 100, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
 
                     cdg3 = 52;
@@ -5009,10 +5009,10 @@ namespace GarveMex
                         tott = au.tranformacadeadouble(datas33[cdg3]) * tott;
                         datas33[cdg3] = tott.ToString();
                     }
-                    cb.Esenatextoalineado(0, datas33[48], ff6 - 220, ff1, 0);
+                    cb.ShowTextAligned(0, datas33[48], ff6 - 220, ff1, 0);
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6 - 100, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6 - 100, ff1, 0);
                     ff1 = ff1 - (ff4 * 2);
 
                     // Entries 55, 59 and 60 close the page in the right column, the last one
@@ -5027,7 +5027,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 59;
 
@@ -5040,7 +5040,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 60;
 
@@ -5053,7 +5053,7 @@ namespace GarveMex
                     }
                     datas33[cdg3] = au.FormatNumeroComayCent(datas33[cdg3], 5);
                     datas33[cdg3] = datas33[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas33[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas33[cdg3], ff6, ff1, 0);
 
 
 
@@ -5063,14 +5063,14 @@ namespace GarveMex
                     {
                         // Page three carries the same e-file stamp as the other pages.
                         cb.SetFontAndSize(fb2, 10);
-                        cb.Esenatextoalineado(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 765, 0f);
+                        cb.ShowTextAligned(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 765, 0f);
                         cb.SetFontAndSize(fb2, 17);
                         cb.SetColorFill(Color.GRAY);
-                        cb.Esenatextoalineado(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 275, 25f);
+                        cb.ShowTextAligned(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 275, 25f);
                         cb.SetColorFill(Color.BLACK);
                         cb.SetFontAndSize(fb2, 8);
-                        cb.Esenatextoalineado(0, "IRS Electronic Postmark: " + efin.IRStimestampIRS, 25, 10, 0f);
-                        cb.Esenatextoalineado(0, "IRS Receipt: " + efin.IRSNumerodeResivoIRS, 300, 10, 0f);
+                        cb.ShowTextAligned(0, "IRS Electronic Postmark: " + efin.IRStimestampIRS, 25, 10, 0f);
+                        cb.ShowTextAligned(0, "IRS Receipt: " + efin.IRSNumerodeResivoIRS, 300, 10, 0f);
                     }
                     cb.EndText();
 
@@ -5080,8 +5080,8 @@ namespace GarveMex
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(fb2, 17);
                         cb.BeginText();
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
 
 
                         cb.EndText();
@@ -5092,7 +5092,7 @@ namespace GarveMex
                     {
                         cb.SetFontAndSize(fuente, 170);
                         cb.BeginText();
-                        cb.Esenatextoalineado(2, "VOID", margena - 20, margena1 - 352, 0);
+                        cb.ShowTextAligned(2, "VOID", margena - 20, margena1 - 352, 0);
                         cb.EndText();
 
                     }
@@ -5159,7 +5159,7 @@ namespace GarveMex
                     // 123      456789, then 123      45      6789.
                     if (conyugeSy)
                     {
-                        cb.Esenatextoalineado(0, heding[43] + " " + heding[59] + " " + heding[44], ff6 - 525, ff1, 0);
+                        cb.ShowTextAligned(0, heding[43] + " " + heding[59] + " " + heding[44], ff6 - 525, ff1, 0);
                         gg = heding[46];
                         if (gg.Length > 9)
                         {
@@ -5171,11 +5171,11 @@ namespace GarveMex
 
                         // A value of nine characters or fewer prints as stored, exactly as on
                         // pages two and three.
-                        cb.Esenatextoalineado(0, gg, ff6 - 117, ff1, 0);
+                        cb.ShowTextAligned(0, gg, ff6 - 117, ff1, 0);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, heding[24] + " " + heding[23] + " " + heding[22], ff6 - 525, ff1, 0);
+                        cb.ShowTextAligned(0, heding[24] + " " + heding[23] + " " + heding[22], ff6 - 525, ff1, 0);
                         gg = heding[28];
                         if (gg.Length > 9)
                         {
@@ -5184,7 +5184,7 @@ namespace GarveMex
                             gg = gg.Insert(11, "      ");
 
                         }
-                        cb.Esenatextoalineado(0, gg, ff6 - 117, ff1, 0);
+                        cb.ShowTextAligned(0, gg, ff6 - 117, ff1, 0);
 
 
                     }
@@ -5200,12 +5200,12 @@ namespace GarveMex
                     {
                         if (ss)
                         {
-                            cb.Esenatextoalineado(0, "X", ff6 - 1.5f, ff1 + 2f, 0);
+                            cb.ShowTextAligned(0, "X", ff6 - 1.5f, ff1 + 2f, 0);
 
                         }
                         else
                         {
-                            cb.Esenatextoalineado(0, "X", ff6, ff1, 0);
+                            cb.ShowTextAligned(0, "X", ff6, ff1, 0);
 
                         }
 
@@ -5234,7 +5234,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
                     // Entry 45 is 2.1 pitches under entry 1, or 3.1 with ss.
                     ff1 = ff1 - (ff4 * 2.1f);
                     if (ss)
@@ -5254,7 +5254,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
 
                     // A drop of 4.2 pitches, 50.82 points, leads to entry 2, which is 249.26 below
@@ -5278,7 +5278,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 3;
@@ -5292,11 +5292,11 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
                     // datas44[46] and datas44[47] are joined with " $ " and written 120 points
                     // left of entry 3 on the same row, at x 447; neither is scaled nor formatted.
-                    cb.Esenatextoalineado(2, datas44[46] + " $ " + datas44[47], ff6 - 120, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[46] + " $ " + datas44[47], ff6 - 120, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 4;
 
@@ -5309,7 +5309,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
 
                     // Entry 5 is three pitches under entry 4, and entry 6 another 2.5 pitches
@@ -5327,7 +5327,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 2.5f);
@@ -5348,7 +5348,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 2.5f);
                     // Entry 7 is drawn at x 457. The column is then moved back to 567 for entries
@@ -5372,7 +5372,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
 
 
@@ -5394,7 +5394,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
 
@@ -5410,7 +5410,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
                     // After entry 9, one pitch plus 3.4 pitches leads to entry 11, 447.7 below the
                     // top in the standard template.
@@ -5448,7 +5448,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
 
 
@@ -5472,7 +5472,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
 
 
@@ -5498,7 +5498,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
                     // Entry 13 is only 0.9 pitch under entry 24, which places the two amounts in
                     // neighbouring columns on nearly the same line.
                     ff1 = ff1 - (ff4 * .9f);
@@ -5516,7 +5516,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 14;
@@ -5530,7 +5530,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 15;
@@ -5544,7 +5544,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
                     ff1 = ff1 - (ff4 * 1);
                     cdg3 = 16;
 
@@ -5557,7 +5557,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
                     // Entry 17 is 1.9 pitches under entry 16, or 0.9 with ss.
                     ff1 = ff1 - (ff4 * 1.9f);
                     if (ss)
@@ -5579,7 +5579,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
 
                     // Entry 19 is 7.4 pitches, 89.54 points, under entry 17, and entries 20 and 21
@@ -5603,7 +5603,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
                     // Entries 19, 20 and 21 are 650.98, 675.18 and 699.38 below the top in the
                     // standard template.
                     ff1 = ff1 - (ff4 * 2);
@@ -5620,7 +5620,7 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 2);
                     cdg3 = 21;
@@ -5634,21 +5634,21 @@ namespace GarveMex
                     }
                     datas44[cdg3] = au.FormatNumeroComayCent(datas44[cdg3], 5);
                     datas44[cdg3] = datas44[cdg3].Replace(".", "  ");
-                    cb.Esenatextoalineado(2, datas44[cdg3], ff6, ff1, 0);
+                    cb.ShowTextAligned(2, datas44[cdg3], ff6, ff1, 0);
 
                     // fin
                     if (efin.IRSEfileConfirmado == 5)
                     {
                         // Page four carries the same e-file stamp as the other pages.
                         cb.SetFontAndSize(fb2, 10);
-                        cb.Esenatextoalineado(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 765, 0f);
+                        cb.ShowTextAligned(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 765, 0f);
                         cb.SetFontAndSize(fb2, 17);
                         cb.SetColorFill(Color.GRAY);
-                        cb.Esenatextoalineado(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 275, 25f);
+                        cb.ShowTextAligned(0, "IRS Acceptance Status: " + efin.IRSestatusRechasadoOAceptadoIRS, 25, 275, 25f);
                         cb.SetColorFill(Color.BLACK);
                         cb.SetFontAndSize(fb2, 8);
-                        cb.Esenatextoalineado(0, "IRS Electronic Postmark: " + efin.IRStimestampIRS, 25, 10, 0f);
-                        cb.Esenatextoalineado(0, "IRS Receipt: " + efin.IRSNumerodeResivoIRS, 300, 10, 0f);
+                        cb.ShowTextAligned(0, "IRS Electronic Postmark: " + efin.IRStimestampIRS, 25, 10, 0f);
+                        cb.ShowTextAligned(0, "IRS Receipt: " + efin.IRSNumerodeResivoIRS, 300, 10, 0f);
                     }
                     // On this page no student lines are written, and the VOID block below writes
                     // no text.
@@ -5780,14 +5780,14 @@ namespace GarveMex
                     // heding[24], [23] and [22]. Both start at (256, 740), and no SSN is written.
                     if (conyugeSy)
                     {
-                        cb.Esenatextoalineado(0, heding[37] + " " + heding[59] + " " + heding[44], ff, ff1, 0f);
+                        cb.ShowTextAligned(0, heding[37] + " " + heding[59] + " " + heding[44], ff, ff1, 0f);
 
                     }
                     else
 
                     {
                         /*texto casildad de ss */
-                        cb.Esenatextoalineado(0,heding[24]+" "+ heding[23] + " " + heding[22] , ff, ff1, 0);
+                        cb.ShowTextAligned(0,heding[24]+" "+ heding[23] + " " + heding[22] , ff, ff1, 0);
 
                     }
 
@@ -5800,12 +5800,12 @@ namespace GarveMex
                     // always marked.
                     if (datas[41] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X", 60f, ff3, 0f);
+                        cb.ShowTextAligned(0, "X", 60f, ff3, 0f);
 
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", 60f, ff3-7, 0f);
+                        cb.ShowTextAligned(0, "X", 60f, ff3-7, 0f);
 
                     }
 
@@ -5816,19 +5816,19 @@ namespace GarveMex
 
                     // The 687 row holds datas[1] as text at x 400 and datas[2] in the right column
                     // at 565.
-                    cb.Esenatextoalineado(0,  datas[1], 400, ff1, 0f);
-                    cb.Esenatextoalineado(2,  datas[2], ff, ff1, 0);
+                    cb.ShowTextAligned(0,  datas[1], 400, ff1, 0f);
+                    cb.ShowTextAligned(2,  datas[2], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1.6f);
                     // nj is the 65-point offset between the right column at 565 and the inner
                     // column at 500; entries move between the two by adding or subtracting it.
                     float nj = 65f;
                     ff = ff - nj;
-                    cb.Esenatextoalineado(2,  datas[3], ff, ff1, 0);
+                    cb.ShowTextAligned(2,  datas[3], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 3.5f);
 
-                    cb.Esenatextoalineado(2, datas[4], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[4], ff, ff1, 0);
 
                     
                     ff1 = ff1 - (ff4 * 5f);
@@ -5840,44 +5840,44 @@ namespace GarveMex
 
                     if (datas[43] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X",60, ff3, 0f);
+                        cb.ShowTextAligned(0, "X",60, ff3, 0f);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", 60, ff3-17, 0f);
+                        cb.ShowTextAligned(0, "X", 60, ff3-17, 0f);
                     }
 
 
 
                     // datas[5] and datas[7] go in the inner column, and datas[6] between them in
                     // the right column, 1.5 pitches apart each.
-                    cb.Esenatextoalineado(2,  datas[5], ff, ff1, 0);
+                    cb.ShowTextAligned(2,  datas[5], ff, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 1.5f);
                     ff = ff + nj;
 
-                    cb.Esenatextoalineado(2,  datas[6], ff, ff1, 0);
+                    cb.ShowTextAligned(2,  datas[6], ff, ff1, 0);
 
 
                     ff = ff - nj;
                     ff1 = ff1 - (ff4 * 1.5f);
-                    cb.Esenatextoalineado(2,  datas[7], ff, ff1, 0);
+                    cb.ShowTextAligned(2,  datas[7], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1.71f);
                     // datas[8] is written as text at the left margin, x 60, on the same row as
                     // datas[9].
-                    cb.Esenatextoalineado(0, datas[8], 60, ff1, 0f);
-                    cb.Esenatextoalineado(2, datas[9], ff, ff1, 0);
+                    cb.ShowTextAligned(0, datas[8], 60, ff1, 0f);
+                    cb.ShowTextAligned(2, datas[9], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 1.2f);
 
-                    cb.Esenatextoalineado(2, datas[10], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[10], ff, ff1, 0);
 
 
                     ff = ff + nj;
                     ff1 = ff1 - (ff4 * 3.2f);
-                    cb.Esenatextoalineado(2,  datas[11], ff, ff1, 0);
+                    cb.ShowTextAligned(2,  datas[11], ff, ff1, 0);
 
                     // datas[45]'s boxes are 6 points above datas[11]'s row, with the alternative 9
                     // points lower.
@@ -5888,15 +5888,15 @@ namespace GarveMex
                     // value still produces a mark.
                     if (datas[45] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X",60, ff3, 0f);
+                        cb.ShowTextAligned(0, "X",60, ff3, 0f);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", 60, ff3-9, 0f);
+                        cb.ShowTextAligned(0, "X", 60, ff3-9, 0f);
                     }
 
                     ff1 = ff1 - (ff4 * 1.5f);
-                    cb.Esenatextoalineado(2,  datas[12], ff, ff1, 0);
+                    cb.ShowTextAligned(2,  datas[12], ff, ff1, 0);
 
 
                     ff = ff - nj;
@@ -5905,35 +5905,35 @@ namespace GarveMex
 
                     ff1 = ff1 - (ff4 * 3.7f);
 
-                    cb.Esenatextoalineado(2,  datas[13], ff, ff1, 0);
+                    cb.ShowTextAligned(2,  datas[13], ff, ff1, 0);
 
                     // A gap of 8.21 pitches, about 99.3 points, separates datas[13] from
                     // datas[14].
                     ff1 = ff1 - (ff4 * 8.21f);
 
-                    cb.Esenatextoalineado(2,  datas[14], ff, ff1, 0);
+                    cb.ShowTextAligned(2,  datas[14], ff, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 1.6f);
 
-                    cb.Esenatextoalineado(2,  datas[15], ff, ff1, 0);
+                    cb.ShowTextAligned(2,  datas[15], ff, ff1, 0);
 
 
 
                     ff1 = ff1 - (ff4 * 1.6f);
 
-                    cb.Esenatextoalineado(2,  datas[16], ff, ff1, 0);
+                    cb.ShowTextAligned(2,  datas[16], ff, ff1, 0);
 
 
 
                     ff1 = ff1 - (ff4 * 2.2f);
 
-                    cb.Esenatextoalineado(2,  datas[17], ff, ff1, 0);
+                    cb.ShowTextAligned(2,  datas[17], ff, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 1.3f);
 
-                    cb.Esenatextoalineado(2,  datas[18], ff, ff1, 0);
+                    cb.ShowTextAligned(2,  datas[18], ff, ff1, 0);
 
                     ff = ff + nj;
 
@@ -5944,11 +5944,11 @@ namespace GarveMex
                     // 9 points lower still.
                     if (datas[47] == "1")
                     {
-                        cb.Esenatextoalineado(0, "X",60, ff3, 0f);
+                        cb.ShowTextAligned(0, "X",60, ff3, 0f);
                     }
                     else
                     {
-                        cb.Esenatextoalineado(0, "X", 60, ff3-9, 0f);
+                        cb.ShowTextAligned(0, "X", 60, ff3-9, 0f);
                     }
 
 
@@ -5957,12 +5957,12 @@ namespace GarveMex
 
 
 
-                    cb.Esenatextoalineado(2,  datas[19], ff, ff1, 0);
+                    cb.ShowTextAligned(2,  datas[19], ff, ff1, 0);
 
 
 
                     ff1 = ff1 - (ff4 * 1.8f);
-                    cb.Esenatextoalineado(2,  datas[20], ff, ff1, 0);
+                    cb.ShowTextAligned(2,  datas[20], ff, ff1, 0);
 
 
 
@@ -5994,8 +5994,8 @@ namespace GarveMex
                     {
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(fb2, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
 
 
                         
@@ -6118,16 +6118,16 @@ namespace GarveMex
                     // heding[9]; otherwise heding[28], [27] and [26] with heding[13].
                     if (conyugeSy)
                     {
-                        cb.Esenatextoalineado(0, heding[20] + " " + heding[19] + " " + heding[18], ff - 325f, ff1, 0f);
-                        cb.Esenatextoalineado(0, heding[9], ff - 117f, ff1, 0f);
+                        cb.ShowTextAligned(0, heding[20] + " " + heding[19] + " " + heding[18], ff - 325f, ff1, 0f);
+                        cb.ShowTextAligned(0, heding[9], ff - 117f, ff1, 0f);
 
                     }
                     else
 
                     {
                         /*texto casildad de ss */
-                        cb.Esenatextoalineado(0, heding[28] + " " + heding[27] + " " + heding[26], ff - 325f, ff1, 0);
-                        cb.Esenatextoalineado(0, heding[13], ff - 117f, ff1, 0);
+                        cb.ShowTextAligned(0, heding[28] + " " + heding[27] + " " + heding[26], ff - 325f, ff1, 0);
+                        cb.ShowTextAligned(0, heding[13], ff - 117f, ff1, 0);
 
                     }
 
@@ -6138,18 +6138,18 @@ namespace GarveMex
                     ff1 = 525f;
                     // The 525 row holds datas[1] as text at x 225 and datas[3] in the column at
                     // 465.
-                    cb.Esenatextoalineado(0, datas[1], ff, ff1, 0f);
+                    cb.ShowTextAligned(0, datas[1], ff, ff1, 0f);
                     ff = ff + 240f;
-                    cb.Esenatextoalineado(2, datas[3], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[3], ff, ff1, 0);
 
 
                     //12c
                     ff1 = ff1 - (ff4 * 2.83f);
                     // 34.24 points lower, datas[2] goes at x 265 and datas[4] at 465.
                     ff = 235;
-                    cb.Esenatextoalineado(0, datas[2], ff+30f, ff1, 0);
+                    cb.ShowTextAligned(0, datas[2], ff+30f, ff1, 0);
                     ff = ff + 230;
-                    cb.Esenatextoalineado(2, datas[4], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[4], ff, ff1, 0);
 
                     // datas[5] moves to the outer column at 543, which is 465 + 78.
                     ff = ff + nj;
@@ -6157,35 +6157,35 @@ namespace GarveMex
                     // The assignment inside the call raises ff1 by 20 permanently, so every row
                     // below is 20 points higher than the pitch arithmetic alone gives. datas[5]
                     // lands at 450.26 and datas[6] at 413.96.
-                    cb.Esenatextoalineado(2, datas[5], ff, ff1 = ff1 + 20, 0);
+                    cb.ShowTextAligned(2, datas[5], ff, ff1 = ff1 + 20, 0);
 
                     ff = ff - nj;
                     ff1 = ff1 - (ff4 * 3f);
 
-                    cb.Esenatextoalineado(2, datas[6], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[6], ff, ff1, 0);
 
 
                     ff1 = ff1 - (ff4 * 3f);
-                    cb.Esenatextoalineado(2, datas[7], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[7], ff, ff1, 0);
 
                     // datas[7] and datas[8] follow at 377.66 and 305.06 in the inner column, then
                     // datas[9] at 220.36 and datas[10] at 123.56 in the outer column.
                     ff1 = ff1 - (ff4 * 6f);
-                    cb.Esenatextoalineado(2, datas[8], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[8], ff, ff1, 0);
 
 
 
                     ff = ff + nj;
                     ff1 = ff1 - (ff4 * 7f);
 
-                    cb.Esenatextoalineado(2, datas[9], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[9], ff, ff1, 0);
 
                     ff1 = ff1 - (ff4 * 8f);
 
 
                     // datas[10] is the last entry on page one; page two starts again from fixed
                     // coordinates.
-                    cb.Esenatextoalineado(2, datas[10], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[10], ff, ff1, 0);
 
 
                     // Student mode here writes inside the page's open text block, and that block
@@ -6194,8 +6194,8 @@ namespace GarveMex
                     {
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(fb2, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
                     }
 
 
@@ -6233,20 +6233,20 @@ namespace GarveMex
                     ff1 = 670;
 
                     ff = 545f;
-                    cb.Esenatextoalineado(2, datas[11], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[11], ff, ff1, 0);
                     ff1 = ff1 - 200;
-                    cb.Esenatextoalineado(2, datas[14], ff - 230, ff1, 0);
+                    cb.ShowTextAligned(2, datas[14], ff - 230, ff1, 0);
                     ff1 = ff1 - 100;
-                    cb.Esenatextoalineado(2, datas[15], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[15], ff, ff1, 0);
                     ff1 = ff1 - 70;
-                    cb.Esenatextoalineado(2, datas[16], ff, ff1, 0);
+                    cb.ShowTextAligned(2, datas[16], ff, ff1, 0);
                     // The student lines repeat on page two with the same anchors as page one.
                     if (Vercionestudiantyl)
                     {
                         datasalidasyactivado = true;
                         cb.SetFontAndSize(fb2, 17);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
-                        cb.Esenatextoalineado(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 420, margena1 - 52, 90);
+                        cb.ShowTextAligned(2, "LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", margena - 220, margena1 - 52, 90);
                     }
 
 

@@ -140,11 +140,11 @@ namespace GarveMex
                 cb.SetFontAndSize(bf_arial, 7);
 
 
-                cb.Esenatextoalineado(0, heding[12], x2, y2, 0);
+                cb.ShowTextAligned(0, heding[12], x2, y2, 0);
 
                 x2 += 22;
 
-                cb.Esenatextoalineado(0, heding[13], x2, y2, 0);
+                cb.ShowTextAligned(0, heding[13], x2, y2, 0);
 
                 if (tIp == 1)
                 {
@@ -166,7 +166,7 @@ namespace GarveMex
 
 
 
-                cb.Esenatextoalineado(0, heding[14], x2, y2, 0); //  solo es nit quitale los primeros corocticer    censurar
+                cb.ShowTextAligned(0, heding[14], x2, y2, 0); //  solo es nit quitale los primeros corocticer    censurar
 
                 x2 += 60;
 
@@ -175,11 +175,11 @@ namespace GarveMex
                     x2 += 4;
                 }
 
-                cb.Esenatextoalineado(0, heding[21], x2, y2, 0);
+                cb.ShowTextAligned(0, heding[21], x2, y2, 0);
 
                 x2 += 30;
 
-                cb.Esenatextoalineado(0, heding[16], x2, y2, 0);
+                cb.ShowTextAligned(0, heding[16], x2, y2, 0);
 
                 x2 += 35;
 
@@ -203,7 +203,7 @@ namespace GarveMex
 
 
 
-                cb.Esenatextoalineado(0, heding[15], x2, y2, 0);
+                cb.ShowTextAligned(0, heding[15], x2, y2, 0);
 
                 cb.SetFontAndSize(bf_arial, 9);
 
@@ -267,7 +267,7 @@ namespace GarveMex
                     y8 -= 8;
                 }
 
-                cb.Esenatextoalineado(0, heding[37], x8, y8, 0);
+                cb.ShowTextAligned(0, heding[37], x8, y8, 0);
 
 
 
@@ -278,7 +278,7 @@ namespace GarveMex
 
 
 
-                cb.Esenatextoalineado(0, heding[10], x8 + 420, y8, 0);
+                cb.ShowTextAligned(0, heding[10], x8 + 420, y8, 0);
 
                 if (tIp == 1)
                 {
@@ -301,7 +301,7 @@ namespace GarveMex
                 // value leaves the box blank without throwing.
                 if (datas[182] == "1")
                 {
-                    cb.Esenatextoalineado(0, "X", x8, y8, 0);
+                    cb.ShowTextAligned(0, "X", x8, y8, 0);
                 }
 
                 x8 += 80;
@@ -314,7 +314,7 @@ namespace GarveMex
 
                 if (datas[171] == "1")
                 {
-                    cb.Esenatextoalineado(0, "X", x8, y8, 0);
+                    cb.ShowTextAligned(0, "X", x8, y8, 0);
                 }
 
                 x8 += 108;
@@ -327,13 +327,13 @@ namespace GarveMex
 
                 if (datas[172] == "1")
                 {
-                    cb.Esenatextoalineado(0, "X", x8, y8, 0);
+                    cb.ShowTextAligned(0, "X", x8, y8, 0);
                 }
                 x8 += 140;
 
                 if (datas[173] == "1")
                 {
-                    cb.Esenatextoalineado(0, "X", x8, y8, 0);
+                    cb.ShowTextAligned(0, "X", x8, y8, 0);
                 }
 
 
@@ -358,18 +358,18 @@ namespace GarveMex
                 x8 = 210;
                 if (datas[174] == "1")
                 {
-                    cb.Esenatextoalineado(0, "X", x8, y8, 0);
+                    cb.ShowTextAligned(0, "X", x8, y8, 0);
                 }
                 x8 += 140;
                 if (datas[176] == "1")
                 {
-                    cb.Esenatextoalineado(0, "X", x8, y8, 0);
+                    cb.ShowTextAligned(0, "X", x8, y8, 0);
                 }
 
                 x8 += 110;
                 if (datas[183] == "1")
                 {
-                    cb.Esenatextoalineado(0, "X", x8, y8, 0);
+                    cb.ShowTextAligned(0, "X", x8, y8, 0);
                 }
                 // The second row of marks resets to x 210, so datas[175] and datas[177] line up
                 // under datas[174] and datas[176].
@@ -377,13 +377,13 @@ namespace GarveMex
 
                 if (datas[175] == "1")
                 {
-                    cb.Esenatextoalineado(0, "X", x8, y8, 0);
+                    cb.ShowTextAligned(0, "X", x8, y8, 0);
                 }
                 x8 += 140;
 
                 if (datas[177] == "1")
                 {
-                    cb.Esenatextoalineado(0, "X", x8, y8, 0);
+                    cb.ShowTextAligned(0, "X", x8, y8, 0);
                 }
 
                 // Amounts on this page share x 576, or 581 when tIp is 1. Each row steps down by
@@ -404,9 +404,9 @@ namespace GarveMex
 
 
 
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[1], 8), x8, y8, 0);     // 1
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[1], 8), x8, y8, 0);     // 1
                 y8 -= interlineado * 1;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[3], 8), x8, y8, 0);   //   2
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[3], 8), x8, y8, 0);   //   2
 
                 // This shift is undone right after datas[2] is drawn, so no other amount moves.
                 if (tIp == 1)
@@ -414,7 +414,7 @@ namespace GarveMex
                     x8 -= 25;
                 }
 
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[2], 8), x8 - 432, y8, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[2], 8), x8 - 432, y8, 0);
 
                 if (tIp == 1)
                 {
@@ -433,7 +433,7 @@ namespace GarveMex
 
 
 
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[4], 8), x8, y8, 0);     // 3
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[4], 8), x8, y8, 0);     // 3
 
 
                 // Ix began at the page width, so this column sits 126 points left of the right
@@ -448,7 +448,7 @@ namespace GarveMex
                 }
 
 
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[5], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[5], 8), Ix, Iy, 0);
 
 
                 x8 -= 363;
@@ -465,7 +465,7 @@ namespace GarveMex
                 y8 -= interlineado * 4.5f;
                 if (datas[181] == "1")
                 {
-                    cb.Esenatextoalineado(0, "XX", x8, y8, 0);
+                    cb.ShowTextAligned(0, "XX", x8, y8, 0);
                 }
                 x8 += 43;
 
@@ -478,7 +478,7 @@ namespace GarveMex
 
                 if (datas[180] == "1")
                 {
-                    cb.Esenatextoalineado(0, "XX", x8, y8, 0);
+                    cb.ShowTextAligned(0, "XX", x8, y8, 0);
                 }
 
 
@@ -501,19 +501,19 @@ namespace GarveMex
 
 
 
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[6], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[6], 8), Ix, Iy, 0);
                 Iy -= interlineado * 1;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[7], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[7], 8), Ix, Iy, 0);
                 Iy -= interlineado * 1;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[8], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[8], 8), Ix, Iy, 0);
                 Iy -= interlineado * 1;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[9], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[9], 8), Ix, Iy, 0);
                 Iy -= interlineado * 1;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[10], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[10], 8), Ix, Iy, 0);
                 Iy -= interlineado * 1;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[11], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[11], 8), Ix, Iy, 0);
                 Iy -= interlineado * 1;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[12], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[12], 8), Ix, Iy, 0);
 
                 x8 -= 43;
 
@@ -535,7 +535,7 @@ namespace GarveMex
 
                 if (datas[179] == "1")
                 {
-                    cb.Esenatextoalineado(0, "XX", x8, y8, 0);
+                    cb.ShowTextAligned(0, "XX", x8, y8, 0);
                 }
 
 
@@ -549,7 +549,7 @@ namespace GarveMex
                 x8 += 43;
                 if (datas[178] == "1")
                 {
-                    cb.Esenatextoalineado(0, "XX", x8, y8, 0);
+                    cb.ShowTextAligned(0, "XX", x8, y8, 0);
                 }
 
 
@@ -557,34 +557,34 @@ namespace GarveMex
                 // lower.
                 Ix -= 90;
                 Iy -= interlineado * 1.9f;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[13], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[13], 8), Ix, Iy, 0);
                 Iy -= interlineado * 1;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[14], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[14], 8), Ix, Iy, 0);
                 Iy -= interlineado * 1;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[15], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[15], 8), Ix, Iy, 0);
                 Ix += 90;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[16], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[16], 8), Ix, Iy, 0);
                 Ix += 90;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[17], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[17], 8), Ix, Iy, 0);
                 Iy -= interlineado * 1;
                 Ix += 90;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[18], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[18], 8), Ix, Iy, 0);
                 Iy -= interlineado * 1;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[19], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[19], 8), Ix, Iy, 0);
                 Iy -= interlineado * 1;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[20], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[20], 8), Ix, Iy, 0);
                 Iy -= interlineado * 1;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[21], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[21], 8), Ix, Iy, 0);
                 Iy -= interlineado * 1;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[22], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[22], 8), Ix, Iy, 0);
                 Iy -= interlineado * 1;
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[23], 8), Ix, Iy, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[23], 8), Ix, Iy, 0);
 
 
                 cb.SetFontAndSize(bf_arial, 6);
                 if (unapaginas != 0)
                 {
-                    cb.Esenatextoalineado(2, ocom.Company, x - 47, y - y + 225, 0);
+                    cb.ShowTextAligned(2, ocom.Company, x - 47, y - y + 225, 0);
                 }
 
 
@@ -607,8 +607,8 @@ namespace GarveMex
                     // It runs inside the text block still open from 250, so no BeginText is needed
                     // here.
                     cb.SetFontAndSize(bf_arial_normal, 17);
-                    cb.Esenatextoalineado(2, @"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 420, y - 52, 90);
-                    cb.Esenatextoalineado(2, @"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 220, y - 52, 90);
+                    cb.ShowTextAligned(2, @"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 420, y - 52, 90);
+                    cb.ShowTextAligned(2, @"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 220, y - 52, 90);
 
 
 
@@ -626,7 +626,7 @@ namespace GarveMex
                     // At size 170 the stamp covers most of the page and is drawn over everything
                     // placed so far.
                     cb.SetFontAndSize(bf_arial, 170);
-                    cb.Esenatextoalineado(2, @"VOID", x - 20, y - 352, 0);   //AQUI va void xq no tine rtenciones is null
+                    cb.ShowTextAligned(2, @"VOID", x - 20, y - 352, 0);   //AQUI va void xq no tine rtenciones is null
                 }
 
 
@@ -752,12 +752,12 @@ namespace GarveMex
 
                 // These use the same x positions as the page 5 labels with tIp 0, x - 580 and x -
                 // 160, but sit 8 points below the top edge.
-                cb.Esenatextoalineado(0, heding[37], x2 - 580, y2 - 8, 0);
+                cb.ShowTextAligned(0, heding[37], x2 - 580, y2 - 8, 0);
 
 
 
 
-                cb.Esenatextoalineado(0, heding[10], x2 - 580 + 420, y2 - 8, 0);
+                cb.ShowTextAligned(0, heding[10], x2 - 580 + 420, y2 - 8, 0);
 
 
 
@@ -799,68 +799,68 @@ namespace GarveMex
 
 
 
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[24], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[68], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[24], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[68], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;  // 2
 
                
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[95], 8), x2 - 192, y2 - 1, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[95], 8), x2 - 192, y2 - 1, 0);
 
 
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[25], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[69], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[25], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[69], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;  // 3
 
 
 
              
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[26], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[70], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[26], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[70], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;  // 4
 
 
 
          
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[27], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[71], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[27], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[71], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;  // 5
 
 
                 
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[28], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[72], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[28], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[72], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;  // 6
 
 
                 
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[29], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[73], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[29], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[73], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;   // 7
 
 
                 
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[30], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[74], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[30], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[74], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;  // 8
 
 
 
              
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[31], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[75], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[31], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[75], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;   // 9
 
 
            
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[32], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[76], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[32], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[76], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;   // 10
 
 
 
               
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[33], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[77], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[33], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[77], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;    // 11
 
                 // This shift applies to datas[56] only and is undone before datas[57] is drawn.
@@ -870,7 +870,7 @@ namespace GarveMex
                 }
 
                
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[56], 8), x2 - 255, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[56], 8), x2 - 255, y2, 0);
 
                 if (tIp == 1)
                 {
@@ -879,33 +879,33 @@ namespace GarveMex
 
 
                
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[57], 8), x2 - 180, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[57], 8), x2 - 180, y2, 0);
 
 
             
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[34], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[78], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[34], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[78], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;    //12
 
 
 
                
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[35], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[79], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[35], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[79], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;    //13
 
 
 
                
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[36], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[80], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[36], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[80], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;   //14
 
 
 
 
                
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[38], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[38], 8), x2, y2, 0);
 
                 // This shift applies to datas[37] only and is undone before datas[81] is drawn.
                 if (tIp == 1)
@@ -916,7 +916,7 @@ namespace GarveMex
 
 
                 
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[37], 8), x2 - 262, y2 - 2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[37], 8), x2 - 262, y2 - 2, 0);
 
 
                 if (tIp == 1)
@@ -927,97 +927,97 @@ namespace GarveMex
 
 
           
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[81], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[81], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;   //15
 
 
                
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[39], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[82], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[39], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[82], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;  // 16
 
 
                
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[40], 8), x2 - 232, y2 - 2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[40], 8), x2 - 232, y2 - 2, 0);
 
                
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[41], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[83], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[41], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[83], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;    // 17
 
 
 
                
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[42], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[84], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[42], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[84], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;   // 18
 
 
              
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[43], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[85], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[43], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[85], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;   // 19
 
 
               
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[44], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[86], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[44], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[86], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;   // 20
 
 
           
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[45], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[87], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[45], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[87], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;    // 21
 
 
           
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[46], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[88], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[46], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[88], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;    // 22
 
 
 
 
             
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[47], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[89], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[47], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[89], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;   // 23
 
 
             
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[48], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[90], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[48], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[90], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;   // 24
 
 
              
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[49], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[91], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[49], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[91], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;    // 25
 
 
              
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[50], 8), x2, y2, 0);
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[92], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[50], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[92], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;   // 26
 
 
 
 
                
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[51], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[51], 8), x2, y2, 0);
 
                
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[93], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[93], 8), x2 + desp, y2, 0);
                 y2 -= interlineado * 1;  // 26 de total de la secic ion 30
 
 
                
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[63], 8), x2, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[63], 8), x2, y2, 0);
 
                
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[94], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[94], 8), x2 + desp, y2, 0);
                 // The extra half line separates the final amount, datas[64], from the rows above
                 // it.
                 y2 -= interlineado * 1.5f;  //26
@@ -1028,7 +1028,7 @@ namespace GarveMex
 
 
                 
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[64], 8), x2 + desp, y2, 0);
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[64], 8), x2 + desp, y2, 0);
 
 
                 // The lower block uses absolute coordinates, so it does not depend on how far y2
@@ -1052,25 +1052,25 @@ namespace GarveMex
 
 
               
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[52], 8), x2, y2, 0);      // 1
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[52], 8), x2, y2, 0);      // 1
                 y2 -= interlineado * 1;
       
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[53], 8), x2, y2, 0);    // 2
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[53], 8), x2, y2, 0);    // 2
                 y2 -= interlineado * 1;  // 3
              
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[54], 8), x2, y2, 0);    // 4
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[54], 8), x2, y2, 0);    // 4
                 y2 -= interlineado * 2;  // 6
             
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[55], 8), x2, y2, 0);    // 8   
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[55], 8), x2, y2, 0);    // 8   
                 y2 -= interlineado * 1;
          
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[58], 8), x2, y2, 0);    // 10
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[58], 8), x2, y2, 0);    // 10
                 y2 -= interlineado * 1;   //11
             
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[59], 8), x2, y2, 0);    // 11
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[59], 8), x2, y2, 0);    // 11
                 y2 -= interlineado * 1;   //12
               
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[60], 8), x2, y2, 0);    // 12
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[60], 8), x2, y2, 0);    // 12
 
 
 
@@ -1079,19 +1079,19 @@ namespace GarveMex
                 x2 += 290;
 
                 
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[61], 8), x2, y2, 0);      //13
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[61], 8), x2, y2, 0);      //13
                 y2 -= interlineado * 1; //14
                 
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[62], 8), x2, y2, 0);       // 14
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[62], 8), x2, y2, 0);       // 14
                 y2 -= interlineado * 1;//15
                
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[65], 8), x2, y2, 0);      //15 de steic ion 30
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[65], 8), x2, y2, 0);      //15 de steic ion 30
                 y2 -= interlineado * 1;//16
               
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[66], 8), x2, y2, 0);       // 16
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[66], 8), x2, y2, 0);       // 16
                 y2 -= interlineado * 2;//18
                 
-                cb.Esenatextoalineado(2, ocom.FormatNumeroComayCent(datas[67], 8), x2, y2, 0);        //18
+                cb.ShowTextAligned(2, ocom.FormatNumeroComayCent(datas[67], 8), x2, y2, 0);        //18
 
 
 
@@ -1102,7 +1102,7 @@ namespace GarveMex
                 cb.SetFontAndSize(bf_arial, 6);
                 if (unapaginas != 0)
                 {
-                    cb.Esenatextoalineado(2, ocom.Company, x - 27, y - y + 278, 0);
+                    cb.ShowTextAligned(2, ocom.Company, x - 27, y - y + 278, 0);
                 }
 
 
@@ -1122,8 +1122,8 @@ namespace GarveMex
 
                     cb.BeginText();
 
-                    cb.Esenatextoalineado(2, @"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 420, y - 52, 90);
-                    cb.Esenatextoalineado(2, @"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 220, y - 52, 90);
+                    cb.ShowTextAligned(2, @"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 420, y - 52, 90);
+                    cb.ShowTextAligned(2, @"LICENCIA ESTUDIANTIL                      LICENCIA ESTUDIANTIL", x - 220, y - 52, 90);
 
 
 
@@ -1141,7 +1141,7 @@ namespace GarveMex
 
                     cb.BeginText();
 
-                    cb.Esenatextoalineado(2, @"VOID", x - 20, y - 352, 0); //AQUI va void xq no tine rtenciones is null
+                    cb.ShowTextAligned(2, @"VOID", x - 20, y - 352, 0); //AQUI va void xq no tine rtenciones is null
                     cb.EndText();
                 }
 

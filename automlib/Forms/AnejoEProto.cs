@@ -5,7 +5,7 @@ namespace automlib
     /// <summary>
     /// Schedule E (depreciation) of a corporation or a pass-through entity. carga reads the six
     /// records Clientid + "1".."6" + dt.AnejoE through BinRecordLector, as the corporation and
-    /// conduit printers do (Classpdfcorpo.4.cs:35, ClassCONDUTOpdf1.3.cs:43). Records 1 to 5 are
+    /// conduit printers do (Classpdfcorpo.AnejoE.cs:35, ClassCONDUTOpdf1.AnejoE.cs:43). Records 1 to 5 are
     /// lines 1(a) current depreciation, (b) flexible, (c) accelerated, (d) amortisation and
     /// (e) automobiles; each entry holds +1 description, +2 class, +3 date, +4 cost, +6 prior
     /// depreciation, +7 method, +8 deduction of the year, +11 record number, +12 return type.

@@ -7,7 +7,7 @@ namespace automlib
     /// from Clientid + "1" + dt.AnejoG into listView1 and part 2 from Clientid + "2" + dt.AnejoG
     /// into listView2, through BinRecordLector, with the parts numbered as the conduit's G records
     /// are ("1c", "2c", ImpresionConducto.cs:1133). Each entry is a year's row as the G writer
-    /// reads it (ClassXLMLIncent.4.cs:452): +1 the year's date, +2 to +6 columns A to E,
+    /// reads it (ClassXLMLIncent.AnejoAYAnejoG.cs:452): +1 the year's date, +2 to +6 columns A to E,
     /// +7 expiration date. NetLossWorksheet asks for the worksheet of losses brought from
     /// previous years: some row of either part has an amount.
     /// </summary>

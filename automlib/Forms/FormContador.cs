@@ -6,7 +6,7 @@ namespace automlib
     /// The preparer ("contador") data, read by the e-file checkers when a specialist prepares the
     /// return. carga reads the program's settings record, key dt.SetupyConfig with an empty server,
     /// through BinRecordLectorI, as the GarveMex printers do (Cl1040PDF.cs:527,
-    /// ClassFormalargNew.18.cs:709); textBoxN shows slot N: 1 first name, 4 address line 1,
+    /// ClassFormalargNew.Credito65YEstimada.cs:709); textBoxN shows slot N: 1 first name, 4 address line 1,
     /// 6 surname, 11 city, 12 preparer registration number, 14 zip code.
     /// </summary>
     public class FormContador : Form

@@ -128,7 +128,7 @@ namespace automlib
         /// of schedules K, L and M plus line 1 of part VII column A of schedule F. Each is the first
         /// income field of every entry of the schedule's "94" record, the field the long-form print
         /// screen tests first (PrintLarga94.cs:1674: K +9, L +8, M +6) and the first one the F
-        /// printer adds (ClassFormalargNew.5.cs:84: +10).
+        /// printer adds (ClassFormalargNew.AnejoF.cs:84: +10).
         /// </summary>
         internal static long IngresoAnejosKLMF(string clientid, string servidor)
         {

@@ -5,7 +5,7 @@ namespace Tribtipo2
 {
     /// <summary>
     /// Schedule A of a corporation. carga reads the record Clientid + dt.AnejoACorp through
-    /// BinRecordLector, the record the corporation printer prints (Classpdfcorpo.2.cs): textBoxN
+    /// BinRecordLector, the record the corporation printer prints (Classpdfcorpo.AnejoA.cs): textBoxN
     /// shows slot N (part VIII rows: description or date at 55, 59 ... 91 and amount at 56, 60 ... 92,
     /// as printed), and checkBox156 is checked when slot 156 is "1".
     /// </summary>

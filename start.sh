@@ -5,8 +5,8 @@
 # output folder (the e-file checkers load their schemas from there), under Xvfb without a display.
 set -e
 root=$(cd "$(dirname "$0")" && pwd)
-out=$root/004_fenroria/src/bin/Debug/net48
-[ -e "$out/App.exe" ] || dotnet build "$root/004_fenroria/src/App.vbproj" -nologo -v:q -clp:ErrorsOnly
+out=$root/fenroria/src/bin/Debug/net48
+[ -e "$out/App.exe" ] || dotnet build "$root/fenroria/src/App.vbproj" -nologo -v:q -clp:ErrorsOnly
 sh "$root/stubs/start-services.sh"
 data=$(cd "$1" && pwd)
 shift

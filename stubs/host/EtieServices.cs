@@ -1,4 +1,4 @@
-// Stand-in for the tax agency's e-file web services that the proxies of 004_fenroria call:
+// Stand-in for the tax agency's e-file web services that the proxies of fenroria call:
 // pr/gobierno/hacienda/hws EtieServices (production) and WebReferenceTest CorpEtieServices (the test
 // service, which the program also asks to register users). Same XML namespaces, SOAP actions,
 // operations, header and types as the proxies; the operations the program calls do their work for

@@ -1,7 +1,7 @@
 // Writes an example client, 1234, in the data folder "ejemplo" of the current directory, through
 // automlib's record store: its intro record (heading), its W2 record and its e-file record.
 // Run with Mono's C# shell, after a build (README):
-//   csharp -r:004_fenroria/src/bin/Debug/net48/automlib.dll 004_fenroria/datosdeejemplo.csx
+//   csharp -r:fenroria/src/bin/Debug/net48/automlib.dll fenroria/datosdeejemplo.csx
 var c = new automlib.Cautom();
 var dt = new automlib.Clasedata();
 string carpeta = System.IO.Path.GetFullPath("ejemplo");

@@ -33,7 +33,7 @@ namespace Garmebex
 
         private string[] valrr = new string[251];
 
-        private string carling = "";
+        private string ano = "";
         private string memlocat = "";
         private string memlocatxxx = "";
         private string[] valrwr = new string[151];
@@ -138,9 +138,9 @@ namespace Garmebex
         {
             get
             {
-                return carling;
+                return ano;
             }
-            set { carling = value; }
+            set { ano = value; }
         }
 
         public string Diaplanilla

@@ -109,11 +109,11 @@ namespace Garmebex
         string[] valrr = new string[251];
         ClassZipcodes cll = new ClassZipcodes();
 
-        string carling = "";
+        string ano = "";
         public string Ano
         {
-            get { return carling; }
-            set { carling = value; }
+            get { return ano; }
+            set { ano = value; }
         }
 
         Classfechas1 fc = new Classfechas1();

@@ -130,7 +130,7 @@ namespace Garmebex
             set { valrr = value; }
         }
 
-        private string carling = "";
+        private string ano = "";
         /// <summary>
         /// Return year as text. It is the reference year for the start-date, incorporation-date and
         /// Detalle8 conversions. Parsed with tranformacadeainte, it also gives the plus-one and
@@ -139,8 +139,8 @@ namespace Garmebex
         /// </summary>
         public string Ano
         {
-            get { return carling; }
-            set { carling = value; }
+            get { return ano; }
+            set { ano = value; }
         }
         private string memlocat = "";
         public string Diaplanilla

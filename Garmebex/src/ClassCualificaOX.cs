@@ -30,7 +30,7 @@ namespace Garmebex
         /// at least 164 entries.
         /// </summary>
         private string[] valrr = new string[251];
-        private string carling = "";
+        private string ano = "";
         
         private bool razondenoifile;
         private bool razondenoifilem;
@@ -202,11 +202,11 @@ namespace Garmebex
         {
             get
             {
-                return carling;
+                return ano;
             }
             set
             {
-                carling = value;
+                ano = value;
             }
         }
 

@@ -25,7 +25,7 @@ namespace GarveMex
         /// </summary>
         private bool[] idck = new bool[40];
         private bool valffF;
-        private string carling = "";
+        private string ano = "";
         /// <summary>
         /// requiereef starts as true. The other flags start as false until they are set.
         /// </summary>
@@ -39,7 +39,7 @@ namespace GarveMex
         public string[] DataTopr { get => ncis; set => ncis = value; }
         public bool BAsiootrue { get => valffF; set => valffF = value; }
         public bool[] Idck { get => idck; set => idck = value; }
-        public string Ano { get => carling; set => carling = value; }
+        public string Ano { get => ano; set => ano = value; }
         public bool requiereef { get => valffFhk; set => valffFhk = value; }
     }
 }

@@ -26,7 +26,7 @@ namespace GarveMex
         int tipoplanilla;
         automlib.Clasedata dt = new automlib.Clasedata();
         /// <summary>
-        /// This field starts as an empty string, as do servr and carling, so their properties never
+        /// This field starts as an empty string, as do servr and ano, so their properties never
         /// return null before they are assigned.
         /// </summary>
         string c3p0 = "";
@@ -42,7 +42,7 @@ namespace GarveMex
         /// </summary>
         bool[] idck = new bool[40];
 
-        string carling = "";
+        string ano = "";
 
         bool conyugeprimario;
 
@@ -133,9 +133,9 @@ namespace GarveMex
         public string Ano
         {
             get
-            { return this.carling; }
+            { return this.ano; }
             set
-            { this.carling = value; }
+            { this.ano = value; }
         }
 
     }

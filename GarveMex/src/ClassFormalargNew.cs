@@ -39,7 +39,7 @@ namespace GarveMex
         /// Backs Ano; the empty-string initializer means Ano reads as "" rather than null before it
         /// is set, so a length check on it never throws on a new instance.
         /// </summary>
-        private string carling = "";
+        private string ano = "";
         private string[] can = new string[100];
         private string[] chan = new string[100];
         private string[] chanm92 = new string[100];
@@ -1083,13 +1083,13 @@ namespace GarveMex
         }
 
         /// <summary>
-        /// Stored as text in carling with no parsing, so any string, including an empty one, is
+        /// Stored as text in ano with no parsing, so any string, including an empty one, is
         /// kept as given.
         /// </summary>
         public string Ano
         {
-            get { return this.carling; }
-            set { this.carling = value; }
+            get { return this.ano; }
+            set { this.ano = value; }
         }
 
         public string[] Tdatas

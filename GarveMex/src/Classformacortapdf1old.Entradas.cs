@@ -11,11 +11,11 @@ namespace GarveMex
     {
         string[] jdat = new string[100];
         string[] jdat2 = new string[100];
-        string carling = "";
+        string ano = "";
         /// <summary>Anejo A page 2 (CKBO slot 3), the two records of schedule J.</summary>
         public string[] Jdatas { get { return jdat; } set { jdat = value; } }
         public string[] Jdatas2 { get { return jdat2; } set { jdat2 = value; } }
-        public string Ano { get { return carling; } set { carling = value; } }
+        public string Ano { get { return ano; } set { ano = value; } }
 
         /// <summary>
         /// Writes PlanillaCorta.pdf from the CKBO slots: 1 and 2 the return pages, 3 Anejo A page 2

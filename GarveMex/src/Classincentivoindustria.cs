@@ -63,7 +63,7 @@ namespace GarveMex
         string[] vars1796 = new string[100];
         string[] vars17963 = new string[100];
         string c3p08520 = "";
-        string carling = "";
+        string ano = "";
         string[] an1v1 = new string[100];
 
         /// <summary>
@@ -328,8 +328,8 @@ namespace GarveMex
         }
         public string Ano
         {
-            get { return carling; }
-            set { carling = value; }
+            get { return ano; }
+            set { ano = value; }
         }
 
 

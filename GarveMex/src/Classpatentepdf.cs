@@ -20,7 +20,7 @@ namespace GarveMex
         bool valbool80;
         int tipoplanilla = 0;
         string c3p0 = "";
-        string carling = "";
+        string ano = "";
         automlib.Clasedata dt = new automlib.Clasedata();
         automlib.Cautom c = new automlib.Cautom();
         string servr = "";
@@ -75,8 +75,8 @@ namespace GarveMex
         /// </summary>
         public string Ano
         {
-            get { return carling; }
-            set { carling = value; }
+            get { return ano; }
+            set { ano = value; }
         }
         /// <summary>
         /// 1 takes the page header name from datas[13] and datas[15], and 2 takes it from

@@ -15,7 +15,7 @@ namespace GarveMex
         string[] ddatasii = new string[100];
         string efechahora = "";
         bool gratis;
-        string carling = "";
+        string ano = "";
         /// <summary>Blank forms: the pages carry no entries.</summary>
         public bool basio;
         /// <summary>Schedule D, the records beside Ddatas.</summary>
@@ -23,7 +23,7 @@ namespace GarveMex
         public string[] Ddatasii { get { return ddatasii; } set { ddatasii = value; } }
         public string EFFechaHoradeRadicacion { get { return efechahora; } set { efechahora = value; } }
         public bool Verciongratis { get { return gratis; } set { gratis = value; } }
-        public string Ano { get { return carling; } set { carling = value; } }
+        public string Ano { get { return ano; } set { ano = value; } }
 
         /// <summary>
         /// Writes PlanillaLarga.pdf: pages 1 and 2 (datas, with the CO records datasco and

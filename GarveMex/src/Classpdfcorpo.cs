@@ -20,7 +20,7 @@ namespace GarveMex
         /// also accepts null, so readers should handle both cases.
         /// </summary>
         private string servr = "";
-        private string carling = "";
+        private string ano = "";
 
         /// <summary>
         /// Every string array here starts with 100 slots, indexes 0 to 99. Each slot stays null,
@@ -197,7 +197,7 @@ namespace GarveMex
             get { return c3p0; } set { c3p0 = value; }
         }
         public string Servidor { get { return servr; } set { servr = value; } }
-        public string Ano { get { return carling; } set { carling = value; } }
+        public string Ano { get { return ano; } set { ano = value; } }
         public string[] DataCorp
         {
             // The getter returns the field's own array, not a copy. A write such as DataCorp[i] =

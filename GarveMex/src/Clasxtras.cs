@@ -23,7 +23,7 @@ namespace GarveMex
 		private Clasedata dt = new Clasedata();
 		private string servr = "";
 		private string clien = "";
-		private string carling = "";
+		private string ano = "";
 		private string servr234 = "";
 		private string[] lagrg2 = new string[100];
 		private string[] lagrg22 = new string[100];
@@ -133,11 +133,11 @@ namespace GarveMex
 		{
 			set
 			{
-				carling = value;
+				ano = value;
 			}
 			get
 			{
-				return carling;
+				return ano;
 			}
 		}
 

@@ -29,7 +29,7 @@ namespace GarveMex
         private bool valff = false;
         private string valbool81;
         private string valbool82;
-        private string carling = "";
+        private string ano = "";
         private string[] dataspublica;
         private string sessrvr = "";
         private int tipoprog = 0;
@@ -175,7 +175,7 @@ namespace GarveMex
         /// objects copy it when they are built.
         /// </summary>
         public int TipodeEstadoSituacion { get { return vall; } set { vall = value; } }
-        public string Ano { get { return carling; } set { carling = value; } }
+        public string Ano { get { return ano; } set { ano = value; } }
         public bool Verciongratis { get { return valboojl80; } set { valboojl80 = value; } }
         public string Topesegurososial { get { return sessrvr; } set { sessrvr = value; } }
 

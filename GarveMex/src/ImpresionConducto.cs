@@ -90,8 +90,8 @@ namespace GarveMex
         }
         public string Ano
         {
-            get { return carling; }
-            set { carling = value; }
+            get { return ano; }
+            set { ano = value; }
         }
 
         public bool Verciongratis
@@ -176,7 +176,7 @@ namespace GarveMex
         string temporal = "";
         
         string servr = "";
-        string carling = "";
+        string ano = "";
         string sessrvr = "";
         /// <summary>
         /// Chosen export folder, always ending in a backslash. It stays empty until a folder is

@@ -78,10 +78,10 @@ namespace GarveMex
       public int TipoPlanilla { get { return tipoplanilla; } set { tipoplanilla = value; } }
 
       int vall = 0; 
-     string carling = "";
+     string ano = "";
     public  int TipodeEstadoSituacion{get{ return vall;}set{vall =value;}} 
 
-    public string Ano { get { return carling; } set { carling = value; } }
+    public string Ano { get { return ano; } set { ano = value; } }
 
         bool valboojl80 = false;
         public bool Verciongratis { get { return valboojl80; } set { valboojl80 = value; } }

@@ -70,7 +70,7 @@ namespace GarveMex
         private bool valff;
         private string clien = "";
         private string servr = "";
-        private string carling = "";
+        private string ano = "";
         private int valbool80;
         private string valbool81;
         private string valbool82;
@@ -1219,17 +1219,17 @@ namespace GarveMex
         }
 
         /// <summary>
-        /// Tax year, stored in carling and copied into the generator for the main page batch only.
+        /// Tax year, stored in ano and copied into the generator for the main page batch only.
         /// </summary>
         public string Ano
         {
             get
             {
-                return this.carling;
+                return this.ano;
             }
             set
             {
-                this.carling = value;
+                this.ano = value;
             }
         }
 

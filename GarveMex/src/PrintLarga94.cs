@@ -202,7 +202,7 @@ vall = value;
 }
 }
 private string nombre = "";
-private string carling = "";
+private string ano = "";
 /// <summary>
 /// Copied onto moverA4 only for the extra-line renders, and onto the list generator.
 /// </summary>
@@ -210,11 +210,11 @@ public string Ano
 {
 get
 {
-return carling;
+return ano;
 }
 set
 {
-carling = value;
+ano = value;
 }
 }
 // volarga del 2008 otras forma cortas

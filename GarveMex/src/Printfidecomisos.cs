@@ -243,11 +243,11 @@ namespace GarveMex
         {
             get
             {
-                return this.carling;
+                return this.ano;
             }
             set
             {
-                this.carling = value;
+                this.ano = value;
             }
         }
 
@@ -296,7 +296,7 @@ namespace GarveMex
         private string temporal = "";
 
         private string servr = "";
-        private string carling = "";
+        private string ano = "";
         private string sessrvr = "";
 
         /// <summary>

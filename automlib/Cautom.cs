@@ -77,8 +77,7 @@ namespace automlib
         static string[] Lee(string path)
         {
             if (!File.Exists(path)) return null;
-            string all = File.ReadAllText(path, Encoding.UTF8);
-            var lines = all.Split('\n');
+            var lines = File.ReadAllText(path, Encoding.UTF8).Split('\n');
             // Every element ends with '\n', so the last piece is the empty rest after it.
             var r = new string[lines.Length - 1];
             for (int i = 0; i < r.Length; i++) r[i] = Desescapa(lines[i]);

@@ -1,6 +1,6 @@
 /*
- * The opening that the e-file writers added for the returns without a writer in the first commit
- * share: the root with the software settings, and the entity returns' ReturnHeader.
+ * The opening that the e-file writers of the long form and of the entity returns share: the root
+ * with the software settings, and the entity returns' ReturnHeader.
  */
 using System.Xml;
 namespace Garmebex

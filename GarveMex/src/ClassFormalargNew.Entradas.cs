@@ -55,10 +55,10 @@ namespace GarveMex
                 if (CKBAnejoF) p.Pagina(13, heding, basio, FFdatas);
                 if (CKBAnejoF2) p.Pagina(14, heding, basio, FFdatalistvieu1, Ffdatalistview2);
                 if (CKBAnejoF3) p.Pagina(15, heding, basio, Ffdatalistview3, Fdatas6);
-                bool[] kr = { CKBAnejoK, CKBAnejoL, CKBAnejoM };
-                string[][] krdatas = { Kdatas, Ldatas, Mdatas };
-                for (int i = 0; i < kr.Length; i++)
-                    if (kr[i]) p.Pagina(16 + i, heding, basio, krdatas[i]);
+                bool[] klm = { CKBAnejoK, CKBAnejoL, CKBAnejoM };
+                string[][] klmdatas = { Kdatas, Ldatas, Mdatas };
+                for (int i = 0; i < klm.Length; i++)
+                    if (klm[i]) p.Pagina(16 + i, heding, basio, klmdatas[i]);
                 Rectangle vertical = p.reader.GetPageSize(49);
                 if (CKBAnejoN) anejoNN(heding, p.document, p.cb, ef, p.writer, p.reader, 0, p.reader, vertical.Width, vertical);
                 if (CKBAnejoO)

@@ -54,8 +54,8 @@ namespace GarveMex
                 pdfc.ShowTextAligned(0, ef.EFFechaHoradeRadicacion, mx, my, 0);
                 my -= paso;
                 // The credit to refund, as the XML sends it, blank when zero.
-                long tlon = cu.tranformacadealong(ef.C65antidadaReintBruto);
-                pdfc.ShowTextAligned(0, tlon == 0 ? "" : tlon.ToString(), mx, my, 0);
+                long credito = cu.tranformacadealong(ef.C65antidadaReintBruto);
+                pdfc.ShowTextAligned(0, credito == 0 ? "" : credito.ToString(), mx, my, 0);
                 my -= paso;
                 // ComoReintegra 2 marks the upper box, 1 the box 9 points lower, as on the return receipt.
                 if (ef.ComoReintegra == 2) pdfc.ShowTextAligned(0, "X", mx, my, 0);

@@ -12,19 +12,16 @@ namespace GarveMex
     {
         const string plantillacorp = "GarveMex.clasescorp.corpor.PlanillaCorp.pdf";
 
-        bool cksor, cksor2, cks3p, cks4p;
-        string[] varbp2 = new string[100];
-
         /// <summary>Page 1 of the return (DataS).</summary>
-        public bool CKBOSor { get { return cksor; } set { cksor = value; } }
+        public bool CKBOSor { get; set; }
         /// <summary>Page 2 of the return (DataCorpPag2).</summary>
-        public bool CKBOSor2 { get { return cksor2; } set { cksor2 = value; } }
+        public bool CKBOSor2 { get; set; }
         /// <summary>Page 3 of the return (DataS32 and datas32).</summary>
-        public bool CKBOS3 { get { return cks3p; } set { cks3p = value; } }
+        public bool CKBOS3 { get; set; }
         /// <summary>Page 4 of the return (DataS4).</summary>
-        public bool CKBOS4 { get { return cks4p; } set { cks4p = value; } }
+        public bool CKBOS4 { get; set; }
         /// <summary>Page 2 of Anejo B, printed with CKBOBP2.</summary>
-        public string[] DataBp2 { get { return varbp2; } set { varbp2 = value; } }
+        public string[] DataBp2 { get; set; } = new string[100];
 
         public bool FomaCorpPagina1(string[] heding, int tIp)
         {

@@ -1,4 +1,4 @@
-// The designer part of Formhacienda, which the first commit lacks: the controls its code reads and
+// The designer part of Formhacienda: the controls its code reads and
 // writes (textBox70 to textBox179, checkBox19 to checkBox57, comboBox7 to comboBox9, label1,
 // linkLabel14), the client it works on (Clientid, Servidor), the record store (c, dt), callheading,
 // and the wiring that runs its two jobs: Load reads the client's Saletax3 record into the controls

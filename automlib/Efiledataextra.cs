@@ -30,11 +30,11 @@ namespace automlib
             get { return valff; }
             set { valff = value; }
         }
-        private string valboo;
+        private string pdfgenerado;
         public string pdf_generado
         {
-            get { return valboo; }
-            set { valboo = value; }
+            get { return pdfgenerado; }
+            set { pdfgenerado = value; }
         }
         private string clien = "";
         public string Clientid
@@ -159,11 +159,11 @@ namespace automlib
             get { return mmm11; }
             set { mmm11 = value; }
         }
-        private string c3p0 = "";
+        private string direciongenerarpdf = "";
         public string Direcion_Generar_pdf
         {
-            get { return c3p0; }
-            set { c3p0 = value; }
+            get { return direciongenerarpdf; }
+            set { direciongenerarpdf = value; }
         }
 
         private string valbool81 = "";

@@ -75,29 +75,29 @@ namespace Garmebex
 		/// These three strings become the SoftwareId, DocumentId and SoftwareVersion attributes. If
 		/// left at their empty defaults, they are still written, as empty attribute values.
 		/// </summary>
-		private string marbcolp="";
+		private string softwareidm="";
 		public string TSoftwareIdm
 		{
 			get
-			{return marbcolp;}
+			{return softwareidm;}
 			set
-			{marbcolp= value;}
+			{softwareidm= value;}
 		}
-		private string macolp="";
+		private string formversion="";
 		public string TFormVersion
 		{
 			get
-			{return macolp;}
+			{return formversion;}
 			set
-			{macolp= value;}
+			{formversion= value;}
 		}
-		private string macolpx="";
+		private string softwareversion="";
 		public string TSoftwareVersion
 		{
 			get
-			{return macolpx;}
+			{return softwareversion;}
 			set
-			{macolpx= value;}
+			{softwareversion= value;}
 		}
 
 		public bool Prueva

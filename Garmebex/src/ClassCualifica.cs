@@ -17,7 +17,7 @@ namespace Garmebex
         private bool valbool;
         private bool valbool1;
         private bool valff;
-        private string valboo;
+        private string pdfgenerado;
         private string servr = "";
         private string clien = "";
 
@@ -42,7 +42,7 @@ namespace Garmebex
         private System.Collections.Generic.List<string> eeusp45 = new List<string>();
 
         private string servr234 = "";
-        private string macolp = "";
+        private string formversion = "";
 
         public ClassCualifica()
         {
@@ -108,10 +108,10 @@ namespace Garmebex
 
         public string pdf_generado
         {
-            get { return valboo; }
+            get { return pdfgenerado; }
             set
             {
-                valboo = value;
+                pdfgenerado = value;
             }
         }
         public string Clientid
@@ -225,10 +225,10 @@ namespace Garmebex
 
         public string TFormVersion
         {
-            get { return macolp; }
+            get { return formversion; }
             set
             {
-                macolp = value;
+                formversion = value;
             }
         }
 

@@ -20,7 +20,7 @@ namespace Garmebex
         private bool valbool1 = false;
 
         private bool valff = false;
-        private string valboo;
+        private string pdfgenerado;
 
         private bool razondenoifile = false;
         private bool razondenoifilem = false;
@@ -81,8 +81,8 @@ namespace Garmebex
         }
         public string pdf_generado
         {
-            get { return valboo; }
-            set { valboo = value; }
+            get { return pdfgenerado; }
+            set { pdfgenerado = value; }
         }
 
         public string Clientid
@@ -171,11 +171,11 @@ namespace Garmebex
             get { return servr234; }
             set { servr234 = value; }
         }
-        String macolp = "";
+        String formversion = "";
         public String TFormVersion
         {
-            get { return macolp; }
-            set { macolp = value; }
+            get { return formversion; }
+            set { formversion = value; }
         }
     
         public bool nesesitaestado

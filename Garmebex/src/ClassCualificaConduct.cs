@@ -106,11 +106,11 @@ namespace Garmebex
             get { return valff; }
             set { valff = value; }
         }
-        private string valboo;
+        private string pdfgenerado;
         public string pdf_generado
         {
-            get { return valboo; }
-            set { valboo = value; }
+            get { return pdfgenerado; }
+            set { pdfgenerado = value; }
         }
         private string clien = "";
         public string Clientid
@@ -222,14 +222,14 @@ namespace Garmebex
             get { return servr234; }
             set { servr234 = value; }
         }
-        private string macolp = "";
+        private string formversion = "";
         /// <summary>
         /// Copied to the trial exporter's TFormVersion just before Guarda_condu runs.
         /// </summary>
         public string TFormVersion
         {
-            get { return macolp; }
-            set { macolp = value; }
+            get { return formversion; }
+            set { formversion = value; }
         }
         /// <summary>
         /// Returns true only when every rule passes and the trial export reports no errors.

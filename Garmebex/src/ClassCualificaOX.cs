@@ -17,7 +17,7 @@ namespace Garmebex
         private bool valbool;
         private bool valbool1;
         private bool valff;
-        private string valboo;
+        private string pdfgenerado;
         private string clien = "";
         private Cautom c = new Cautom();
         private Clasedata dt = new Clasedata();
@@ -53,7 +53,7 @@ namespace Garmebex
         /// </summary>
         private System.Collections.Generic.List<string> eeusp45 = new System.Collections.Generic.List<string>();
         private string servr234 = "";
-        private string macolp = "";
+        private string formversion = "";
 
         /// <summary>
         /// Constructor 
@@ -155,11 +155,11 @@ namespace Garmebex
         {
             get
             {
-                return valboo;
+                return pdfgenerado;
             }
             set
             {
-                valboo = value;
+                pdfgenerado = value;
             }
         }
         /// <summary>
@@ -339,11 +339,11 @@ namespace Garmebex
         {
             get
             {
-                return macolp;
+                return formversion;
             }
             set
             {
-                macolp = value;
+                formversion = value;
             }
         }
        

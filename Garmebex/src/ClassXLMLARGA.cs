@@ -78,10 +78,10 @@ namespace Garmebex{
          /// These four fields back, in order, TSoftwareIdm, TFormVersion, TipopreparadorEsp1ind2
          /// and TSoftwareVersion; each starts empty until a caller sets it.
          /// </summary>
-         string marbcolp = "";
-         string macolp = "";
+         string softwareidm = "";
+         string formversion = "";
          string tmacolp = "";
-         string macolpx = "";
+         string softwareversion = "";
         
          /// <summary>
          /// Plain pass-through to tipoplanilla with no range check, so an unsupported form type is
@@ -486,17 +486,17 @@ namespace Garmebex{
            }
        }
        /// <summary>
-       /// Reads and writes marbcolp, the software identifier written into the filing file.
+       /// Reads and writes softwareidm, the software identifier written into the filing file.
        /// </summary>
        public string TSoftwareIdm
        {
            get
            {
-               return marbcolp;
+               return softwareidm;
            }
            set
            {
-               marbcolp = value;
+               softwareidm = value;
            }
 
        }
@@ -504,11 +504,11 @@ namespace Garmebex{
        {
            get
            {
-               return macolp;
+               return formversion;
            }
            set
            {
-               macolp = value;
+               formversion = value;
            }
 
        }
@@ -528,18 +528,18 @@ namespace Garmebex{
 
        }
        /// <summary>
-       /// Reads and writes macolpx, the software version, which is kept separate from the form
+       /// Reads and writes softwareversion, the software version, which is kept separate from the form
        /// version in TFormVersion.
        /// </summary>
        public string TSoftwareVersion
        {
            get
            {
-               return macolpx;
+               return softwareversion;
            }
            set
            {
-               macolpx = value;
+               softwareversion = value;
            }
 
        } 

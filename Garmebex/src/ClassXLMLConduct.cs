@@ -54,14 +54,14 @@ namespace Garmebex {
         private string mmm1 = "Yes";
 
 
-        private string marbcolp = ""; // APLICACIÓN QUE GENERÓ EL FORMATO
+        private string softwareidm = ""; // APLICACIÓN QUE GENERÓ EL FORMATO
         private string demk19 = ""; // DIRECCIÓN IP DE LA MÁQUINA DONDE SE HA CONSTRUIDO O MODIFICADO EL FORMATO
-        private string macolp = ""; // VERSIÓN DEL APLICATIVO QUE GENERÓ EL ARCHIVO
+        private string formversion = ""; // VERSIÓN DEL APLICATIVO QUE GENERÓ EL ARCHIVO
         private string tmacolp = "";
         private string tmacolpXX = "";
         private string tmacolpXXf = "";
         private string tmacolpppkq5m = "";
-        private string macolpx = "";
+        private string softwareversion = "";
 
         public int TipoPlanilla { get { return tipoplanilla; } set { tipoplanilla = value; } }
         public string Servidor { get { return servr; } set { servr = value; } }
@@ -103,9 +103,9 @@ namespace Garmebex {
         public bool Prueva { get { return lla18pru; } set { lla18pru = value; } }
         public string Verciongratis { get { return mmm1; } set { mmm1 = value; } }
 
-        public string TSoftwareIdm { get { return marbcolp; } set { marbcolp = value; } }
+        public string TSoftwareIdm { get { return softwareidm; } set { softwareidm = value; } }
         public string ipsdresss { get { return demk19; } set { demk19 = value; } }
-        public string TFormVersion { get { return macolp; } set { macolp = value; } }
+        public string TFormVersion { get { return formversion; } set { formversion = value; } }
         public string TipopreparadorEsp1ind2 { get { return tmacolp; } set { tmacolp = value; } }
 
         public string IBA { get { return tmacolpXX; } set { tmacolpXX = value; } }
@@ -116,7 +116,7 @@ namespace Garmebex {
         /// The filing date and time is held as plain text, and this class enforces no format on it.
         /// </summary>
         public string EFFechaHoradeRadicacion { get { return tmacolpppkq5m; } set { tmacolpppkq5m = value; } }
-        public string TSoftwareVersion { get { return macolpx; } set { macolpx = value; } }
+        public string TSoftwareVersion { get { return softwareversion; } set { softwareversion = value; } }
 
         /// <summary>
         /// Collected error messages are kept in one public field rather than a property, so callers

@@ -61,14 +61,14 @@ namespace Garmebex
 
         private string mmm1 = "Yes";
 
-        private string marbcolp = "";
+        private string softwareidm = "";
         private string demk19 = "";
-        private string macolp = "";
+        private string formversion = "";
         private string tmacolp = "";
         private string tmacolpXX = "";
         private string tmacolpXXf = "";
         private string tmacolpppkq5m = "";
-        private string macolpx = "";
+        private string softwareversion = "";
        
       
 
@@ -477,11 +477,11 @@ namespace Garmebex
          {
              get
              {
-                 return marbcolp;
+                 return softwareidm;
              }
              set
              {
-                 marbcolp = value;
+                 softwareidm = value;
 
              }
          }
@@ -502,11 +502,11 @@ namespace Garmebex
          {
              get
              {
-                 return macolp;
+                 return formversion;
              }
              set
              {
-                 macolp = value;
+                 formversion = value;
 
              }
          }
@@ -568,11 +568,11 @@ namespace Garmebex
          {
              get
              {
-                 return macolpx;
+                 return softwareversion;
              }
              set
              {
-                 macolpx = value;
+                 softwareversion = value;
 
              }
          }

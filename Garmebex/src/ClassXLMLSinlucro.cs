@@ -31,13 +31,13 @@ namespace Garmebex {
 		/// </summary>
 		private string mmm1="Yes";
 		public string Verciongratis { get { return mmm1; } set { mmm1 = value; } }
-		private string marbcolp="";
-		public string TSoftwareIdm { get { return marbcolp; } set { marbcolp = value; } }
+		private string softwareidm="";
+		public string TSoftwareIdm { get { return softwareidm; } set { softwareidm = value; } }
 
 		private string demk19="";
 		public string ipsdresss { get { return demk19; } set { demk19 = value; } }
-		private string macolp = "";
-		public string TFormVersion { get { return macolp; } set { macolp = value; } }
+		private string formversion = "";
+		public string TFormVersion { get { return formversion; } set { formversion = value; } }
 		private string tmacolp = "";
 		public string TipopreparadorEsp1ind2 { get { return tmacolp; } set { tmacolp = value; } }
 		
@@ -47,8 +47,8 @@ namespace Garmebex {
 		private string tmacolpppkq5m = "";
 		public string EFFechaHoradeRadicacion { get { return tmacolpppkq5m; } set { tmacolpppkq5m = value; } }
 
-		private string macolpx = "";
-		public string TSoftwareVersion { get { return macolpx; } set { macolpx = value; } }
+		private string softwareversion = "";
+		public string TSoftwareVersion { get { return softwareversion; } set { softwareversion = value; } }
 		
 		/// <summary>
 		/// Untyped and public, so any object can be added, and every caller appends to this one

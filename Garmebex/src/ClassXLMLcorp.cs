@@ -58,14 +58,14 @@ namespace Garmebex
         /// </summary>
         string mmm1 = "Yes";
 
-        string marbcolp = "";
-        string macolp = "";
+        string softwareidm = "";
+        string formversion = "";
         string tmacolp = "";
         string tmacolpXX = "";
         string tmacolpXXf = "";
         string tmacolpppkq5m = "";
         string demk19 = "";
-        string macolpx = "";
+        string softwareversion = "";
 
         /// <summary>
         /// This is a public field, not a property, so callers read and replace the error list
@@ -138,10 +138,10 @@ namespace Garmebex
 
         public string Verciongratis { get { return mmm1; } set { mmm1 = value; } }
 
-        public string TSoftwareIdm { get { return marbcolp; } set { marbcolp = value; } }
-        public string TFormVersion { get { return macolp; }
+        public string TSoftwareIdm { get { return softwareidm; } set { softwareidm = value; } }
+        public string TFormVersion { get { return formversion; }
             set { 
-                macolp = value;
+                formversion = value;
             } 
         }
         public string TipopreparadorEsp1ind2 { get { return tmacolp; } set { tmacolp = value; } }
@@ -152,7 +152,7 @@ namespace Garmebex
         /// </summary>
         public string EFFechaHoradeRadicacion { get { return tmacolpppkq5m; } set { tmacolpppkq5m = value; } }
         public string ipsdresss { get { return demk19; } set { demk19 = value; } }
-        public string TSoftwareVersion { get { return macolpx; } set { macolpx = value; } }
+        public string TSoftwareVersion { get { return softwareversion; } set { softwareversion = value; } }
 
         /// <summary>
         /// Writes the corporation return to achivoaguardar: the root with the software settings,

@@ -48,12 +48,12 @@ namespace Garmebex
         /// empty elements or attributes. valbool82 further down is the only string field left at
         /// null.
         /// </summary>
-        private string macolp = "";
-        private string macolpx = "";
+        private string formversion = "";
+        private string softwareversion = "";
         private Cautom c = new Cautom();
         private Classfechas1 fc = new Classfechas1();
         private string m65mmm3 = "";
-        private string marbcolp = "";
+        private string softwareidm = "";
         private string marf = "";
         private string marf1 = "";
         private string marfhh = "";
@@ -3329,11 +3329,11 @@ namespace Garmebex
         {
             get
             {
-                return this.marbcolp;
+                return this.softwareidm;
             }
             set
             {
-                this.marbcolp = value;
+                this.softwareidm = value;
             }
         }
 
@@ -3344,11 +3344,11 @@ namespace Garmebex
         {
             get
             {
-                return this.macolp;
+                return this.formversion;
             }
             set
             {
-                this.macolp = value;
+                this.formversion = value;
             }
         }
 
@@ -3359,11 +3359,11 @@ namespace Garmebex
         {
             get
             {
-                return this.macolpx;
+                return this.softwareversion;
             }
             set
             {
-                this.macolpx = value;
+                this.softwareversion = value;
             }
         }
 

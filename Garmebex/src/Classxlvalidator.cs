@@ -22,9 +22,9 @@ namespace Garmebex
 	private automlib.Classfechas1 fc = new automlib.Classfechas1();
 	private automlib.Cautom c = new automlib.Cautom();
 	private string mmm1 = "Yes";
-	private string marbcolp = "";
-	private string macolp = "";
-	private string macolpx = "";
+	private string softwareidm = "";
+	private string formversion = "";
+	private string softwareversion = "";
 	public string ErrorMessage = "";
 	public string ErrorMessage1 = "";
 	public Classxlvalidator()
@@ -82,11 +82,11 @@ namespace Garmebex
 	{
 		get
 		{
-			return marbcolp;
+			return softwareidm;
 		}
 		set
 		{
-			marbcolp = value;
+			softwareidm = value;
 		}
 	}
 
@@ -94,11 +94,11 @@ namespace Garmebex
 	{
 		get
 		{
-			return macolp;
+			return formversion;
 		}
 		set
 		{
-			macolp = value;
+			formversion = value;
 		}
 	}
 
@@ -106,11 +106,11 @@ namespace Garmebex
 	{
 		get
 		{
-			return macolpx;
+			return softwareversion;
 		}
 		set
 		{
-			macolpx = value;
+			softwareversion = value;
 		}
 	}
 

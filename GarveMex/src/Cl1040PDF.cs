@@ -8,7 +8,7 @@ namespace GarveMex
     public class Cl1040PDF
     {
         bool valbool;
-        string valboo, c3p0;
+        string pdfgenerado, direciongenerarpdf;
         automlib.Clasedata dt = new automlib.Clasedata();
         string servr = "";
         bool valff;
@@ -21,13 +21,13 @@ namespace GarveMex
         }
         public string pdf_generado
         {
-            get { return valboo; }
-            set { this.valboo = value; }
+            get { return pdfgenerado; }
+            set { this.pdfgenerado = value; }
         }
         public string Direcion_Generar_pdf
         {
-            get { return c3p0; }
-            set { this.c3p0 = value; }
+            get { return direciongenerarpdf; }
+            set { this.direciongenerarpdf = value; }
         }
         public string Servidor
         {

@@ -30,23 +30,23 @@ namespace GarveMex
         }
         
         //pdfs
-        private  string valboo;
+        private  string pdfgenerado;
         /// <summary>
         /// The text field behind pdf_generado has no initializer, so it reads as null, not an empty
         /// string, until something is assigned; the same holds for Direcion_Generar_pdf.
         /// </summary>
         public string pdf_generado
         {
-            get { return valboo; }
-            set { valboo = value; }
+            get { return pdfgenerado; }
+            set { pdfgenerado = value; }
         }
 
         //Direcion_Generar_pdf
-        private  string c3p0;
+        private  string direciongenerarpdf;
         public string Direcion_Generar_pdf
         {
-            get { return c3p0; }
-            set { c3p0 = value; }
+            get { return direciongenerarpdf; }
+            set { direciongenerarpdf = value; }
         }
 
 

@@ -16,11 +16,11 @@ namespace GarveMex
         bool valff;
         string clien = "";
          /// <summary>
-         /// valboo has no initializer, so pdf_generado returns null until something assigns it.
+         /// pdfgenerado has no initializer, so pdf_generado returns null until something assigns it.
          /// Servidor, Clientid, Ano and Direcion_Generar_pdf start as empty strings instead, so a
          /// caller checking for "not set" has to treat null and "" separately.
          /// </summary>
-         string valboo;
+         string pdfgenerado;
         bool ck1;
         bool ck2;
         bool ck3;
@@ -99,7 +99,7 @@ namespace GarveMex
         /// false like the other flags.
         /// </summary>
         public bool basio;
-        string c3p0 = "";
+        string direciongenerarpdf = "";
         /// <summary>
         /// The constructor body is empty. The 100-slot arrays, the empty strings and the three
         /// automlib objects already exist from the field initializers before it runs.
@@ -135,17 +135,17 @@ namespace GarveMex
         }
        
         /// <summary>
-        /// Reads null before the first assignment, not "". See the note on valboo.
+        /// Reads null before the first assignment, not "". See the note on pdfgenerado.
         /// </summary>
         public string pdf_generado
         {
-            get { return valboo; }
-            set { valboo = value; }
+            get { return pdfgenerado; }
+            set { pdfgenerado = value; }
         }
         public string Direcion_Generar_pdf
         {
-            get { return c3p0; }
-            set { c3p0 = value; }
+            get { return direciongenerarpdf; }
+            set { direciongenerarpdf = value; }
         }
         /// <summary>
         /// Like every array property here, this setter keeps the caller's reference rather than a

@@ -25,8 +25,8 @@ namespace GarveMex
         string valbool82;
         string servr = "";
         string clien= "";
-        string valboo;
-        string c3p0="";
+        string pdfgenerado;
+        string direciongenerarpdf="";
         bool valbool85 = false;
         /// <summary>
         /// Only its SetupyConfig value is read. Both methods hand it to BinRecordLectorI to load
@@ -100,8 +100,8 @@ namespace GarveMex
         /// </summary>
         public string pdf_generado
         {
-            get { return valboo; }
-            set { valboo = value; }
+            get { return pdfgenerado; }
+            set { pdfgenerado = value; }
         }
 
         /// <summary>
@@ -110,8 +110,8 @@ namespace GarveMex
         /// </summary>
         public string Direcion_Generar_pdf
         {
-            get { return c3p0; }
-            set { c3p0 = value; }
+            get { return direciongenerarpdf; }
+            set { direciongenerarpdf = value; }
         }
 
 

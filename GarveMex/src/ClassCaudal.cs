@@ -64,13 +64,13 @@ namespace GarveMex
         /// Written by each fill method to the full output path before the file is created, so after
         /// a call it holds that path even when the method later failed and returned false.
         /// </summary>
-        string valboo;
+        string pdfgenerado;
         /// <summary>
         /// Output folder. It is joined to the file name by plain concatenation, so it must end with
         /// its own separator: "salida\" gives salida\Caudala.pdf, while "salida" gives
         /// salidaCaudala.pdf in the parent folder.
         /// </summary>
-        string c3p0 = "";
+        string direciongenerarpdf = "";
         
         /// <summary>
         /// Backing array of Datacc. The default holds ten null entries; caudalrelicLargaB reads it
@@ -157,13 +157,13 @@ namespace GarveMex
         /// </summary>
         public string pdf_generado
         {
-            get { return valboo; }
-            set { valboo = value; }
+            get { return pdfgenerado; }
+            set { pdfgenerado = value; }
         }
         public string Direcion_Generar_pdf
         {
-            get { return c3p0; }
-            set { c3p0 = value; }
+            get { return direciongenerarpdf; }
+            set { direciongenerarpdf = value; }
         }
         
         /// <summary>

@@ -10,13 +10,13 @@ namespace GarveMex
     {
         private bool valbool;
         private bool valff;
-        private string valboo;
+        private string pdfgenerado;
         private int tipoplanilla;
         /// <summary>
         /// Each instance creates its own Clasedata.
         /// </summary>
         private Clasedata dt = new Clasedata();
-        private string c3p0 = "";
+        private string direciongenerarpdf = "";
         private string servr = "";
         private string[] ncis;
         /// <summary>
@@ -32,8 +32,8 @@ namespace GarveMex
         private bool valffFhk = true;
         public bool datasalidasyactivado { get => valbool; set => valbool = value; }
         public bool Vercionestudiantyl { get => valff; set => valff = value; }
-        public string pdf_generado { get => valboo; set => valboo = value; }
-        public string Direcion_Generar_pdf { get => c3p0; set => c3p0 = value; }
+        public string pdf_generado { get => pdfgenerado; set => pdfgenerado = value; }
+        public string Direcion_Generar_pdf { get => direciongenerarpdf; set => direciongenerarpdf = value; }
         public int TipoPlanilla { get => tipoplanilla; set => tipoplanilla = value; }
         public string Servidor { get => servr; set => servr = value; }
         public string[] DataTopr { get => ncis; set => ncis = value; }

@@ -20,7 +20,7 @@ namespace GarveMex
         /// Unlike the other strings, this field has no initializer, so pdf_generado returns null
         /// until it is set.
         /// </summary>
-        string valboo;
+        string pdfgenerado;
 
         bool valffF;
         int tipoplanilla;
@@ -29,7 +29,7 @@ namespace GarveMex
         /// This field starts as an empty string, as do servr and ano, so their properties never
         /// return null before they are assigned.
         /// </summary>
-        string c3p0 = "";
+        string direciongenerarpdf = "";
         string servr = "";
 
         /// <summary>
@@ -71,17 +71,17 @@ namespace GarveMex
         public string pdf_generado
         {
             get
-            { return valboo; }
+            { return pdfgenerado; }
             set
-            { this.valboo = value; }
+            { this.pdfgenerado = value; }
         }
 
         public string Direcion_Generar_pdf
         {
             get
-            { return c3p0; }
+            { return direciongenerarpdf; }
             set
-            { this.c3p0 = value; }
+            { this.direciongenerarpdf = value; }
 
         }
 

@@ -8,20 +8,20 @@ namespace GarveMex
 public partial class ClassCrimpdf
 {
 	bool valbool,valff;
-	string valboo;
+	string pdfgenerado;
     int tipoplanilla;
 
     string[] ncis ;
 	automlib.Clasedata dt=new automlib.Clasedata (); 
-	string c3p0="",servr="";
+	string direciongenerarpdf="",servr="";
 	public ClassCrimpdf ()
 	{ 
 		
 	}
 	public bool datasalidasyactivado {get {return valbool; } set {valbool=value ;}}
 	public bool Vercionestudiantyl {get {return valff; } set {valff=value ;}}
-	public string pdf_generado {get {return valboo; } set {valboo=value ;}}
-	public string Direcion_Generar_pdf {get {return c3p0; } set {c3p0=value ;}}
+	public string pdf_generado {get {return pdfgenerado; } set {pdfgenerado=value ;}}
+	public string Direcion_Generar_pdf {get {return direciongenerarpdf; } set {direciongenerarpdf=value ;}}
     public int TipoPlanilla {get {return tipoplanilla; } set {tipoplanilla=value ;}}
 	public string Servidor {get {return servr; } set {servr=value ;}}
     public string[] DataTopr { get { return ncis; } set { ncis = value; } }    

@@ -21,10 +21,10 @@ namespace GarveMex
     {
         private bool valbool;
         private bool valff = false;
-        private string valboo=null;
+        private string pdfgenerado=null;
         private int tipoplanilla;
         private string[] ncis;
-        private string c3p0 = "";
+        private string direciongenerarpdf = "";
         private string servr = "";
         public ClassCrimpdf2()
           {
@@ -70,11 +70,11 @@ namespace GarveMex
         {
             set
             {
-                valboo = value;
+                pdfgenerado = value;
             }
             get
             {
-                return valboo;
+                return pdfgenerado;
             }
         }
         /// <summary>
@@ -86,11 +86,11 @@ namespace GarveMex
         {
             set
             {
-                c3p0 = value;
+                direciongenerarpdf = value;
             }
             get
             {
-                return c3p0;
+                return direciongenerarpdf;
             }
         }
         /// <summary>

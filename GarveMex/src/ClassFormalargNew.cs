@@ -234,7 +234,7 @@ namespace GarveMex
         /// Also starts null, so pdf_generado is null, not "", on a fresh instance; a test for an
         /// empty value has to cover both cases.
         /// </summary>
-        private string valboo;
+        private string pdfgenerado;
         /// <summary>
         /// valff backs Vercionestudiantyl and valff92 backs Borrador; both start false.
         /// </summary>
@@ -331,7 +331,7 @@ namespace GarveMex
         /// <summary>
         /// Backs Direcion_Generar_pdf and starts as "", not null.
         /// </summary>
-        private string c3p0 = "";
+        private string direciongenerarpdf = "";
         /// <summary>
         /// dt and fc are likewise created per instance at construction.
         /// </summary>
@@ -423,8 +423,8 @@ namespace GarveMex
 
         public string pdf_generado
         {
-            get { return this.valboo; }
-            set { this.valboo = value; }
+            get { return this.pdfgenerado; }
+            set { this.pdfgenerado = value; }
         }
 
         /// <summary>
@@ -433,8 +433,8 @@ namespace GarveMex
         /// </summary>
         public string Direcion_Generar_pdf
         {
-            get { return this.c3p0; }
-            set { this.c3p0 = value; }
+            get { return this.direciongenerarpdf; }
+            set { this.direciongenerarpdf = value; }
         }
         /// <summary>
         /// Getter returns the live 150-slot array and setter replaces it whole. For example, after

@@ -10,11 +10,11 @@ namespace GarveMex {
         private bool valff = false;
         private string servr = "";
         private string clien = "";
-        private string c3p0 = "";
+        private string direciongenerarpdf = "";
         private int valbool80 = 0;
         private automlib.Clasedata dt = new automlib.Clasedata();
         private string valbool89 = "";
-        private string valboo = "";
+        private string pdfgenerado = "";
         private string mensag = "";
         private string mensag2 = "";
         private string mensag3 = "";
@@ -53,13 +53,13 @@ namespace GarveMex {
             set { clien = value; }
         }
         public string pdf_generado {
-            get { return valboo; }
-            set { valboo = value; }
+            get { return pdfgenerado; }
+            set { pdfgenerado = value; }
         }
 
         public string Direcion_Generar_pdf {
-            get { return c3p0; }
-            set { c3p0 = value; }
+            get { return direciongenerarpdf; }
+            set { direciongenerarpdf = value; }
         }
         public string Mensage {
             get { return mensag; }

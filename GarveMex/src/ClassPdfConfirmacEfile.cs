@@ -31,7 +31,7 @@ namespace GarveMex
         Classfechas1 fc = new Classfechas1();
         string servr = "";
         string clien = "";
-        string c3p0 = "";
+        string direciongenerarpdf = "";
         /// <summary>
         /// Supplies the record keys (AnejDETA12, DSP, AnejoCR65) that are appended to Clientid when
         /// stored records are read.
@@ -90,16 +90,16 @@ namespace GarveMex
 
             set { clien = value; }
         }
-        private string valboo;
+        private string pdfgenerado;
         /// <summary>
         /// Full path of the last PDF written. It is assigned before the file is created, so it is
         /// already set even when generation fails later.
         /// </summary>
         public string pdf_generado
         {
-            get { return valboo; }
+            get { return pdfgenerado; }
 
-            set { valboo = value; }
+            set { pdfgenerado = value; }
         }
         /// <summary>
         /// Directory prefix for output files. File names are appended with no separator, so the
@@ -107,9 +107,9 @@ namespace GarveMex
         /// </summary>
         public string Direcion_Generar_pdf
         {
-            get { return c3p0; }
+            get { return direciongenerarpdf; }
 
-            set { c3p0 = value; }
+            set { direciongenerarpdf = value; }
         }
         /// <summary>
         /// Writes the confirmation sheet. heding must hold at least 60 entries because indexes up

@@ -64,12 +64,12 @@ namespace GarveMex
             set { valff = value; }
         }
 
-        string valboo ;
+        string pdfgenerado ;
 
         public string pdf_generado
         {
-            get { return valboo; }
-            set { valboo = value; }
+            get { return pdfgenerado; }
+            set { pdfgenerado = value; }
         }
 
         public string Servidor

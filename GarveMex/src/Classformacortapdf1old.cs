@@ -30,11 +30,11 @@ namespace GarveMex
 		/// There is no initializer, so pdf_generado returns null until assigned, unlike Clientid,
 		/// Direcion_Generar_pdf and Servidor, which start as empty strings.
 		/// </summary>
-		private string valboo;
+		private string pdfgenerado;
 		public string pdf_generado
 		{
-		  get { return valboo;}
-		  set { valboo = value;}
+		  get { return pdfgenerado;}
+		  set { pdfgenerado = value;}
 		}
 
         private string clien = "";
@@ -51,11 +51,11 @@ namespace GarveMex
         private automlib.Cautom c = new automlib.Cautom();
         private automlib.Clasedata dt = new automlib.Clasedata();
 
-        private string c3p0 = "";
+        private string direciongenerarpdf = "";
         public string Direcion_Generar_pdf
         {
-            get { return c3p0; }
-            set { c3p0 = value; }
+            get { return direciongenerarpdf; }
+            set { direciongenerarpdf = value; }
         }
 
         private string servr = "";

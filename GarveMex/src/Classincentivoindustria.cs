@@ -18,9 +18,9 @@ namespace GarveMex
         /// </summary>
         string valbool81;
         string valbool82;
-        string valboo;
+        string pdfgenerado;
         bool valbool85;
-        string c3p0 = "";
+        string direciongenerarpdf = "";
         bool eee;
         bool cks12;
         bool cks11;
@@ -121,8 +121,8 @@ namespace GarveMex
 
         public string pdf_generado
         {
-            get { return valboo; }
-            set { valboo = value; }
+            get { return pdfgenerado; }
+            set { pdfgenerado = value; }
         }
         /// <summary>
         /// The path is returned exactly as stored. It starts empty, and no check for an existing
@@ -130,8 +130,8 @@ namespace GarveMex
         /// </summary>
         public string Direcion_Generar_pdf
         {
-            get { return c3p0; }
-            set { c3p0 = value; }
+            get { return direciongenerarpdf; }
+            set { direciongenerarpdf = value; }
         }
 
         public bool EfileConfirmado

@@ -16,10 +16,10 @@ namespace GarveMex
     {
         bool valbool;
         bool valff;
-        string valboo;
+        string pdfgenerado;
         bool valbool80;
         int tipoplanilla = 0;
-        string c3p0 = "";
+        string direciongenerarpdf = "";
         string ano = "";
         automlib.Clasedata dt = new automlib.Clasedata();
         automlib.Cautom c = new automlib.Cautom();
@@ -53,8 +53,8 @@ namespace GarveMex
         /// </summary>
         public string pdf_generado
         {
-            get { return valboo; }
-            set { valboo = value; }
+            get { return pdfgenerado; }
+            set { pdfgenerado = value; }
         }
         /// <summary>
         /// The file name is appended directly to this prefix, so it must end with a path separator
@@ -62,8 +62,8 @@ namespace GarveMex
         /// </summary>
         public string Direcion_Generar_pdf
         {
-            get { return c3p0; }
-            set { c3p0 = value; }
+            get { return direciongenerarpdf; }
+            set { direciongenerarpdf = value; }
         }
         public bool EfileConfirmado
         {

@@ -7,13 +7,13 @@ namespace GarveMex
     public partial class ClasspdfFormalargaind
     {
         /// <summary>
-        /// This class only stores values and checks none of them. servr, clien and c3p0 start as
-        /// empty strings, while valbool81, valbool82, valbool89 and valboo start as null. A reader
+        /// This class only stores values and checks none of them. servr, clien and direciongenerarpdf start as
+        /// empty strings, while valbool81, valbool82, valbool89 and pdfgenerado start as null. A reader
         /// testing for "no value" must allow for both.
         /// </summary>
         private string servr = "";
         private string clien = "";
-        private string c3p0 = "";
+        private string direciongenerarpdf = "";
         /// <summary>
         /// Every bool field defaults to false, so each checkbox and flag reads as unchecked until a
         /// caller sets it.
@@ -24,7 +24,7 @@ namespace GarveMex
         private string valbool81;
         private string valbool82;
         private string valbool89;
-        private string valboo;
+        private string pdfgenerado;
         private bool valbool85;
         private bool ck25;
         private bool ck27;
@@ -138,13 +138,13 @@ namespace GarveMex
 
         public string Clientid { get { return clien; } set { clien = value; } }
 
-        public string pdf_generado { get { return valboo; } set { valboo = value; } }
+        public string pdf_generado { get { return pdfgenerado; } set { pdfgenerado = value; } }
 
         /// <summary>
         /// Any string, including empty or null, is kept as given. A path that cannot be written to
         /// goes unnoticed here.
         /// </summary>
-        public string Direcion_Generar_pdf { get { return c3p0; } set { c3p0 = value; } }
+        public string Direcion_Generar_pdf { get { return direciongenerarpdf; } set { direciongenerarpdf = value; } }
 
         /// <summary>
         /// SucsefulEile2008 is separate from EfileConfirmado, and nothing here keeps the two in

@@ -12,8 +12,8 @@ namespace GarveMex
        private Clasedata dt = new Clasedata();
         private bool valbool;
         private bool valff;
-        private string valboo;
-        private string c3p0;
+        private string pdfgenerado;
+        private string direciongenerarpdf;
         /// <summary>
         /// Servidor, Ano and Clientid start as empty strings rather than null. pdf_generado and
         /// Direcion_Generar_pdf start null because their fields have no initializer. Any setter
@@ -190,11 +190,11 @@ namespace GarveMex
         }
         public string pdf_generado
         {
-            get { return valboo; } set { valboo = value; }
+            get { return pdfgenerado; } set { pdfgenerado = value; }
         }
         public string Direcion_Generar_pdf
         {
-            get { return c3p0; } set { c3p0 = value; }
+            get { return direciongenerarpdf; } set { direciongenerarpdf = value; }
         }
         public string Servidor { get { return servr; } set { servr = value; } }
         public string Ano { get { return ano; } set { ano = value; } }

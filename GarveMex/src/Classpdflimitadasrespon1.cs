@@ -38,18 +38,18 @@ namespace GarveMex
             set { valff = value; }
         }
 
-        private string valboo;
+        private string pdfgenerado;
 
         /// <summary>
         /// Set by FomaLimitada to the full path of the file it writes, with all spaces removed.
         /// </summary>
         public string pdf_generado
         {
-            get { return valboo; }
-            set { valboo = value; }
+            get { return pdfgenerado; }
+            set { pdfgenerado = value; }
         }
 
-        private string c3p0;
+        private string direciongenerarpdf;
 
 
         /// <summary>
@@ -58,8 +58,8 @@ namespace GarveMex
         /// </summary>
         public string Direcion_Generar_pdf
         {
-            get { return c3p0; }
-            set { c3p0 = value; }
+            get { return direciongenerarpdf; }
+            set { direciongenerarpdf = value; }
         }
 
         Clasedata dt = new Clasedata();

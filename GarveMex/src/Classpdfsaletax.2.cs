@@ -19,8 +19,8 @@ namespace GarveMex
         private string valbool81;
         private string valbool82;
         private string clien = "";
-        private string valboo;
-        private string c3p0 = "";
+        private string pdfgenerado;
+        private string direciongenerarpdf = "";
         private bool valbool85;
           automlib.Clasedata dt= new automlib.Clasedata();
         private string[] ban = new string[100];
@@ -79,15 +79,15 @@ namespace GarveMex
 
         public string pdf_generado
         {
-            get { return valboo; }
-            set { valboo = value; }
+            get { return pdfgenerado; }
+            set { pdfgenerado = value; }
         }
 
         // la direccion para generar el pdf.
         public string Direcion_Generar_pdf
         {
-            get { return c3p0; }
-            set { c3p0 = value; }
+            get { return direciongenerarpdf; }
+            set { direciongenerarpdf = value; }
         }
 
         // confirmacion de efile pdf

@@ -69,19 +69,19 @@ namespace GarveMex
 
             set { clien = value; }
         }
-        private string valboo;
+        private string pdfgenerado;
         public string pdf_generado
         {
-            get { return valboo; }
+            get { return pdfgenerado; }
 
-            set { valboo = value; }
+            set { pdfgenerado = value; }
         }
-        string c3p0 = "";
+        string direciongenerarpdf = "";
         public string Direcion_Generar_pdf
         {
-            get { return c3p0; }
+            get { return direciongenerarpdf; }
 
-            set { c3p0 = value; }
+            set { direciongenerarpdf = value; }
         }
         Clasedata dt = new Clasedata();
         private bool valbool85 = false;

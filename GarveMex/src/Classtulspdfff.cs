@@ -12,7 +12,7 @@ namespace GarveMex
     {
         private string servr = "";
         private string clien = "";
-        private string c3p0 = "";
+        private string direciongenerarpdf = "";
         private string[] servrx = new string[10];
         private bool valbool = false;
         private bool valff = false;
@@ -20,7 +20,7 @@ namespace GarveMex
         private Cautom aut = new Cautom();
         private string valbool81;
         private string valbool82;
-        private string valboo;
+        private string pdfgenerado;
         private string[] servrxx = new string[10];
         private string[] servrxxe = new string[10];
         private string[] dchani = new string[100];
@@ -61,13 +61,13 @@ namespace GarveMex
         }
         public string pdf_generado
         {
-            get { return valboo; }
-            set { valboo = value; }
+            get { return pdfgenerado; }
+            set { pdfgenerado = value; }
         }
         public string Direcion_Generar_pdf
         {
-            get { return c3p0; }
-            set { c3p0 = value; }
+            get { return direciongenerarpdf; }
+            set { direciongenerarpdf = value; }
         }
         public string[] Datacc
         {

@@ -11,8 +11,8 @@ namespace GarveMex
 	{
 		private bool valbool;
 		private bool valff;
-		private string valboo;
-		private string c3p0;
+		private string pdfgenerado;
+		private string direciongenerarpdf;
 		private bool valff1;
 		private bool valff2;
 		private bool valff3;
@@ -82,11 +82,11 @@ namespace GarveMex
 		{
 			set
 			{
-				valboo = value;
+				pdfgenerado = value;
 			}
 			get
 			{
-				return valboo;
+				return pdfgenerado;
 			}
 		}
 
@@ -97,11 +97,11 @@ namespace GarveMex
 		{
 			set
 			{
-				c3p0 = value;
+				direciongenerarpdf = value;
 			}
 			get
 			{
-				return c3p0;
+				return direciongenerarpdf;
 			}
 		}
 

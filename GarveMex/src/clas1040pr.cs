@@ -28,9 +28,9 @@ namespace GarveMex
         Clasedata dt = new Clasedata();
         bool valbool = false;
         string servr = "";
-        string valboo;
+        string pdfgenerado;
         string c856ulmp10lclpmax = "";
-        string c3p0;
+        string direciongenerarpdf;
         string servrria = "";
         bool valff = false;
         /// <summary>
@@ -74,8 +74,8 @@ namespace GarveMex
             // Each drawing method assigns this before the output stream is created. After a call
             // it therefore names the file that was written, or the file that was being written
             // when an exception stopped the method.
-            set { valboo = value; }
-            get { return valboo; }
+            set { pdfgenerado = value; }
+            get { return pdfgenerado; }
         }
 
         /// <summary>
@@ -86,8 +86,8 @@ namespace GarveMex
             // Joined to the output file name by plain concatenation with no separator added, so a
             // folder value needs its own trailing separator. For example, salida\ gives
             // salida\1040pr1.pdf, while salida gives salida1040pr1.pdf one level up.
-            set { c3p0 = value; }
-            get { return c3p0; }
+            set { direciongenerarpdf = value; }
+            get { return direciongenerarpdf; }
         }
 
         /// <summary>

@@ -46,17 +46,17 @@ public string Clientid
     get { return this.clien; }
     set { this.clien = value; }
 }
-private string valboo;
+private string pdfgenerado;
 public string pdf_generado
 {
-    get { return this.valboo; }
-    set { this.valboo = value; }
+    get { return this.pdfgenerado; }
+    set { this.pdfgenerado = value; }
 }
-private string c3p0 = "";
+private string direciongenerarpdf = "";
 public string Direcion_Generar_pdf
 {
-    get { return this.c3p0; }
-    set { this.c3p0 = value; }
+    get { return this.direciongenerarpdf; }
+    set { this.direciongenerarpdf = value; }
 }
 private string mensag = "";
 public string Mensage

@@ -10,11 +10,6 @@ Public Class fechadepagocotejo
     ''' </summary>
     Dim errordefecha As Boolean = False
 
-    ''' <summary>
-    ''' Set by guarda when the last save failed; continuar reads it.
-    ''' </summary>
-    Dim errorenguarda As Boolean = False
-
     Private Sub button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub
@@ -310,8 +305,7 @@ Public Class fechadepagocotejo
     ''' </summary>
     Private Sub continuar()
         Try
-            guarda()
-            If errorenguarda = True Then Exit Sub
+            If Not guarda() Then Exit Sub
 
             Dim fi As New firmaelectronica
             fi.MdiParent = Me.MdiParent
@@ -680,8 +674,10 @@ Public Class fechadepagocotejo
         guarda()
     End Sub
 
-    Private Sub guarda()
-        errorenguarda = False
+    ''' <summary>
+    ''' True when the return data was saved; on an error it shows the message and gives False.
+    ''' </summary>
+    Private Function guarda() As Boolean
         Try
 
 
@@ -746,13 +742,14 @@ Public Class fechadepagocotejo
             End If
 
             efs.guarda()
+            Return True
 
         Catch ex As Exception
-            errorenguarda = True
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "Tributa ")
+            Return False
 
         End Try
-    End Sub
+    End Function
 
 
     Private Sub LinkLabel3_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel3.LinkClicked

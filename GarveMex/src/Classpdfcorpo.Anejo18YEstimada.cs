@@ -326,7 +326,7 @@ namespace GarveMex
                         // page starts. A break leaves t on an unread marker, so another page
                         // follows while hcaepage allows it.
                         if (t + 1 < cadenadinamica1.Length) { anejadirmas = true; }
-                        if (hcaepage <= 0)
+                        if (hcaepage <= 1)
                         {
                             anejadirmas = false;
                         }

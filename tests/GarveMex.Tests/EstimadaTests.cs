@@ -1,3 +1,8 @@
+using System.Collections.Generic;
+using System.IO;
+using automlib;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using Xunit;
 
 namespace GarveMex.Tests
@@ -42,6 +47,34 @@ namespace GarveMex.Tests
                 PdfTexts.At(page, "X1", 400, 722);
                 PdfTexts.At(page, "1,250", 152, 672);
                 PdfTexts.At(page, "660123456", 302, 672);
+            }
+        }
+
+        // Classpdfcorpo.anejoE1 and the annex pages of its schedules (anejo18, beside Estimada):
+        // fifteen rows of the taxpayer fill one annex page, and a row of another after them adds
+        // none.
+        [Fact]
+        public void FifteenScheduleRowsTakeOneAnnexPage()
+        {
+            using (var cl = new Cliente())
+            {
+                var filas = new List<string>();
+                for (int r = 1; r <= 16; r++)
+                    filas.AddRange(Cliente.Record(14, 0, cl.dt.DSP, 1, "E" + r, 8, "100", 11, "1", 12, r <= 15 ? "C1" : "C2", 13, "1"));
+                filas.Add("");
+                cl.Save("1" + cl.dt.AnejoE1, filas.ToArray());
+                var p = new Classpdfcorpo { Clientid = Cliente.Id, Servidor = cl.Servidor, datasalidasyactivado = true };
+                string pdf = cl.Salida + "E1.pdf";
+                var reader = new PdfReader(typeof(Classpdfcorpo).Assembly.GetManifestResourceStream("GarveMex.clasescorp.corpor.PlanillaCorp.pdf"));
+                var doc = new Document(reader.GetPageSize(1));
+                var writer = PdfWriter.GetInstance(doc, new FileStream(pdf, FileMode.Create));
+                doc.Open();
+
+                p.anejoE1(Cliente.Record(270), doc, writer.DirectContent, new Efiledataextra(cl.Servidor, Cliente.Id), writer, reader, 0,
+                    "C1", "1", "1", reader.GetPageSize(1), 1).Close();
+
+                Assert.Equal(2, PdfTexts.Pages(pdf));
+                Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, 2), "E15"));
             }
         }
     }

@@ -535,7 +535,7 @@ namespace GarveMex
                                 y2 = y2 - (dife * 1);
                                 if (entidad == true)
                                 {
-                                    mandames = R1datas[i + 19];
+                                    mandames = R1datas[i + 304];
                                 }
                                 else
                                 {

@@ -284,7 +284,7 @@ namespace GarveMex
                         g -= s * 0.81f;
                         if (entidad)
                         {
-                            m = R1datas[iddata + 19];
+                            m = R1datas[iddata + 304];
                         }
                         else
                         {m = R1datas[iddata + 4];

@@ -1,4 +1,8 @@
 using System.Collections.Generic;
+using System.IO;
+using automlib;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using Xunit;
 
 namespace GarveMex.Tests
@@ -54,6 +58,29 @@ namespace GarveMex.Tests
                 PdfTexts.At(page, "R5C1", 22, 635.3f);
                 PdfTexts.At(page, "R5C2", 150, 635.3f);
                 Assert.False(PdfTexts.Has(page, "R4C1"));
+            }
+        }
+
+        // anejoR1New for an entity (entidad): a partner's fields lie 100 places past the
+        // individual's, the fourth short text at 304 in place of 204.
+        [Fact]
+        public void EntityPartnerPrintsTheFieldsOfTheEntityLayout()
+        {
+            using (var cl = new Cliente())
+            {
+                var f = new ClassFormalargNew { Clientid = Cliente.Id, Servidor = cl.Servidor, datasalidasyactivado = true };
+                string pdf = cl.Salida + "R1.pdf";
+                var reader = new PdfReader(typeof(ClassFormalargNew).Assembly.GetManifestResourceStream("GarveMex.planillreg.PlanillaFiduciarios.pdf"));
+                var doc = new Document(reader.GetPageSize(1));
+                var writer = PdfWriter.GetInstance(doc, new FileStream(pdf, FileMode.Create));
+                doc.Open();
+
+                f.anejoR1New(Cliente.Record(270), doc, writer.DirectContent, new Efiledataextra(cl.Servidor, Cliente.Id), writer, reader, 0,
+                    Cliente.Record(500, 0, cl.dt.DSP, 19, "R-19", 304, "R-304"), 1, 3, true).Close();
+
+                var page = PdfTexts.Read(pdf, 1);
+                Assert.True(PdfTexts.Has(page, "R-304"));
+                Assert.False(PdfTexts.Has(page, "R-19"));
             }
         }
 

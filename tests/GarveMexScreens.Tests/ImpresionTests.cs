@@ -17,7 +17,7 @@ namespace GarveMex.Tests
                 cl.Save(cl.dt.Intro, Cliente.Record(270, 37, "EMPRESA INC", 10, "66-1112223"));
                 cl.Save(cl.dt.AnejoFCorp, Cliente.Record(100, 3, "2,500"));
                 cl.Save(cl.dt.AnejoSCorp, Cliente.Record(100, 9, "S-9"));
-                cl.Save(cl.dt.AnejoR, Cliente.Record(400, 0, cl.dt.DSP));
+                cl.Save(cl.dt.AnejoR, Cliente.Record(400, 0, cl.dt.DSP, 19, "R-19", 304, "R-304"));
                 using (var f = Pantalla.Abre<Impresion>(cl, s => s.TipoPlanilla = 2))
                 {
                     Pantalla.Marca(f, 30);
@@ -33,6 +33,7 @@ namespace GarveMex.Tests
                     PdfTexts.At(paginas[1], "2,500", 74, 682);
                     PdfTexts.At(paginas[2], "S-9", 74, 682);
                     PdfTexts.At(paginas[3], "EMPRESA INC", 32, 544);
+                    Assert.True(PdfTexts.Has(paginas[3], "R-304") && !PdfTexts.Has(paginas[3], "R-19"));
                 }
             }
         }

@@ -1064,7 +1064,7 @@ namespace GarveMex
                         otorgavisita=false;
                         // More than five matches switch on the summary. With seven matches, for
                         // example, the fifth slot shows "VER DETALLE 26" with the two column
-                        // totals instead of that row's own values.
+                        // totals instead of that row's own values, and matches 6 and 7 get no row.
                         if (arrtar>5)
                         {
                             otorgavisita=true;
@@ -1097,7 +1097,7 @@ namespace GarveMex
                                         g -= q * 1.00f;
                                     }
                                 }
-                                else
+                                else if (conteoarray < 5)
                                 { e = 35;
                                     cb.SetFontAndSize(str6, 6);
                                     cb.ShowTextAligned(0, dataliquidadavisita[1 + i1], e, g, 0);

@@ -61,6 +61,32 @@ namespace GarveMex.Tests
             }
         }
 
+        // Fiduciarios box N: page 2 of schedule N lists four detail rows of the business, then
+        // "VER DETALLE 26" with the totals in the fifth slot when it has more than five.
+        [Fact]
+        public void ScheduleNShowsTheSummaryLineInTheFifthSlotOnly()
+        {
+            using (var cl = new Cliente())
+            {
+                string[] intro = cl.SaveI(cl.dt.Intro, Cliente.Record(270, 24, "SUCESION", 22, "PEREZ"));
+                var filas = new List<string>();
+                for (int r = 1; r <= 7; r++) filas.AddRange(new[] { cl.dt.DSP, "D" + r, "10", "20", "NEG1" });
+                filas.Add("");
+                cl.SaveI("1" + cl.dt.AnejoN, filas.ToArray());
+                var f = new ClassFormalargNew { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Clientid = Cliente.Id, Servidor = cl.Servidor };
+                f.CKBAnejoN = true;
+                f.Ndatas = Cliente.Record(500, 0, cl.dt.DSP, 55, "NEG1");
+
+                Assert.True(f.Fiduciarios(intro, new bool[3]));
+
+                var page = PdfTexts.Read(f.pdf_generado, 3);
+                PdfTexts.At(page, "D4", 35, 569.58f);
+                PdfTexts.At(page, "VER DETALLE 26", 35, 560.28f);
+                Assert.False(PdfTexts.Has(page, "D6"));
+                Assert.False(PdfTexts.Has(page, "D7"));
+            }
+        }
+
         // anejoR1New for an entity (entidad): a partner's fields lie 100 places past the
         // individual's, the fourth short text at 304 in place of 204.
         [Fact]

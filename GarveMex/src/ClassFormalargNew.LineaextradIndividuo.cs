@@ -330,8 +330,8 @@ namespace GarveMex
                                         cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 8].ToString(), x + posiciones[6], y, 0);
                                         cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 9].ToString(), x + posiciones[7], y, 0);
                                         cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 10].ToString(), x + posiciones[8], y, 0);
-                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 11].ToString(), x + posiciones[8], y, 0);
-                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 12].ToString(), x + posiciones[8], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 11].ToString(), x + posiciones[9], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 12].ToString(), x + posiciones[10], y, 0);
 
                                         // Each RemoveAt(j) shifts the remaining entries down one
                                         // place, so twelve calls at the same index take out the
@@ -706,8 +706,8 @@ namespace GarveMex
 
                             cb.SetFontAndSize(f_cn, 7);
 
-                            // The headings for this part run up to the G column. x + posiciones[7]
-                            // is 480.
+                            // The headings for this part run up to the G column. x + posiciones[8]
+                            // is 530.
                             cb.ShowTextAligned(Element.ALIGN_LEFT, "PERSONA ", x + 2, y, 0);
                             cb.ShowTextAligned(Element.ALIGN_LEFT, "#Patronal ", x + posiciones[0], y, 0);
                             cb.ShowTextAligned(Element.ALIGN_LEFT, "Cuenta ", x + posiciones[1], y, 0);
@@ -717,7 +717,7 @@ namespace GarveMex
                             cb.ShowTextAligned(Element.ALIGN_LEFT, " D", x + posiciones[5], y, 0);
                             cb.ShowTextAligned(Element.ALIGN_LEFT, " E", x + posiciones[6], y, 0);
                             cb.ShowTextAligned(Element.ALIGN_LEFT, " F", x + posiciones[7], y, 0);
-                            cb.ShowTextAligned(Element.ALIGN_LEFT, " G", x + posiciones[7], y, 0);
+                            cb.ShowTextAligned(Element.ALIGN_LEFT, " G", x + posiciones[8], y, 0);
                             bool reinici = false;
                             y -= 15;
                             int cuanto = 0;
@@ -749,7 +749,7 @@ namespace GarveMex
                                         cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 7].ToString(), x + posiciones[5], y, 0);
                                         cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 8].ToString(), x + posiciones[6], y, 0);
                                         cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 9].ToString(), x + posiciones[7], y, 0);
-                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 10].ToString(), x + posiciones[3], y, 0);
+                                        cb.ShowTextAligned(Element.ALIGN_LEFT, dat[j + 10].ToString(), x + posiciones[8], y, 0);
 
 
                                         // Ten removals at the same index shift out the entries

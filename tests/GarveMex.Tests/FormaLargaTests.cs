@@ -57,7 +57,38 @@ namespace GarveMex.Tests
                 PdfTexts.At(page, "ANEJO F DETALLE LINEAS EXTRAS PARTE 1", 180, 695.55f);
                 PdfTexts.At(page, "R5C1", 22, 635.3f);
                 PdfTexts.At(page, "R5C2", 150, 635.3f);
+                PdfTexts.At(page, "R5C10", 530, 635.3f);
+                PdfTexts.At(page, " H", 610, 665.3f);
+                PdfTexts.At(page, "R5C11", 610, 635.3f);
                 Assert.False(PdfTexts.Has(page, "R4C1"));
+            }
+        }
+
+        // Printfidecomisos box 20: the extra lines of schedule FF part 1, from the tenth record on,
+        // with the G column after F.
+        [Fact]
+        public void ExtraLinesOfFFPrintTheGColumnAfterF()
+        {
+            using (var cl = new Cliente())
+            {
+                string[] intro = cl.SaveI(cl.dt.Intro, Cliente.Record(270, 24, "JUAN", 23, "DEL", 22, "PUEBLO", 29, "JR", 28, "123-45-6789"));
+                var ff = new List<string>();
+                for (int r = 1; r <= 10; r++)
+                {
+                    ff.Add(cl.dt.DSP);
+                    for (int k = 1; k <= 12; k++) ff.Add("R" + r + "C" + k);
+                }
+                ff.Add("");
+                var f = new ClassFormalargNew { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Ano = "2024" };
+                f.FFdatalistvieu1 = cl.SaveI("2" + cl.dt.AnejoFp2, ff.ToArray());
+
+                Assert.True(f.Lineaextrad_Individuo_f(intro, new bool[6] { true, false, false, false, false, false }));
+
+                var page = PdfTexts.Read(f.pdf_generado, 1);
+                PdfTexts.At(page, "ANEJO FF DETALLE LINEAS EXTRAS PARTE 1", 180, 695.55f);
+                PdfTexts.At(page, " G", 530, 665.3f);
+                PdfTexts.At(page, "R10C5", 290, 635.3f);
+                PdfTexts.At(page, "R10C10", 530, 635.3f);
             }
         }
 

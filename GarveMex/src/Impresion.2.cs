@@ -427,53 +427,68 @@ namespace GarveMex
             }
         }
         /// <summary>
-        /// Each of these five handlers recomputes the type and then clears the other four. Setting
-        /// Checked to false raises that box's own CheckedChanged, so the handlers call one another
-        /// in turn. They also run when the user unchecks a box.
+        /// Each of these five handlers recomputes the type and, when its own box is checked, clears
+        /// the other four. Setting Checked to false raises that box's own CheckedChanged, which
+        /// recomputes the type again. They also run when the user unchecks a box.
         /// </summary>
         private void checkBox144_CheckedChanged(object sender, EventArgs e)
         {
             setingTipodeEstadoSituacion();
-            checkBox143.Checked = false;
-            checkBox142.Checked = false;
-            checkBox141.Checked = false;
-            checkBox140.Checked = false;
+            if (checkBox144.Checked)
+            {
+                checkBox143.Checked = false;
+                checkBox142.Checked = false;
+                checkBox141.Checked = false;
+                checkBox140.Checked = false;
+            }
         }
 
         private void checkBox143_CheckedChanged(object sender, EventArgs e)
         {
             setingTipodeEstadoSituacion();
-            checkBox142.Checked = false;
-            checkBox141.Checked = false;
-            checkBox140.Checked = false;
-            checkBox144.Checked = false;
+            if (checkBox143.Checked)
+            {
+                checkBox142.Checked = false;
+                checkBox141.Checked = false;
+                checkBox140.Checked = false;
+                checkBox144.Checked = false;
+            }
         }
 
         private void checkBox142_CheckedChanged(object sender, EventArgs e)
         {
             setingTipodeEstadoSituacion();
-            checkBox143.Checked = false;
-            checkBox141.Checked = false;
-            checkBox140.Checked = false;
-            checkBox144.Checked = false;
+            if (checkBox142.Checked)
+            {
+                checkBox143.Checked = false;
+                checkBox141.Checked = false;
+                checkBox140.Checked = false;
+                checkBox144.Checked = false;
+            }
         }
 
         private void checkBox140_CheckedChanged(object sender, EventArgs e)
         {
             setingTipodeEstadoSituacion();
-            checkBox143.Checked = false;
-            checkBox142.Checked = false;
-            checkBox141.Checked = false;
-            checkBox144.Checked = false;
+            if (checkBox140.Checked)
+            {
+                checkBox143.Checked = false;
+                checkBox142.Checked = false;
+                checkBox141.Checked = false;
+                checkBox144.Checked = false;
+            }
         }
 
         private void checkBox141_CheckedChanged(object sender, EventArgs e)
         {
             setingTipodeEstadoSituacion();
-            checkBox143.Checked = false;
-            checkBox142.Checked = false;
-            checkBox140.Checked = false;
-            checkBox144.Checked = false;
+            if (checkBox141.Checked)
+            {
+                checkBox143.Checked = false;
+                checkBox142.Checked = false;
+                checkBox140.Checked = false;
+                checkBox144.Checked = false;
+            }
         }
         /// <summary>
         /// Does the same work as the CheckStateChanged handler above, so PReselectFormas runs twice

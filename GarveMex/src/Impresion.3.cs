@@ -2692,37 +2692,37 @@ namespace GarveMex
         }
 
         /// <summary>
-        /// The handler runs on both check and uncheck, recalculating the type before clearing the
-        /// other entity boxes.
+        /// The handler runs on both check and uncheck, recalculating the type; only on check does
+        /// it clear the other entity boxes.
         /// </summary>
         private void checkBox144_CheckedChanged(object sender, EventArgs e)
         {
             setingTipodeEstadoSituacion();
-            checkBox143.Checked = false; checkBox142.Checked =false; checkBox141.Checked =false; checkBox140.Checked =false;
+            if (checkBox144.Checked) { checkBox143.Checked = false; checkBox142.Checked =false; checkBox141.Checked =false; checkBox140.Checked =false; }
         }
 
         private void checkBox143_CheckedChanged(object sender, EventArgs e)
         {
             setingTipodeEstadoSituacion();
-            checkBox142.Checked = false; checkBox141.Checked = false; checkBox140.Checked = false; checkBox144.Checked = false;
+            if (checkBox143.Checked) { checkBox142.Checked = false; checkBox141.Checked = false; checkBox140.Checked = false; checkBox144.Checked = false; }
         }
 
         private void checkBox142_CheckedChanged(object sender, EventArgs e)
         {
             setingTipodeEstadoSituacion();
-            checkBox143.Checked = false; checkBox141.Checked = false; checkBox140.Checked = false; checkBox144.Checked = false;
+            if (checkBox142.Checked) { checkBox143.Checked = false; checkBox141.Checked = false; checkBox140.Checked = false; checkBox144.Checked = false; }
         }
 
         private void checkBox140_CheckedChanged(object sender, EventArgs e)
         {
             setingTipodeEstadoSituacion();
-           checkBox143.Checked = false; checkBox142.Checked = false; checkBox141.Checked = false; checkBox144.Checked = false;
+           if (checkBox140.Checked) { checkBox143.Checked = false; checkBox142.Checked = false; checkBox141.Checked = false; checkBox144.Checked = false; }
         }
 
         private void checkBox141_CheckedChanged(object sender, EventArgs e)
         {
             setingTipodeEstadoSituacion();
-            checkBox143.Checked = false; checkBox142.Checked = false; checkBox140.Checked = false; checkBox144.Checked = false;
+            if (checkBox141.Checked) { checkBox143.Checked = false; checkBox142.Checked = false; checkBox140.Checked = false; checkBox144.Checked = false; }
         }
 
         private void checkBox30_CheckedChanged(object sender, EventArgs e)

@@ -73,5 +73,20 @@ namespace GarveMex.Tests
                 }
             }
         }
+
+        // Ticking one entity type while another is ticked leaves the new one ticked, the old one
+        // clear and the type of the new one.
+        [Fact]
+        public void TickingAnotherEntityTypeKeepsIt()
+        {
+            using (var cl = new Cliente())
+            using (var f = Pantalla.Abre<Impresion>(cl, s => s.TipoPlanilla = 2))
+            {
+                Pantalla.Marca(f, 144, 143);
+                Assert.True(Pantalla.Caja(f, 143).Checked);
+                Assert.False(Pantalla.Caja(f, 144).Checked);
+                Assert.Equal(2, f.TipodeEstadoSituacion);
+            }
+        }
     }
 }

@@ -118,6 +118,7 @@ namespace GarveMex
                 // assigns them again by a read before use, so the 100-slot arrays created here are
                 // replaced at the first read.
                 string[] dataTo1040 = new string[100];
+                bool conyuge115 = checkBox115.Checked;
                 // execu opens the first 1040 block when any of its five boxes is ticked.
                 // checkBox115 on its own also opens it; then no Pajinas page is marked, but the
                 // records, the percentage and the spouse flag are still prepared and Foma1040PR is
@@ -549,8 +550,9 @@ namespace GarveMex
                     }
                     if (checkBox189.Checked == true)
                     {
-                        // conyugeSy here takes the state checkBox115 has at this point of the run.
-                        formapdfregulardcinco.conyugeSy = checkBox115.Checked;
+                        // conyugeSy here takes the state checkBox115 had before the first 1040
+                        // block cleared it.
+                        formapdfregulardcinco.conyugeSy = conyuge115;
                         hojas[9] = true;
                         formapdfregulardcinco.AnejoSE = c.BinRecordLectorI(clien + dt.FormaSE, Servidor);
                         if (checkBox59.Checked == true)

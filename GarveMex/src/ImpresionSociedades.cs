@@ -1082,9 +1082,8 @@ null
              for(int s23=0;s23<egwwww232.Length;s23++)
 		{
 	  	printDocument1.DefaultPageSettings.Landscape = false;
-                // The trailing null entry becomes an empty string and does not replace
-                // nombrearchivoaguardar.
-                if ( egwwww232[s23] == null ) { egwwww232[s23] = ""; }	
+                // The trailing null entry names no file and reads nothing.
+                if ( egwwww232[s23] == null ) { continue; }	
                 else
 		{ nombrearchivoaguardar = egwwww232[s23]; }
                       

@@ -1,3 +1,4 @@
+using System.Linq;
 using automlib;
 using Xunit;
 
@@ -64,6 +65,23 @@ namespace GarveMex.Tests
                 var pagina = Pantalla.Paginas(pdf)[0];
                 Assert.False(PdfTexts.Has(pagina, "SOCIEDAD XYZ") || PdfTexts.Has(pagina, "45,000"));
                 Assert.True(PdfTexts.Has(pagina, "BORRADOR        BORRADOR        BORRADOR"));
+            }
+        }
+
+        // The detail list prints each record of the detail files once, the last file's too.
+        [Fact]
+        public void DetailListPrintsTheLastFileOnce()
+        {
+            using (var cl = Sociedad())
+            using (var f = Pantalla.Abre<ImpresionSociedades>(cl, s => s.TipoPlanilla = 2))
+            {
+                cl.Save("ParteIVIGcorp.txt", Cliente.Record(2, 0, "FILA UNO", 1, "FILA DOS"));
+                Pantalla.Marca(f, 76);
+                string pdf = new Cautom().DirecionData + "ListasGenericas.pdf";
+                Pantalla.Imprime(f, false);
+                Pantalla.Lector(pdf);
+                var pagina = Pantalla.Paginas(pdf)[0];
+                Assert.Single(pagina.Where(t => t.Text.Contains("FILA DOS")));
             }
         }
     }

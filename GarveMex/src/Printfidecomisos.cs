@@ -546,9 +546,8 @@ namespace GarveMex
                     anejos[2] = true;
                 }
 
-                // A larger filler than the header's, with 570 four-space entries. It is one array
-                // object shared by every fallback below, so a write such as Kdatas[0] = dt.DSP
-                // lands in that shared array.
+                // A larger filler than the header's, with 570 four-space entries. The fallbacks
+                // that write into it, such as Kdatas[0] = dt.DSP, take a copy of it.
                 string[] nada = new string[570];
                 for (int i = 0; i < nada.Length; i++)
                 {
@@ -790,7 +789,7 @@ namespace GarveMex
                     F.Kdatas = c.BinRecordLectorI(this.clien + dt.AnejoK, this.Servidor);
                     if (F.Kdatas == null || checkBox59.Checked)
                     {
-                        F.Kdatas = nada;
+                        F.Kdatas = (string[])nada.Clone();
 
                         F.Kdatas[0] = dt.DSP;
                     }
@@ -805,7 +804,7 @@ namespace GarveMex
                     F.Ldatas = c.BinRecordLectorI(this.clien + dt.AnejoL, this.Servidor);
                     if (F.Ldatas == null || checkBox59.Checked)
                     {
-                        F.Ldatas = nada;
+                        F.Ldatas = (string[])nada.Clone();
 
                         F.Ldatas[0] = dt.DSP;
                     }
@@ -820,7 +819,7 @@ namespace GarveMex
                     F.Mdatas = c.BinRecordLectorI(this.clien + dt.AnejoM, this.Servidor);
                     if (F.Mdatas == null || checkBox59.Checked)
                     {
-                        F.Mdatas = nada;
+                        F.Mdatas = (string[])nada.Clone();
 
                         F.Mdatas[0] = dt.DSP;
                     }
@@ -834,7 +833,7 @@ namespace GarveMex
                     F.Ndatas = c.BinRecordLectorI(this.clien + dt.AnejoN, this.Servidor);
                     if (F.Ndatas == null || checkBox59.Checked)
                     {
-                        F.Ndatas = nada;
+                        F.Ndatas = (string[])nada.Clone();
 
                         F.Ndatas[0] = dt.DSP;
                     }
@@ -900,13 +899,12 @@ namespace GarveMex
                     c.encripta = false;
                     F.CKBAnejoH = true;
                     auxx4 = true;
-                    // HdatasinF is the shared filler, so entry 51 is first set to "" and then to
-                    // "1" by the same array; in the end entry 0 holds dt.DSP and entry 51 holds
-                    // "1".
+                    // HdatasinF gets its own copy of the filler, so entry 51 is first set to ""
+                    // and then to "1"; in the end entry 0 holds dt.DSP and entry 51 holds "1".
                     if (checkBox59.Checked || F.HdatasinF == null)
                     {
-                        F.HdatasinF = nada;
-                        nada[51] = "";
+                        F.HdatasinF = (string[])nada.Clone();
+                        F.HdatasinF[51] = "";
                         F.HdatasinF[0] =dt.DSP;
                         F.HdatasinF[51] = "1";
 
@@ -961,7 +959,7 @@ namespace GarveMex
                     F.Jdatas = c.BinRecordLectorI(this.clien + dt.AnejoJ, this.Servidor);
                     if (F.Jdatas == null || checkBox59.Checked)
                     {
-                        F.Jdatas = nada;
+                        F.Jdatas = (string[])nada.Clone();
 
                         F.Jdatas[0] = dt.DSP;
                     }
@@ -978,7 +976,7 @@ namespace GarveMex
                     F.AnejoX = c.BinRecordLectorI(this.clien + dt.AnejoX, this.Servidor);
                     if (F.AnejoX == null || checkBox59.Checked)
                     {
-                        F.AnejoX = nada;
+                        F.AnejoX = (string[])nada.Clone();
 
                         F.AnejoX[0] = dt.DSP;
                     }

@@ -55,5 +55,23 @@ namespace GarveMex.Tests
                 }
             }
         }
+
+        // FORMAS EN BLANCO with schedules B, H, K and R: the marks that H and K set on their own
+        // blank records ("1", the data mark) do not show on B or on R's partner page.
+        [Fact]
+        public void BlankFormsKeepEachScheduleMarksToItself()
+        {
+            using (var cl = new Cliente())
+            using (var f = Pantalla.Abre<Printfidecomisos>(cl))
+            {
+                Pantalla.Marca(f, 59, 225, 229, 1, 6);
+                string pdf = new Cautom().DirecionDataI + "PlanillaFiduciarios.pdf";
+                Pantalla.Imprime(f, false);
+                Pantalla.Lector(pdf);
+                var paginas = Pantalla.Paginas(pdf);
+                Assert.Equal(7, paginas.Count);
+                Assert.DoesNotContain(paginas, p => PdfTexts.Has(p, "1") || PdfTexts.Has(p, "X"));
+            }
+        }
     }
 }

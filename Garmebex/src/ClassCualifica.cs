@@ -4547,7 +4547,6 @@ namespace Garmebex
                         anejoVRWRWD = true;
                     }
                 }
-                anejoVRWRWD = true;
                 if (dd2loco.textBox3.Text != "")
                 {
                     anejoVRWRWD = true;

@@ -185,6 +185,12 @@ namespace Garmebex.Tests
             cualific = new ClassCualifica(data, "C1", Heading("660000001", "CORPORACION UNO", "PRCORP")) { Ano = "2023" };
             Assert.False(cualific.Cualifica(out porque));
             Assert.Contains("ZIP CODE INVALIDO EN 4806C", porque);
+
+            // Question 13 answered yes (checkBox27) while schedule R is empty.
+            Guarda(dt.FormaCorp1, 700, "310=7875551234", "311=ANA RIVERA", "313=x@y.com", "548=1", "579=1", "585=1", "527=1");
+            cualific = new ClassCualifica(data, "C1", Heading("660000001", "CORPORACION UNO", "PRCORP")) { Ano = "2023" };
+            Assert.False(cualific.Cualifica(out porque));
+            Assert.Contains("Falta Llenar Anejo R Contesto si en Página 5, Parte XII Pregunta 13", porque);
         }
 
         [Fact]
@@ -216,6 +222,25 @@ namespace Garmebex.Tests
             Assert.False(check.Cualifica(out porque));
             Assert.Contains(porque, s => s != null && s.StartsWith("PARTICIPACION DISTRIBUIBLE EN ENTIDAD CON CIERRE"));
             Assert.True(check.CKNOEFILE);
+        }
+
+        class Conducto : ClassXLMLConduct { public void R1(System.Xml.XmlWriter w, string[] b) { anejoR1futoro(w, null, b); } }
+        class Incentivo : ClassXLMLIncent { public void R1(System.Xml.XmlWriter w, string[] b) { anejoR1futoro(w, null, b); } }
+        class Corporacion : ClassXLMLcorp { public void R1(System.Xml.XmlWriter w, string[] b) { anejoR1(w, null, b); } }
+
+        [Fact]
+        public void ScheduleR1TakesTheSecondArraysConfirmationNumber()
+        {
+            string[] b = Blank(400);
+            b[0] = dt.DSP; b[301] = "SOCIEDAD"; b[304] = "CONF9"; b[19] = "55";
+            foreach (Action<System.Xml.XmlWriter> r1 in new Action<System.Xml.XmlWriter>[] {
+                w => new Conducto().R1(w, b), w => new Incentivo().R1(w, b), w => new Corporacion().R1(w, b) })
+            {
+                var sb = new System.Text.StringBuilder();
+                using (var w = System.Xml.XmlWriter.Create(sb)) { w.WriteStartElement("r"); r1(w); w.WriteEndElement(); }
+                XElement detail = XElement.Parse(sb.ToString()).Element("ScheduleR1").Element("Detail");
+                Assert.Equal("CONF9", detail.Elements().First(e => e.Name.LocalName.StartsWith("R1_Confirmation")).Value);
+            }
         }
 
         [Fact]

@@ -242,7 +242,7 @@ namespace Garmebex
 
                         if (ss == true)
                         {
-                            valor = datasp[icount + 19];
+                            valor = datasp[icount + 304];
                         }
                         else
                         {

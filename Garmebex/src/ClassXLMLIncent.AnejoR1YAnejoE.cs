@@ -226,7 +226,7 @@ namespace Garmebex
                             if (bessc)
                             {
 
-                                totr = data[ii1 + 19];
+                                totr = data[ii1 + 304];
                             }
                             else
                             {

@@ -242,7 +242,7 @@ namespace Garmebex
 
                             if (sk)
                             {
-                                temp = data[i + 19];
+                                temp = data[i + 304];
                             }
                             else
                             {

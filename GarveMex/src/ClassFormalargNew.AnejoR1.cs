@@ -146,24 +146,23 @@ namespace GarveMex
                 {
                     anejosrtmp = 3;
                 }
-                // Counts 10 through 16 map to 4 pages, 17 to 19 map to 5, and both 20 to 22 and 23
-                // to 25 map to 6. A count above 25 matches no range and leaves anejosrtmp at 0,
-                // and the do-while below still runs its body once in that case.
-                if (cantidaddepersonasalldia > 9 && cantidaddepersonasalldia <= 16)
+                // Counts 10 through 12 map to 4 pages, 13 to 15 map to 5 and 16 to 18 map to 6.
+                // Above 18 every further three entries add a page, so 26 entries give 9.
+                if (cantidaddepersonasalldia > 9 && cantidaddepersonasalldia <= 12)
                 {
                     anejosrtmp = 4;
                 }
-                if (cantidaddepersonasalldia > 16 && cantidaddepersonasalldia <= 19)
+                if (cantidaddepersonasalldia > 12 && cantidaddepersonasalldia <= 15)
                 {
                     anejosrtmp = 5;
                 }
-                if (cantidaddepersonasalldia > 19 && cantidaddepersonasalldia <= 22)
+                if (cantidaddepersonasalldia > 15 && cantidaddepersonasalldia <= 18)
                 {
                     anejosrtmp = 6;
                 }
-                if (cantidaddepersonasalldia > 22 && cantidaddepersonasalldia <= 25)
+                if (cantidaddepersonasalldia > 18)
                 {
-                    anejosrtmp = 6;
+                    anejosrtmp = (cantidaddepersonasalldia + 2) / 3;
                 }
 
 

@@ -1,4 +1,8 @@
 using System.Collections.Generic;
+using System.IO;
+using System.Reflection;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using Xunit;
 
 namespace GarveMex.Tests
@@ -82,6 +86,31 @@ namespace GarveMex.Tests
                     PdfTexts.At(PdfTexts.Read(p.pdf_generado, 2), "01", 340, 612 - 82);
                 }
             }
+        }
+
+        // Fiduciarios box R: schedule R1 draws three partners a page, so 14 partners take five pages
+        // and 26 take nine, after the page of schedule R.
+        [Fact]
+        public void ScheduleR1PrintsEveryPartnerThreeAPage()
+        {
+            foreach (int socios in new[] { 14, 26 })
+                using (var cl = new Cliente())
+                {
+                    var r1 = new List<string>();
+                    for (int s = 1; s <= socios; s++)
+                        r1.AddRange(Cliente.Record(400, 0, cl.dt.DSP, 239, "CONDUCTO", 301, "S" + s));
+                    var f = new ClassFormalargNew { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Clientid = Cliente.Id, Servidor = cl.Servidor };
+                    f.CKBAnejoR = true;
+                    f.R1datas = r1.ToArray();
+
+                    Assert.True(f.Fiduciarios(Cliente.Record(201), new bool[0]));
+
+                    int paginas = (socios + 2) / 3;
+                    Assert.Equal(1 + paginas, PdfTexts.Pages(f.pdf_generado));
+                    var last = PdfTexts.Read(f.pdf_generado, 1 + paginas);
+                    Assert.True(PdfTexts.Has(last, "S" + socios));
+                    Assert.True(PdfTexts.Has(last, paginas.ToString()));
+                }
         }
     }
 }

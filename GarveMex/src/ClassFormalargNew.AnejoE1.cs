@@ -805,13 +805,6 @@ namespace GarveMex
                                 m = p;
                                 if (cadenadinamica1[p].ToString() == dt.DSP)
                                 {
-                                    // The limit is checked at each record start before the keys
-                                    // are compared, so a page holds at most 15 matching rows
-                                    // (contcont10 0 to 14).
-                                    if (contcont10 > 14)
-                                    {
-                                        break;
-                                    }
                                     int r = 0;
                                     if (contribullente == cadenadinamica1[p + 12])
                                     {
@@ -829,6 +822,12 @@ namespace GarveMex
                                     }
                                     if (r == 3)
                                     {
+                                        // The limit is checked at each matching record, so a page
+                                        // holds at most 15 rows (contcont10 0 to 14).
+                                        if (contcont10 > 14)
+                                        {
+                                            break;
+                                        }
                                         contcont10++;
                                         cb.ShowTextAligned(0, cadenadinamica1[p + 1], forlineto1a8[0], whoriz, 0);
                                         cb.ShowTextAligned(2, cadenadinamica1[p + 3].ToString(), forlineto1a8[1], whoriz, 0);
@@ -907,11 +906,12 @@ namespace GarveMex
                         }
                         cb.EndText();
 
-                        // Another page follows while m is not on the list's last slot. The loop
-                        // also ends once qtydat18 has already been counted down to zero at this
-                        // check, so at most qtydat18 + 1 pages print.
+                        // Another page follows while m is not on the list's last slot; with basio
+                        // set no row is scanned, so one page prints. The loop also ends once
+                        // qtydat18 has already been counted down to zero at this check, so at most
+                        // qtydat18 + 1 pages print.
                         newpageAfter = false;
-                        if (m + 1 < cadenadinamica1.Length)
+                        if (!basio && m + 1 < cadenadinamica1.Length)
                         {
                             newpageAfter = true;
                         }

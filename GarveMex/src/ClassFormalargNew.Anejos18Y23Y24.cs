@@ -227,9 +227,6 @@ namespace GarveMex
                                 kjdfg = i;
                                 if (cadenadinamica1[i].ToString() == dt.DSP)
                                 {
-                                    // The limit is tested at every record start before matching,
-                                    // so a page never holds more than fifteen rows.
-                                    if (contadoR > 14) { break; }
                                     int ranp = 0;
                                     if (contribullente == cadenadinamica1[i + 12])
                                     {
@@ -245,6 +242,9 @@ namespace GarveMex
                                     }
                                     if (ranp == 3)
                                     {
+                                        // The limit is tested at every matching record, so a page
+                                        // never holds more than fifteen rows.
+                                        if (contadoR > 14) { break; }
                                         // Offsets 1, 3, 4, 6, 7 and 8 fill the six columns from
                                         // left to right.
                                         contadoR++;
@@ -321,11 +321,12 @@ namespace GarveMex
                         }
                         cb.EndText();
                         // Another page follows only while the scan stopped before the array's last
-                        // entry and hastan is still above zero. For example, 20 matches give
-                        // hastan 2: the first page breaks at the sixteenth record, and the second
-                        // prints five rows, ends at the last index and stops the loop.
+                        // entry and hastan is still above zero; with basio set no row is scanned,
+                        // so one page prints. For example, 20 matches give hastan 2: the first
+                        // page breaks at the sixteenth match, and the second prints five rows,
+                        // ends at the last index and stops the loop.
                         exit = false;
-                        if (kjdfg + 1 < cadenadinamica1.Length) { exit = true; }
+                        if (!basio && kjdfg + 1 < cadenadinamica1.Length) { exit = true; }
                         if (hastan <= 0) { exit = false; }
                         hastan--;
                     } while (exit);
@@ -344,7 +345,7 @@ namespace GarveMex
 
         /// <summary>
         /// Prints the schedule on page 19 of reader for the records in datas2g whose offset-3 field
-        /// equals tipodep. It ticks the box for that tipodep and writes up to 25 identification and
+        /// equals tipodep. It ticks the box for that tipodep and writes, 25 a page, identification and
         /// amount rows with their total. Nothing is added when datas2g is null or holds no such
         /// record.
         /// </summary>
@@ -364,6 +365,8 @@ namespace GarveMex
 
                 int cuantos = 0;
                 int cuantostotal = 0;
+                // Index where the next page resumes the scan, past the last row drawn.
+                int desde = 0;
                 // A null datas2g skips the count, so new1 stays false and no page is added.
                 if (datas2g != null)
                 {
@@ -499,7 +502,7 @@ namespace GarveMex
 
                             if (datas2g != null)
                             {
-                                for (int i = 0; i < datas2g.Length; i++)
+                                for (int i = desde; i < datas2g.Length; i++)
                                 {
                                     // A record is printed when it starts with dt.DSP and its
                                     // offset-3 field equals tipodep, the same test that set
@@ -510,6 +513,7 @@ namespace GarveMex
                                     {
                                         kl++;
                                         cuantostotal++;
+                                        desde = i + 1;
                                         cb.ShowTextAligned(0, datas2g[i + 1], arf[0], y, 0);
                                         cb.ShowTextAligned(2, datas2g[i + 2], arf[1], y, 0);
                                         totaln = totaln + c.tranformacadealong(datas2g[i + 2]);
@@ -573,7 +577,6 @@ namespace GarveMex
                         }
                         
                         cb.EndText();
-                        exit = false;
                     } while (exit);
                 }
             }

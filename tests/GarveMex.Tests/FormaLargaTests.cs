@@ -112,5 +112,44 @@ namespace GarveMex.Tests
                     Assert.True(PdfTexts.Has(last, paginas.ToString()));
                 }
         }
+
+        // Calls the schedule page printer named on a document of its own over the fiduciary
+        // template, with heding, document, cb, ef and writer first; typeof(PdfReader) in the other
+        // arguments stands for the template's reader. Returns the file written.
+        static string Detalle(Cliente cl, ClassFormalargNew f, string metodo, params object[] resto)
+        {
+            string pdf = cl.Salida + metodo + ".pdf";
+            var reader = new PdfReader(typeof(ClassFormalargNew).Assembly.GetManifestResourceStream("GarveMex.planillreg.PlanillaFiduciarios.pdf"));
+            var document = new Document(reader.GetPageSize(1));
+            var writer = PdfWriter.GetInstance(document, new FileStream(pdf, FileMode.Create));
+            document.Open();
+            var args = new List<object> { Cliente.Record(201), document, writer.DirectContent, new automlib.Efiledataextra(cl.Servidor, Cliente.Id), writer };
+            foreach (object o in resto) args.Add(o == (object)typeof(PdfReader) ? reader : o);
+            typeof(ClassFormalargNew).GetMethod(metodo, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(f, args.ToArray());
+            document.Close();
+            return pdf;
+        }
+
+        // Schedules E and E1 detail (anejo17, anejo18): fifteen rows fill one page, and a record of
+        // another taxpayer after them adds no page; a blank form is one page.
+        [Fact]
+        public void DetailOfFifteenRowsIsOnePage()
+        {
+            foreach (string metodo in new[] { "anejo17", "anejo18" })
+                foreach (bool basio in new[] { false, true })
+                    using (var cl = new Cliente())
+                    {
+                        var d = new List<string>();
+                        for (int r = 1; r <= 16; r++)
+                            d.AddRange(Cliente.Record(14, 0, cl.dt.DSP, 1, "L" + r, 8, "10", 11, "1", 12, r < 16 ? "C1" : "C2", 13, "A"));
+                        d.Add("");
+                        var f = new ClassFormalargNew { datasalidasyactivado = true, basio = basio };
+
+                        string pdf = Detalle(cl, f, metodo, 0, "C1", "1", "A", new Rectangle(612, 792), d.ToArray(), "1", 1);
+
+                        Assert.Equal(1, PdfTexts.Pages(pdf));
+                        Assert.Equal(!basio, PdfTexts.Has(PdfTexts.Read(pdf, 1), "L15"));
+                    }
+        }
     }
 }

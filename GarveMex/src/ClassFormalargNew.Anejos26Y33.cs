@@ -275,7 +275,7 @@ namespace GarveMex
         }
         #endregion
         /// <summary>
-        /// Builds one annex page from template page 26 for records whose owner slot equals aquien.
+        /// Builds annex pages from template page 26 for records whose owner slot equals aquien.
         /// For tipodep "3" or "4", a page is made only when some record also has that type in slot
         /// +3; for other values the owner match is enough. The rows listed are filtered by owner
         /// alone.
@@ -290,6 +290,8 @@ namespace GarveMex
                 
                 Int32 counting=0;
                 Int32 cc=0;
+                // Index where the next page resumes the scan, past the last row drawn.
+                Int32 desde=0;
                 if (datas2g != null)
                 {
                     // Slots +3 and +4 after each marker are read without a length check, so a
@@ -422,11 +424,11 @@ namespace GarveMex
                             if (datas2g != null)
                             {
                               
-                                for (int x = 0; x < datas2g.Length; x++)
+                                for (int x = desde; x < datas2g.Length; x++)
                                 {
-                                    // Only the first 25 owner-matching records are drawn; i and cc
-                                    // both count the rows drawn, and cc is later compared with
-                                    // counting.
+                                    // Up to 25 owner-matching records are drawn per page; i and cc
+                                    // count the rows drawn on the page and in all, and cc is later
+                                    // compared with counting.
                                     if (i < 25 && datas2g[x] == dt.DSP)
                                     {
                                         if (datas2g.Length >= x + 3)
@@ -435,6 +437,7 @@ namespace GarveMex
                                             {
                                                 i = i + 1;
                                                 cc++;
+                                                desde = x + 1;
                                                 cb.ShowTextAligned(0, datas2g[x + 1], xq[0], hq1, 0);
                                                 cb.ShowTextAligned(2, datas2g[x + 2], xq[1], hq1, 0);
                                                 // Slot +2 is drawn in the right column at x=575 and
@@ -508,9 +511,6 @@ namespace GarveMex
                             cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
                         }
                         cb.EndText();
-                        // The flag is cleared here, so the do-while makes exactly one pass, and
-                        // one page, whatever the count comparison set.
-                        regenerate = false;
                     } while (regenerate == true);
 
                 }
@@ -538,6 +538,8 @@ namespace GarveMex
 
                 Int32 counting = 0;
                 Int32 cc = 0;
+                // Index where the next page resumes the scan, past the last row drawn.
+                Int32 desde = 0;
                 if (datas2g != null)
                 {
                     for (int x = 0; x < datas2g.Length; x++)
@@ -653,7 +655,7 @@ namespace GarveMex
                             if (datas2g != null)
                             {
 
-                                for (int x = 0; x < datas2g.Length; x++)
+                                for (int x = desde; x < datas2g.Length; x++)
                                 {
                                     if (i < 25 && datas2g[x] == dt.DSP)
                                     {
@@ -667,6 +669,7 @@ namespace GarveMex
                                                 {
                                                     i = i + 1;
                                                     cc++;
+                                                    desde = x + 1;
                                                     cb.ShowTextAligned(0, datas2g[x + 1], xq[0], hq1, 0);
                                                     cb.ShowTextAligned(2, datas2g[x + 2], xq[1], hq1, 0);
                                                     add = add + c.tranformacadealong(datas2g[x + 2]);
@@ -734,9 +737,6 @@ namespace GarveMex
                             cb.ShowTextAligned(2, "BORRADOR REQUIERE RADICACION ELECTRONICA", 500, 100, 0);
                         }
                         cb.EndText();
-                        // Clearing the flag ends the do-while after its single pass, so at most
-                        // one page is added per call.
-                        regenerate = false;
                     } while (regenerate == true);
 
                 }

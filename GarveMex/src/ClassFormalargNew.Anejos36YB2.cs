@@ -19,7 +19,7 @@ namespace GarveMex
     {
 
         /// <summary>
-        /// Fills one portrait page from template page 29 with the items of datas2g whose type field
+        /// Fills pages of 25 rows from template page 29 with the items of datas2g whose type field
         /// equals tipodep. datas2g is read as flat records: a dt.DSP marker at i, the description
         /// at i+1, the amount at i+2 and the type at i+3. tIp == 1 shifts the header columns.
         /// Nothing is drawn when no record matches.
@@ -34,6 +34,8 @@ namespace GarveMex
                 // two are compared after the rows to see whether the row cap left any out.
                 int contar1 = 0;
                 int tjj = 0;
+                // Index where the next page resumes the scan, past the last row drawn.
+                int desde = 0;
                 if (datas2g != null) {
                     for (int i1 = 0; i1 < datas2g.Length; i1++)
                     {
@@ -208,12 +210,13 @@ namespace GarveMex
                             long TOTALBASE = 0;
                             if (datas2g != null)
                             {
-                                for (int i1j = 0; i1j < datas2g.Length; i1j++)
+                                for (int i1j = desde; i1j < datas2g.Length; i1j++)
                                 {
                                     if ((ij < 25) && (datas2g[i1j] == dt.DSP) && (datas2g.Length >= i1j + 3) && (tipodep == datas2g[i1j + 3]))
                                     {
                                         ij++;
                                         tjj++;
+                                        desde = i1j + 1;
                                         cb.ShowTextAligned(0, datas2g[i1j + 1], posiciones[0], Ye, 0);
                                         cb.ShowTextAligned(2, datas2g[i1j + 2], posiciones[1], Ye, 0);
                                         TOTALBASE = TOTALBASE + c.tranformacadealong(datas2g[i1j + 2]);
@@ -297,7 +300,6 @@ namespace GarveMex
                         // paired with that BeginText in every pass.
                         cb.EndText();
 
-                        creardenuevo = false;
                     } while (creardenuevo);
                 }
             }

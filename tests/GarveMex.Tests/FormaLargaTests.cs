@@ -151,5 +151,39 @@ namespace GarveMex.Tests
                         Assert.Equal(!basio, PdfTexts.Has(PdfTexts.Read(pdf, 1), "L15"));
                     }
         }
+
+        // Detail 23, 33 and 36: 25 rows a page, so a 26th record goes on a second page with its own
+        // total, and the first 25 are not drawn again.
+        [Fact]
+        public void DetailPastTwentyFiveRowsGoesOnASecondPage()
+        {
+            var casos = new Dictionary<string, object[]>
+            {
+                { "anejo23", new object[] { "1" } },
+                { "anejo33", new object[] { "1", "1" } },
+                { "anejo33R1", new object[] { "3", "1" } },
+                { "anejo36", new object[] { "1" } },
+            };
+            foreach (var caso in casos)
+                using (var cl = new Cliente())
+                {
+                    string tipo = (string)caso.Value[0];
+                    var d = new List<string>();
+                    for (int r = 1; r <= 26; r++)
+                        d.AddRange(Cliente.Record(5, 0, cl.dt.DSP, 1, "D" + r, 2, r < 26 ? "10" : "7", 3, tipo, 4, "1"));
+                    d.Add("");
+                    var resto = new List<object> { typeof(PdfReader), 0, tipo, d.ToArray() };
+                    if (caso.Value.Length > 1) resto.Add(caso.Value[1]);
+                    var f = new ClassFormalargNew { datasalidasyactivado = true };
+
+                    string pdf = Detalle(cl, f, caso.Key, resto.ToArray());
+
+                    Assert.Equal(2, PdfTexts.Pages(pdf));
+                    var page = PdfTexts.Read(pdf, 2);
+                    Assert.True(PdfTexts.Has(page, "D26"), caso.Key);
+                    Assert.False(PdfTexts.Has(page, "D1"), caso.Key);
+                    Assert.True(PdfTexts.Has(page, "7"), caso.Key);
+                }
+        }
     }
 }

@@ -1,5 +1,6 @@
 using System.Collections.Generic;
 using System.IO;
+using System.Reflection;
 using automlib;
 using iTextSharp.text;
 using iTextSharp.text.pdf;
@@ -166,6 +167,104 @@ namespace GarveMex.Tests
                     PdfTexts.At(PdfTexts.Read(p.pdf_generado, 2), "01", 340, 612 - 82);
                 }
             }
+        }
+
+        // Fiduciarios box R: schedule R1 draws three partners a page, so 14 partners take five pages
+        // and 26 take nine, after the page of schedule R.
+        [Fact]
+        public void ScheduleR1PrintsEveryPartnerThreeAPage()
+        {
+            foreach (int socios in new[] { 14, 26 })
+                using (var cl = new Cliente())
+                {
+                    var r1 = new List<string>();
+                    for (int s = 1; s <= socios; s++)
+                        r1.AddRange(Cliente.Record(400, 0, cl.dt.DSP, 239, "CONDUCTO", 301, "S" + s));
+                    var f = new ClassFormalargNew { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Clientid = Cliente.Id, Servidor = cl.Servidor };
+                    f.CKBAnejoR = true;
+                    f.R1datas = r1.ToArray();
+
+                    Assert.True(f.Fiduciarios(Cliente.Record(201), new bool[0]));
+
+                    int paginas = (socios + 2) / 3;
+                    Assert.Equal(1 + paginas, PdfTexts.Pages(f.pdf_generado));
+                    var last = PdfTexts.Read(f.pdf_generado, 1 + paginas);
+                    Assert.True(PdfTexts.Has(last, "S" + socios));
+                    Assert.True(PdfTexts.Has(last, paginas.ToString()));
+                }
+        }
+
+        // Calls the schedule page printer named on a document of its own over the fiduciary
+        // template, with heding, document, cb, ef and writer first; typeof(PdfReader) in the other
+        // arguments stands for the template's reader. Returns the file written.
+        static string Detalle(Cliente cl, ClassFormalargNew f, string metodo, params object[] resto)
+        {
+            string pdf = cl.Salida + metodo + ".pdf";
+            var reader = new PdfReader(typeof(ClassFormalargNew).Assembly.GetManifestResourceStream("GarveMex.planillreg.PlanillaFiduciarios.pdf"));
+            var document = new Document(reader.GetPageSize(1));
+            var writer = PdfWriter.GetInstance(document, new FileStream(pdf, FileMode.Create));
+            document.Open();
+            var args = new List<object> { Cliente.Record(201), document, writer.DirectContent, new automlib.Efiledataextra(cl.Servidor, Cliente.Id), writer };
+            foreach (object o in resto) args.Add(o == (object)typeof(PdfReader) ? reader : o);
+            typeof(ClassFormalargNew).GetMethod(metodo, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(f, args.ToArray());
+            document.Close();
+            return pdf;
+        }
+
+        // Schedules E and E1 detail (anejo17, anejo18): fifteen rows fill one page, and a record of
+        // another taxpayer after them adds no page; a blank form is one page.
+        [Fact]
+        public void DetailOfFifteenRowsIsOnePage()
+        {
+            foreach (string metodo in new[] { "anejo17", "anejo18" })
+                foreach (bool basio in new[] { false, true })
+                    using (var cl = new Cliente())
+                    {
+                        var d = new List<string>();
+                        for (int r = 1; r <= 16; r++)
+                            d.AddRange(Cliente.Record(14, 0, cl.dt.DSP, 1, "L" + r, 8, "10", 11, "1", 12, r < 16 ? "C1" : "C2", 13, "A"));
+                        d.Add("");
+                        var f = new ClassFormalargNew { datasalidasyactivado = true, basio = basio };
+
+                        string pdf = Detalle(cl, f, metodo, 0, "C1", "1", "A", new Rectangle(612, 792), d.ToArray(), "1", 1);
+
+                        Assert.Equal(1, PdfTexts.Pages(pdf));
+                        Assert.Equal(!basio, PdfTexts.Has(PdfTexts.Read(pdf, 1), "L15"));
+                    }
+        }
+
+        // Detail 23, 33 and 36: 25 rows a page, so a 26th record goes on a second page with its own
+        // total, and the first 25 are not drawn again.
+        [Fact]
+        public void DetailPastTwentyFiveRowsGoesOnASecondPage()
+        {
+            var casos = new Dictionary<string, object[]>
+            {
+                { "anejo23", new object[] { "1" } },
+                { "anejo33", new object[] { "1", "1" } },
+                { "anejo33R1", new object[] { "3", "1" } },
+                { "anejo36", new object[] { "1" } },
+            };
+            foreach (var caso in casos)
+                using (var cl = new Cliente())
+                {
+                    string tipo = (string)caso.Value[0];
+                    var d = new List<string>();
+                    for (int r = 1; r <= 26; r++)
+                        d.AddRange(Cliente.Record(5, 0, cl.dt.DSP, 1, "D" + r, 2, r < 26 ? "10" : "7", 3, tipo, 4, "1"));
+                    d.Add("");
+                    var resto = new List<object> { typeof(PdfReader), 0, tipo, d.ToArray() };
+                    if (caso.Value.Length > 1) resto.Add(caso.Value[1]);
+                    var f = new ClassFormalargNew { datasalidasyactivado = true };
+
+                    string pdf = Detalle(cl, f, caso.Key, resto.ToArray());
+
+                    Assert.Equal(2, PdfTexts.Pages(pdf));
+                    var page = PdfTexts.Read(pdf, 2);
+                    Assert.True(PdfTexts.Has(page, "D26"), caso.Key);
+                    Assert.False(PdfTexts.Has(page, "D1"), caso.Key);
+                    Assert.True(PdfTexts.Has(page, "7"), caso.Key);
+                }
         }
     }
 }

@@ -705,7 +705,7 @@ namespace GarveMex
 
                             if (tipoanejor1 == 1)
                             {
-                                tttt = R1datas[i + 19];
+                                tttt = R1datas[i + 304];
                             }
                             if (tipoanejor1 == 2)
                             {

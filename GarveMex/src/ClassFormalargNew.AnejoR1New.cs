@@ -162,12 +162,12 @@ namespace GarveMex
                 { cantidad = 2; }
                 if (cantidad1oq > 6 && cantidad1oq <= 9)
                 { cantidad = 3; }
-                // Counts from 10 to 16 map to 4 pages and 17 to 19 map to 5. Above 19 cantidad
-                // stays 0, and the do-while below still runs once and draws a single page.
-                if (cantidad1oq > 9 && cantidad1oq <= 16)
+                // Counts from 10 to 12 map to 4 pages; above 12 every further three entries add a
+                // page, so 14 entries give 5.
+                if (cantidad1oq > 9 && cantidad1oq <= 12)
                 { cantidad = 4; }
-                if (cantidad1oq > 16 && cantidad1oq <= 19)
-                { cantidad = 5; }
+                if (cantidad1oq > 12)
+                { cantidad = (cantidad1oq + 2) / 3; }
 
 
                 // Same count-to-page mapping for the second schedule, applied to addcpbo2016.
@@ -178,10 +178,10 @@ namespace GarveMex
                 { cantidad2 = 2; }
                 if (addcpbo2016 > 6 && addcpbo2016 <= 9)
                 { cantidad2 = 3; }
-                if (addcpbo2016 > 9 && addcpbo2016 <= 16)
+                if (addcpbo2016 > 9 && addcpbo2016 <= 12)
                 { cantidad2 = 4; }
-                if (addcpbo2016 > 16 && addcpbo2016 <= 19)
-                { cantidad2 = 5; }
+                if (addcpbo2016 > 12)
+                { cantidad2 = (addcpbo2016 + 2) / 3; }
 
                 // Index where the next page's scan begins; it starts at 0 and moves past the last
                 // entry that each page printed.

@@ -142,6 +142,28 @@ namespace GarveMex.Tests
             }
         }
 
+        // anejoR1New draws three entries a page, so fourteen take five pages.
+        [Fact]
+        public void ScheduleR1NewPrintsEveryEntryThreeAPage()
+        {
+            using (var cl = new Cliente())
+            {
+                var f = new ClassFormalargNew { Clientid = Cliente.Id, Servidor = cl.Servidor, datasalidasyactivado = true };
+                string pdf = cl.Salida + "R1.pdf";
+                var reader = new PdfReader(typeof(ClassFormalargNew).Assembly.GetManifestResourceStream("GarveMex.planillreg.PlanillaFiduciarios.pdf"));
+                var doc = new Document(reader.GetPageSize(1));
+                var writer = PdfWriter.GetInstance(doc, new FileStream(pdf, FileMode.Create));
+                doc.Open();
+                var r1 = new List<string>();
+                for (int s = 1; s <= 14; s++) r1.AddRange(Cliente.Record(400, 0, cl.dt.DSP, 204, "E" + s));
+
+                f.anejoR1New(Cliente.Record(270), doc, writer.DirectContent, new Efiledataextra(cl.Servidor, Cliente.Id), writer, reader, 0, r1.ToArray(), 1, 3, false).Close();
+
+                Assert.Equal(5, PdfTexts.Pages(pdf));
+                Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, 5), "E14"));
+            }
+        }
+
         // PrintLarga94 boxes 10 and 183: schedule F page 1 and B2 of the long form, in English too.
         [Fact]
         public void ScheduleFAndB2PrintTheHeadingInBothLanguages()
@@ -179,7 +201,7 @@ namespace GarveMex.Tests
                 {
                     var r1 = new List<string>();
                     for (int s = 1; s <= socios; s++)
-                        r1.AddRange(Cliente.Record(400, 0, cl.dt.DSP, 239, "CONDUCTO", 301, "S" + s));
+                        r1.AddRange(Cliente.Record(400, 0, cl.dt.DSP, 239, "CONDUCTO", 301, "S" + s, 304, "C" + s));
                     var f = new ClassFormalargNew { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Clientid = Cliente.Id, Servidor = cl.Servidor };
                     f.CKBAnejoR = true;
                     f.R1datas = r1.ToArray();
@@ -190,6 +212,7 @@ namespace GarveMex.Tests
                     Assert.Equal(1 + paginas, PdfTexts.Pages(f.pdf_generado));
                     var last = PdfTexts.Read(f.pdf_generado, 1 + paginas);
                     Assert.True(PdfTexts.Has(last, "S" + socios));
+                    Assert.True(PdfTexts.Has(last, "C" + socios));
                     Assert.True(PdfTexts.Has(last, paginas.ToString()));
                 }
         }

@@ -770,7 +770,7 @@ namespace GarveMex
                             #region
                             contadorp += 1;
                             cobruador += 1;
-                            if (datas2.Length >= (nx + 4))
+                            if (datas2.Length >= (nx + 5))
                             {
                                 #endregion
                                 #region
@@ -965,7 +965,7 @@ namespace GarveMex
                             #region
                             contadorp += 1;
                             cobruador += 1;
-                            if (datas3.Length >= (nx + 4))
+                            if (datas3.Length >= (nx + 5))
                             {
                                 #endregion
                                 #region
@@ -1782,7 +1782,7 @@ namespace GarveMex
                             #region
                             contadorp += 1;
 
-                            if (datas3.Length >= (nx + 4))
+                            if (datas3.Length >= (nx + 5))
                             {
                                 #endregion
                                 #region
@@ -1972,7 +1972,7 @@ namespace GarveMex
                             #region
                             contadorp += 1;
 
-                            if (datas4.Length >= (nx + 4))
+                            if (datas4.Length >= (nx + 5))
                             {
                                 #endregion
                                 #region
@@ -2153,7 +2153,7 @@ namespace GarveMex
                             #region
                             contadorp += 1;
 
-                            if (datas5.Length >= (nx + 4))
+                            if (datas5.Length >= (nx + 5))
                             {
                                 #endregion
                                 #region

@@ -876,7 +876,7 @@ namespace GarveMex
                         d++;
                         // A group whose start lies too close to the array end is skipped without
                         // drawing, but d still counts it.
-                        if (datas3.Length >= mier3 + 4)
+                        if (datas3.Length >= mier3 + 5)
                         {
                             posVertsdsd = Va;
                             // A null entry is neither drawn nor, for the two amount columns, added
@@ -1073,12 +1073,12 @@ namespace GarveMex
                                 if (datas4[fs + 3] != null)
                                 {
                                     planilla.ShowTextAligned(2, datas4[fs + 4], posVertsdsd, oop, 0);
-                                    tota3 += aut.tranformacadeadouble(datas4[fs + 3]);}
+                                    tota3 += aut.tranformacadeadouble(datas4[fs + 4]);}
                                 posVertsdsd += widths[3];
                                 if (datas4[fs + 4] != null)
                                 {
                                     planilla.ShowTextAligned(2, datas4[fs + 5], posVertsdsd, oop, 0);
-                                    tota7 += aut.tranformacadeadouble(datas4[fs + 4]);}
+                                    tota7 += aut.tranformacadeadouble(datas4[fs + 5]);}
 
                                 d2++;
 
@@ -1781,7 +1781,7 @@ namespace GarveMex
 
                             d++;
                             d2++;
-                            if (datas2.Length >= mier3 + 4)
+                            if (datas2.Length >= mier3 + 5)
                             {
                                 posVert = Va;
                                 if (datas2[mier3] != null)
@@ -3012,7 +3012,7 @@ namespace GarveMex
                         while (mier3 < datas4.Length)
                         {
                             d++;
-                            if (datas4.Length >= mier3 + 4)
+                            if (datas4.Length >= mier3 + 5)
                             {
                                 posVertsdsd = Va;
                                 if (datas4[mier3] != null)
@@ -3375,7 +3375,7 @@ namespace GarveMex
                         {
 
                             d++;
-                            if (datas5.Length >= mier3 + 4)
+                            if (datas5.Length >= mier3 + 5)
                             {
                                 posVertsdsd = Va;
                                 if (datas5[mier3] != null)

@@ -481,7 +481,7 @@ namespace GarveMex
                             newposx += 1;
                             newposy++;
                               
-                            if ((datas2.Length >= (newq+4)))
+                            if ((datas2.Length >= (newq+5)))
                             {
                                 
                                 posleft = acm;

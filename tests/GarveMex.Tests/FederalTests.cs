@@ -80,5 +80,48 @@ namespace GarveMex.Tests
                 Assert.Contains(PdfTexts.Read(f.pdf_generado, 2), t => t.Text == "CASA" && t.X == 28);
             }
         }
+
+        // Impresion box 177: the long estate return, its template page 5 schedule (id[4]); the page
+        // totals add the two amounts drawn in its last columns.
+        [Fact]
+        public void EstateScheduleTotalsAddTheAmountsItDraws()
+        {
+            using (var cl = new Cliente())
+            {
+                string[] a = Cliente.Record(270, 2, "JUAN", 3, "PUEBLO", 5, "123456789");
+                string[] c4 = Cliente.Record(7, 0, cl.dt.DSP, 1, "1", 2, "CASA", 3, "SOLAR", 4, "1,000", 5, "250");
+                var f = new ClassCaudal { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true };
+
+                Assert.True(f.caudalrelicLarga(a, Cliente.Record(10), Cliente.Record(10), c4, Cliente.Record(10), new bool[] { false, false, false, false, true, false }));
+
+                var page = PdfTexts.Read(f.pdf_generado, 1);
+                Assert.Contains(page, t => t.Text == "1,000.00" && t.Y == 40);
+                Assert.Contains(page, t => t.Text == "250.00" && t.Y == 40);
+            }
+        }
+
+        // The estate returns' five-entry schedules (the short return's page 2 in both of its printers,
+        // the long returns' datas3, datas4 and datas5): a last group of four entries is not a row and
+        // stops nothing.
+        [Fact]
+        public void EstateScheduleSkipsALastGroupOfFourEntries()
+        {
+            using (var cl = new Cliente())
+            {
+                string[] a = Cliente.Record(270, 2, "JUAN", 5, "123456789");
+                string[] c3 = Cliente.Record(9, 0, "CASA", 3, "1,000", 5, "SOLAR", 8, "500");
+                var f = new ClassCaudal { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true };
+                Assert.True(f.caudalrelic(a, c3, Cliente.Record(10), new bool[] { false, false, true, false, false }));
+                Assert.True(PdfTexts.Has(PdfTexts.Read(f.pdf_generado, 1), "CASA"));
+                Assert.True(f.caudalrelicLarga(a, Cliente.Record(10), c3, Cliente.Record(10), Cliente.Record(10), new bool[] { false, false, false, true, false, false }));
+                Assert.True(PdfTexts.Has(PdfTexts.Read(f.pdf_generado, 1), "CASA"));
+                Assert.True(f.caudalrelicLargaB(a, Cliente.Record(10), Cliente.Record(10), c3, c3, new bool[] { false, false, false, false, true, true, false, false, false, false }));
+                Assert.True(PdfTexts.Has(PdfTexts.Read(f.pdf_generado, 2), "CASA"));
+
+                var t = new Classtulspdfff { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true };
+                Assert.True(t.caudalrelic(a, c3, Cliente.Record(10), new bool[] { false, false, true, false }));
+                Assert.True(PdfTexts.Has(PdfTexts.Read(t.pdf_generado, 1), "CASA"));
+            }
+        }
     }
 }

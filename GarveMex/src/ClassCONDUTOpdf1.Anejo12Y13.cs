@@ -239,6 +239,7 @@ namespace GarveMex
                                     if (cantEN == 2)
                                     {
                                         xcanti++;
+                                        cantirows--;
                                         cb.ShowTextAligned(0, cadenadinamica1[i2 + 1], widthszszxx[0], yl, 0f);
                                         cb.ShowTextAligned(2, cadenadinamica1[i2 + 3].ToString(), widthszszxx[1], yl, 0f);
                                         cb.ShowTextAligned(2, cadenadinamica1[i2 + 4].ToString(), widthszszxx[2], yl, 0f);
@@ -284,10 +285,10 @@ namespace GarveMex
                         }
                         cb.EndText();
                         hayotraque = false;
-                        // Another page follows only while the scan has not reached the last
-                        // element. Once the row loop runs to the end, fff2 + 1 equals the length
-                        // and the loop stops.
-                        if (fff2 + 1 < cadenadinamica1.Length)
+                        // Another page follows only while matching rows are left to print. A page
+                        // that breaks at the marker after its fifteenth row, with no matching row
+                        // left after it, is the last one.
+                        if (cantirows > 0)
                         {
                             hayotraque = true;
                         }
@@ -520,6 +521,7 @@ namespace GarveMex
                                     if (cantEN == 3)
                                     {
                                         xcanti++;
+                                        cantirows--;
                                         cb.ShowTextAligned(0, cadenadinamica1[i2 + 1], widthszszxx[0], yl, 0f);
                                         cb.ShowTextAligned(2, cadenadinamica1[i2 + 3].ToString(), widthszszxx[1], yl, 0f);
                                         cb.ShowTextAligned(2, cadenadinamica1[i2 + 4].ToString(), widthszszxx[2], yl, 0f);
@@ -558,7 +560,7 @@ namespace GarveMex
                         // Page continuation and the page budget follow the same rules as in
                         // anejo12.
                         hayotraque = false;
-                        if (fff2 + 1 < cadenadinamica1.Length)
+                        if (cantirows > 0)
                         {
                             hayotraque = true;
                         }

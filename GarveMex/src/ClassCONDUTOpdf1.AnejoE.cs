@@ -667,7 +667,7 @@ namespace GarveMex
                     {
                         // In summary form, the section total appears on the first line and again
                         // three row steps lower, in the amount column x2.
-                        cb.ShowTextAligned(0, d, x, x1, 0);
+                        cb.ShowTextAligned(0, d, x3, x1, 0);
                         valorP = totalporcad[2];
                         cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
                         x1 -= ypluss;
@@ -719,11 +719,11 @@ namespace GarveMex
                     }
                     else
                     {
-                        cb.ShowTextAligned(0, d, x, x1, 0);
+                        cb.ShowTextAligned(0, d, x3, x1, 0);
                         valorP = totalporcad[3];
                         cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
                         x1 -= ypluss;
-                        cb.ShowTextAligned(0, d, x, x1, 0);
+                        cb.ShowTextAligned(0, d, x3, x1, 0);
                         x1 -= ypluss;
                         x = x3;
                         x1 -= ypluss;
@@ -777,7 +777,7 @@ namespace GarveMex
                             x1 = x1 - 0;
                         }
 
-                        cb.ShowTextAligned(0, d, x, x1, 0);
+                        cb.ShowTextAligned(0, d, x3, x1, 0);
                         valorP = totalporcad[4];
                         cb.ShowTextAligned(2, aut.quitarcentabosSolamente(valorP.ToString()), x2, x1, 0);
                         x1 -= ypluss;
@@ -826,7 +826,7 @@ namespace GarveMex
                     }
                     else
                     {
-                        cb.ShowTextAligned(0, d, x, x1, 0);
+                        cb.ShowTextAligned(0, d, x3, x1, 0);
                         cb.ShowTextAligned(2, totalporcad[5].ToString(), x2, x1, 0);
                         x1 -= ypluss;
                         x1 -= ypluss;

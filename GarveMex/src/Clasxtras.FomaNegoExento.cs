@@ -285,7 +285,7 @@ yb = lx - 136;
  xb -= fontsUp * 1f;
 
 cb.BeginText();
-cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1] + "456", 8), yb, xb, 0);
+cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * 0.95f;
 cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, ca.FormatNumeroComayCent(datas[1], 8), yb, xb, 0);
 xb -= fontsUp * 0.95f;

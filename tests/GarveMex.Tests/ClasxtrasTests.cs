@@ -1,3 +1,10 @@
+using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Reflection;
+using automlib;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using Xunit;
 
 namespace GarveMex.Tests
@@ -31,6 +38,88 @@ namespace GarveMex.Tests
                 PdfTexts.At(page, "01", 249, 687);
                 PdfTexts.At(page, "ANA RIOS", 40, 665);
                 PdfTexts.At(page, "123-45-6789", 380, 665);
+            }
+        }
+
+        // The exempt business form, page 1: its first amount is datas[1] as saved.
+        [Fact]
+        public void ExemptBusinessFormPrintsTheFirstAmountAsSaved()
+        {
+            var x = new Clasxtras { datasalidasyactivado = true };
+            Assert.True(x.FomaNegoExento(Cliente.Record(40, 1, "100"), Cliente.Record(100)));
+            var page = PdfTexts.Read(x.pdf_generado, 1);
+            File.Delete(x.pdf_generado);
+            Assert.True(PdfTexts.Has(page, "100"));
+            Assert.False(PdfTexts.Has(page, "100,456"));
+        }
+
+        // The conduit return's schedule E and its annex pages (ClassCONDUTOpdf1.anejoE, anejo12),
+        // over the conduit template; rows are of plan type "C1", record "1".
+        static List<string> Filas(Clasedata dt, int n, string tipo)
+        {
+            var filas = new List<string>();
+            for (int r = 1; r <= n; r++)
+                filas.AddRange(Cliente.Record(13, 0, dt.DSP, 1, "E" + r, 8, "100", 11, "1", 12, tipo));
+            return filas;
+        }
+
+        static object[] Conducto(Cliente cl, string pdf, out Type t, out object c, out Document doc)
+        {
+            t = typeof(Clasxtras).Assembly.GetType("GarveMex.ClassCONDUTOpdf1");
+            c = Activator.CreateInstance(t);
+            t.GetProperty("Clientid").SetValue(c, Cliente.Id);
+            t.GetProperty("Servidor").SetValue(c, cl.Servidor);
+            t.GetProperty("datasalidasyactivado").SetValue(c, true);
+            var reader = new PdfReader(typeof(Clasxtras).Assembly.GetManifestResourceStream("GarveMex.clasescorp.conducto.4802EC.pdf"));
+            doc = new Document(reader.GetPageSize(1));
+            var writer = PdfWriter.GetInstance(doc, new FileStream(pdf, FileMode.Create));
+            doc.Open();
+            return new object[] { doc, writer.DirectContent, new Efiledataextra(cl.Servidor, Cliente.Id), writer, reader };
+        }
+
+        // One inline row in section 1 and four rows in section 2: section 2's "Ver Detalle" goes
+        // in the first column, as in a summary after a summary.
+        [Fact]
+        public void ScheduleESummaryAfterInlineRowsDrawsItsLabelInTheFirstColumn()
+        {
+            using (var cl = new Cliente())
+            {
+                cl.Save("1" + cl.dt.AnejoE, Filas(cl.dt, 1, "C1").ToArray());
+                cl.Save("2" + cl.dt.AnejoE, Filas(cl.dt, 4, "C1").ToArray());
+                string pdf = cl.Salida + "E.pdf";
+                Type t; object c; Document doc;
+                object[] p = Conducto(cl, pdf, out t, out c, out doc);
+                var pr = (PdfReader)p[4];
+
+                t.GetMethod("anejoE", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(c, new object[] {
+                    Cliente.Record(270), doc, p[1], p[2], p[3], pr, pr, 0, "C1", "1", "1", pr.GetPageSize(1), 0 });
+                doc.Close();
+
+                var page = PdfTexts.Read(pdf, 1);
+                PdfTexts.At(page, "E1", 32, 530);
+                PdfTexts.At(page, "Ver Detalle 12", 32, 439);
+            }
+        }
+
+        // Fifteen rows of the filer and one of another take one annex page.
+        [Fact]
+        public void FifteenAnnexRowsTakeOnePage()
+        {
+            using (var cl = new Cliente())
+            {
+                var filas = Filas(cl.dt, 15, "C1");
+                filas.AddRange(Filas(cl.dt, 1, "C2"));
+                string pdf = cl.Salida + "12.pdf";
+                Type t; object c; Document doc;
+                object[] p = Conducto(cl, pdf, out t, out c, out doc);
+                var pr = (PdfReader)p[4];
+
+                t.GetMethod("anejo12", BindingFlags.NonPublic | BindingFlags.Instance).Invoke(c, new object[] {
+                    pr, Cliente.Record(270), doc, p[1], p[2], p[3], 0, "C1", "1", "1", pr.GetPageSize(1), filas.ToArray(), "2", 1 });
+                doc.Close();
+
+                Assert.Equal(1, PdfTexts.Pages(pdf));
+                Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, 1), "E15"));
             }
         }
     }

@@ -3,7 +3,6 @@ using System.Collections.Generic;
 using System.IO;
 using System.Reflection;
 using automlib;
-using iTextSharp.text;
 using iTextSharp.text.pdf;
 using Xunit;
 
@@ -70,10 +69,7 @@ namespace GarveMex.Tests
             t.GetProperty("Clientid").SetValue(c, Cliente.Id);
             t.GetProperty("Servidor").SetValue(c, cl.Servidor);
             t.GetProperty("datasalidasyactivado").SetValue(c, true);
-            var reader = new PdfReader(typeof(Clasxtras).Assembly.GetManifestResourceStream("GarveMex.clasescorp.conducto.4802EC.pdf"));
-            doc = new Document(reader.GetPageSize(1));
-            var writer = PdfWriter.GetInstance(doc, new FileStream(pdf, FileMode.Create));
-            doc.Open();
+            doc = PdfTexts.Open("GarveMex.clasescorp.conducto.4802EC.pdf", pdf, out var reader, out var writer);
             return new object[] { doc, writer.DirectContent, new Efiledataextra(cl.Servidor, Cliente.Id), writer, reader };
         }
 

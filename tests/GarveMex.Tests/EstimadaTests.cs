@@ -1,8 +1,5 @@
 using System.Collections.Generic;
-using System.IO;
 using automlib;
-using iTextSharp.text;
-using iTextSharp.text.pdf;
 using Xunit;
 
 namespace GarveMex.Tests
@@ -65,10 +62,7 @@ namespace GarveMex.Tests
                 cl.Save("1" + cl.dt.AnejoE1, filas.ToArray());
                 var p = new Classpdfcorpo { Clientid = Cliente.Id, Servidor = cl.Servidor, datasalidasyactivado = true };
                 string pdf = cl.Salida + "E1.pdf";
-                var reader = new PdfReader(typeof(Classpdfcorpo).Assembly.GetManifestResourceStream("GarveMex.clasescorp.corpor.PlanillaCorp.pdf"));
-                var doc = new Document(reader.GetPageSize(1));
-                var writer = PdfWriter.GetInstance(doc, new FileStream(pdf, FileMode.Create));
-                doc.Open();
+                var doc = PdfTexts.Open("GarveMex.clasescorp.corpor.PlanillaCorp.pdf", pdf, out var reader, out var writer);
 
                 p.anejoE1(Cliente.Record(270), doc, writer.DirectContent, new Efiledataextra(cl.Servidor, Cliente.Id), writer, reader, 0,
                     "C1", "1", "1", reader.GetPageSize(1), 1).Close();

@@ -1,7 +1,6 @@
 using System.Collections.Generic;
 using System.IO;
 using System.Reflection;
-using automlib;
 using iTextSharp.text;
 using iTextSharp.text.pdf;
 using Xunit;
@@ -127,14 +126,7 @@ namespace GarveMex.Tests
             using (var cl = new Cliente())
             {
                 var f = new ClassFormalargNew { Clientid = Cliente.Id, Servidor = cl.Servidor, datasalidasyactivado = true };
-                string pdf = cl.Salida + "R1.pdf";
-                var reader = new PdfReader(typeof(ClassFormalargNew).Assembly.GetManifestResourceStream("GarveMex.planillreg.PlanillaFiduciarios.pdf"));
-                var doc = new Document(reader.GetPageSize(1));
-                var writer = PdfWriter.GetInstance(doc, new FileStream(pdf, FileMode.Create));
-                doc.Open();
-
-                f.anejoR1New(Cliente.Record(270), doc, writer.DirectContent, new Efiledataextra(cl.Servidor, Cliente.Id), writer, reader, 0,
-                    Cliente.Record(500, 0, cl.dt.DSP, 19, "R-19", 304, "R-304"), 1, 3, true).Close();
+                string pdf = Detalle(cl, f, "anejoR1New", typeof(PdfReader), 0, Cliente.Record(500, 0, cl.dt.DSP, 19, "R-19", 304, "R-304"), 1, 3, true);
 
                 var page = PdfTexts.Read(pdf, 1);
                 Assert.True(PdfTexts.Has(page, "R-304"));
@@ -149,15 +141,10 @@ namespace GarveMex.Tests
             using (var cl = new Cliente())
             {
                 var f = new ClassFormalargNew { Clientid = Cliente.Id, Servidor = cl.Servidor, datasalidasyactivado = true };
-                string pdf = cl.Salida + "R1.pdf";
-                var reader = new PdfReader(typeof(ClassFormalargNew).Assembly.GetManifestResourceStream("GarveMex.planillreg.PlanillaFiduciarios.pdf"));
-                var doc = new Document(reader.GetPageSize(1));
-                var writer = PdfWriter.GetInstance(doc, new FileStream(pdf, FileMode.Create));
-                doc.Open();
                 var r1 = new List<string>();
                 for (int s = 1; s <= 14; s++) r1.AddRange(Cliente.Record(400, 0, cl.dt.DSP, 204, "E" + s));
 
-                f.anejoR1New(Cliente.Record(270), doc, writer.DirectContent, new Efiledataextra(cl.Servidor, Cliente.Id), writer, reader, 0, r1.ToArray(), 1, 3, false).Close();
+                string pdf = Detalle(cl, f, "anejoR1New", typeof(PdfReader), 0, r1.ToArray(), 1, 3, false);
 
                 Assert.Equal(5, PdfTexts.Pages(pdf));
                 Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, 5), "E14"));
@@ -223,13 +210,10 @@ namespace GarveMex.Tests
         static string Detalle(Cliente cl, ClassFormalargNew f, string metodo, params object[] resto)
         {
             string pdf = cl.Salida + metodo + ".pdf";
-            var reader = new PdfReader(typeof(ClassFormalargNew).Assembly.GetManifestResourceStream("GarveMex.planillreg.PlanillaFiduciarios.pdf"));
-            var document = new Document(reader.GetPageSize(1));
-            var writer = PdfWriter.GetInstance(document, new FileStream(pdf, FileMode.Create));
-            document.Open();
+            var document = PdfTexts.Open("GarveMex.planillreg.PlanillaFiduciarios.pdf", pdf, out var reader, out var writer);
             var args = new List<object> { Cliente.Record(201), document, writer.DirectContent, new automlib.Efiledataextra(cl.Servidor, Cliente.Id), writer };
             foreach (object o in resto) args.Add(o == (object)typeof(PdfReader) ? reader : o);
-            typeof(ClassFormalargNew).GetMethod(metodo, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(f, args.ToArray());
+            typeof(ClassFormalargNew).GetMethod(metodo, BindingFlags.Instance | BindingFlags.Public | BindingFlags.NonPublic).Invoke(f, args.ToArray());
             document.Close();
             return pdf;
         }

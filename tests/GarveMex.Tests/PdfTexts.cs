@@ -20,6 +20,16 @@ namespace GarveMex.Tests
     {
         public static int Pages(string pdf) { return new PdfReader(File.ReadAllBytes(pdf)).NumberOfPages; }
 
+        /// <summary>Opens a document that writes to pdf, sized on page 1 of a template the printers embed.</summary>
+        public static Document Open(string plantilla, string pdf, out PdfReader reader, out PdfWriter writer)
+        {
+            reader = new PdfReader(typeof(Clasxtras).Assembly.GetManifestResourceStream(plantilla));
+            var doc = new Document(reader.GetPageSize(1));
+            writer = PdfWriter.GetInstance(doc, new FileStream(pdf, FileMode.Create));
+            doc.Open();
+            return doc;
+        }
+
         /// <summary>The text pieces of a page (1-based) in drawing order, at their text-matrix origin.</summary>
         public static List<PdfText> Read(string pdf, int page)
         {

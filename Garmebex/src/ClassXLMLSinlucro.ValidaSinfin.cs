@@ -65,22 +65,24 @@ namespace Garmebex
                 // The handler has to be attached before XmlReader.Create, because the reader takes
                 // its settings when it is created.
                 settings.ValidationEventHandler += new ValidationEventHandler(BooksSettings_ValidationEventHandler);
-                XmlReader xmlFile = XmlReader.Create(strXMLDoc, settings);
-                int counter = 0;
-                while (xmlFile.Read())
+                using (XmlReader xmlFile = XmlReader.Create(strXMLDoc, settings))
                 {
-                    ErrorMessage1 = ErrorMessage1 + listaqerrores1;
-                    counter++;
+                    int counter = 0;
+                    while (xmlFile.Read())
+                    {
+                        ErrorMessage1 = listaqerrores1;
+                        counter++;
 
 
-                    // Stops after 14 validation events, and warnings count as well as errors, so
-                    // the user sees at most 14 problems and the rest of the file is not read. The
-                    // counter is not reset in this method, so it starts from whatever value it
-                    // held on entry.
-                    if (erorcount >= 14)
-                        break;
+                        // Stops after 14 validation events, and warnings count as well as errors, so
+                        // the user sees at most 14 problems and the rest of the file is not read. The
+                        // counter is not reset in this method, so it starts from whatever value it
+                        // held on entry.
+                        if (erorcount >= 14)
+                            break;
+                    }
+                    return;
                 }
-                return;
 
 
             }

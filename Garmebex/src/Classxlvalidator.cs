@@ -158,13 +158,15 @@ namespace Garmebex
 			settings.ValidationFlags = System.Xml.Schema.XmlSchemaValidationFlags.ReportValidationWarnings;
 			settings.ValidationType = ValidationType.Schema;
 			settings.ValidationEventHandler += new System.Xml.Schema.ValidationEventHandler(booksSettingsValidationEventHandler);
-			XmlReader objReader = XmlReader.Create(strXMLDoc, settings);
-			while (objReader.Read())
+			using (XmlReader objReader = XmlReader.Create(strXMLDoc, settings))
 			{
-				// Events are raised inside Read, so the list is current here. The whole list is
-				// appended after every Read, so a message recorded early appears once for each
-				// later node.
-				ErrorMessage = ErrorMessage + listaqerrores;
+				while (objReader.Read())
+				{
+					// Events are raised inside Read, so the list is current here. The whole list is
+					// taken after every Read, so a message recorded early appears once, not once for each
+					// later node.
+					ErrorMessage = listaqerrores;
+				}
 			}
 		}
 		catch (Exception e)
@@ -196,28 +198,30 @@ namespace Garmebex
 			settings.ValidationFlags = System.Xml.Schema.XmlSchemaValidationFlags.ReportValidationWarnings;
 			settings.ValidationType = ValidationType.Schema;
 			settings.ValidationEventHandler += new System.Xml.Schema.ValidationEventHandler(BooksSettings_ValidationEventHandler);
-			XmlReader objReader = XmlReader.Create(strXMLDoc, settings);
-			int cant = 0;
-			while (objReader.Read())
+			using (XmlReader objReader = XmlReader.Create(strXMLDoc, settings))
 			{
-				ErrorMessage1 = ErrorMessage1 + listaqerrores1;
-				cant++;
-				// Stops once at least 14 events have fired. One Read can raise several events, so
-				// erorcount may end above 14, and errors later in the file are not listed.
-				if (erorcount >= 14)
+				int cant = 0;
+				while (objReader.Read())
 				{
-					break;
+					ErrorMessage1 = listaqerrores1;
+					cant++;
+					// Stops once at least 14 events have fired. One Read can raise several events, so
+					// erorcount may end above 14, and errors later in the file are not listed.
+					if (erorcount >= 14)
+					{
+						break;
+					}
 				}
+				if (erorcount == 0)
+				{
+						funretval = true;
+				}
+				else
+				{
+						funretval = false;
+				}
+				return funretval;
 			}
-			if (erorcount == 0)
-			{
-					funretval = true;
-			}
-			else
-			{
-					funretval = false;
-			}
-			return funretval;
 		}
 		catch (XmlException e)
 		{
@@ -295,15 +299,17 @@ namespace Garmebex
 			settings.ValidationFlags = System.Xml.Schema.XmlSchemaValidationFlags.ReportValidationWarnings;
 			settings.ValidationType = ValidationType.Schema;
 			settings.ValidationEventHandler += new System.Xml.Schema.ValidationEventHandler(BooksSettings_ValidationEventHandler);
-			XmlReader objReader = XmlReader.Create(strXMLDoc, settings);
-			int cant = 0;
-			while (objReader.Read())
+			using (XmlReader objReader = XmlReader.Create(strXMLDoc, settings))
 			{
-				ErrorMessage1 = ErrorMessage1 + listaqerrores1;
-				cant++;
-				if (erorcount >= 14)
+				int cant = 0;
+				while (objReader.Read())
 				{
-					break;
+					ErrorMessage1 = listaqerrores1;
+					cant++;
+					if (erorcount >= 14)
+					{
+						break;
+					}
 				}
 			}
 		}
@@ -336,32 +342,34 @@ namespace Garmebex
 			settings.ValidationFlags = System.Xml.Schema.XmlSchemaValidationFlags.ReportValidationWarnings;
 			settings.ValidationType = ValidationType.Schema;
 			settings.ValidationEventHandler += new System.Xml.Schema.ValidationEventHandler(BooksSettings_ValidationEventHandler);
-			XmlReader objReader = XmlReader.Create(strXMLDoc, settings);
-			int x = 0;
-			while (objReader.Read())
+			using (XmlReader objReader = XmlReader.Create(strXMLDoc, settings))
 			{
-				// Appends only when the count changed since the previous Read. The list is
-				// cumulative, so events at reads 2 and 5 with messages A and B leave ErrorMessage1
-				// as "A" followed by "AB".
-				if (x != erorcount)
+				int x = 0;
+				while (objReader.Read())
 				{
-					ErrorMessage1 = ErrorMessage1 + listaqerrores1;
+					// Takes the list only when the count changed since the previous Read. The list is
+					// cumulative, so events at reads 2 and 5 with messages A and B leave ErrorMessage1
+					// as "AB", each message once.
+					if (x != erorcount)
+					{
+						ErrorMessage1 = listaqerrores1;
+					}
+					x = erorcount;
+					if (erorcount >= 14)
+					{
+						break;
+					}
 				}
-				x = erorcount;
-				if (erorcount >= 14)
+				if (erorcount == 0)
 				{
-					break;
+						funretval = true;
 				}
+				else
+				{
+						funretval = false;
+				}
+				return funretval;
 			}
-			if (erorcount == 0)
-			{
-					funretval = true;
-			}
-			else
-			{
-					funretval = false;
-			}
-			return funretval;
 		}
 		catch (XmlException e)
 		{

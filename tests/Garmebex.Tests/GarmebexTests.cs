@@ -136,6 +136,41 @@ namespace Garmebex.Tests
             Assert.Equal(dt.DSP, exenta.cadenaerror[0]);
         }
 
+        [Fact]
+        public void ValidatorsListEachMessageOnceAndLetTheFileGo()
+        {
+            // An undeclared attribute, an unexpected element and stray text, with nodes between and after.
+            Func<string, string, string> bad = (root, ns) =>
+            {
+                string f = data + root + ".xml";
+                File.WriteAllText(f, "<n1:" + root + " Otro=\"1\" xmlns:n1=\"" + ns + "\">\n<Otro/>\n<Otro/>texto\n<Otro/>\n</n1:" + root + ">");
+                return f;
+            };
+            Action<string, string> once = (f, text) =>
+            {
+                string[] lines = text.Split(new[] { '\n' }, StringSplitOptions.RemoveEmptyEntries);
+                Assert.NotEmpty(lines);
+                Assert.Equal(lines.Distinct(), lines);
+                using (new FileStream(f, FileMode.Open, FileAccess.ReadWrite, FileShare.None)) { }
+            };
+            var corp = new ClassXLMLcorp();
+            string f1 = bad("PR4802_2022", "http://suri.hacienda.pr.gov.CITPRM2023.schema");
+            corp.Valida_FormaLargaxlm(f1);
+            once(f1, corp.listaqerrores);
+            var conducto = new ClassXLMLConduct();
+            string f2 = bad("PR480.2_2023", "http://suri.hacienda.pr.gov.CITECPRM2023.schema");
+            conducto.Valida_Conducto(f2);
+            once(f2, conducto.listaqerrores1);
+            var incentivo = new ClassXLMLIncent();
+            string f3 = bad("PR4803_2023", "http://suri.hacienda.pr.gov.CITINPRM2023.schema");
+            Assert.False(incentivo.Valida_Conducto(f3));
+            once(f3, string.Join("\n", incentivo.Erororslista.ToArray()));
+            var exenta = new ClassXLMLSinlucro();
+            string f4 = bad("PR4807_2023", "http://suri.hacienda.pr.gov.CITNPPRM2023.schema");
+            exenta.Valida_Sinfin(f4);
+            once(f4, exenta.listaqerrores1);
+        }
+
         /// <summary>A complete header: tax year 2023, a San Juan address, incorporated in Puerto Rico.</summary>
         static string[] Heading(string id, string nombre, string tipo)
         {

@@ -15,7 +15,7 @@ namespace Garmebex
         /// </summary>
         protected internal void anejosJ1jotauno(XmlWriter wlm, string[] datas, int esequence)
         {
-            // Exceptions are caught and dropped, so the caller is not told. Anything already
+            // An exception is logged through c.trampa and passed on to the caller. Anything already
             // written to wlm stays there, including elements opened but not yet closed.
             try
             {
@@ -211,8 +211,10 @@ namespace Garmebex
                     }
                 }
             }
-            catch
+            catch (Exception ex)
             {
+                c.trampa(1, "Error Posible No Hay Data Guardada" + ex.Message.ToString());
+                throw;
             }
         }
 

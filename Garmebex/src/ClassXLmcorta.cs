@@ -462,7 +462,9 @@ namespace Garmebex
                     writer.WriteElementString("ItemD", str);
                     // The free text that goes with ItemD is copied verbatim from slot 0x36.
                     writer.WriteElementString("ItemDOther", creditData[0x36]);
+                    str = "";
                     // Slot 13 is tested after slot 12, so ItemE is "2" when both are "1".
+                    // With neither set, ItemE is empty.
                     if (creditData[12] == "1")
                     {
                         str = "1";

@@ -40,6 +40,7 @@ namespace Garmebex.Tests
             c.GuardadatabinI(form, "C1" + dt.FCortaEF, data);
             string[] credits = Blank(200);
             credits[1] = "1";                       // questionnaire item A
+            credits[8] = "1";                       // item D, with no item E
             c.GuardadatabinI(credits, "C1" + dt.AnejoCR65, data);
             string[] heding = Blank(251);
             heding[0x1c] = "123-45-6789";
@@ -63,6 +64,8 @@ namespace Garmebex.Tests
             Assert.Equal(xsi.NamespaceName, root.GetNamespaceOfPrefix("xsi").NamespaceName);
             Assert.Equal("ANA", root.Element("IndividualInfo").Element("FirstName").Value);
             Assert.Equal("Y", root.Element("Questionnaire").Element("ItemA").Value);
+            Assert.Equal("2", root.Element("Questionnaire").Element("ItemD").Value);
+            Assert.Equal("", root.Element("Questionnaire").Element("ItemE").Value);
         }
 
         [Fact]
@@ -260,7 +263,11 @@ namespace Garmebex.Tests
         }
 
         class Conducto : ClassXLMLConduct { public void R1(System.Xml.XmlWriter w, string[] b) { anejoR1futoro(w, null, b); } }
-        class Incentivo : ClassXLMLIncent { public void R1(System.Xml.XmlWriter w, string[] b) { anejoR1futoro(w, null, b); } }
+        class Incentivo : ClassXLMLIncent
+        {
+            public void R1(System.Xml.XmlWriter w, string[] b) { anejoR1futoro(w, null, b); }
+            public void J1(System.Xml.XmlWriter w, string[] b) { anejosJ1jotauno(w, b, 1); }
+        }
         class Corporacion : ClassXLMLcorp { public void R1(System.Xml.XmlWriter w, string[] b) { anejoR1(w, null, b); } }
 
         [Fact]
@@ -276,6 +283,16 @@ namespace Garmebex.Tests
                 XElement detail = XElement.Parse(sb.ToString()).Element("ScheduleR1").Element("Detail");
                 Assert.Equal("CONF9", detail.Elements().First(e => e.Name.LocalName.StartsWith("R1_Confirmation")).Value);
             }
+        }
+
+        [Fact]
+        public void ScheduleJ1PassesOnTheErrorOfAShortRecord()
+        {
+            // A sequence-1 record cut short after its sequence slot: Part 2 reads past the end.
+            string[] b = Blank(0x52);
+            b[0] = dt.DSP; b[0x51] = "1";
+            var w = System.Xml.XmlWriter.Create(new System.Text.StringBuilder());
+            Assert.Throws<IndexOutOfRangeException>(() => new Incentivo().J1(w, b));
         }
 
         [Fact]

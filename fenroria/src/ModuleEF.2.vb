@@ -476,14 +476,13 @@ Module ModuleEF
         End Try
     End Sub
     ''' <summary>
-    ''' English counterpart of codigoerr1, with the same module fields as output. It has no Case 0,
+    ''' English counterpart of codigoerr1, with the same module fields as output. It has no Case
     ''' 10, 11 or -222, so those codes fall through and leave the previous messages in place.
-    ''' mensage4 is never set to "1" here, so after this call it is always empty and the success
-    ''' test on mensage4 fails even for code 0.
+    ''' As in codigoerr1, mensage4 is "1" only when the code is 0.
     ''' </summary>
     Public Sub codigoerrEN(ByVal number As String)
         Try
-            ' Cleared on entry, as in codigoerr1. No branch in this method sets it again.
+            ' Cleared on entry, as in codigoerr1. Only Case 0 sets it again.
             mensage4 = ""
             ' Same Val parsing as in codigoerr1: empty or non-numeric input becomes 0, fractions
             ' round to even, and values outside the Integer range throw into the Catch.
@@ -493,6 +492,11 @@ Module ModuleEF
             ' mensage3 keeps whatever the previous call left in it.
             Select Case l
 
+                Case 0
+                    mensage1 = "Result:  ok"
+                    mensage2 = "OK"
+                    mensage3 = "OK"
+                    mensage4 = "1"
                 Case -100
                     mensage1 = "Error # " + number
                     mensage2 = "The software is not authorized for electronic filing. Please contact the software provider."

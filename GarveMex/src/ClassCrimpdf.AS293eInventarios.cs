@@ -20,6 +20,7 @@ namespace GarveMex
             // The arrays must be large enough for every fixed index used here. datas needs at
             // least 74 entries (up to 73), and heding needs at least 77 (up to 76). A shorter
             // array, or a null entry in heding, throws and ends in the catch, which returns false.
+            FileStream salida = null;
             try
             {
                 // Strips separators so that only the ID characters fill the boxes, e.g.
@@ -68,7 +69,7 @@ namespace GarveMex
                 // The page size comes from the template's first page, so the imported page drawn
                 // at 0,0 covers it exactly.
                 Document doc = new Document(pageSize, 50f, 50f, 50f, 50f); //pdf_generado
-                PdfWriter writer = PdfWriter.GetInstance(doc, new FileStream(pdf_generado, FileMode.Create));
+                PdfWriter writer = PdfWriter.GetInstance(doc, salida = new FileStream(pdf_generado, FileMode.Create));
                 doc.Open();
 
                 PdfContentByte cb = writer.DirectContent;
@@ -444,6 +445,7 @@ namespace GarveMex
                 tauto = new automlib.Cautom();
                 tauto.trampa(1,".errror " + err.Message);
                 
+                if (salida != null) salida.Close();
                 return false;
             }
         }

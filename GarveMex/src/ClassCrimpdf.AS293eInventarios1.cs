@@ -22,6 +22,7 @@ namespace GarveMex
             // "AnejoCrimIn293e2.pdf". datas needs at least 165 entries, because index 164 is read.
             // heding needs at least 38 entries when TipoPlanilla is 2 and 30 when it is 1. A
             // shorter array ends in the catch and returns false, like any other exception.
+            FileStream salida = null;
             try
             {
                 // Both arrays are changed in place, so the caller sees the stripped strings after
@@ -92,7 +93,7 @@ namespace GarveMex
                 //paso 1
                 Document document = new Document(psize, 50, 50, 50, 50);//espasio en los bordes
                 // FileMode.Create overwrites any earlier output at the same path.
-                PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));
+                PdfWriter writer = PdfWriter.GetInstance(document, salida = new FileStream(pdf_generado, FileMode.Create));
                 document.Open();
                 //paso 2
                 PdfContentByte cb = writer.DirectContent;
@@ -488,6 +489,7 @@ namespace GarveMex
                 // Any failure, such as a short array or an output path that cannot be opened, is
                 // reported here and turned into a false return. Nothing is rethrown.
                 trampa.trampa(1, ".errror " + ex.Message);
+                if (salida != null) salida.Close();
                 return false;
             }
         }

@@ -17,6 +17,7 @@ namespace GarveMex
         /// </summary>
         public bool FomaCrim2A(string[] datas, string[] datas2, string[] heding, int tIp)
         {
+            FileStream salida = null;
             try
             {
                 //quitar signos de DPI
@@ -89,7 +90,7 @@ namespace GarveMex
                 // at absolute coordinates.
                 Document document = new Document(tetRect, 50, 50, 50, 50);
                 PdfWriter writer =
-                PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));
+                PdfWriter.GetInstance(document, salida = new FileStream(pdf_generado, FileMode.Create));
                 document.Open();
                 PdfContentByte cb = writer.DirectContent;
                 document.NewPage();
@@ -1187,6 +1188,7 @@ namespace GarveMex
                 Cautom ob = new Cautom();
                 // Only ex.Message is passed on; the exception itself is not rethrown.
                 ob.trampa(1, ".errror " + ex.Message);
+                if (salida != null) salida.Close();
                 return false;
             }
         }//fin del metodo

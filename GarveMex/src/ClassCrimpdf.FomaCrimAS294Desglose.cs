@@ -13,6 +13,7 @@ namespace GarveMex
 		/// </summary>
 		public bool FomaCrimAS294_Desglose(string[] datas, string[] heding,int tIp, int POsrecord)
 		{ int f;
+			System.IO.FileStream salida = null;
 			try
 			{
 				// Separators are stripped so the account character count covers only its own
@@ -70,7 +71,7 @@ namespace GarveMex
 				pdf_generado = Direcion_Generar_pdf + "AnejoCrim294" +POsrecord.ToString() + ".pdf";
 
 				Document document = new Document(pageSize, 50, 50, 50, 50);
-				PdfWriter writer = PdfWriter.GetInstance(document, new System.IO.FileStream(pdf_generado, System.IO.FileMode.Create));
+				PdfWriter writer = PdfWriter.GetInstance(document, salida = new System.IO.FileStream(pdf_generado, System.IO.FileMode.Create));
 				document.Open();
 				PdfContentByte cb = writer.DirectContent;
 				document.NewPage();
@@ -967,8 +968,7 @@ namespace GarveMex
 				}
 
 
-				// Only this path closes the document and its file stream; the catch block returns
-				// without closing them.
+				// Only this path closes the document; the catch block closes just its file stream.
 				document.Close();
 
 				return true;
@@ -979,6 +979,7 @@ namespace GarveMex
 				// leaves the method.
 				Cautom c = new Cautom();
 				c.trampa(1, ".errror " + error.Message);
+				if (salida != null) salida.Close();
 				return false;
 			}
 

@@ -27,6 +27,7 @@ public  partial class ClassCrimpdf
 		
 				
 			       
+		FileStream salida = null;
 		try{
 				// These separator characters are removed in place, so the caller's heding array
 				// comes back changed.
@@ -87,7 +88,7 @@ public  partial class ClassCrimpdf
 				
 				var doc			=	new Document(size,50,50,50,50);
 
-				var writer		=	iTextSharp.text.pdf.PdfWriter.GetInstance(doc,new FileStream(pdf_generado,FileMode.Create));
+				var writer		=	iTextSharp.text.pdf.PdfWriter.GetInstance(doc,salida = new FileStream(pdf_generado,FileMode.Create));
 				
 				
 				doc.Open();
@@ -741,6 +742,7 @@ public  partial class ClassCrimpdf
 				// Any exception is reported through trampa and the method returns false.
 				var aut = new automlib.Cautom();
 				aut.trampa(1,".errror "+ eee.Message );
+				if (salida != null) salida.Close();
 				return false;
 			}
 		
@@ -755,6 +757,7 @@ public  partial class ClassCrimpdf
 		
 				
 			       
+		FileStream salida = null;
 		try{
 			       Assembly assembly	=Assembly.GetExecutingAssembly();
 					
@@ -795,7 +798,7 @@ public  partial class ClassCrimpdf
 
 				var doc			=	new Document(size,50,50,50,50);
 
-				var writer		=	iTextSharp.text.pdf.PdfWriter.GetInstance(doc,new FileStream(pdf_generado,FileMode.Create));
+				var writer		=	iTextSharp.text.pdf.PdfWriter.GetInstance(doc,salida = new FileStream(pdf_generado,FileMode.Create));
 
 				doc.Open();
 
@@ -1131,6 +1134,7 @@ public  partial class ClassCrimpdf
 				
 				var aut = new automlib.Cautom();
 				aut.trampa(1,".errror "+ eee.Message );
+				if (salida != null) salida.Close();
 				return false;
 			}
 		

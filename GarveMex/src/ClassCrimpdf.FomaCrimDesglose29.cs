@@ -20,6 +20,7 @@ namespace GarveMex
         /// </summary>
         public Boolean FomaCrimdesglose29(string[] datas, string[] heding,int tIp)
         {
+            FileStream salida = null;
             try
             {
                 
@@ -61,7 +62,7 @@ namespace GarveMex
             this.pdf_generado = Direcion_Generar_pdf + "AnejoCrim292.pdf";
             
             Document facture = new Document(schedule, 50, 50, 50, 50);
-            PdfWriter writer = PdfWriter.GetInstance(facture, new FileStream( pdf_generado, FileMode.Create));
+            PdfWriter writer = PdfWriter.GetInstance(facture, salida = new FileStream( pdf_generado, FileMode.Create));
             
             facture.Open();
 
@@ -691,6 +692,7 @@ namespace GarveMex
                 // file may already exist from the FileMode.Create above.
                 Cautom Ecausot = new Cautom() ;
                 Ecausot.trampa(1,".errror "+exp.Message);
+                if (salida != null) salida.Close();
                 return false;
 
             }

@@ -28,6 +28,7 @@ namespace GarveMex
             // datas is read from index 1 to 127 and must hold at least 128 entries; DataTopr needs
             // at least 49. Any failure while building the file is caught below and reported as
             // false.
+            FileStream salida = null;
             try
             {
                
@@ -92,7 +93,7 @@ namespace GarveMex
                 //******************************************//
                 pdf_generado = this.Direcion_Generar_pdf + "AnejoCrim292p.pdf";
                 var documento = new Document(rectPagina, 50, 50, 50, 50);
-                var escritor = PdfWriter.GetInstance(documento, new FileStream(pdf_generado, FileMode.Create));
+                var escritor = PdfWriter.GetInstance(documento, salida = new FileStream(pdf_generado, FileMode.Create));
                 documento.Open();
                 var cb = escritor.DirectContent;
                 documento.NewPage();
@@ -636,6 +637,7 @@ namespace GarveMex
                 // written or empty file.
                 Cautom AUTOM = new Cautom();
                 AUTOM.trampa(1, @".errror " + excepcion.Message);
+                if (salida != null) salida.Close();
                 return false;
             };
         }

@@ -30,6 +30,7 @@ namespace GarveMex
         public bool FomaCrimMunisipios(string[] datas, string[] heding, int tIp)
         {
 
+            FileStream salida = null;
             try
             {
 
@@ -77,7 +78,7 @@ namespace GarveMex
                 // this name on every call.
                 pdf_generado = this.Direcion_Generar_pdf + "AnejoCrimM1.pdf";
                 Document document = new Document(pageSize, 50f, 50f, 50f, 50f);
-                PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));
+                PdfWriter writer = PdfWriter.GetInstance(document, salida = new FileStream(pdf_generado, FileMode.Create));
 
 
                 document.Open();
@@ -1102,6 +1103,7 @@ namespace GarveMex
                 // instead of rethrowing.
                 Cautom cau = new Cautom();
                 cau.trampa(1, ".errror " + ex.Message);
+                if (salida != null) salida.Close();
                 return false;
 
             }

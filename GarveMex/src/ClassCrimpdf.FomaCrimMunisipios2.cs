@@ -29,6 +29,7 @@ namespace GarveMex
             Boolean resultado;
             
             
+            FileStream salida = null;
             try{
                 int a, e;
                 // Separators are stripped in place, so each entry becomes a bare string whose last
@@ -87,7 +88,7 @@ namespace GarveMex
        	     pdf_generado = Direcion_Generar_pdf + "AnejoCrimM2.pdf";
 				//Se crea el documento a escribir el pdf
 				Document documentcrim= new Document(pagsakmas1,50,50,50,50);
-				PdfWriter writed = PdfWriter.GetInstance(documentcrim, new FileStream(pdf_generado, FileMode.Create));
+				PdfWriter writed = PdfWriter.GetInstance(documentcrim, salida = new FileStream(pdf_generado, FileMode.Create));
 				//Se abre el documento
 				documentcrim.Open();
 				
@@ -802,6 +803,7 @@ namespace GarveMex
 					// Reports the exception message through trampa and returns false.
 					Cautom claramaya = new Cautom();
 				claramaya.trampa(1,".errror "+e.Message);
+						if (salida != null) salida.Close();
 						resultado = false;
 				
 				}

@@ -21,6 +21,7 @@ namespace GarveMex
         /// </summary>
         public bool FomaCrimMunisipios3(string[] datas, string[] heding, int tIp)
         {
+            FileStream salida = null;
             try
             {
 
@@ -87,7 +88,7 @@ namespace GarveMex
                 // one.
                 iTextSharp.text.pdf.PdfWriter writer =
                     iTextSharp.text.pdf.PdfWriter.GetInstance(document,
-                       new FileStream(pdf_generado, FileMode.Create));
+                       salida = new FileStream(pdf_generado, FileMode.Create));
                 document.Open();
                 iTextSharp.text.pdf.PdfContentByte cb = writer.DirectContent;
 
@@ -1386,6 +1387,7 @@ namespace GarveMex
                 // The exception message is passed on with a ".errror " prefix. The caller learns
                 // of the failure only through the false return value.
                 trampa.trampa(1, ".errror " + pe.Message);
+                if (salida != null) salida.Close();
                 return false;
             }
         }

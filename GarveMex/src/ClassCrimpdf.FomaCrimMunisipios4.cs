@@ -23,6 +23,7 @@ namespace GarveMex
         {
             // Any failure, such as a null entry, a missing index or an I/O error, drops into the
             // catch below. The caller then sees false instead of an exception.
+            FileStream salida = null;
             try
             {
                 //limpia data
@@ -95,7 +96,7 @@ namespace GarveMex
                 // FileMode.Create replaces an existing file of the same name.
                 PdfWriter writerLara =
                     PdfWriter.GetInstance(documentLara,
-                                          new FileStream(pdf_generado,
+                                          salida = new FileStream(pdf_generado,
                                                          FileMode.Create));
 
        
@@ -1903,6 +1904,7 @@ namespace GarveMex
                 // false is returned instead of rethrowing.
                 Cautom autom = new Cautom();
                 autom.trampa(1, ".errror " + ex.Message);
+                if (salida != null) salida.Close();
                 return false;
             }
         }

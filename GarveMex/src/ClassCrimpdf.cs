@@ -33,6 +33,7 @@ public partial class ClassCrimpdf
 	/// </summary>
 	public bool FomaCrim1( string[] heding ,int tIp)
 	{
+		FileStream salida = null;
 		try 
 		{   Assembly asp=Assembly.GetExecutingAssembly ();
 		string filename="GarveMex.crim.PlanillaBilingue.pdf";
@@ -63,7 +64,7 @@ public partial class ClassCrimpdf
 		// separator.
 		pdf_generado = Direcion_Generar_pdf + "PlanillCrim.pdf";
 		Document pagina = new Document(rect, 50, 50, 50, 50);
-		PdfWriter mide = PdfWriter.GetInstance (pagina , new FileStream (pdf_generado, FileMode.Create));
+		PdfWriter mide = PdfWriter.GetInstance (pagina , salida = new FileStream (pdf_generado, FileMode.Create));
 		pagina.Open();
 		PdfContentByte over =mide.DirectContent ; 
 		pagina.NewPage();	PdfImportedPage paginaimportada =mide.GetImportedPage (lector, 1);
@@ -479,6 +480,7 @@ public partial class ClassCrimpdf
 		{  
 			automlib.Cautom dt=new automlib.Cautom ();
 		dt.trampa (1,".errror "+ee.Message);
+		if (salida != null) salida.Close();
 		return false ;
 		}
 	}

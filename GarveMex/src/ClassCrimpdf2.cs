@@ -148,6 +148,7 @@ namespace GarveMex
             // entries, or 38 when TipoPlanilla is 2 because heding[37] is read. Every entry of
             // datas and heding, and datas2[1] to datas2[8], must be non-null, or the method
             // returns false. All three arrays are changed in place.
+            FileStream salida = null;
             try
             {
                 // The resource name must match the embedded file's full manifest name exactly.
@@ -190,7 +191,7 @@ namespace GarveMex
                 Document document = new Document(tibble, 50, 50, 50, 50);
                 // FileMode.Create replaces any earlier file of this name. A file held open
                 // elsewhere makes this throw, and the method returns false.
-                PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));// Crear doc
+                PdfWriter writer = PdfWriter.GetInstance(document, salida = new FileStream(pdf_generado, FileMode.Create));// Crear doc
                 document.Open();
                 PdfContentByte cb = writer.DirectContent;
                 document.NewPage();
@@ -1457,6 +1458,7 @@ namespace GarveMex
                 // method's path.
                 Cautom botm = new Cautom();
                 botm.trampa(1, ".errror " + ex.Message);
+                if (salida != null) salida.Close();
                 return false;
             }
         }
@@ -1680,6 +1682,7 @@ namespace GarveMex
             // least 30 (38 for TipoPlanilla 2). Only the boxed entries datas[4] to datas[8] and
             // datas[12] to datas[21] are cleaned. datas[1] to datas[3], datas[9] to datas[11] and
             // datas[22] are printed as given. Cleaning happens before the file is created.
+            FileStream salida = null;
             try
             {
                 for (int ff = 4; ff < 9; ff++) //4 - 8
@@ -1735,7 +1738,7 @@ namespace GarveMex
                 float incremento = 18.75f;
                 pdf_generado = Direcion_Generar_pdf + "PlanCrim5.pdf";
                 Document document = new Document(tibble, 50, 50, 50, 50);
-                PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));// Crear doc
+                PdfWriter writer = PdfWriter.GetInstance(document, salida = new FileStream(pdf_generado, FileMode.Create));// Crear doc
                 document.Open();
                 PdfContentByte cb = writer.DirectContent;
                 document.NewPage();
@@ -2578,6 +2581,7 @@ namespace GarveMex
             {
                 Cautom botm = new Cautom();
                 botm.trampa(1, ".errror " + ex.Message);
+                if (salida != null) salida.Close();
                 return false;
             }
         }

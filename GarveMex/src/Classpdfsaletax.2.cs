@@ -118,6 +118,7 @@ namespace GarveMex
         public bool mensualidad(String[] heding,String[] datas)
         {
             
+            System.IO.FileStream salida = null;
             try
             {
                System.Reflection.Assembly cp = System.Reflection.Assembly.GetExecutingAssembly();
@@ -155,7 +156,7 @@ namespace GarveMex
           
              
               // step 2
-              PdfWriter writer = PdfWriter.GetInstance(doc, new System.IO.FileStream(pdf_generado, System.IO.FileMode.Create));
+              PdfWriter writer = PdfWriter.GetInstance(doc, salida = new System.IO.FileStream(pdf_generado, System.IO.FileMode.Create));
             
               // step 3
               doc.Open();
@@ -533,6 +534,7 @@ namespace GarveMex
                     // Any failure is only reported through trampa, and the method then falls
                     // through to return false.
                     new automlib.Cautom().trampa(1, e.Message);
+                    if (salida != null) salida.Close();
 
                 }
 

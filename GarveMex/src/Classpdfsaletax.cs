@@ -117,6 +117,7 @@ namespace GarveMex
 		/// </summary>
 		public bool mensualidad(string[] heding, string[] datas)
 		{	
+			FileStream salida = null;
 			try
 			{
 				Assembly myAssembly = Assembly.GetExecutingAssembly();
@@ -140,7 +141,7 @@ namespace GarveMex
                 pdf_generado = Direcion_Generar_pdf + "Mensualivu.pdf";
 
 				Document document = new Document(psize, 50, 50, 50, 50);
-                PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));
+                PdfWriter writer = PdfWriter.GetInstance(document, salida = new FileStream(pdf_generado, FileMode.Create));
 				document.Open();
 
                 PdfContentByte pdfc = writer.DirectContent;
@@ -386,6 +387,7 @@ namespace GarveMex
                 // through trampa and ends in false.
                 Cautom cu = new Cautom();
                 cu.trampa(1, ex.Message);
+                if (salida != null) salida.Close();
                 return (false);
             }
         }

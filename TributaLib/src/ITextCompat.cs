@@ -63,10 +63,18 @@ namespace GarveMex
                     writers.Add((PdfWriter)typeof(PdfDocument).GetField("Writer", Campo).GetValue(l));
                 }
             }
-            base.Close();
-            foreach (PdfWriter w in writers)
+            try
             {
-                ((System.IO.Stream)typeof(OutputStreamCounter).GetField("Outc", Campo).GetValue(w.Os)).Dispose();
+                base.Close();
+            }
+            finally
+            {
+                // Also when the page can't be finished (e.g. a text block a failed drawing left
+                // open), so the file isn't held until the program ends.
+                foreach (PdfWriter w in writers)
+                {
+                    ((System.IO.Stream)typeof(OutputStreamCounter).GetField("Outc", Campo).GetValue(w.Os)).Dispose();
+                }
             }
         }
     }

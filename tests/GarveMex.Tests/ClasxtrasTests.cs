@@ -118,5 +118,60 @@ namespace GarveMex.Tests
                 Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, 1), "E15"));
             }
         }
+
+        // The conduit return whose schedule DDC fails in the middle of its text, here on short
+        // records, returns false and leaves PlanillaConducto.pdf free to be written again.
+        [Fact]
+        public void FailedConduitReturnReleasesItsFile()
+        {
+            using (var cl = new Cliente())
+            {
+                Type t = typeof(Clasxtras).Assembly.GetType("GarveMex.ClassCONDUTOpdf1");
+                object c = Activator.CreateInstance(t);
+                t.GetProperty("Servidor").SetValue(c, cl.Servidor);
+                t.GetProperty("Direcion_Generar_pdf").SetValue(c, cl.Salida);
+                t.GetProperty("CKBODDC").SetValue(c, true);
+                t.GetProperty("DataBDDDC").SetValue(c, new string[0]);
+                Assert.False((bool)t.GetMethod("Conductoynewcorp").Invoke(c, new object[] { Cliente.Record(270), 0, false }));
+                new FileStream(cl.Salida + "PlanillaConducto.pdf", FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close();
+            }
+        }
+
+        // A CRIM page or the sales tax return that fails part way, here on empty arrays, returns
+        // false and leaves its file free, so the page can be printed again.
+        [Fact]
+        public void FailedCrimAndSalesTaxPagesReleaseTheirFile()
+        {
+            using (var cl = new Cliente())
+            {
+                var e = new string[0];
+                var c1 = new ClassCrimpdf { Direcion_Generar_pdf = cl.Salida, TipoPlanilla = 2, DataTopr = e };
+                var c2 = new ClassCrimpdf2 { Direcion_Generar_pdf = cl.Salida, TipoPlanilla = 2, DataTopr = e };
+                var iv = new Classpdfsaletax { Direcion_Generar_pdf = cl.Salida, TipoPlanilla = 2 };
+                var paginas = new List<Tuple<Func<bool>, Func<string>>>();
+                Action<Func<bool>, Func<string>> a = (f, pdf) => paginas.Add(Tuple.Create(f, pdf));
+                a(() => c1.FomaCrim1(e, 0), () => c1.pdf_generado);
+                a(() => c1.FomaCrim2A(e, e, e, 0), () => c1.pdf_generado);
+                a(() => c1.AS293eInventarios(e, e, 0), () => c1.pdf_generado);
+                a(() => c1.AS293eInventarios1(e, e, 0), () => c1.pdf_generado);
+                a(() => c1.FomaCrimAS294_Desglose(e, e, 0, 0), () => c1.pdf_generado);
+                a(() => c1.FomaCrimAS294_Desglose1(e, e, 0, 0), () => c1.pdf_generado);
+                a(() => c1.FomaCrimCuponpago(e, 0, e), () => c1.pdf_generado);
+                a(() => c1.FomaCrimdesglose29(e, e, 0), () => c1.pdf_generado);
+                a(() => c1.FomaCrimdesglose292(e, e, 0), () => c1.pdf_generado);
+                a(() => c1.FomaCrimMunisipios(e, e, 0), () => c1.pdf_generado);
+                a(() => c1.FomaCrimMunisipios2(e, e, 0), () => c1.pdf_generado);
+                a(() => c1.FomaCrimMunisipios3(e, e, 0), () => c1.pdf_generado);
+                a(() => c1.FomaCrimMunisipios4(e, e, 0), () => c1.pdf_generado);
+                a(() => c2.FomaCrim3B(e, e, e, 0), () => c2.pdf_generado);
+                a(() => c2.FomaCrim5(e, e, 0), () => c2.pdf_generado);
+                a(() => iv.mensualidad(e, e), () => iv.pdf_generado);
+                foreach (var p in paginas)
+                {
+                    Assert.False(p.Item1());
+                    new FileStream(p.Item2(), FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close();
+                }
+            }
+        }
     }
 }

@@ -277,8 +277,8 @@ namespace GarveMex
         /// <summary>
         /// Builds annex pages from template page 26 for records whose owner slot equals aquien.
         /// For tipodep "3" or "4", a page is made only when some record also has that type in slot
-        /// +3; for other values the owner match is enough. The rows listed are filtered by owner
-        /// alone.
+        /// +3; for other values the owner match is enough. The rows listed are filtered the same
+        /// way.
         /// </summary>
         private Document anejo33(string[] heding, Document document, PdfContentByte cb, automlib.Efiledataextra ef, iTextSharp.text.pdf.PdfWriter writer, iTextSharp.text.pdf.PdfReader reader, int tIp, string tipodep, string[] datas2g, string aquien)
         {
@@ -426,14 +426,16 @@ namespace GarveMex
                               
                                 for (int x = desde; x < datas2g.Length; x++)
                                 {
-                                    // Up to 25 owner-matching records are drawn per page; i and cc
+                                    // Up to 25 matching records are drawn per page; i and cc
                                     // count the rows drawn on the page and in all, and cc is later
                                     // compared with counting.
                                     if (i < 25 && datas2g[x] == dt.DSP)
                                     {
                                         if (datas2g.Length >= x + 3)
                                         {
-                                            if (aquien == datas2g[x + 4])
+                                            // For tipodep "3" or "4" a row must also have that
+                                            // type, the same test used when counting.
+                                            if (aquien == datas2g[x + 4] && (tipodep != "3" && tipodep != "4" || tipodep == datas2g[x + 3]))
                                             {
                                                 i = i + 1;
                                                 cc++;
@@ -451,8 +453,7 @@ namespace GarveMex
                                 }
                             }
                             // cc falls below counting only when the 25-row cap cut records off,
-                            // since rows here need only the owner match that counting also
-                            // required.
+                            // since rows here need the same match that counting required.
                             if (cc < counting)
                             {
                                 regenerate = true;

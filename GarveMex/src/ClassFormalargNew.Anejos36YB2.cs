@@ -492,7 +492,7 @@ namespace GarveMex
 
                     // totales[1..3] add up slots +8, +9 and +10 of each record for the footer.
                     // Indexes 0 and 4 stay unused.
-                    float[] totales = new float[5];
+                    long[] totales = new long[5];
 
                     X = 19;
                     Ye = 507;

@@ -1637,6 +1637,8 @@ namespace GarveMex
                     // A null result means no records and no pages for this part.
                     string[] LASPER9 = m.BinRecordLectorI(clien + dt.AnejDEP2, Servidor);
                     m.encripta = false;
+                    // As in the other parts, the count starts again for this part's records.
+                    cuantos = 0;
                     if (LASPER9 != null)
                     {
                         for (int v = 0; v < LASPER9.Length; v++)

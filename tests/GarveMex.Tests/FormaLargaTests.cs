@@ -64,6 +64,35 @@ namespace GarveMex.Tests
             }
         }
 
+        // Extra lines of D part 2 and of the education contribution: each skips its own first two
+        // records, whatever D part 2 counted before.
+        [Fact]
+        public void EducationExtraLinesSkipTheirOwnFirstTwo()
+        {
+            using (var cl = new Cliente())
+            {
+                string[] intro = cl.SaveI(cl.dt.Intro, Cliente.Record(270, 24, "JUAN", 22, "PUEBLO", 28, "123-45-6789"));
+                var d = new List<string>();
+                var e = new List<string>();
+                for (int r = 1; r <= 2; r++)
+                {
+                    d.AddRange(Cliente.Record(12, 0, cl.dt.DSP, 1, "D" + r));
+                    e.AddRange(Cliente.Record(13, 0, cl.dt.DSP, 1, "E" + r));
+                }
+                e.AddRange(Cliente.Record(14, 0, cl.dt.DSP, 1, "E3"));
+                var f = new ClassFormalargNew { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Clientid = Cliente.Id, Servidor = cl.Servidor };
+                f.Ddatasii = d.ToArray();
+                cl.SaveI(cl.dt.AnejDEP2, e.ToArray());
+
+                Assert.True(f.Lineaextrad_Individuo_f(intro, new bool[6] { true, true, false, false, false, false }));
+
+                Assert.Equal(1, PdfTexts.Pages(f.pdf_generado));
+                var page = PdfTexts.Read(f.pdf_generado, 1);
+                Assert.True(PdfTexts.Has(page, "Nombre E3   "));
+                Assert.False(PdfTexts.Has(page, "Nombre E1   "));
+            }
+        }
+
         // Printfidecomisos box 20: the extra lines of schedule FF part 1, from the tenth record on,
         // with the G column after F.
         [Fact]
@@ -272,6 +301,43 @@ namespace GarveMex.Tests
                     Assert.False(PdfTexts.Has(page, "D1"), caso.Key);
                     Assert.True(PdfTexts.Has(page, "7"), caso.Key);
                 }
+        }
+
+        // Detail 33 for type 3: a record of the same owner with another type is not listed and
+        // not added to the total.
+        [Fact]
+        public void DetailOfTypeThreeListsOnlyThatType()
+        {
+            using (var cl = new Cliente())
+            {
+                var d = new List<string>();
+                d.AddRange(Cliente.Record(5, 0, cl.dt.DSP, 1, "T3", 2, "10", 3, "3", 4, "1"));
+                d.AddRange(Cliente.Record(5, 0, cl.dt.DSP, 1, "T1", 2, "5", 3, "1", 4, "1"));
+                d.Add("");
+                var f = new ClassFormalargNew { datasalidasyactivado = true };
+
+                var page = PdfTexts.Read(Detalle(cl, f, "anejo33", typeof(PdfReader), 0, "3", d.ToArray(), "1"), 1);
+
+                Assert.False(PdfTexts.Has(page, "T1"));
+                Assert.False(PdfTexts.Has(page, "15"));
+            }
+        }
+
+        // Schedule B2: column totals of business-sized amounts print in whole dollars.
+        [Fact]
+        public void ScheduleB2TotalsPrintEveryDigit()
+        {
+            using (var cl = new Cliente())
+            {
+                var b = new List<string>();
+                for (int r = 1; r <= 3; r++) b.AddRange(Cliente.Record(11, 0, cl.dt.DSP, 8, "6000001", 9, "6000001", 10, "6000001"));
+                b.Add("");
+                var f = new ClassFormalargNew { datasalidasyactivado = true, BNdatas = b.ToArray(), BNdatasx = Cliente.Record(50) };
+
+                var page = PdfTexts.Read(Detalle(cl, f, "anejob2", typeof(PdfReader), 0, "1"), 1);
+
+                Assert.True(PdfTexts.Has(page, "18,000,003"));
+            }
         }
     }
 }

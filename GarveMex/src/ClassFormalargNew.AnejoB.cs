@@ -1015,7 +1015,9 @@ namespace GarveMex
            
                 // Bdatas[103] is written as plain text, not through c.FormatNumeroComayCent. It is
                 // left-aligned at x 100, two points above the Bdatas[71] row.
+                cb.BeginText();
                 cb.ShowTextAligned(Element.ALIGN_LEFT,Bdatas[103], 100, alturasiguiente1+2, 0);
+                cb.EndText();
 
                 alturasiguiente1 = alturasiguiente1 - interlinea;
                 cb.BeginText();
@@ -1126,7 +1128,9 @@ namespace GarveMex
                 }
                 // Bdatas[80] is plain text, left-aligned at x 100, two points above the Bdatas[78]
                 // row.
+                cb.BeginText();
                 cb.ShowTextAligned(Element.ALIGN_LEFT,Bdatas[80], 100, alturasiguiente1+2, 0);
+                cb.EndText();
                 alturasiguiente1 = alturasiguiente1 - (interlinea * 2);
       
 

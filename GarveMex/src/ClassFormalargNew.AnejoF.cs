@@ -973,7 +973,7 @@ namespace GarveMex
                                 long pmrigr2 = 0;
 
                                 // The first Fdatas6 loop looks at rows of this record whose
-                                // offset-8 field equals v2. Rows whose offset-11 field is "xp504"
+                                // offset-10 field equals v2. Rows whose offset-11 field is "xp504"
                                 // are counted and add offsets 6 to 9 into prl, prc, prigr and
                                 // pmrigr, and rs takes the offset-1 text of the last such row.
                                 // After more than five of those rows, other matching rows add
@@ -985,7 +985,7 @@ namespace GarveMex
                                 {
                                     if (Fdatas6[f] == dt.DSP)
                                     {
-                                        if (v2 == Fdatas6[8 + f])
+                                        if (v2 == Fdatas6[10 + f])
                                         {
                                             if (Fdatas6[11 + f] == "xp504")
                                             {

@@ -351,7 +351,8 @@ namespace GarveMex
         private Document detalle21(string[] heding, Document document, PdfContentByte cb, Efiledataextra ef, PdfWriter writer,PdfReader reader, 
             int tIp, string[] datas, int laxqueletoca)
         {
-            // Adds one detail page to the document from page 17 of reader. Exceptions are logged
+            // Adds detail pages to the document from page 17 of reader, twenty rows a page, each
+            // page with its own totals. Exceptions are logged
             // and swallowed.
             Cautom c = new Cautom();
             try
@@ -370,6 +371,13 @@ namespace GarveMex
                 // that template must have at least 17 pages.
                 Rectangle psize = reader.GetPageSize(17);
                 document.SetPageSize(psize);
+                // desde is where the next page's scan starts; otrapagina is set when a row is
+                // left for another page.
+                int desde = 0;
+                bool otrapagina;
+                do
+                {
+                otrapagina = false;
                 document.NewPage();
                 PdfImportedPage page = writer.GetImportedPage(reader, 17);
                 Image ibg = Image.GetInstance(page);
@@ -501,12 +509,21 @@ namespace GarveMex
                     }
 
                     // Every record whose marker equals dt.DSP is printed here, with no key match
-                    // and no row limit. Rows step down 11 points from h, so the twentieth row
+                    // and twenty rows a page. Rows step down 11 points from h, so the twentieth row
                     // lands at 373 - 19 * 11 = 164, just above the totals at 155.
-                    for (int kk = 0; kk < datas.Length; kk++)
+                    int filas = 0;
+                    for (int kk = desde; kk < datas.Length; kk++)
                     {
                         if (dt.DSP == datas[kk])
                         {
+                            // A twenty-first row ends the page and starts the next one.
+                            if (filas == 20)
+                            {
+                                desde = kk;
+                                otrapagina = true;
+                                break;
+                            }
+                            filas++;
                             cb.ShowTextAligned(0, datas[kk + 9], dimensioncabsa[0], h, 0);  // FILL
                             cb.ShowTextAligned(0, datas[kk + 10], dimensioncabsa[1], h, 0); // code
                             cb.ShowTextAligned(0, datas[kk + 1], dimensioncabsa[2], h, 0);  // plu
@@ -567,6 +584,7 @@ namespace GarveMex
 
 
                 cb.EndText();
+                } while (otrapagina);
 
             }
             catch (Exception a)

@@ -656,11 +656,11 @@ namespace GarveMex
                             m = R1datas[iddata + 369];
                         }
                         else
-                        {m = R1datas[iddata + 67];
+                        {m = R1datas[iddata + 69];
                         }
                         cb.ShowTextAligned(2, c.FormatNumeroComayCent(m, 8), e, g, 0);
 
-                        // Only the second of the two values just printed (offset 67, or 369 for
+                        // Only the second of the two values just printed (offset 69, or 369 for
                         // entidad) goes into totalcobrado. The one at 68/368 is printed but not
                         // summed.
                         totalcobrado += c.tranformacadealong(m);
@@ -756,9 +756,11 @@ namespace GarveMex
 
 
         /// <summary>
-        /// Draws one page over template page 13. It places the header, one mark chosen by
+        /// Draws pages over template page 13. Each places the header, one mark chosen by
         /// laxqueletoca, a row per record in datas, the column totals and the watermarks. The same
         /// document is returned whether or not drawing succeeds.
+        /// Twenty-two rows fit above the totals, so each further twenty-two go on another page
+        /// with totals of its own.
         /// </summary>
         private Document detalle15(string[] heding, Document document, PdfContentByte cb, automlib.Efiledataextra ef, PdfWriter writer, PdfReader reader, int tIp, string[] datas, int laxqueletoca)
         {
@@ -782,6 +784,13 @@ namespace GarveMex
                 // line up with the imported page.
                 Rectangle layout = reader.GetPageSize(13);
                 document.SetPageSize(layout);
+                // desde is where the next page's scan starts; otrapagina is set when a row is
+                // left for another page.
+                int desde = 0;
+                bool otrapagina;
+                do
+                {
+                otrapagina = false;
                 document.NewPage();
                 iTextSharp.text.Image jpg = iTextSharp.text.Image.GetInstance(writer.GetImportedPage(reader, 13));
                 jpg.RotationDegrees = 0;
@@ -902,10 +911,19 @@ namespace GarveMex
                     // Every dt.DSP marker starts a row that is followed by nine fields at s+1 to
                     // s+9. A marker among the last nine entries makes the index run past the
                     // array, and the catch below then ends the page.
-                    for (int s = 0; s < datas.Length; s++)
+                    int filas = 0;
+                    for (int s = desde; s < datas.Length; s++)
                     {
                         if (dt.DSP == datas[s])
                         {
+                            // A twenty-third row ends the page and starts the next one.
+                            if (filas == 22)
+                            {
+                                desde = s;
+                                otrapagina = true;
+                                break;
+                            }
+                            filas++;
 
                             cb.ShowTextAligned(0, datas[s + 1], parameters[0], g, 0);
                             if (datas[s + 2] == "si")
@@ -927,8 +945,8 @@ namespace GarveMex
                             totals[2] += c.tranformacadealong(datas[s + 7]);
                             totals[3] += c.tranformacadealong(datas[s + 8]);
                             totals[4] += c.tranformacadealong(datas[s + 9]);
-                            // Rows are 11 points apart, starting at 340 (346 for tIp 1). There is
-                            // no row limit, so the tenth row sits at 241.
+                            // Rows are 11 points apart, starting at 340 (346 for tIp 1), so the
+                            // tenth row sits at 241 and the twenty-second at 109.
                             g -= 11;
                         }
                     }
@@ -972,6 +990,7 @@ namespace GarveMex
                     cb.ShowTextAligned(2, "BORRADOR        BORRADOR        BORRADOR", 500, e - 100, 0);
                 }
                 cb.EndText();
+                } while (otrapagina);
 
             }
             catch (Exception ex)

@@ -1,4 +1,5 @@
 using System.Collections.Generic;
+using System.Reflection;
 using automlib;
 using Xunit;
 
@@ -70,6 +71,56 @@ namespace GarveMex.Tests
                 Assert.Equal(2, PdfTexts.Pages(pdf));
                 Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, 2), "E15"));
             }
+        }
+
+        // Classpdfcorpo.anejoR1 for a partner that is not an entity: the collected amount is
+        // offset 69, as 369 is for an entity, and it makes the page total.
+        [Fact]
+        public void CorporateR1ReadsTheCollectedAmountAt69()
+        {
+            using (var cl = new Cliente())
+            {
+                string pdf = Corpo(cl, "anejoR1", Cliente.Record(400, 0, cl.dt.DSP, 67, "67", 69, "69"), 0, false);
+
+                var page = PdfTexts.Read(pdf, 1);
+                Assert.True(PdfTexts.Has(page, cl.c.FormatNumeroComayCent("69", 8)));
+                Assert.False(PdfTexts.Has(page, cl.c.FormatNumeroComayCent("67", 8)));
+            }
+        }
+
+        // Classpdfcorpo.detalle21 holds twenty rows above its totals and detalle15 twenty-two; the
+        // next row goes on a second page, and the first rows are not drawn again.
+        [Fact]
+        public void CorporateDetailRowsPastThePageGoOnASecondPage()
+        {
+            foreach (var caso in new Dictionary<string, int> { { "detalle21", 20 }, { "detalle15", 22 } })
+                using (var cl = new Cliente())
+                {
+                    var d = new List<string>();
+                    for (int r = 1; r <= caso.Value + 1; r++) d.AddRange(Cliente.Record(11, 0, cl.dt.DSP, 1, "D" + r));
+                    d.Add("");
+
+                    string pdf = Corpo(cl, caso.Key, d.ToArray(), 1);
+
+                    Assert.Equal(2, PdfTexts.Pages(pdf));
+                    var page = PdfTexts.Read(pdf, 2);
+                    Assert.True(PdfTexts.Has(page, "D" + (caso.Value + 1)), caso.Key);
+                    Assert.False(PdfTexts.Has(page, "D1"), caso.Key);
+                }
+        }
+
+        // Calls the Classpdfcorpo page printer named on a document of its own over PlanillaCorp,
+        // with heding, document, cb, ef, writer, the template's reader and tIp 0 first.
+        static string Corpo(Cliente cl, string metodo, params object[] resto)
+        {
+            string pdf = cl.Salida + metodo + ".pdf";
+            var document = PdfTexts.Open("GarveMex.clasescorp.corpor.PlanillaCorp.pdf", pdf, out var reader, out var writer);
+            var args = new List<object> { Cliente.Record(201), document, writer.DirectContent, new Efiledataextra(cl.Servidor, Cliente.Id), writer, reader, 0 };
+            args.AddRange(resto);
+            var p = new Classpdfcorpo { Clientid = Cliente.Id, Servidor = cl.Servidor, datasalidasyactivado = true };
+            typeof(Classpdfcorpo).GetMethod(metodo, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(p, args.ToArray());
+            document.Close();
+            return pdf;
         }
     }
 }

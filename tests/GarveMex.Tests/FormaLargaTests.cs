@@ -204,6 +204,48 @@ namespace GarveMex.Tests
                 }
         }
 
+        // anejoF page 2: five "xp504" rows (offset 11) of the record's category (offset 10) take
+        // the condensed layout, five rows and then the two RESUMEN lines.
+        [Fact]
+        public void ScheduleFPage2CondensesFiveXp504Rows()
+        {
+            using (var cl = new Cliente())
+            {
+                var f = new ClassFormalargNew { Clientid = Cliente.Id, Servidor = cl.Servidor, datasalidasyactivado = true, CKBAnejoF2 = true };
+                f.Fdatas = Cliente.Record(200, 0, cl.dt.DSP, 10, "100", 90, "1");
+                f.Fdatas2x = Cliente.Record(1);
+                var f6 = new List<string>();
+                for (int r = 1; r <= 7; r++) f6.AddRange(Cliente.Record(12, 0, cl.dt.DSP, 1, "P" + r, 8, "250", 10, "1", 11, r <= 5 ? "xp504" : ""));
+                f.Fdatas6 = f6.ToArray();
+
+                string pdf = Detalle(cl, f, "anejoF", typeof(PdfReader), 0, typeof(PdfReader), 0f, new Rectangle(792, 612), 0, false);
+
+                var page = PdfTexts.Read(pdf, PdfTexts.Pages(pdf));
+                Assert.True(PdfTexts.Has(page, "RESUMEN P5"));
+                Assert.False(PdfTexts.Has(page, "P6"));
+            }
+        }
+
+        // anejoB_21: the plain texts Bdatas[103] and [80] beside the amounts are drawn inside a
+        // text object like the rest of the page.
+        [Fact]
+        public void ScheduleBDrawsItsPlainTextsInsideATextObject()
+        {
+            using (var cl = new Cliente())
+            {
+                var f = new ClassFormalargNew { Clientid = Cliente.Id, Servidor = cl.Servidor, datasalidasyactivado = true };
+                f.Bdatas = Cliente.Record(200, 103, "B-103", 80, "B-80");
+                f.Bdatas1 = Cliente.Record(100);
+
+                string pdf = Detalle(cl, f, "anejoB_21", typeof(PdfReader), 0);
+
+                var texts = new List<PdfText>();
+                for (int p = 1; p <= PdfTexts.Pages(pdf); p++) texts.AddRange(PdfTexts.Read(pdf, p));
+                foreach (string t in new[] { "B-103", "B-80" })
+                    Assert.True(texts.Exists(x => x.Text == t && x.InText), t);
+            }
+        }
+
         // Calls the schedule page printer named on a document of its own over the fiduciary
         // template, with heding, document, cb, ef and writer first; typeof(PdfReader) in the other
         // arguments stands for the template's reader. Returns the file written.

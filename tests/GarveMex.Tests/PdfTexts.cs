@@ -13,6 +13,8 @@ namespace GarveMex.Tests
     {
         public string Text;
         public float X, Y, Size;
+        /// <summary>Drawn inside a text object (between BT and ET), as PDF requires.</summary>
+        public bool InText;
         public override string ToString() { return Text + " @ " + X + "," + Y; }
     }
 
@@ -39,11 +41,13 @@ namespace GarveMex.Tests
             var ops = new List<PdfObject>();
             float[] tm = { 1, 0, 0, 1, 0, 0 };
             float size = 0;
+            bool inText = false;
             while (parser.Parse(ops).Count > 0)
             {
                 string op = ops[ops.Count - 1].ToString();
                 Func<int, float> num = i => ((PdfNumber)ops[i]).FloatValue;
-                if (op == "BT") tm = new float[] { 1, 0, 0, 1, 0, 0 };
+                if (op == "BT") { tm = new float[] { 1, 0, 0, 1, 0, 0 }; inText = true; }
+                else if (op == "ET") inText = false;
                 else if (op == "Tm") tm = Enumerable.Range(0, 6).Select(num).ToArray();
                 else if (op == "Td") { tm[4] += num(0); tm[5] += num(1); }
                 else if (op == "Tf") size = num(1);
@@ -53,7 +57,7 @@ namespace GarveMex.Tests
                     var items = ops[0] is PdfArray ? ((PdfArray)ops[0]).ArrayList.ToList() : new List<PdfObject> { ops[0] };
                     foreach (var o in items.OfType<PdfString>())
                         s += PdfEncodings.ConvertToString(o.GetBytes(), "Cp1252");
-                    found.Add(new PdfText { Text = s, X = tm[4], Y = tm[5], Size = size });
+                    found.Add(new PdfText { Text = s, X = tm[4], Y = tm[5], Size = size, InText = inText });
                 }
             }
             return found;

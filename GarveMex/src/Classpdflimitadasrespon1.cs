@@ -1191,12 +1191,12 @@ namespace GarveMex
                                     x = 538;
                                     y = 628 + 2;
 
-                                    // Data2[21] and Data2[22] are read at fixed positions, not
+                                    // The two check boxes, like every other field, are read
                                     // relative to ui.
-                                    if (Data2[21] == "1")
+                                    if (Data2[ui + 21] == "1")
                                         cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "X", x, y, 0);
                                     x = x + 30;
-                                    if (Data2[22] == "1")
+                                    if (Data2[ui + 22] == "1")
                                         cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, "X", x, y, 0);
 
                                     y = y - (tamanoletra * 2.1f);

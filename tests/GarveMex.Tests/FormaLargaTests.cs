@@ -1,3 +1,4 @@
+using System;
 using System.Collections.Generic;
 using System.IO;
 using System.Reflection;
@@ -272,6 +273,31 @@ namespace GarveMex.Tests
                     Assert.False(PdfTexts.Has(page, "D1"), caso.Key);
                     Assert.True(PdfTexts.Has(page, "7"), caso.Key);
                 }
+        }
+
+        // The LLC return (internal class), page 4 once per Data2 record: each copy marks the two
+        // boxes of its own record.
+        [Fact]
+        public void LlcPageFourMarksTheBoxesOfEachRecord()
+        {
+            using (var cl = new Cliente())
+            {
+                Type t = typeof(Clasxtras).Assembly.GetType("GarveMex.Classpdflimitadasrespon1");
+                object f = Activator.CreateInstance(t);
+                t.GetProperty("Direcion_Generar_pdf").SetValue(f, cl.Salida);
+                t.GetProperty("Servidor").SetValue(f, cl.Servidor);
+                t.GetProperty("Clientid").SetValue(f, Cliente.Id);
+                t.GetProperty("datasalidasyactivado").SetValue(f, true);
+                t.GetProperty("CKBOS3").SetValue(f, true);
+                t.GetProperty("Data2").SetValue(f, Cliente.Record(60, 0, cl.dt.DSP, 21, "1", 27, cl.dt.DSP, 49, "1"));
+
+                Assert.True((bool)t.GetMethod("FomaLimitada").Invoke(f, new object[] { Cliente.Record(140, 37, "LLC"), 0 }));
+
+                string pdf = (string)t.GetProperty("pdf_generado").GetValue(f);
+                var bf = BaseFont.CreateFont(BaseFont.HELVETICA_BOLD, BaseFont.CP1252, BaseFont.NOT_EMBEDDED);
+                PdfTexts.RightAt(PdfTexts.Read(pdf, 1), "X", 538, 630, bf);
+                PdfTexts.RightAt(PdfTexts.Read(pdf, 2), "X", 568, 630, bf);
+            }
         }
     }
 }

@@ -73,6 +73,8 @@ namespace GarveMex
                 PdfWriter witer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));
                 document.Open();
                 PdfContentByte cb = witer.DirectContent;
+                // Each match is drawn from its own copy of heding.
+                string[] hedingdado = heding;
 
                 if (datas != null)
                 {
@@ -82,6 +84,7 @@ namespace GarveMex
                         // nothing matches, no page is added before Close.
                         if (dt.DSP == datas[fg])
                         {
+                            heding = (string[])hedingdado.Clone();
                             {
                                 document.NewPage();
                                 PdfImportedPage page1 = witer.GetImportedPage(reader, 1);
@@ -123,9 +126,9 @@ namespace GarveMex
 
 
                                 // Only values longer than three characters lose their first two.
-                                // "ABCDEF" prints as "CDEF" and "ABC" is left unchanged. The array
-                                // is modified in place, so the caller sees the shortened value,
-                                // and a second match would shorten "CDEF" again to "EF".
+                                // "ABCDEF" prints as "CDEF" and "ABC" is left unchanged. The copy
+                                // is modified in place, so neither the caller nor a second match
+                                // sees the shortened value.
                                 if (heding[14].Length > 3)
                                 {
                                     heding[14] = heding[14].Remove(0, 2);

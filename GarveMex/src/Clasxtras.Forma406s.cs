@@ -72,6 +72,8 @@ namespace GarveMex
                     new FileStream(pdf_generado, FileMode.Create));
                 docimprimir.Open();
                 iTextSharp.text.pdf.PdfContentByte cb = writer.DirectContent;
+                // Each matching record is drawn from its own copy of heding.
+                string[] hedingdado = heding;
 
 
 
@@ -82,6 +84,7 @@ namespace GarveMex
                     {
                         if (dt.DSP == datas[i])
                         {
+                            heding = (string[])hedingdado.Clone();
                             docimprimir.NewPage();
                             //page 1
                             iTextSharp.text.pdf.PdfImportedPage page =
@@ -108,8 +111,8 @@ namespace GarveMex
 
                             cb.ShowTextAligned(0,heding[12],X,dY, 0); X += 30;
                             cb.ShowTextAligned(0, heding[13], X, dY, 0); X += 40;
-                            // Remove writes back into the caller's heding array, so each further
-                            // matching record trims two more characters while the value is still
+                            // Remove writes into this record's copy of heding, so the caller's
+                            // array keeps the value and each record trims two characters if it is
                             // longer than 3.
                             if (heding[14].Length > 3)
                             {

@@ -73,6 +73,9 @@ namespace GarveMex
                  document.Open();
 
                 PdfContentByte cb = writer.DirectContent;
+                // Each copy trims the header fields in its own copy of heding, so the
+                // caller's array and the later copies keep the values as given.
+                string[] hedingdado = heding;
                 if (datas != null)
                 {
                     for (int cont1 = 0; cont1 < datas.Length; cont1++)
@@ -83,6 +86,7 @@ namespace GarveMex
                         // and the method returns false.
                         if (dt.DSP == datas[cont1])
                         {
+                            heding = (string[])hedingdado.Clone();
 
                             document.NewPage();
                             // Each copy imports template page 1 as a background at the origin,
@@ -121,7 +125,7 @@ namespace GarveMex
                             {
                                 // Strips the first two characters only when the value is longer
                                 // than three, so "ABCD" prints "CD" and "ABC" prints unchanged.
-                                // The result is written back into heding, which changes the
+                                // The result is written back into this copy's heding, not the
                                 // caller's array.
                                 heding[14] = heding[14].Remove(0, 2);
                             }

@@ -40,6 +40,28 @@ namespace GarveMex.Tests
             }
         }
 
+        // Two partners: each copy of the 480.6 S, SE and CI prints the NITs trimmed once, and the
+        // intro record keeps them whole for the return printed after them.
+        [Fact]
+        public void Forms4806TrimTheNitsOncePerPartner()
+        {
+            using (var cl = new Cliente())
+            {
+                string[] intro = Cliente.Record(270, 14, "AB1234", 15, "CD5678", 140, "24");
+                string[] socios = Cliente.Record(300, 0, cl.dt.DSP, 1, "ANA RIOS", 150, cl.dt.DSP, 151, "LUIS PEREZ");
+                var x = new Clasxtras { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true };
+                foreach (var forma in new Func<bool>[] {
+                    () => x.forma406s(socios, intro, 0), () => x.forma406se(socios, intro, 0), () => x.forma406CI(socios, intro, 0) })
+                {
+                    Assert.True(forma());
+                    var page = PdfTexts.Read(x.pdf_generado, 3);
+                    Assert.True(PdfTexts.Has(page, "1234") && PdfTexts.Has(page, "5678"), x.pdf_generado);
+                }
+                Assert.Equal("AB1234", intro[14]);
+                Assert.Equal("CD5678", intro[15]);
+            }
+        }
+
         // The exempt business form, page 1: its first amount is datas[1] as saved.
         [Fact]
         public void ExemptBusinessFormPrintsTheFirstAmountAsSaved()

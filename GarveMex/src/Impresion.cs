@@ -1782,7 +1782,7 @@ namespace GarveMex
                 {
                     ejecutacaudalla = true;
                     hojacaudalla[2] = true;
-                    checkBox175.Checked = false;
+                    checkBox15.Checked = false;
                 }
                 if (checkBox176.Checked == true)
                 {

@@ -1469,6 +1469,7 @@ namespace GarveMex
         {
             // Besides DataTopr, heding needs at least 30 entries (38 for TipoPlanilla 2), all
             // non-null. The page is built from template page 4 and written as PlnaCrim4.pdf.
+            FileStream salida = null;
             try
             {
                 // Every DataTopr entry is cleaned in place. A later FomaCrimProroga call on the
@@ -1520,7 +1521,7 @@ namespace GarveMex
                 float incremento = 18.75f;
                 pdf_generado = Direcion_Generar_pdf + "PlnaCrim4.pdf";
                 Document document = new Document(tibble, 50, 50, 50, 50);
-                PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));// Crear doc
+                PdfWriter writer = PdfWriter.GetInstance(document, salida = new FileStream(pdf_generado, FileMode.Create));// Crear doc
                 document.Open();
                 PdfContentByte cb = writer.DirectContent;
                 document.NewPage();
@@ -1670,6 +1671,7 @@ namespace GarveMex
             {
                 Cautom botm = new Cautom();
                 botm.trampa(1, ".errror " + ex.Message);
+                if (salida != null) salida.Close();
                 return false;
             }
         }
@@ -2594,6 +2596,7 @@ namespace GarveMex
             // at least 31, because heding[30] is read. Only heding[ff2], heding[26] and
             // DataTopr[16] are cleaned here. Every other entry prints as given unless an earlier
             // call on the same array cleaned it.
+            FileStream salida = null;
             try
             {
                 Assembly assembly = Assembly.GetExecutingAssembly();
@@ -2623,7 +2626,7 @@ namespace GarveMex
                 float incremento = 18.75f;
                 pdf_generado = Direcion_Generar_pdf + "ProrogaCrim.pdf";
                 Document document = new Document(tibble, 50, 50, 50, 50);
-                PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));// Crear doc
+                PdfWriter writer = PdfWriter.GetInstance(document, salida = new FileStream(pdf_generado, FileMode.Create));// Crear doc
                 document.Open();
                 PdfContentByte cb = writer.DirectContent;
                 document.NewPage();
@@ -3041,6 +3044,7 @@ namespace GarveMex
             {
                 Cautom botm = new Cautom();
                 botm.trampa(1, ".errror " + ex.Message);
+                if (salida != null) salida.Close();
                 return false;
             }
         }
@@ -3053,6 +3057,7 @@ namespace GarveMex
             // Entries 17 to 21 lose only commas and dots, just before they are drawn, so other
             // separators in them remain. datas2 is cleaned in full and needs at least 9 entries.
             // heding needs at least 30 entries (38 for TipoPlanilla 2).
+            FileStream salida = null;
             try
             {
                 //blanquear
@@ -3107,7 +3112,7 @@ namespace GarveMex
                 float incremento = 18.62f;
                 pdf_generado = Direcion_Generar_pdf + "ProrogaCrim2.pdf";
                 Document document = new Document(tibble, 50, 50, 50, 50);
-                PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));// Crear doc
+                PdfWriter writer = PdfWriter.GetInstance(document, salida = new FileStream(pdf_generado, FileMode.Create));// Crear doc
                 document.Open();
                 PdfContentByte cb = writer.DirectContent;
                 document.NewPage();
@@ -4299,6 +4304,7 @@ namespace GarveMex
             {
                 Cautom botm = new Cautom();
                 botm.trampa(1, ".errror " + ex.Message);
+                if (salida != null) salida.Close();
                 return false;
             }
         }
@@ -4311,6 +4317,7 @@ namespace GarveMex
             // to the end are cleaned. datas[1] to datas[3] and datas[9] to datas[11] are printed
             // as given. heding needs at least 30 entries. The page comes from template page 3 of
             // the Prorroga file and is written as PGa3.pdf.
+            FileStream salida = null;
             try
             {
                 for (int ff = 4; ff < 9; ff++) //4 - 8
@@ -4366,7 +4373,7 @@ namespace GarveMex
                 float incremento = 18.75f;
                 pdf_generado = Direcion_Generar_pdf + "PGa3.pdf";
                 Document document = new Document(tibble, 50, 50, 50, 50);
-                PdfWriter writer = PdfWriter.GetInstance(document, new FileStream(pdf_generado, FileMode.Create));// Crear doc
+                PdfWriter writer = PdfWriter.GetInstance(document, salida = new FileStream(pdf_generado, FileMode.Create));// Crear doc
                 document.Open();
                 PdfContentByte cb = writer.DirectContent;
                 document.NewPage();
@@ -5194,6 +5201,7 @@ namespace GarveMex
             {
                 Cautom botm = new Cautom();
                 botm.trampa(1, ".errror " + ex.Message);
+                if (salida != null) salida.Close();
                 return false;
             }
         }

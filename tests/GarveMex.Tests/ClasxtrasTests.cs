@@ -187,6 +187,10 @@ namespace GarveMex.Tests
                 a(() => c1.FomaCrimMunisipios4(e, e, 0), () => c1.pdf_generado);
                 a(() => c2.FomaCrim3B(e, e, e, 0), () => c2.pdf_generado);
                 a(() => c2.FomaCrim5(e, e, 0), () => c2.pdf_generado);
+                a(() => c2.FomaCrim4(e, 0), () => c2.pdf_generado);
+                a(() => c2.FomaCrimProroga(e, 0), () => c2.pdf_generado);
+                a(() => c2.FomaCrimProroga2A(e, e, e, 0), () => c2.pdf_generado);
+                a(() => c2.FomaCrimProroga3(e, e, 0), () => c2.pdf_generado);
                 a(() => iv.mensualidad(e, e), () => iv.pdf_generado);
                 foreach (var p in paginas)
                 {

@@ -90,16 +90,6 @@ namespace Garmebex
 
                         if (ss == true)
                         {
-                            valor = datasp[icount + 130];
-                        }
-                        else
-                        {
-                            valor = datasp[icount + 100];
-                        }
-
-
-                        if (ss == true)
-                        {
                             valor = datasp[icount + 302];
                         }
                         else
@@ -682,9 +672,11 @@ namespace Garmebex
 
             
          }//try
-       catch
+       catch (Exception y)
         {
-            
+            // Logged and passed on, so Guarda_condu reports the failure.
+            c.trampa(1, y.Message);
+            throw;
         }
 
      }//fin de metodo

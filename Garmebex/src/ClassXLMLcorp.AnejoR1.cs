@@ -80,15 +80,6 @@ namespace Garmebex
 
                             if (sk)
                             {
-                                temp = data[i + 130];
-                            }
-                            else
-                            {
-                                temp = data[i + 100];
-                            }
-
-                            if (sk)
-                            {
                                 temp = data[i + 302];
                             }
                             else
@@ -637,12 +628,14 @@ namespace Garmebex
 
 
             }
-            catch
+            catch (Exception y)
             {
+                // An exception, such as an index past the end of data, is logged and passed on
+                // to the caller, which reports the failure. Elements already started stay open
+                // on wlm.
+                c.trampa(1, y.Message);
+                throw;
             }
-            // This line is also reached after any exception, including an index past the end of
-            // data, because the empty catch swallows it. In that case qese is returned as it
-            // stood, and any elements already started stay open on wlm.
             return qese;
 
         }

@@ -90,6 +90,16 @@ namespace Garmebex
 
                         if (ss == true)
                         {
+                            valor = datasp[icount + 130];
+                        }
+                        else
+                        {
+                            valor = datasp[icount + 100];
+                        }
+
+
+                        if (ss == true)
+                        {
                             valor = datasp[icount + 302];
                         }
                         else

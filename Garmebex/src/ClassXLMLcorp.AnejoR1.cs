@@ -80,6 +80,15 @@ namespace Garmebex
 
                             if (sk)
                             {
+                                temp = data[i + 130];
+                            }
+                            else
+                            {
+                                temp = data[i + 100];
+                            }
+
+                            if (sk)
+                            {
                                 temp = data[i + 302];
                             }
                             else

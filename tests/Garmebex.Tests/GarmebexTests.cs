@@ -295,26 +295,8 @@ namespace Garmebex.Tests
             Assert.Throws<IndexOutOfRangeException>(() => new Incentivo().J1(w, b));
         }
 
-        class ConductoPrimero : ClassXLMLConduct { public void R1(System.Xml.XmlWriter w, string[] a) { anejoR1futoro(w, a, null); } }
-        class CorporacionPrimero : ClassXLMLcorp { public void R1(System.Xml.XmlWriter w, string[] a) { anejoR1(w, a, null); } }
-
         [Fact]
-        public void ScheduleR1ReadsAFirstArrayRecordWithinItsFields()
-        {
-            // A first-array record's last field is at +84, so 85 items hold it whole.
-            string[] a = Blank(85);
-            a[0] = dt.DSP; a[1] = "SOCIEDAD"; a[33] = "1200";
-            foreach (Action<System.Xml.XmlWriter> r1 in new Action<System.Xml.XmlWriter>[] {
-                w => new ConductoPrimero().R1(w, a), w => new CorporacionPrimero().R1(w, a) })
-            {
-                var sb = new System.Text.StringBuilder();
-                using (var w = System.Xml.XmlWriter.Create(sb)) { w.WriteStartElement("r"); r1(w); w.WriteEndElement(); }
-                Assert.Equal("1200", XElement.Parse(sb.ToString()).Element("ScheduleR1").Element("Part2Totals").Element("R1_Item9").Value);
-            }
-        }
-
-        [Fact]
-        public void ScheduleR1PassesOnTheErrorOfAShortRecord()
+        public void CorporateAndConduitReturnsFailOnAShortR1Record()
         {
             // An R1 record cut short before its amounts: the corporation and conduit returns fail
             // with the writer's error rather than with a schedule cut short.

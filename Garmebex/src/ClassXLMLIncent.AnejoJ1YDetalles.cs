@@ -56,6 +56,9 @@ namespace Garmebex
                                 // one of them carries the same J1_Sequence value, esequence.
                                 wlm.WriteStartElement("ScheduleJ1");
                                 wlm.WriteElementString("J1_Sequence", esequence.ToString());
+                                // str may still hold the previous record's end date, so the type starts
+                                // empty and stays empty when none of the four flags is set.
+                                str = "";
                                 // The four decree flags are checked in order and a later match
                                 // overwrites an earlier one. If +0x48 and +0x4a are both "1", the
                                 // type written is "4".
@@ -131,7 +134,7 @@ namespace Garmebex
                                 wlm.WriteElementString("J1_P1_ColC_7A", this.c.Formatint(datas[j + 0x2b]));
                                 wlm.WriteElementString("J1_P1_ColC_7B", this.c.Formatint(datas[j + 0x2d]));
                                 wlm.WriteElementString("J1_P1_ColC_7C", this.c.Formatint(datas[j + 0x31]));
-                                wlm.WriteElementString("J1_P1_ColC_8", this.c.Formatint(datas[j + 0x34]));
+                                wlm.WriteElementString("J1_P1_ColC_8", this.c.Formatint(datas[j + 0x35]));
                                 wlm.WriteElementString("J1_P1_ColC_9", this.c.Formatint(datas[j + 0x37]));
                                 wlm.WriteElementString("J1_P1_ColD_1", this.c.Formatint(datas[j + 11]));
                                 wlm.WriteElementString("J1_P1_ColD_3", this.c.Formatint(datas[j + 0x10]));

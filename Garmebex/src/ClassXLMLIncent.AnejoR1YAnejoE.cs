@@ -708,8 +708,12 @@ namespace Garmebex
                 wlm.WriteEndElement();
 
             }
-            catch
-            { }
+            catch (Exception ex)
+            {
+                // The error is logged and passed on: ScheduleR1 and its Detail may be left open.
+                c.trampa(1, "Error Anejo R1" + ex.Message.ToString());
+                throw;
+            }
 
 
         }

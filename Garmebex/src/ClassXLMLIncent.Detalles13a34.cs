@@ -183,19 +183,19 @@ namespace Garmebex
                                 // Item1 carries esequence itself, not the fixed "1" used by the
                                 // other statements.
                                 wlm.WriteElementString("Stm20_Item1", esequence.ToString());
-                                ca = fc.fConviertedd_mm_YYaCCYY_MM_DDE(datas[1], Ano);
+                                ca = fc.fConviertedd_mm_YYaCCYY_MM_DDE(datas[i + 1], Ano);
                                     
                                     
                                 //1st
                                 wlm.WriteElementString("Stm20_LossDate", ca);  
                                 wlm.WriteElementString("Stm20_LossReturn", c.Formatint2(datas[i+131]));
                                 
-                                    ca = fc.fConviertedd_mm_YYaCCYY_MM_DDE(datas[1],Ano);
+                                    ca = fc.fConviertedd_mm_YYaCCYY_MM_DDE(datas[i + 1],Ano);
                                     wlm.WriteElementString("Stm20_PrevUsedDate", ca);  
                                 wlm.WriteElementString("Stm20_PrevUsed", c.Formatint2(datas[i+131]));
                                 wlm.WriteElementString("Stm20_AmoutAvailable", c.Formatint2(datas[i + 131]));
                                 
-                               ca = fc.fConviertedd_mm_YYaCCYY_MM_DDE(datas[1],Ano);
+                               ca = fc.fConviertedd_mm_YYaCCYY_MM_DDE(datas[i + 1],Ano);
                                      
                               
                                   wlm.WriteElementString("Stm20_Expiration", ca);

@@ -267,6 +267,7 @@ namespace Garmebex.Tests
         {
             public void R1(System.Xml.XmlWriter w, string[] b) { anejoR1futoro(w, null, b); }
             public void J1(System.Xml.XmlWriter w, string[] b) { anejosJ1jotauno(w, b, 1); }
+            public void S20(System.Xml.XmlWriter w, string[] b) { Detalle20(w, b, 1); }
         }
         class Corporacion : ClassXLMLcorp { public void R1(System.Xml.XmlWriter w, string[] b) { anejoR1(w, null, b); } }
 
@@ -293,6 +294,49 @@ namespace Garmebex.Tests
             b[0] = dt.DSP; b[0x51] = "1";
             var w = System.Xml.XmlWriter.Create(new System.Text.StringBuilder());
             Assert.Throws<IndexOutOfRangeException>(() => new Incentivo().J1(w, b));
+        }
+
+        [Fact]
+        public void ScheduleR1PassesOnTheErrorOfAShortRecord()
+        {
+            string[] b = Blank(200);
+            b[0] = dt.DSP;
+            var w = System.Xml.XmlWriter.Create(new System.Text.StringBuilder());
+            Assert.Throws<IndexOutOfRangeException>(() => new Incentivo().R1(w, b));
+        }
+
+        static XElement Escribe(Action<System.Xml.XmlWriter> escribe)
+        {
+            var sb = new System.Text.StringBuilder();
+            using (var w = System.Xml.XmlWriter.Create(sb)) { w.WriteStartElement("r"); escribe(w); w.WriteEndElement(); }
+            return XElement.Parse(sb.ToString());
+        }
+
+        [Fact]
+        public void ScheduleJ1RecordsKeepTheirOwnFields()
+        {
+            // Two sequence-1 records: the first a type-1 decree with an end date, the second with no
+            // decree flag; line 8 of column C (+0x35) differs from column B's (+0x34).
+            string[] b = Blank(200);
+            foreach (int j in new[] { 0, 100 })
+            {
+                b[j] = dt.DSP; b[j + 0x51] = "1"; b[j + 3] = "31/12/2030"; b[j + 0x34] = "3"; b[j + 0x35] = "7";
+            }
+            b[0x47] = "1";
+            var j1 = Escribe(w => new Incentivo().J1(w, b)).Elements("ScheduleJ1").ToList();
+            Assert.Equal(new[] { "1", "" }, j1.Select(e => e.Element("J1_DecreeType").Value));
+            Assert.Equal("7", j1[0].Element("Part1").Element("J1_P1_ColC_8").Value);
+        }
+
+        [Fact]
+        public void Statement20DetailsTakeTheirOwnRecordsDate()
+        {
+            string[] b = Blank(300);
+            b[0] = dt.DSP; b[3] = "1"; b[1] = "15/03/2020";
+            b[150] = dt.DSP; b[153] = "1"; b[151] = "20/06/2021";
+            var details = Escribe(w => new Incentivo().S20(w, b)).Element("Statement20").Elements("Detail");
+            Assert.Equal(new[] { "2020-03-15", "2021-06-20" }, details.Select(d => d.Element("Stm20_LossDate").Value));
+            Assert.Equal(new[] { "2020-03-15", "2021-06-20" }, details.Select(d => d.Element("Stm20_Expiration").Value));
         }
 
         [Fact]

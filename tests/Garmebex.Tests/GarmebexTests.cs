@@ -267,6 +267,7 @@ namespace Garmebex.Tests
         {
             public void R1(System.Xml.XmlWriter w, string[] b) { anejoR1futoro(w, null, b); }
             public void J1(System.Xml.XmlWriter w, string[] b) { anejosJ1jotauno(w, b, 1); }
+            public void S20(System.Xml.XmlWriter w, string[] b) { Detalle20(w, b, 1); }
         }
         class Corporacion : ClassXLMLcorp { public void R1(System.Xml.XmlWriter w, string[] b) { anejoR1(w, null, b); } }
 
@@ -296,10 +297,14 @@ namespace Garmebex.Tests
         }
 
         [Fact]
-        public void CorporateAndConduitReturnsFailOnAShortR1Record()
+        public void ScheduleR1PassesOnTheErrorOfAShortRecord()
         {
-            // An R1 record cut short before its amounts: the corporation and conduit returns fail
-            // with the writer's error rather than with a schedule cut short.
+            // An R1 record cut short before its amounts: the writer passes the error on, and the
+            // corporation and conduit returns fail with it rather than with a schedule cut short.
+            string[] b = Blank(200);
+            b[0] = dt.DSP;
+            var w = System.Xml.XmlWriter.Create(new System.Text.StringBuilder());
+            Assert.Throws<IndexOutOfRangeException>(() => new Incentivo().R1(w, b));
             Guarda("1" + dt.AnejoR, 50, "0=" + dt.DSP, "1=SOCIEDAD UNO");
             Guarda("c1" + dt.AnejoR, 50, "0=" + dt.DSP, "1=SOCIEDAD UNO");
             var efs = new automlib.Efiledataextra { fechapagoarealisar = "2024-04-15" };
@@ -309,6 +314,40 @@ namespace Garmebex.Tests
             var conducto = new ClassXLMLConduct { Servidor = data };
             Assert.False(conducto.Guarda_condu(data + "conducto.xml", "C1", Heading("660000002", "SOCIEDAD UNO", "GNPART"), "2023", efs));
             Assert.Equal(new IndexOutOfRangeException().Message, conducto.listaqerrores1);
+        }
+
+        static XElement Escribe(Action<System.Xml.XmlWriter> escribe)
+        {
+            var sb = new System.Text.StringBuilder();
+            using (var w = System.Xml.XmlWriter.Create(sb)) { w.WriteStartElement("r"); escribe(w); w.WriteEndElement(); }
+            return XElement.Parse(sb.ToString());
+        }
+
+        [Fact]
+        public void ScheduleJ1RecordsKeepTheirOwnFields()
+        {
+            // Two sequence-1 records: the first a type-1 decree with an end date, the second with no
+            // decree flag; line 8 of column C (+0x35) differs from column B's (+0x34).
+            string[] b = Blank(200);
+            foreach (int j in new[] { 0, 100 })
+            {
+                b[j] = dt.DSP; b[j + 0x51] = "1"; b[j + 3] = "31/12/2030"; b[j + 0x34] = "3"; b[j + 0x35] = "7";
+            }
+            b[0x47] = "1";
+            var j1 = Escribe(w => new Incentivo().J1(w, b)).Elements("ScheduleJ1").ToList();
+            Assert.Equal(new[] { "1", "" }, j1.Select(e => e.Element("J1_DecreeType").Value));
+            Assert.Equal("7", j1[0].Element("Part1").Element("J1_P1_ColC_8").Value);
+        }
+
+        [Fact]
+        public void Statement20DetailsTakeTheirOwnRecordsDate()
+        {
+            string[] b = Blank(300);
+            b[0] = dt.DSP; b[3] = "1"; b[1] = "15/03/2020";
+            b[150] = dt.DSP; b[153] = "1"; b[151] = "20/06/2021";
+            var details = Escribe(w => new Incentivo().S20(w, b)).Element("Statement20").Elements("Detail");
+            Assert.Equal(new[] { "2020-03-15", "2021-06-20" }, details.Select(d => d.Element("Stm20_LossDate").Value));
+            Assert.Equal(new[] { "2020-03-15", "2021-06-20" }, details.Select(d => d.Element("Stm20_Expiration").Value));
         }
 
         [Fact]

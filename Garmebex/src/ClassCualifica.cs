@@ -335,6 +335,7 @@ namespace Garmebex
                     CoUnterrorest++; condicion[CoUnterrorest] = "FECHA INCORPORACION INVALIDA FAVOR COREGIR EN VENTANA DE INICIO FEBRERO TIENE 28 DIAS ";
 
                 }
+                if (Heading[36] == "1") Condicion_de_incumbencia = true;
                 // EfileConfirmado 20 is treated as a return already filed. To send it again, the
                 // user must mark it as amended on the start screen.
                 if (efs.EfileConfirmado == 20 && !Condicion_de_incumbencia)
@@ -2016,7 +2017,7 @@ namespace Garmebex
 
                     if (cxdfgdftrer.checkBox17.Checked) contesto++;
                     if (cxdfgdftrer.checkBox55.Checked) contesto++;
-                    if (!cxdfgdftrer.checkBox88.Checked) contesto++;
+                    if (cxdfgdftrer.checkBox88.Checked) contesto++;
 
                     if (contesto == 0)
                     {

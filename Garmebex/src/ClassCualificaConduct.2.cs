@@ -286,9 +286,13 @@ namespace Garmebex
 
                
 
-                // efilepanataaaa is still false at this point; it is only set from Heading[36]
-                // further down. Only EfileConfirmado == 20 decides here, and the message tells the
+                // efilepanataaaa is set from Heading[36] just below, so a return marked amended
+                // passes. Otherwise EfileConfirmado == 20 refuses it, and the message tells the
                 // user to mark the return as amended to send it again.
+                if (Heading[36] == "1")
+                {
+                    efilepanataaaa = true;
+                }
                 if (efs.EfileConfirmado == 20 && !efilepanataaaa)
                 {
                     l++;
@@ -776,7 +780,7 @@ namespace Garmebex
                 }
 
 
-                // Heading[36] == "1" marks an amended return. The flag is read only by the Detalle
+                // Heading[36] == "1" marks an amended return, read by the already-filed check and by the Detalle
                 // 1 test near the end.
                 if (Heading[36] == "1")
                 {

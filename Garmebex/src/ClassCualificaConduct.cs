@@ -340,6 +340,10 @@ namespace Garmebex
                         verificador = false; j++;
                         condicion[j] = "FECHA INCORPORACION INVALIDA FAVOR COREGIR EN VENTANA DE INICIO FEBRERO TIENE 28 DIAS ";
                     }
+                    if (Heading[36] == "1")
+                    {
+                        e = true;
+                    }
                     // Reports the return as already filed when efs.EfileConfirmado is 20 and e is
                     // false. The message tells the user to mark the amended option on the start
                     // screen before sending it again.

@@ -439,6 +439,10 @@ namespace Garmebex
 					indice++;
 					condicion[indice] = "FECHA INCORPORACION INVALIDA FAVOR COREGIR EN VENTANA DE INICIO FEBRERO TIENE 28 DIAS ";
 				}
+				if (this.Heading[36] == "1")
+				{
+					esEnmendada = true;
+				}
 				if (this.efs.EfileConfirmado == 20 && !esEnmendada)
 				{
 					indice++;
@@ -881,10 +885,10 @@ namespace Garmebex
 					indice++;
 					condicion[indice] = "FALTA TIPO TELEFONO PRIMARIO";
 				}
-				// The amended flag is only set here, from Heading[36] equal to "1". Checks placed
-				// above this line always see it as false. Checks below it do see the real value:
+				// The amended flag is set from Heading[36] equal to "1" before the already-filed
+				// check and again here. Checks after the first setting see the real value:
 				// the Anejo B Part III line 3 check and the Detalle1 requirement. Moving a check
-				// across this line changes its outcome.
+				// above the first setting changes its outcome.
 				if (this.Heading[36] == "1")
 				{
 					esEnmendada = true;
@@ -1267,6 +1271,7 @@ namespace Garmebex
 					bool ventaDespues2018 = false;
 					if (direccionExtranjera)
 					{
+						count = anejoD_corp_new.listView2.Items.Count;
 						for (int m = 0; m < count; m++)
 						{
 							dato = anejoD_corp_new.listView2.Items[m].SubItems[4].Text;

@@ -229,6 +229,17 @@ namespace Garmebex.Tests
             cualific = new ClassCualifica(data, "C1", Heading("660000001", "CORPORACION UNO", "PRCORP")) { Ano = "2023" };
             Assert.False(cualific.Cualifica(out porque));
             Assert.Contains("Falta Llenar Anejo R Contesto si en Página 5, Parte XII Pregunta 13", porque);
+
+            // An amount that asks question 6b (textBox17) with none of its boxes checked, on a filed
+            // return marked amended on the start screen (Heading[36]), which may then be sent again.
+            Guarda(dt.FormaCorp1, 700, "310=7875551234", "311=ANA RIVERA", "313=x@y.com", "548=1", "579=1", "585=1", "17=1000");
+            string[] enmendada = Heading("660000001", "CORPORACION UNO", "PRCORP");
+            enmendada[36] = "1";
+            cualific = new ClassCualifica(data, "C1", enmendada)
+            { Ano = "2023", efs = new automlib.Efiledataextra { Eileconfirmacionnum = "CONF1", EfileConfirmado = 20 } };
+            Assert.False(cualific.Cualifica(out porque));
+            Assert.Contains("Falta Contestar  Parte XII Pregunta 6 b  ", porque);
+            Assert.DoesNotContain("PLANILLA RADICADA Para retrasmitir  favor marcar ", porque);
         }
 
         [Fact]
@@ -260,6 +271,15 @@ namespace Garmebex.Tests
             Assert.False(check.Cualifica(out porque));
             Assert.Contains(porque, s => s != null && s.StartsWith("PARTICIPACION DISTRIBUIBLE EN ENTIDAD CON CIERRE"));
             Assert.True(check.CKNOEFILE);
+
+            // Filed before and now marked amended on the start screen (Heading[36]): it may be sent again.
+            string[] enmendada = Heading("660000002", "SOCIEDAD UNO", "GNPART");
+            enmendada[36] = "1";
+            check = new ClassCualificaConduct(data, "C1", enmendada)
+            { Ano = "2023", efs = new automlib.Efiledataextra { Eileconfirmacionnum = "CONF1", EfileConfirmado = 20 } };
+            Assert.False(check.Cualifica(out porque));
+            Assert.Contains(porque, s => s != null && s.StartsWith("PARTICIPACION DISTRIBUIBLE EN ENTIDAD CON CIERRE"));
+            Assert.DoesNotContain("PLANILLA RADICADA Para retrasmitir  favor marcar ", porque);
         }
 
         class Conducto : ClassXLMLConduct { public void R1(System.Xml.XmlWriter w, string[] b) { anejoR1futoro(w, null, b); } }
@@ -311,6 +331,18 @@ namespace Garmebex.Tests
             check = new ClassCualificaOX(data, "C1", Heading("660000003", "FUNDACION UNO", "NPCORP")) { Ano = "2023" };
             Assert.False(check.Cualifica(out porque));
             Assert.Contains("ESTADO DE SITUACION DESCUADRADO ACTIVOS Y PASIVOS", porque);
+
+            // A foreign address (Heading[95]) with an Anejo D sale of 31/12/2018 in the second list and
+            // none in the third; filed before and now marked amended (Heading[36]).
+            Guarda(dt.AnejoD3Corp, 20, "0=" + dt.DSP, "5=31/12/2018");
+            new automlib.Efiledataextra { Servidor = data, Clientid = "C1", Eileconfirmacionnum = "CONF1", EfileConfirmado = 20 }.guarda();
+            string[] h = Heading("660000003", "FUNDACION UNO", "NPCORP");
+            h[95] = "1"; h[36] = "1";
+            check = new ClassCualificaOX(data, "C1", h) { Ano = "2023" };
+            Assert.False(check.Cualifica(out porque));
+            Assert.Contains("ANEJO D VENTA DESPUES  31 de diciembre de 2018 y solicito devolución de la cantidad retenida, 1062.08(g)(3) y 1062.11 ", porque);
+            Assert.True(check.CKNOEFILE);
+            Assert.DoesNotContain("PLANILLA RADICADA Para retrasmitir  favor marcar ", porque);
         }
     }
 }

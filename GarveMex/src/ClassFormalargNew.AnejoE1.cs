@@ -565,7 +565,7 @@ namespace GarveMex
                     }
                 }
 
-                // qtydat18 is the page count at 15 rows each, capped at 6. For example, numrel 15
+                // qtydat18 is the page count at 15 rows each, with no cap. For example, numrel 15
                 // gives 1, 16 gives 2, 31 gives 3 and 80 gives 6.
                 qtydat18 = 1;
 
@@ -592,7 +592,7 @@ namespace GarveMex
 
                 if (numrel > 75)
                 {
-                    qtydat18 = 6;
+                    qtydat18 = (numrel + 14) / 15;
                 }
 
                 if (numrel > 0)

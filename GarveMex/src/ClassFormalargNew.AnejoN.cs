@@ -836,8 +836,8 @@ namespace GarveMex
                         {
                             cb.ShowTextAligned(2, "X", ainicial2, g, 0);
                         }
-                        cb.ShowTextAligned(2, Ndatas[n + 159], o, g, 0);
-                        cb.ShowTextAligned(2, Ndatas[n + 160], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 159], e, g, 0);
+                        cb.ShowTextAligned(2, Ndatas[n + 160], o, g, 0);
                         g -= q * 1.00f;
                         if (Ndatas[n + 234] == "1")
                         {

@@ -137,9 +137,9 @@ namespace GarveMex
                             }
                             if (c.tranformacadealong(datakk) != 0)
                             { Esd3 = true; }
-                            // addcpbo2016 grows by one for each kept entry examined while Esd3 is
-                            // true, and it alone sizes the second-schedule loop.
-                            if (Esd3)
+                            // addcpbo2016 grows by one for each kept entry, as the second schedule
+                            // lists every kept entry, and it alone sizes the second-schedule loop.
+                            if (buesearmego)
                             {
                                 addcpbo2016++;
                             }

@@ -1094,7 +1094,7 @@ namespace GarveMex
 
                                                               cb.ShowTextAligned(2,datas2[80 + numtt],nx,na,0);
                                                               na=na-(ilacon*0.8f);
-                                                              cb.ShowTextAligned(2,datas2[80 + numtt],nx,na,0);
+                                                              cb.ShowTextAligned(2,datas2[81 + numtt],nx,na,0);
 
 
                                                               cb.SetFontAndSize(bf, 6);

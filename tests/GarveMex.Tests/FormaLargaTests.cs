@@ -136,9 +136,13 @@ namespace GarveMex.Tests
                 cl.SaveI("1" + cl.dt.AnejoN, filas.ToArray());
                 var f = new ClassFormalargNew { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Clientid = Cliente.Id, Servidor = cl.Servidor };
                 f.CKBAnejoN = true;
-                f.Ndatas = Cliente.Record(500, 0, cl.dt.DSP, 55, "NEG1");
+                f.Ndatas = Cliente.Record(500, 0, cl.dt.DSP, 55, "NEG1", 159, "N159", 160, "N160");
 
                 Assert.True(f.Fiduciarios(intro, new bool[3]));
+
+                // Like every other row, the lower slot goes in the left column (514), the next in the right (578).
+                var uno = PdfTexts.Read(f.pdf_generado, 2);
+                Assert.True(uno.Find(t => t.Text == "N159").X < uno.Find(t => t.Text == "N160").X);
 
                 var page = PdfTexts.Read(f.pdf_generado, 3);
                 PdfTexts.At(page, "D4", 35, 569.58f);
@@ -181,6 +185,24 @@ namespace GarveMex.Tests
             }
         }
 
+        // anejoR1New: the second schedule lists every kept entry three a page, even when only the
+        // last one has an amount.
+        [Fact]
+        public void ScheduleR1NewSecondScheduleCountsEveryEntry()
+        {
+            using (var cl = new Cliente())
+            {
+                var f = new ClassFormalargNew { Clientid = Cliente.Id, Servidor = cl.Servidor, datasalidasyactivado = true };
+                var r1 = new List<string>();
+                for (int s = 1; s <= 7; s++) r1.AddRange(Cliente.Record(400, 0, cl.dt.DSP, 265, s == 7 ? "7000" : ""));
+
+                string pdf = Detalle(cl, f, "anejoR1New", typeof(PdfReader), 0, r1.ToArray(), 1, 3, false);
+
+                Assert.Equal(3 + 3, PdfTexts.Pages(pdf));
+                Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, 6), "7000"));
+            }
+        }
+
         // PrintLarga94 boxes 10 and 183: schedule F page 1 and B2 of the long form, in English too.
         [Fact]
         public void ScheduleFAndB2PrintTheHeadingInBothLanguages()
@@ -205,6 +227,24 @@ namespace GarveMex.Tests
                     PdfTexts.At(page, "15", 792 - 418, 612 - 77);
                     PdfTexts.At(PdfTexts.Read(p.pdf_generado, 2), "01", 340, 612 - 82);
                 }
+            }
+        }
+
+        // AnejoFyB2, schedule F part 2: the last two rows show slots 80 and 81, one each.
+        [Fact]
+        public void ScheduleFPart2PrintsSlots80And81()
+        {
+            using (var cl = new Cliente())
+            {
+                var p = new ClasspdfFormalargaind { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Clientid = Cliente.Id, Servidor = cl.Servidor };
+                p.FF2 = true;
+                string[] f2 = Cliente.Record(200, 0, cl.dt.DSP, 80, "F-80", 81, "F-81");
+
+                Assert.True(p.AnejoFyB2(new string[0], f2, new string[0], Cliente.Record(270), 0));
+
+                var page = PdfTexts.Read(p.pdf_generado, 1);
+                Assert.Single(page.FindAll(t => t.Text == "F-80"));
+                Assert.True(PdfTexts.Has(page, "F-81"));
             }
         }
 
@@ -310,6 +350,24 @@ namespace GarveMex.Tests
                         Assert.Equal(1, PdfTexts.Pages(pdf));
                         Assert.Equal(!basio, PdfTexts.Has(PdfTexts.Read(pdf, 1), "L15"));
                     }
+        }
+
+        // Schedule E1 detail (anejo17): 106 rows take eight pages, the last row on the eighth.
+        [Fact]
+        public void DetailPastAHundredFiveRowsListsEveryRow()
+        {
+            using (var cl = new Cliente())
+            {
+                var d = new List<string>();
+                for (int r = 1; r <= 106; r++) d.AddRange(Cliente.Record(14, 0, cl.dt.DSP, 1, "L" + r, 11, "1", 12, "C1", 13, "A"));
+                d.Add("");
+                var f = new ClassFormalargNew { datasalidasyactivado = true };
+
+                string pdf = Detalle(cl, f, "anejo17", 0, "C1", "1", "A", new Rectangle(612, 792), d.ToArray(), "1", 1);
+
+                Assert.Equal(8, PdfTexts.Pages(pdf));
+                Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, 8), "L106"));
+            }
         }
 
         // Detail 23, 33 and 36: 25 rows a page, so a 26th record goes on a second page with its own

@@ -449,6 +449,9 @@ namespace GarveMex
                     f.Ddatasi = nada;
                     f.Ddatasii = nada;
                     f.Ddatasiii = nada;
+                    f.FFdatalistvieu1 = nada;
+                    f.Ffdatalistview2 = nada;
+                    f.Ffdatalistview3 = nada;
 
                 }
 
@@ -627,14 +630,15 @@ namespace GarveMex
                         auxanejosE[4] = dt.AnejoEj; 
 
 
-                    // Blank mode sets slot 5 to "2" and resets slots 0, 2, 3 and 4 to "1", but
-                    // leaves slot 1. With K and L ticked the list becomes [ "1", AnejoEl, "1",
+                    // Blank mode sets slot 5 to "2" and resets slots 0 to 4 to "1", so that one
+                    // blank E page prints; with K and L ticked the list becomes [ "1", "1", "1",
                     // "1", "1", "2", "1" ].
                     if (checkBox59.Checked)
                     {
                         auxanejosE[5] = "2";
 
                         auxanejosE[0] = "1";
+                        auxanejosE[1] = "1";
                         auxanejosE[2] = "1";
                         auxanejosE[3] = "1";
                         auxanejosE[4] = "1";

@@ -73,5 +73,44 @@ namespace GarveMex.Tests
                 Assert.DoesNotContain(paginas, p => PdfTexts.Has(p, "1") || PdfTexts.Has(p, "X"));
             }
         }
+
+        // FORMAS EN BLANCO with the L depreciation box: one blank E page, as with the K box, not
+        // a second one for L's record.
+        [Fact]
+        public void BlankFormsPrintOneDepreciationPageForL()
+        {
+            using (var cl = new Cliente())
+            using (var f = Pantalla.Abre<Printfidecomisos>(cl))
+            {
+                Pantalla.Marca(f, 59, 40);
+                string pdf = new Cautom().DirecionDataI + "PlanillaFiduciarios.pdf";
+                Pantalla.Imprime(f, false);
+                Pantalla.Lector(pdf);
+                Assert.Single(Pantalla.Paginas(pdf));
+            }
+        }
+
+        // FORMAS EN BLANCO with the extra-lines box: the client's extra F lines (part 3, from
+        // its fifth row) don't go on the extra-lines PDF (with only filler it gets no page).
+        [Fact]
+        public void BlankExtraLinesCarryNoClientLines()
+        {
+            using (var cl = new Cliente())
+            {
+                var filas = new System.Collections.Generic.List<string>();
+                for (int r = 1; r <= 5; r++) filas.AddRange(Cliente.Record(7, 0, cl.dt.DSP, 1, "FILA" + r));
+                filas.Add("");
+                cl.SaveI("4" + cl.dt.AnejoFp2, filas.ToArray());
+                using (var f = Pantalla.Abre<Printfidecomisos>(cl))
+                {
+                    Pantalla.Marca(f, 59, 20);
+                    string pdf = new Cautom().DirecionDataI + "    _    _    _    EXtraD_F.pdf";
+                    Pantalla.Imprime(f, false);
+                    bool lineas = File.Exists(pdf) && File.ReadAllText(pdf).Contains("%%EOF") && PdfTexts.Has(PdfTexts.Read(pdf, 1), "FILA5");
+                    File.Delete(pdf);
+                    Assert.False(lineas);
+                }
+            }
+        }
     }
 }

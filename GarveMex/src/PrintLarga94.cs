@@ -720,15 +720,16 @@ private void button8_Click(object sender, System.EventArgs e)
 				arraybasico[3] = dt.AnejoEn;
 			if (checkBox9.Checked == true)
 				arraybasico[4] = dt.AnejoE;
-			// Blank forms put "2" in slot 5 and reset slots 0, 2, 3 and 4, leaving slot 1.
+			// Blank forms put "2" in slot 5 and reset slots 0 to 4, so one blank E page prints.
 			// Example: with L and plain E ticked the array is {"1", dt.AnejoEl, "1", "1",
-			// dt.AnejoE, "1"}. With blank forms also ticked it becomes {"1", dt.AnejoEl, "1", "1",
+			// dt.AnejoE, "1"}. With blank forms also ticked it becomes {"1", "1", "1", "1",
 			// "1", "2"}.
 			if (checkBox59.Checked == true)
 			  //basico
 			  {
 			   arraybasico[5] = "2";
 			   arraybasico[0] = "1";
+			   arraybasico[1] = "1";
 			   arraybasico[2] = "1";
 			   arraybasico[3] = "1";
 			   arraybasico[4] = "1";

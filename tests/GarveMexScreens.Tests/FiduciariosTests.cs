@@ -75,18 +75,28 @@ namespace GarveMex.Tests
         }
 
         // FORMAS EN BLANCO with the L depreciation box: one blank E page, as with the K box, not
-        // a second one for L's record.
+        // a second one for L's record; on the trust return and on the long form (PrintLarga94).
         [Fact]
         public void BlankFormsPrintOneDepreciationPageForL()
         {
             using (var cl = new Cliente())
-            using (var f = Pantalla.Abre<Printfidecomisos>(cl))
             {
-                Pantalla.Marca(f, 59, 40);
-                string pdf = new Cautom().DirecionDataI + "PlanillaFiduciarios.pdf";
-                Pantalla.Imprime(f, false);
-                Pantalla.Lector(pdf);
-                Assert.Single(Pantalla.Paginas(pdf));
+                using (var f = Pantalla.Abre<Printfidecomisos>(cl))
+                {
+                    Pantalla.Marca(f, 59, 40);
+                    string pdf = new Cautom().DirecionDataI + "PlanillaFiduciarios.pdf";
+                    Pantalla.Imprime(f, false);
+                    Pantalla.Lector(pdf);
+                    Assert.Single(Pantalla.Paginas(pdf));
+                }
+                using (var f = Pantalla.Abre<PrintLarga94>(cl, s => s.TipoPlanilla = 1))
+                {
+                    Pantalla.Marca(f, 59, 40);
+                    string pdf = new Cautom().DirecionDataI + "PlanillaLarga.pdf";
+                    Pantalla.Imprime(f, false);
+                    Pantalla.Lector(pdf);
+                    Assert.Single(Pantalla.Paginas(pdf));
+                }
             }
         }
 

@@ -75,14 +75,15 @@ namespace GarveMex
                 }
 
 
-                // hastan limits the page count at fifteen rows per page and stops rising at six.
-                // For example, 15 matching records give 1 page, 20 give 2, and 76 or more give 6.
+                // hastan is the page count at fifteen rows per page, with no cap. For example, 15
+                // matching records give 1 page, 20 give 2, 76 give 6 and 106 give 8.
                 int hastan = 1;
                 if (cuantosG > 15) { hastan = 2; }
                 if (cuantosG > 30) { hastan = 3; }
                 if (cuantosG > 45) { hastan = 4; }
                 if (cuantosG > 60) { hastan = 5; }
                 if (cuantosG > 75) { hastan = 6; }
+                if (cuantosG > 90) { hastan = (cuantosG + 14) / 15; }
                 // With no matching record no page is added, and the document is returned as it
                 // came in.
                 if (cuantosG > 0)//solo si tiene

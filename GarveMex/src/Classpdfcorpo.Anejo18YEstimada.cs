@@ -58,14 +58,15 @@ namespace GarveMex
                     }
                 }
 
-                // Pages needed at fifteen rows each, capped at six. For example, 16 matches give
-                // 2, 31 give 3, and anything over 75 gives 6.
+                // Pages needed at fifteen rows each, with no cap. For example, 16 matches give
+                // 2, 31 give 3, 76 give 6 and 91 give 7.
                 int hcaepage = 1;
                 if (j1 > 15) { hcaepage = 2; }
                 if (j1 > 30) { hcaepage = 3; }
                 if (j1 > 45) { hcaepage = 4; }
                 if (j1 > 60) { hcaepage = 5; }
                 if (j1 > 75) { hcaepage = 6; }
+                if (j1 > 90) { hcaepage = (j1 + 14) / 15; }
 
                 if (j1 > 0)
                 {

@@ -543,8 +543,8 @@ namespace GarveMex
                  //////documento numero 2 paginado
 
                  int p = 1;
-                 // Page estimate at 15 rows per page, capped at 6: e.g. 40 records gives p = 3,
-                 // and 100 records still gives 6.
+                 // Page estimate at 15 rows per page, with no cap: e.g. 40 records gives p = 3,
+                 // and 100 records gives 7.
                  if (cantidadreg > 15)
                      p = 2;
 
@@ -559,6 +559,9 @@ namespace GarveMex
 
                  if (cantidadreg > 75)
                      p = 6;
+
+                 if (cantidadreg > 90)
+                     p = (cantidadreg + 14) / 15;
 
                  // No matching record means no page and no page size change.
                  if (cantidadreg > 0)

@@ -73,6 +73,31 @@ namespace GarveMex.Tests
             }
         }
 
+        // The corporate annex pages hold fifteen rows each with no page cap: anejo17 (schedule E)
+        // lists 106 rows on eight pages and anejo18 (schedule E1) 91 rows on seven, the last row on
+        // the last page.
+        [Fact]
+        public void AnnexRowsPastTheOldPageCapAreListed()
+        {
+            foreach (var caso in new[] { ("anejo17", 106, 8), ("anejo18", 91, 7) })
+                using (var cl = new Cliente())
+                {
+                    var d = new List<string>();
+                    for (int r = 1; r <= caso.Item2; r++) d.AddRange(Cliente.Record(14, 0, cl.dt.DSP, 1, "E" + r, 11, "1", 12, "C1", 13, "1"));
+                    d.Add("");
+                    string pdf = cl.Salida + caso.Item1 + ".pdf";
+                    var doc = PdfTexts.Open("GarveMex.clasescorp.corpor.PlanillaCorp.pdf", pdf, out var reader, out var writer);
+                    var p = new Classpdfcorpo { Clientid = Cliente.Id, Servidor = cl.Servidor, datasalidasyactivado = true };
+                    typeof(Classpdfcorpo).GetMethod(caso.Item1, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(p, new object[] {
+                        Cliente.Record(201), doc, writer.DirectContent, new Efiledataextra(cl.Servidor, Cliente.Id), writer, 0, "C1", "1", "1",
+                        reader.GetPageSize(1), d.ToArray(), "1", 1 });
+                    doc.Close();
+
+                    Assert.Equal(caso.Item3, PdfTexts.Pages(pdf));
+                    Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, caso.Item3), "E" + caso.Item2), caso.Item1);
+                }
+        }
+
         // Classpdfcorpo.anejoR1 for a partner that is not an entity: the collected amount is
         // offset 69, as 369 is for an entity, and it makes the page total.
         [Fact]

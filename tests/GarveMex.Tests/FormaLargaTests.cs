@@ -352,22 +352,24 @@ namespace GarveMex.Tests
                     }
         }
 
-        // Schedule E1 detail (anejo17): 106 rows take eight pages, the last row on the eighth.
+        // Schedules E and E1 detail (anejo17, anejo18): 106 rows take eight pages, the last row on
+        // the eighth.
         [Fact]
         public void DetailPastAHundredFiveRowsListsEveryRow()
         {
-            using (var cl = new Cliente())
-            {
-                var d = new List<string>();
-                for (int r = 1; r <= 106; r++) d.AddRange(Cliente.Record(14, 0, cl.dt.DSP, 1, "L" + r, 11, "1", 12, "C1", 13, "A"));
-                d.Add("");
-                var f = new ClassFormalargNew { datasalidasyactivado = true };
+            foreach (string metodo in new[] { "anejo17", "anejo18" })
+                using (var cl = new Cliente())
+                {
+                    var d = new List<string>();
+                    for (int r = 1; r <= 106; r++) d.AddRange(Cliente.Record(14, 0, cl.dt.DSP, 1, "L" + r, 11, "1", 12, "C1", 13, "A"));
+                    d.Add("");
+                    var f = new ClassFormalargNew { datasalidasyactivado = true };
 
-                string pdf = Detalle(cl, f, "anejo17", 0, "C1", "1", "A", new Rectangle(612, 792), d.ToArray(), "1", 1);
+                    string pdf = Detalle(cl, f, metodo, 0, "C1", "1", "A", new Rectangle(612, 792), d.ToArray(), "1", 1);
 
-                Assert.Equal(8, PdfTexts.Pages(pdf));
-                Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, 8), "L106"));
-            }
+                    Assert.Equal(8, PdfTexts.Pages(pdf));
+                    Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, 8), "L106"), metodo);
+                }
         }
 
         // Detail 23, 33 and 36: 25 rows a page, so a 26th record goes on a second page with its own

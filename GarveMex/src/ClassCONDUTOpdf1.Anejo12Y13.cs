@@ -42,8 +42,8 @@ namespace GarveMex
                         }
                     }
                 }
-                // Page budget, fifteen rows per page, capped at six pages. For example, 31
-                // matching rows give 3 pages and 100 rows still give 6.
+                // Page budget, fifteen rows per page, with no cap. For example, 31
+                // matching rows give 3 pages and 100 rows give 7.
                 int cantP = 1;
                 if (cantirows > 15)
                 {
@@ -64,6 +64,10 @@ namespace GarveMex
                 if (cantirows > 75)
                 {
                     cantP = 6;
+                }
+                if (cantirows > 90)
+                {
+                    cantP = (cantirows + 14) / 15;
                 }
                 // With no matching rows, no page is added and the document comes back unchanged.
                 if (cantirows > 0)
@@ -348,7 +352,7 @@ namespace GarveMex
                         }
                     }
                 }
-                // Fifteen rows per page, capped at six pages, the same as anejo12.
+                // Fifteen rows per page, with no cap, the same as anejo12.
                 int cantP = 1;
                 if (cantirows > 15)
                 {
@@ -369,6 +373,10 @@ namespace GarveMex
                 if (cantirows > 75)
                 {
                     cantP = 6;
+                }
+                if (cantirows > 90)
+                {
+                    cantP = (cantirows + 14) / 15;
                 }
                 if (cantirows > 0)
                 {

@@ -1,3 +1,4 @@
+using System;
 using System.Collections.Generic;
 using System.Reflection;
 using automlib;
@@ -95,6 +96,27 @@ namespace GarveMex.Tests
 
                     Assert.Equal(caso.Item3, PdfTexts.Pages(pdf));
                     Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, caso.Item3), "E" + caso.Item2), caso.Item1);
+                }
+
+            // So do the conduit return's annexes anejo12 and anejo13: 106 rows on eight pages.
+            var t = typeof(Clasxtras).Assembly.GetType("GarveMex.ClassCONDUTOpdf1");
+            foreach (string metodo in new[] { "anejo12", "anejo13" })
+                using (var cl = new Cliente())
+                {
+                    var d = new List<string>();
+                    for (int r = 1; r <= 106; r++) d.AddRange(Cliente.Record(14, 0, cl.dt.DSP, 1, "E" + r, 11, "1", 12, "C1", 13, "1"));
+                    d.Add("");
+                    string pdf = cl.Salida + metodo + ".pdf";
+                    var doc = PdfTexts.Open("GarveMex.clasescorp.conducto.4802EC.pdf", pdf, out var reader, out var writer);
+                    object c = Activator.CreateInstance(t);
+                    t.GetProperty("datasalidasyactivado").SetValue(c, true);
+                    t.GetMethod(metodo, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(c, new object[] {
+                        reader, Cliente.Record(270), doc, writer.DirectContent, new Efiledataextra(cl.Servidor, Cliente.Id), writer, 0, "C1", "1", "1",
+                        reader.GetPageSize(1), d.ToArray(), "1", 1 });
+                    doc.Close();
+
+                    Assert.Equal(8, PdfTexts.Pages(pdf));
+                    Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, 8), "E106"), metodo);
                 }
         }
 

@@ -291,6 +291,13 @@ namespace Garmebex.Tests
         }
         class Corporacion : ClassXLMLcorp { public void R1(System.Xml.XmlWriter w, string[] b) { anejoR1(w, null, b); } }
 
+        static XElement Escribe(Action<System.Xml.XmlWriter> escribe)
+        {
+            var sb = new System.Text.StringBuilder();
+            using (var w = System.Xml.XmlWriter.Create(sb)) { w.WriteStartElement("r"); escribe(w); w.WriteEndElement(); }
+            return XElement.Parse(sb.ToString());
+        }
+
         [Fact]
         public void ScheduleR1TakesTheSecondArraysConfirmationNumber()
         {
@@ -299,9 +306,7 @@ namespace Garmebex.Tests
             foreach (Action<System.Xml.XmlWriter> r1 in new Action<System.Xml.XmlWriter>[] {
                 w => new Conducto().R1(w, b), w => new Incentivo().R1(w, b), w => new Corporacion().R1(w, b) })
             {
-                var sb = new System.Text.StringBuilder();
-                using (var w = System.Xml.XmlWriter.Create(sb)) { w.WriteStartElement("r"); r1(w); w.WriteEndElement(); }
-                XElement detail = XElement.Parse(sb.ToString()).Element("ScheduleR1").Element("Detail");
+                XElement detail = Escribe(r1).Element("ScheduleR1").Element("Detail");
                 Assert.Equal("CONF9", detail.Elements().First(e => e.Name.LocalName.StartsWith("R1_Confirmation")).Value);
             }
         }
@@ -334,13 +339,6 @@ namespace Garmebex.Tests
             var conducto = new ClassXLMLConduct { Servidor = data };
             Assert.False(conducto.Guarda_condu(data + "conducto.xml", "C1", Heading("660000002", "SOCIEDAD UNO", "GNPART"), "2023", efs));
             Assert.Equal(new IndexOutOfRangeException().Message, conducto.listaqerrores1);
-        }
-
-        static XElement Escribe(Action<System.Xml.XmlWriter> escribe)
-        {
-            var sb = new System.Text.StringBuilder();
-            using (var w = System.Xml.XmlWriter.Create(sb)) { w.WriteStartElement("r"); escribe(w); w.WriteEndElement(); }
-            return XElement.Parse(sb.ToString());
         }
 
         [Fact]

@@ -119,7 +119,8 @@ namespace GarveMex.Tests
             }
         }
 
-        // Fifteen rows of the filer and one of another take one annex page.
+        // Fifteen rows of the filer and one of another take one annex page; with no page cap, 106
+        // rows take eight, on anejo12 and anejo13 alike.
         [Fact]
         public void FifteenAnnexRowsTakeOnePage()
         {
@@ -139,6 +140,24 @@ namespace GarveMex.Tests
                 Assert.Equal(1, PdfTexts.Pages(pdf));
                 Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, 1), "E15"));
             }
+
+            foreach (string metodo in new[] { "anejo12", "anejo13" })
+                using (var cl = new Cliente())
+                {
+                    var d = new List<string>();
+                    for (int r = 1; r <= 106; r++) d.AddRange(Cliente.Record(14, 0, cl.dt.DSP, 1, "E" + r, 11, "1", 12, "C1", 13, "1"));
+                    string pdf = cl.Salida + metodo + ".pdf";
+                    Type t; object c; Document doc;
+                    object[] p = Conducto(cl, pdf, out t, out c, out doc);
+                    var pr = (PdfReader)p[4];
+
+                    t.GetMethod(metodo, BindingFlags.NonPublic | BindingFlags.Instance).Invoke(c, new object[] {
+                        pr, Cliente.Record(270), doc, p[1], p[2], p[3], 0, "C1", "1", "1", pr.GetPageSize(1), d.ToArray(), "1", 1 });
+                    doc.Close();
+
+                    Assert.Equal(8, PdfTexts.Pages(pdf));
+                    Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, 8), "E106"), metodo);
+                }
         }
 
         // The conduit return whose schedule DDC fails in the middle of its text, here on short

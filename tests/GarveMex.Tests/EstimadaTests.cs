@@ -1,7 +1,8 @@
-using System;
 using System.Collections.Generic;
 using System.Reflection;
 using automlib;
+using iTextSharp.text;
+using iTextSharp.text.pdf;
 using Xunit;
 
 namespace GarveMex.Tests
@@ -86,37 +87,11 @@ namespace GarveMex.Tests
                     var d = new List<string>();
                     for (int r = 1; r <= caso.Item2; r++) d.AddRange(Cliente.Record(14, 0, cl.dt.DSP, 1, "E" + r, 11, "1", 12, "C1", 13, "1"));
                     d.Add("");
-                    string pdf = cl.Salida + caso.Item1 + ".pdf";
-                    var doc = PdfTexts.Open("GarveMex.clasescorp.corpor.PlanillaCorp.pdf", pdf, out var reader, out var writer);
-                    var p = new Classpdfcorpo { Clientid = Cliente.Id, Servidor = cl.Servidor, datasalidasyactivado = true };
-                    typeof(Classpdfcorpo).GetMethod(caso.Item1, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(p, new object[] {
-                        Cliente.Record(201), doc, writer.DirectContent, new Efiledataextra(cl.Servidor, Cliente.Id), writer, 0, "C1", "1", "1",
-                        reader.GetPageSize(1), d.ToArray(), "1", 1 });
-                    doc.Close();
+
+                    string pdf = Corpo(cl, caso.Item1, 0, "C1", "1", "1", new Rectangle(612, 792), d.ToArray(), "1", 1);
 
                     Assert.Equal(caso.Item3, PdfTexts.Pages(pdf));
                     Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, caso.Item3), "E" + caso.Item2), caso.Item1);
-                }
-
-            // So do the conduit return's annexes anejo12 and anejo13: 106 rows on eight pages.
-            var t = typeof(Clasxtras).Assembly.GetType("GarveMex.ClassCONDUTOpdf1");
-            foreach (string metodo in new[] { "anejo12", "anejo13" })
-                using (var cl = new Cliente())
-                {
-                    var d = new List<string>();
-                    for (int r = 1; r <= 106; r++) d.AddRange(Cliente.Record(14, 0, cl.dt.DSP, 1, "E" + r, 11, "1", 12, "C1", 13, "1"));
-                    d.Add("");
-                    string pdf = cl.Salida + metodo + ".pdf";
-                    var doc = PdfTexts.Open("GarveMex.clasescorp.conducto.4802EC.pdf", pdf, out var reader, out var writer);
-                    object c = Activator.CreateInstance(t);
-                    t.GetProperty("datasalidasyactivado").SetValue(c, true);
-                    t.GetMethod(metodo, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(c, new object[] {
-                        reader, Cliente.Record(270), doc, writer.DirectContent, new Efiledataextra(cl.Servidor, Cliente.Id), writer, 0, "C1", "1", "1",
-                        reader.GetPageSize(1), d.ToArray(), "1", 1 });
-                    doc.Close();
-
-                    Assert.Equal(8, PdfTexts.Pages(pdf));
-                    Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, 8), "E106"), metodo);
                 }
         }
 
@@ -127,7 +102,7 @@ namespace GarveMex.Tests
         {
             using (var cl = new Cliente())
             {
-                string pdf = Corpo(cl, "anejoR1", Cliente.Record(400, 0, cl.dt.DSP, 67, "67", 69, "69"), 0, false);
+                string pdf = Corpo(cl, "anejoR1", typeof(PdfReader), 0, Cliente.Record(400, 0, cl.dt.DSP, 67, "67", 69, "69"), 0, false);
 
                 var page = PdfTexts.Read(pdf, 1);
                 Assert.True(PdfTexts.Has(page, cl.c.FormatNumeroComayCent("69", 8)));
@@ -147,7 +122,7 @@ namespace GarveMex.Tests
                     for (int r = 1; r <= caso.Value + 1; r++) d.AddRange(Cliente.Record(11, 0, cl.dt.DSP, 1, "D" + r));
                     d.Add("");
 
-                    string pdf = Corpo(cl, caso.Key, d.ToArray(), 1);
+                    string pdf = Corpo(cl, caso.Key, typeof(PdfReader), 0, d.ToArray(), 1);
 
                     Assert.Equal(2, PdfTexts.Pages(pdf));
                     var page = PdfTexts.Read(pdf, 2);
@@ -157,13 +132,14 @@ namespace GarveMex.Tests
         }
 
         // Calls the Classpdfcorpo page printer named on a document of its own over PlanillaCorp,
-        // with heding, document, cb, ef, writer, the template's reader and tIp 0 first.
+        // with heding, document, cb, ef and writer first; typeof(PdfReader) in the other
+        // arguments stands for the template's reader.
         static string Corpo(Cliente cl, string metodo, params object[] resto)
         {
             string pdf = cl.Salida + metodo + ".pdf";
             var document = PdfTexts.Open("GarveMex.clasescorp.corpor.PlanillaCorp.pdf", pdf, out var reader, out var writer);
-            var args = new List<object> { Cliente.Record(201), document, writer.DirectContent, new Efiledataextra(cl.Servidor, Cliente.Id), writer, reader, 0 };
-            args.AddRange(resto);
+            var args = new List<object> { Cliente.Record(201), document, writer.DirectContent, new Efiledataextra(cl.Servidor, Cliente.Id), writer };
+            foreach (object o in resto) args.Add(o == (object)typeof(PdfReader) ? reader : o);
             var p = new Classpdfcorpo { Clientid = Cliente.Id, Servidor = cl.Servidor, datasalidasyactivado = true };
             typeof(Classpdfcorpo).GetMethod(metodo, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(p, args.ToArray());
             document.Close();

@@ -593,7 +593,8 @@ namespace GarveMex
         }
 
         /// <summary>
-        /// Prints one landscape page from page 20 of reader for the records of dataF1LISTVIEW3
+        /// Prints a landscape page from page 20 of reader, with one more for each further 23
+        /// rows, for the records of dataF1LISTVIEW3
         /// whose offset-12 field equals aquienletoca. It has three text columns, six amount columns
         /// and a total under each amount column. new1 is true from the start, so this page is added
         /// even when no record matches.
@@ -603,12 +604,15 @@ namespace GarveMex
         {
 
             bool new1 = true;
+            // Matching records drawn on the pages before this one.
+            int hechas = 0;
 
             try
             {
 
-                if (new1)
+                while (new1)
                 {
+                    new1 = false;
                     float xinicio = 20; float xfinal = 780;
                     float x2 = xinicio; float x3 = xfinal;
                     float y = 11; float yinicio = xfinal;
@@ -709,9 +713,11 @@ namespace GarveMex
                         arf[7] = 684;//columna de sucursal
                         arf[8] = 760;//columna de sucursal
                         // bbarf[1] to bbarf[6] sum the c.tranformacadealong values of offsets 4 to
-                        // 9. Every matching record goes on this single page, so the sums cover the
+                        // 9 of the rows on this page. A page takes 23 rows and the pages after it
+                        // take the rest, so their sums together cover the
                         // whole array.
                         long[] bbarf = new long[10];//fila 2
+                        int fila = 0;
                         for (int ip = 0; ip < dataF1LISTVIEW3.Length; ip++)
                         {
                             // Rows come from the class member dataF1LISTVIEW3. A record is printed
@@ -719,6 +725,11 @@ namespace GarveMex
                             // aquienletoca, so a value other than "1" or "2" prints no rows.
                             if (dataF1LISTVIEW3[ip] == dt.DSP && ip + 3 < dataF1LISTVIEW3.Length && dataF1LISTVIEW3[ip + 12] == aquienletoca)
                             {
+                                // Rows drawn on earlier pages are passed over; a 24th row on this
+                                // page would cover the totals line, so it starts the next page.
+                                fila++;
+                                if (fila <= hechas) { continue; }
+                                if (fila > hechas + 23) { new1 = true; break; }
 
                                 cb.ShowTextAligned(0, dataF1LISTVIEW3[1 + ip], arf[0], y, 0);
                                 cb.ShowTextAligned(0, dataF1LISTVIEW3[2 + ip], arf[1], y, 0);
@@ -738,6 +749,7 @@ namespace GarveMex
                                 y = y - yinicio;
                             }
                         }
+                        hechas = hechas + 23;
                         // Totals go at y 98, each under its amount column, and are printed as raw
                         // sums without passing through c.Formatint2, unlike the row values.
                         y = 98;

@@ -628,7 +628,8 @@ namespace GarveMex
 
 
                                     cuantos++;
-                                    if (FFdatalistvieu1.Length > (v + 8))
+                                    // Only a record with all twelve values after its mark is copied.
+                                    if (FFdatalistvieu1.Length > (v + 12))
                                     {
 
                                         // With twelve counted records, the first nine are skipped

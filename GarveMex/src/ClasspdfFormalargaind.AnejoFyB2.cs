@@ -316,8 +316,10 @@ namespace GarveMex
                                               xmedia=Fx-550;
 
 
-                                              // With tIp 1 the widths become 170, 94, 139, 67, 67,
-                                              // 67, 67, 65 and 67, moving columns 2 to 8.
+                                              // Each page starts from the default widths. With tIp 1
+                                              // the widths become 170, 94, 139, 67, 67, 67, 67, 65 and
+                                              // 67, moving columns 2 to 8.
+                                              calculoseditar=new float[]{170,80,145,67,67,67,67,67,67};
                                               if(tIp==1)
                                               {
                                                                                         calculoseditar[1]+=14;

@@ -168,7 +168,7 @@ cb.EndText();
 yb += 4;
 cb.BeginText();
 // This is printed only when the value has at least 8 characters. Remove(4, 4) drops characters
-// 4-7, so "12345678" prints "1234" here, and Remove(0, 3) below prints "45678". A shorter value
+// 4-7, so "12345678" prints "1234" here, and Remove(0, 4) below prints "5678". A shorter value
 // leaves both spots empty.
 if (heding[26].Length >= 8)
     cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[26].Remove(4, 4), yb + 20, xb, 0);
@@ -176,7 +176,7 @@ cb.EndText();
 yb += 25;
 cb.BeginText();
 if (heding[26].Length >= 8)
-    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[26].Remove(0, 3), yb + 20, xb, 0);
+    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, heding[26].Remove(0, 4), yb + 20, xb, 0);
 cb.EndText();
 
 xb -= fontsUp * 2;

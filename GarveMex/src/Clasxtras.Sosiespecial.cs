@@ -310,9 +310,10 @@ namespace GarveMex
 						directContent.ShowTextAligned(0, heding[26].Remove(4, 4), markX + 20f, markY, 0f);
 					}
 					markX += 25f;
+					// The second piece starts after the first four characters: "EFGH".
 					if (heding[26].Length >= 8)
 					{
-						directContent.ShowTextAligned(0, heding[26].Remove(0, 3), markX + 20f, markY, 0f);
+						directContent.ShowTextAligned(0, heding[26].Remove(0, 4), markX + 20f, markY, 0f);
 					}
 					markY -= 27f;
 					markX -= 20f;

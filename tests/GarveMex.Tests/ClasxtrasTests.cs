@@ -67,11 +67,29 @@ namespace GarveMex.Tests
         public void ExemptBusinessFormPrintsTheFirstAmountAsSaved()
         {
             var x = new Clasxtras { datasalidasyactivado = true };
-            Assert.True(x.FomaNegoExento(Cliente.Record(40, 1, "100"), Cliente.Record(100)));
+            Assert.True(x.FomaNegoExento(Cliente.Record(40, 1, "100"), Cliente.Record(100, 26, "555-1234")));
             var page = PdfTexts.Read(x.pdf_generado, 1);
             File.Delete(x.pdf_generado);
             Assert.True(PdfTexts.Has(page, "100"));
             Assert.False(PdfTexts.Has(page, "100,456"));
+            // The phone number in two pieces, its fourth character in the first only.
+            Assert.True(PdfTexts.Has(page, "555-") && PdfTexts.Has(page, "1234"));
+            Assert.False(PdfTexts.Has(page, "-1234"));
+        }
+
+        // The special corporate return, page 1: the phone number in two pieces, its fourth
+        // character in the first only.
+        [Fact]
+        public void SpecialCorporateReturnPrintsThePhoneNumberOnce()
+        {
+            using (var cl = new Cliente())
+            {
+                var x = new Clasxtras { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Uno = true };
+                Assert.True(x.C_Sosiespecial1(Cliente.Record(300), Cliente.Record(300, 26, "555-1234"), 0, Cliente.Record(300), false));
+                var page = PdfTexts.Read(x.pdf_generado, 1);
+                Assert.True(PdfTexts.Has(page, "555-") && PdfTexts.Has(page, "1234"));
+                Assert.False(PdfTexts.Has(page, "-1234"));
+            }
         }
 
         // The conduit return's schedule E and its annex pages (ClassCONDUTOpdf1.anejoE, anejo12),

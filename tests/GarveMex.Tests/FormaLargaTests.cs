@@ -119,6 +119,19 @@ namespace GarveMex.Tests
                 PdfTexts.At(page, " G", 530, 665.3f);
                 PdfTexts.At(page, "R10C5", 290, 635.3f);
                 PdfTexts.At(page, "R10C10", 530, 635.3f);
+
+                // A last record with nine values after its mark is not listed, and the page still
+                // prints.
+                ff.RemoveAt(ff.Count - 1);
+                ff.Add(cl.dt.DSP);
+                for (int k = 1; k <= 9; k++) ff.Add("R11C" + k);
+                f.FFdatalistvieu1 = cl.SaveI("2" + cl.dt.AnejoFp2, ff.ToArray());
+
+                Assert.True(f.Lineaextrad_Individuo_f(intro, new bool[6] { true, false, false, false, false, false }));
+
+                page = PdfTexts.Read(f.pdf_generado, 1);
+                PdfTexts.At(page, "R10C10", 530, 635.3f);
+                Assert.False(PdfTexts.Has(page, "R11C1"));
             }
         }
 
@@ -227,6 +240,13 @@ namespace GarveMex.Tests
                     PdfTexts.At(page, "15", 792 - 418, 612 - 77);
                     PdfTexts.At(PdfTexts.Read(p.pdf_generado, 2), "01", 340, 612 - 82);
                 }
+
+                // Two F records in English: the second page puts its columns where the first does.
+                var f2 = new ClasspdfFormalargaind { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Clientid = Cliente.Id, Servidor = cl.Servidor };
+                f2.FF = true;
+                Assert.True(f2.AnejoFyB2(Cliente.Record(400, 0, cl.dt.DSP, 3, "C3", 200, cl.dt.DSP, 203, "C3"), blank, blank, intro, 1));
+                for (int pagina = 1; pagina <= 2; pagina++)
+                    PdfTexts.At(PdfTexts.Read(f2.pdf_generado, pagina), "C3", 792 - 763 + 170 + 94, 612 - 193);
             }
         }
 
@@ -404,6 +424,29 @@ namespace GarveMex.Tests
                     Assert.False(PdfTexts.Has(page, "D1"), caso.Key);
                     Assert.True(PdfTexts.Has(page, "7"), caso.Key);
                 }
+        }
+
+        // Detail 24: 23 rows a page above the totals line, so a 24th record goes on a second page
+        // with its own totals, and the first 23 are not drawn again.
+        [Fact]
+        public void Detail24PastTwentyThreeRowsGoesOnASecondPage()
+        {
+            using (var cl = new Cliente())
+            {
+                var d = new List<string>();
+                for (int r = 1; r <= 24; r++) d.AddRange(Cliente.Record(13, 0, cl.dt.DSP, 1, "D" + r, 4, r < 24 ? "10" : "7", 12, "1"));
+                d.Add("");
+                var f = new ClassFormalargNew { datasalidasyactivado = true, dataF1LISTVIEW3 = d.ToArray() };
+
+                string pdf = Detalle(cl, f, "anejo24", typeof(PdfReader), 0, "1", null);
+
+                Assert.Equal(2, PdfTexts.Pages(pdf));
+                Assert.True(PdfTexts.Has(PdfTexts.Read(pdf, 1), "230"));
+                var page = PdfTexts.Read(pdf, 2);
+                Assert.True(PdfTexts.Has(page, "D24"));
+                Assert.False(PdfTexts.Has(page, "D1"));
+                Assert.True(PdfTexts.Has(page, "7"));
+            }
         }
 
         // Detail 33 for type 3: a record of the same owner with another type is not listed and

@@ -316,7 +316,7 @@ namespace Garmebex
                 }
 
                 int Anoico = c.tranformacadeainte(Ano);
-                if (fc.fConviertedd_mm_YYaCCYY_MM_DDE(Heading[19] + "-" + Heading[18] + "-" + Heading[17], Ano) == "")
+                if (fc.fConviertedd_mm_YYaCCYY_MM_DDE(Heading[17] + "-" + Heading[18] + "-" + Heading[19], Ano) == "")
                 {
 
                     CoUnterrorest++; condicion[CoUnterrorest] = "- - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - -- - -\n";

@@ -944,7 +944,7 @@ namespace Garmebex
                     }
 
 
-                    if (cuentaup == 0)
+                    if (cuentaup > 0)
                     {
                         l++;
                         condicion[l] = "- - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - -- - -\n";
@@ -965,7 +965,7 @@ namespace Garmebex
                 }
               
                 
-                if (anocontri == 3)
+                if (anocontri > 0)
                 {
                     l++;
                     condicion[l] = "- - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - -- - -\n";

@@ -882,7 +882,7 @@ namespace Garmebex
                         if (eefg.textBox549.Text == "") { df++; }
                         if (eefg.textBox548.Text == "") { df++; }
 
-                        if (df == 0)
+                        if (df > 0)
                         {
                             j++;
                             condicion[j] = "- - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - -- - -\n";
@@ -892,7 +892,7 @@ namespace Garmebex
                     }
                     int ert = 0;
                     if (eefg.textBox567.Text == "") { ert++; }
-                    if (ert == 3)
+                    if (ert > 0)
                     {
                         j++;
                         condicion[j] = "- - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - - -- - -\n";

@@ -240,12 +240,20 @@ namespace Garmebex.Tests
             Assert.False(cualific.Cualifica(out porque));
             Assert.Contains("Falta Contestar  Parte XII Pregunta 6 b  ", porque);
             Assert.DoesNotContain("PLANILLA RADICADA Para retrasmitir  favor marcar ", porque);
+
+            // Incorporated on 25/05/99 (day Heading[17], month [18], year [19], the year in two
+            // digits): a valid date, which the check reads day first.
+            string[] incorporada = Heading("660000001", "CORPORACION UNO", "PRCORP");
+            incorporada[17] = "25"; incorporada[18] = "05"; incorporada[19] = "99";
+            cualific = new ClassCualifica(data, "C1", incorporada) { Ano = "2023" };
+            cualific.Cualifica(out porque);
+            Assert.DoesNotContain("FECHA INCORPORACION INCORRECTA FAVOR COREGIR EN VENTANA DE INICIO ", porque);
         }
 
         [Fact]
         public void ConduitCheck()
         {
-            Guarda(dt.FormaCond, 800, "409=1", "394=7875551234", "395=ANA RIVERA", "397=x@y.com", "663=1");
+            Guarda(dt.FormaCond, 800, "409=1", "394=7875551234", "395=ANA RIVERA", "397=x@y.com", "567=ANA RIVERA", "663=1");
             Guarda(dt.forma4806EC, 400, "0=" + dt.DSP, "3=123456789", "20=812345678", "133=1", "145=1", "294=1");
             Guarda("c1" + dt.AnejoR, 400, "0=" + dt.DSP, "1=SOCIEDAD DOS", "2=660123456", "33=1200", "34=700", "76=1",
                 "100=" + dt.DSP, "101=SOCIEDAD TRES", "102=660123457");
@@ -280,6 +288,21 @@ namespace Garmebex.Tests
             Assert.False(check.Cualifica(out porque));
             Assert.Contains(porque, s => s != null && s.StartsWith("PARTICIPACION DISTRIBUIBLE EN ENTIDAD CON CIERRE"));
             Assert.DoesNotContain("PLANILLA RADICADA Para retrasmitir  favor marcar ", porque);
+
+            // An association whose CPA information (textBox518, 548, 549) is all filled in passes
+            // that check; with the signer (textBox567) left blank, the return is sent back for it.
+            Guarda(dt.FormaCond, 800, "409=1", "394=7875551234", "395=ANA RIVERA", "397=x@y.com", "663=1",
+                "518=LUIS CPA", "548=1234", "549=787555000");
+            check = new ClassCualificaConduct(data, "C1", Heading("660000002", "ASOCIACION UNO", "CDASSC")) { Ano = "2023" };
+            Assert.False(check.Cualifica(out porque));
+            Assert.DoesNotContain(" Falta Marcar Inf CPA    la planilla deberá estar certificada como revisada o preparada por un CPA", porque);
+            Assert.Contains("FAVOR REGRESAR AL COMIENZO DEL FORMULARIO DE CORPORACIONES Y COMPLETAR LA INFORMACION DE Firmante DE LA COMPAÑIA ", porque);
+
+            // The same association with its CPA information blank.
+            Guarda(dt.FormaCond, 800, "409=1", "394=7875551234", "395=ANA RIVERA", "397=x@y.com", "567=ANA RIVERA", "663=1");
+            check = new ClassCualificaConduct(data, "C1", Heading("660000002", "ASOCIACION UNO", "CDASSC")) { Ano = "2023" };
+            Assert.False(check.Cualifica(out porque));
+            Assert.Contains(" Falta Marcar Inf CPA    la planilla deberá estar certificada como revisada o preparada por un CPA", porque);
         }
 
         class Conducto : ClassXLMLConduct { public void R1(System.Xml.XmlWriter w, string[] b) { anejoR1futoro(w, null, b); } }

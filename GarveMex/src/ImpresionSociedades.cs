@@ -543,7 +543,7 @@ checkBox76.Enabled=false;
 
 
 	     // Page 3 reads two records, DataS32 and datas32, and both are replaced together, but only
-	     // DataS32 is tested for null.
+	     // for blank forms; each is replaced by the blank record alone when it is missing.
 	     if (checkBox62.Checked)
                         {
                          checkBox62.Checked = false;
@@ -564,8 +564,12 @@ checkBox76.Enabled=false;
                            {
 
                               epdfcorpo.DataS32 = datass;
-			   epdfcorpo.datas32 = datass;
 
+                           }
+
+                         if (epdfcorpo.datas32 == null)
+                           {
+			   epdfcorpo.datas32 = datass;
                            }
 
 

@@ -48,6 +48,14 @@ namespace GarveMex.Tests
                 Assert.Equal(2, paginas.Count);
                 PdfTexts.At(paginas[0], "SOCIEDAD XYZ", 40, 720);
                 PdfTexts.At(paginas[1], "SOCIEDAD XYZ", 32, 544);
+
+                // Page 3 with only its second record saved prints that record's entries.
+                cl.Save(cl.dt.informsos3b, Cliente.Record(100, 4, "2,500"));
+                Pantalla.Marca(f, 62);
+                pdf = new Cautom().DirecionData + "PlanillaCorp.pdf";
+                Pantalla.Imprime(f, false);
+                Pantalla.Lector(pdf);
+                Assert.True(PdfTexts.Has(Pantalla.Paginas(pdf)[0], "2,500"));
             }
         }
 

@@ -231,6 +231,7 @@ namespace GarveMex
             this.checkBox4.Size = new Size(0xa4, 0x13);
             this.checkBox4.TabIndex = 0xba;
             this.checkBox4.Text = "FORMAS EN BLANCO";
+            this.checkBox4.CheckedChanged += new EventHandler(this.checkBox4_CheckedChanged);
             this.checkBox2.AutoSize = true;
             this.checkBox2.Font = new Font("Microsoft Sans Serif", 9f, FontStyle.Bold, GraphicsUnit.Point, 0);
             this.checkBox2.Location = new Point(9, 0x22);

@@ -68,6 +68,10 @@ namespace GarveMex.Tests
                     PdfTexts.At(pagina, "123-45-6789", 343, 591);
                     PdfTexts.At(pagina, "CR-2024-77", 343, 489);
                     PdfTexts.At(pagina, "450", 343, 421);
+
+                    // FORMAS EN BLANCO opens the return pages, locked for the filed credit.
+                    Pantalla.Marca(f, 4);
+                    Assert.True(Pantalla.Caja(f, 6).Enabled && Pantalla.Caja(f, 15).Enabled);
                 }
             }
         }

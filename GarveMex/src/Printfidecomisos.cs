@@ -861,7 +861,7 @@ namespace GarveMex
 
                
 
-                // Only Rdatas is checked for null, but when it is null or blank mode is on, both R
+                // Each R record that is null becomes filler on its own, and in blank mode both R
                 // records become filler.
                 if (checkBox6.Checked)
                 {
@@ -873,6 +873,9 @@ namespace GarveMex
                     if (F.Rdatas == null || checkBox59.Checked)
                     {
                         F.Rdatas = nada;
+                    }
+                    if (F.R1datas == null || checkBox59.Checked)
+                    {
                         F.R1datas = nada;
                     }
 

@@ -52,6 +52,13 @@ namespace GarveMex.Tests
                     PdfTexts.At(paginas[5], "R-DOS", 74, 682);
                     PdfTexts.At(paginas[6], "SOCIO UNO", 488, 483);
                     Assert.False(File.Exists(pdf));
+
+                    // R with only its partners' record saved still prints the partner.
+                    File.Delete(Path.Combine(cl.Servidor, Cliente.Id + cl.dt.AnejoR));
+                    Pantalla.Marca(f, 6);
+                    Pantalla.Imprime(f, true, carpeta);
+                    paginas = Pantalla.Paginas(Path.Combine(carpeta, "PlanillaFiduciarios.pdf"));
+                    Assert.Contains(paginas, p => PdfTexts.Has(p, "SOCIO UNO"));
                 }
             }
         }

@@ -670,7 +670,7 @@ namespace GarveMex
 
 
 
-        public void Combinaarchibos(string destinationFile, string[] sourceFiles)
+        public bool Combinaarchibos(string destinationFile, string[] sourceFiles)
         {
             try
             {
@@ -721,11 +721,14 @@ namespace GarveMex
                 }
                 // step 5: we close the document
                 document.Close();
+                return true;
             }
             catch (Exception e)
             {
 
                 String mensaje = e.Message;
+                new Cautom().trampa(1, mensaje);
+                return false;
             }
 
 

@@ -123,5 +123,19 @@ namespace GarveMex.Tests
                 Assert.True(PdfTexts.Has(PdfTexts.Read(t.pdf_generado, 1), "CASA"));
             }
         }
+
+        // Combinaarchibos joins the pages of its sources, and says when a source can't be read.
+        [Fact]
+        public void MergeReportsAMissingSource()
+        {
+            using (var cl = new Cliente())
+            {
+                var t = new Classtulspdfff { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true };
+                Assert.True(t.caudalrelic(Cliente.Record(270, 2, "JUAN", 5, "123456789"), Cliente.Record(9, 0, "CASA", 3, "1,000"), Cliente.Record(10), new bool[] { false, false, true, false }));
+                Assert.True(t.Combinaarchibos(cl.Salida + "Junta.pdf", new[] { t.pdf_generado, t.pdf_generado }));
+                Assert.Equal(2 * t.CountPageNo(t.pdf_generado), t.CountPageNo(cl.Salida + "Junta.pdf"));
+                Assert.False(t.Combinaarchibos(cl.Salida + "Junta2.pdf", new[] { t.pdf_generado, cl.Salida + "Falta.pdf" }));
+            }
+        }
     }
 }

@@ -240,9 +240,10 @@ Public Class efile25
             efs.Deternmianoprev = TextBox8.Text
             efs.Reintegroprevio = TextBox9.Text
 
-            ' The flag is only ever set to "1" here; an unchecked box leaves whatever DATAD6
+            ' The flag follows the box, "1" checked and "" unchecked, whatever DATAD6
             ' already held.
             If CheckBox1.Checked Then efs.DATAD6 = "1"
+            If Not CheckBox1.Checked Then efs.DATAD6 = ""
 
             efs.guarda()
 

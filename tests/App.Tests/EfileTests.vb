@@ -330,6 +330,17 @@ Public Class EfileTests
         pulsa(pantalla(Of Formescojerregistroocontinuar)(), "Button1")
         registro = registra(pantalla(Of efile25)(), "corto", "Q" & ssn)
         Assert.Equal("Error # -903", control(Of TextBox)(registro, "TextBox4").Text)
+
+        ' The refund box comes back as it was left: checked, then unchecked.
+        control(Of CheckBox)(registro, "CheckBox1").Checked = True
+        pulsa(registro, "Button2")
+        pulsa(pantalla(Of Formescojerregistroocontinuar)(), "Button1")
+        registro = pantalla(Of efile25)()
+        Assert.True(control(Of CheckBox)(registro, "CheckBox1").Checked)
+        control(Of CheckBox)(registro, "CheckBox1").Checked = False
+        pulsa(registro, "Button2")
+        pulsa(pantalla(Of Formescojerregistroocontinuar)(), "Button1")
+        Assert.False(control(Of CheckBox)(pantalla(Of efile25)(), "CheckBox1").Checked)
     End Sub
 
     ''' <summary>

@@ -2650,9 +2650,9 @@ namespace GarveMex
                         }
                         bool oioii = false;
                        
-                        // oioii turns true only with 13 or more markers; it decides whether
+                        // oioii turns true with 12 or more markers; it decides whether
                         // continuation pages follow the first one.
-                        if (contanb > 12)
+                        if (contanb > 11)
                             oioii = true;
                         
                         // contanb3 starts at the marker total and drops by one for every record

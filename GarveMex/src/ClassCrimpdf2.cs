@@ -3472,9 +3472,10 @@ namespace GarveMex
                 // stamps at the end of this method therefore use anchoH, which still holds the
                 // width.
                 anchoE = anchoE-incremento;
+                anchoE = anchoE - 43;
                 if (datas[ddd].Length > 2)
                 {
-                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), anchoE=anchoE - 43, f2 - 20, 0);
+                    cb.ShowTextAligned(0, datas[ddd].Substring(datas[ddd].Length - 3, 1), anchoE, f2 - 20, 0);
                 }
                 anchoE = anchoE + incremento;
                 if (datas[ddd].Length > 1)

@@ -91,7 +91,9 @@ namespace GarveMex
                 pdf_generado = Direcion_Generar_pdf + heding[24] + "_" + heding[22] + "_" + heding[29] + "Ct.pdf";
                 // Replace strips every space in the full path, the directory part included, not
                 // only the spaces in the heding values.
+                // The line after it puts the directory part back as given.
                 pdf_generado = pdf_generado.Replace(" ", "");
+                pdf_generado = Direcion_Generar_pdf + pdf_generado.Substring(Direcion_Generar_pdf.Replace(" ", "").Length);
                 Document doc = new Document(psize, 50, 50, 50, 50);
                 // FileMode.Create overwrites an existing file of the same name, so printing the
                 // same three heding values again replaces the earlier PDF.

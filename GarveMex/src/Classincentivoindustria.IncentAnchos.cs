@@ -62,9 +62,10 @@ namespace GarveMex
 
                 pdf_generado = Direcion_Generar_pdf + "INCENTIVOS2.pdf";
                 // This removes every space in the whole path, including spaces in the folder
-                // names. The file is therefore written to the path with no spaces, which can
+                // names; the next line puts the folder back, so the file's folder cannot
                 // differ from Direcion_Generar_pdf.
                 pdf_generado = pdf_generado.Replace(" ", "");
+                pdf_generado = Direcion_Generar_pdf + pdf_generado.Substring(Direcion_Generar_pdf.Replace(" ", "").Length);
 
                 // The 50-point margins do not move anything. All content below is drawn through
                 // the direct content at absolute coordinates.

@@ -41,7 +41,7 @@ namespace GarveMex
         private string pdfgenerado;
 
         /// <summary>
-        /// Set by FomaLimitada to the full path of the file it writes, with all spaces removed.
+        /// Set by FomaLimitada to the full path of the file it writes, the spaces of its name removed.
         /// </summary>
         public string pdf_generado
         {
@@ -210,6 +210,8 @@ namespace GarveMex
                     // file with the same name.
                     pdf_generado = Direcion_Generar_pdf + heding[37] + "_LLC.pdf";
                     pdf_generado = pdf_generado.Replace(" ", "");
+                    // The folder part goes back as given, so only the name loses its spaces.
+                    pdf_generado = Direcion_Generar_pdf + pdf_generado.Substring(Direcion_Generar_pdf.Replace(" ", "").Length);
                     System.IO.FileStream file = new System.IO.FileStream(pdf_generado, System.IO.FileMode.Create);
 
                     PdfWriter pw = PdfWriter.GetInstance(document, file);
@@ -455,12 +457,14 @@ namespace GarveMex
 
 
                         string[] ss1 = new string[2];
-                        // A value of seven or more characters must contain a dash. Without one,
+                        // A value of seven or more characters is split at its dash, and one without
+                        // a dash, such as 5550100, after its third character, where otherwise
                         // Split returns a single element, ss1[1] throws, and the method returns
                         // false.
                         if (heding[26].Length >= 7)
                         {
                             ss1 = heding[26].Split('-');
+                            if (ss1.Length < 2) ss1 = new string[] { heding[26].Substring(0, 3), heding[26].Substring(3) };
                             cb.ShowTextAligned(0, ss1[0], x + 17, y, 0);
                             cb.ShowTextAligned(0, ss1[1], x + 42, y, 0);
                         }

@@ -76,7 +76,7 @@ namespace GarveMex
 		}
 
 		/// <summary>
-		/// Overwritten by AnejoGinformat with the final output path, spaces removed.
+		/// Overwritten by AnejoGinformat with the final output path, the folder as given.
 		/// </summary>
 		public string pdf_generado
 		{
@@ -382,8 +382,9 @@ namespace GarveMex
 				capital = swPost;
 				pdf_generado = Direcion_Generar_pdf + "InformatU.pdf";
 				// Spaces are removed from the whole path, folder included, so the output folder
-				// must be named without spaces.
+				// would have to be named without spaces; the next line puts the folder back.
 				pdf_generado = pdf_generado.Replace(" ", "");
+				pdf_generado = Direcion_Generar_pdf + pdf_generado.Substring(Direcion_Generar_pdf.Replace(" ", "").Length);
 				Document iTextSharpdoc = new Document(sff, 50, 50, 50, 50);
 				PdfWriter pwrigt = PdfWriter.GetInstance(iTextSharpdoc, new FileStream(pdf_generado, FileMode.Create));
 				iTextSharpdoc.Open();

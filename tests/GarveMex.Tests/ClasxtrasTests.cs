@@ -1,6 +1,7 @@
 using System;
 using System.Collections.Generic;
 using System.IO;
+using System.Linq;
 using System.Reflection;
 using automlib;
 using iTextSharp.text.pdf;
@@ -175,6 +176,48 @@ namespace GarveMex.Tests
                 t.GetProperty("DataBDDDC").SetValue(c, new string[0]);
                 Assert.False((bool)t.GetMethod("Conductoynewcorp").Invoke(c, new object[] { Cliente.Record(270), 0, false }));
                 new FileStream(cl.Salida + "PlanillaConducto.pdf", FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close();
+            }
+        }
+
+        // The CRIM extension's second page: a rate of two digits takes the same boxes as one of
+        // three, and the datas[18] row after it stays in place.
+        [Fact]
+        public void CrimExtensionShortRateKeepsItsBoxes()
+        {
+            using (var cl = new Cliente())
+            {
+                var x = new List<float>();
+                foreach (string tasa in new[] { "125", "25" })
+                {
+                    var c2 = new ClassCrimpdf2 { Direcion_Generar_pdf = cl.Salida, TipoPlanilla = 1, datasalidasyactivado = true };
+                    Assert.True(c2.FomaCrimProroga2A(Cliente.Record(30, 8, tasa, 18, "7"), Cliente.Record(10), Cliente.Record(40), 0));
+                    var page = PdfTexts.Read(c2.pdf_generado, 1);
+                    x.Add(page.Single(t => t.Text == "5").X);
+                    x.Add(page.Single(t => t.Text == "7").X);
+                }
+                Assert.Equal(x[0], x[2], 1);
+                Assert.Equal(x[1], x[3], 1);
+            }
+        }
+
+        // The schedule G page of Clasxtras and the incentive return write into an output folder
+        // with a space as it is given.
+        [Fact]
+        public void PagesKeepAnOutputFolderWithASpace()
+        {
+            using (var cl = new Cliente())
+            {
+                string carpeta = cl.Salida + "mis pdf" + Path.DirectorySeparatorChar;
+                Directory.CreateDirectory(carpeta);
+                var x = new Clasxtras { Direcion_Generar_pdf = carpeta, datasalidasyactivado = true };
+                Assert.True(x.AnejoGinformat(Cliente.Record(200), Cliente.Record(40), 0));
+                Assert.Equal(carpeta + "InformatU.pdf", x.pdf_generado);
+
+                var id = new bool[31];
+                id[16] = true;
+                var i = new Classincentivoindustria { Direcion_Generar_pdf = carpeta, datasalidasyactivado = true, datas = Cliente.Record(300), datasV = Cliente.Record(300) };
+                Assert.True(i.incentAnchos(Cliente.Record(141), id, false));
+                Assert.Equal(carpeta + "INCENTIVOS2.pdf", i.pdf_generado);
             }
         }
 

@@ -1,4 +1,5 @@
 using System;
+using System.Collections.Generic;
 using System.Reflection;
 using Xunit;
 
@@ -97,6 +98,28 @@ namespace GarveMex.Tests
                 var page = PdfTexts.Read(f.pdf_generado, 1);
                 Assert.Contains(page, t => t.Text == "1,000.00" && t.Y == 40);
                 Assert.Contains(page, t => t.Text == "250.00" && t.Y == 40);
+            }
+        }
+
+        // The long estate return B, page 3 (id[3]): the first page holds eleven records, so a
+        // twelfth goes on a continuation page.
+        [Fact]
+        public void EstatePageThreeCarriesTheTwelfthRecordOver()
+        {
+            using (var cl = new Cliente())
+            {
+                var filas = new List<string>();
+                for (int r = 1; r <= 12; r++) filas.AddRange(Cliente.Record(11, 0, cl.dt.DSP, 1, "R" + r));
+                cl.SaveI("c1" + cl.dt.Caudal3, filas.ToArray());
+                var f = new ClassCaudal { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Clientid = Cliente.Id, Servidor = cl.Servidor };
+
+                Assert.True(f.caudalrelicLargaB(Cliente.Record(270, 2, "JUAN", 5, "123456789"), Cliente.Record(10), Cliente.Record(30), Cliente.Record(10), Cliente.Record(10),
+                    new bool[] { false, false, false, true, false, false, false, false, false, false }));
+
+                // Page 1, which id[3] brings with it, then page 3 and its continuation.
+                Assert.Equal(3, PdfTexts.Pages(f.pdf_generado));
+                Assert.True(PdfTexts.Has(PdfTexts.Read(f.pdf_generado, 2), "R11"));
+                Assert.True(PdfTexts.Has(PdfTexts.Read(f.pdf_generado, 3), "R12"));
             }
         }
 

@@ -29,6 +29,15 @@ namespace GarveMex.Tests
                 PdfTexts.At(page, "PUEBLO", 146, 670);
                 PdfTexts.At(page, "123-45-6789", 315, 670);
                 PdfTexts.At(page, "LIC-77", 304.5f, 485.64f);
+
+                // An output folder with a space is kept as given; only the name loses its spaces.
+                string carpeta = cl.Salida + "mis pdf" + Path.DirectorySeparatorChar;
+                Directory.CreateDirectory(carpeta);
+                f.Direcion_Generar_pdf = carpeta;
+                intro[24] = "JUAN CARLOS";
+                Assert.True(f.Fomacreditopendejo(intro, false, 0));
+                Assert.Equal(carpeta + "JUANCARLOS_PUEBLO_JRCt.pdf", f.pdf_generado);
+                Assert.True(File.Exists(f.pdf_generado));
             }
         }
 
@@ -465,6 +474,21 @@ namespace GarveMex.Tests
                 var bf = BaseFont.CreateFont(BaseFont.HELVETICA_BOLD, BaseFont.CP1252, BaseFont.NOT_EMBEDDED);
                 PdfTexts.RightAt(PdfTexts.Read(pdf, 1), "X", 538, 630, bf);
                 PdfTexts.RightAt(PdfTexts.Read(pdf, 2), "X", 568, 630, bf);
+
+                // An output folder with a space is kept as given, and a second phone number of
+                // seven digits without a dash is drawn in its two boxes.
+                string carpeta = cl.Salida + "mis pdf" + Path.DirectorySeparatorChar;
+                Directory.CreateDirectory(carpeta);
+                t.GetProperty("Direcion_Generar_pdf").SetValue(f, carpeta);
+                t.GetProperty("CKBOS1").SetValue(f, true);
+                t.GetProperty("CKBOS3").SetValue(f, false);
+                t.GetProperty("Data").SetValue(f, Cliente.Record(300));
+                Assert.True((bool)t.GetMethod("FomaLimitada").Invoke(f, new object[] { Cliente.Record(140, 37, "LLC", 2, "787", 26, "5550100"), 0 }));
+                pdf = (string)t.GetProperty("pdf_generado").GetValue(f);
+                Assert.Equal(carpeta + "LLC_LLC.pdf", pdf);
+                var page1 = PdfTexts.Read(pdf, 1);
+                PdfTexts.At(page1, "555", 339, 605);
+                PdfTexts.At(page1, "0100", 364, 605);
             }
         }
     }

@@ -31,7 +31,7 @@ namespace Garmebex
                     EscritorEfile.Raiz(writer, "PR482_2011", "http://Hac.ETie.Tax.schemas2011.LongForm", TSoftwareIdm, TSoftwareVersion, TFormVersion, Verciongratis);
 
                     writer.WriteStartElement("IndividualInfo");
-                    writer.WriteElementString("DeseasedDuringTheYear", "N");
+                    writer.WriteElementString("DeseasedDuringTheYear", heding[0x26] == "1" || heding[0x45] == "1" ? "Y" : "N");
                     if (heding[0x26] == "1" || heding[0x45] == "1")
                     {
                         if (heding[0x26] == "1")

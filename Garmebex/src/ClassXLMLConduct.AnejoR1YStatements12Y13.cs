@@ -1280,9 +1280,11 @@ namespace Garmebex
 
 
          }//try
-       catch
+       catch (Exception y)
         {
-            
+            // Logged and passed on, so Guarda_condu reports the failure.
+            c.trampa(1, y.Message);
+            throw;
         }
 
      }//fin de metodo
@@ -1604,9 +1606,11 @@ namespace Garmebex
 
 
          }//try
-       catch
+       catch (Exception y)
         {
-            
+            // Logged and passed on, so Guarda_condu reports the failure.
+            c.trampa(1, y.Message);
+            throw;
         }
 
      }

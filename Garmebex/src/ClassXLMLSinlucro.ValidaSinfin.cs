@@ -89,16 +89,24 @@ namespace Garmebex
             catch (XmlException XMLEx)
             {
                 // Malformed XML, as opposed to a schema violation, stops the check here. The
-                // message goes only to the console, so the user's list keeps just what was
+                // message goes to the console and, as an error, to the user's lists after what was
                 // gathered before the failure.
                 Console.WriteLine("XML validation failed.\r\nError Message: " + XMLEx.Message);
+                ErrorMessage1 = listaqerrores1 + "ERROR: " + XMLEx.Message + "\n";
+                cadenaerror.Add(DSP);
+                cadenaerror.Add("ERROR: " + XMLEx.Message);
+                cadenaerror.Add("---------------");
                 return;
             }
             catch (Exception ex)
             {
                 // Covers other failures, such as an XML or schema file that cannot be opened, or a
-                // schema that fails to load. As above, only the console gets the message.
+                // schema that fails to load. As above, the message is listed as an error too.
                 Console.WriteLine("XML validation failed.\r\nError Message: " + ex.Message);
+                ErrorMessage1 = listaqerrores1 + "ERROR: " + ex.Message + "\n";
+                cadenaerror.Add(DSP);
+                cadenaerror.Add("ERROR: " + ex.Message);
+                cadenaerror.Add("---------------");
                 return;
             }
         }

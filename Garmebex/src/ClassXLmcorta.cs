@@ -207,7 +207,7 @@ namespace Garmebex
                     }
                     if (deceased)
                     {
-                        str = "N";
+                        str = "Y";
                         writer.WriteElementString("DeseasedDuringTheYear", str);
                         str = "";
                         // When both flags are "1", the spouse tests run second, so the date from
@@ -797,7 +797,7 @@ namespace Garmebex
                     }
                     if (deceased)
                     {
-                        str = "N";
+                        str = "Y";
                         writer.WriteElementString("DeseasedDuringTheYear", str);
                         str = "";
                         if (heding[0x26] == "1")

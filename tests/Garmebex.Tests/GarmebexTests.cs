@@ -45,6 +45,7 @@ namespace Garmebex.Tests
             string[] heding = Blank(251);
             heding[0x1c] = "123-45-6789";
             heding[0x18] = "ANA";
+            heding[0x26] = "1";                     // the taxpayer died during the year
 
             var xx = new ClassXLmcorta { Servidor = data };
             string corta = data + "corta.xml", credito = data + "credito.xml";
@@ -56,6 +57,7 @@ namespace Garmebex.Tests
             Assert.Equal("{http://Hac.ETie.Tax.schemas2012.ShortForm}PR481_2012", root.Name.ToString());
             Assert.Equal(xsi.NamespaceName, root.GetNamespaceOfPrefix("xsi").NamespaceName);
             Assert.Equal("123456789", root.Element("IndividualInfo").Element("SocialSecurityNo").Value);
+            Assert.Equal("Y", root.Element("IndividualInfo").Element("DeseasedDuringTheYear").Value);
             Assert.Equal("Y", root.Element("Questionnaire").Element("USCitizen").Value);
             Assert.Equal("N", root.Element("Questionnaire").Element("PRResident").Value);
 
@@ -63,6 +65,7 @@ namespace Garmebex.Tests
             Assert.Equal("{http://Hac.ETie.Tax.schemas2012.ShortFormCredits}PR4811_2012", root.Name.ToString());
             Assert.Equal(xsi.NamespaceName, root.GetNamespaceOfPrefix("xsi").NamespaceName);
             Assert.Equal("ANA", root.Element("IndividualInfo").Element("FirstName").Value);
+            Assert.Equal("Y", root.Element("IndividualInfo").Element("DeseasedDuringTheYear").Value);
             Assert.Equal("Y", root.Element("Questionnaire").Element("ItemA").Value);
             Assert.Equal("2", root.Element("Questionnaire").Element("ItemD").Value);
             Assert.Equal("", root.Element("Questionnaire").Element("ItemE").Value);
@@ -75,6 +78,7 @@ namespace Garmebex.Tests
             heding[0x1c] = "123-45-6789";
             heding[0x16] = "DEL PUEBLO";
             heding[6] = "00901";
+            heding[0x45] = "1";                     // the spouse died during the year
 
             var xL = new ClassXLMLARGA { Servidor = data, TSoftwareIdm = "77", CantidadaReintNeto = "1,250.40" };
             string larga = data + "larga.xml";
@@ -85,6 +89,8 @@ namespace Garmebex.Tests
             Assert.Equal("77", root.Attribute("SoftwareId").Value);
             XElement info = root.Element("IndividualInfo");
             Assert.Equal("123456789", info.Element("SocialSecurityNo").Value);
+            Assert.Equal("Y", info.Element("DeseasedDuringTheYear").Value);
+            Assert.Equal("Spouse", info.Element("DeseasedPerson").Value);
             Assert.Equal("DEL PUEBLO", info.Element("LastName").Value);
             Assert.Equal("00901", info.Element("ZipCode").Value);
             Assert.Equal("1250", root.Element("TaxRefund").Element("Item1").Value);
@@ -137,6 +143,15 @@ namespace Garmebex.Tests
             exenta.Valida_Sinfin(data + "bad3.xml");
             Assert.Contains("ReturnHeader", exenta.listaqerrores1);
             Assert.Equal(dt.DSP, exenta.cadenaerror[0]);
+            // A file cut short, or one that is not there, is listed as an error the same way.
+            File.WriteAllText(data + "bad4.xml", "<n1:PR4807_2023 xmlns:n1=\"http://suri.hacienda.pr.gov.CITNPPRM2023.schema\">");
+            foreach (string f in new[] { data + "bad4.xml", data + "none.xml" })
+            {
+                exenta = new ClassXLMLSinlucro();
+                exenta.Valida_Sinfin(f);
+                Assert.StartsWith("ERROR", exenta.listaqerrores1);
+                Assert.Equal(dt.DSP, exenta.cadenaerror[0]);
+            }
         }
 
         [Fact]
@@ -326,6 +341,7 @@ namespace Garmebex.Tests
         {
             // An R1 record cut short before its amounts: the writer passes the error on, and the
             // corporation and conduit returns fail with it rather than with a schedule cut short.
+            // The conduit's Statements 12 and 13 do the same with a schedule E or E1 line cut short.
             string[] b = Blank(200);
             b[0] = dt.DSP;
             var w = System.Xml.XmlWriter.Create(new System.Text.StringBuilder());
@@ -339,6 +355,15 @@ namespace Garmebex.Tests
             var conducto = new ClassXLMLConduct { Servidor = data };
             Assert.False(conducto.Guarda_condu(data + "conducto.xml", "C1", Heading("660000002", "SOCIEDAD UNO", "GNPART"), "2023", efs));
             Assert.Equal(new IndexOutOfRangeException().Message, conducto.listaqerrores1);
+            Guarda("c1" + dt.AnejoR, 400, "0=" + dt.DSP, "1=SOCIEDAD UNO");
+            foreach (string anejo in new[] { "1" + dt.AnejoE, "1" + dt.AnejoE1 })
+            {
+                Guarda(anejo, 5, "0=" + dt.DSP, "1=EQUIPO");
+                conducto = new ClassXLMLConduct { Servidor = data };
+                Assert.False(conducto.Guarda_condu(data + "conducto.xml", "C1", Heading("660000002", "SOCIEDAD UNO", "GNPART"), "2023", efs));
+                Assert.Equal(new IndexOutOfRangeException().Message, conducto.listaqerrores1);
+                c.killdat("C1" + anejo, 0, data);
+            }
         }
 
         [Fact]

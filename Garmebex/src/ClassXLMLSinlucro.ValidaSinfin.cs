@@ -49,7 +49,7 @@ namespace Garmebex
                 XmlReaderSettings settings = new XmlReaderSettings();
                 // XmlSchemaSet.Add throws when this namespace differs from the schema's
                 // targetNamespace, or when the file cannot be loaded. The general catch below then
-                // ends the method with nothing gathered.
+                // ends the method with that failure listed as the one error.
                 settings.Schemas.Add("http://suri.hacienda.pr.gov.CITNPPRM2023.schema", urchema);
 
                 XmlSchema schema = new XmlSchema();

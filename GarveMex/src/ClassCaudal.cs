@@ -519,12 +519,12 @@ namespace GarveMex
                     planilla.ShowTextAligned(0, datas[29], posVertsdsd + 130, oop, 0);
                     planilla.ShowTextAligned(0, datas[30], posVertsdsd + 5, oop - 12, 0);
                     planilla.ShowTextAligned(0, datas[31], posVertsdsd + 430, oop - 7, 0);
-                     string[] darmal = new string[20];
+                     string[] darmal = new string[100];
                      for (int x = 0; x < darmal.Length; x++)
                          darmal[x] = "  ";
                      // The settings record comes from BinRecordLectorI with dt.SetupyConfig and an
-                     // empty second argument. When that call returns null, datas3 takes its place,
-                     // so datas3 then has to reach index 21, and its entries 8 and 12 are stripped
+                     // empty second argument. When that call returns null, the blank darmal takes
+                     // its place, so darmal has to reach index 21, and its entries 8 and 12 are stripped
                      // in place like datas[5].
                      string[] settin = aut.BinRecordLectorI(dt.SetupyConfig, "");
                      // oop jumps to the absolute value 66 instead of continuing from the lines
@@ -533,7 +533,7 @@ namespace GarveMex
                      oop = 66;
 
                      if (settin == null)
-                         settin = datas3;
+                         settin = darmal;
                      posVertsdsd = 221;
                      // medi = 19.2 − 7.5 = 11.7 for the seven boxes of settin[12], which run 221,
                      // 232.7 and so on up to 291.2.
@@ -2347,17 +2347,17 @@ namespace GarveMex
                     planilla.ShowTextAligned(0, datas[33], posVertsdsd + 125, oop, 0);
                     planilla.ShowTextAligned(0, datas[34], posVertsdsd + 5, oop - 14, 0);
                     planilla.ShowTextAligned(0, datas[35], posVertsdsd + 435, oop - 8, 0);
-                    string[] darmal = new string[20];
+                    string[] darmal = new string[100];
                     for (int x = 0; x < darmal.Length; x++)
                         darmal[x] = "  ";
                     string[] settin = aut.BinRecordLectorI(dt.SetupyConfig, "");
                     oop = 66;
 
                     // datas3 is also the source of the page 3 totals. With a null settings record,
-                    // its entries 8 and 12 are drawn here and stripped in place, so datas3[12]
+                    // the blank darmal is drawn here instead, so datas3[12] is never stripped and never
                     // later shows in the totals row without separators.
                     if (settin == null)
-                        settin = datas3;
+                        settin = darmal;
                     posVertsdsd = 221;
                     // medi = 19.2 − 7.5 = 11.7 and then 13.4, the same box positions as in
                     // caudalrelicLarga.

@@ -98,6 +98,16 @@ namespace GarveMex.Tests
                 var page = PdfTexts.Read(f.pdf_generado, 1);
                 Assert.Contains(page, t => t.Text == "1,000.00" && t.Y == 40);
                 Assert.Contains(page, t => t.Text == "250.00" && t.Y == 40);
+
+                // With no settings record saved, page 1 leaves datas3's amounts as they are for
+                // page 3 (both long returns).
+                string[] c3 = Cliente.Record(30, 5, "CASA", 8, "1,000.00", 12, "2,000.00");
+                Assert.True(f.caudalrelicLarga(a, Cliente.Record(10), c3, Cliente.Record(10), Cliente.Record(10), new bool[] { false, true, false, true, false, false }));
+                Assert.Contains(PdfTexts.Read(f.pdf_generado, 2), t => t.Text == "1,000.00" && t.Y == 40);
+                cl.SaveI("c1" + cl.dt.Caudal3, Cliente.Record(11, 0, cl.dt.DSP, 1, "R1"));
+                f = new ClassCaudal { Direcion_Generar_pdf = cl.Salida, datasalidasyactivado = true, Clientid = Cliente.Id, Servidor = cl.Servidor };
+                Assert.True(f.caudalrelicLargaB(a, Cliente.Record(10), c3, Cliente.Record(10), Cliente.Record(10), new bool[] { false, true, false, true, false, false, false, false, false, false }));
+                Assert.True(PdfTexts.Has(PdfTexts.Read(f.pdf_generado, 2), "2,000.00"));
             }
         }
 
